@@ -1,0 +1,45 @@
+Partial Class ReturnCustodyVoucherController
+    Inherits DevExpress.ExpressApp.ViewController
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Public Sub New(ByVal Container As System.ComponentModel.IContainer)
+        MyClass.New()
+
+        'Required for Windows.Forms Class Composition Designer support
+        Container.Add(Me)
+    End Sub
+
+    'Component overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Component Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Component Designer
+    'It can be modified using the Component Designer.
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.ViewEmployeeCustody = New DevExpress.ExpressApp.Actions.SimpleAction(Me.components)
+        '
+        'ViewEmployeeCustody
+        '
+        Me.ViewEmployeeCustody.Caption = "View Employee Custody"
+        Me.ViewEmployeeCustody.Category = "ViewEmployeeCustody"
+        Me.ViewEmployeeCustody.ConfirmationMessage = Nothing
+        Me.ViewEmployeeCustody.Id = "ViewEmployeeCustody"
+        Me.ViewEmployeeCustody.TargetObjectType = GetType(assetsReturnsCustodyVoucherH)
+        Me.ViewEmployeeCustody.TargetViewType = DevExpress.ExpressApp.ViewType.DetailView
+        Me.ViewEmployeeCustody.ToolTip = Nothing
+        Me.ViewEmployeeCustody.TypeOfView = GetType(DevExpress.ExpressApp.DetailView)
+
+    End Sub
+    Friend WithEvents ViewEmployeeCustody As DevExpress.ExpressApp.Actions.SimpleAction
+End Class

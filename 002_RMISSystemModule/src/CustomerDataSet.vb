@@ -1,0 +1,2 @@
+Partial Class CustomerDataSet
+End Class

@@ -1,0 +1,2 @@
+Partial Class CustomerReportPrintDataSet
+End Class

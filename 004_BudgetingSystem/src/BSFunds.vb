@@ -1,0 +1,2 @@
+Partial Class BSFunds
+End Class

@@ -1,0 +1,47 @@
+Imports Microsoft.VisualBasic
+Imports System
+Imports DevExpress.ExpressApp
+Imports DevExpress.Data.Filtering
+Imports DevExpress.Persistent.Base
+Imports DevExpress.Persistent.BaseImpl
+Imports DevExpress.Persistent.Base.General
+Imports RMISSystem.Module
+Imports DevExpress.ExpressApp.Xpo
+
+
+''' <summary>
+''' Exports report data and base XPO types to the model, and loads the RMIS, conditional appearance
+''' and reports modules with this one.
+''' </summary>
+Public NotInheritable Class BillingModule
+    Inherits ModuleBase
+
+    Private components As System.ComponentModel.IContainer = Nothing
+
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+    End Sub
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso (Not components Is Nothing) Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    Private Sub InitializeComponent()
+        '
+        ' BillingModule
+        '
+        Me.AdditionalExportedTypes.Add(GetType(ReportData))
+        Me.AdditionalExportedTypes.Add(GetType(DevExpress.Xpo.XPObject))
+        Me.AdditionalExportedTypes.Add(GetType(DevExpress.Xpo.XPCustomObject))
+        Me.AdditionalExportedTypes.Add(GetType(DevExpress.Xpo.XPBaseObject))
+        Me.AdditionalExportedTypes.Add(GetType(DevExpress.Xpo.PersistentBase))
+        Me.RequiredModuleTypes.Add(GetType(RMISSystem.Module.RMISSystemModule))
+        Me.RequiredModuleTypes.Add(GetType(DevExpress.ExpressApp.ConditionalAppearance.ConditionalAppearanceModule))
+        Me.RequiredModuleTypes.Add(GetType(DevExpress.ExpressApp.Reports.ReportsModule))
+    End Sub
+
+End Class

@@ -1,0 +1,48 @@
+Imports System
+Imports DevExpress.ExpressApp
+Imports DevExpress.Xpo
+Imports DevExpress.ExpressApp.Updating
+Imports DevExpress.ExpressApp.Reports
+Imports System.Reflection
+Imports DevExpress.Data.Filtering
+Imports DevExpress.XtraReports.UI
+Imports DevExpress.ExpressApp.Security.Strategy
+Public Class Updater
+    Inherits ModuleUpdater
+
+    Public Sub New(ByVal objectSpace As IObjectSpace, ByVal currentDBVersion As Version)
+        MyBase.New(objectSpace, currentDBVersion)
+    End Sub
+    Public Overrides Sub UpdateDatabaseAfterUpdateSchema()
+        MyBase.UpdateDatabaseAfterUpdateSchema()
+    End Sub
+    ''' <summary>
+    ''' Always loads the layout from the embedded resource "Billing.&lt;reportName&gt;.repx", so a
+    ''' stored report with this Name is overwritten each time; a record is created only when none
+    ''' exists.
+    ''' </summary>
+    Private Sub CreateReport(ByVal reportName As String)
+        Dim report As BILLING_REPORTS = ObjectSpace.FindObject(Of BILLING_REPORTS)(New BinaryOperator("Name", reportName))
+        If report Is Nothing Then
+            report = ObjectSpace.CreateObject(Of BILLING_REPORTS)()
+
+            Dim xafReport As New XafReport
+            xafReport.ObjectSpace = ObjectSpace
+            xafReport.LoadLayout(Me.[GetType]().Assembly.GetManifestResourceStream("Billing." & reportName & ".repx"))
+
+            ' The name is set only on a new record; the existing one was found by this same name.
+            xafReport.ReportName = reportName
+
+            report.SaveReport(xafReport)
+            report.Save()
+        Else
+
+            Dim xafReport2 As New XafReport
+            xafReport2.ObjectSpace = ObjectSpace
+            xafReport2.LoadLayout(Me.[GetType]().Assembly.GetManifestResourceStream("Billing." & reportName & ".repx"))
+            report.SaveReport(xafReport2)
+            report.Save()
+        End If
+    End Sub
+
+End Class

@@ -1,0 +1,79 @@
+Imports System
+Imports System.ComponentModel
+Imports DevExpress.ExpressApp
+Imports DevExpress.Persistent.Base
+Imports DevExpress.Persistent.BaseImpl
+
+Imports DevExpress.ExpressApp.DC
+Imports DevExpress.Xpo
+Imports DevExpress.Data.Filtering
+Imports DevExpress.ExpressApp.Utils
+
+Imports DevExpress.ExpressApp.Model
+Imports DevExpress.ExpressApp.Model.NodeGenerators
+Imports DevExpress.Utils
+Imports DevExpress.ExpressApp.Xpo
+Imports DevExpress.ExpressApp.Localization
+Imports System.Reflection
+
+
+
+''' <summary>
+''' Registers the platform modules this application depends on, exports the library Task and Event
+''' types, and adds the focused-layout-item highlight settings to the application model.
+''' </summary>
+Public NotInheritable Class FundAccountingSysModule
+    Inherits ModuleBase
+
+    ''' <summary>
+    ''' Required designer variable.
+    ''' </summary>
+    Private components As System.ComponentModel.IContainer = Nothing
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    ''' <summary>
+    ''' Clean up any resources being used.
+    ''' </summary>
+    ''' <param name="disposing">true if managed resources should be disposed; otherwise, false.</param>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        ' The container is disposed only on an explicit Dispose call, not from a finalizer pass.
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    Private Sub InitializeComponent()
+        ' 
+        ' FundAccountingSysModule
+        ' 
+        Me.AdditionalExportedTypes.Add(GetType(Global.DevExpress.Persistent.BaseImpl.Task))
+        Me.AdditionalExportedTypes.Add(GetType(Global.DevExpress.Persistent.BaseImpl.Event))
+        Me.RequiredModuleTypes.Add(GetType(Global.DevExpress.ExpressApp.SystemModule.SystemModule))
+        Me.RequiredModuleTypes.Add(GetType(Global.DevExpress.ExpressApp.Validation.ValidationModule))
+        Me.RequiredModuleTypes.Add(GetType(Global.DevExpress.ExpressApp.Security.SecurityModule))
+        Me.RequiredModuleTypes.Add(GetType(Global.DevExpress.ExpressApp.ViewVariantsModule.ViewVariantsModule))
+        Me.RequiredModuleTypes.Add(GetType(Global.DevExpress.ExpressApp.ConditionalAppearance.ConditionalAppearanceModule))
+        Me.RequiredModuleTypes.Add(GetType(Global.DevExpress.ExpressApp.Objects.BusinessClassLibraryCustomizationModule))
+        Me.RequiredModuleTypes.Add(GetType(Global.DevExpress.ExpressApp.Reports.ReportsModule))
+        Me.RequiredModuleTypes.Add(GetType(Global.DevExpress.ExpressApp.CloneObject.CloneObjectModule))
+        Me.RequiredModuleTypes.Add(GetType(Global.DevExpress.ExpressApp.Kpi.KpiModule))
+        Me.RequiredModuleTypes.Add(GetType(Global.DevExpress.ExpressApp.Chart.ChartModule))
+        Me.RequiredModuleTypes.Add(GetType(Global.DevExpress.ExpressApp.PivotGrid.PivotGridModule))
+
+    End Sub
+
+    ''' <summary>
+    ''' The detail view extension reads its default from the Options extension, so both must stay
+    ''' registered together.
+    ''' </summary>
+    Public Overrides Sub ExtendModelInterfaces(ByVal extenders As DevExpress.ExpressApp.Model.ModelInterfaceExtenders)
+        MyBase.ExtendModelInterfaces(extenders)
+        extenders.Add(Of DevExpress.ExpressApp.Model.IModelOptions, IModelOptionsHighlightFocusedLayoutItem)()
+        extenders.Add(Of DevExpress.ExpressApp.Model.IModelDetailView, IModelDetailViewHighlightFocusedLayoutItem)()
+    End Sub
+
+End Class

@@ -1,0 +1,2 @@
+Partial Class OtherSubAccountDS
+End Class

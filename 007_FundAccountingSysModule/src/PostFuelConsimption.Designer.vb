@@ -1,0 +1,48 @@
+Partial Class PostFuelConsimption
+
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Public Sub New(ByVal Container As System.ComponentModel.IContainer)
+        MyClass.New()
+        Container.Add(Me)
+    End Sub
+
+    ''' <summary>
+    ''' Required designer variable.
+    ''' </summary>
+    Private components As System.ComponentModel.IContainer = Nothing
+
+    ''' <summary>
+    ''' Clean up any resources being used.
+    ''' </summary>
+    ''' <param name="disposing">true if managed resources should be disposed; otherwise, false.</param>
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso (Not components Is Nothing) Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    Friend WithEvents CreateObligation As DevExpress.ExpressApp.Actions.SimpleAction
+    ''' <summary>
+    ''' Required method for Designer support - do not modify 
+    ''' the contents of this method with the code editor.
+    ''' </summary>
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.CreateObligation = New DevExpress.ExpressApp.Actions.SimpleAction(Me.components)
+        '
+        'CreateObligation
+        '
+        Me.CreateObligation.Caption = "Create Obligation Fule Consumption"
+        Me.CreateObligation.ConfirmationMessage = Nothing
+        Me.CreateObligation.Id = "CreateObligationFuleConsumption"
+        Me.CreateObligation.TargetObjectType = GetType(FundAccountingSys.[Module].FuelConsumption)
+        Me.CreateObligation.TargetViewType = DevExpress.ExpressApp.ViewType.DetailView
+        Me.CreateObligation.ToolTip = Nothing
+        Me.CreateObligation.TypeOfView = GetType(DevExpress.ExpressApp.DetailView)
+
+    End Sub
+
+End Class

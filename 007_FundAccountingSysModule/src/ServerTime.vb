@@ -1,0 +1,19 @@
+Imports System.Data.SqlClient
+Imports system
+''' <summary>
+''' Reads SQL Server's GETDATE(), so callers get the database server's clock rather than the local
+''' Date.Now.
+''' </summary>
+Public Class ServerTime
+    Public Shared ConStr As String
+    Public Shared ReadOnly Property ServerDateTime() As Date
+        Get
+            ' ConStr must be set before the first read; every read opens a new connection.
+            Dim connection As New SqlConnection(ConStr)
+            Dim cmd As New SqlCommand("Select Getdate()", connection)
+            connection.Open()
+            ServerDateTime = cmd.ExecuteScalar
+            connection.Close()
+        End Get
+    End Property
+End Class

@@ -1,0 +1,2 @@
+Partial Class TrasnportVoucherDataSet
+End Class

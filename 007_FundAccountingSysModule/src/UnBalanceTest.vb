@@ -1,0 +1,62 @@
+Imports System
+Imports DevExpress.ExpressApp.DC
+Imports DevExpress.Persistent.Base
+Imports DevExpress.Xpo
+
+''' <summary>
+''' Read-only list of voucher rows with their amounts. Each row comes from the columns named in
+''' the Persistent attributes of the key struct.
+''' </summary>
+<DefaultClassOptionsAttribute()> _
+Public Class UnBalanceTest
+    Inherits XPLiteObject
+
+#Region " Constructor "
+
+#Region " New(ByVal session As Session) "
+    Public Sub New(ByVal session As Session)
+        MyBase.New(session)
+    End Sub
+#End Region
+
+#End Region
+
+#Region " Key "
+
+#Region " Key "
+    ''' <summary>
+    ''' All six fields together form the key, so rows that differ only in Amount or LocalAmount
+    ''' count as separate rows.
+    ''' </summary>
+    <Key(), Persistent()> _
+    Public Property Key As UnBalanceTestStruct
+#End Region
+
+#End Region
+
+#Region " Structs "
+
+#Region " UnBalanceTestStruct "
+    ''' <summary>
+    ''' The Persistent names must match the source columns exactly. Renaming a field here does
+    ''' not rename its column.
+    ''' </summary>
+    Public Structure UnBalanceTestStruct
+        <Persistent("SerialNo")> _
+        Dim SerialNo As Long
+        <Persistent("VoucherName")> _
+        Dim VoucherName As String
+        <Persistent("VoucherForigenName")> _
+        Dim VoucherForigenName As String
+        <Persistent("JVoucherType")> _
+        Dim JVoucherType As tblJVoucherType
+        <Persistent("Amount")> _
+        Dim Amount As Double
+        <Persistent("LocalAmount")> _
+        Dim LocalAmount As Double
+    End Structure
+#End Region
+
+#End Region
+
+End Class

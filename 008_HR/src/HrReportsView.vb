@@ -1,0 +1,67 @@
+Imports DevExpress.XtraReports.UI
+Imports DevExpress.ExpressApp
+Imports DevExpress.ExpressApp.Actions
+
+Partial Public Class HrReportsView
+    Inherits DevExpress.ExpressApp.ViewController
+
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Public Sub New(ByVal Container As System.ComponentModel.IContainer)
+        ' MyClass.New always runs this class's own parameterless constructor, so that setup
+        ' finishes before the controller joins the container. A Nothing container throws here.
+        MyClass.New()
+
+        'Required for Windows.Forms Class Composition Designer support
+        Container.Add(Me)
+    End Sub
+
+    'Component overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        ' Owned components are released only on an explicit Dispose; during finalization they may
+        ' already be collected. The container is Nothing when nothing was added to it.
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        ' The base controller must be disposed whether or not disposing is True.
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Component Designer
+    Private components As System.ComponentModel.IContainer
+
+    ''' <summary>
+    ''' WithEvents lets Handles clauses bind to these actions; assigning a new instance moves those
+    ''' handlers to it.
+    ''' </summary>
+    Friend WithEvents HrReports As DevExpress.ExpressApp.Actions.SingleChoiceAction
+    Friend WithEvents TimesEmployeeAttendanceReports As DevExpress.ExpressApp.Actions.SingleChoiceAction
+    Friend WithEvents AbsenceReports As DevExpress.ExpressApp.Actions.SingleChoiceAction
+    Friend WithEvents LossTimeReports As DevExpress.ExpressApp.Actions.SingleChoiceAction
+    Friend WithEvents OverTimeReports As DevExpress.ExpressApp.Actions.SingleChoiceAction
+    Friend WithEvents BonusesAndDeductionReports As DevExpress.ExpressApp.Actions.SingleChoiceAction
+    Friend WithEvents VacationReports As DevExpress.ExpressApp.Actions.SingleChoiceAction
+    Friend WithEvents VacationReports2 As DevExpress.ExpressApp.Actions.SingleChoiceAction
+    Friend WithEvents LoansReports As DevExpress.ExpressApp.Actions.SingleChoiceAction
+    Friend WithEvents SalaryReports As DevExpress.ExpressApp.Actions.SingleChoiceAction
+    Friend WithEvents EndOfServiceReports As DevExpress.ExpressApp.Actions.SingleChoiceAction
+    Friend WithEvents RetirementReports As DevExpress.ExpressApp.Actions.SingleChoiceAction
+    Friend WithEvents EmployeesReports As DevExpress.ExpressApp.Actions.SingleChoiceAction
+    Friend WithEvents ProductivityReports As DevExpress.ExpressApp.Actions.SingleChoiceAction
+    Friend WithEvents SalaryTransferReports As DevExpress.ExpressApp.Actions.SingleChoiceAction
+    Friend WithEvents SavingFundReports As DevExpress.ExpressApp.Actions.SingleChoiceAction
+    Friend WithEvents AllowanceReports As DevExpress.ExpressApp.Actions.SingleChoiceAction
+    Friend WithEvents EmployeePlanReports As DevExpress.ExpressApp.Actions.SingleChoiceAction
+    Friend WithEvents LeaveReports As DevExpress.ExpressApp.Actions.SingleChoiceAction
+    Friend WithEvents EmployeesReports1 As DevExpress.ExpressApp.Actions.SingleChoiceAction
+    Friend WithEvents EmployeesReports2 As DevExpress.ExpressApp.Actions.SingleChoiceAction
+
+    ''' <summary>
+    ''' Each flag starts False, so a report group counts as not viewable until code sets it.
+    ''' </summary>
+    Private canViewHrReports As Boolean, canViewTAReports As Boolean, _
+        canViewLoanReports As Boolean, canViewAmwalReports As Boolean, _
+        canViewBounsesReports As Boolean, canViewVacationReports As Boolean, _
+        canViewOtherReports As Boolean, canViewTsAdminReports As Boolean
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class SalarySlipSPReport
+    Inherits DevExpress.XtraReports.UI.XtraReport
+
+End Class

@@ -1,0 +1,206 @@
+Option Strict Off
+Option Explicit On
+
+Partial Public Class SalarySlip_DS_SP
+    Inherits Global.System.Data.DataSet
+    
+    Partial Public Class SalarySlipSPDataTable
+        Inherits Global.System.Data.TypedTableBase(Of SalarySlipSPRow)
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Overloads Function AddSalarySlipSPRow(ByVal Oid As System.Guid, ByVal SalaryMonth As Long, ByVal CalculatedDate As Date, ByVal Printed As Boolean, ByVal NoDayWorking As Long, ByVal Approved As Boolean, ByVal ApprovedBy As String, ByVal ApprovedDate As Date, ByVal Selected As Boolean, ByVal CurrencyNo As Long, ByVal CurrencyName As String, ByVal CurrencyRate As Double, ByVal SecondCurrencyNo As Long, ByVal SecondCurrencyName As String, ByVal SecondCurrencyRate As Double, ByVal TaxLow As System.Guid, ByVal SerialNo As Long, ByVal NativeName As String, ByVal ForigenName As String, ByVal CRDate As Date, ByVal CRUser As System.Guid, ByVal LUDate As Date, ByVal LUUser As System.Guid, ByVal SecondCurrency As System.Guid, ByVal AllowCNew As Boolean, ByVal Currency As System.Guid, ByVal CalculateCurrencyDifference As Boolean, ByVal CurrencyDifference As System.Guid, ByVal RatioOfCurrencyDifference As Double, ByVal CreatedVoucher As Boolean, ByVal OptimisticLockField As Integer, ByVal GCRecord As Integer, ByVal HasMonthlyVariables As Boolean, ByVal ObligationCreated As Boolean, ByVal BankOfRetirement As System.Guid, ByVal RetirementAmount As Decimal, ByVal CanceledApproved As Boolean, ByVal Oid1 As System.Guid, ByVal EmployeeSalaryH As System.Guid, ByVal MaritalNo As Long, ByVal ParentsNo As Long, ByVal UniversityStudentsNo As Long, ByVal ChildrensNo As Long, ByVal Notes As String, ByVal EmployeeNo As Long, ByVal EmployeeName As String, ByVal Rent As Double, ByVal CadreNo As Long, ByVal Qualification As String, ByVal DepartmentName As String, ByVal SupDepartmentName As String, ByVal BankName As String, ByVal BankAccountNo As Long, ByVal TaxStatus As Integer, ByVal EmployeeSalaryType As String, ByVal SavingFundAccountNo As Long, ByVal CurrencyNo1 As Long, ByVal CurrencyName1 As String, ByVal CurrencyRate1 As Double, ByVal SerialNo1 As Long, ByVal NativeName1 As String, ByVal ForigenName1 As String, ByVal CRDate1 As Date, ByVal CRUser1 As System.Guid, ByVal LUDate1 As Date, ByVal LUUser1 As System.Guid, ByVal HrEmployee As System.Guid, ByVal EmployeeId As String, ByVal AccountNo As String, ByVal TotalSalary As Double, ByVal NetSalary As Double, ByVal TaxAmount As Double, ByVal FundSavingAmount As Double, ByVal CurrentLoans As Double, ByVal StalledLoans As Double, ByVal SavingFundBalance As Double, ByVal Account As System.Guid, ByVal CostCenter As System.Guid, ByVal Project As System.Guid, ByVal Fund As System.Guid, ByVal Activity As System.Guid, ByVal BankAccountNumber As String, ByVal VoucherAmount As Double, ByVal Currency1 As System.Guid, ByVal Bank As System.Guid, ByVal VacationBalanceForCurrentYear As Double, ByVal VacationBalanceForCurrentMonth As Double, ByVal SavingFundForMonth As Double, ByVal Cadre As String, ByVal Degree As String, ByVal Year As Short, ByVal OptimisticLockField1 As Integer, ByVal GCRecord1 As Integer, ByVal TotalSalaryForTax As Double, ByVal HealthInsuranceFromCompany As Double, ByVal HealthInsuranceFromEmployee As Double, ByVal NetSalaryForTax As Double, ByVal Seniority As Double, ByVal WorkDays As Integer, ByVal Major As String, ByVal SeniorityMonth As Double, ByVal SeniorityDay As Double, ByVal BasicSalary As Double, ByVal Deductions As Double, ByVal Bonuses As Double, ByVal VacationBalanceForCurrentMonthHours As Double, ByVal VacationBalanceForCurrentMonthMinutes As Double, ByVal VacationBalanceForCurrentYearMinutes As Double, ByVal VacationBalanceForCurrentYearHours As Double, ByVal Supervisor As String, ByVal MaritalStatus As Integer, ByVal Role As Integer, ByVal EmployeeType As Integer, ByVal Category As System.Guid, ByVal JobStatus As Integer, ByVal HealthInsurance As Boolean, ByVal Division As System.Guid, ByVal SalryBeforeUpdate As Double, ByVal CalculateHealthInsurance As Boolean, ByVal Oid2 As System.Guid, ByVal EmployeeSalaryD As System.Guid, ByVal CadreType As String, ByVal TaxStatus1 As Integer, ByVal Note As String, ByVal Amount As Double, ByVal CurrencyNo2 As Long, ByVal CurrencyName2 As String, ByVal CurrencyRate2 As Double, ByVal SalaryItem As System.Guid, ByVal TransAmount As Double, ByVal TransType As Integer, ByVal SerialNo2 As Long, ByVal NativeName2 As String, ByVal ForigenName2 As String, ByVal CRDate2 As Date, ByVal CRUser2 As System.Guid, ByVal LUDate2 As Date, ByVal LUUser2 As System.Guid, ByVal Order As Long, ByVal CostCenter1 As System.Guid, ByVal Project1 As System.Guid, ByVal Fund1 As System.Guid, ByVal Activity1 As System.Guid, ByVal Currency2 As System.Guid, ByVal Account1 As System.Guid, ByVal NoteRef As String, ByVal SalaryGroup As System.Guid, ByVal ItemType As Long, ByVal ItemSerialNo As Long, ByVal OptimisticLockField2 As Integer, ByVal GCRecord2 As Integer, ByVal CalculatingRetirement As Boolean, ByVal AccountRef As System.Guid, ByVal FundSource As System.Guid, ByVal DoesNotDependOnTheAccountOfEmployee As Boolean, ByVal Unit As Double, ByVal GeneralNotes As String, ByVal TenureDate As Date, ByVal jobtitle As String) As SalarySlipSPRow
+            Dim rowSalarySlipSPRow As SalarySlipSPRow = CType(Me.NewRow,SalarySlipSPRow)
+            Dim columnValuesArray() As Object = New Object() {Oid, SalaryMonth, CalculatedDate, Printed, NoDayWorking, Approved, ApprovedBy, ApprovedDate, Selected, CurrencyNo, CurrencyName, CurrencyRate, SecondCurrencyNo, SecondCurrencyName, SecondCurrencyRate, TaxLow, SerialNo, NativeName, ForigenName, CRDate, CRUser, LUDate, LUUser, SecondCurrency, AllowCNew, Currency, CalculateCurrencyDifference, CurrencyDifference, RatioOfCurrencyDifference, CreatedVoucher, OptimisticLockField, GCRecord, HasMonthlyVariables, ObligationCreated, BankOfRetirement, RetirementAmount, CanceledApproved, Oid1, EmployeeSalaryH, MaritalNo, ParentsNo, UniversityStudentsNo, ChildrensNo, Notes, EmployeeNo, EmployeeName, Rent, CadreNo, Qualification, DepartmentName, SupDepartmentName, BankName, BankAccountNo, TaxStatus, EmployeeSalaryType, SavingFundAccountNo, CurrencyNo1, CurrencyName1, CurrencyRate1, SerialNo1, NativeName1, ForigenName1, CRDate1, CRUser1, LUDate1, LUUser1, HrEmployee, EmployeeId, AccountNo, TotalSalary, NetSalary, TaxAmount, FundSavingAmount, CurrentLoans, StalledLoans, SavingFundBalance, Account, CostCenter, Project, Fund, Activity, BankAccountNumber, VoucherAmount, Currency1, Bank, VacationBalanceForCurrentYear, VacationBalanceForCurrentMonth, SavingFundForMonth, Cadre, Degree, Year, OptimisticLockField1, GCRecord1, TotalSalaryForTax, HealthInsuranceFromCompany, HealthInsuranceFromEmployee, NetSalaryForTax, Seniority, WorkDays, Major, SeniorityMonth, SeniorityDay, BasicSalary, Deductions, Bonuses, VacationBalanceForCurrentMonthHours, VacationBalanceForCurrentMonthMinutes, VacationBalanceForCurrentYearMinutes, VacationBalanceForCurrentYearHours, Supervisor, MaritalStatus, Role, EmployeeType, Category, JobStatus, HealthInsurance, Division, SalryBeforeUpdate, CalculateHealthInsurance, Oid2, EmployeeSalaryD, CadreType, TaxStatus1, Note, Amount, CurrencyNo2, CurrencyName2, CurrencyRate2, SalaryItem, TransAmount, TransType, SerialNo2, NativeName2, ForigenName2, CRDate2, CRUser2, LUDate2, LUUser2, Order, CostCenter1, Project1, Fund1, Activity1, Currency2, Account1, NoteRef, SalaryGroup, ItemType, ItemSerialNo, OptimisticLockField2, GCRecord2, CalculatingRetirement, AccountRef, FundSource, DoesNotDependOnTheAccountOfEmployee, Unit, GeneralNotes, TenureDate, jobtitle}
+            rowSalarySlipSPRow.ItemArray = columnValuesArray
+            Me.Rows.Add(rowSalarySlipSPRow)
+            Return rowSalarySlipSPRow
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Function FindByOidOid1Oid2(ByVal Oid As System.Guid, ByVal Oid1 As System.Guid, ByVal Oid2 As System.Guid) As SalarySlipSPRow
+            Return CType(Me.Rows.Find(New Object() {Oid, Oid1, Oid2}),SalarySlipSPRow)
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As SalarySlipSPDataTable = CType(MyBase.Clone,SalarySlipSPDataTable)
+            cln.InitVars
+            Return cln
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New SalarySlipSPDataTable()
+        End Function
+        
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
+        Friend Sub InitVars()
+            Me.columnOid = MyBase.Columns("Oid")
+            Me.columnSalaryMonth = MyBase.Columns("SalaryMonth")
+            Me.columnCalculatedDate = MyBase.Columns("CalculatedDate")
+            Me.columnPrinted = MyBase.Columns("Printed")
+            Me.columnNoDayWorking = MyBase.Columns("NoDayWorking")
+            Me.columnApproved = MyBase.Columns("Approved")
+            Me.columnApprovedBy = MyBase.Columns("ApprovedBy")
+            Me.columnApprovedDate = MyBase.Columns("ApprovedDate")
+            Me.columnSelected = MyBase.Columns("Selected")
+            Me.columnCurrencyNo = MyBase.Columns("CurrencyNo")
+            Me.columnCurrencyName = MyBase.Columns("CurrencyName")
+            Me.columnCurrencyRate = MyBase.Columns("CurrencyRate")
+            Me.columnSecondCurrencyNo = MyBase.Columns("SecondCurrencyNo")
+            Me.columnSecondCurrencyName = MyBase.Columns("SecondCurrencyName")
+            Me.columnSecondCurrencyRate = MyBase.Columns("SecondCurrencyRate")
+            Me.columnTaxLow = MyBase.Columns("TaxLow")
+            Me.columnSerialNo = MyBase.Columns("SerialNo")
+            Me.columnNativeName = MyBase.Columns("NativeName")
+            Me.columnForigenName = MyBase.Columns("ForigenName")
+            Me.columnCRDate = MyBase.Columns("CRDate")
+            Me.columnCRUser = MyBase.Columns("CRUser")
+            Me.columnLUDate = MyBase.Columns("LUDate")
+            Me.columnLUUser = MyBase.Columns("LUUser")
+            Me.columnSecondCurrency = MyBase.Columns("SecondCurrency")
+            Me.columnAllowCNew = MyBase.Columns("AllowCNew")
+            Me.columnCurrency = MyBase.Columns("Currency")
+            Me.columnCalculateCurrencyDifference = MyBase.Columns("CalculateCurrencyDifference")
+            Me.columnCurrencyDifference = MyBase.Columns("CurrencyDifference")
+            Me.columnRatioOfCurrencyDifference = MyBase.Columns("RatioOfCurrencyDifference")
+            Me.columnCreatedVoucher = MyBase.Columns("CreatedVoucher")
+            Me.columnOptimisticLockField = MyBase.Columns("OptimisticLockField")
+            Me.columnGCRecord = MyBase.Columns("GCRecord")
+            Me.columnHasMonthlyVariables = MyBase.Columns("HasMonthlyVariables")
+            Me.columnObligationCreated = MyBase.Columns("ObligationCreated")
+            Me.columnBankOfRetirement = MyBase.Columns("BankOfRetirement")
+            Me.columnRetirementAmount = MyBase.Columns("RetirementAmount")
+            Me.columnCanceledApproved = MyBase.Columns("CanceledApproved")
+            Me.columnOid1 = MyBase.Columns("Oid1")
+            Me.columnEmployeeSalaryH = MyBase.Columns("EmployeeSalaryH")
+            Me.columnMaritalNo = MyBase.Columns("MaritalNo")
+            Me.columnParentsNo = MyBase.Columns("ParentsNo")
+            Me.columnUniversityStudentsNo = MyBase.Columns("UniversityStudentsNo")
+            Me.columnChildrensNo = MyBase.Columns("ChildrensNo")
+            Me.columnNotes = MyBase.Columns("Notes")
+            Me.columnEmployeeNo = MyBase.Columns("EmployeeNo")
+            Me.columnEmployeeName = MyBase.Columns("EmployeeName")
+            Me.columnRent = MyBase.Columns("Rent")
+            Me.columnCadreNo = MyBase.Columns("CadreNo")
+            Me.columnQualification = MyBase.Columns("Qualification")
+            Me.columnDepartmentName = MyBase.Columns("DepartmentName")
+            Me.columnSupDepartmentName = MyBase.Columns("SupDepartmentName")
+            Me.columnBankName = MyBase.Columns("BankName")
+            Me.columnBankAccountNo = MyBase.Columns("BankAccountNo")
+            Me.columnTaxStatus = MyBase.Columns("TaxStatus")
+            Me.columnEmployeeSalaryType = MyBase.Columns("EmployeeSalaryType")
+            Me.columnSavingFundAccountNo = MyBase.Columns("SavingFundAccountNo")
+            Me.columnCurrencyNo1 = MyBase.Columns("CurrencyNo1")
+            Me.columnCurrencyName1 = MyBase.Columns("CurrencyName1")
+            Me.columnCurrencyRate1 = MyBase.Columns("CurrencyRate1")
+            Me.columnSerialNo1 = MyBase.Columns("SerialNo1")
+            Me.columnNativeName1 = MyBase.Columns("NativeName1")
+            Me.columnForigenName1 = MyBase.Columns("ForigenName1")
+            Me.columnCRDate1 = MyBase.Columns("CRDate1")
+            Me.columnCRUser1 = MyBase.Columns("CRUser1")
+            Me.columnLUDate1 = MyBase.Columns("LUDate1")
+            Me.columnLUUser1 = MyBase.Columns("LUUser1")
+            Me.columnHrEmployee = MyBase.Columns("HrEmployee")
+            Me.columnEmployeeId = MyBase.Columns("EmployeeId")
+            Me.columnAccountNo = MyBase.Columns("AccountNo")
+            Me.columnTotalSalary = MyBase.Columns("TotalSalary")
+            Me.columnNetSalary = MyBase.Columns("NetSalary")
+            Me.columnTaxAmount = MyBase.Columns("TaxAmount")
+            Me.columnFundSavingAmount = MyBase.Columns("FundSavingAmount")
+            Me.columnCurrentLoans = MyBase.Columns("CurrentLoans")
+            Me.columnStalledLoans = MyBase.Columns("StalledLoans")
+            Me.columnSavingFundBalance = MyBase.Columns("SavingFundBalance")
+            Me.columnAccount = MyBase.Columns("Account")
+            Me.columnCostCenter = MyBase.Columns("CostCenter")
+            Me.columnProject = MyBase.Columns("Project")
+            Me.columnFund = MyBase.Columns("Fund")
+            Me.columnActivity = MyBase.Columns("Activity")
+            Me.columnBankAccountNumber = MyBase.Columns("BankAccountNumber")
+            Me.columnVoucherAmount = MyBase.Columns("VoucherAmount")
+            Me.columnCurrency1 = MyBase.Columns("Currency1")
+            Me.columnBank = MyBase.Columns("Bank")
+            Me.columnVacationBalanceForCurrentYear = MyBase.Columns("VacationBalanceForCurrentYear")
+            Me.columnVacationBalanceForCurrentMonth = MyBase.Columns("VacationBalanceForCurrentMonth")
+            Me.columnSavingFundForMonth = MyBase.Columns("SavingFundForMonth")
+            Me.columnCadre = MyBase.Columns("Cadre")
+            Me.columnDegree = MyBase.Columns("Degree")
+            Me.columnYear = MyBase.Columns("Year")
+            Me.columnOptimisticLockField1 = MyBase.Columns("OptimisticLockField1")
+            Me.columnGCRecord1 = MyBase.Columns("GCRecord1")
+            Me.columnTotalSalaryForTax = MyBase.Columns("TotalSalaryForTax")
+            Me.columnHealthInsuranceFromCompany = MyBase.Columns("HealthInsuranceFromCompany")
+            Me.columnHealthInsuranceFromEmployee = MyBase.Columns("HealthInsuranceFromEmployee")
+            Me.columnNetSalaryForTax = MyBase.Columns("NetSalaryForTax")
+            Me.columnSeniority = MyBase.Columns("Seniority")
+            Me.columnWorkDays = MyBase.Columns("WorkDays")
+            Me.columnMajor = MyBase.Columns("Major")
+            Me.columnSeniorityMonth = MyBase.Columns("SeniorityMonth")
+            Me.columnSeniorityDay = MyBase.Columns("SeniorityDay")
+            Me.columnBasicSalary = MyBase.Columns("BasicSalary")
+            Me.columnDeductions = MyBase.Columns("Deductions")
+            Me.columnBonuses = MyBase.Columns("Bonuses")
+            Me.columnVacationBalanceForCurrentMonthHours = MyBase.Columns("VacationBalanceForCurrentMonthHours")
+            Me.columnVacationBalanceForCurrentMonthMinutes = MyBase.Columns("VacationBalanceForCurrentMonthMinutes")
+            Me.columnVacationBalanceForCurrentYearMinutes = MyBase.Columns("VacationBalanceForCurrentYearMinutes")
+            Me.columnVacationBalanceForCurrentYearHours = MyBase.Columns("VacationBalanceForCurrentYearHours")
+            Me.columnSupervisor = MyBase.Columns("Supervisor")
+            Me.columnMaritalStatus = MyBase.Columns("MaritalStatus")
+            Me.columnRole = MyBase.Columns("Role")
+            Me.columnEmployeeType = MyBase.Columns("EmployeeType")
+            Me.columnCategory = MyBase.Columns("Category")
+            Me.columnJobStatus = MyBase.Columns("JobStatus")
+            Me.columnHealthInsurance = MyBase.Columns("HealthInsurance")
+            Me.columnDivision = MyBase.Columns("Division")
+            Me.columnSalryBeforeUpdate = MyBase.Columns("SalryBeforeUpdate")
+            Me.columnCalculateHealthInsurance = MyBase.Columns("CalculateHealthInsurance")
+            Me.columnOid2 = MyBase.Columns("Oid2")
+            Me.columnEmployeeSalaryD = MyBase.Columns("EmployeeSalaryD")
+            Me.columnCadreType = MyBase.Columns("CadreType")
+            Me.columnTaxStatus1 = MyBase.Columns("TaxStatus1")
+            Me.columnNote = MyBase.Columns("Note")
+            Me.columnAmount = MyBase.Columns("Amount")
+            Me.columnCurrencyNo2 = MyBase.Columns("CurrencyNo2")
+            Me.columnCurrencyName2 = MyBase.Columns("CurrencyName2")
+            Me.columnCurrencyRate2 = MyBase.Columns("CurrencyRate2")
+            Me.columnSalaryItem = MyBase.Columns("SalaryItem")
+            Me.columnTransAmount = MyBase.Columns("TransAmount")
+            Me.columnTransType = MyBase.Columns("TransType")
+            Me.columnSerialNo2 = MyBase.Columns("SerialNo2")
+            Me.columnNativeName2 = MyBase.Columns("NativeName2")
+            Me.columnForigenName2 = MyBase.Columns("ForigenName2")
+            Me.columnCRDate2 = MyBase.Columns("CRDate2")
+            Me.columnCRUser2 = MyBase.Columns("CRUser2")
+            Me.columnLUDate2 = MyBase.Columns("LUDate2")
+            Me.columnLUUser2 = MyBase.Columns("LUUser2")
+            Me.columnOrder = MyBase.Columns("Order")
+            Me.columnCostCenter1 = MyBase.Columns("CostCenter1")
+            Me.columnProject1 = MyBase.Columns("Project1")
+            Me.columnFund1 = MyBase.Columns("Fund1")
+            Me.columnActivity1 = MyBase.Columns("Activity1")
+            Me.columnCurrency2 = MyBase.Columns("Currency2")
+            Me.columnAccount1 = MyBase.Columns("Account1")
+            Me.columnNoteRef = MyBase.Columns("NoteRef")
+            Me.columnSalaryGroup = MyBase.Columns("SalaryGroup")
+            Me.columnItemType = MyBase.Columns("ItemType")
+            Me.columnItemSerialNo = MyBase.Columns("ItemSerialNo")
+            Me.columnOptimisticLockField2 = MyBase.Columns("OptimisticLockField2")
+            Me.columnGCRecord2 = MyBase.Columns("GCRecord2")
+            Me.columnCalculatingRetirement = MyBase.Columns("CalculatingRetirement")
+            Me.columnAccountRef = MyBase.Columns("AccountRef")
+            Me.columnFundSource = MyBase.Columns("FundSource")
+            Me.columnDoesNotDependOnTheAccountOfEmployee = MyBase.Columns("DoesNotDependOnTheAccountOfEmployee")
+            Me.columnUnit = MyBase.Columns("Unit")
+            Me.columnGeneralNotes = MyBase.Columns("GeneralNotes")
+            Me.columnTenureDate = MyBase.Columns("TenureDate")
+            Me.columnjobtitle = MyBase.Columns("jobtitle")
+        End Sub
+        
+    End Class
+    
+End Class

@@ -1,0 +1,6 @@
+Partial Class TotalSalaryDataSet
+
+    Partial Public Class TestSPDataTable
+    End Class
+
+End Class
