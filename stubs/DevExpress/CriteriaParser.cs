@@ -77,7 +77,7 @@ namespace DevExpress.Data.Filtering.Helpers
                 char c = s[i];
                 if (c == '[')
                 {
-                    int j = s.IndexOf(']', i + 1);
+                    int j = MatchingBracket(s, i);
                     if (j < 0) throw new CriteriaParserException("Missing ']' in criteria: " + s);
                     var inner = s.Substring(i + 1, j - i - 1).Trim();
                     if (inner.StartsWith("<") && inner.EndsWith(">"))
@@ -183,6 +183,25 @@ namespace DevExpress.Data.Filtering.Helpers
                 }
                 throw new CriteriaParserException("Unexpected character '" + c + "' in criteria: " + s);
             }
+        }
+
+        // the ']' closing the '[' at position start (conditions nest brackets; quoted strings are skipped)
+        static int MatchingBracket(string s, int start)
+        {
+            int depth = 0;
+            for (int k = start; k < s.Length; k++)
+            {
+                char ch = s[k];
+                if (ch == '\'')
+                {
+                    k++;
+                    while (k < s.Length && !(s[k] == '\'' && (k + 1 >= s.Length || s[k + 1] != '\''))) { if (s[k] == '\'') k++; k++; }
+                    continue;
+                }
+                if (ch == '[') depth++;
+                else if (ch == ']' && --depth == 0) return k;
+            }
+            return -1;
         }
 
         static object ParseNumber(string num, string suffix, bool frac)
