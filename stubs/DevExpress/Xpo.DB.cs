@@ -176,6 +176,8 @@ namespace DevExpress.Xpo.DB
         {
             if (v == null) return DBNull.Value;
             if (v is Enum) return Convert.ToInt32(v);
+            if (v is DateTime d && d == DateTime.MinValue) return DBNull.Value;
+            if (v is TimeSpan ts) return ts.TotalSeconds;
             return v;
         }
 

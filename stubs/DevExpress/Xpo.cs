@@ -1401,6 +1401,7 @@ namespace DevExpress.Xpo
             if (conv != null) return conv.ConvertToStorageType(v);
             if (v is Enum) return Convert.ToInt32(v);
             if (v is TimeSpan ts) return ts.TotalSeconds;
+            if (v is DateTime d && d == DateTime.MinValue) return null; // an unset date is stored as NULL
             return v;
         }
 
@@ -1451,6 +1452,8 @@ namespace DevExpress.Xpo
             if (isNew && km != null && km.MemberType == typeof(Guid) && (km.GetValue(o) as Guid?) == Guid.Empty)
                 km.SetValueDirect(o, XpoDefault.NewGuid());
             var chain = ci.TableChain;
+            // type ids are read or added before the batch's transaction opens
+            if (dl.HasObjectType(chain[0])) dl.GetObjectTypeId(ci);
             foreach (var tc in chain)
             {
                 var cols = dl.Columns(tc);
