@@ -182,6 +182,11 @@ namespace DevExpress.Data.Filtering
         public static CriteriaOperator operator &(CriteriaOperator left, CriteriaOperator right) => And(left, right);
         public static CriteriaOperator operator |(CriteriaOperator left, CriteriaOperator right) => Or(left, right);
         public static CriteriaOperator operator !(CriteriaOperator operand) => new UnaryOperator(UnaryOperatorType.Not, operand);
+        public static bool operator ==(CriteriaOperator left, CriteriaOperator right) =>
+            ReferenceEquals(left, right) || (!ReferenceEquals(left, null) && !ReferenceEquals(right, null) && left.Equals(right));
+        public static bool operator !=(CriteriaOperator left, CriteriaOperator right) => !(left == right);
+        // CType(False, CriteriaOperator): a criteria that no object meets
+        public static implicit operator CriteriaOperator(bool value) => new OperandValue(value);
     }
 
     [Serializable]
@@ -198,6 +203,18 @@ namespace DevExpress.Data.Filtering
         public OperandValue() { }
         public OperandValue(object value) { Value = value; }
         public virtual object Value { get; set; }
+        // VB array initializers such as New OperandValue() {0, serialNo, Date.Now} rely on these
+        public static implicit operator OperandValue(int value) => new OperandValue(value);
+        public static implicit operator OperandValue(long value) => new OperandValue(value);
+        public static implicit operator OperandValue(short value) => new OperandValue(value);
+        public static implicit operator OperandValue(byte value) => new OperandValue(value);
+        public static implicit operator OperandValue(bool value) => new OperandValue(value);
+        public static implicit operator OperandValue(decimal value) => new OperandValue(value);
+        public static implicit operator OperandValue(double value) => new OperandValue(value);
+        public static implicit operator OperandValue(float value) => new OperandValue(value);
+        public static implicit operator OperandValue(DateTime value) => new OperandValue(value);
+        public static implicit operator OperandValue(Guid value) => new OperandValue(value);
+        public static implicit operator OperandValue(TimeSpan value) => new OperandValue(value);
     }
 
     [Serializable]

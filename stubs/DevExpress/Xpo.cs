@@ -262,7 +262,10 @@ namespace DevExpress.Xpo
         [Browsable(false)] public bool IsLoading => loadingCount > 0;
         [Browsable(false)] public bool IsSaving => isSaving;
         [Browsable(false)] public bool IsDeleted => isDeleted;
-        [Browsable(false)] public bool IsInvalidated => false;
+        bool isInvalidated;
+        [Browsable(false)] public bool IsInvalidated => isInvalidated;
+        public void Invalidate() => Invalidate(true);
+        protected virtual void Invalidate(bool disposing) { isInvalidated = true; }
         [Browsable(false)] public PersistentBase This => this;
 
         public virtual void AfterConstruction() { }
@@ -407,10 +410,18 @@ namespace DevExpress.Xpo
     }
 
     [NonPersistent]
-    public abstract partial class XPBaseObject : PersistentBase
+    public abstract partial class XPBaseObject : PersistentBase, IEditableObject
     {
         protected XPBaseObject() { }
         protected XPBaseObject(Session session) : base(session) { }
+
+        // called by grids editing a row (IEditableObject)
+        protected virtual void BeginEdit() { }
+        protected virtual void EndEdit() { }
+        protected virtual void CancelEdit() { }
+        void IEditableObject.BeginEdit() => BeginEdit();
+        void IEditableObject.EndEdit() => EndEdit();
+        void IEditableObject.CancelEdit() => CancelEdit();
     }
 
     /// <summary>Has GCRecord (deferred deletion) and OptimisticLockField columns.</summary>
@@ -561,6 +572,12 @@ namespace DevExpress.Xpo
             set { criteria = value; if (!IsAssociation) items = null; FireReset(); }
         }
 
+        public string CriteriaString
+        {
+            get => ReferenceEquals(criteria, null) ? null : criteria.ToString();
+            set => Criteria = CriteriaOperator.Parse(value);
+        }
+
         /// <summary>An in-memory filter over the loaded objects.</summary>
         public CriteriaOperator Filter
         {
@@ -606,6 +623,8 @@ namespace DevExpress.Xpo
         public int Count => View.Count;
 
         public void Load() { var _ = Loaded; }
+        public void LoadAsync() => Load();
+        public void LoadAsync(Action<ICollection[], Exception> callback) { Exception error = null; try { Load(); } catch (Exception e) { error = e; } callback?.Invoke(new ICollection[] { View }, error); }
         public void Reload() { items = null; FireReset(); }
 
         public object BaseGetItem(int index) => View[index];
@@ -743,6 +762,7 @@ namespace DevExpress.Xpo
         public void AddRange(IEnumerable<T> objects) { foreach (var o in objects.ToList()) BaseAdd(o); }
         public new IEnumerator<T> GetEnumerator() => View.Cast<T>().GetEnumerator();
         public T Lookup(object key) => (T)base.Lookup(key);
+        public T Object(int index) => (T)BaseGetItem(index);
         void IList<T>.Insert(int index, T item) => BaseAdd(item);
         void IList<T>.RemoveAt(int index) => BaseRemove(BaseGetItem(index));
         void ICollection<T>.Clear() { foreach (var o in View) BaseRemove(o); }
@@ -2022,8 +2042,6 @@ namespace DevExpress.Xpo
         public int ExecuteNonQuery(string sql) => Store.ExecuteNonQuery(sql, null);
         public int ExecuteNonQuery(string sql, QueryParameterCollection parameters) => Store.ExecuteNonQuery(sql, parameters);
         public SelectedData ExecuteSproc(string sprocName, params OperandValue[] parameters) => Store.ExecuteSproc(sprocName, parameters);
-        public SelectedData ExecuteSproc(string sprocName, params object[] parameters) =>
-            Store.ExecuteSproc(sprocName, (parameters ?? new object[0]).Select(p => p as OperandValue ?? new OperandValue(p)).ToArray());
 
         public UnitOfWork BeginNestedUnitOfWork() => new NestedUnitOfWork(this);
 
