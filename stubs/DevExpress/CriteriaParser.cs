@@ -163,6 +163,31 @@ namespace DevExpress.Data.Filtering.Helpers
                     i = j;
                     continue;
                 }
+                if (c == '^' && i + 1 < s.Length && s[i + 1] == '.')
+                {
+                    // parent reference: "^.Oid", "^. Oid", "^.[Oid]", "^.^.Oid"
+                    var prefix = new StringBuilder();
+                    int j = i;
+                    while (j + 1 < s.Length && s[j] == '^' && s[j + 1] == '.')
+                    {
+                        prefix.Append("^.");
+                        j += 2;
+                        while (j < s.Length && char.IsWhiteSpace(s[j])) j++;
+                    }
+                    if (j < s.Length && s[j] == '[')
+                    {
+                        int k = MatchingBracket(s, j);
+                        if (k < 0) throw new CriteriaParserException("Missing ']' in criteria: " + s);
+                        toks.Add(new Tok { Kind = K.Bracket, Text = prefix + s.Substring(j + 1, k - j - 1).Trim() });
+                        i = k + 1;
+                        continue;
+                    }
+                    int e = j;
+                    while (e < s.Length && IsIdentPart(s[e])) e++;
+                    toks.Add(new Tok { Kind = K.Ident, Text = prefix + s.Substring(j, e - j) });
+                    i = e;
+                    continue;
+                }
                 if (IsIdentStart(c))
                 {
                     int j = i;

@@ -123,7 +123,7 @@ namespace DevExpress.Xpo.DB
         }
 
         public static string RemoveProvider(string connectionString) =>
-            string.Join(";", Split(connectionString).Where(p => !string.Equals(p.Key, XpoProviderTypeParameterName, StringComparison.OrdinalIgnoreCase)).Select(p => p.Key + "=" + p.Value));
+            string.Join(";", Split(connectionString).Where(p => !string.Equals(p.Key, XpoProviderTypeParameterName, StringComparison.OrdinalIgnoreCase) && !string.Equals(p.Key, "Provider", StringComparison.OrdinalIgnoreCase)).Select(p => p.Key + "=" + p.Value));
 
         static IEnumerable<KeyValuePair<string, string>> Split(string cs)
         {

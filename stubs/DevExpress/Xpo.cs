@@ -873,7 +873,7 @@ namespace DevExpress.Xpo
                 cols.Add(new ColumnSpec { Name = km.MappingField, Kind = ColumnKind.Key, Member = km, IsIdentity = isRoot && km.IsIdentity });
             foreach (var m in tc.OwnMembers)
             {
-                if (!m.IsPersistent || m == km || (km != null && m.Name == km.Name)) continue;
+                if (!m.IsPersistent || (km != null && !km.IsStruct && (m == km || m.Name == km.Name))) continue;
                 if (m.IsStruct)
                 {
                     foreach (var f in m.StructFields) cols.Add(new ColumnSpec { Name = XPMemberInfo.StructFieldColumn(f), Kind = ColumnKind.StructField, Member = m, Field = f });
@@ -1220,6 +1220,8 @@ namespace DevExpress.Xpo
         public XPClassInfo GetClassInfo(object theObject) => Dictionary.GetClassInfo(theObject);
         public XPClassInfo GetClassInfo<T>() => Dictionary.GetClassInfo(typeof(T));
         public XPClassInfo GetClassInfo(string assemblyName, string className) => Dictionary.GetClassInfo(assemblyName, className);
+
+        public void UpdateSchema() => UpdateSchema(new Type[0]);
 
         public void UpdateSchema(params Type[] types)
         {
