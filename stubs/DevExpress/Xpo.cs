@@ -1028,7 +1028,7 @@ namespace DevExpress.Xpo
 
     internal enum ColumnKind { Key, Value, Reference, StructField, GCRecord, Lock, ObjectType }
 
-    internal sealed class ColumnSpec
+    internal sealed partial class ColumnSpec
     {
         public string Name;
         public ColumnKind Kind;
@@ -1150,7 +1150,13 @@ namespace DevExpress.Xpo
             if (string.Equals(name, "GCRecord", StringComparison.OrdinalIgnoreCase)) return Tuple.Create(true, (object)pb.gcRecord);
             if (string.Equals(name, "OptimisticLockField", StringComparison.OrdinalIgnoreCase)) return Tuple.Create(true, (object)pb.optimisticLockField);
             var m = pb.ClassInfo.FindMember(name);
-            if (m == null) return null;
+            if (m == null)
+            {
+                // the hidden type reference of classes in a hierarchy: the object's XPObjectType row
+                if (string.Equals(name, "ObjectType", StringComparison.OrdinalIgnoreCase))
+                    return Tuple.Create(true, (object)pb.Session.GetObjectTypeRecord(pb.ClassInfo));
+                return null;
+            }
             return Tuple.Create(true, m.GetValue(pb));
         }
 
@@ -1235,6 +1241,8 @@ namespace DevExpress.Xpo
 
         public void UpdateSchema(params System.Reflection.Assembly[] assemblies) =>
             UpdateSchema(assemblies.SelectMany(a => Metadata.XPDictionary.SafeTypes(a)).Where(t => typeof(PersistentBase).IsAssignableFrom(t) && !t.IsAbstract).ToArray());
+
+        internal XPObjectType GetObjectTypeRecord(XPClassInfo ci) => GetObjectByKey<XPObjectType>(DL.GetObjectTypeId(ci));
 
         public void CreateObjectTypeRecords()
         {
