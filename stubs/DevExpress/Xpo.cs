@@ -1337,7 +1337,7 @@ namespace DevExpress.Xpo
             AfterBeginTransaction?.Invoke(this, new SessionManipulationEventArgs(this));
         }
 
-        public void CommitTransaction()
+        public virtual void CommitTransaction()
         {
             var r = Root;
             BeforeCommitTransaction?.Invoke(this, new SessionManipulationEventArgs(this));
@@ -1346,7 +1346,7 @@ namespace DevExpress.Xpo
             AfterCommitTransaction?.Invoke(this, new SessionManipulationEventArgs(this));
         }
 
-        public void RollbackTransaction()
+        public virtual void RollbackTransaction()
         {
             var r = Root;
             foreach (var o in r.newObjects) { o.isDeleted = true; var k = NormKey(GetKeyValue(o)); if (k != null) r.MapFor(o.ClassInfo).Remove(k); }
@@ -2080,6 +2080,9 @@ namespace DevExpress.Xpo
         public NestedUnitOfWork(Session parent) : base(parent) { }
         public Session Parent => ParentSession;
         public override void CommitChanges() { }
+        public override void CommitTransaction() { }
+        // the parent keeps the changes made through this unit of work (they share the objects)
+        public override void RollbackTransaction() { }
         public T GetNestedObject<T>(T obj) => obj;
         public object GetNestedObject(object obj) => obj;
         public T GetParentObject<T>(T obj) => obj;
