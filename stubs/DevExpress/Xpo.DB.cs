@@ -163,10 +163,28 @@ namespace DevExpress.Xpo.DB
         public AutoCreateOption AutoCreateOption { get; }
         public string ConnectionString => connectionString;
 
+        bool databaseChecked;
+
         SqlConnection Open()
         {
             var c = new SqlConnection(connectionString);
-            c.Open();
+            try { c.Open(); }
+            catch (SqlException e) when (e.Number == 4060 && !databaseChecked && AutoCreateOption == AutoCreateOption.DatabaseAndSchema)
+            {
+                // the catalog does not exist yet: create it, then connect again
+                databaseChecked = true;
+                var b = new SqlConnectionStringBuilder(connectionString);
+                var name = b.InitialCatalog;
+                b.InitialCatalog = "master";
+                using (var m = new SqlConnection(b.ConnectionString))
+                {
+                    m.Open();
+                    using (var cmd = Command(m, null, "CREATE DATABASE " + Q(name), null)) cmd.ExecuteNonQuery();
+                }
+                c = new SqlConnection(connectionString);
+                c.Open();
+            }
+            databaseChecked = true;
             return c;
         }
 
