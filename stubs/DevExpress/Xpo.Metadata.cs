@@ -153,9 +153,11 @@ namespace DevExpress.Xpo.Metadata
         public override string ToString() => FullName;
 
         /// <summary>True for a class that has its own table (not NonPersistent, not one of the ORM's base classes).</summary>
-        public bool IsPersistent
+        bool? isPersistent;
+        public bool IsPersistent => isPersistent ?? (isPersistent = ComputeIsPersistent()).Value;
+
+        bool ComputeIsPersistent()
         {
-            get
             {
                 if (!typeof(PersistentBase).IsAssignableFrom(classType)) return false;
                 if (IsFrameworkBase(classType)) return false;
@@ -188,9 +190,11 @@ namespace DevExpress.Xpo.Metadata
         }
 
         /// <summary>Topmost class with a table: holds GCRecord, OptimisticLockField and ObjectType.</summary>
-        public XPClassInfo TableMapRoot
+        XPClassInfo tableMapRoot;
+        public XPClassInfo TableMapRoot => tableMapRoot ?? (tableMapRoot = ComputeRoot());
+
+        XPClassInfo ComputeRoot()
         {
-            get
             {
                 XPClassInfo root = IsPersistent ? this : null;
                 for (var b = PersistentBaseClass; b != null; b = b.PersistentBaseClass) root = b;
@@ -199,9 +203,11 @@ namespace DevExpress.Xpo.Metadata
         }
 
         /// <summary>Classes with tables from the root down to this class.</summary>
-        public List<XPClassInfo> TableChain
+        List<XPClassInfo> tableChain;
+        public List<XPClassInfo> TableChain => tableChain ?? (tableChain = ComputeChain());
+
+        List<XPClassInfo> ComputeChain()
         {
-            get
             {
                 var chain = new List<XPClassInfo>();
                 for (var c = this; c != null; c = c.BaseClass) if (c.IsPersistent) chain.Insert(0, c);
@@ -210,9 +216,11 @@ namespace DevExpress.Xpo.Metadata
             }
         }
 
-        public string TableName
+        string tableName;
+        public string TableName => tableName ?? (tableName = ComputeTableName());
+
+        string ComputeTableName()
         {
-            get
             {
                 var pa = (PersistentAttribute)classType.GetCustomAttributes(typeof(PersistentAttribute), false).FirstOrDefault();
                 return !string.IsNullOrEmpty(pa?.MapTo) ? pa.MapTo : classType.Name;
@@ -321,9 +329,11 @@ namespace DevExpress.Xpo.Metadata
         public IEnumerable<XPMemberInfo> AssociationListProperties => Members.Where(m => m.IsAssociationList);
         public IEnumerable<XPMemberInfo> ObjectProperties => Members.Where(m => m.ReferenceType != null && m.IsPersistent);
 
-        public XPMemberInfo KeyProperty
+        XPMemberInfo keyProperty;
+        public XPMemberInfo KeyProperty => keyProperty ?? (keyProperty = ComputeKey());
+
+        XPMemberInfo ComputeKey()
         {
-            get
             {
                 var k = Members.FirstOrDefault(m => m.IsKey);
                 if (k != null) return k;
@@ -375,7 +385,16 @@ namespace DevExpress.Xpo.Metadata
         }
 
         MemberInfo Member => (MemberInfo)property ?? fieldInfo;
-        T Attr<T>() where T : Attribute => (T)Member.GetCustomAttributes(typeof(T), true).FirstOrDefault();
+        readonly Dictionary<Type, Attribute> attrCache = new Dictionary<Type, Attribute>();
+        T Attr<T>() where T : Attribute
+        {
+            lock (attrCache)
+            {
+                if (!attrCache.TryGetValue(typeof(T), out var a))
+                    attrCache[typeof(T)] = a = (T)Member.GetCustomAttributes(typeof(T), true).FirstOrDefault();
+                return (T)a;
+            }
+        }
 
         public XPClassInfo Owner => owner;
         public string Name => Member.Name;
@@ -510,7 +529,15 @@ namespace DevExpress.Xpo.Metadata
         }
 
         /// <summary>The member at the other end of the association (a reference or a collection).</summary>
+        XPMemberInfo associated;
+        bool associatedDone;
         public XPMemberInfo GetAssociatedMember()
+        {
+            if (!associatedDone) { associated = FindAssociatedMember(); associatedDone = true; }
+            return associated;
+        }
+
+        XPMemberInfo FindAssociatedMember()
         {
             var name = AssociationName;
             if (name == null) return null;

@@ -863,7 +863,18 @@ namespace DevExpress.Xpo
         }
 
         /// <summary>The columns of the table of class tc (one of ci's chain): key, root extras, then the class's own members.</summary>
+        readonly Dictionary<XPClassInfo, List<ColumnSpec>> columnsCache = new Dictionary<XPClassInfo, List<ColumnSpec>>();
+
         internal List<ColumnSpec> Columns(XPClassInfo tc)
+        {
+            lock (Sync)
+            {
+                if (!columnsCache.TryGetValue(tc, out var cached)) columnsCache[tc] = cached = BuildColumns(tc);
+                return cached;
+            }
+        }
+
+        List<ColumnSpec> BuildColumns(XPClassInfo tc)
         {
             var cols = new List<ColumnSpec>();
             var root = tc.TableMapRoot;
