@@ -45,8 +45,9 @@ namespace DevExpress.Data.Browsing
     {
         public PropertyDescriptorCollection GetItemProperties(object dataSource, string dataMember)
         {
-            try { return ListBindingHelper.GetListItemProperties(dataSource, string.IsNullOrEmpty(dataMember) ? null : dataMember, null); }
-            catch (Exception) { return new PropertyDescriptorCollection(new PropertyDescriptor[0]); }
+            IList list = null;
+            try { list = ListBindingHelper.GetList(dataSource, string.IsNullOrEmpty(dataMember) ? null : dataMember) as IList; } catch (Exception) { }
+            return DevExpress.XtraGrid.GridControl.ItemPropertiesOf(list);
         }
         public object GetValue(object dataSource, string dataMember)
         {

@@ -970,7 +970,7 @@ namespace DevExpress.XtraEditors.Controls
         public CheckedListBoxItem Add(object value, CheckState state, bool enabled) { var i = new CheckedListBoxItem(value, state) { Enabled = enabled }; base.Add(i); return i; }
         public CheckedListBoxItem Add(object value, string description, CheckState state, bool enabled) { var i = new CheckedListBoxItem(value, description, state, enabled); base.Add(i); return i; }
         public void AddRange(CheckedListBoxItem[] items) => base.AddRange(items);
-        public CheckedListBoxItem this[object value] => this.FirstOrDefault(i => Equals(i.Value, value) || (i.Value != null && value != null && i.Value.ToString() == value.ToString()));
+        public CheckedListBoxItem FindItemByValue(object value) => this.FirstOrDefault(i => Equals(i.Value, value) || (i.Value != null && value != null && i.Value.ToString() == value.ToString()));
         public void BeginUpdate() { }
         public void EndUpdate() { }
         internal void SetAll(CheckState state) { foreach (var i in this) i.CheckState = state; }
@@ -1407,9 +1407,7 @@ namespace DevExpress.XtraEditors.Repository
         {
             Columns.Clear();
             var list = GetDataSourceList();
-            PropertyDescriptorCollection props = null;
-            try { props = ListBindingHelper.GetListItemProperties(list ?? DataSource); } catch (Exception) { }
-            if (props == null) return;
+            var props = DevExpress.XtraGrid.GridControl.ItemPropertiesOf(list);
             foreach (PropertyDescriptor pd in props) Columns.Add(new LookUpColumnInfo(pd.Name, pd.DisplayName));
         }
         public void ForceInitialize() { }

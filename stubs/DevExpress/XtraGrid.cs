@@ -152,10 +152,27 @@ namespace DevExpress.XtraGrid
             return null;
         }
 
-        internal PropertyDescriptorCollection GetItemProperties()
+        internal PropertyDescriptorCollection GetItemProperties() => ItemPropertiesOf(GetDataList());
+
+        /// <summary>The fields of a list's items: from ITypedList, the item type, or the first item.</summary>
+        public static PropertyDescriptorCollection ItemPropertiesOf(IList list)
         {
-            try { return ListBindingHelper.GetListItemProperties(dataSource, string.IsNullOrEmpty(dataMember) ? null : dataMember, null); }
-            catch (Exception) { return new PropertyDescriptorCollection(new PropertyDescriptor[0]); }
+            var empty = new PropertyDescriptorCollection(new PropertyDescriptor[0]);
+            if (list == null) return empty;
+            try
+            {
+                if (list is ITypedList typed) return typed.GetItemProperties(null);
+                var itemType = list.GetType().GetInterfaces().Concat(new[] { list.GetType() })
+                    .Where(t => t.IsGenericType && t.GetGenericTypeDefinition() == typeof(IList<>)).Select(t => t.GetGenericArguments()[0]).FirstOrDefault();
+                if (itemType == null || itemType == typeof(object))
+                {
+                    var indexer = list.GetType().GetProperty("Item", new[] { typeof(int) });
+                    if (indexer != null && indexer.PropertyType != typeof(object)) itemType = indexer.PropertyType;
+                }
+                if ((itemType == null || itemType == typeof(object)) && list.Count > 0 && list[0] != null) return TypeDescriptor.GetProperties(list[0]);
+                return itemType == null ? empty : TypeDescriptor.GetProperties(itemType);
+            }
+            catch (Exception) { return empty; }
         }
 
         protected override void OnDataBindingComplete(DataGridViewBindingCompleteEventArgs e)

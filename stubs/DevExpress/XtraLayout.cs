@@ -140,7 +140,7 @@ namespace DevExpress.XtraLayout
         public object Tag { get; set; }
         public LayoutControlGroup Parent { get; set; }
         public LayoutControl Owner { get; set; }
-        public BaseLayoutItemAppearance AppearanceItemCaption { get; } = new BaseLayoutItemAppearance();
+        public AppearanceObject AppearanceItemCaption { get; } = new AppearanceObject();
         public BaseLayoutItemOptionsToolTip OptionsToolTip { get; } = new BaseLayoutItemOptionsToolTip();
         public System.Windows.Forms.Padding Padding { get; set; }
         public System.Windows.Forms.Padding Spacing { get; set; }
@@ -150,8 +150,6 @@ namespace DevExpress.XtraLayout
         public bool Enabled { get; set; } = true;
     }
 
-
-    public partial class BaseLayoutItemAppearance : AppearanceObject { }
 
     public partial class BaseLayoutItemOptionsToolTip
     {
