@@ -185,6 +185,7 @@ namespace DevExpress.XtraGrid
         internal void SyncGridColumns()
         {
             if (!(mainView is ColumnView view)) return;
+            ApplyViewOptions();
             foreach (DataGridViewColumn dgc in base.Columns)
             {
                 var col = view.Columns.ColumnByFieldName(dgc.DataPropertyName);
@@ -198,6 +199,27 @@ namespace DevExpress.XtraGrid
                 }
                 catch (Exception) { }
             }
+        }
+
+        /// <summary>The main view's selection, editability and column width options, applied to the shown grid.</summary>
+        void ApplyViewOptions()
+        {
+            if (!(mainView is GridView gv)) return;
+            try
+            {
+                if (MultiSelect != gv.OptionsSelection.MultiSelect) MultiSelect = gv.OptionsSelection.MultiSelect;
+                bool readOnly = !gv.OptionsBehavior.Editable || gv.OptionsBehavior.ReadOnly;
+                if (ReadOnly != readOnly) ReadOnly = readOnly;
+                var mode = gv.OptionsView.ColumnAutoWidth ? DataGridViewAutoSizeColumnsMode.Fill : DataGridViewAutoSizeColumnsMode.None;
+                if (AutoSizeColumnsMode != mode) AutoSizeColumnsMode = mode;
+            }
+            catch (Exception) { }
+        }
+
+        protected override void OnPaint(PaintEventArgs e)
+        {
+            ApplyViewOptions();
+            base.OnPaint(e);
         }
 
         protected override void OnCurrentCellChanged(EventArgs e)
@@ -215,7 +237,47 @@ namespace DevExpress.XtraGrid
         protected override void OnKeyDown(KeyEventArgs e)
         {
             ProcessGridKey?.Invoke(this, e);
+            if (!e.Handled) mainView?.RaiseKeyDown(e);
             if (!e.Handled) base.OnKeyDown(e);
+        }
+
+        protected override bool ProcessDialogKey(Keys keyData)
+        {
+            // Tab and Enter reach ProcessGridKey before the grid moves between cells.
+            var key = keyData & Keys.KeyCode;
+            if ((key == Keys.Tab || key == Keys.Enter) && ProcessGridKey != null)
+            {
+                var e = new KeyEventArgs(keyData);
+                ProcessGridKey(this, e);
+                if (e.Handled) return true;
+            }
+            return base.ProcessDialogKey(keyData);
+        }
+
+        protected override void OnMouseDown(MouseEventArgs e) { mainView?.RaiseMouseDown(e); base.OnMouseDown(e); }
+        protected override void OnMouseUp(MouseEventArgs e) { mainView?.RaiseMouseUp(e); base.OnMouseUp(e); }
+        protected override void OnClick(EventArgs e) { mainView?.RaiseClick(e); base.OnClick(e); }
+        protected override void OnDoubleClick(EventArgs e) { mainView?.RaiseDoubleClick(e); base.OnDoubleClick(e); }
+
+        protected override void OnCellBeginEdit(DataGridViewCellCancelEventArgs e)
+        {
+            base.OnCellBeginEdit(e);
+            if (!e.Cancel && mainView is ColumnView view) e.Cancel = !view.RaiseShowingEditor();
+        }
+
+        protected override void OnCellValidating(DataGridViewCellValidatingEventArgs e)
+        {
+            base.OnCellValidating(e);
+            if (e.Cancel || !(mainView is ColumnView view) || !IsCurrentCellDirty) return;
+            var args = view.RaiseValidatingEditor(e.FormattedValue);
+            if (!args.Valid) { e.Cancel = true; try { Rows[e.RowIndex].ErrorText = args.ErrorText ?? ""; } catch (Exception) { } }
+        }
+
+        protected override void OnRowValidating(DataGridViewCellCancelEventArgs e)
+        {
+            base.OnRowValidating(e);
+            if (e.Cancel || !(mainView is ColumnView view) || e.RowIndex < 0) return;
+            if (!view.RaiseValidateRow(e.RowIndex)) e.Cancel = true;
         }
 
         protected override void OnCellValueChanged(DataGridViewCellEventArgs e)
@@ -885,6 +947,11 @@ namespace DevExpress.XtraGrid.Views.Base
         public event EventHandler GotFocus;
         public event EventHandler LostFocus;
         protected void RaiseDataSourceChanged() => DataSourceChanged?.Invoke(this, EventArgs.Empty);
+        internal void RaiseKeyDown(KeyEventArgs e) => KeyDown?.Invoke(this, e);
+        internal void RaiseMouseDown(MouseEventArgs e) => MouseDown?.Invoke(this, e);
+        internal void RaiseMouseUp(MouseEventArgs e) => MouseUp?.Invoke(this, e);
+        internal void RaiseClick(EventArgs e) => Click?.Invoke(this, e);
+        internal void RaiseDoubleClick(EventArgs e) => DoubleClick?.Invoke(this, e);
     }
 
     /// <summary>A view of columns over the grid's data source; row handles are indexes into the data list.</summary>
@@ -1178,11 +1245,21 @@ namespace DevExpress.XtraGrid.Views.Base
             foreach (PropertyDescriptor pd in props)
             {
                 if (typeof(IList).IsAssignableFrom(pd.PropertyType) && pd.PropertyType != typeof(string) && pd.PropertyType != typeof(byte[])) continue;
-                var col = new GridColumn { FieldName = pd.Name, Caption = pd.DisplayName, Name = "col" + pd.Name, ColumnType = pd.PropertyType };
+                var col = new GridColumn { FieldName = pd.Name, Caption = pd.DisplayName, Name = "col" + pd.Name, ColumnType = pd.PropertyType, ColumnEdit = DefaultEditFor(pd.PropertyType) };
                 Columns.Add(col);
                 col.VisibleIndex = i++;
             }
         }
+        /// <summary>The in-place editor a populated column gets for its field type.</summary>
+        static RepositoryItem DefaultEditFor(Type type)
+        {
+            var t = Nullable.GetUnderlyingType(type) ?? type;
+            if (t == typeof(bool)) return new RepositoryItemCheckEdit();
+            if (t == typeof(DateTime)) return new RepositoryItemDateEdit();
+            if (t == typeof(decimal) || t == typeof(double) || t == typeof(float) || t == typeof(int) || t == typeof(long) || t == typeof(short)) return new RepositoryItemSpinEdit();
+            return new RepositoryItemTextEdit();
+        }
+
         public void PopulateColumns(object dataSource) => PopulateColumns();
         public void PopulateColumns(Type type) => PopulateColumns();
 
@@ -1284,12 +1361,34 @@ namespace DevExpress.XtraGrid.Views.Base
         public void BeginSelection() { }
         public void EndSelection() { }
 
-        // ---- editing ----
-        public virtual void ShowEditor()
+        internal bool RaiseShowingEditor()
         {
             var c = new CancelEventArgs();
             ShowingEditor?.Invoke(this, c);
-            if (c.Cancel || FocusedColumn == null || !IsValidRowHandle(FocusedRowHandle)) return;
+            return !c.Cancel;
+        }
+
+        internal BaseContainerValidateEditorEventArgs RaiseValidatingEditor(object value)
+        {
+            var args = new BaseContainerValidateEditorEventArgs(value);
+            ValidatingEditor?.Invoke(this, args);
+            return args;
+        }
+
+        internal bool RaiseValidateRow(int rowHandle)
+        {
+            var args = new ValidateRowEventArgs(rowHandle, GetRow(rowHandle));
+            ValidateRow?.Invoke(this, args);
+            if (args.Valid) return true;
+            var ex = new InvalidRowExceptionEventArgs(args.ErrorText, new Exception(args.ErrorText), rowHandle, args.Row);
+            InvalidRowException?.Invoke(this, ex);
+            return ex.ExceptionMode == ExceptionMode.Ignore;
+        }
+
+        // ---- editing ----
+        public virtual void ShowEditor()
+        {
+            if (!RaiseShowingEditor() || FocusedColumn == null || !IsValidRowHandle(FocusedRowHandle)) return;
             var item = FocusedColumn.ColumnEdit ?? new RepositoryItemTextEdit();
             var editor = item.CreateEditor();
             editor.EditValue = GetRowCellValue(FocusedRowHandle, FocusedColumn);
