@@ -315,6 +315,12 @@ namespace DevExpress.XtraBars.Alerter
         /// <summary>Opens a small window with the alert's caption and text; a click on the text raises AlertClick.</summary>
         public void Show(Form owner, AlertInfo info)
         {
+            try { ShowCore(owner, info); }
+            catch (Exception) { }
+        }
+
+        void ShowCore(Form owner, AlertInfo info)
+        {
             var form = new AlertForm(info)
             {
                 AlertControl = this,

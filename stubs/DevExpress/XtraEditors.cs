@@ -172,7 +172,7 @@ namespace DevExpress.XtraEditors
         public virtual void SendKey(object message, KeyEventArgs e) { }
         public virtual void SelectAll() { }
         public virtual void DeselectAll() { }
-        public void RefreshEditValue() => OnEditValueChanged();
+        public virtual void RefreshEditValue() => OnEditValueChanged();
 
         protected override void OnPaint(PaintEventArgs e)
         {
@@ -332,6 +332,11 @@ namespace DevExpress.XtraEditors
             set => EditValue = Properties.GetKeyValue(value);
         }
         public object GetSelectedDataRow() => Properties.GetDataSourceRowByKeyValue(EditValue);
+        public override string Text
+        {
+            get => base.Text;
+            set => EditValue = Properties.GetKeyValueByDisplayValue(value) ?? (object)value;
+        }
         public object GetColumnValue(string fieldName) => Properties.GetDataSourceValue(fieldName, ItemIndex);
         public object GetColumnValue(LookUpColumnInfo column) => GetColumnValue(column?.FieldName);
         public event EventHandler ListChanged;
@@ -377,6 +382,7 @@ namespace DevExpress.XtraEditors
         public void CheckAll() { Properties.Items.SetAll(CheckState.Checked); RefreshFromItems(); }
         public void SetItemChecked(int index, bool check) { Properties.Items[index].CheckState = check ? CheckState.Checked : CheckState.Unchecked; RefreshFromItems(); }
         internal void RefreshFromItems() => base.EditValue = Properties.GetCheckedItemsValue();
+        public override void RefreshEditValue() => RefreshFromItems();
         public IEnumerable<object> GetCheckedItems() => Properties.Items.Where(i => i.CheckState == CheckState.Checked).Select(i => i.Value);
     }
 
@@ -572,10 +578,7 @@ namespace DevExpress.XtraEditors
     {
         public AppearanceObject AppearanceCaption { get; } = new AppearanceObject();
         public bool ShowCaption { get; set; } = true;
-        public Locations CaptionLocation { get; set; }
     }
-
-    public enum Locations { Default, Top, Bottom, Left, Right }
 
     public partial class SplitGroupPanel : PanelControl { }
 
@@ -1426,11 +1429,20 @@ namespace DevExpress.XtraEditors.Repository
     /// <summary>Items with checks; the value is the checked items' values joined by SeparatorChar.</summary>
     public partial class RepositoryItemCheckedComboBoxEdit : RepositoryItemPopupBase
     {
+        object dataSource;
+        string displayMember = "", valueMember = "";
+        bool itemsFromDataSource;
+
         public CheckedListBoxItemCollection Items { get; } = new CheckedListBoxItemCollection();
         public char SeparatorChar { get; set; } = ',';
-        public object DataSource { get; set; }
-        public string DisplayMember { get; set; } = "";
-        public string ValueMember { get; set; } = "";
+        public object DataSource { get => dataSource; set { dataSource = value; ResetDataSourceItems(); } }
+        public string DisplayMember { get => displayMember; set { displayMember = value ?? ""; ResetDataSourceItems(); } }
+        public string ValueMember { get => valueMember; set { valueMember = value ?? ""; ResetDataSourceItems(); } }
+
+        void ResetDataSourceItems()
+        {
+            if (itemsFromDataSource) { Items.Clear(); itemsFromDataSource = false; }
+        }
         public bool SelectAllItemVisible { get; set; } = true;
         public string SelectAllItemCaption { get; set; }
         public bool ShowButtons { get; set; } = true;
@@ -1444,6 +1456,7 @@ namespace DevExpress.XtraEditors.Repository
         public void SynchronizeItemsWithDataSource()
         {
             if (DataSource == null) return;
+            itemsFromDataSource = true;
             var helper = new RepositoryItemLookUpEditBase { DataSource = DataSource, ValueMember = ValueMember, DisplayMember = DisplayMember };
             var list = helper.GetDataSourceList();
             if (list == null) return;
@@ -1458,7 +1471,13 @@ namespace DevExpress.XtraEditors.Repository
             }
         }
 
-        internal void EnsureItems() { if (Items.Count == 0 && DataSource != null) SynchronizeItemsWithDataSource(); }
+        internal void EnsureItems()
+        {
+            if (Items.Count > 0 || DataSource == null) return;
+            SynchronizeItemsWithDataSource();
+            itemsFromDataSource = true;
+            if (OwnerEdit != null && OwnerEdit.EditValue != null) SetCheckedFromValue(OwnerEdit.EditValue);
+        }
 
         string[] SplitValue(object value)
         {

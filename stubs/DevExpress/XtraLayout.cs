@@ -144,7 +144,6 @@ namespace DevExpress.XtraLayout
         public BaseLayoutItemOptionsToolTip OptionsToolTip { get; } = new BaseLayoutItemOptionsToolTip();
         public System.Windows.Forms.Padding Padding { get; set; }
         public System.Windows.Forms.Padding Spacing { get; set; }
-        public DevExpress.XtraEditors.Locations TextLocation { get; set; }
         public bool IsGroup => this is LayoutGroup;
         public bool Selected { get; set; }
         public bool Enabled { get; set; } = true;
