@@ -117,6 +117,12 @@ namespace DevExpress.XtraEditors
 
         public virtual string EditorTypeName => GetType().Name;
 
+        /// <summary>An in-place editor shares the column's repository item when the types fit.</summary>
+        internal void UseRepositoryItem(RepositoryItem item)
+        {
+            if (item != null && CreateRepositoryItem().GetType().IsInstanceOfType(item)) properties = item;
+        }
+
         public event EventHandler EditValueChanged;
         public event ChangingEventHandler EditValueChanging;
         public event ConvertEditValueEventHandler ParseEditValue;
@@ -1114,6 +1120,7 @@ namespace DevExpress.XtraEditors.Repository
                 default: edit = new TextEdit(); break;
             }
             edit.InplaceType = true;
+            edit.UseRepositoryItem(this);
             return edit;
         }
 

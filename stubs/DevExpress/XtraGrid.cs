@@ -184,21 +184,117 @@ namespace DevExpress.XtraGrid
         /// <summary>Column captions, visibility and order of the main view are applied to the shown columns.</summary>
         internal void SyncGridColumns()
         {
-            if (!(mainView is ColumnView view)) return;
-            ApplyViewOptions();
-            foreach (DataGridViewColumn dgc in base.Columns)
+            if (!(mainView is ColumnView view) || syncingColumns) return;
+            syncingColumns = true;
+            try
             {
-                var col = view.Columns.ColumnByFieldName(dgc.DataPropertyName);
-                if (col == null) continue;
-                try
+                ApplyViewOptions();
+                // Columns the data source does not have (unbound ones) get a column of their own.
+                foreach (var col in view.Columns)
                 {
-                    dgc.HeaderText = string.IsNullOrEmpty(col.Caption) ? col.FieldName : col.Caption;
-                    dgc.Visible = col.Visible;
-                    if (col.Width > 0) dgc.Width = col.Width;
-                    dgc.ReadOnly = !col.OptionsColumn.AllowEdit || col.OptionsColumn.ReadOnly;
+                    if (!col.Visible || FindShownColumn(col) != null) continue;
+                    DataGridViewColumn added = col.ColumnEdit is RepositoryItemCheckEdit ? (DataGridViewColumn)new DataGridViewCheckBoxColumn() : new DataGridViewTextBoxColumn();
+                    added.Name = "unbound:" + col.FieldName;
+                    added.Tag = col;
+                    added.ReadOnly = true;
+                    added.SortMode = DataGridViewColumnSortMode.NotSortable;
+                    try { base.Columns.Add(added); } catch (Exception) { }
                 }
-                catch (Exception) { }
+                foreach (DataGridViewColumn dgc in base.Columns)
+                {
+                    var col = ViewColumnOf(dgc);
+                    try
+                    {
+                        if (col == null) { dgc.Visible = view.Columns.Count == 0; continue; }
+                        dgc.Tag = col;
+                        dgc.HeaderText = string.IsNullOrEmpty(col.Caption) ? col.FieldName : col.Caption;
+                        dgc.Visible = col.Visible;
+                        if (col.Width > 0 && !view.GetType().Name.StartsWith("Banded")) dgc.Width = col.Width;
+                        if (!string.IsNullOrEmpty(dgc.DataPropertyName)) dgc.ReadOnly = !col.OptionsColumn.AllowEdit || col.OptionsColumn.ReadOnly;
+                    }
+                    catch (Exception) { }
+                }
+                int index = 0;
+                foreach (var col in view.VisibleColumns)
+                {
+                    var dgc = FindShownColumn(col);
+                    if (dgc == null) continue;
+                    try { dgc.DisplayIndex = Math.Min(index++, base.Columns.Count - 1); } catch (Exception) { }
+                }
             }
+            finally { syncingColumns = false; }
+        }
+
+        bool syncingColumns;
+
+        internal DataGridViewColumn FindShownColumn(GridColumn col)
+        {
+            foreach (DataGridViewColumn dgc in base.Columns)
+                if (ReferenceEquals(dgc.Tag, col) || (!string.IsNullOrEmpty(dgc.DataPropertyName) && dgc.DataPropertyName == col.FieldName) || dgc.Name == "unbound:" + col.FieldName) return dgc;
+            return null;
+        }
+
+        internal GridColumn ViewColumnOf(DataGridViewColumn dgc)
+        {
+            if (!(mainView is ColumnView view) || dgc == null) return null;
+            if (dgc.Tag is GridColumn tagged && view.Columns.Contains(tagged)) return tagged;
+            if (!string.IsNullOrEmpty(dgc.DataPropertyName)) return view.Columns.ColumnByFieldName(dgc.DataPropertyName);
+            return null;
+        }
+
+        /// <summary>Cells show the view's display text (column editor formats, custom display text, unbound values).</summary>
+        protected override void OnCellFormatting(DataGridViewCellFormattingEventArgs e)
+        {
+            base.OnCellFormatting(e);
+            if (e.RowIndex < 0 || e.ColumnIndex < 0 || !(mainView is ColumnView view)) return;
+            try
+            {
+                var dgc = base.Columns[e.ColumnIndex];
+                var col = ViewColumnOf(dgc);
+                if (col == null) return;
+                if (dgc is DataGridViewCheckBoxColumn)
+                {
+                    if (string.IsNullOrEmpty(dgc.DataPropertyName))
+                    {
+                        var v = view.GetRowCellValue(e.RowIndex, col);
+                        bool value = v is bool b && b;
+                        var cell = Rows[e.RowIndex].Cells[e.ColumnIndex];
+                        if (!(cell.Value is bool current) || current != value)
+                        {
+                            fillingUnbound = true;
+                            try { cell.Value = value; } finally { fillingUnbound = false; }
+                        }
+                        e.Value = value;
+                        e.FormattingApplied = true;
+                    }
+                    return;
+                }
+                if (IsCurrentCellInEditMode && CurrentCell != null && CurrentCell.RowIndex == e.RowIndex && CurrentCell.ColumnIndex == e.ColumnIndex) return;
+                e.Value = view.GetRowCellDisplayText(e.RowIndex, col);
+                e.FormattingApplied = true;
+            }
+            catch (Exception) { }
+        }
+
+        protected override void OnCellClick(DataGridViewCellEventArgs e)
+        {
+            base.OnCellClick(e);
+            if (e.RowIndex < 0 || e.ColumnIndex < 0 || !(mainView is ColumnView view)) return;
+            var col = ViewColumnOf(base.Columns[e.ColumnIndex]);
+            if (col?.ColumnEdit == null) return;
+            col.ColumnEdit.RaiseClick(col.ColumnEdit, EventArgs.Empty);
+            InvalidateRowSafe(e.RowIndex);
+        }
+
+        internal void InvalidateRowSafe(int rowHandle)
+        {
+            try { if (rowHandle >= 0 && rowHandle < RowCount) InvalidateRow(rowHandle); } catch (Exception) { }
+        }
+
+        protected override void OnDataError(bool displayErrorDialogIfNoHandler, DataGridViewDataErrorEventArgs e)
+        {
+            e.ThrowException = false;
+            base.OnDataError(false, e);
         }
 
         /// <summary>The main view's selection, editability and column width options, applied to the shown grid.</summary>
@@ -225,7 +321,7 @@ namespace DevExpress.XtraGrid
         protected override void OnCurrentCellChanged(EventArgs e)
         {
             base.OnCurrentCellChanged(e);
-            if (mainView is ColumnView view && CurrentCell != null) view.SyncFocusFromControl(CurrentCell.RowIndex, CurrentCell.OwningColumn?.DataPropertyName);
+            if (mainView is ColumnView view && CurrentCell != null) view.SyncFocusFromControl(CurrentCell.RowIndex, ViewColumnOf(CurrentCell.OwningColumn));
         }
 
         protected override void OnSelectionChanged(EventArgs e)
@@ -280,12 +376,15 @@ namespace DevExpress.XtraGrid
             if (!view.RaiseValidateRow(e.RowIndex)) e.Cancel = true;
         }
 
+        bool fillingUnbound;
+
         protected override void OnCellValueChanged(DataGridViewCellEventArgs e)
         {
             base.OnCellValueChanged(e);
+            if (fillingUnbound) return;
             if (mainView is ColumnView view && e.RowIndex >= 0 && e.ColumnIndex >= 0)
             {
-                var col = view.Columns.ColumnByFieldName(base.Columns[e.ColumnIndex].DataPropertyName);
+                var col = ViewColumnOf(base.Columns[e.ColumnIndex]);
                 if (col != null) view.RaiseCellValueChanged(e.RowIndex, col, view.GetRowCellValue(e.RowIndex, col));
             }
         }
@@ -295,10 +394,8 @@ namespace DevExpress.XtraGrid
             try
             {
                 if (rowHandle < 0 || rowHandle >= RowCount) return;
-                DataGridViewColumn target = null;
-                if (column != null)
-                    foreach (DataGridViewColumn c in base.Columns)
-                        if (c.Visible && c.DataPropertyName == column.FieldName) { target = c; break; }
+                DataGridViewColumn target = column == null ? null : FindShownColumn(column);
+                if (target != null && !target.Visible) target = null;
                 if (target == null)
                     foreach (DataGridViewColumn c in base.Columns)
                         if (c.Visible) { target = c; break; }
@@ -1315,13 +1412,12 @@ namespace DevExpress.XtraGrid.Views.Base
             }
         }
 
-        internal void SyncFocusFromControl(int rowIndex, string fieldName)
+        internal void SyncFocusFromControl(int rowIndex, GridColumn col)
         {
             if (syncing) return;
             syncing = true;
             try
             {
-                var col = Columns.ColumnByFieldName(fieldName);
                 if (col != null) FocusedColumn = col;
                 FocusedRowHandle = rowIndex;
             }
@@ -1937,12 +2033,12 @@ namespace DevExpress.XtraGrid.Views.Grid
                 if (dgv.Type == DataGridViewHitTestType.Cell)
                 {
                     hi.RowHandle = dgv.RowIndex;
-                    hi.Column = Columns.ColumnByFieldName(grid.Columns[dgv.ColumnIndex].DataPropertyName);
+                    hi.Column = grid.ViewColumnOf(grid.Columns[dgv.ColumnIndex]);
                     hi.HitTest = GridHitTest.RowCell;
                 }
                 else if (dgv.Type == DataGridViewHitTestType.ColumnHeader)
                 {
-                    hi.Column = Columns.ColumnByFieldName(grid.Columns[dgv.ColumnIndex].DataPropertyName);
+                    hi.Column = grid.ViewColumnOf(grid.Columns[dgv.ColumnIndex]);
                     hi.HitTest = GridHitTest.Column;
                 }
             }
@@ -2043,8 +2139,8 @@ namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
             try
             {
                 var grid = View.GridControl;
-                foreach (DataGridViewColumn c in grid.Columns)
-                    if (c.DataPropertyName == column.FieldName) { info.Bounds = grid.GetCellDisplayRectangle(c.Index, rowHandle, false); break; }
+                var shown = grid.FindShownColumn(column);
+                if (shown != null) info.Bounds = grid.GetCellDisplayRectangle(shown.Index, rowHandle, false);
             }
             catch (Exception) { }
             info.ViewInfo.Bounds = new Rectangle(Point.Empty, info.Bounds.Size);
@@ -2143,17 +2239,5 @@ namespace DevExpress.XtraGrid.Views.BandedGrid
     {
         public AdvBandedGridView() { }
         public AdvBandedGridView(GridControl grid) : base(grid) { }
-    }
-}
-
-namespace DevExpress.XtraGrid
-{
-    public static partial class GridControlExtensions
-    {
-        internal static void InvalidateRowSafe(this GridControl grid, int rowHandle)
-        {
-            if (grid == null) return;
-            try { if (rowHandle >= 0 && rowHandle < grid.RowCount) grid.InvalidateRow(rowHandle); } catch (Exception) { }
-        }
     }
 }
