@@ -130,7 +130,6 @@ namespace DevExpress.XtraEditors
         public event CustomDisplayTextEventHandler CustomDisplayText;
         public event BaseContainerValidateEditorEventHandler InvalidValue;
         public event EventHandler Modified;
-        public event EventHandler Properties_EditValueChanged;
 
         public virtual object EditValue
         {
@@ -142,6 +141,7 @@ namespace DevExpress.XtraEditors
                 EditValueChanging?.Invoke(this, changing);
                 Properties.RaiseEditValueChanging(this, changing);
                 if (changing.Cancel) return;
+                OldEditValue = editValue;
                 editValue = changing.NewValue;
                 IsModified = true;
                 OnEditValueChanged();
@@ -515,7 +515,7 @@ namespace DevExpress.XtraEditors
         public ImageLocation ImageLocation { get; set; }
         public bool AllowFocus { get; set; } = true;
         public object ToolTip { get; set; }
-        public new BorderStyles ButtonStyle { get; set; }
+        public BorderStyles ButtonStyle { get; set; }
         public void BeginInit() { }
         public void EndInit() { }
     }
@@ -842,9 +842,7 @@ namespace DevExpress.XtraEditors.Controls
     public enum HighlightStyle { Default, Standard, Skinned }
     public enum PictureSizeMode { Clip, Stretch, Zoom, Squeeze, StretchHorizontal, StretchVertical }
     public enum ResizeMode { Default, FrameResize, LiveResize }
-    public enum DefaultBooleanEx { Default, True, False }
     public enum StyleIndeterminate { Unchecked, Checked, Inactive, InactiveChecked, Grayed }
-    public enum ProcessNewValueEventHandlerKind { None }
 
     public delegate void ButtonPressedEventHandler(object sender, ButtonPressedEventArgs e);
     public partial class ButtonPressedEventArgs : EventArgs

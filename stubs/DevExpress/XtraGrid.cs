@@ -1671,14 +1671,11 @@ namespace DevExpress.XtraGrid.Views.Grid
 {
     public enum GridMenuType { User, Summary, Column, Group, Row, AutoFilter }
     public enum NewItemRowPosition { None, Top, Bottom }
-    public enum GridGroupPanelText { Default }
     public enum ShowFilterPanelMode { Default, ShowAlways, Never }
     public enum DrawFocusRectStyle { None, CellFocus, RowFocus, RowFullFocus }
     public enum GroupFooterShowMode { Hidden, VisibleIfExpanded, VisibleAlways }
     public enum GridMultiSelectMode { RowSelect, CellSelect, CheckBoxRowSelect }
     public enum GridEditingMode { Default, Inplace, EditForm, EditFormInplace, EditFormInplaceHideCurrentRow }
-    public enum RowAutoHeight { Default }
-    public enum GridViewBorderStyle { Default }
 
     public partial class GridOptionsView
     {
