@@ -183,8 +183,21 @@ namespace DevExpress.XtraEditors
         protected override void OnPaint(PaintEventArgs e)
         {
             base.OnPaint(e);
-            TextRenderer.DrawText(e.Graphics, Text ?? "", Font, ClientRectangle, ForeColor,
-                TextFormatFlags.VerticalCenter | TextFormatFlags.Left | TextFormatFlags.EndEllipsis);
+            var rect = ClientRectangle;
+            if (this is TextEdit)
+            {
+                e.Graphics.FillRectangle(ReadOnly || !Enabled ? SystemBrushes.Control : SystemBrushes.Window, rect);
+                ControlPaint.DrawBorder(e.Graphics, rect, SystemColors.ControlDark, ButtonBorderStyle.Solid);
+                if (this is PopupBaseEdit && rect.Width > 40)
+                {
+                    var button = new Rectangle(RightToLeft == RightToLeft.Yes ? rect.Left + 1 : rect.Right - 18, rect.Top + 1, 17, rect.Height - 2);
+                    ControlPaint.DrawComboButton(e.Graphics, button, ButtonState.Flat);
+                    rect = RightToLeft == RightToLeft.Yes ? new Rectangle(rect.Left + 18, rect.Top, rect.Width - 18, rect.Height) : new Rectangle(rect.Left, rect.Top, rect.Width - 18, rect.Height);
+                }
+                rect.Inflate(-3, 0);
+            }
+            var flags = TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis | (RightToLeft == RightToLeft.Yes ? TextFormatFlags.Right | TextFormatFlags.RightToLeft : TextFormatFlags.Left);
+            TextRenderer.DrawText(e.Graphics, Text ?? "", Font, rect, ForeColor, flags);
         }
     }
 
@@ -409,6 +422,14 @@ namespace DevExpress.XtraEditors
             set => Checked = value == CheckState.Checked;
         }
         public void Toggle() => Checked = !Checked;
+        protected override void OnClick(EventArgs e) { base.OnClick(e); if (!ReadOnly && Enabled) Toggle(); }
+        protected override void OnPaint(PaintEventArgs e)
+        {
+            var glyph = new Rectangle(RightToLeft == RightToLeft.Yes ? Width - 16 : 1, Math.Max(0, (Height - 13) / 2), 13, 13);
+            ControlPaint.DrawCheckBox(e.Graphics, glyph, (Checked ? ButtonState.Checked : ButtonState.Normal) | ButtonState.Flat);
+            var text = new Rectangle(RightToLeft == RightToLeft.Yes ? 0 : 18, 0, Math.Max(0, Width - 18), Height);
+            TextRenderer.DrawText(e.Graphics, Properties.Caption ?? "", Font, text, ForeColor, TextFormatFlags.VerticalCenter | (RightToLeft == RightToLeft.Yes ? TextFormatFlags.Right | TextFormatFlags.RightToLeft : TextFormatFlags.Left));
+        }
         protected override void OnEditValueChanged()
         {
             base.OnEditValueChanged();

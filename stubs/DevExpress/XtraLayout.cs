@@ -66,6 +66,8 @@ namespace DevExpress.XtraLayout
         public LayoutControl()
         {
             Root = new LayoutControlGroup { Owner = this, Name = "Root" };
+            AutoScroll = true;
+            DoubleBuffered = true;
         }
 
         public LayoutControlGroup Root { get; set; }
@@ -91,7 +93,7 @@ namespace DevExpress.XtraLayout
         public event EventHandler HideCustomization;
 
         public void BeginUpdate() { IsUpdateLocked = true; SuspendLayout(); }
-        public void EndUpdate() { IsUpdateLocked = false; ResumeLayout(); }
+        public void EndUpdate() { IsUpdateLocked = false; ResumeLayout(); PerformLayout(); }
         public void BeginInit() { }
         public void EndInit() { }
         public void BestFit() { }
@@ -111,6 +113,45 @@ namespace DevExpress.XtraLayout
         public LayoutControlItem GetItemByControl(Control control) => Items.OfType<LayoutControlItem>().FirstOrDefault(i => ReferenceEquals(i.Control, control));
         public void Clear() { Root.Items.Clear(); Controls.Clear(); }
         public void ShowPrintPreview() { }
+
+        const int RowGap = 4, LabelWidth = 140, DefaultRowHeight = 22;
+
+        IEnumerable<LayoutControlItem> ShownItems() => Items.OfType<LayoutControlItem>().Where(i => i.Visible && i.Control != null && Controls.Contains(i.Control));
+
+        /// <summary>Items are stacked one per row: caption, then the control filling the rest of the width.</summary>
+        protected override void OnLayout(LayoutEventArgs e)
+        {
+            base.OnLayout(e);
+            if (IsUpdateLocked) return;
+            bool rtl = RightToLeft == RightToLeft.Yes;
+            int y = RowGap + AutoScrollPosition.Y;
+            foreach (var item in ShownItems())
+            {
+                var control = item.Control;
+                int labelWidth = item.TextVisible && !string.IsNullOrEmpty(item.Text) ? LabelWidth : 0;
+                int height = control.Height > 0 && !(control is TextBoxBase) ? Math.Max(control.Height, DefaultRowHeight) : DefaultRowHeight;
+                if (control is DevExpress.XtraEditors.BaseEdit) height = DefaultRowHeight;
+                int width = Math.Max(20, ClientSize.Width - labelWidth - 3 * RowGap);
+                int x = rtl ? RowGap : labelWidth + 2 * RowGap;
+                control.SetBounds(x, y, width, height);
+                item.Location = new Point(rtl ? ClientSize.Width - labelWidth - RowGap : RowGap, y);
+                item.Size = new Size(labelWidth, height);
+                y += height + RowGap;
+            }
+            AutoScrollMinSize = new Size(0, y - AutoScrollPosition.Y);
+            Invalidate();
+        }
+
+        protected override void OnPaint(PaintEventArgs e)
+        {
+            base.OnPaint(e);
+            foreach (var item in ShownItems())
+            {
+                if (!item.TextVisible || string.IsNullOrEmpty(item.Text) || item.Size.Width <= 0) continue;
+                var flags = TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis | (RightToLeft == RightToLeft.Yes ? TextFormatFlags.Right | TextFormatFlags.RightToLeft : TextFormatFlags.Left);
+                TextRenderer.DrawText(e.Graphics, item.Text, Font, new Rectangle(item.Location, item.Size), ForeColor, flags);
+            }
+        }
     }
 
     public partial class LayoutAppearanceCollection
