@@ -1341,6 +1341,7 @@ namespace DevExpress.XtraGrid.Views.Base
             int i = 0;
             foreach (PropertyDescriptor pd in props)
             {
+                if (!pd.IsBrowsable) continue;
                 if (typeof(IList).IsAssignableFrom(pd.PropertyType) && pd.PropertyType != typeof(string) && pd.PropertyType != typeof(byte[])) continue;
                 var col = new GridColumn { FieldName = pd.Name, Caption = pd.DisplayName, Name = "col" + pd.Name, ColumnType = pd.PropertyType, ColumnEdit = DefaultEditFor(pd.PropertyType) };
                 Columns.Add(col);
