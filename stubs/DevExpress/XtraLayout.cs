@@ -1,5 +1,5 @@
 // Stand-in for the DevExpress layout part (LayoutControl, its items and groups), written from
-// this project's calls. LayoutControl is a plain Panel holding the laid-out controls.
+// this project's calls. LayoutControl is a ContainerControl that stacks its items, caption beside control.
 using System;
 using System.Collections;
 using System.Collections.Generic;
