@@ -1088,6 +1088,7 @@ namespace DevExpress.XtraEditors.Repository
         public event MouseEventHandler MouseUp;
         public event EventHandler Modified;
 
+        internal bool HasCustomDisplayText => CustomDisplayText != null;
         internal void RaiseEditValueChanged(object sender, EventArgs e) => EditValueChanged?.Invoke(sender, e);
         internal void RaiseEditValueChanging(object sender, ChangingEventArgs e) => EditValueChanging?.Invoke(sender, e);
         public void RaiseClick(object sender, EventArgs e) => Click?.Invoke(sender, e);

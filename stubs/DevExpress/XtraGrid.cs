@@ -209,7 +209,7 @@ namespace DevExpress.XtraGrid
                         dgc.Tag = col;
                         dgc.HeaderText = string.IsNullOrEmpty(col.Caption) ? col.FieldName : col.Caption;
                         dgc.Visible = col.Visible;
-                        if (col.Width > 0 && !view.GetType().Name.StartsWith("Banded")) dgc.Width = col.Width;
+                        if (col.IsWidthSet && col.Width > 0 && dgc.Width != col.Width) dgc.Width = col.Width;
                         if (!string.IsNullOrEmpty(dgc.DataPropertyName)) dgc.ReadOnly = !col.OptionsColumn.AllowEdit || col.OptionsColumn.ReadOnly;
                     }
                     catch (Exception) { }
@@ -270,6 +270,7 @@ namespace DevExpress.XtraGrid
                     return;
                 }
                 if (IsCurrentCellInEditMode && CurrentCell != null && CurrentCell.RowIndex == e.RowIndex && CurrentCell.ColumnIndex == e.ColumnIndex) return;
+                if (!view.HasOwnDisplayText(col) && !string.IsNullOrEmpty(dgc.DataPropertyName)) return;
                 e.Value = view.GetRowCellDisplayText(e.RowIndex, col);
                 e.FormattingApplied = true;
             }
@@ -303,11 +304,18 @@ namespace DevExpress.XtraGrid
             if (!(mainView is GridView gv)) return;
             try
             {
-                if (MultiSelect != gv.OptionsSelection.MultiSelect) MultiSelect = gv.OptionsSelection.MultiSelect;
-                bool readOnly = !gv.OptionsBehavior.Editable || gv.OptionsBehavior.ReadOnly;
-                if (ReadOnly != readOnly) ReadOnly = readOnly;
-                var mode = gv.OptionsView.ColumnAutoWidth ? DataGridViewAutoSizeColumnsMode.Fill : DataGridViewAutoSizeColumnsMode.None;
-                if (AutoSizeColumnsMode != mode) AutoSizeColumnsMode = mode;
+                // Only options the code has set are pushed; the grid's own settings stay otherwise.
+                if (gv.OptionsSelection.IsMultiSelectSet && MultiSelect != gv.OptionsSelection.MultiSelect) MultiSelect = gv.OptionsSelection.MultiSelect;
+                if (gv.OptionsBehavior.IsEditableSet)
+                {
+                    bool readOnly = !gv.OptionsBehavior.Editable || gv.OptionsBehavior.ReadOnly;
+                    if (ReadOnly != readOnly) ReadOnly = readOnly;
+                }
+                if (gv.OptionsView.IsColumnAutoWidthSet)
+                {
+                    var mode = gv.OptionsView.ColumnAutoWidth ? DataGridViewAutoSizeColumnsMode.Fill : DataGridViewAutoSizeColumnsMode.None;
+                    if (AutoSizeColumnsMode != mode) AutoSizeColumnsMode = mode;
+                }
             }
             catch (Exception) { }
         }
@@ -335,19 +343,6 @@ namespace DevExpress.XtraGrid
             ProcessGridKey?.Invoke(this, e);
             if (!e.Handled) mainView?.RaiseKeyDown(e);
             if (!e.Handled) base.OnKeyDown(e);
-        }
-
-        protected override bool ProcessDialogKey(Keys keyData)
-        {
-            // Tab and Enter reach ProcessGridKey before the grid moves between cells.
-            var key = keyData & Keys.KeyCode;
-            if ((key == Keys.Tab || key == Keys.Enter) && ProcessGridKey != null)
-            {
-                var e = new KeyEventArgs(keyData);
-                ProcessGridKey(this, e);
-                if (e.Handled) return true;
-            }
-            return base.ProcessDialogKey(keyData);
         }
 
         protected override void OnMouseDown(MouseEventArgs e) { mainView?.RaiseMouseDown(e); base.OnMouseDown(e); }
@@ -660,7 +655,9 @@ namespace DevExpress.XtraGrid.Columns
         public string CustomizationCaption { get; set; }
         public string ToolTip { get; set; }
         public object Tag { get; set; }
-        public int Width { get; set; } = 75;
+        int width = 75;
+        public int Width { get => width; set { width = value; IsWidthSet = true; View?.OnColumnsChanged(); } }
+        internal bool IsWidthSet { get; private set; }
         public int MinWidth { get; set; } = 20;
         public int MaxWidth { get; set; }
         public int AbsoluteIndex => View == null ? -1 : View.Columns.IndexOf(this);
@@ -1282,6 +1279,20 @@ namespace DevExpress.XtraGrid.Views.Base
             return text;
         }
 
+        /// <summary>Whether a column's text comes from the view (a display format, a value-to-text editor or a handler) rather than the value itself.</summary>
+        internal bool HasOwnDisplayText(GridColumn column)
+        {
+            if (column == null) return false;
+            if (column.IsUnbound || CustomColumnDisplayText != null) return true;
+            if (!string.IsNullOrEmpty(column.DisplayFormat?.FormatString)) return true;
+            var item = column.ColumnEdit;
+            if (item == null) return false;
+            if (item.HasCustomDisplayText || !string.IsNullOrEmpty(item.DisplayFormat?.FormatString)) return true;
+            if (item is RepositoryItemTextEdit t && t.Mask.UseMaskAsDisplayFormat && !string.IsNullOrEmpty(t.Mask.EditMask)) return true;
+            if (item is RepositoryItemLookUpEditBase lk && lk.DataSource != null) return true;
+            return item is RepositoryItemImageComboBox || item is RepositoryItemCheckedComboBoxEdit || item is RepositoryItemRadioGroup;
+        }
+
         public string GetRowCellDisplayText(int rowHandle, string fieldName) => GetRowCellDisplayText(rowHandle, Columns.ColumnByFieldName(fieldName) ?? new GridColumn { FieldName = fieldName, View = this });
 
         public object GetFocusedRowCellValue(string fieldName) => GetRowCellValue(FocusedRowHandle, fieldName);
@@ -1441,8 +1452,8 @@ namespace DevExpress.XtraGrid.Views.Base
         {
             var result = new SortedSet<int>(selectedRows.Where(IsValidRowHandle));
             var grid = GridControl;
-            if (grid != null && IsMultiSelect)
-                foreach (DataGridViewRow r in grid.SelectedRows) if (IsValidRowHandle(r.Index)) result.Add(r.Index);
+            if (grid != null)
+                try { foreach (DataGridViewRow r in grid.SelectedRows) if (IsValidRowHandle(r.Index)) result.Add(r.Index); } catch (Exception) { }
             if (result.Count == 0 && IsValidRowHandle(FocusedRowHandle)) result.Add(FocusedRowHandle);
             return result.ToArray();
         }
@@ -1643,8 +1654,10 @@ namespace DevExpress.XtraGrid.Views.Base
 
     public partial class ColumnViewOptionsBehavior
     {
-        public bool Editable { get; set; } = true;
-        public bool ReadOnly { get; set; }
+        bool editable = true, readOnly;
+        public bool Editable { get => editable; set { editable = value; IsEditableSet = true; } }
+        public bool ReadOnly { get => readOnly; set { readOnly = value; IsEditableSet = true; } }
+        internal bool IsEditableSet { get; private set; }
         public bool AllowIncrementalSearch { get; set; }
         public EditorShowMode EditorShowMode { get; set; }
         public bool AutoPopulateColumns { get; set; } = true;
@@ -1685,7 +1698,9 @@ namespace DevExpress.XtraGrid.Views.Grid
         public WaitAnimationOptions WaitAnimationOptions { get; set; }
         public bool EnableAppearanceEvenRow { get; set; }
         public bool EnableAppearanceOddRow { get; set; }
-        public bool ColumnAutoWidth { get; set; } = true;
+        bool columnAutoWidth = true;
+        public bool ColumnAutoWidth { get => columnAutoWidth; set { columnAutoWidth = value; IsColumnAutoWidthSet = true; } }
+        internal bool IsColumnAutoWidthSet { get; private set; }
         public bool ShowGroupPanel { get; set; } = true;
         public bool ShowFooter { get; set; }
         public bool ShowAutoFilterRow { get; set; }
@@ -1739,7 +1754,9 @@ namespace DevExpress.XtraGrid.Views.Grid
 
     public partial class GridOptionsSelection
     {
-        public bool MultiSelect { get; set; }
+        bool multiSelect;
+        public bool MultiSelect { get => multiSelect; set { multiSelect = value; IsMultiSelectSet = true; } }
+        internal bool IsMultiSelectSet { get; private set; }
         public GridMultiSelectMode MultiSelectMode { get; set; }
         public bool EnableAppearanceFocusedCell { get; set; } = true;
         public bool EnableAppearanceFocusedRow { get; set; } = true;
