@@ -1,0 +1,212 @@
+// Stand-in for the application framework's types info and application model of DevExpress
+// (DevExpress.ExpressApp.DC, DevExpress.ExpressApp.Model), written from this project's calls.
+using System;
+using System.Collections.Generic;
+using System.ComponentModel;
+using System.Linq;
+using System.Reflection;
+
+namespace DevExpress.ExpressApp.DC
+{
+    [AttributeUsage(AttributeTargets.All, AllowMultiple = false)]
+    public partial class XafDisplayNameAttribute : DisplayNameAttribute
+    {
+        public XafDisplayNameAttribute(string displayName) : base(displayName) { }
+    }
+    [AttributeUsage(AttributeTargets.Class | AttributeTargets.Interface)]
+    public partial class DomainComponentAttribute : Attribute { }
+    [AttributeUsage(AttributeTargets.Class, AllowMultiple = true)]
+    public partial class DomainLogicAttribute : Attribute
+    {
+        public DomainLogicAttribute(Type interfaceType) { InterfaceType = interfaceType; }
+        public Type InterfaceType { get; private set; }
+    }
+
+    public partial interface ITypesInfo
+    {
+        ITypeInfo FindTypeInfo(Type type);
+        ITypeInfo FindTypeInfo(string typeName);
+        IEnumerable<ITypeInfo> PersistentTypes { get; }
+        void RefreshInfo(Type type);
+        ITypeInfo RegisterEntity(Type type);
+    }
+    public partial interface ITypeInfo
+    {
+        Type Type { get; }
+        string Name { get; }
+        string FullName { get; }
+        ITypeInfo Base { get; }
+        bool IsPersistent { get; }
+        bool IsAbstract { get; }
+        IMemberInfo KeyMember { get; }
+        IEnumerable<IMemberInfo> Members { get; }
+        IEnumerable<IMemberInfo> OwnMembers { get; }
+        IMemberInfo FindMember(string name);
+        IEnumerable<ITypeInfo> Descendants { get; }
+        bool IsAssignableFrom(ITypeInfo other);
+        T FindAttribute<T>() where T : Attribute;
+        void AddAttribute(Attribute attribute);
+        IMemberInfo CreateMember(string name, Type type);
+    }
+    public partial interface IMemberInfo
+    {
+        string Name { get; }
+        string DisplayName { get; }
+        Type MemberType { get; }
+        ITypeInfo MemberTypeInfo { get; }
+        ITypeInfo Owner { get; }
+        bool IsPersistent { get; }
+        bool IsVisible { get; }
+        bool IsReadOnly { get; }
+        bool IsList { get; }
+        ITypeInfo ListElementTypeInfo { get; }
+        Type ListElementType { get; }
+        object GetValue(object obj);
+        void SetValue(object obj, object value);
+        T FindAttribute<T>() where T : Attribute;
+        void AddAttribute(Attribute attribute);
+    }
+
+    /// <summary>Types info over reflection: a class's public properties are its members.</summary>
+    public partial class TypesInfo : ITypesInfo
+    {
+        readonly Dictionary<Type, TypeInfo> map = new Dictionary<Type, TypeInfo>();
+        public ITypeInfo FindTypeInfo(Type type)
+        {
+            if (type == null) return null;
+            lock (map)
+            {
+                TypeInfo ti;
+                if (!map.TryGetValue(type, out ti)) { ti = new TypeInfo(this, type); map[type] = ti; }
+                return ti;
+            }
+        }
+        public ITypeInfo FindTypeInfo(string typeName)
+        {
+            lock (map) { var t = map.Keys.FirstOrDefault(k => k.FullName == typeName || k.Name == typeName); if (t != null) return map[t]; }
+            foreach (var asm in AppDomain.CurrentDomain.GetAssemblies())
+            {
+                Type t = null;
+                try { t = asm.GetType(typeName); } catch { }
+                if (t != null) return FindTypeInfo(t);
+            }
+            return null;
+        }
+        public IEnumerable<ITypeInfo> PersistentTypes { get { lock (map) return map.Values.Where(t => t.IsPersistent).ToList(); } }
+        public void RefreshInfo(Type type) { }
+        public ITypeInfo RegisterEntity(Type type) { return FindTypeInfo(type); }
+        internal IEnumerable<ITypeInfo> Known { get { lock (map) return map.Values.ToList(); } }
+    }
+    public partial class TypeInfo : ITypeInfo
+    {
+        readonly TypesInfo owner;
+        readonly List<Attribute> extraAttributes = new List<Attribute>();
+        List<IMemberInfo> members;
+        public TypeInfo(TypesInfo owner, Type type) { this.owner = owner; Type = type; }
+        public Type Type { get; private set; }
+        public string Name { get { return Type.Name; } }
+        public string FullName { get { return Type.FullName; } }
+        public ITypeInfo Base { get { return Type.BaseType == null ? null : owner.FindTypeInfo(Type.BaseType); } }
+        public bool IsPersistent { get { return typeof(DevExpress.Xpo.PersistentBase).IsAssignableFrom(Type) && !Type.IsDefined(typeof(DevExpress.Xpo.NonPersistentAttribute), false); } }
+        public bool IsAbstract { get { return Type.IsAbstract; } }
+        public IMemberInfo KeyMember { get { return FindMember("Oid"); } }
+        public IEnumerable<IMemberInfo> Members
+        {
+            get
+            {
+                if (members == null)
+                    members = Type.GetProperties(BindingFlags.Public | BindingFlags.Instance)
+                        .GroupBy(p => p.Name).Select(g => (IMemberInfo)new MemberInfo(this, g.OrderByDescending(p => Depth(p.DeclaringType)).First())).ToList();
+                return members;
+            }
+        }
+        static int Depth(Type t) { int d = 0; while (t != null) { d++; t = t.BaseType; } return d; }
+        public IEnumerable<IMemberInfo> OwnMembers { get { return Members.Where(m => ((MemberInfo)m).Property.DeclaringType == Type); } }
+        public IMemberInfo FindMember(string name)
+        {
+            if (string.IsNullOrEmpty(name)) return null;
+            var parts = name.Split('.');
+            ITypeInfo ti = this; IMemberInfo m = null;
+            foreach (var p in parts) { if (ti == null) return null; m = ti.Members.FirstOrDefault(x => x.Name == p); if (m == null) return null; ti = m.MemberTypeInfo; }
+            return m;
+        }
+        public IEnumerable<ITypeInfo> Descendants { get { return owner.Known.Where(t => t.Type != Type && Type.IsAssignableFrom(t.Type)); } }
+        public bool IsAssignableFrom(ITypeInfo other) { return other != null && Type.IsAssignableFrom(other.Type); }
+        public T FindAttribute<T>() where T : Attribute { return extraAttributes.OfType<T>().FirstOrDefault() ?? (T)Attribute.GetCustomAttribute(Type, typeof(T), true); }
+        public void AddAttribute(Attribute attribute) { extraAttributes.Add(attribute); }
+        public IMemberInfo CreateMember(string name, Type type) { return null; }
+        public override string ToString() { return FullName; }
+    }
+    public partial class MemberInfo : IMemberInfo
+    {
+        readonly List<Attribute> extraAttributes = new List<Attribute>();
+        public MemberInfo(TypeInfo owner, PropertyInfo property) { Owner = owner; Property = property; }
+        public PropertyInfo Property { get; private set; }
+        public string Name { get { return Property.Name; } }
+        public string DisplayName
+        {
+            get { var a = FindAttribute<DisplayNameAttribute>(); return a != null ? a.DisplayName : Name; }
+        }
+        public Type MemberType { get { return Property.PropertyType; } }
+        public ITypeInfo MemberTypeInfo { get { return XafTypesInfo.Instance.FindTypeInfo(MemberType); } }
+        public ITypeInfo Owner { get; private set; }
+        public bool IsPersistent { get { return Property.CanWrite && FindAttribute<DevExpress.Xpo.NonPersistentAttribute>() == null; } }
+        public bool IsVisible { get { var b = FindAttribute<BrowsableAttribute>(); return b == null || b.Browsable; } }
+        public bool IsReadOnly { get { return !Property.CanWrite; } }
+        public bool IsList { get { return typeof(System.Collections.IList).IsAssignableFrom(MemberType); } }
+        public Type ListElementType
+        {
+            get { if (!IsList) return null; var t = MemberType; while (t != null) { if (t.IsGenericType) return t.GetGenericArguments()[0]; t = t.BaseType; } return null; }
+        }
+        public ITypeInfo ListElementTypeInfo { get { var t = ListElementType; return t == null ? null : XafTypesInfo.Instance.FindTypeInfo(t); } }
+        public object GetValue(object obj) { return obj == null ? null : Property.GetValue(obj, null); }
+        public void SetValue(object obj, object value) { Property.SetValue(obj, value, null); }
+        public T FindAttribute<T>() where T : Attribute { return extraAttributes.OfType<T>().FirstOrDefault() ?? (T)Attribute.GetCustomAttribute(Property, typeof(T), true); }
+        public void AddAttribute(Attribute attribute) { extraAttributes.Add(attribute); }
+    }
+}
+
+namespace DevExpress.ExpressApp.Model
+{
+    public partial interface IModelNode
+    {
+        IModelApplication Application { get; }
+        string Id { get; }
+    }
+    public partial interface IModelApplication : IModelNode { IModelOptions Options { get; } string Title { get; set; } }
+    public partial interface IModelOptions : IModelNode { }
+    public partial interface IModelView : IModelNode { bool AllowEdit { get; set; } string Caption { get; set; } }
+    public partial interface IModelObjectView : IModelView { bool AllowNew { get; set; } bool AllowDelete { get; set; } }
+    public partial interface IModelDetailView : IModelObjectView { }
+    public partial interface IModelListView : IModelObjectView { }
+    public partial interface IModelNavigationItem : IModelNode { string Caption { get; set; } string ImageName { get; set; } }
+
+    /// <summary>The plain model node every view and item carries: settings kept as values.</summary>
+    public partial class ModelView : IModelDetailView, IModelListView, IModelNavigationItem, IModelApplication, IModelOptions
+    {
+        public IModelApplication Application { get { return this; } }
+        public IModelOptions Options { get { return this; } }
+        public string Id { get; set; }
+        public string Title { get; set; }
+        public bool AllowEdit { get; set; } = true;
+        public bool AllowNew { get; set; } = true;
+        public bool AllowDelete { get; set; } = true;
+        public string Caption { get; set; }
+        public string ImageName { get; set; }
+    }
+
+    public partial class ModelInterfaceExtenders
+    {
+        readonly List<KeyValuePair<Type, Type>> list = new List<KeyValuePair<Type, Type>>();
+        public void Add<TTarget, TExtension>() { list.Add(new KeyValuePair<Type, Type>(typeof(TTarget), typeof(TExtension))); }
+        public void Add(Type target, Type extension) { list.Add(new KeyValuePair<Type, Type>(target, extension)); }
+        public IEnumerable<Type> GetInterfaceExtenders(Type target) { return list.Where(p => p.Key == target).Select(p => p.Value); }
+    }
+    [AttributeUsage(AttributeTargets.All, AllowMultiple = true)]
+    public partial class ModelDefaultAttribute : Attribute
+    {
+        public ModelDefaultAttribute(string propertyName, string propertyValue) { PropertyName = propertyName; PropertyValue = propertyValue; }
+        public string PropertyName { get; private set; }
+        public string PropertyValue { get; private set; }
+    }
+}

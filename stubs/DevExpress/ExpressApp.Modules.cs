@@ -1,0 +1,377 @@
+// Stand-in for the application framework's editors, system module, updating, ORM object space,
+// reports, conditional appearance and the other modules of DevExpress (DevExpress.ExpressApp.*),
+// written from this project's calls.
+using System;
+using System.Collections;
+using System.Collections.Generic;
+using System.ComponentModel;
+using System.Linq;
+using DevExpress.Data.Filtering;
+using DevExpress.ExpressApp.DC;
+using DevExpress.Xpo;
+
+namespace DevExpress.ExpressApp.Editors
+{
+    public enum ViewItemVisibility { Show, Hide, ShowEmptySpace }
+    public abstract partial class PropertyEditor : ViewItem
+    {
+        protected PropertyEditor(Type objectType, object model) : base(objectType, null) { }
+        public string PropertyName { get; set; }
+        public object PropertyValue { get; set; }
+        public bool AllowEdit { get; set; } = true;
+        public IMemberInfo MemberInfo { get; set; }
+        public event EventHandler ValueStored;
+        public virtual void ReadValue() { }
+        public virtual void WriteValue() { }
+    }
+    public partial class ListPropertyEditor : PropertyEditor
+    {
+        public ListPropertyEditor(Type objectType, object model) : base(objectType, model) { }
+        public ListView ListView { get; set; }
+        public Frame Frame { get; set; }
+    }
+    public abstract partial class ListEditor
+    {
+        public object Control { get; set; }
+        public IList SelectedObjects { get; set; } = new ArrayList();
+        public object FocusedObject { get; set; }
+        public virtual void Refresh() { }
+    }
+    public partial class ControlViewItem : ViewItem { public ControlViewItem(string id, object control) : base(null, id) { Control = control; } }
+    public partial class StaticText : ViewItem { public StaticText(Type t, string id) : base(t, id) { } public string Text { get; set; } }
+}
+
+namespace DevExpress.ExpressApp.SystemModule
+{
+    public partial class SystemModule : ModuleBase { }
+    public partial class ListViewProcessCurrentObjectController : ViewController<ListView>
+    {
+        public event EventHandler<CustomProcessListViewSelectedItemEventArgs> CustomProcessSelectedItem;
+        public DevExpress.ExpressApp.Actions.SimpleAction ProcessCurrentObjectAction { get; } = new DevExpress.ExpressApp.Actions.SimpleAction(null, "ListViewShowObject", "ListView");
+        /// <summary>Opens the current object: the project's handler may take over.</summary>
+        public void ProcessCurrentObject()
+        {
+            var args = new CustomProcessListViewSelectedItemEventArgs(new DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs(ProcessCurrentObjectAction, View == null ? null : View.CurrentObject));
+            if (CustomProcessSelectedItem != null) CustomProcessSelectedItem(this, args);
+        }
+    }
+    public partial class CustomProcessListViewSelectedItemEventArgs : HandledEventArgs
+    {
+        public CustomProcessListViewSelectedItemEventArgs(DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs args) { InnerArgs = args; }
+        public DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs InnerArgs { get; private set; }
+    }
+    public partial class ObjectCreatedEventArgs : EventArgs
+    {
+        public ObjectCreatedEventArgs(object createdObject, IObjectSpace objectSpace) { CreatedObject = createdObject; ObjectSpace = objectSpace; }
+        public object CreatedObject { get; private set; }
+        public IObjectSpace ObjectSpace { get; private set; }
+    }
+    public partial class ObjectCreatingEventArgs : CancelEventArgs { public Type ObjectType { get; set; } public IObjectSpace ObjectSpace { get; set; } public object NewObject { get; set; } public bool ShowDetailView { get; set; } = true; }
+    public partial class CollectDescendantTypesEventArgs : EventArgs { public List<Type> Types { get; } = new List<Type>(); }
+    public partial class CollectTypesEventArgs : EventArgs { public List<Type> Types { get; } = new List<Type>(); }
+    public partial class NewObjectViewController : ViewController
+    {
+        public event EventHandler<ObjectCreatedEventArgs> ObjectCreated;
+        public event EventHandler<ObjectCreatingEventArgs> ObjectCreating;
+        public event EventHandler<CollectTypesEventArgs> CollectDescendantTypes;
+        public event EventHandler<CollectTypesEventArgs> CollectCreatableItemTypes;
+        public DevExpress.ExpressApp.Actions.SingleChoiceAction NewObjectAction { get; } = new DevExpress.ExpressApp.Actions.SingleChoiceAction(null, "New", "ObjectsCreation");
+        /// <summary>Creates an object of the view's type and lets the project's handlers fill it.</summary>
+        public object CreateObject(Type type)
+        {
+            var os = ObjectSpace;
+            var obj = os.CreateObject(type);
+            if (ObjectCreated != null) ObjectCreated(this, new ObjectCreatedEventArgs(obj, os));
+            return obj;
+        }
+    }
+    public partial class DeleteObjectsViewController : ViewController
+    {
+        public DevExpress.ExpressApp.Actions.SimpleAction DeleteAction { get; } = new DevExpress.ExpressApp.Actions.SimpleAction(null, "Delete", "Edit");
+    }
+    public partial class LinkUnlinkController : ViewController
+    {
+        public DevExpress.ExpressApp.Actions.PopupWindowShowAction LinkAction { get; } = new DevExpress.ExpressApp.Actions.PopupWindowShowAction(null, "Link", "Link");
+        public DevExpress.ExpressApp.Actions.SimpleAction UnlinkAction { get; } = new DevExpress.ExpressApp.Actions.SimpleAction(null, "Unlink", "Link");
+    }
+    public partial class ModificationsController : ViewController
+    {
+        public DevExpress.ExpressApp.Actions.SimpleAction SaveAction { get; } = new DevExpress.ExpressApp.Actions.SimpleAction(null, "Save", "Save");
+        public DevExpress.ExpressApp.Actions.SimpleAction SaveAndCloseAction { get; } = new DevExpress.ExpressApp.Actions.SimpleAction(null, "SaveAndClose", "Save");
+        public DevExpress.ExpressApp.Actions.SimpleAction SaveAndNewAction { get; } = new DevExpress.ExpressApp.Actions.SimpleAction(null, "SaveAndNew", "Save");
+        public DevExpress.ExpressApp.Actions.SimpleAction CancelAction { get; } = new DevExpress.ExpressApp.Actions.SimpleAction(null, "Cancel", "Save");
+        public ModificationsHandlingMode ModificationsHandlingMode { get; set; }
+    }
+    public enum ModificationsHandlingMode { AutoCommit, AutoRollback, Confirmation }
+    public partial class RefreshController : ViewController
+    {
+        public DevExpress.ExpressApp.Actions.SimpleAction RefreshAction { get; } = new DevExpress.ExpressApp.Actions.SimpleAction(null, "Refresh", "View");
+    }
+    public partial class ExportController : ViewController
+    {
+        public DevExpress.ExpressApp.Actions.SingleChoiceAction ExportAction { get; } = new DevExpress.ExpressApp.Actions.SingleChoiceAction(null, "Export", "Export");
+    }
+    public partial class ShowNavigationItemController : WindowController
+    {
+        public DevExpress.ExpressApp.Actions.SingleChoiceAction ShowNavigationItemAction { get; } = new DevExpress.ExpressApp.Actions.SingleChoiceAction(null, "ShowNavigationItem", "ViewsNavigation");
+        public event EventHandler<NavigationItemCreatedEventArgs> NavigationItemCreated;
+        public event EventHandler ItemsInitialized;
+        public void RaiseNavigationItemCreated(DevExpress.ExpressApp.Actions.ChoiceActionItem item) { if (NavigationItemCreated != null) NavigationItemCreated(this, new NavigationItemCreatedEventArgs(item)); }
+        public void RaiseItemsInitialized() { if (ItemsInitialized != null) ItemsInitialized(this, EventArgs.Empty); }
+    }
+    public partial class NavigationItemCreatedEventArgs : EventArgs
+    {
+        public NavigationItemCreatedEventArgs(DevExpress.ExpressApp.Actions.ChoiceActionItem item) { NavigationItem = item; }
+        public DevExpress.ExpressApp.Actions.ChoiceActionItem NavigationItem { get; private set; }
+        public DevExpress.ExpressApp.Model.IModelNavigationItem ModelNavigationItem { get; set; }
+    }
+    public partial class FilterController : ViewController { }
+    public partial class ObjectMethodActionsViewController : ViewController { }
+}
+
+namespace DevExpress.ExpressApp.Updating
+{
+    public partial class ModuleUpdater
+    {
+        public static readonly ModuleUpdater[] EmptyModuleUpdaters = new ModuleUpdater[0];
+        public ModuleUpdater(IObjectSpace objectSpace, Version currentDBVersion) { ObjectSpace = objectSpace; CurrentDBVersion = currentDBVersion; }
+        protected IObjectSpace ObjectSpace { get; private set; }
+        protected Version CurrentDBVersion { get; private set; }
+        public virtual void UpdateDatabaseBeforeUpdateSchema() { }
+        public virtual void UpdateDatabaseAfterUpdateSchema() { }
+        /// <summary>Runs a SQL statement on the object space's database.</summary>
+        protected int ExecuteNonQueryCommand(string commandText, bool silent)
+        {
+            try { return Session.ExecuteNonQuery(commandText); }
+            catch { if (!silent) throw; return -1; }
+        }
+        protected object ExecuteScalarCommand(string commandText, bool silent)
+        {
+            try { return Session.ExecuteScalar(commandText); }
+            catch { if (!silent) throw; return null; }
+        }
+        Session Session { get { return ((DevExpress.ExpressApp.Xpo.XPObjectSpace)ObjectSpace).Session; } }
+    }
+    /// <summary>Creates the schema and runs every module's updaters.</summary>
+    public partial class DatabaseUpdater
+    {
+        readonly IObjectSpaceProvider provider; readonly IEnumerable<ModuleBase> modules;
+        public DatabaseUpdater(IObjectSpaceProvider provider, IEnumerable<ModuleBase> modules) { this.provider = provider; this.modules = modules; }
+        public void Update()
+        {
+            provider.UpdateSchema();
+            var os = provider.CreateUpdatingObjectSpace(true);
+            var updaters = modules.SelectMany(m => m.GetModuleUpdaters(os, new Version(0, 0)) ?? ModuleUpdater.EmptyModuleUpdaters).ToList();
+            foreach (var u in updaters) u.UpdateDatabaseBeforeUpdateSchema();
+            foreach (var u in updaters) { u.UpdateDatabaseAfterUpdateSchema(); }
+            os.CommitChanges();
+        }
+    }
+}
+
+namespace DevExpress.ExpressApp.ConditionalAppearance
+{
+    public partial class ConditionalAppearanceModule : ModuleBase { }
+    public enum AppearanceItemType { ViewItem, Action, LayoutItem }
+    [AttributeUsage(AttributeTargets.Class | AttributeTargets.Property | AttributeTargets.Method, AllowMultiple = true)]
+    public partial class AppearanceAttribute : Attribute
+    {
+        public AppearanceAttribute(string id) { Id = id; }
+        public AppearanceAttribute(string id, string criteria) { Id = id; Criteria = criteria; }
+        public AppearanceAttribute(string id, DevExpress.ExpressApp.ConditionalAppearance.AppearanceItemType appearanceItemType, string criteria) { Id = id; AppearanceItemType = appearanceItemType.ToString(); Criteria = criteria; }
+        public string Id { get; set; }
+        public string AppearanceItemType { get; set; }
+        public string TargetItems { get; set; }
+        public string Context { get; set; }
+        public string Criteria { get; set; }
+        public bool Enabled { get; set; } = true;
+        public int Priority { get; set; }
+        public string BackColor { get; set; }
+        public string FontColor { get; set; }
+        public System.Drawing.FontStyle FontStyle { get; set; }
+        public DevExpress.ExpressApp.Editors.ViewItemVisibility Visibility { get; set; }
+        public string Method { get; set; }
+    }
+}
+namespace DevExpress.Persistent.ConditionalAppearance { }
+
+namespace DevExpress.ExpressApp.Xpo
+{
+    /// <summary>The object space over an ORM session.</summary>
+    public partial class XPObjectSpace : IObjectSpace
+    {
+        public XPObjectSpace(UnitOfWork unitOfWork, ITypesInfo typesInfo) { Session = unitOfWork; TypesInfo = typesInfo; }
+        public XPObjectSpace(ITypesInfo typesInfo, object xpoTypeInfoSource, Func<UnitOfWork> createUnitOfWork) { Session = createUnitOfWork(); TypesInfo = typesInfo; }
+        public UnitOfWork Session { get; private set; }
+        public ITypesInfo TypesInfo { get; private set; }
+        public event EventHandler Committed;
+        public event EventHandler<CancelEventArgs> Committing;
+        public event EventHandler<ObjectChangedEventArgs> ObjectChanged;
+        public event EventHandler<ObjectManipulatingEventArgs> ObjectSaving;
+        public event EventHandler<ObjectManipulatingEventArgs> ObjectSaved;
+        public event EventHandler<ObjectsManipulatingEventArgs> ObjectDeleted;
+        public event EventHandler Reloaded;
+        public event EventHandler RefreshingEventStub;
+        bool modified;
+        public bool IsModified { get { return modified; } }
+        public T CreateObject<T>() { return (T)CreateObject(typeof(T)); }
+        public object CreateObject(Type type) { modified = true; return Activator.CreateInstance(type, Session); }
+        public T FindObject<T>(CriteriaOperator criteria) { return (T)FindObject(typeof(T), criteria, false); }
+        public T FindObject<T>(CriteriaOperator criteria, bool inTransaction) { return (T)FindObject(typeof(T), criteria, inTransaction); }
+        public object FindObject(Type type, CriteriaOperator criteria) { return FindObject(type, criteria, false); }
+        public object FindObject(Type type, CriteriaOperator criteria, bool inTransaction) { return Session.FindObject(inTransaction ? PersistentCriteriaEvaluationBehavior.InTransaction : PersistentCriteriaEvaluationBehavior.BeforeTransaction, type, criteria); }
+        public T GetObject<T>(T obj) { return (T)GetObject((object)obj); }
+        public object GetObject(object obj)
+        {
+            if (obj == null) return null;
+            var p = obj as PersistentBase;
+            if (p != null && p.Session == Session) return obj;
+            var key = GetKeyValue(obj);
+            return key == null ? obj : Session.GetObjectByKey(obj.GetType(), key);
+        }
+        public T GetObjectByKey<T>(object key) { return (T)GetObjectByKey(typeof(T), key); }
+        public object GetObjectByKey(Type type, object key) { return Session.GetObjectByKey(type, key); }
+        public object GetKeyValue(object obj) { return Session.GetKeyValue(obj); }
+        public IList<T> GetObjects<T>() { return GetObjects<T>(null); }
+        public IList<T> GetObjects<T>(CriteriaOperator criteria) { return new XPCollection<T>(Session, criteria); }
+        public IList GetObjects(Type type, CriteriaOperator criteria) { return new XPCollection(Session, type, criteria); }
+        public IList GetObjects(Type type) { return new XPCollection(Session, type); }
+        public int GetObjectsCount(Type type, CriteriaOperator criteria) { return Convert.ToInt32(Session.Evaluate(type, CriteriaOperator.Parse("Count()"), criteria)); }
+        public object ReloadObject(object obj) { Session.Reload(obj); return obj; }
+        public object Evaluate(Type type, CriteriaOperator expression, CriteriaOperator criteria) { return Session.Evaluate(type, expression, criteria); }
+        public void CommitChanges()
+        {
+            var c = new CancelEventArgs();
+            if (Committing != null) Committing(this, c);
+            if (c.Cancel) return;
+            Session.CommitChanges();
+            modified = false;
+            if (Committed != null) Committed(this, EventArgs.Empty);
+        }
+        public void Rollback() { Session.RollbackTransaction(); modified = false; }
+        public bool Refresh() { if (Reloaded != null) Reloaded(this, EventArgs.Empty); return true; }
+        public void Delete(object obj) { Session.Delete(obj); modified = true; if (ObjectDeleted != null) ObjectDeleted(this, new ObjectsManipulatingEventArgs(new[] { obj })); }
+        public void SetModified(object obj) { modified = true; }
+        public bool IsNewObject(object obj) { return Session.IsNewObject(obj); }
+        public IObjectSpace CreateNestedObjectSpace() { return new XPObjectSpace(Session.BeginNestedUnitOfWork(), TypesInfo); }
+        public void RaiseObjectChanged(object obj, string propertyName, object oldValue, object newValue)
+        { modified = true; if (ObjectChanged != null) ObjectChanged(this, new ObjectChangedEventArgs(obj, propertyName, oldValue, newValue)); }
+        public void Dispose() { }
+    }
+
+    /// <summary>Makes object spaces over a data layer built from a connection string.</summary>
+    public partial class XPObjectSpaceProvider : IObjectSpaceProvider
+    {
+        IDataLayer dataLayer;
+        public XPObjectSpaceProvider(string connectionString, System.Data.IDbConnection connection) { ConnectionString = connectionString; }
+        public XPObjectSpaceProvider(string connectionString) : this(connectionString, null) { }
+        public string ConnectionString { get; set; }
+        protected IDataLayer DataLayer
+        {
+            get { return dataLayer ?? (dataLayer = XpoDefault.GetDataLayer(ConnectionString, DevExpress.Xpo.DB.AutoCreateOption.DatabaseAndSchema)); }
+        }
+        public virtual IObjectSpace CreateObjectSpace() { return new XPObjectSpace(new UnitOfWork(DataLayer), XafTypesInfo.Instance); }
+        public IObjectSpace CreateUpdatingObjectSpace(bool allowUpdateSchema) { return CreateObjectSpace(); }
+        public void UpdateSchema() { new UnitOfWork(DataLayer).UpdateSchema(); }
+    }
+}
+
+namespace DevExpress.ExpressApp.Security.ClientServer
+{
+    public partial class SecuredObjectSpaceProvider : DevExpress.ExpressApp.Xpo.XPObjectSpaceProvider
+    {
+        public SecuredObjectSpaceProvider(ISecurityStrategyBase security, string connectionString, System.Data.IDbConnection connection) : base(connectionString, connection) { }
+        public bool AllowICommandChannelDoWithSecurityContext { get; set; }
+    }
+}
+
+namespace DevExpress.ExpressApp.Reports
+{
+    public partial class ReportsModule : ModuleBase { public Type ReportDataType { get; set; } }
+    /// <summary>The report class whose layout is stored in ReportData.</summary>
+    public partial class XafReport : DevExpress.XtraReports.UI.XtraReport
+    {
+        public IObjectSpace ObjectSpace { get; set; }
+        public string ReportName { get; set; }
+        public Type DataType { get; set; }
+        public CriteriaOperator Filtering { get; set; }
+        public void SetFilteringObject(object o) { }
+    }
+    public abstract partial class ReportParametersObjectBase
+    {
+        protected ReportParametersObjectBase(IObjectSpace objectSpace, Type reportDataType) { ObjectSpace = objectSpace; ReportDataType = reportDataType; }
+        protected ReportParametersObjectBase(Session session) { }
+        protected ReportParametersObjectBase() { }
+        [Browsable(false)] public IObjectSpace ObjectSpace { get; set; }
+        [Browsable(false)] public Type ReportDataType { get; set; }
+        public abstract CriteriaOperator GetCriteria();
+        public abstract DevExpress.Xpo.SortProperty[] GetSorting();
+    }
+    /// <summary>Shows a report: runs its code and opens its preview.</summary>
+    public partial class ReportServiceController : ViewController
+    {
+        public virtual void ShowPreview(DevExpress.Persistent.BaseImpl.ReportData reportData) { ShowPreview(reportData, null); }
+        public virtual void ShowPreview(DevExpress.Persistent.BaseImpl.ReportData reportData, CriteriaOperator criteria)
+        {
+            var os = ObjectSpace ?? (Application == null ? null : Application.CreateObjectSpace());
+            var report = reportData.LoadReport(os);
+            if (!ReferenceEquals(criteria, null)) report.FilterString = criteria.ToString();
+            report.ShowPreview();
+        }
+        public virtual void ShowPreview(string reportContainerHandle) { ShowPreview(reportContainerHandle, null); }
+        public virtual void ShowPreview(string reportContainerHandle, CriteriaOperator criteria)
+        {
+            var report = DevExpress.ExpressApp.ReportsV2.ReportDataProvider.ReportsStorage.LoadReport(reportContainerHandle, ObjectSpace);
+            if (report == null) return;
+            if (!ReferenceEquals(criteria, null)) report.FilterString = criteria.ToString();
+            report.ShowPreview();
+        }
+    }
+}
+
+namespace DevExpress.ExpressApp.ReportsV2
+{
+    public partial class ReportsModuleV2 : ModuleBase
+    {
+        public Type ReportDataType { get; set; }
+        public static ReportsModuleV2 FindReportsModule(ModuleList modules) { return modules.FindModule<ReportsModuleV2>(); }
+        public bool EnableInplaceReports { get; set; }
+        public ReportStoreModes ReportStoreMode { get; set; }
+    }
+    public enum ReportStoreModes { XML, DOM }
+    public partial class ReportServiceController : DevExpress.ExpressApp.Reports.ReportServiceController { }
+    /// <summary>Reports by handle: the handle is the ReportDataV2 key; predefined reports are created from their class.</summary>
+    public partial class ReportsStorage
+    {
+        public string GetReportContainerHandle(DevExpress.Persistent.BaseImpl.ReportDataV2 reportData) { return reportData == null ? null : reportData.Oid.ToString(); }
+        public DevExpress.XtraReports.UI.XtraReport LoadReport(string handle, IObjectSpace objectSpace)
+        {
+            if (objectSpace == null || string.IsNullOrEmpty(handle)) return null;
+            var data = objectSpace.GetObjectByKey<DevExpress.Persistent.BaseImpl.ReportDataV2>(new Guid(handle));
+            if (data == null) return null;
+            if (data.PredefinedReportType != null) return (DevExpress.XtraReports.UI.XtraReport)Activator.CreateInstance(data.PredefinedReportType);
+            var r = new DevExpress.XtraReports.UI.XtraReport();
+            if (data.Content != null) r.LoadLayout(new System.IO.MemoryStream(data.Content));
+            return r;
+        }
+        public DevExpress.XtraReports.UI.XtraReport LoadReport(DevExpress.Persistent.BaseImpl.ReportDataV2 reportData) { return reportData == null ? null : LoadReport(reportData.Oid.ToString(), XPObjectSpaceOf(reportData)); }
+        static IObjectSpace XPObjectSpaceOf(DevExpress.Persistent.BaseImpl.ReportDataV2 r) { return new DevExpress.ExpressApp.Xpo.XPObjectSpace((UnitOfWork)r.Session, XafTypesInfo.Instance); }
+    }
+    public static partial class ReportDataProvider { public static ReportsStorage ReportsStorage { get; } = new ReportsStorage(); }
+}
+
+namespace DevExpress.ExpressApp.ViewVariantsModule { public partial class ViewVariantsModule : ModuleBase { } }
+namespace DevExpress.ExpressApp.Objects { public partial class BusinessClassLibraryCustomizationModule : ModuleBase { } }
+namespace DevExpress.ExpressApp.CloneObject { public partial class CloneObjectModule : ModuleBase { } }
+namespace DevExpress.ExpressApp.Kpi { public partial class KpiModule : ModuleBase { } }
+namespace DevExpress.ExpressApp.Chart { public partial class ChartModule : ModuleBase { } }
+namespace DevExpress.ExpressApp.PivotGrid { public partial class PivotGridModule : ModuleBase { } }
+namespace DevExpress.ExpressApp.Utils { }
+namespace DevExpress.ExpressApp.Localization { }
+namespace DevExpress.ExpressApp.Model.NodeGenerators { }
+namespace DevExpress.ExpressApp.Model.DomainLogics { }
+namespace DevExpress.ExpressApp.Model.Core { }
+namespace DevExpress.ExpressApp.Data { }
+namespace DevExpress.ExpressApp.Filtering { }
+namespace DevExpress.ExpressApp.Layout { }
+namespace DevExpress.ExpressApp.Templates { }

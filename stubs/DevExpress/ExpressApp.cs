@@ -1,0 +1,665 @@
+// Stand-in for the application framework core of DevExpress (DevExpress.ExpressApp: modules,
+// application, object spaces, views, frames, controllers), written from this project's calls.
+using System;
+using System.Collections;
+using System.Collections.Generic;
+using System.ComponentModel;
+using System.Linq;
+using DevExpress.Data.Filtering;
+using DevExpress.ExpressApp.Actions;
+using DevExpress.ExpressApp.DC;
+using DevExpress.ExpressApp.Model;
+using DevExpress.ExpressApp.Updating;
+using DevExpress.Xpo;
+
+namespace DevExpress.ExpressApp
+{
+    public enum ViewType { Any, DetailView, ListView, DashboardView }
+    public enum Nesting { Any, Root, Nested }
+    public enum TargetWindow { Default, Current, NewWindow, NewModalWindow }
+    public enum CollectionSourceMode { Normal, Proxy }
+    public enum NewWindowTarget { Default, Separate, MdiChild }
+
+    /// <summary>A list of named boolean switches; the owner is on when every switch is on.</summary>
+    public partial class BoolList
+    {
+        readonly Dictionary<string, bool> items = new Dictionary<string, bool>();
+        readonly bool defaultValue;
+        public BoolList() : this(true) { }
+        public BoolList(bool defaultValue) { this.defaultValue = defaultValue; }
+        public event EventHandler<EventArgs> ResultValueChanged;
+        public bool this[string key]
+        {
+            get { bool v; return items.TryGetValue(key, out v) ? v : defaultValue; }
+            set { SetItemValue(key, value); }
+        }
+        public void SetItemValue(string key, bool value)
+        {
+            bool old = ResultValue; items[key] = value;
+            if (old != ResultValue && ResultValueChanged != null) ResultValueChanged(this, EventArgs.Empty);
+        }
+        public void RemoveItem(string key) { items.Remove(key); }
+        public bool Contains(string key) { return items.ContainsKey(key); }
+        public void Clear() { items.Clear(); }
+        public bool ResultValue { get { return items.Count == 0 ? defaultValue : items.Values.All(v => v); } }
+        public static implicit operator bool(BoolList list) { return list.ResultValue; }
+    }
+
+    public class TypesInfoStub { }
+
+    public partial class ModuleBase : Component
+    {
+        public ModuleBase() { }
+        public List<Type> AdditionalExportedTypes { get; } = new List<Type>();
+        public List<Type> RequiredModuleTypes { get; } = new List<Type>();
+        public List<Type> AdditionalControllerTypes { get; } = new List<Type>();
+        public XafApplication Application { get; set; }
+        public virtual void Setup(XafApplication application) { Application = application; }
+        public virtual void Setup(ApplicationModulesManager moduleManager) { }
+        public virtual IEnumerable<ModuleUpdater> GetModuleUpdaters(IObjectSpace objectSpace, Version versionFromDB) { return ModuleUpdater.EmptyModuleUpdaters; }
+        public virtual void ExtendModelInterfaces(ModelInterfaceExtenders extenders) { }
+        public virtual void CustomizeTypesInfo(ITypesInfo typesInfo) { }
+        public virtual void AddGeneratorUpdaters(ModelNodesGeneratorUpdaters updaters) { }
+        protected virtual IEnumerable<Type> GetDeclaredControllerTypes() { return Type.EmptyTypes; }
+        protected virtual IEnumerable<Type> GetDeclaredExportedTypes() { return Type.EmptyTypes; }
+        protected virtual IEnumerable<Type> GetRegularTypes() { return Type.EmptyTypes; }
+        public virtual IList<PopupWindowShowAction> GetStartupActions() { return new List<PopupWindowShowAction>(); }
+        public string Description { get; set; }
+        public Type BaseModuleType { get; set; }
+    }
+
+    public partial class ApplicationModulesManager { }
+    public partial class ModuleList : List<ModuleBase>
+    {
+        public T FindModule<T>() where T : ModuleBase { return this.OfType<T>().FirstOrDefault(); }
+        public ModuleBase FindModule(Type t) { return this.FirstOrDefault(m => t.IsInstanceOfType(m)); }
+    }
+
+    public partial class ModelNodesGeneratorUpdaters { public void Add(object updater) { } }
+
+    public partial class ObjectChangedEventArgs : EventArgs
+    {
+        public ObjectChangedEventArgs(object obj, string propertyName, object oldValue, object newValue)
+        { Object = obj; PropertyName = propertyName; OldValue = oldValue; NewValue = newValue; }
+        public object Object { get; private set; }
+        public string PropertyName { get; private set; }
+        public object OldValue { get; private set; }
+        public object NewValue { get; private set; }
+        public DevExpress.Xpo.Metadata.XPMemberInfo MemberInfo { get; set; }
+    }
+    public partial class ObjectManipulatingEventArgs : EventArgs
+    {
+        public ObjectManipulatingEventArgs(object obj) { Object = obj; }
+        public object Object { get; private set; }
+    }
+    public partial class ObjectsManipulatingEventArgs : EventArgs
+    {
+        public ObjectsManipulatingEventArgs(IList objects) { Objects = objects; }
+        public IList Objects { get; private set; }
+    }
+
+    public partial interface IObjectSpace : IDisposable
+    {
+        T CreateObject<T>();
+        object CreateObject(Type type);
+        T FindObject<T>(CriteriaOperator criteria);
+        T FindObject<T>(CriteriaOperator criteria, bool inTransaction);
+        object FindObject(Type type, CriteriaOperator criteria);
+        object FindObject(Type type, CriteriaOperator criteria, bool inTransaction);
+        T GetObject<T>(T obj);
+        object GetObject(object obj);
+        T GetObjectByKey<T>(object key);
+        object GetObjectByKey(Type type, object key);
+        object GetKeyValue(object obj);
+        IList<T> GetObjects<T>();
+        IList<T> GetObjects<T>(CriteriaOperator criteria);
+        IList GetObjects(Type type, CriteriaOperator criteria);
+        IList GetObjects(Type type);
+        int GetObjectsCount(Type type, CriteriaOperator criteria);
+        object ReloadObject(object obj);
+        void CommitChanges();
+        void Rollback();
+        bool Refresh();
+        void Delete(object obj);
+        void SetModified(object obj);
+        bool IsModified { get; }
+        bool IsNewObject(object obj);
+        object Evaluate(Type type, CriteriaOperator expression, CriteriaOperator criteria);
+        IObjectSpace CreateNestedObjectSpace();
+        event EventHandler Committed;
+        event EventHandler<CancelEventArgs> Committing;
+        event EventHandler<ObjectChangedEventArgs> ObjectChanged;
+        event EventHandler<ObjectManipulatingEventArgs> ObjectSaving;
+        event EventHandler<ObjectManipulatingEventArgs> ObjectSaved;
+        event EventHandler<ObjectsManipulatingEventArgs> ObjectDeleted;
+        event EventHandler Reloaded;
+        event EventHandler RefreshingEventStub;
+        ITypesInfo TypesInfo { get; }
+    }
+
+    public partial interface IObjectSpaceProvider
+    {
+        IObjectSpace CreateObjectSpace();
+        IObjectSpace CreateUpdatingObjectSpace(bool allowUpdateSchema);
+        string ConnectionString { get; set; }
+        void UpdateSchema();
+    }
+
+    public partial class CollectionSourceBase
+    {
+        public CollectionSourceBase() { }
+        public IObjectSpace ObjectSpace { get; protected set; }
+        public Type ObjectTypeInfoType { get; set; }
+        public ITypeInfo ObjectTypeInfo { get; set; }
+        public Dictionary<string, CriteriaOperator> Criteria { get; } = new Dictionary<string, CriteriaOperator>();
+        public virtual IList List { get { return null; } }
+        public virtual object Collection { get { return List; } }
+        public event EventHandler CollectionChanged;
+        public event EventHandler CriteriaApplied;
+        public void Reload() { }
+        public void ResetCollection() { }
+        public bool AllowAdd { get; set; }
+        public bool AllowRemove { get; set; }
+        public void Add(object obj) { }
+        public void Remove(object obj) { }
+        public List<DevExpress.Xpo.SortProperty> Sorting { get; set; } = new List<DevExpress.Xpo.SortProperty>();
+        public string DisplayableProperties { get; set; }
+        public int TopReturnedObjects { get; set; }
+        public bool IsServerMode { get; set; }
+        public virtual void Dispose() { }
+    }
+    public partial class CollectionSource : CollectionSourceBase
+    {
+        public CollectionSource(IObjectSpace objectSpace, Type objectType) { ObjectSpace = objectSpace; ObjectTypeInfoType = objectType; }
+        public CollectionSource(IObjectSpace objectSpace, Type objectType, bool isServerMode) : this(objectSpace, objectType) { IsServerMode = isServerMode; }
+        public CollectionSource(IObjectSpace objectSpace, Type objectType, CollectionSourceMode mode) : this(objectSpace, objectType) { }
+    }
+    public partial class PropertyCollectionSource : CollectionSourceBase
+    {
+        public object MasterObject { get; set; }
+        public DevExpress.ExpressApp.DC.IMemberInfo MemberInfo { get; set; }
+        public event EventHandler MasterObjectChanged;
+    }
+
+    public partial class ShowViewParameters
+    {
+        public ShowViewParameters() { }
+        public View CreatedView { get; set; }
+        public TargetWindow TargetWindow { get; set; }
+        public NewWindowTarget NewWindowTarget { get; set; }
+        public TemplateContext Context { get; set; }
+        public List<Controller> Controllers { get; } = new List<Controller>();
+        public bool CreateAllControllers { get; set; } = true;
+    }
+    public partial class ShowViewSource
+    {
+        public ShowViewSource(Frame sourceFrame, ActionBase sourceAction) { SourceFrame = sourceFrame; SourceAction = sourceAction; }
+        public Frame SourceFrame { get; private set; }
+        public ActionBase SourceAction { get; private set; }
+    }
+    public partial struct TemplateContext
+    {
+        readonly string name;
+        public TemplateContext(string name) { this.name = name; }
+        public string Name { get { return name; } }
+        public static readonly TemplateContext PopupWindow = new TemplateContext("PopupWindow");
+        public static readonly TemplateContext View = new TemplateContext("View");
+        public static readonly TemplateContext ApplicationWindow = new TemplateContext("ApplicationWindow");
+        public static readonly TemplateContext LookupWindow = new TemplateContext("LookupWindow");
+        public static readonly TemplateContext LookupControl = new TemplateContext("LookupControl");
+        public static readonly TemplateContext Undefined = new TemplateContext(null);
+        public static readonly TemplateContext NestedFrame = new TemplateContext("NestedFrame");
+        public override string ToString() { return name; }
+        public static bool operator ==(TemplateContext a, TemplateContext b) { return a.name == b.name; }
+        public static bool operator !=(TemplateContext a, TemplateContext b) { return a.name != b.name; }
+        public override bool Equals(object obj) { return obj is TemplateContext && ((TemplateContext)obj).name == name; }
+        public override int GetHashCode() { return name == null ? 0 : name.GetHashCode(); }
+    }
+
+    public partial class ShowViewStrategyBase
+    {
+        public XafApplication Application { get; set; }
+        public virtual void ShowView(ShowViewParameters parameters, ShowViewSource showViewSource) { if (Application != null) Application.RaiseShowView(parameters, showViewSource); }
+        public virtual void ShowMessage(string text) { }
+    }
+
+    public partial class MessageOptions
+    {
+        public string Message { get; set; }
+        public InformationType Type { get; set; }
+        public int Duration { get; set; }
+        public InformationPosition Web { get; set; }
+    }
+    public enum InformationType { Info, Success, Warning, Error }
+    public enum InformationPosition { Top, Bottom }
+
+    public partial class Frame : IDisposable
+    {
+        readonly List<Controller> controllers = new List<Controller>();
+        public Frame() { }
+        public Frame(XafApplication application, TemplateContext context, params Controller[] controllers)
+        {
+            Application = application; Context = context;
+            foreach (var c in controllers) RegisterController(c);
+        }
+        public XafApplication Application { get; set; }
+        public TemplateContext Context { get; set; }
+        public View View { get; private set; }
+        public object Template { get; set; }
+        public event EventHandler TemplateChanged;
+        public event EventHandler ViewChanged;
+        public event EventHandler Disposed;
+        public IEnumerable<Controller> Controllers { get { return controllers; } }
+        public void RegisterController(Controller controller)
+        {
+            if (controller == null || controllers.Contains(controller)) return;
+            controllers.Add(controller); controller.SetFrame(this);
+        }
+        public void RegisterControllers(IEnumerable<Controller> list) { foreach (var c in list) RegisterController(c); }
+        public T GetController<T>() where T : Controller { return controllers.OfType<T>().FirstOrDefault(); }
+        public Controller GetController(Type type) { return controllers.FirstOrDefault(c => type.IsInstanceOfType(c)); }
+        public bool SetView(View view) { return SetView(view, null); }
+        public bool SetView(View view, Frame sourceFrame)
+        {
+            if (View != null) foreach (var c in controllers.ToArray()) c.DeactivateInternal();
+            View = view;
+            if (view != null) view.Frame = this;
+            foreach (var c in controllers.ToArray()) c.OnViewChangedInternal(view);
+            if (ViewChanged != null) ViewChanged(this, EventArgs.Empty);
+            return true;
+        }
+        public IEnumerable<ActionBase> Actions { get { return controllers.Where(c => c.Active).SelectMany(c => c.Actions); } }
+        public virtual void Dispose() { if (Disposed != null) Disposed(this, EventArgs.Empty); }
+        internal void RaiseTemplateChanged() { if (TemplateChanged != null) TemplateChanged(this, EventArgs.Empty); }
+    }
+    public partial class Window : Frame
+    {
+        public Window() { }
+        public Window(XafApplication application, TemplateContext context, IList<Controller> controllers, bool isMain, bool activateControllersImmediately)
+            : base(application, context, controllers.ToArray()) { IsMain = isMain; }
+        public bool IsMain { get; set; }
+        public void Close() { }
+        public bool Close(bool isForceRetry) { return true; }
+    }
+    public partial class NestedFrame : Frame { public Frame ViewItemParentFrame { get; set; } }
+
+    public partial class ActionList : List<ActionBase>
+    {
+        public ActionBase this[string id] { get { return this.FirstOrDefault(a => a.Id == id); } }
+    }
+
+    public partial class Controller : Component
+    {
+        public Controller() { }
+        public Controller(IContainer container) { container?.Add(this); }
+        public string Id { get { return GetType().FullName; } }
+        public string Name { get; set; }
+        public BoolList Active { get; } = new BoolList();
+        public ActionList Actions { get; } = new ActionList();
+        public Frame Frame { get; private set; }
+        public XafApplication Application { get { return Frame != null ? Frame.Application : null; } }
+        public string TargetViewId { get; set; }
+        public Type TargetObjectType { get; set; }
+        public ViewType TargetViewType { get; set; }
+        public Nesting TargetViewNesting { get; set; }
+        public event EventHandler Activated;
+        public event EventHandler Deactivated;
+        public event EventHandler FrameAssigned;
+        public event EventHandler AfterConstruction;
+        protected virtual void OnActivated() { if (Activated != null) Activated(this, EventArgs.Empty); }
+        protected virtual void OnDeactivated() { if (Deactivated != null) Deactivated(this, EventArgs.Empty); }
+        protected virtual void OnFrameAssigned() { if (FrameAssigned != null) FrameAssigned(this, EventArgs.Empty); }
+        protected virtual void OnAfterConstruction() { if (AfterConstruction != null) AfterConstruction(this, EventArgs.Empty); }
+        protected virtual void OnViewControlsCreated() { }
+        protected virtual void OnViewChanging(View view) { }
+        protected virtual void OnViewChanged() { }
+        public void RegisterActions(IContainer container)
+        {
+            if (container == null) return;
+            foreach (var a in container.Components.OfType<ActionBase>()) if (!Actions.Contains(a)) { Actions.Add(a); a.Controller = this; }
+        }
+        public void RegisterActions(params ActionBase[] actions) { foreach (var a in actions) if (!Actions.Contains(a)) { Actions.Add(a); a.Controller = this; } }
+        internal bool isActive;
+        internal void SetFrame(Frame frame) { Frame = frame; OnFrameAssigned(); }
+        internal virtual void OnViewChangedInternal(View view) { }
+        internal void DeactivateInternal() { if (isActive) { isActive = false; OnDeactivated(); } }
+        internal void ActivateInternal() { if (!isActive && Active) { isActive = true; OnActivated(); } }
+    }
+
+    public partial class ViewController : Controller
+    {
+        public ViewController() { }
+        public ViewController(IContainer container) : base(container) { }
+        public View View { get; private set; }
+        public IObjectSpace ObjectSpace { get { return View != null ? View.ObjectSpace : null; } }
+        public event EventHandler ViewControlsCreated;
+        protected override void OnViewControlsCreated() { if (ViewControlsCreated != null) ViewControlsCreated(this, EventArgs.Empty); }
+        internal override void OnViewChangedInternal(View view)
+        {
+            OnViewChanging(view);
+            View = view;
+            OnViewChanged();
+            if (view == null) return;
+            bool fits = FitsView(view);
+            Active.SetItemValue("View fits", fits);
+            if (Active) { isActive = true; OnActivated(); if (view.IsControlCreated) OnViewControlsCreated(); else view.ControlsCreated += (s, e) => OnViewControlsCreated(); }
+        }
+        protected virtual bool FitsView(View view)
+        {
+            if (TargetViewType == ViewType.DetailView && !(view is DetailView)) return false;
+            if (TargetViewType == ViewType.ListView && !(view is ListView)) return false;
+            if (TargetViewNesting == Nesting.Root && !view.IsRoot) return false;
+            if (TargetViewNesting == Nesting.Nested && view.IsRoot) return false;
+            if (!string.IsNullOrEmpty(TargetViewId) && !TargetViewId.Split(';').Any(id => id.Trim() == view.Id)) return false;
+            var ov = view as ObjectView;
+            if (TargetObjectType != null && (ov == null || ov.ObjectTypeInfo == null || !TargetObjectType.IsAssignableFrom(ov.ObjectTypeInfo.Type))) return false;
+            return true;
+        }
+        internal virtual Type ViewTypeFilter { get { return null; } }
+    }
+    public partial class ViewController<ViewType> : ViewController where ViewType : View
+    {
+        public ViewController() { }
+        public new ViewType View { get { return base.View as ViewType; } }
+        protected override bool FitsView(View view) { return view is ViewType && base.FitsView(view); }
+    }
+    public partial class ObjectViewController : ViewController
+    {
+        public ObjectViewController() { }
+        public ObjectViewController(IContainer container) : base(container) { }
+        public new ObjectView View { get { return base.View as ObjectView; } }
+    }
+    public partial class ObjectViewController<ViewType, ObjectType> : ViewController<ViewType> where ViewType : ObjectView
+    {
+        public ObjectViewController() { TargetObjectType = typeof(ObjectType); }
+    }
+    public partial class WindowController : Controller
+    {
+        public WindowController() { }
+        public WindowController(IContainer container) : base(container) { }
+        public new Window Window { get { return Frame as Window; } }
+        public bool TargetWindowType_IsMain { get; set; }
+        public WindowType TargetWindowType { get; set; }
+    }
+    public enum WindowType { Any, Main, Child }
+
+    public partial class View : IDisposable
+    {
+        protected View() { }
+        public string Id { get; set; }
+        public string ID { get { return Id; } set { Id = value; } }
+        public string Caption { get; set; }
+        public IObjectSpace ObjectSpace { get; set; }
+        public virtual object CurrentObject { get; set; }
+        public virtual IList SelectedObjects { get { return CurrentObject == null ? new object[0] : new[] { CurrentObject }; } }
+        public bool IsRoot { get; set; } = true;
+        public Frame Frame { get; set; }
+        public bool IsControlCreated { get; protected set; }
+        public object Control { get; set; }
+        public BoolList AllowEdit { get; } = new BoolList();
+        public BoolList AllowNew { get; } = new BoolList();
+        public BoolList AllowDelete { get; } = new BoolList();
+        public event EventHandler CurrentObjectChanged;
+        public event EventHandler SelectionChanged;
+        public event EventHandler ControlsCreated;
+        public event EventHandler Closing;
+        public event EventHandler Closed;
+        public event EventHandler QueryCanClose;
+        public virtual void Refresh() { }
+        public void SaveModel() { }
+        public void LoadModel() { }
+        public void Close() { if (Closing != null) Closing(this, EventArgs.Empty); if (Closed != null) Closed(this, EventArgs.Empty); }
+        public virtual void CreateControls() { IsControlCreated = true; if (ControlsCreated != null) ControlsCreated(this, EventArgs.Empty); }
+        public virtual void Dispose() { }
+        public virtual void BreakLinksToControls() { }
+        protected void RaiseCurrentObjectChanged() { if (CurrentObjectChanged != null) CurrentObjectChanged(this, EventArgs.Empty); }
+        protected void RaiseSelectionChanged() { if (SelectionChanged != null) SelectionChanged(this, EventArgs.Empty); }
+        public XafApplication Application { get; set; }
+    }
+    public partial class CompositeView : View
+    {
+        public List<ViewItem> Items { get; } = new List<ViewItem>();
+        public IList<T> GetItems<T>() { return Items.OfType<T>().ToList(); }
+        public ViewItem FindItem(string id) { return Items.FirstOrDefault(i => i.Id == id); }
+    }
+    public partial class ObjectView : CompositeView
+    {
+        public ITypeInfo ObjectTypeInfo { get; set; }
+        public new IModelObjectView Model { get; set; }
+    }
+    public partial class DetailView : ObjectView
+    {
+        public DetailView() { }
+        public DetailView(IModelDetailView model, IObjectSpace objectSpace, object obj, XafApplication application, bool isRoot)
+        { base.Model = model; Model = model; ObjectSpace = objectSpace; IsRoot = isRoot; Application = application; CurrentObject = obj; if (obj != null) ObjectTypeInfo = XafTypesInfo.Instance.FindTypeInfo(obj.GetType()); }
+        object current;
+        public override object CurrentObject { get { return current; } set { current = value; RaiseCurrentObjectChanged(); } }
+        public new IModelDetailView Model { get; set; }
+        public ViewEditMode ViewEditMode { get; set; }
+        public DevExpress.ExpressApp.Editors.PropertyEditor FindPropertyEditor(string id) { return Items.OfType<DevExpress.ExpressApp.Editors.PropertyEditor>().FirstOrDefault(p => p.Id == id || p.PropertyName == id); }
+    }
+    public enum ViewEditMode { View, Edit }
+    public partial class ListView : ObjectView
+    {
+        public ListView() { }
+        public ListView(IModelListView model, CollectionSourceBase collectionSource, XafApplication application, bool isRoot)
+        { base.Model = model; Model = model; CollectionSource = collectionSource; ObjectSpace = collectionSource != null ? collectionSource.ObjectSpace : null; Application = application; IsRoot = isRoot; ObjectTypeInfo = collectionSource != null ? collectionSource.ObjectTypeInfo : null; }
+        public CollectionSourceBase CollectionSource { get; set; }
+        public new IModelListView Model { get; set; }
+        public DevExpress.ExpressApp.Editors.ListEditor Editor { get; set; }
+        IList selected = new ArrayList();
+        public override IList SelectedObjects { get { return selected; } }
+        public void SetSelection(IList objects) { selected = objects ?? new ArrayList(); RaiseSelectionChanged(); CurrentObject = selected.Count > 0 ? selected[0] : null; }
+        public event EventHandler<CustomizeViewItemControlEventArgs> ProcessSelectedItemEvent;
+        public void ProcessSelectedItem() { }
+        public event EventHandler EditorChanged;
+    }
+    public partial class CustomizeViewItemControlEventArgs : EventArgs { }
+    public partial class DashboardView : CompositeView { }
+
+    public abstract partial class ViewItem
+    {
+        protected ViewItem(Type objectType, string id) { ObjectType = objectType; Id = id; }
+        public string Id { get; set; }
+        public Type ObjectType { get; set; }
+        public object Control { get; set; }
+        public string Caption { get; set; }
+        public View View { get; set; }
+        public object CurrentObject { get; set; }
+        public event EventHandler ControlCreated;
+        public virtual void Refresh() { }
+        protected void RaiseControlCreated() { if (ControlCreated != null) ControlCreated(this, EventArgs.Empty); }
+    }
+
+    public partial class CreateCustomObjectSpaceProviderEventArgs : EventArgs
+    {
+        public CreateCustomObjectSpaceProviderEventArgs(string connectionString) { ConnectionString = connectionString; }
+        public string ConnectionString { get; set; }
+        public System.Data.IDbConnection Connection { get; set; }
+        public IObjectSpaceProvider ObjectSpaceProvider { get; set; }
+        public List<IObjectSpaceProvider> ObjectSpaceProviders { get; } = new List<IObjectSpaceProvider>();
+    }
+    public partial class DatabaseVersionMismatchEventArgs : EventArgs
+    {
+        public DatabaseVersionMismatchEventArgs(DatabaseUpdater updater, CompatibilityError error) { Updater = updater; CompatibilityError = error; }
+        public DatabaseUpdater Updater { get; private set; }
+        public CompatibilityError CompatibilityError { get; private set; }
+        public bool Handled { get; set; }
+    }
+    public partial class CompatibilityError { public string Message { get; set; } }
+    public partial class CompatibilityDatabaseIsOldError : CompatibilityError { }
+    public partial class LogonEventArgs : EventArgs { public LogonEventArgs(object logonParameters) { LogonParameters = logonParameters; } public object LogonParameters { get; private set; } }
+    public partial class LogonFailedEventArgs : HandledEventArgs { public LogonFailedEventArgs(object p, Exception e) { LogonParameters = p; Exception = e; } public object LogonParameters { get; private set; } public Exception Exception { get; private set; } }
+    public partial class CustomizeLanguagesListEventArgs : EventArgs { public CustomizeLanguagesListEventArgs(IList<string> languages) { Languages = languages; } public IList<string> Languages { get; private set; } }
+    public partial class CustomCheckCompatibilityEventArgs : HandledEventArgs { }
+    public partial class ViewShownEventArgs : EventArgs { public Frame TargetFrame { get; set; } public Frame SourceFrame { get; set; } }
+    public partial class ShowViewEventArgs : EventArgs { public ShowViewParameters ShowViewParameters { get; set; } public ShowViewSource ShowViewSource { get; set; } }
+    public partial class ApplicationInfo { public string DirectoryPath { get; set; } = AppDomain.CurrentDomain.BaseDirectory; public string Name { get; set; } public string Version { get; set; } }
+    public partial class ExpressAppOptions { public bool UseServerMode { get; set; } }
+
+    public abstract partial class XafApplication : Component
+    {
+        protected XafApplication() { }
+        public string ApplicationName { get; set; }
+        public string Title { get; set; }
+        public string ConnectionString { get; set; }
+        public System.Data.IDbConnection Connection { get; set; }
+        public ModuleList Modules { get; } = new ModuleList();
+        public object Model { get; set; }
+        public ApplicationInfo Info { get; } = new ApplicationInfo();
+        public ExpressAppOptions Options { get; } = new ExpressAppOptions();
+        public ISecurityStrategyBase Security { get; set; }
+        public IObjectSpaceProvider ObjectSpaceProvider { get; set; }
+        public List<IObjectSpaceProvider> ObjectSpaceProviders { get; } = new List<IObjectSpaceProvider>();
+        public ShowViewStrategyBase ShowViewStrategy { get; set; }
+        public Window MainWindow { get; protected set; }
+        public CheckCompatibilityType CheckCompatibilityType { get; set; }
+        public bool DelayedViewItemsInitialization { get; set; }
+        public bool LinkNewObjectToParentImmediately { get; set; }
+        public event EventHandler<CreateCustomObjectSpaceProviderEventArgs> CreateCustomObjectSpaceProvider;
+        public event EventHandler<DatabaseVersionMismatchEventArgs> DatabaseVersionMismatch;
+        public event EventHandler<CustomizeLanguagesListEventArgs> CustomizeLanguagesList;
+        public event EventHandler<LogonEventArgs> LoggingOn;
+        public event EventHandler<LogonEventArgs> LoggedOn;
+        public event EventHandler<LogonFailedEventArgs> LogonFailed;
+        public event EventHandler LoggedOff;
+        public event EventHandler<CancelEventArgs> LoggingOff;
+        public event EventHandler<ViewShownEventArgs> ViewShown;
+        public event EventHandler<ShowViewEventArgs> ShowViewEvent;
+        public event EventHandler SetupComplete;
+        internal void RaiseShowView(ShowViewParameters p, ShowViewSource s) { if (ShowViewEvent != null) ShowViewEvent(this, new ShowViewEventArgs { ShowViewParameters = p, ShowViewSource = s }); }
+        protected virtual void OnCreateCustomObjectSpaceProvider(CreateCustomObjectSpaceProviderEventArgs args) { if (CreateCustomObjectSpaceProvider != null) CreateCustomObjectSpaceProvider(this, args); }
+        protected virtual void CreateDefaultObjectSpaceProvider(CreateCustomObjectSpaceProviderEventArgs args) { }
+        protected virtual void OnDatabaseVersionMismatch(DatabaseVersionMismatchEventArgs args) { if (DatabaseVersionMismatch != null) DatabaseVersionMismatch(this, args); }
+        protected virtual void OnCustomizeLanguagesList(CustomizeLanguagesListEventArgs args) { if (CustomizeLanguagesList != null) CustomizeLanguagesList(this, args); }
+        protected virtual void OnLoggedOn(LogonEventArgs args) { if (LoggedOn != null) LoggedOn(this, args); }
+        protected virtual void OnLoggingOn(LogonEventArgs args) { if (LoggingOn != null) LoggingOn(this, args); }
+        protected virtual void OnLoggedOff() { if (LoggedOff != null) LoggedOff(this, EventArgs.Empty); }
+        protected virtual void OnSetupComplete() { if (SetupComplete != null) SetupComplete(this, EventArgs.Empty); }
+        protected virtual string GetDcAssemblyFilePath() { return null; }
+        protected virtual string GetModelAssemblyFilePath() { return null; }
+        protected virtual string GetModelCacheFileLocationPath() { return null; }
+        protected virtual string GetModulesVersionInfoFilePath() { return null; }
+        protected virtual LayoutManager CreateLayoutManagerCore(bool simple) { return null; }
+        protected virtual ListEditorStub CreateListEditorCore(IModelListView modelListView, CollectionSourceBase collectionSource) { return null; }
+        public virtual void Setup() { }
+        public virtual void Setup(string applicationName, IObjectSpaceProvider objectSpaceProvider, ApplicationModulesManager modulesManager, ISecurityStrategyBase security) { }
+        public virtual void Dispose2() { }
+        public virtual IObjectSpace CreateObjectSpace()
+        {
+            if (ObjectSpaceProvider == null) throw new InvalidOperationException("The application has no object space provider: call Setup first.");
+            return ObjectSpaceProvider.CreateObjectSpace();
+        }
+        public virtual IObjectSpace CreateObjectSpace(Type objectType) { return CreateObjectSpace(); }
+        public T CreateController<T>() where T : Controller, new() { return new T(); }
+        public Controller CreateController(Type controllerType) { return (Controller)Activator.CreateInstance(controllerType); }
+        public string FindListViewId(Type type) { return type.Name + "_ListView"; }
+        public string FindDetailViewId(Type type) { return type.Name + "_DetailView"; }
+        public string FindLookupListViewId(Type type) { return type.Name + "_LookupListView"; }
+        public string GetDetailViewId(Type type) { return FindDetailViewId(type); }
+        public CollectionSourceBase CreateCollectionSource(IObjectSpace objectSpace, Type objectType, string listViewId)
+        { var cs = new CollectionSource(objectSpace, objectType); cs.ObjectTypeInfo = XafTypesInfo.Instance.FindTypeInfo(objectType); return cs; }
+        public CollectionSourceBase CreateCollectionSource(IObjectSpace objectSpace, Type objectType, string listViewId, CollectionSourceMode mode) { return CreateCollectionSource(objectSpace, objectType, listViewId); }
+        public CollectionSourceBase CreateCollectionSource(IObjectSpace objectSpace, Type objectType, string listViewId, bool isServerMode, CollectionSourceMode mode) { return CreateCollectionSource(objectSpace, objectType, listViewId); }
+        public ListView CreateListView(string listViewId, CollectionSourceBase collectionSource, bool isRoot)
+        { return new ListView(new ModelView { Id = listViewId }, collectionSource, this, isRoot) { Id = listViewId }; }
+        public ListView CreateListView(IObjectSpace objectSpace, Type objectType, bool isRoot)
+        { var id = FindListViewId(objectType); return CreateListView(id, CreateCollectionSource(objectSpace, objectType, id), isRoot); }
+        public ListView CreateListView(Type objectType, bool isRoot) { return CreateListView(CreateObjectSpace(), objectType, isRoot); }
+        public DetailView CreateDetailView(IObjectSpace objectSpace, object obj) { return CreateDetailView(objectSpace, obj, true); }
+        public DetailView CreateDetailView(IObjectSpace objectSpace, object obj, bool isRoot)
+        { return new DetailView(new ModelView { Id = FindDetailViewId(obj.GetType()) }, objectSpace, obj, this, isRoot) { Id = FindDetailViewId(obj.GetType()) }; }
+        public DetailView CreateDetailView(IObjectSpace objectSpace, string detailViewId, bool isRoot, object obj)
+        { return new DetailView(new ModelView { Id = detailViewId }, objectSpace, obj, this, isRoot) { Id = detailViewId }; }
+        public DetailView CreateDetailView(IObjectSpace objectSpace, string detailViewId, bool isRoot) { return new DetailView(new ModelView { Id = detailViewId }, objectSpace, null, this, isRoot) { Id = detailViewId }; }
+        public DetailView CreateDetailView(IObjectSpace objectSpace, object obj, View sourceView) { return CreateDetailView(objectSpace, obj, true); }
+        public virtual void ShowViewStrategy_ShowView(ShowViewParameters p, ShowViewSource s) { ShowViewStrategy?.ShowView(p, s); }
+        public virtual void Exit() { }
+        public virtual void LogOff() { OnLoggedOff(); }
+        public void Shutdown() { Exit(); }
+        public bool SaveMySettingsOnExit { get; set; }
+        public virtual Window CreateWindow(TemplateContext context, ICollection<Controller> controllers, bool isMain) { return new Window(this, context, controllers == null ? new List<Controller>() : controllers.ToList(), isMain, true); }
+        public virtual Window CreatePopupWindow(TemplateContext context, string id, params Controller[] controllers) { return new Window(this, context, controllers.ToList(), false, true); }
+        public Frame CreateFrame(TemplateContext context) { return new Frame(this, context); }
+        public object FindModelView(string id) { return null; }
+        public virtual bool SetupCompleted { get; protected set; }
+    }
+    public enum CheckCompatibilityType { DatabaseSchema, ModuleInfo }
+    public partial class LayoutManager { }
+    public partial class ListEditorStub { }
+
+    public partial class DialogController : WindowController
+    {
+        public DialogController()
+        {
+            AcceptAction = new SimpleAction(this, "DialogOK", "PopupActions") { Caption = "OK" };
+            CancelAction = new SimpleAction(this, "DialogCancel", "PopupActions") { Caption = "Cancel" };
+        }
+        public SimpleAction AcceptAction { get; private set; }
+        public SimpleAction CancelAction { get; private set; }
+        public bool SaveOnAccept { get; set; } = true;
+        public bool CanCloseWindow { get; set; } = true;
+        public event EventHandler<CancelEventArgs> Accepting;
+        public event EventHandler Cancelling;
+    }
+
+    public static partial class SecuritySystem
+    {
+        static ISecurityStrategyBase instance;
+        public static ISecurityStrategyBase Instance { get { return instance; } }
+        public static void SetInstance(ISecurityStrategyBase strategy) { instance = strategy; }
+        public static object CurrentUser { get { return instance == null ? null : instance.User; } }
+        public static object CurrentUserId { get { return instance == null ? null : instance.UserId; } }
+        public static string CurrentUserName { get { return instance == null ? "" : instance.UserName; } }
+        public static Type UserType { get { return instance == null ? null : instance.UserType; } }
+        public static bool IsGranted(DevExpress.ExpressApp.Security.IPermissionRequest request)
+        { return instance == null || instance.IsGranted(request); }
+        public static void Demand(DevExpress.ExpressApp.Security.IPermissionRequest request)
+        {
+            if (!IsGranted(request)) throw new System.Security.SecurityException("Access is denied: " + request.GetType().Name);
+        }
+        public static IObjectSpace LogonObjectSpace { get; set; }
+    }
+    public partial interface ISecurityStrategyBase
+    {
+        object User { get; }
+        object UserId { get; }
+        string UserName { get; }
+        Type UserType { get; }
+        bool IsGranted(DevExpress.ExpressApp.Security.IPermissionRequest request);
+        object LogonParameters { get; }
+        void Logon(IObjectSpace objectSpace);
+        void Logoff();
+    }
+
+    public partial class XafTypesInfo
+    {
+        static readonly XafTypesInfo instance = new XafTypesInfo();
+        public static ITypesInfo Instance { get { return instance.info; } }
+        readonly TypesInfo info = new TypesInfo();
+        public static ITypesInfo CastTypeToTypeInfo(Type t) { return Instance; }
+    }
+
+    public partial class ApplicationStatusUpdater
+    {
+        public static void Notify(string context, string message) { Notifying?.Invoke(null, new ApplicationStatusEventArgs(context, message)); }
+        public static event EventHandler<ApplicationStatusEventArgs> Notifying;
+    }
+    public partial class ApplicationStatusEventArgs : EventArgs
+    {
+        public ApplicationStatusEventArgs(string c, string m) { Context = c; Message = m; }
+        public string Context { get; set; }
+        public string Message { get; set; }
+    }
+    public partial class Tracing { public static Tracing Tracer { get; } = new Tracing(); public void LogText(string s, params object[] a) { } public void LogError(Exception e) { } }
+    public partial class UserFriendlyException : Exception
+    {
+        public UserFriendlyException(string message) : base(message) { }
+        public UserFriendlyException(Exception inner) : base(inner.Message, inner) { }
+    }
+    public partial class CaptionHelper
+    {
+        public static string GetClassCaption(string fullName) { return fullName; }
+        public static string GetMemberCaption(Type t, string member) { return member; }
+    }
+}
