@@ -66,6 +66,11 @@ Public NotInheritable Class FundAccountingSysModule
 
     End Sub
 
+    Public Overrides Function GetModuleUpdaters(ByVal objectSpace As IObjectSpace, ByVal versionFromDB As Version) As IEnumerable(Of DevExpress.ExpressApp.Updating.ModuleUpdater)
+        Dim updater As DevExpress.ExpressApp.Updating.ModuleUpdater = New Updater(objectSpace, versionFromDB)
+        Return New DevExpress.ExpressApp.Updating.ModuleUpdater() {updater}
+    End Function
+
     ''' <summary>
     ''' The detail view extension reads its default from the Options extension, so both must stay
     ''' registered together.

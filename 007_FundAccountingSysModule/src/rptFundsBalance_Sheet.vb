@@ -55,6 +55,17 @@ Partial Public Class rptFundsBalance_Sheet
     Private GHFund2 As New GroupHeaderBand
     Private GFFund2 As New GroupFooterBand
 #Region "Report Logic"
+    ''' <summary>
+    ''' Named by the designer's Scripts.OnParametersRequestBeforeShow. Defaults the dates to the
+    ''' current year and keeps the fund bands, which the submit adds back when funds are shown.
+    ''' </summary>
+    Private Sub rptFundsBalance_Sheet_ParametersRequestBeforeShow(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
+        Dim report As XtraReport = sender
+        report.Parameters("FromDate").Value = New Date(Date.Now.Year, 1, 1)
+        report.Parameters("ToDate").Value = Date.Now
+        GHFund2 = GHFund
+        GFFund2 = GFFund
+    End Sub
     Private Sub rptBalance_Sheet_ParametersRequestSubmit(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit
         Dim report As XtraReport = sender
         Dim ds As New Balance_Sheet_DS
