@@ -122,6 +122,18 @@ Partial Public Class DataSet_DBDetail
             If (Not (ds.Tables("ParCurrency")) Is Nothing) Then
                 MyBase.Tables.Add(New ParCurrencyDataTable(ds.Tables("ParCurrency")))
             End If
+            If (Not (ds.Tables("SP_SupplierBalance_Report_OnPeriod")) Is Nothing) Then
+                MyBase.Tables.Add(New SP_SupplierBalance_Report_OnPeriodDataTable(ds.Tables("SP_SupplierBalance_Report_OnPeriod")))
+            End If
+            If (Not (ds.Tables("SP_BankBalance_Report_OnPeriod")) Is Nothing) Then
+                MyBase.Tables.Add(New SP_BankBalance_Report_OnPeriodDataTable(ds.Tables("SP_BankBalance_Report_OnPeriod")))
+            End If
+            If (Not (ds.Tables("SP_CashBoxBalance_Report_OnPeriod")) Is Nothing) Then
+                MyBase.Tables.Add(New SP_CashBoxBalance_Report_OnPeriodDataTable(ds.Tables("SP_CashBoxBalance_Report_OnPeriod")))
+            End If
+            If (Not (ds.Tables("SP_SupplierList")) Is Nothing) Then
+                MyBase.Tables.Add(New SP_SupplierListDataTable(ds.Tables("SP_SupplierList")))
+            End If
             Me.DataSetName = ds.DataSetName
             Me.Prefix = ds.Prefix
             Me.Namespace = ds.Namespace
@@ -414,6 +426,18 @@ Partial Public Class DataSet_DBDetail
             If (Not (ds.Tables("ParCurrency")) Is Nothing) Then
                 MyBase.Tables.Add(New ParCurrencyDataTable(ds.Tables("ParCurrency")))
             End If
+            If (Not (ds.Tables("SP_SupplierBalance_Report_OnPeriod")) Is Nothing) Then
+                MyBase.Tables.Add(New SP_SupplierBalance_Report_OnPeriodDataTable(ds.Tables("SP_SupplierBalance_Report_OnPeriod")))
+            End If
+            If (Not (ds.Tables("SP_BankBalance_Report_OnPeriod")) Is Nothing) Then
+                MyBase.Tables.Add(New SP_BankBalance_Report_OnPeriodDataTable(ds.Tables("SP_BankBalance_Report_OnPeriod")))
+            End If
+            If (Not (ds.Tables("SP_CashBoxBalance_Report_OnPeriod")) Is Nothing) Then
+                MyBase.Tables.Add(New SP_CashBoxBalance_Report_OnPeriodDataTable(ds.Tables("SP_CashBoxBalance_Report_OnPeriod")))
+            End If
+            If (Not (ds.Tables("SP_SupplierList")) Is Nothing) Then
+                MyBase.Tables.Add(New SP_SupplierListDataTable(ds.Tables("SP_SupplierList")))
+            End If
             Me.DataSetName = ds.DataSetName
             Me.Prefix = ds.Prefix
             Me.Namespace = ds.Namespace
@@ -540,6 +564,30 @@ Partial Public Class DataSet_DBDetail
         If (initTable = true) Then
             If (Not (Me.tableParCurrency) Is Nothing) Then
                 Me.tableParCurrency.InitVars
+            End If
+        End If
+        Me.tableSP_SupplierBalance_Report_OnPeriod = CType(MyBase.Tables("SP_SupplierBalance_Report_OnPeriod"),SP_SupplierBalance_Report_OnPeriodDataTable)
+        If (initTable = true) Then
+            If (Not (Me.tableSP_SupplierBalance_Report_OnPeriod) Is Nothing) Then
+                Me.tableSP_SupplierBalance_Report_OnPeriod.InitVars
+            End If
+        End If
+        Me.tableSP_BankBalance_Report_OnPeriod = CType(MyBase.Tables("SP_BankBalance_Report_OnPeriod"),SP_BankBalance_Report_OnPeriodDataTable)
+        If (initTable = true) Then
+            If (Not (Me.tableSP_BankBalance_Report_OnPeriod) Is Nothing) Then
+                Me.tableSP_BankBalance_Report_OnPeriod.InitVars
+            End If
+        End If
+        Me.tableSP_CashBoxBalance_Report_OnPeriod = CType(MyBase.Tables("SP_CashBoxBalance_Report_OnPeriod"),SP_CashBoxBalance_Report_OnPeriodDataTable)
+        If (initTable = true) Then
+            If (Not (Me.tableSP_CashBoxBalance_Report_OnPeriod) Is Nothing) Then
+                Me.tableSP_CashBoxBalance_Report_OnPeriod.InitVars
+            End If
+        End If
+        Me.tableSP_SupplierList = CType(MyBase.Tables("SP_SupplierList"),SP_SupplierListDataTable)
+        If (initTable = true) Then
+            If (Not (Me.tableSP_SupplierList) Is Nothing) Then
+                Me.tableSP_SupplierList.InitVars
             End If
         End If
     End Sub
