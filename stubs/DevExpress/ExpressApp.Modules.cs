@@ -102,6 +102,12 @@ namespace DevExpress.ExpressApp.SystemModule
         public DevExpress.ExpressApp.Actions.SimpleAction CancelAction { get; } = new DevExpress.ExpressApp.Actions.SimpleAction(null, "Cancel", "Save");
         public ModificationsHandlingMode ModificationsHandlingMode { get; set; }
     }
+    public partial class DetailViewController : ViewController<DetailView>
+    {
+        public DevExpress.ExpressApp.Actions.SimpleAction SaveAction { get; } = new DevExpress.ExpressApp.Actions.SimpleAction(null, "Save", "Save");
+        public DevExpress.ExpressApp.Actions.SimpleAction SaveAndCloseAction { get; } = new DevExpress.ExpressApp.Actions.SimpleAction(null, "SaveAndClose", "Save");
+        public DevExpress.ExpressApp.Actions.SimpleAction SaveAndNewAction { get; } = new DevExpress.ExpressApp.Actions.SimpleAction(null, "SaveAndNew", "Save");
+    }
     public enum ModificationsHandlingMode { AutoCommit, AutoRollback, Confirmation }
     public partial class RefreshController : ViewController
     {
@@ -366,7 +372,17 @@ namespace DevExpress.ExpressApp.CloneObject { public partial class CloneObjectMo
 namespace DevExpress.ExpressApp.Kpi { public partial class KpiModule : ModuleBase { } }
 namespace DevExpress.ExpressApp.Chart { public partial class ChartModule : ModuleBase { } }
 namespace DevExpress.ExpressApp.PivotGrid { public partial class PivotGridModule : ModuleBase { } }
-namespace DevExpress.ExpressApp.Utils { }
+namespace DevExpress.ExpressApp.Utils
+{
+    public partial class CaptionHelper
+    {
+        public static string GetClassCaption(string fullName) { return fullName; }
+        public static string GetMemberCaption(Type t, string member) { return member; }
+        /// <summary>The text of a localization item: the item's own name, as no model is loaded.</summary>
+        public static string GetLocalizedText(string group, string itemName) { return itemName; }
+    }
+    public partial class SettingsStorage { }
+}
 namespace DevExpress.ExpressApp.Localization { }
 namespace DevExpress.ExpressApp.Model.NodeGenerators { }
 namespace DevExpress.ExpressApp.Model.DomainLogics { }
@@ -375,3 +391,33 @@ namespace DevExpress.ExpressApp.Data { }
 namespace DevExpress.ExpressApp.Filtering { }
 namespace DevExpress.ExpressApp.Layout { }
 namespace DevExpress.ExpressApp.Templates { }
+
+namespace DevExpress.ExpressApp.Reports.Win
+{
+    public partial class ReportsWindowsFormsModule : ModuleBase { }
+    public partial class WinReportServiceController : DevExpress.ExpressApp.Reports.ReportServiceController { }
+    public partial class CustomShowPreviewEventArgs : System.ComponentModel.HandledEventArgs
+    {
+        public CustomShowPreviewEventArgs(DevExpress.XtraReports.UI.XtraReport report) { Report = report; }
+        public DevExpress.XtraReports.UI.XtraReport Report { get; private set; }
+    }
+    public partial class ReportControlLocalizer { }
+}
+namespace DevExpress.ExpressApp.Localization { public partial class PreviewControlLocalizer { } }
+namespace DevExpress.ExpressApp.ReportsV2.Win { public partial class ReportsWindowsFormsModuleV2 : ModuleBase { } }
+namespace DevExpress.ExpressApp.ReportsV2.Web { }
+namespace DevExpress.ExpressApp.Validation.Win { public partial class ValidationWindowsFormsModule : ModuleBase { } }
+namespace DevExpress.ExpressApp.PivotGrid.Win { public partial class PivotGridWindowsFormsModule : ModuleBase { } }
+namespace DevExpress.ExpressApp.Chart.Win { public partial class ChartWindowsFormsModule : ModuleBase { } public partial class ChartControlWithEmptyArguments { } }
+namespace DevExpress.ExpressApp.FileAttachments.Win { public partial class FileAttachmentsWindowsFormsModule : ModuleBase { } }
+namespace DevExpress.ExpressApp.HtmlPropertyEditor.Win { public partial class HtmlPropertyEditorWindowsFormsModule : ModuleBase { } }
+namespace DevExpress.ExpressApp.TreeListEditors { public partial class TreeListEditorsModuleBase : ModuleBase { } }
+namespace DevExpress.ExpressApp.TreeListEditors.Win { public partial class TreeListEditorsWindowsFormsModule : DevExpress.ExpressApp.TreeListEditors.TreeListEditorsModuleBase { } }
+namespace DevExpress.ExpressApp.ScriptRecorder { public partial class ScriptRecorderModuleBase : ModuleBase { } }
+namespace DevExpress.ExpressApp.ScriptRecorder.Win { public partial class ScriptRecorderWindowsFormsModule : DevExpress.ExpressApp.ScriptRecorder.ScriptRecorderModuleBase { } }
+namespace DevExpress.ExpressApp.Scheduler { public partial class SchedulerModuleBase : ModuleBase { } }
+namespace DevExpress.ExpressApp.Scheduler.Win { public partial class SchedulerWindowsFormsModule : DevExpress.ExpressApp.Scheduler.SchedulerModuleBase { } }
+namespace DevExpress.ExpressApp.PivotChart { public partial class PivotChartModuleBase : ModuleBase { } }
+namespace DevExpress.ExpressApp.PivotChart.Win { public partial class PivotChartWindowsFormsModule : DevExpress.ExpressApp.PivotChart.PivotChartModuleBase { } }
+namespace DevExpress.ExpressApp.DC.Xpo { }
+namespace DevExpress.ExpressApp.Persistent.Base { }

@@ -657,9 +657,4 @@ namespace DevExpress.ExpressApp
         public UserFriendlyException(string message) : base(message) { }
         public UserFriendlyException(Exception inner) : base(inner.Message, inner) { }
     }
-    public partial class CaptionHelper
-    {
-        public static string GetClassCaption(string fullName) { return fullName; }
-        public static string GetMemberCaption(Type t, string member) { return member; }
-    }
 }

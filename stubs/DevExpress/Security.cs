@@ -148,38 +148,52 @@ namespace DevExpress.ExpressApp.Security.Strategy
         }
     }
 
-    [DevExpress.Persistent.Base.DefaultClassOptions]
-    public partial class SecuritySystemUser : DevExpress.Persistent.BaseImpl.BaseObject
+    /// <summary>The stored user: name, password hash and state; its table is its descendant's.</summary>
+    [NonPersistent]
+    public partial class SecuritySystemUserBase : DevExpress.Persistent.BaseImpl.BaseObject
     {
-        public SecuritySystemUser(Session session) : base(session) { }
+        public SecuritySystemUserBase(Session session) : base(session) { }
         string userName; string storedPassword; bool isActive = true; bool changePasswordOnFirstLogon;
         public string UserName { get { return userName; } set { SetPropertyValue("UserName", ref userName, value); } }
         [Browsable(false), Size(SizeAttribute.Unlimited)]
         public string StoredPassword { get { return storedPassword; } set { SetPropertyValue("StoredPassword", ref storedPassword, value); } }
         public bool IsActive { get { return isActive; } set { SetPropertyValue("IsActive", ref isActive, value); } }
         public bool ChangePasswordOnFirstLogon { get { return changePasswordOnFirstLogon; } set { SetPropertyValue("ChangePasswordOnFirstLogon", ref changePasswordOnFirstLogon, value); } }
-        [Association("Users-Roles")]
-        public XPCollection<SecuritySystemRole> Roles { get { return GetCollection<SecuritySystemRole>("Roles"); } }
         public void SetPassword(string password) { StoredPassword = PasswordCryptographer.Hash(password); }
         public bool ComparePassword(string password) { return PasswordCryptographer.Hash(password) == (string.IsNullOrEmpty(storedPassword) ? null : storedPassword); }
         public override string ToString() { return UserName; }
     }
 
     [DevExpress.Persistent.Base.DefaultClassOptions]
-    public partial class SecuritySystemRole : DevExpress.Persistent.BaseImpl.BaseObject
+    public partial class SecuritySystemUser : SecuritySystemUserBase
     {
-        public SecuritySystemRole(Session session) : base(session) { }
+        public SecuritySystemUser(Session session) : base(session) { }
+        [Association("Users-Roles")]
+        public XPCollection<SecuritySystemRole> Roles { get { return GetCollection<SecuritySystemRole>("Roles"); } }
+    }
+
+    /// <summary>A role's name and administrative flag; its table is its descendant's.</summary>
+    [NonPersistent]
+    public partial class SecuritySystemRoleBase : DevExpress.Persistent.BaseImpl.BaseObject
+    {
+        public SecuritySystemRoleBase(Session session) : base(session) { }
         string name; bool isAdministrative; bool canEditModel;
         public string Name { get { return name; } set { SetPropertyValue("Name", ref name, value); } }
         public bool IsAdministrative { get { return isAdministrative; } set { SetPropertyValue("IsAdministrative", ref isAdministrative, value); } }
         public bool CanEditModel { get { return canEditModel; } set { SetPropertyValue("CanEditModel", ref canEditModel, value); } }
+        public override string ToString() { return Name; }
+    }
+
+    [DevExpress.Persistent.Base.DefaultClassOptions]
+    public partial class SecuritySystemRole : SecuritySystemRoleBase
+    {
+        public SecuritySystemRole(Session session) : base(session) { }
         [Association("Users-Roles")]
         public XPCollection<SecuritySystemUser> Users { get { return GetCollection<SecuritySystemUser>("Users"); } }
         [Association("Role-TypePermissions"), DevExpress.Xpo.Aggregated]
         public XPCollection<SecuritySystemTypePermissionObject> TypePermissions { get { return GetCollection<SecuritySystemTypePermissionObject>("TypePermissions"); } }
         public IEnumerable<IOperationPermission> GetPermissions() { return GetPermissionsCore(); }
         protected virtual IEnumerable<IOperationPermission> GetPermissionsCore() { return new List<IOperationPermission>(); }
-        public override string ToString() { return Name; }
     }
 
     public partial class SecuritySystemTypePermissionObject : DevExpress.Persistent.BaseImpl.BaseObject
