@@ -1096,21 +1096,1299 @@ namespace DevExpress.XtraReports.UI
 
 namespace DevExpress.XtraReports.Native
 {
+    using System.Data;
+    using System.Globalization;
+    using System.Reflection;
+    using System.Windows.Forms;
+    using DevExpress.XtraPivotGrid;
+    using DevExpress.XtraPrinting.Native;
     using DevExpress.XtraReports.UI;
+    using DevExpress.XtraReports.UI.PivotGrid;
 
-    /// <summary>What running a report produced: text lines and the detail rows.</summary>
+    /// <summary>What running a report produced: the listing (one line per printed band) and one table row per detail row.</summary>
     public partial class ReportDocument
     {
+        public string Title { get; set; }
         public List<string> Lines { get; } = new List<string>();
-        public System.Data.DataTable Rows { get; } = new System.Data.DataTable("Rows");
+        public DataTable Rows { get; } = new DataTable("Rows");
+        public List<string> Errors { get; } = new List<string>();
         public int DetailRowCount { get; internal set; }
         public bool Canceled { get; internal set; }
+
+        internal void AddDetailRow(int number, List<KeyValuePair<string, string>> cells)
+        {
+            if (Rows.Columns.Count == 0) Rows.Columns.Add("#", typeof(int));
+            var values = new object[Rows.Columns.Count + cells.Count];
+            values[0] = number;
+            foreach (var cell in cells)
+            {
+                var name = cell.Key;
+                if (!Rows.Columns.Contains(name)) Rows.Columns.Add(name, typeof(string));
+                values[Rows.Columns.IndexOf(name)] = cell.Value;
+            }
+            var row = Rows.NewRow();
+            for (int i = 0; i < Rows.Columns.Count; i++) if (values[i] != null) row[i] = values[i];
+            Rows.Rows.Add(row);
+        }
     }
 
+    /// <summary>
+    /// Runs a report the way the report's code expects: parameter request events, report, band and
+    /// control print events, bindings resolved against the data source row by row, groups, summaries,
+    /// subreports and pivot totals. The result is a text listing, not a page layout.
+    /// </summary>
     public static partial class ReportEngine
     {
-        public static ReportDocument Run(XtraReport report, bool requestParameters) => new ReportDocument();
-        public static void Show(XtraReport report, bool modal) { }
-        public static object GetFieldValue(XtraReport report, object row, string member) => null;
+        /// <summary>When false, no parameter window is shown even on a desktop (values stay as the code set them).</summary>
+        public static bool PromptForParameters { get; set; } = true;
+
+        public static ReportDocument Run(XtraReport report, bool requestParameters)
+        {
+            var doc = new ReportDocument { Title = report.DisplayName ?? report.Name ?? report.GetType().Name };
+            if (requestParameters && !RequestParameters(report, doc))
+            {
+                doc.Canceled = true;
+                doc.Lines.Add("(canceled at the parameter request)");
+                Publish(report, doc);
+                return doc;
+            }
+            new Runner(report, doc, 0).Run();
+            Publish(report, doc);
+            return doc;
+        }
+
+        static void Publish(XtraReport report, ReportDocument doc)
+        {
+            var ps = report.PrintingSystem;
+            ps.ClearContent();
+            ps.Pages.AddRange(doc.Lines);
+            ps.Document.Name = doc.Title;
+            ps.Document.PageCount = doc.Lines.Count > 0 ? 1 : 0;
+            ps.Landscape = report.Landscape;
+            ps.PaperKind = report.PaperKind;
+            ps.RaiseAfterBuildPages();
+        }
+
+        /// <summary>Runs the report if no document exists yet and shows the listing in a plain window.</summary>
+        public static void Show(XtraReport report, bool modal)
+        {
+            var doc = report.EnsureDocument();
+            PreviewWindow.Show(doc.Title, doc.Lines, doc.Rows, modal);
+        }
+
+        // ------------------------------------------------------------ parameters
+
+        static bool RequestParameters(XtraReport report, ReportDocument doc)
+        {
+            var infos = report.Parameters.Where(p => p != null && p.Visible)
+                .Select(p => new DevExpress.XtraReports.Parameters.ParameterInfo(p, CreateLookUpEditor(p))).ToArray();
+            var e = new ParametersRequestEventArgs(infos);
+            Guard(doc, "ParametersRequestBeforeShow", () => report.OnParametersRequestBeforeShow(e));
+            if (report.RequestParameters && infos.Length > 0 && PromptForParameters && !PreviewWindow.Headless)
+            {
+                if (!ParametersForm.Ask(doc.Title, infos)) return false;
+            }
+            Guard(doc, "ParametersRequestSubmit", () => report.OnParametersRequestSubmit(e));
+            return true;
+        }
+
+        /// <summary>
+        /// For a lookup parameter, an editor of the editors library (found by name in this assembly, if
+        /// present) with its lookup list, so that report code reading the editor's display text works.
+        /// </summary>
+        static object CreateLookUpEditor(Parameter p)
+        {
+            if (p.LookUpSettings == null) return null;
+            var type = typeof(XtraReport).Assembly.GetType("DevExpress.XtraEditors.LookUpEdit", false);
+            if (type == null || type.GetConstructor(Type.EmptyTypes) == null) return null;
+            try
+            {
+                var editor = Activator.CreateInstance(type);
+                var props = type.GetProperty("Properties")?.GetValue(editor, null);
+                if (props != null)
+                {
+                    if (p.LookUpSettings is DynamicListLookUpSettings dyn)
+                    {
+                        FillFromAdapter(dyn.DataAdapter, dyn.DataSource, dyn.DataMember);
+                        TrySet(props, "DataSource", ResolveList(dyn.DataSource, dyn.DataMember));
+                        TrySet(props, "DisplayMember", dyn.DisplayMember);
+                        TrySet(props, "ValueMember", dyn.ValueMember);
+                    }
+                    else if (p.LookUpSettings is StaticListLookUpSettings st)
+                    {
+                        TrySet(props, "DataSource", st.LookUpValues.ToList());
+                        TrySet(props, "DisplayMember", "Description");
+                        TrySet(props, "ValueMember", "Value");
+                    }
+                }
+                TrySet(editor, "EditValue", p.Value);
+                return editor;
+            }
+            catch (Exception) { return null; }
+        }
+
+        static void TrySet(object target, string property, object value)
+        {
+            try { target.GetType().GetProperty(property)?.SetValue(target, value, null); } catch (Exception) { }
+        }
+
+        // ------------------------------------------------------------ data
+
+        /// <summary>Fills the data member's table through the adapter's one-argument Fill, when it is empty.</summary>
+        internal static void FillFromAdapter(object adapter, object dataSource, string dataMember)
+        {
+            if (adapter == null) return;
+            var table = ResolveTable(dataSource, dataMember);
+            if (table == null || table.Rows.Count > 0) return;
+            try
+            {
+                var fill = adapter.GetType().GetMethods(BindingFlags.Public | BindingFlags.Instance)
+                    .FirstOrDefault(m => m.Name == "Fill" && m.GetParameters().Length == 1 && m.GetParameters()[0].ParameterType.IsInstanceOfType(table));
+                fill?.Invoke(adapter, new object[] { table });
+            }
+            catch (Exception) { }
+        }
+
+        internal static DataTable ResolveTable(object dataSource, string dataMember)
+        {
+            if (dataSource is DataTable t) return t;
+            if (dataSource is DataView v) return v.Table;
+            if (dataSource is DataSet ds)
+            {
+                var name = FirstSegment(dataMember);
+                if (!string.IsNullOrEmpty(name) && ds.Tables.Contains(name)) return ds.Tables[name];
+                return ds.Tables.Count > 0 ? ds.Tables[0] : null;
+            }
+            if (dataSource is BindingSource bs) return ResolveTable(bs.DataSource, string.IsNullOrEmpty(dataMember) ? bs.DataMember : dataMember);
+            return null;
+        }
+
+        internal static object ResolveList(object dataSource, string dataMember)
+        {
+            var t = ResolveTable(dataSource, dataMember);
+            return (object)t ?? dataSource;
+        }
+
+        static string FirstSegment(string member)
+        {
+            if (string.IsNullOrEmpty(member)) return member;
+            int i = member.IndexOf('.');
+            return i < 0 ? member : member.Substring(0, i);
+        }
+
+        /// <summary>The rows of a data source: DataRowViews of the member's table (filtered), list items, or one empty row.</summary>
+        internal static List<object> GetRows(object dataSource, string dataMember, string filter, ReportDocument doc)
+        {
+            var rows = new List<object>();
+            if (dataSource == null) { rows.Add(null); return rows; }
+            var table = ResolveTable(dataSource, dataMember);
+            if (table != null)
+            {
+                var view = new DataView(table);
+                if (!string.IsNullOrWhiteSpace(filter))
+                {
+                    try { view.RowFilter = filter; }
+                    catch (Exception ex) { doc?.Errors.Add("FilterString '" + filter + "' not applied: " + ex.Message); }
+                }
+                foreach (DataRowView r in view) rows.Add(r);
+                return rows;
+            }
+            object list = dataSource;
+            if (list is IListSource ls) list = ls.GetList();
+            if (list is IEnumerable e && !(list is string))
+            {
+                foreach (var item in e) rows.Add(item);
+                return rows;
+            }
+            rows.Add(dataSource);
+            return rows;
+        }
+
+        /// <summary>The value of a field ("Column", "Table.Column" or "Property.Sub") or calculated field for a row.</summary>
+        public static object GetFieldValue(XtraReport report, object row, string member)
+        {
+            if (string.IsNullOrEmpty(member)) return null;
+            member = member.Trim('[', ']');
+            if (report != null)
+            {
+                var calc = FindCalculatedField(report, member);
+                if (calc != null) return EvaluateCalculatedField(report, calc, row);
+            }
+            if (row == null) return null;
+            foreach (var candidate in Candidates(report, row, member))
+            {
+                object value;
+                if (TryGetMember(row, candidate, out value)) return value;
+            }
+            return null;
+        }
+
+        static CalculatedField FindCalculatedField(XtraReport report, string member)
+        {
+            foreach (var f in report.CalculatedFields)
+            {
+                if (string.IsNullOrEmpty(f.Name)) continue;
+                if (member == f.Name) return f;
+                if (member.EndsWith("." + f.Name, StringComparison.Ordinal)) return f;
+            }
+            return null;
+        }
+
+        static IEnumerable<string> Candidates(XtraReport report, object row, string member)
+        {
+            yield return member;
+            var dm = report?.DataMember;
+            if (!string.IsNullOrEmpty(dm) && member.StartsWith(dm + ".", StringComparison.Ordinal))
+                yield return member.Substring(dm.Length + 1);
+            if (row is DataRowView drv && member.StartsWith(drv.Row.Table.TableName + ".", StringComparison.Ordinal))
+                yield return member.Substring(drv.Row.Table.TableName.Length + 1);
+            int i = member.IndexOf('.');
+            if (i > 0) yield return member.Substring(i + 1);
+        }
+
+        static bool TryGetMember(object row, string path, out object value)
+        {
+            value = null;
+            DataRow dataRow = (row as DataRowView)?.Row ?? row as DataRow;
+            if (dataRow != null)
+            {
+                if (dataRow.Table.Columns.Contains(path))
+                {
+                    value = dataRow.RowState == DataRowState.Detached || dataRow.RowState == DataRowState.Deleted ? null : dataRow[path];
+                    if (value is DBNull) value = null;
+                    return true;
+                }
+                return false;
+            }
+            object current = row;
+            foreach (var part in path.Split('.'))
+            {
+                if (current == null) { value = null; return true; }
+                var prop = TypeDescriptor.GetProperties(current).Find(part, true);
+                if (prop == null) return false;
+                current = prop.GetValue(current);
+            }
+            value = current;
+            return true;
+        }
+
+        static object EvaluateCalculatedField(XtraReport report, CalculatedField field, object row)
+        {
+            object value = null;
+            try { value = new ExpressionEvaluator(report, row).Evaluate(field.Expression); }
+            catch (Exception) { value = null; }
+            field.RaiseGetValue(row, report, ref value);
+            return value;
+        }
+
+        internal static void Guard(ReportDocument doc, string what, Action action)
+        {
+            try { action(); }
+            catch (Exception ex)
+            {
+                var inner = ex is TargetInvocationException && ex.InnerException != null ? ex.InnerException : ex;
+                var text = what + ": " + inner.GetType().Name + ": " + inner.Message;
+                doc.Errors.Add(text);
+                doc.Lines.Add("(error in " + text + ")");
+            }
+        }
+
+        internal static string Format(object value, string format)
+        {
+            if (value == null || value is DBNull) return "";
+            if (string.IsNullOrEmpty(format)) return Convert.ToString(value, CultureInfo.CurrentCulture);
+            try
+            {
+                if (format.Contains("{0")) return string.Format(CultureInfo.CurrentCulture, format, value);
+                if (value is IFormattable f) return f.ToString(format, CultureInfo.CurrentCulture);
+            }
+            catch (FormatException) { }
+            return Convert.ToString(value, CultureInfo.CurrentCulture);
+        }
+
+        internal static int Compare(object a, object b)
+        {
+            if (a == null || a is DBNull) return (b == null || b is DBNull) ? 0 : -1;
+            if (b == null || b is DBNull) return 1;
+            if (IsNumber(a) && IsNumber(b)) return Convert.ToDecimal(a).CompareTo(Convert.ToDecimal(b));
+            if (a is IComparable ca && a.GetType() == b.GetType()) return ca.CompareTo(b);
+            return string.Compare(Convert.ToString(a, CultureInfo.InvariantCulture), Convert.ToString(b, CultureInfo.InvariantCulture), StringComparison.CurrentCulture);
+        }
+
+        internal static bool IsNumber(object v) =>
+            v is byte || v is sbyte || v is short || v is ushort || v is int || v is uint || v is long || v is ulong || v is float || v is double || v is decimal;
+
+        internal static bool TryNumber(object v, out decimal d)
+        {
+            d = 0m;
+            if (v == null || v is DBNull) return false;
+            if (IsNumber(v)) { try { d = Convert.ToDecimal(v); return true; } catch (OverflowException) { return false; } }
+            if (v is bool b) { d = b ? 1 : 0; return true; }
+            return v is string s && decimal.TryParse(s, NumberStyles.Any, CultureInfo.CurrentCulture, out d);
+        }
+
+        // ------------------------------------------------------------ one run of a report
+
+        sealed class Runner
+        {
+            readonly XtraReport report;
+            readonly ReportDocument doc;
+            readonly string indent;
+            readonly int depth;
+            List<object> rows = new List<object>();
+            List<GroupHeaderBand> headers = new List<GroupHeaderBand>(); // outermost first
+            List<GroupFooterBand> footers = new List<GroupFooterBand>();
+            int[][] groupStart, groupEnd; // [level index][row]
+            int currentRow = -1;
+
+            public Runner(XtraReport report, ReportDocument doc, int depth)
+            {
+                this.report = report; this.doc = doc; this.depth = depth;
+                indent = new string(' ', depth * 4);
+            }
+
+            void Line(string text) => doc.Lines.Add(indent + text);
+
+            public void Run()
+            {
+                if (depth == 0)
+                {
+                    Line("Report: " + doc.Title);
+                    var shown = report.Parameters.Where(p => p != null && p.Visible).ToList();
+                    if (shown.Count > 0)
+                        Line("Parameters: " + string.Join("; ", shown.Select(p => (p.Description ?? p.Name) + " = " + Format(p.Value, null))));
+                }
+                Guard(doc, "DataSourceDemanded", () => report.OnDataSourceDemanded(EventArgs.Empty));
+                var pe = new PrintEventArgs();
+                Guard(doc, "BeforePrint of " + doc.Title, () => report.OnBeforePrint(pe));
+                if (pe.Cancel) { Line("(report canceled in BeforePrint)"); return; }
+
+                FillFromAdapter(report.DataAdapter, report.DataSource, report.DataMember);
+                rows = GetRows(report.DataSource, report.DataMember, report.FilterString, doc);
+
+                var bands = report.Bands.ToList();
+                headers = bands.OfType<GroupHeaderBand>().OrderByDescending(b => b.Level).ToList();
+                footers = bands.OfType<GroupFooterBand>().ToList();
+                var detail = bands.OfType<DetailBand>().FirstOrDefault();
+                SortRows(detail);
+                ComputeGroups();
+
+                PrintBand(bands.OfType<TopMarginBand>().FirstOrDefault(), -1);
+                PrintBand(bands.OfType<ReportHeaderBand>().FirstOrDefault(), -1);
+                PrintBand(bands.OfType<PageHeaderBand>().FirstOrDefault(), -1);
+
+                int number = 0;
+                for (int i = 0; i < rows.Count; i++)
+                {
+                    SetCurrentRow(i);
+                    int changed = FirstChangedLevel(i);
+                    for (int l = changed; l < headers.Count; l++) PrintBand(headers[l], i);
+                    if (detail != null)
+                    {
+                        var cells = PrintBand(detail, i);
+                        if (cells != null && rows[i] != null) doc.AddDetailRow(++number, cells);
+                    }
+                    foreach (var drb in bands.OfType<DetailReportBand>()) PrintDetailReport(drb, i);
+                    int closing = LastClosingLevel(i);
+                    for (int l = headers.Count - 1; l >= closing; l--) foreach (var f in FootersFor(l)) PrintBand(f, i);
+                }
+                doc.DetailRowCount += number;
+                if (headers.Count == 0 || rows.Count == 0)
+                    foreach (var f in footers) PrintBand(f, rows.Count - 1);
+                else foreach (var f in footers.Where(f => !headers.Any(h => h.Level == f.Level))) PrintBand(f, rows.Count - 1);
+
+                SetCurrentRow(rows.Count > 0 ? rows.Count - 1 : -1);
+                PrintBand(bands.OfType<ReportFooterBand>().FirstOrDefault(), rows.Count - 1);
+                PrintBand(bands.OfType<PageFooterBand>().FirstOrDefault(), rows.Count - 1);
+                PrintBand(bands.OfType<BottomMarginBand>().FirstOrDefault(), rows.Count - 1);
+                Guard(doc, "AfterPrint of " + doc.Title, () => report.OnAfterPrint(EventArgs.Empty));
+            }
+
+            void SetCurrentRow(int i)
+            {
+                currentRow = i;
+                report.CurrentRowIndex = i;
+                report.CurrentRow = i >= 0 && i < rows.Count ? rows[i] : null;
+                if (i >= 0) Guard(doc, "DataSourceRowChanged", () => report.OnDataSourceRowChanged(EventArgs.Empty));
+            }
+
+            IEnumerable<GroupFooterBand> FootersFor(int levelIndex)
+            {
+                var level = headers[levelIndex].Level;
+                return footers.Where(f => f.Level == level);
+            }
+
+            void SortRows(DetailBand detail)
+            {
+                var keys = new List<GroupField>();
+                foreach (var h in headers) keys.AddRange(h.GroupFields.Where(g => !string.IsNullOrEmpty(g.FieldName)));
+                if (detail != null) keys.AddRange(detail.SortFields.Where(g => !string.IsNullOrEmpty(g.FieldName)));
+                keys = keys.Where(k => k.SortOrder != XRColumnSortOrder.None).ToList();
+                if (keys.Count == 0 || rows.Count < 2) return;
+                var indexed = rows.Select((r, i) => new { r, i }).ToList();
+                indexed.Sort((x, y) =>
+                {
+                    foreach (var k in keys)
+                    {
+                        int c = Compare(GetFieldValue(report, x.r, k.FieldName), GetFieldValue(report, y.r, k.FieldName));
+                        if (c != 0) return k.SortOrder == XRColumnSortOrder.Descending ? -c : c;
+                    }
+                    return x.i.CompareTo(y.i);
+                });
+                rows = indexed.Select(x => x.r).ToList();
+            }
+
+            string GroupKey(int levelIndex, int row)
+            {
+                var parts = new List<string>();
+                for (int l = 0; l <= levelIndex; l++)
+                    foreach (var g in headers[l].GroupFields)
+                        parts.Add(Convert.ToString(GetFieldValue(report, rows[row], g.FieldName), CultureInfo.InvariantCulture));
+                return string.Join("\u0001", parts);
+            }
+
+            void ComputeGroups()
+            {
+                groupStart = new int[headers.Count][];
+                groupEnd = new int[headers.Count][];
+                for (int l = 0; l < headers.Count; l++)
+                {
+                    groupStart[l] = new int[rows.Count];
+                    groupEnd[l] = new int[rows.Count];
+                    int start = 0;
+                    for (int i = 0; i < rows.Count; i++)
+                    {
+                        if (i > 0 && GroupKey(l, i) != GroupKey(l, i - 1)) start = i;
+                        groupStart[l][i] = start;
+                    }
+                    int end = rows.Count - 1;
+                    for (int i = rows.Count - 1; i >= 0; i--)
+                    {
+                        if (i < rows.Count - 1 && groupStart[l][i + 1] != groupStart[l][i]) end = i;
+                        groupEnd[l][i] = end;
+                    }
+                }
+            }
+
+            int FirstChangedLevel(int i)
+            {
+                for (int l = 0; l < headers.Count; l++) if (groupStart[l][i] == i) return l;
+                return headers.Count;
+            }
+
+            int LastClosingLevel(int i)
+            {
+                for (int l = 0; l < headers.Count; l++) if (groupEnd[l][i] == i) return l;
+                return headers.Count;
+            }
+
+            /// <summary>The row range a summary in this band totals.</summary>
+            void SummaryRange(Band band, XRSummary summary, int row, out int from, out int to)
+            {
+                from = 0; to = rows.Count - 1;
+                if (row < 0) return;
+                if (summary.Running == SummaryRunning.Group)
+                {
+                    int level = headers.Count - 1; // innermost by default (detail band)
+                    if (band is GroupHeaderBand gh) level = headers.IndexOf(gh);
+                    else if (band is GroupFooterBand gf) level = headers.FindIndex(h => h.Level == gf.Level);
+                    if (level >= 0 && level < headers.Count) { from = groupStart[level][row]; to = groupEnd[level][row]; }
+                }
+                if (band is DetailBand) to = row;
+            }
+
+            /// <summary>Prints a band: BeforePrint, then its controls; returns the printed texts, or null when not printed.</summary>
+            List<KeyValuePair<string, string>> PrintBand(Band band, int row)
+            {
+                if (band == null || !band.Visible) return null;
+                var pe = new PrintEventArgs();
+                Guard(doc, "BeforePrint of " + band.Name, () => band.OnBeforePrint(pe));
+                if (pe.Cancel || !band.Visible) return null;
+                var cells = new List<KeyValuePair<string, string>>();
+                var extra = new List<string>();
+                foreach (var c in band.PrintChildren.ToList()) PrintControl(band, c, row, cells, extra);
+                if (cells.Count > 0 || !(band is TopMarginBand || band is BottomMarginBand))
+                {
+                    var text = string.Join(" | ", cells.Where(kv => kv.Value.Length > 0).Select(kv => kv.Key + ": " + kv.Value));
+                    if (text.Length > 0 || extra.Count == 0) Line("[" + (band.Name ?? band.BandKind.ToString()) + "] " + text);
+                }
+                foreach (var e in extra) doc.Lines.Add(e);
+                Guard(doc, "AfterPrint of " + band.Name, () => band.OnAfterPrint(EventArgs.Empty));
+                return cells;
+            }
+
+            void PrintControl(Band band, XRControl control, int row, List<KeyValuePair<string, string>> cells, List<string> extra)
+            {
+                if (!control.Visible) return;
+                object rowObj = row >= 0 && row < rows.Count ? rows[row] : null;
+                ApplyBindings(control, rowObj);
+                if (control is XRLabel label && label.Summary != null && label.Summary.Running != SummaryRunning.None)
+                    label.Text = ComputeSummary(band, label, row);
+                if (control is XRPageInfo info) info.Text = PageInfoText(info);
+                var pe = new PrintEventArgs();
+                Guard(doc, "BeforePrint of " + control.Name, () => control.OnBeforePrint(pe));
+                if (pe.Cancel || !control.Visible) return;
+
+                if (control is XRSubreport sub) PrintSubreport(sub, extra);
+                else if (control is XRPivotGrid pivot) PrintPivot(pivot, extra);
+                else if (control is XRTable || control is XRTableRow || control is XRPanel) { }
+                else if (control is XRLine || control is XRPageBreak || control is XRPictureBox) { }
+                else cells.Add(new KeyValuePair<string, string>(UniqueName(cells, control), control.Text ?? ""));
+
+                foreach (var child in control.PrintChildren.ToList()) PrintControl(band, child, row, cells, extra);
+                Guard(doc, "AfterPrint of " + control.Name, () => control.OnAfterPrint(EventArgs.Empty));
+            }
+
+            static string UniqueName(List<KeyValuePair<string, string>> cells, XRControl control)
+            {
+                var name = string.IsNullOrEmpty(control.Name) ? control.GetType().Name : control.Name;
+                var n = name; int k = 2;
+                while (cells.Any(c => c.Key == n)) n = name + "_" + k++;
+                return n;
+            }
+
+            void ApplyBindings(XRControl control, object row)
+            {
+                foreach (var b in control.DataBindings.ToList())
+                {
+                    object value;
+                    if (b.Parameter != null) value = b.Parameter.Value;
+                    else if (b.DataSource != null && !ReferenceEquals(b.DataSource, report.DataSource))
+                    {
+                        var other = GetRows(b.DataSource, b.DataMember, null, null);
+                        value = GetFieldValue(report, other.Count > 0 ? other[0] : null, b.DataMember);
+                    }
+                    else value = GetFieldValue(report, row, b.DataMember);
+                    var name = b.PropertyName ?? "Text";
+                    if (string.Equals(name, "Text", StringComparison.OrdinalIgnoreCase))
+                    {
+                        var format = b.FormatString;
+                        if (string.IsNullOrEmpty(format) && control is XRLabel l) format = l.TextFormatString;
+                        control.Text = value == null && control.NullValueText != null ? control.NullValueText : Format(value, format);
+                    }
+                    else
+                    {
+                        try
+                        {
+                            var prop = control.GetType().GetProperty(name);
+                            if (prop != null && prop.CanWrite)
+                                prop.SetValue(control, value == null ? null : ChangeType(value, prop.PropertyType), null);
+                        }
+                        catch (Exception ex) { doc.Errors.Add("Binding " + control.Name + "." + name + ": " + ex.Message); }
+                    }
+                }
+            }
+
+            static object ChangeType(object value, Type type)
+            {
+                if (type.IsInstanceOfType(value)) return value;
+                if (type == typeof(string)) return Convert.ToString(value, CultureInfo.CurrentCulture);
+                return Convert.ChangeType(value, type, CultureInfo.CurrentCulture);
+            }
+
+            string ComputeSummary(Band band, XRLabel label, int row)
+            {
+                var binding = label.DataBindings["Text"];
+                var summary = label.Summary;
+                int from, to;
+                SummaryRange(band, summary, row, out from, out to);
+                var values = new List<object>();
+                for (int i = Math.Max(0, from); i <= to && i < rows.Count; i++)
+                {
+                    var v = binding == null ? null : binding.Parameter != null ? binding.Parameter.Value : GetFieldValue(report, rows[i], binding.DataMember);
+                    if (v == null && summary.IgnoreNullValues) continue;
+                    values.Add(v);
+                }
+                object result = Aggregate(summary.Func, values, row - Math.Max(0, from) + 1);
+                var format = !string.IsNullOrEmpty(summary.FormatString) ? summary.FormatString : binding?.FormatString;
+                return Format(result, format);
+            }
+
+            static object Aggregate(SummaryFunc func, List<object> values, int recordNumber)
+            {
+                var nums = new List<decimal>();
+                foreach (var v in values) { decimal d; if (TryNumber(v, out d)) nums.Add(d); }
+                switch (func)
+                {
+                    case SummaryFunc.Count: return values.Count(v => v != null);
+                    case SummaryFunc.DCount: return values.Where(v => v != null).Select(v => Convert.ToString(v, CultureInfo.InvariantCulture)).Distinct().Count();
+                    case SummaryFunc.RecordNumber: return recordNumber;
+                    case SummaryFunc.Avg: return nums.Count == 0 ? (object)null : nums.Average();
+                    case SummaryFunc.DAvg: { var d = nums.Distinct().ToList(); return d.Count == 0 ? (object)null : d.Average(); }
+                    case SummaryFunc.DSum: return nums.Distinct().Sum();
+                    case SummaryFunc.Min: return values.Where(v => v != null).OrderBy(v => v, Comparer<object>.Create(Compare)).FirstOrDefault();
+                    case SummaryFunc.Max: return values.Where(v => v != null).OrderBy(v => v, Comparer<object>.Create(Compare)).LastOrDefault();
+                    case SummaryFunc.Median:
+                        {
+                            if (nums.Count == 0) return null;
+                            var s = nums.OrderBy(x => x).ToList();
+                            return s.Count % 2 == 1 ? s[s.Count / 2] : (s[s.Count / 2 - 1] + s[s.Count / 2]) / 2m;
+                        }
+                    case SummaryFunc.Var: case SummaryFunc.VarP: case SummaryFunc.StdDev: case SummaryFunc.StdDevP:
+                        {
+                            int n = nums.Count;
+                            bool pop = func == SummaryFunc.VarP || func == SummaryFunc.StdDevP;
+                            if (n == 0 || (!pop && n < 2)) return null;
+                            double mean = (double)nums.Average();
+                            double ss = nums.Sum(x => ((double)x - mean) * ((double)x - mean));
+                            double var = ss / (pop ? n : n - 1);
+                            return func == SummaryFunc.Var || func == SummaryFunc.VarP ? var : Math.Sqrt(var);
+                        }
+                    default: return nums.Sum();
+                }
+            }
+
+            string PageInfoText(XRPageInfo info)
+            {
+                object value;
+                switch (info.PageInfo)
+                {
+                    case PageInfo.DateTime: value = DateTime.Now; break;
+                    case PageInfo.UserName: value = Environment.UserName; break;
+                    case PageInfo.Number: value = info.StartPageNumber; break;
+                    case PageInfo.NumberOfTotal: return string.IsNullOrEmpty(info.Format) ? info.StartPageNumber + " / " + info.StartPageNumber : SafeFormat(info.Format, info.StartPageNumber, info.StartPageNumber);
+                    case PageInfo.Total: value = 1; break;
+                    case PageInfo.RomLowNumber: value = "i"; break;
+                    case PageInfo.RomHiNumber: value = "I"; break;
+                    default: return info.Text;
+                }
+                return Format(value, info.Format);
+            }
+
+            static string SafeFormat(string format, params object[] args)
+            {
+                try { return string.Format(CultureInfo.CurrentCulture, format, args); } catch (FormatException) { return string.Join(" / ", args); }
+            }
+
+            void PrintSubreport(XRSubreport sub, List<string> extra)
+            {
+                var source = sub.ReportSource;
+                if (source == null || depth > 5) return;
+                source.ParentReport = report;
+                var subDoc = new ReportDocument { Title = source.DisplayName ?? source.Name ?? source.GetType().Name };
+                new Runner(source, subDoc, depth + 1).Run();
+                extra.Add(indent + "  Subreport " + (sub.Name ?? "") + " (" + subDoc.Title + "):");
+                extra.AddRange(subDoc.Lines);
+                doc.Errors.AddRange(subDoc.Errors);
+            }
+
+            void PrintDetailReport(DetailReportBand drb, int row)
+            {
+                if (!drb.Visible) return;
+                var inner = new XtraReport { DataSource = drb.DataSource ?? report.DataSource, DataMember = drb.DataMember, DataAdapter = drb.DataAdapter, FilterString = drb.FilterString, Name = drb.Name };
+                foreach (var b in drb.Bands.ToList()) inner.Bands.Add(b);
+                var subDoc = new ReportDocument { Title = drb.Name };
+                new Runner(inner, subDoc, depth + 1).Run();
+                foreach (var b in inner.Bands.ToList()) drb.Bands.Add(b);
+                doc.Lines.AddRange(subDoc.Lines.Skip(0));
+            }
+
+            // -------------------------------------------------------- pivot grid
+
+            void PrintPivot(XRPivotGrid pivot, List<string> extra)
+            {
+                var pad = indent + "  ";
+                FillFromAdapter(pivot.DataAdapter, pivot.DataSource, pivot.DataMember);
+                var data = GetRows(pivot.DataSource, pivot.DataMember, pivot.Prefilter, doc).Where(r => r != null).ToList();
+                Func<PivotArea, List<XRPivotGridField>> area = a => pivot.Fields.Where(f => f.Visible && f.Area == a)
+                    .OrderBy(f => f.AreaIndex < 0 ? int.MaxValue : f.AreaIndex).ThenBy(f => f.Index).ToList();
+                var rowFields = area(PivotArea.RowArea);
+                var colFields = area(PivotArea.ColumnArea);
+                var dataFields = area(PivotArea.DataArea);
+                extra.Add(pad + "Pivot " + (pivot.Name ?? "") + ": " + data.Count + " source rows");
+                if (dataFields.Count == 0 && rowFields.Count == 0) return;
+
+                Func<XRPivotGridField, object, string> fieldValue = (f, v) =>
+                {
+                    var text = v == null ? f.EmptyValueText ?? "" : f.ValueFormat.FormatType != FormatType.None ? Format(v, f.ValueFormat.FormatString) : Format(v, null);
+                    var e = new PivotFieldDisplayTextEventArgs(f, v, PivotGridValueType.Value, text);
+                    Guard(doc, "FieldValueDisplayText of " + pivot.Name, () => pivot.OnFieldValueDisplayText(e));
+                    return e.DisplayText;
+                };
+                Func<PivotGridValueType, string, string> totalText = (t, text) =>
+                {
+                    var e = new PivotFieldDisplayTextEventArgs(null, null, t, text);
+                    Guard(doc, "FieldValueDisplayText of " + pivot.Name, () => pivot.OnFieldValueDisplayText(e));
+                    return e.DisplayText;
+                };
+                Func<object, List<XRPivotGridField>, List<object>> keyOf = (r, fs) => fs.Select(f => GetPivotValue(r, f)).ToList();
+                var keyComparer = Comparer<List<object>>.Create((a, b) =>
+                {
+                    for (int i = 0; i < Math.Min(a.Count, b.Count); i++) { int c = Compare(a[i], b[i]); if (c != 0) return c; }
+                    return a.Count.CompareTo(b.Count);
+                });
+                var rowKeys = data.Select(r => keyOf(r, rowFields)).Distinct(new KeyEquality()).OrderBy(k => k, keyComparer).ToList();
+                var colKeys = data.Select(r => keyOf(r, colFields)).Distinct(new KeyEquality()).OrderBy(k => k, keyComparer).ToList();
+
+                var header = new List<string>();
+                header.AddRange(rowFields.Select(f => f.Caption ?? f.FieldName));
+                foreach (var ck in colKeys)
+                    foreach (var df in dataFields)
+                    {
+                        var colText = string.Join(" / ", ck.Select((v, i) => fieldValue(colFields[i], v)));
+                        header.Add((colText.Length > 0 ? colText + " " : "") + (dataFields.Count > 1 || colText.Length == 0 ? df.Caption ?? df.FieldName : "").Trim());
+                    }
+                bool colTotals = colKeys.Count > 1 && pivot.OptionsView.ShowColumnGrandTotals;
+                if (colTotals) foreach (var df in dataFields) header.Add(totalText(PivotGridValueType.GrandTotal, "Grand Total") + (dataFields.Count > 1 ? " " + (df.Caption ?? df.FieldName) : ""));
+                extra.Add(pad + string.Join(" | ", header));
+
+                Func<IEnumerable<object>, XRPivotGridField, FormatInfo, string> cell = (rs, df, fmt) =>
+                {
+                    decimal sum = 0m; int count = 0;
+                    foreach (var r in rs) { decimal d; if (TryNumber(GetPivotValue(r, df), out d)) { sum += d; count++; } }
+                    object value = count == 0 ? (object)null : df.SummaryType == PivotSummaryType.Count ? (object)count : df.SummaryType == PivotSummaryType.Average ? sum / count : sum;
+                    var text = value == null ? df.EmptyCellText ?? "" : Format(value, fmt.FormatType != FormatType.None ? fmt.FormatString : df.CellFormat.FormatString);
+                    var e = new PivotCellDisplayTextEventArgs(df, value, text);
+                    Guard(doc, "CustomCellDisplayText of " + pivot.Name, () => pivot.OnCustomCellDisplayText(e));
+                    return e.DisplayText;
+                };
+                var eq = new KeyEquality();
+                foreach (var rk in rowKeys)
+                {
+                    var inRow = data.Where(r => eq.Equals(keyOf(r, rowFields), rk)).ToList();
+                    var line = new List<string>();
+                    line.AddRange(rk.Select((v, i) => fieldValue(rowFields[i], v)));
+                    foreach (var ck in colKeys)
+                        foreach (var df in dataFields)
+                            line.Add(cell(inRow.Where(r => eq.Equals(keyOf(r, colFields), ck)), df, df.CellFormat));
+                    if (colTotals) foreach (var df in dataFields) line.Add(cell(inRow, df, df.GrandTotalCellFormat));
+                    extra.Add(pad + string.Join(" | ", line));
+                }
+                if (rowKeys.Count > 1 && pivot.OptionsView.ShowRowGrandTotals && dataFields.Count > 0)
+                {
+                    var line = new List<string> { totalText(PivotGridValueType.GrandTotal, "Grand Total") };
+                    for (int i = 1; i < rowFields.Count; i++) line.Add("");
+                    foreach (var ck in colKeys)
+                        foreach (var df in dataFields)
+                            line.Add(cell(data.Where(r => eq.Equals(keyOf(r, colFields), ck)), df, df.GrandTotalCellFormat));
+                    if (colTotals) foreach (var df in dataFields) line.Add(cell(data, df, df.GrandTotalCellFormat));
+                    extra.Add(pad + string.Join(" | ", line));
+                }
+            }
+
+            object GetPivotValue(object row, XRPivotGridField f)
+            {
+                if (!string.IsNullOrEmpty(f.UnboundExpression))
+                {
+                    try { return new ExpressionEvaluator(report, row).Evaluate(f.UnboundExpression); } catch (Exception) { return null; }
+                }
+                return GetFieldValue(report, row, f.FieldName);
+            }
+
+            sealed class KeyEquality : IEqualityComparer<List<object>>
+            {
+                public bool Equals(List<object> a, List<object> b)
+                {
+                    if (a.Count != b.Count) return false;
+                    for (int i = 0; i < a.Count; i++) if (Compare(a[i], b[i]) != 0) return false;
+                    return true;
+                }
+                public int GetHashCode(List<object> k)
+                {
+                    int h = 17;
+                    foreach (var v in k) h = h * 31 + (v == null ? 0 : Convert.ToString(v, CultureInfo.InvariantCulture).GetHashCode());
+                    return h;
+                }
+            }
+        }
+    }
+}
+
+namespace DevExpress.XtraReports.Native
+{
+    using System.Globalization;
+    using System.Text;
+    using DevExpress.XtraReports.UI;
+
+    /// <summary>
+    /// Evaluates the expressions of calculated fields against a row: [Field.Path], literals,
+    /// arithmetic, comparisons, And/Or/Not, Iif, IsNull, a few conversions and string/date helpers,
+    /// [Parameters.Name], and [].Sum([x])-style aggregates over the report's rows or a collection.
+    /// </summary>
+    public partial class ExpressionEvaluator
+    {
+        readonly XtraReport report;
+        readonly object row;
+        string text;
+        int pos;
+
+        public ExpressionEvaluator(XtraReport report, object row) { this.report = report; this.row = row; }
+
+        public object Evaluate(string expression)
+        {
+            if (string.IsNullOrWhiteSpace(expression)) return null;
+            text = expression; pos = 0;
+            var v = ParseOr();
+            Skip();
+            if (pos < text.Length) throw new FormatException("Unexpected '" + text.Substring(pos) + "'");
+            return v;
+        }
+
+        void Skip() { while (pos < text.Length && char.IsWhiteSpace(text[pos])) pos++; }
+
+        bool Eat(string token, bool word = false)
+        {
+            Skip();
+            if (string.Compare(text, pos, token, 0, token.Length, StringComparison.OrdinalIgnoreCase) != 0) return false;
+            if (word && pos + token.Length < text.Length && (char.IsLetterOrDigit(text[pos + token.Length]) || text[pos + token.Length] == '_')) return false;
+            pos += token.Length;
+            return true;
+        }
+
+        void Expect(string token) { if (!Eat(token)) throw new FormatException("Expected '" + token + "' at " + pos); }
+
+        static bool Truth(object v)
+        {
+            if (v == null || v is DBNull) return false;
+            if (v is bool b) return b;
+            decimal d;
+            if (ReportEngine.TryNumber(v, out d)) return d != 0m;
+            return string.Equals(Convert.ToString(v, CultureInfo.InvariantCulture), "true", StringComparison.OrdinalIgnoreCase);
+        }
+
+        object ParseOr()
+        {
+            var v = ParseAnd();
+            while (Eat("Or", true) || Eat("||")) { var r = ParseAnd(); v = Truth(v) || Truth(r); }
+            return v;
+        }
+
+        object ParseAnd()
+        {
+            var v = ParseNot();
+            while (Eat("And", true) || Eat("&&")) { var r = ParseNot(); v = Truth(v) && Truth(r); }
+            return v;
+        }
+
+        object ParseNot()
+        {
+            if (Eat("Not", true) || (PeekIs('!') && !PeekIs("!=") && Eat("!"))) return !Truth(ParseNot());
+            return ParseComparison();
+        }
+
+        bool PeekIs(char c) { Skip(); return pos < text.Length && text[pos] == c; }
+        bool PeekIs(string s) { Skip(); return string.Compare(text, pos, s, 0, s.Length, StringComparison.Ordinal) == 0; }
+
+        object ParseComparison()
+        {
+            var left = ParseAdditive();
+            Skip();
+            if (Eat("Is", true))
+            {
+                bool not = Eat("Not", true);
+                if (!Eat("Null", true)) throw new FormatException("Expected Null");
+                bool isNull = left == null || left is DBNull;
+                return not ? !isNull : isNull;
+            }
+            string[] ops = { "<>", "!=", "<=", ">=", "==", "=", "<", ">" };
+            foreach (var op in ops)
+            {
+                if (!Eat(op)) continue;
+                var right = ParseAdditive();
+                bool ln = left == null || left is DBNull, rn = right == null || right is DBNull;
+                if (ln || rn)
+                {
+                    if (op == "=" || op == "==") return ln && rn;
+                    if (op == "<>" || op == "!=") return !(ln && rn);
+                    return false;
+                }
+                int c = ReportEngine.Compare(left, right);
+                switch (op)
+                {
+                    case "<>": case "!=": return c != 0;
+                    case "<=": return c <= 0;
+                    case ">=": return c >= 0;
+                    case "<": return c < 0;
+                    case ">": return c > 0;
+                    default: return c == 0;
+                }
+            }
+            return left;
+        }
+
+        object ParseAdditive()
+        {
+            var v = ParseMultiplicative();
+            while (true)
+            {
+                if (Eat("+")) v = Add(v, ParseMultiplicative());
+                else if (PeekIs('-') && Eat("-")) v = Arith(v, ParseMultiplicative(), '-');
+                else return v;
+            }
+        }
+
+        object ParseMultiplicative()
+        {
+            var v = ParseUnary();
+            while (true)
+            {
+                if (Eat("*")) v = Arith(v, ParseUnary(), '*');
+                else if (Eat("/")) v = Arith(v, ParseUnary(), '/');
+                else if (Eat("%")) v = Arith(v, ParseUnary(), '%');
+                else return v;
+            }
+        }
+
+        object ParseUnary()
+        {
+            if (Eat("-")) return Arith(0m, ParseUnary(), '-');
+            if (Eat("+")) return ParseUnary();
+            return ParsePrimary();
+        }
+
+        static object Add(object a, object b)
+        {
+            if (a is string || b is string) return Convert.ToString(a, CultureInfo.CurrentCulture) + Convert.ToString(b, CultureInfo.CurrentCulture);
+            if (a is DateTime d && b is TimeSpan t) return d + t;
+            return Arith(a, b, '+');
+        }
+
+        static object Arith(object a, object b, char op)
+        {
+            if (a == null || b == null || a is DBNull || b is DBNull) return null;
+            if (a is DateTime da && b is DateTime db && op == '-') return da - db;
+            decimal x, y;
+            if (!ReportEngine.TryNumber(a, out x) || !ReportEngine.TryNumber(b, out y)) return null;
+            switch (op)
+            {
+                case '+': return x + y;
+                case '-': return x - y;
+                case '*': return x * y;
+                case '/': return y == 0m ? (object)null : x / y;
+                default: return y == 0m ? (object)null : x % y;
+            }
+        }
+
+        object ParsePrimary()
+        {
+            Skip();
+            if (pos >= text.Length) throw new FormatException("Unexpected end");
+            char c = text[pos];
+            if (c == '(') { pos++; var v = ParseOr(); Expect(")"); return v; }
+            if (c == '\'') return ParseString();
+            if (c == '#') { int end = text.IndexOf('#', pos + 1); var s = text.Substring(pos + 1, end - pos - 1); pos = end + 1; return DateTime.Parse(s, CultureInfo.InvariantCulture); }
+            if (char.IsDigit(c) || (c == '.' && pos + 1 < text.Length && char.IsDigit(text[pos + 1]))) return ParseNumber();
+            if (c == '?') { pos++; var name = ParseIdentifier(); return ParameterValue(name); }
+            if (c == '[') return ParseFieldOrAggregate();
+            var ident = ParseIdentifier();
+            if (ident.Length == 0) throw new FormatException("Unexpected '" + c + "' at " + pos);
+            if (string.Equals(ident, "True", StringComparison.OrdinalIgnoreCase)) return true;
+            if (string.Equals(ident, "False", StringComparison.OrdinalIgnoreCase)) return false;
+            if (string.Equals(ident, "Null", StringComparison.OrdinalIgnoreCase)) return null;
+            if (PeekIs('('))
+            {
+                pos++;
+                var args = new List<object>();
+                if (!Eat(")"))
+                {
+                    do args.Add(ParseOr()); while (Eat(","));
+                    Expect(")");
+                }
+                return CallFunction(ident, args);
+            }
+            return Field(ident);
+        }
+
+        string ParseString()
+        {
+            var sb = new StringBuilder();
+            pos++;
+            while (pos < text.Length)
+            {
+                if (text[pos] == '\'')
+                {
+                    if (pos + 1 < text.Length && text[pos + 1] == '\'') { sb.Append('\''); pos += 2; continue; }
+                    pos++;
+                    return sb.ToString();
+                }
+                sb.Append(text[pos++]);
+            }
+            throw new FormatException("Unterminated string");
+        }
+
+        object ParseNumber()
+        {
+            int start = pos;
+            while (pos < text.Length && (char.IsDigit(text[pos]) || text[pos] == '.')) pos++;
+            var s = text.Substring(start, pos - start);
+            while (pos < text.Length && "mMfFdDlLuU".IndexOf(text[pos]) >= 0) pos++;
+            return decimal.Parse(s, CultureInfo.InvariantCulture);
+        }
+
+        string ParseIdentifier()
+        {
+            Skip();
+            int start = pos;
+            while (pos < text.Length && (char.IsLetterOrDigit(text[pos]) || text[pos] == '_' || text[pos] == '.')) pos++;
+            return text.Substring(start, pos - start);
+        }
+
+        string ParseBracket()
+        {
+            int end = text.IndexOf(']', pos);
+            if (end < 0) throw new FormatException("Unterminated [");
+            var s = text.Substring(pos + 1, end - pos - 1);
+            pos = end + 1;
+            return s;
+        }
+
+        object ParseFieldOrAggregate()
+        {
+            var name = ParseBracket();
+            Skip();
+            string condition = null;
+            if (pos < text.Length && text[pos] == '[')
+            {
+                // [Collection][condition].Aggregate(...)
+                int save = pos;
+                condition = ParseBracket();
+                Skip();
+                if (!(pos < text.Length && text[pos] == '.')) { pos = save; condition = null; }
+            }
+            if (pos < text.Length && text[pos] == '.' && pos + 1 < text.Length && char.IsLetter(text[pos + 1]))
+            {
+                int save = pos;
+                pos++;
+                var func = ParseIdentifier();
+                if (PeekIs('(') && IsAggregate(func))
+                {
+                    pos++;
+                    int argStart = pos, depthCount = 1;
+                    while (pos < text.Length && depthCount > 0) { if (text[pos] == '(') depthCount++; else if (text[pos] == ')') depthCount--; pos++; }
+                    var argText = text.Substring(argStart, pos - argStart - 1);
+                    return Aggregate(name, condition, func, argText);
+                }
+                pos = save;
+            }
+            if (name.StartsWith("Parameters.", StringComparison.OrdinalIgnoreCase)) return ParameterValue(name.Substring(11));
+            return Field(name);
+        }
+
+        static bool IsAggregate(string f) =>
+            new[] { "Sum", "Avg", "Count", "Min", "Max", "Exists", "Single" }.Contains(f, StringComparer.OrdinalIgnoreCase);
+
+        object Aggregate(string collection, string condition, string func, string argText)
+        {
+            IEnumerable<object> items;
+            if (string.IsNullOrEmpty(collection))
+                items = report == null ? new List<object>() : ReportEngine.GetRows(report.DataSource, report.DataMember, report.FilterString, null).Where(r => r != null);
+            else
+            {
+                var coll = ReportEngine.GetFieldValue(report, row, collection) as IEnumerable;
+                items = coll == null || coll is string ? new List<object>() : coll.Cast<object>();
+            }
+            var list = items.ToList();
+            if (!string.IsNullOrEmpty(condition)) list = list.Where(i => Truth(new ExpressionEvaluator(report, i).Evaluate(condition))).ToList();
+            var f = func.ToLowerInvariant();
+            if (f == "count") return list.Count;
+            if (f == "exists") return list.Count > 0;
+            var values = list.Select(i => string.IsNullOrWhiteSpace(argText) ? i : new ExpressionEvaluator(report, i).Evaluate(argText)).Where(v => v != null && !(v is DBNull)).ToList();
+            if (f == "single") return values.FirstOrDefault();
+            if (f == "min") return values.OrderBy(v => v, Comparer<object>.Create(ReportEngine.Compare)).FirstOrDefault();
+            if (f == "max") return values.OrderBy(v => v, Comparer<object>.Create(ReportEngine.Compare)).LastOrDefault();
+            var nums = new List<decimal>();
+            foreach (var v in values) { decimal d; if (ReportEngine.TryNumber(v, out d)) nums.Add(d); }
+            if (f == "avg") return nums.Count == 0 ? (object)null : nums.Average();
+            return nums.Sum();
+        }
+
+        object Field(string name)
+        {
+            if (name.StartsWith("Parameters.", StringComparison.OrdinalIgnoreCase)) return ParameterValue(name.Substring(11));
+            return ReportEngine.GetFieldValue(report, row, name);
+        }
+
+        object ParameterValue(string name)
+        {
+            var p = report?.Parameters[name];
+            return p?.Value;
+        }
+
+        static object CallFunction(string name, List<object> a)
+        {
+            Func<int, object> arg = i => i < a.Count ? a[i] : null;
+            Func<object, string> str = v => Convert.ToString(v, CultureInfo.CurrentCulture) ?? "";
+            Func<object, decimal> num = v => { decimal d; return ReportEngine.TryNumber(v, out d) ? d : 0m; };
+            switch (name.ToLowerInvariant())
+            {
+                case "iif":
+                    for (int i = 0; i + 1 < a.Count; i += 2) if (Truth(a[i])) return a[i + 1];
+                    return a.Count % 2 == 1 ? a[a.Count - 1] : null;
+                case "isnull": return a.Count >= 2 ? (arg(0) ?? arg(1)) : (object)(arg(0) == null);
+                case "isnullorempty": return arg(0) == null || str(arg(0)).Length == 0;
+                case "tostr": return str(arg(0));
+                case "toint": case "tolong": return arg(0) == null ? null : (object)(long)Math.Truncate(num(arg(0)));
+                case "todecimal": case "todouble": case "tofloat": return arg(0) == null ? null : (object)num(arg(0));
+                case "round": return arg(0) == null ? null : (object)Math.Round(num(arg(0)), a.Count > 1 ? (int)num(arg(1)) : 0, MidpointRounding.AwayFromZero);
+                case "abs": return arg(0) == null ? null : (object)Math.Abs(num(arg(0)));
+                case "floor": return arg(0) == null ? null : (object)Math.Floor(num(arg(0)));
+                case "ceiling": return arg(0) == null ? null : (object)Math.Ceiling(num(arg(0)));
+                case "max": return ReportEngine.Compare(arg(0), arg(1)) >= 0 ? arg(0) : arg(1);
+                case "min": return ReportEngine.Compare(arg(0), arg(1)) <= 0 ? arg(0) : arg(1);
+                case "concat": return string.Concat(a.Select(str));
+                case "len": return str(arg(0)).Length;
+                case "upper": return str(arg(0)).ToUpper();
+                case "lower": return str(arg(0)).ToLower();
+                case "trim": return str(arg(0)).Trim();
+                case "substring":
+                    {
+                        var s = str(arg(0)); int start = Math.Min(s.Length, (int)num(arg(1)));
+                        return a.Count > 2 ? s.Substring(start, Math.Min(s.Length - start, (int)num(arg(2)))) : s.Substring(start);
+                    }
+                case "contains": return str(arg(0)).Contains(str(arg(1)));
+                case "startswith": return str(arg(0)).StartsWith(str(arg(1)));
+                case "endswith": return str(arg(0)).EndsWith(str(arg(1)));
+                case "replace": return str(arg(0)).Replace(str(arg(1)), str(arg(2)));
+                case "now": return DateTime.Now;
+                case "today": case "localdatetimetoday": return DateTime.Today;
+                case "getyear": return arg(0) is DateTime d1 ? (object)d1.Year : null;
+                case "getmonth": return arg(0) is DateTime d2 ? (object)d2.Month : null;
+                case "getday": return arg(0) is DateTime d3 ? (object)d3.Day : null;
+                case "getdate": return arg(0) is DateTime d4 ? (object)d4.Date : null;
+                case "adddays": return arg(0) is DateTime d5 ? (object)d5.AddDays((double)num(arg(1))) : null;
+                case "addmonths": return arg(0) is DateTime d6 ? (object)d6.AddMonths((int)num(arg(1))) : null;
+                case "addyears": return arg(0) is DateTime d7 ? (object)d7.AddYears((int)num(arg(1))) : null;
+                case "datediffday": return arg(0) is DateTime d8 && arg(1) is DateTime d9 ? (object)(d9.Date - d8.Date).Days : null;
+                default: throw new NotSupportedException("Function " + name);
+            }
+        }
+    }
+}
+
+namespace DevExpress.XtraReports.Native
+{
+    using System.Data;
+    using System.Globalization;
+    using System.Windows.Forms;
+
+    /// <summary>The window that asks for the report's visible parameters before the report runs.</summary>
+    public static partial class ParametersForm
+    {
+        sealed class Item
+        {
+            public string Text;
+            public object Value;
+            public override string ToString() => Text;
+        }
+
+        /// <summary>Set when the window is open, so a caller (or a test) can reach it.</summary>
+        public static Form Current { get; private set; }
+
+        /// <summary>Shows one editor per parameter (the editor the report's code supplied, when it is a control). OK writes the values back.</summary>
+        public static bool Ask(string title, ParameterInfo[] infos)
+        {
+            using (var form = new Form { Text = (title ?? "Report") + " - Parameters", Width = 520, StartPosition = FormStartPosition.CenterScreen, FormBorderStyle = FormBorderStyle.FixedDialog, MinimizeBox = false, MaximizeBox = false, Name = "ParametersForm" })
+            {
+                var table = new TableLayoutPanel { Dock = DockStyle.Fill, ColumnCount = 2, AutoScroll = true, Padding = new Padding(8) };
+                table.ColumnStyles.Add(new ColumnStyle(SizeType.Percent, 40));
+                table.ColumnStyles.Add(new ColumnStyle(SizeType.Percent, 60));
+                var readers = new List<Action>();
+                foreach (var info in infos)
+                {
+                    var p = info.Parameter;
+                    table.Controls.Add(new Label { Text = p.Description ?? p.Name, AutoSize = true, Anchor = AnchorStyles.Left, Margin = new Padding(3, 6, 3, 3) });
+                    Control editor;
+                    Action read;
+                    if (info.Editor is Control supplied)
+                    {
+                        editor = supplied;
+                        TrySetEditValue(supplied, p.Value);
+                        read = () => { var v = ReadEditValue(supplied); if (v != null) p.Value = Convert(v, p.Type); };
+                    }
+                    else if (p.LookUpSettings != null)
+                    {
+                        var combo = new ComboBox { DropDownStyle = ComboBoxStyle.DropDownList, Name = p.Name };
+                        foreach (var item in LookUpItems(p)) combo.Items.Add(item);
+                        foreach (Item item in combo.Items) if (ReportEngine.Compare(item.Value, p.Value) == 0) { combo.SelectedItem = item; break; }
+                        editor = combo;
+                        read = () => { if (combo.SelectedItem is Item it) p.Value = Convert(it.Value, p.Type); };
+                    }
+                    else if (p.Type == typeof(bool))
+                    {
+                        var check = new CheckBox { Checked = p.Value is bool b && b, Name = p.Name };
+                        editor = check;
+                        read = () => p.Value = check.Checked;
+                    }
+                    else if (p.Type == typeof(DateTime))
+                    {
+                        var picker = new DateTimePicker { Format = DateTimePickerFormat.Short, Name = p.Name };
+                        if (p.Value is DateTime d && d >= picker.MinDate && d <= picker.MaxDate) picker.Value = d;
+                        editor = picker;
+                        read = () => p.Value = picker.Value.Date;
+                    }
+                    else
+                    {
+                        var box = new TextBox { Text = System.Convert.ToString(p.Value, CultureInfo.CurrentCulture), Name = p.Name };
+                        editor = box;
+                        read = () => p.Value = Convert(box.Text, p.Type);
+                    }
+                    editor.Anchor = AnchorStyles.Left | AnchorStyles.Right;
+                    table.Controls.Add(editor);
+                    readers.Add(read);
+                }
+                var buttons = new FlowLayoutPanel { Dock = DockStyle.Bottom, FlowDirection = FlowDirection.RightToLeft, Height = 40 };
+                var ok = new Button { Text = "Submit", DialogResult = DialogResult.OK, Name = "OkButton" };
+                var cancel = new Button { Text = "Cancel", DialogResult = DialogResult.Cancel, Name = "CancelButton" };
+                buttons.Controls.Add(ok);
+                buttons.Controls.Add(cancel);
+                form.AcceptButton = ok;
+                form.CancelButton = cancel;
+                form.Controls.Add(table);
+                form.Controls.Add(buttons);
+                form.Height = Math.Min(700, 110 + infos.Length * 32);
+                Current = form;
+                try
+                {
+                    if (form.ShowDialog() != DialogResult.OK) return false;
+                }
+                finally { Current = null; table.Controls.Clear(); }
+                foreach (var read in readers) { try { read(); } catch (Exception) { } }
+                return true;
+            }
+        }
+
+        static IEnumerable<Item> LookUpItems(Parameter p)
+        {
+            if (p.LookUpSettings is StaticListLookUpSettings st)
+            {
+                foreach (var v in st.LookUpValues) yield return new Item { Text = v.Description ?? System.Convert.ToString(v.Value), Value = v.Value };
+                yield break;
+            }
+            if (p.LookUpSettings is DynamicListLookUpSettings dyn)
+            {
+                ReportEngine.FillFromAdapter(dyn.DataAdapter, dyn.DataSource, dyn.DataMember);
+                foreach (var row in ReportEngine.GetRows(dyn.DataSource, dyn.DataMember, null, null))
+                {
+                    if (row == null) continue;
+                    var value = ReportEngine.GetFieldValue(null, row, dyn.ValueMember);
+                    var text = ReportEngine.GetFieldValue(null, row, dyn.DisplayMember);
+                    yield return new Item { Text = System.Convert.ToString(text ?? value), Value = value };
+                }
+            }
+        }
+
+        static void TrySetEditValue(Control c, object value)
+        {
+            try { c.GetType().GetProperty("EditValue")?.SetValue(c, value, null); } catch (Exception) { }
+        }
+
+        static object ReadEditValue(Control c)
+        {
+            try
+            {
+                var prop = c.GetType().GetProperty("EditValue");
+                if (prop != null) return prop.GetValue(c, null);
+            }
+            catch (Exception) { }
+            return c.Text;
+        }
+
+        static object Convert(object value, Type type)
+        {
+            if (value == null || value is DBNull) return null;
+            if (type == null || type.IsInstanceOfType(value)) return value;
+            if (value is string s) return Parameter.ConvertText(s, type);
+            try { return System.Convert.ChangeType(value, type, CultureInfo.CurrentCulture); } catch (Exception) { return value; }
+        }
     }
 }
