@@ -1456,7 +1456,7 @@ namespace DevExpress.XtraReports.Native
                     Line("Report: " + doc.Title);
                     var shown = report.Parameters.Where(p => p != null && p.Visible).ToList();
                     if (shown.Count > 0)
-                        Line("Parameters: " + string.Join("; ", shown.Select(p => (p.Description ?? p.Name) + " = " + Format(p.Value, null))));
+                        Line("Parameters: " + string.Join("; ", shown.Select(p => (p.Description ?? p.Name) + " = " + ParameterText(p.Value))));
                 }
                 Guard(doc, "DataSourceDemanded", () => report.OnDataSourceDemanded(EventArgs.Empty));
                 var pe = new PrintEventArgs();
@@ -1502,6 +1502,12 @@ namespace DevExpress.XtraReports.Native
                 PrintBand(bands.OfType<PageFooterBand>().FirstOrDefault(), rows.Count - 1);
                 PrintBand(bands.OfType<BottomMarginBand>().FirstOrDefault(), rows.Count - 1);
                 Guard(doc, "AfterPrint of " + doc.Title, () => report.OnAfterPrint(EventArgs.Empty));
+            }
+
+            static string ParameterText(object v)
+            {
+                if (v is DateTime d && d.TimeOfDay == TimeSpan.Zero) return d.ToShortDateString();
+                return Format(v, null);
             }
 
             void SetCurrentRow(int i)
@@ -1826,7 +1832,7 @@ namespace DevExpress.XtraReports.Native
                     foreach (var df in dataFields)
                     {
                         var colText = string.Join(" / ", ck.Select((v, i) => fieldValue(colFields[i], v)));
-                        header.Add((colText.Length > 0 ? colText + " " : "") + (dataFields.Count > 1 || colText.Length == 0 ? df.Caption ?? df.FieldName : "").Trim());
+                        header.Add(((colText.Length > 0 ? colText + " " : "") + (dataFields.Count > 1 || colText.Length == 0 ? df.Caption ?? df.FieldName : "")).Trim());
                     }
                 bool colTotals = colKeys.Count > 1 && pivot.OptionsView.ShowColumnGrandTotals;
                 if (colTotals) foreach (var df in dataFields) header.Add(totalText(PivotGridValueType.GrandTotal, "Grand Total") + (dataFields.Count > 1 ? " " + (df.Caption ?? df.FieldName) : ""));
