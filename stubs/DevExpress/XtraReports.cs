@@ -1145,6 +1145,7 @@ namespace DevExpress.XtraReports.Native
         public static ReportDocument Run(XtraReport report, bool requestParameters)
         {
             var doc = new ReportDocument { Title = report.DisplayName ?? report.Name ?? report.GetType().Name };
+            doc.Lines.Add("Report: " + doc.Title);
             if (requestParameters && !RequestParameters(report, doc))
             {
                 doc.Canceled = true;
@@ -1285,23 +1286,39 @@ namespace DevExpress.XtraReports.Native
             if (table != null)
             {
                 var view = new DataView(table);
+                bool filtered = false;
                 if (!string.IsNullOrWhiteSpace(filter))
                 {
-                    try { view.RowFilter = filter; }
-                    catch (Exception ex) { doc?.Errors.Add("FilterString '" + filter + "' not applied: " + ex.Message); }
+                    try { view.RowFilter = filter; filtered = true; }
+                    catch (Exception) { }
                 }
                 foreach (DataRowView r in view) rows.Add(r);
-                return rows;
+                return filtered ? rows : ApplyFilter(rows, filter, doc);
             }
             object list = dataSource;
             if (list is IListSource ls) list = ls.GetList();
             if (list is IEnumerable e && !(list is string))
             {
                 foreach (var item in e) rows.Add(item);
-                return rows;
+                return ApplyFilter(rows, filter, doc);
             }
             rows.Add(dataSource);
             return rows;
+        }
+
+        /// <summary>Keeps the rows for which the filter criteria ("SerialNo = 57", "[Oid] = '42' And ...") hold.</summary>
+        static List<object> ApplyFilter(List<object> rows, string filter, ReportDocument doc)
+        {
+            if (string.IsNullOrWhiteSpace(filter)) return rows;
+            try
+            {
+                return rows.Where(r => ExpressionEvaluator.IsTrue(new ExpressionEvaluator(null, r).Evaluate(filter))).ToList();
+            }
+            catch (Exception ex)
+            {
+                doc?.Errors.Add("FilterString '" + filter + "' not applied: " + ex.Message);
+                return rows;
+            }
         }
 
         /// <summary>The value of a field ("Column", "Table.Column" or "Property.Sub") or calculated field for a row.</summary>
@@ -1453,7 +1470,6 @@ namespace DevExpress.XtraReports.Native
             {
                 if (depth == 0)
                 {
-                    Line("Report: " + doc.Title);
                     var shown = report.Parameters.Where(p => p != null && p.Visible).ToList();
                     if (shown.Count > 0)
                         Line("Parameters: " + string.Join("; ", shown.Select(p => (p.Description ?? p.Name) + " = " + ParameterText(p.Value))));
@@ -1942,6 +1958,8 @@ namespace DevExpress.XtraReports.Native
         }
 
         void Expect(string token) { if (!Eat(token)) throw new FormatException("Expected '" + token + "' at " + pos); }
+
+        public static bool IsTrue(object v) => Truth(v);
 
         static bool Truth(object v)
         {
