@@ -1200,6 +1200,7 @@ namespace DevExpress.XtraReports.Native
         static object CreateLookUpEditor(Parameter p)
         {
             if (p.LookUpSettings == null) return null;
+            if (PreviewWindow.Headless && Environment.OSVersion.Platform == PlatformID.Unix) return null; // no display: no controls
             var type = typeof(XtraReport).Assembly.GetType("DevExpress.XtraEditors.LookUpEdit", false);
             if (type == null || type.GetConstructor(Type.EmptyTypes) == null) return null;
             try
@@ -1656,14 +1657,19 @@ namespace DevExpress.XtraReports.Native
                 else if (control is XRTable || control is XRTableRow || control is XRPanel) { }
                 else if (control is XRLine || control is XRPageBreak || control is XRPictureBox) { }
                 else cells.Add(new KeyValuePair<string, string>(UniqueName(cells, control), control.Text ?? ""));
+                var po = new PrintOnPageEventArgs(0, 1);
+                Guard(doc, "PrintOnPage of " + control.Name, () => control.OnPrintOnPage(po));
 
                 foreach (var child in control.PrintChildren.ToList()) PrintControl(band, child, row, cells, extra);
                 Guard(doc, "AfterPrint of " + control.Name, () => control.OnAfterPrint(EventArgs.Empty));
             }
 
+            /// <summary>The column a control's text is listed under: its bound field, else its name.</summary>
             static string UniqueName(List<KeyValuePair<string, string>> cells, XRControl control)
             {
-                var name = string.IsNullOrEmpty(control.Name) ? control.GetType().Name : control.Name;
+                var member = control.DataBindings["Text"]?.DataMember;
+                if (!string.IsNullOrEmpty(member)) member = member.Substring(member.LastIndexOf('.') + 1);
+                var name = !string.IsNullOrEmpty(member) ? member : string.IsNullOrEmpty(control.Name) ? control.GetType().Name : control.Name;
                 var n = name; int k = 2;
                 while (cells.Any(c => c.Key == n)) n = name + "_" + k++;
                 return n;
