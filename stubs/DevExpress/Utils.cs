@@ -176,6 +176,10 @@ namespace DevExpress.Utils
             set { font = value; Options.UseFont = value != null; }
         }
 
+        /// <summary>Shortcuts to the text options' alignment.</summary>
+        public HorzAlignment HAlignment { get { return TextOptions.HAlignment; } set { TextOptions.HAlignment = value; } }
+        public VertAlignment VAlignment { get { return TextOptions.VAlignment; } set { TextOptions.VAlignment = value; } }
+
         public Font GetFont() => Font;
         public Color GetBackColor() => BackColor;
         public Color GetForeColor() => ForeColor.IsEmpty ? SystemColors.ControlText : ForeColor;
