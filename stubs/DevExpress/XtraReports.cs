@@ -1612,7 +1612,7 @@ namespace DevExpress.XtraReports.Native
                 if (row < 0) return;
                 if (summary.Running == SummaryRunning.Group)
                 {
-                    int level = headers.Count - 1; // innermost by default (detail band)
+                    int level = band is DetailBand ? headers.Count - 1 : -1; // the detail band totals its innermost group
                     if (band is GroupHeaderBand gh) level = headers.IndexOf(gh);
                     else if (band is GroupFooterBand gf) level = headers.FindIndex(h => h.Level == gf.Level);
                     if (level >= 0 && level < headers.Count) { from = groupStart[level][row]; to = groupEnd[level][row]; }
