@@ -85,8 +85,8 @@ Partial Public Class AccountBalanceDS
             If (Not (ds.Tables("AccountClassificationParameter")) Is Nothing) Then
                 MyBase.Tables.Add(New AccountClassificationParameterDataTable(ds.Tables("AccountClassificationParameter")))
             End If
-            If (Not (ds.Tables("_AccountGroupParameter")) Is Nothing) Then
-                MyBase.Tables.Add(New _AccountGroupParameterDataTable(ds.Tables("_AccountGroupParameter")))
+            If (Not (ds.Tables(" AccountGroupParameter")) Is Nothing) Then
+                MyBase.Tables.Add(New _AccountGroupParameterDataTable(ds.Tables(" AccountGroupParameter")))
             End If
             If (Not (ds.Tables("SP_AccountBalance_Report")) Is Nothing) Then
                 MyBase.Tables.Add(New SP_AccountBalance_ReportDataTable(ds.Tables("SP_AccountBalance_Report")))
@@ -312,8 +312,8 @@ Partial Public Class AccountBalanceDS
             If (Not (ds.Tables("AccountClassificationParameter")) Is Nothing) Then
                 MyBase.Tables.Add(New AccountClassificationParameterDataTable(ds.Tables("AccountClassificationParameter")))
             End If
-            If (Not (ds.Tables("_AccountGroupParameter")) Is Nothing) Then
-                MyBase.Tables.Add(New _AccountGroupParameterDataTable(ds.Tables("_AccountGroupParameter")))
+            If (Not (ds.Tables(" AccountGroupParameter")) Is Nothing) Then
+                MyBase.Tables.Add(New _AccountGroupParameterDataTable(ds.Tables(" AccountGroupParameter")))
             End If
             If (Not (ds.Tables("SP_AccountBalance_Report")) Is Nothing) Then
                 MyBase.Tables.Add(New SP_AccountBalance_ReportDataTable(ds.Tables("SP_AccountBalance_Report")))
@@ -401,7 +401,7 @@ Partial Public Class AccountBalanceDS
                 Me.tableAccountClassificationParameter.InitVars
             End If
         End If
-        Me.table_AccountGroupParameter = CType(MyBase.Tables("_AccountGroupParameter"),_AccountGroupParameterDataTable)
+        Me.table_AccountGroupParameter = CType(MyBase.Tables(" AccountGroupParameter"),_AccountGroupParameterDataTable)
         If (initTable = true) Then
             If (Not (Me.table_AccountGroupParameter) Is Nothing) Then
                 Me.table_AccountGroupParameter.InitVars
