@@ -7,7 +7,7 @@
  Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedDataSetSchema"),  _
  Global.System.Xml.Serialization.XmlRootAttribute("TimesEmployee"),  _
  Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.DataSet")>  _
-Public Class TimesEmployee
+Partial Public Class TimesEmployee
     Inherits Global.System.Data.DataSet
     
     Private tableTimesEmployeeTableREport As TimesEmployeeTableREportDataTable
@@ -53,6 +53,12 @@ Public Class TimesEmployee
             End If
             If (Not (ds.Tables("tblEmployee")) Is Nothing) Then
                 MyBase.Tables.Add(New tblEmployeeDataTable(ds.Tables("tblEmployee")))
+            End If
+            If (Not (ds.Tables("SP_SchoolsReport")) Is Nothing) Then
+                MyBase.Tables.Add(New SP_SchoolsReportDataTable(ds.Tables("SP_SchoolsReport")))
+            End If
+            If (Not (ds.Tables("Branch")) Is Nothing) Then
+                MyBase.Tables.Add(New BranchDataTable(ds.Tables("Branch")))
             End If
             Me.DataSetName = ds.DataSetName
             Me.Prefix = ds.Prefix
@@ -177,6 +183,12 @@ Public Class TimesEmployee
             If (Not (ds.Tables("tblEmployee")) Is Nothing) Then
                 MyBase.Tables.Add(New tblEmployeeDataTable(ds.Tables("tblEmployee")))
             End If
+            If (Not (ds.Tables("SP_SchoolsReport")) Is Nothing) Then
+                MyBase.Tables.Add(New SP_SchoolsReportDataTable(ds.Tables("SP_SchoolsReport")))
+            End If
+            If (Not (ds.Tables("Branch")) Is Nothing) Then
+                MyBase.Tables.Add(New BranchDataTable(ds.Tables("Branch")))
+            End If
             Me.DataSetName = ds.DataSetName
             Me.Prefix = ds.Prefix
             Me.Namespace = ds.Namespace
@@ -227,6 +239,18 @@ Public Class TimesEmployee
                 Me.tabletblEmployee.InitVars
             End If
         End If
+        Me.tableSP_SchoolsReport = CType(MyBase.Tables("SP_SchoolsReport"),SP_SchoolsReportDataTable)
+        If (initTable = true) Then
+            If (Not (Me.tableSP_SchoolsReport) Is Nothing) Then
+                Me.tableSP_SchoolsReport.InitVars
+            End If
+        End If
+        Me.tableBranch = CType(MyBase.Tables("Branch"),BranchDataTable)
+        If (initTable = true) Then
+            If (Not (Me.tableBranch) Is Nothing) Then
+                Me.tableBranch.InitVars
+            End If
+        End If
     End Sub
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
@@ -243,6 +267,10 @@ Public Class TimesEmployee
         MyBase.Tables.Add(Me.tableBasicDefinitionObject)
         Me.tabletblEmployee = New tblEmployeeDataTable()
         MyBase.Tables.Add(Me.tabletblEmployee)
+        Me.tableSP_SchoolsReport = New SP_SchoolsReportDataTable()
+        MyBase.Tables.Add(Me.tableSP_SchoolsReport)
+        Me.tableBranch = New BranchDataTable()
+        MyBase.Tables.Add(Me.tableBranch)
     End Sub
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _

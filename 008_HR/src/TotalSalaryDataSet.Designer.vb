@@ -44,6 +44,9 @@ Partial Public Class TotalSalaryDataSet
             If (Not (ds.Tables("TestSP")) Is Nothing) Then
                 MyBase.Tables.Add(New TestSPDataTable(ds.Tables("TestSP")))
             End If
+            If (Not (ds.Tables("tblEmployee")) Is Nothing) Then
+                MyBase.Tables.Add(New tblEmployeeDataTable(ds.Tables("tblEmployee")))
+            End If
             Me.DataSetName = ds.DataSetName
             Me.Prefix = ds.Prefix
             Me.Namespace = ds.Namespace
@@ -141,6 +144,9 @@ Partial Public Class TotalSalaryDataSet
             If (Not (ds.Tables("TestSP")) Is Nothing) Then
                 MyBase.Tables.Add(New TestSPDataTable(ds.Tables("TestSP")))
             End If
+            If (Not (ds.Tables("tblEmployee")) Is Nothing) Then
+                MyBase.Tables.Add(New tblEmployeeDataTable(ds.Tables("tblEmployee")))
+            End If
             Me.DataSetName = ds.DataSetName
             Me.Prefix = ds.Prefix
             Me.Namespace = ds.Namespace
@@ -179,6 +185,12 @@ Partial Public Class TotalSalaryDataSet
                 Me.tableTestSP.InitVars
             End If
         End If
+        Me.tabletblEmployee = CType(MyBase.Tables("tblEmployee"),tblEmployeeDataTable)
+        If (initTable = true) Then
+            If (Not (Me.tabletblEmployee) Is Nothing) Then
+                Me.tabletblEmployee.InitVars
+            End If
+        End If
     End Sub
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
@@ -191,6 +203,8 @@ Partial Public Class TotalSalaryDataSet
         Me.SchemaSerializationMode = Global.System.Data.SchemaSerializationMode.IncludeSchema
         Me.tableTestSP = New TestSPDataTable()
         MyBase.Tables.Add(Me.tableTestSP)
+        Me.tabletblEmployee = New tblEmployeeDataTable()
+        MyBase.Tables.Add(Me.tabletblEmployee)
     End Sub
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
