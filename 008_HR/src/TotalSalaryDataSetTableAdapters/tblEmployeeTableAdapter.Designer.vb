@@ -174,7 +174,7 @@ Namespace TotalSalaryDataSetTableAdapters
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Private Sub InitConnection()
             Me._connection = New Global.System.Data.SqlClient.SqlConnection()
-            Me._connection.ConnectionString = "  UpdaterConnectionString.ConnectionStr = Data Source=(local);Initial Catalog=optimus;Trusted_Connection=True;"
+            Me._connection.ConnectionString = Global.FundAccountingSys.Module.UpdaterConnectionString.ConnectionStr
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
