@@ -367,30 +367,6 @@ Partial Public Class TotalSalaryDataSet
                 Me(Me.tabletblEmployee.OidColumn) = value
             End Set
         End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Function IsSerialNoNull() As Boolean
-            Return Me.IsNull(Me.tabletblEmployee.SerialNoColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Sub SetSerialNoNull()
-            Me(Me.tabletblEmployee.SerialNoColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Function IsNativeNameNull() As Boolean
-            Return Me.IsNull(Me.tabletblEmployee.NativeNameColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Sub SetNativeNameNull()
-            Me(Me.tabletblEmployee.NativeNameColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
