@@ -289,6 +289,421 @@ Public Class ExtendedSecurityRole
     End Property
 
     ''' <summary>
+    ''' Posting flags, one per voucher kind. The CanPost... filter functions return True when
+    ''' any role of the current user has the flag for that kind set. Nothing in
+    ''' GetPermissionsCore reads them.
+    ''' </summary>
+    Public Property PostJournalVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("PostJournalVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("PostJournalVoucher", value)
+        End Set
+    End Property
+
+    Public Property PostObligationVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("PostObligationVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("PostObligationVoucher", value)
+        End Set
+    End Property
+
+    Public Property PostReceiptVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("PostReceiptVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("PostReceiptVoucher", value)
+        End Set
+    End Property
+
+    Public Property PostPaymentVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("PostPaymentVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("PostPaymentVoucher", value)
+        End Set
+    End Property
+
+    Public Property PostBankVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("PostBankVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("PostBankVoucher", value)
+        End Set
+    End Property
+
+    Public Property PostDebitVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("PostDebitVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("PostDebitVoucher", value)
+        End Set
+    End Property
+
+    Public Property PostCreditVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("PostCreditVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("PostCreditVoucher", value)
+        End Set
+    End Property
+
+    Public Property PostSalesInvoiceVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("PostSalesInvoiceVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("PostSalesInvoiceVoucher", value)
+        End Set
+    End Property
+
+    Public Property PostLoadingVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("PostLoadingVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("PostLoadingVoucher", value)
+        End Set
+    End Property
+
+    Public Property PostComplexReceiptVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("PostComplexReceiptVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("PostComplexReceiptVoucher", value)
+        End Set
+    End Property
+
+    Public Property PostComplexPaymentVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("PostComplexPaymentVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("PostComplexPaymentVoucher", value)
+        End Set
+    End Property
+
+    Public Property PostRMISInvoice() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("PostRMISInvoice")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("PostRMISInvoice", value)
+        End Set
+    End Property
+
+    Public Property CanPostFuelConsumption() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("CanPostFuelConsumption")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("CanPostFuelConsumption", value)
+        End Set
+    End Property
+
+    Public Property CanPostTransportVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("CanPostTransportVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("CanPostTransportVoucher", value)
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Auditing flags, one per voucher kind, read by the CanAudit... filter functions in the
+    ''' same way.
+    ''' </summary>
+    Public Property AuditJournalVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("AuditJournalVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("AuditJournalVoucher", value)
+        End Set
+    End Property
+
+    Public Property AuditObligationVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("AuditObligationVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("AuditObligationVoucher", value)
+        End Set
+    End Property
+
+    Public Property AuditReceiptVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("AuditReceiptVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("AuditReceiptVoucher", value)
+        End Set
+    End Property
+
+    Public Property AuditPaymentVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("AuditPaymentVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("AuditPaymentVoucher", value)
+        End Set
+    End Property
+
+    Public Property AuditBankVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("AuditBankVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("AuditBankVoucher", value)
+        End Set
+    End Property
+
+    Public Property AuditDebitVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("AuditDebitVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("AuditDebitVoucher", value)
+        End Set
+    End Property
+
+    Public Property AuditCreditVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("AuditCreditVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("AuditCreditVoucher", value)
+        End Set
+    End Property
+
+    Public Property AuditSalesInvoiceVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("AuditSalesInvoiceVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("AuditSalesInvoiceVoucher", value)
+        End Set
+    End Property
+
+    Public Property AuditLoadingVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("AuditLoadingVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("AuditLoadingVoucher", value)
+        End Set
+    End Property
+
+    Public Property AuditComplexReceipt() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("AuditComplexReceipt")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("AuditComplexReceipt", value)
+        End Set
+    End Property
+
+    Public Property AuditComplexPayment() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("AuditComplexPayment")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("AuditComplexPayment", value)
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Inverting flags, one per voucher kind, read by the CanInvert... filter functions. They
+    ''' are separate from CanInvertVoucher, which adds InvertVoucherPermission.
+    ''' </summary>
+    Public Property CanInvertJournalVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("CanInvertJournalVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("CanInvertJournalVoucher", value)
+        End Set
+    End Property
+
+    Public Property CanInvertObligationVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("CanInvertObligationVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("CanInvertObligationVoucher", value)
+        End Set
+    End Property
+
+    Public Property CanInvertReceiptVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("CanInvertReceiptVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("CanInvertReceiptVoucher", value)
+        End Set
+    End Property
+
+    Public Property CanInvertPaymentVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("CanInvertPaymentVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("CanInvertPaymentVoucher", value)
+        End Set
+    End Property
+
+    Public Property CanInvertBankVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("CanInvertBankVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("CanInvertBankVoucher", value)
+        End Set
+    End Property
+
+    Public Property CanInvertDebitVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("CanInvertDebitVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("CanInvertDebitVoucher", value)
+        End Set
+    End Property
+
+    Public Property CanInvertCreditVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("CanInvertCreditVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("CanInvertCreditVoucher", value)
+        End Set
+    End Property
+
+    Public Property CanInvertSalesInvoiceVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("CanInvertSalesInvoiceVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("CanInvertSalesInvoiceVoucher", value)
+        End Set
+    End Property
+
+    Public Property CanInvertLoadingVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("CanInvertLoadingVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("CanInvertLoadingVoucher", value)
+        End Set
+    End Property
+
+    Public Property CanInvertComplexReceiptVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("CanInvertComplexReceiptVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("CanInvertComplexReceiptVoucher", value)
+        End Set
+    End Property
+
+    Public Property CanInvertComplexPaymentVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("CanInvertComplexPaymentVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("CanInvertComplexPaymentVoucher", value)
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Single rights, each read by the filter function or controller of the same purpose:
+    ''' CanEditItemPrice, ReceiptVoucherView, RevenueInvoiceView, TransferCancellationNote,
+    ''' AcceptCancellationNote, AcceptAgreementStatus, CanCancelRMISReceiptVoucher, the RMIS
+    ''' receipt voucher controller, and HR's CanCancelApprovedSalary.
+    ''' </summary>
+    Public Property CanEditItemPrice() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("CanEditItemPrice")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("CanEditItemPrice", value)
+        End Set
+    End Property
+
+    Public Property ReceiptVoucherViewPermission() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("ReceiptVoucherViewPermission")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("ReceiptVoucherViewPermission", value)
+        End Set
+    End Property
+
+    Public Property RevenueInvoiceViewPermission() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("RevenueInvoiceViewPermission")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("RevenueInvoiceViewPermission", value)
+        End Set
+    End Property
+
+    Public Property TransferCancellationNote() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("TransferCancellationNote")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("TransferCancellationNote", value)
+        End Set
+    End Property
+
+    Public Property AcceptCancellationNote() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("AcceptCancellationNote")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("AcceptCancellationNote", value)
+        End Set
+    End Property
+
+    Public Property AcceptAgreementStatusPermission() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("AcceptAgreementStatusPermission")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("AcceptAgreementStatusPermission", value)
+        End Set
+    End Property
+
+    Public Property cancelRMISReceiptVoucher() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("cancelRMISReceiptVoucher")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("cancelRMISReceiptVoucher", value)
+        End Set
+    End Property
+
+    Public Property CanCancelApprovedSalary() As Boolean
+        Get
+            Return GetPropertyValue(Of Boolean)("CanCancelApprovedSalary")
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("CanCancelApprovedSalary", value)
+        End Set
+    End Property
+
+    ''' <summary>
     ''' Rebuilt on every call, so it always reflects the current flags. Base role permissions
     ''' come first, then one permission per set flag, then the print and status operations from
     ''' custom type permissions.
