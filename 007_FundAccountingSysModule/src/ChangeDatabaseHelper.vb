@@ -15,6 +15,12 @@ Imports System.Configuration
 Public Class UpdaterConnectionString
     Public Shared ConnectionStr As String
     Public Shared DataBaseName As String
+    ''' <summary>
+    ''' The period the application runs in. The period picker stores the chosen row's text and
+    ''' activating a Period stores its Interval; both are converted to Integer on assignment.
+    ''' The balance reports and the CurrentPeriod() filter function read it back. 0 until set.
+    ''' </summary>
+    Public Shared RunPeriod As Integer
 End Class
 Public Class ChangeDatabaseHelper
     ''' <summary>

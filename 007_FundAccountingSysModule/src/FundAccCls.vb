@@ -299,6 +299,20 @@ Public Class TransportVoucherH : Inherits tblNoteHeader
         End Set
     End Property
 
+    ''' <summary>
+    ''' The period the voucher belongs to. UniqueVoucherManualNo compares it, as the Period
+    ''' column, with the period it is given, so manual numbers are unique within one period.
+    ''' </summary>
+    Dim _period As Long
+    Public Property Period() As Long
+        Get
+            Return _period
+        End Get
+        Set(ByVal value As Long)
+            SetPropertyValue(Of Long)("Period", _period, value)
+        End Set
+    End Property
+
     Public Property Obligation() As tblObligationsH
         Get
             Return _Obligation

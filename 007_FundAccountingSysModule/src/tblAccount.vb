@@ -127,6 +127,20 @@ Public Class tblAccount
     End Property
     Private _LoadingVoucher As Boolean = True
 
+    ''' <summary>
+    ''' When True, the trial balance leaves this account's lines out unless automatic
+    ''' transactions are shown. False or empty keeps them.
+    ''' </summary>
+    Public Property DontShowInReport() As Boolean
+        Get
+            Return _DontShowInReport
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue(Of Boolean)("DontShowInReport", _DontShowInReport, value)
+        End Set
+    End Property
+    Private _DontShowInReport As Boolean
+
     Public Property BankVocuher() As Boolean
         Get
             Return _BankVocuher

@@ -234,4 +234,34 @@ Public ReadOnly Property tblPaymentDs() As XPCollection(Of tblPaymentD)
             SetPropertyValue("SavingFundAccountNo", _savingFundAccountNo, value)
         End Set
     End Property
+
+    Private _businessObject As BusinessObject
+    ''' <summary>
+    ''' Other end of the one-to-one link with BusinessObject.tblBank. The setter keeps
+    ''' BusinessObject.tblBank pointing back at this bank, the same way that side does.
+    ''' </summary>
+    Public Property BusinessObject() As BusinessObject
+        Get
+            Return _businessObject
+        End Get
+        Set(ByVal value As BusinessObject)
+            Dim oldBusinessObject As BusinessObject = _businessObject
+            If oldBusinessObject Is value Then
+                Return
+            End If
+            _businessObject = value
+            ' While loading, only the field is set, and the other side is left untouched.
+            If IsLoading Then
+                Return
+            End If
+            ' The old object is detached only if it still points here.
+            If oldBusinessObject IsNot Nothing AndAlso oldBusinessObject.tblBank Is Me Then
+                oldBusinessObject.tblBank = Nothing
+            End If
+            If _businessObject IsNot Nothing Then
+                _businessObject.tblBank = Me
+            End If
+            OnChanged("BusinessObject")
+        End Set
+    End Property
 End Class

@@ -1224,6 +1224,19 @@ Public Class tblDataBaseDetail
         End Set
     End Property
 
+    ''' <summary>
+    ''' Set with Applied when a clearing voucher clears this line.
+    ''' </summary>
+    Dim _cleared As Boolean
+    Public Property Cleared() As Boolean
+        Get
+            Return _cleared
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("Cleared", _cleared, value)
+        End Set
+    End Property
+
     Public Property Treated() As Boolean
         Get
             Return _treated

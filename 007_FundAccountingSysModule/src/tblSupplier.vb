@@ -297,6 +297,20 @@ Partial Public Class tblSupplier
         End Set
     End Property
 
+    ''' <summary>
+    ''' Selling price agreed with this supplier. A transport voucher line takes it as its price
+    ''' when its landfill changes and this supplier is the voucher's municipality.
+    ''' </summary>
+    Dim _priceSell As Double
+    Public Property PriceSell() As Double
+        Get
+            Return _priceSell
+        End Get
+        Set(ByVal Value As Double)
+            SetPropertyValue("PriceSell", _priceSell, Value)
+        End Set
+    End Property
+
     Dim _supplierBankDetails As String
     Public Property SupplierBankDetails() As String
         Get
