@@ -103,6 +103,21 @@ Public Class tblAccountClassification
         End Get
 
     End Property
+
+    Private _foreignCurrencyValuationSetting As ForeignCurrencyValuationSetting
+    ''' <summary>
+    ''' Reference end of ForeignCurrencyValuationSetting.tblAccountClassifications: the
+    ''' valuation setting whose debit and credit accounts apply to this classification.
+    ''' </summary>
+    <Association("tblAccountClassifications-ForeignCurrencyValuationSetting")> _
+    Public Property ForeignCurrencyValuationSetting() As ForeignCurrencyValuationSetting
+        Get
+            Return _foreignCurrencyValuationSetting
+        End Get
+        Set(ByVal value As ForeignCurrencyValuationSetting)
+            SetPropertyValue(Of ForeignCurrencyValuationSetting)("ForeignCurrencyValuationSetting", _foreignCurrencyValuationSetting, value)
+        End Set
+    End Property
 End Class
 ''' <summary>
 ''' An account type. Its flags are plain stored booleans, and it owns the accounts and
@@ -545,6 +560,16 @@ Public Class tblActivity
         Set(ByVal value As tblActivitySub)
             SetPropertyValue(Of tblActivitySub)("tblActivitySub", _tblActivitySub, value)
         End Set
+    End Property
+
+    ''' <summary>
+    ''' Many-to-many end of PredefinedReportParameter.Activities.
+    ''' </summary>
+    <Association("Activities-PredefinedReportParameters")> _
+    Public ReadOnly Property PredefinedReportParameters() As XPCollection(Of PredefinedReportParameter)
+        Get
+            Return GetCollection(Of PredefinedReportParameter)("PredefinedReportParameters")
+        End Get
     End Property
 End Class
 

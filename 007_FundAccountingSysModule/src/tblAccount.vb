@@ -992,4 +992,119 @@ Public Class tblAccount
         End Get
     End Property
 
+    ''' <summary>
+    ''' Many-to-many ends of the account sets chosen in PredefinedReportParameter.Accounts.
+    ''' </summary>
+    <Association("Accounts-PredefinedReportParameters")> _
+    Public ReadOnly Property PredefinedReportParameters() As XPCollection(Of PredefinedReportParameter)
+        Get
+            Return GetCollection(Of PredefinedReportParameter)("PredefinedReportParameters")
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Many-to-many ends of the nine account lists of RevenueAccounts. Each list is its own
+    ''' association, so each has its own collection here, named like the list.
+    ''' </summary>
+    <Association("RevenueAccounts-RevenueAccounts")> _
+    Public ReadOnly Property RevenueAccounts() As XPCollection(Of RevenueAccounts)
+        Get
+            Return GetCollection(Of RevenueAccounts)("RevenueAccounts")
+        End Get
+    End Property
+
+    <Association("ExpensesAccounts-ExpensesAccounts")> _
+    Public ReadOnly Property ExpensesAccounts() As XPCollection(Of RevenueAccounts)
+        Get
+            Return GetCollection(Of RevenueAccounts)("ExpensesAccounts")
+        End Get
+    End Property
+
+    <Association("ProjectsAccounts-ProjectsAccounts")> _
+    Public ReadOnly Property ProjectsAccounts() As XPCollection(Of RevenueAccounts)
+        Get
+            Return GetCollection(Of RevenueAccounts)("ProjectsAccounts")
+        End Get
+    End Property
+
+    <Association("ExistingAccounts-ExistingAccounts")> _
+    Public ReadOnly Property ExistingAccounts() As XPCollection(Of RevenueAccounts)
+        Get
+            Return GetCollection(Of RevenueAccounts)("ExistingAccounts")
+        End Get
+    End Property
+
+    <Association("RequiredAccounts-RequiredAccounts")> _
+    Public ReadOnly Property RequiredAccounts() As XPCollection(Of RevenueAccounts)
+        Get
+            Return GetCollection(Of RevenueAccounts)("RequiredAccounts")
+        End Get
+    End Property
+
+    <Association("AssetsAccounts-AssetsAccounts")> _
+    Public ReadOnly Property AssetsAccounts() As XPCollection(Of RevenueAccounts)
+        Get
+            Return GetCollection(Of RevenueAccounts)("AssetsAccounts")
+        End Get
+    End Property
+
+    <Association("OtherAccounts-OtherAccounts")> _
+    Public ReadOnly Property OtherAccounts() As XPCollection(Of RevenueAccounts)
+        Get
+            Return GetCollection(Of RevenueAccounts)("OtherAccounts")
+        End Get
+    End Property
+
+    <Association("CashInBox-CashInBox")> _
+    Public ReadOnly Property CashInBox() As XPCollection(Of RevenueAccounts)
+        Get
+            Return GetCollection(Of RevenueAccounts)("CashInBox")
+        End Get
+    End Property
+
+    <Association("CashInBanks-CashInBanks")> _
+    Public ReadOnly Property CashInBanks() As XPCollection(Of RevenueAccounts)
+        Get
+            Return GetCollection(Of RevenueAccounts)("CashInBanks")
+        End Get
+    End Property
+
+    Private _operationalAccount As tblChangeofNetAssetsGeneralSettings
+    ''' <summary>
+    ''' Reference ends of the three account lists of tblChangeofNetAssetsGeneralSettings
+    ''' (OperationalAccounts, CapitalAccounts, NetOfAssestsInitialAccounts): an account set here
+    ''' is listed there.
+    ''' </summary>
+    <Association("OperationalAccounts-OperationalAccount")> _
+    Public Property OperationalAccount() As tblChangeofNetAssetsGeneralSettings
+        Get
+            Return _operationalAccount
+        End Get
+        Set(ByVal value As tblChangeofNetAssetsGeneralSettings)
+            SetPropertyValue("OperationalAccount", _operationalAccount, value)
+        End Set
+    End Property
+
+    Private _capitalAccount As tblChangeofNetAssetsGeneralSettings
+    <Association("CapitalAccounts-CapitalAccount")> _
+    Public Property CapitalAccount() As tblChangeofNetAssetsGeneralSettings
+        Get
+            Return _capitalAccount
+        End Get
+        Set(ByVal value As tblChangeofNetAssetsGeneralSettings)
+            SetPropertyValue("CapitalAccount", _capitalAccount, value)
+        End Set
+    End Property
+
+    Private _netOfAssestsInitialAccount As tblChangeofNetAssetsGeneralSettings
+    <Association("NetOfAssestsInitialAccounts-NetOfAssestsInitialAccount")> _
+    Public Property NetOfAssestsInitialAccount() As tblChangeofNetAssetsGeneralSettings
+        Get
+            Return _netOfAssestsInitialAccount
+        End Get
+        Set(ByVal value As tblChangeofNetAssetsGeneralSettings)
+            SetPropertyValue("NetOfAssestsInitialAccount", _netOfAssestsInitialAccount, value)
+        End Set
+    End Property
+
 End Class

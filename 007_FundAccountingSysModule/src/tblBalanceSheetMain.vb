@@ -122,4 +122,18 @@ Public Class tblBalanceSheetMain
             End If
         End Set
     End Property
+    Private _tblBalanceSheetHeader As tblBalanceSheetHeader
+    ''' <summary>
+    ''' Reference end of tblBalanceSheetHeader.tblBalanceSheetMain.
+    ''' </summary>
+    <Association("tblBalanceSheetMain-tblBalanceSheetHeader")> _
+    Public Property tblBalanceSheetHeader() As tblBalanceSheetHeader
+        Get
+            Return _tblBalanceSheetHeader
+        End Get
+        Set(ByVal value As tblBalanceSheetHeader)
+            SetPropertyValue("tblBalanceSheetHeader", _tblBalanceSheetHeader, value)
+        End Set
+    End Property
+
 End Class

@@ -244,4 +244,14 @@ Public Class tblCostCenter
             Return GetCollection(Of tblEmployee)("tblEmployees")
         End Get
     End Property
+    ''' <summary>
+    ''' Many-to-many end of PredefinedReportParameter.CostCenters.
+    ''' </summary>
+    <Association("CostCenters-PredefinedReportParameters")> _
+    Public ReadOnly Property PredefinedReportParameters() As XPCollection(Of PredefinedReportParameter)
+        Get
+            Return GetCollection(Of PredefinedReportParameter)("PredefinedReportParameters")
+        End Get
+    End Property
+
 End Class

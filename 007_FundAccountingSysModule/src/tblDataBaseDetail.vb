@@ -1318,4 +1318,14 @@ Public Class tblNoteHeader
     Public Sub New(ByVal session As Session)
         MyBase.New(session)
     End Sub
+
+    ''' <summary>
+    ''' Collection end of FileAttachement.NoteHeader: the files attached to this document.
+    ''' </summary>
+    <Association("NoteHeader-FileAttachement")> _
+    Public ReadOnly Property FileAttachements() As XPCollection(Of FileAttachement)
+        Get
+            Return GetCollection(Of FileAttachement)("FileAttachements")
+        End Get
+    End Property
 End Class

@@ -303,4 +303,14 @@ Public Class tblEmployee
     Private _tblActivity As tblActivity
     Private _tblCostCenter As tblCostCenter
     Private _tblProject As tblProject
+    ''' <summary>
+    ''' Many-to-many end of Period.tblEmployees.
+    ''' </summary>
+    <Association("tblEmployees-Periods")> _
+    Public ReadOnly Property Periods() As XPCollection(Of Period)
+        Get
+            Return GetCollection(Of Period)("Periods")
+        End Get
+    End Property
+
 End Class

@@ -298,4 +298,14 @@ Public Class tblFund
         End Get
     End Property
 
+    ''' <summary>
+    ''' Many-to-many end of PredefinedReportParameter.Funds.
+    ''' </summary>
+    <Association("Funds-PredefinedReportParameter")> _
+    Public ReadOnly Property PredefinedReportParameters() As XPCollection(Of PredefinedReportParameter)
+        Get
+            Return GetCollection(Of PredefinedReportParameter)("PredefinedReportParameters")
+        End Get
+    End Property
+
 End Class

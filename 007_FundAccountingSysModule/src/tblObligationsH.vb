@@ -1010,4 +1010,19 @@ Public Class tblObligationsH
     End Property
     '_E169
 
+    Private _fuelConsumption As FuelConsumption
+    ''' <summary>
+    ''' Reference end of FuelConsumption.Obligations: the fuel consumption document this
+    ''' obligation belongs to.
+    ''' </summary>
+    <Association("Obligations-FuelConsumption")> _
+    Public Property FuelConsumption() As FuelConsumption
+        Get
+            Return _fuelConsumption
+        End Get
+        Set(ByVal value As FuelConsumption)
+            SetPropertyValue("FuelConsumption", _fuelConsumption, value)
+        End Set
+    End Property
+
 End Class

@@ -283,4 +283,14 @@ Public Class tblProject
         End Set
     End Property
     Private _tblFund As tblFund
+    ''' <summary>
+    ''' Many-to-many end of PredefinedReportParameter.Projects.
+    ''' </summary>
+    <Association("Projects-PredefinedReportParameters")> _
+    Public ReadOnly Property PredefinedReportParameters() As XPCollection(Of PredefinedReportParameter)
+        Get
+            Return GetCollection(Of PredefinedReportParameter)("PredefinedReportParameters")
+        End Get
+    End Property
+
 End Class

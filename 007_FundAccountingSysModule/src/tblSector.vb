@@ -155,6 +155,16 @@ Partial Public Class tblSector
         End Set
     End Property
 
+    ''' <summary>
+    ''' Collection end of tblSectorAccount.tblSector.
+    ''' </summary>
+    <Association("SectorAccounts-tblSector")> _
+    Public ReadOnly Property SectorAccounts() As XPCollection(Of tblSectorAccount)
+        Get
+            Return GetCollection(Of tblSectorAccount)("SectorAccounts")
+        End Get
+    End Property
+
         
 End Class
 <DefaultClassOptions()> _
