@@ -354,7 +354,7 @@ Partial Class ctrDocStatus
                 ' from the database after the procedure has run.
                 View.ObjectSpace.ReloadObject(View.CurrentObject)
                 ' Any error from here on is swallowed by the empty Catch, including the
-                ' NullReferenceException when no DocsReports row matches. The committed posting
+                ' NullReferenceException when no ReportAll row matches. The committed posting
                 ' stays in place, and the user gets no report.
                 Try
 
@@ -372,7 +372,7 @@ Partial Class ctrDocStatus
                         If dr = DialogResult.Retry Then
                             ' Takes the default report for ReportType 14. The preview branch below
                             ' looks up the same type.
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 14, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 14, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             ' SerialNo is appended as a number. For example, SerialNo 57 gives
                             ' "SerialNo = 57", so the report shows only this voucher.
@@ -405,7 +405,7 @@ Partial Class ctrDocStatus
                                 End If
                             Next
                         ElseIf dr = DialogResult.Ignore Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 14, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 14, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblComplexReceiptH).SerialNo
                             Rep.CreateDocument()
@@ -454,7 +454,7 @@ Partial Class ctrDocStatus
                         If dr = DialogResult.Retry Then
                             ' The default report for ReportType 13 is used here and in the preview
                             ' branch.
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 13, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 13, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblComplexPaymentH).SerialNo
                             Rep.Tag = "PRINT"
@@ -473,7 +473,7 @@ Partial Class ctrDocStatus
                                 End If
                             Next
                         ElseIf dr = DialogResult.Ignore Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 13, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 13, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblComplexPaymentH).SerialNo
                             Rep.CreateDocument()
@@ -519,7 +519,7 @@ Partial Class ctrDocStatus
                         If dr = DialogResult.Retry Then
                             ' The default report for ReportType 5 is used for both print and
                             ' preview.
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 5, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 5, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblObligationsH).SerialNo
                             Rep.Tag = "PRINT"
@@ -538,7 +538,7 @@ Partial Class ctrDocStatus
                                 End If
                             Next
                         ElseIf dr = DialogResult.Ignore Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 5, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 5, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblObligationsH).SerialNo
                             Rep.CreateDocument()
@@ -581,7 +581,7 @@ Partial Class ctrDocStatus
                         If dr = DialogResult.Retry Then
                             ' The default report for ReportType 10 is used for both print and
                             ' preview.
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 10, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 10, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblSalesInvoiceH).SerialNo
                             Rep.Tag = "PRINT"
@@ -600,7 +600,7 @@ Partial Class ctrDocStatus
                                 End If
                             Next
                         ElseIf dr = DialogResult.Ignore Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 10, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 10, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblSalesInvoiceH).SerialNo
                             Rep.CreateDocument()
@@ -642,7 +642,7 @@ Partial Class ctrDocStatus
                         If dr = DialogResult.Retry Then
                             ' The default report for ReportType 6 is used for both print and
                             ' preview.
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 6, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 6, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblReceiptH).SerialNo
                             Rep.Tag = "PRINT"
@@ -661,7 +661,7 @@ Partial Class ctrDocStatus
                                 End If
                             Next
                         ElseIf dr = DialogResult.Ignore Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 6, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 6, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblReceiptH).SerialNo
                             Rep.CreateDocument()
@@ -708,7 +708,7 @@ Partial Class ctrDocStatus
                         If dr = DialogResult.Retry Then
                             ' The default report for ReportType 7 is used for both print and
                             ' preview.
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 7, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 7, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             ' CurrentObject was taken again from the view above, so this SerialNo
                             ' is the reloaded value.
@@ -731,7 +731,7 @@ Partial Class ctrDocStatus
                                 End If
                             Next
                         ElseIf dr = DialogResult.Ignore Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 7, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 7, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblPaymentH).SerialNo
                             Rep.CreateDocument()
@@ -786,7 +786,7 @@ Partial Class ctrDocStatus
                             ReportID = 4
                         End If
                         If dr = DialogResult.Retry Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", ReportID, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", ReportID, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblJournalVoucherH).SerialNo
                             Rep.Tag = "PRINT"
@@ -805,7 +805,7 @@ Partial Class ctrDocStatus
                                 End If
                             Next
                         ElseIf dr = DialogResult.Ignore Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", ReportID, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", ReportID, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblJournalVoucherH).SerialNo
                             Rep.CreateDocument()
@@ -847,7 +847,7 @@ Partial Class ctrDocStatus
                         If dr = DialogResult.Retry Then
                             ' The default report for ReportType 11 is used for both print and
                             ' preview.
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 11, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 11, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblDebtNoteH).SerialNo
                             Rep.Tag = "PRINT"
@@ -866,7 +866,7 @@ Partial Class ctrDocStatus
                                 End If
                             Next
                         ElseIf dr = DialogResult.Ignore Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 11, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 11, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblDebtNoteH).SerialNo
                             Rep.CreateDocument()
@@ -906,7 +906,7 @@ Partial Class ctrDocStatus
                         If dr = DialogResult.Retry Then
                             ' The default report for ReportType 12 is used for both print and
                             ' preview.
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 12, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 12, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblCreditNoteH).SerialNo
                             Rep.Tag = "PRINT"
@@ -925,7 +925,7 @@ Partial Class ctrDocStatus
                                 End If
                             Next
                         ElseIf dr = DialogResult.Ignore Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 12, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 12, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblCreditNoteH).SerialNo
                             Rep.CreateDocument()
@@ -964,7 +964,7 @@ Partial Class ctrDocStatus
                         If dr = DialogResult.Retry Then
                             ' The default report for ReportType 9 is used for both print and
                             ' preview.
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 9, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 9, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblBankVoucherH).SerialNo
                             Rep.Tag = "PRINT"
@@ -983,7 +983,7 @@ Partial Class ctrDocStatus
                                 End If
                             Next
                         ElseIf dr = DialogResult.Ignore Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 9, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 9, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblBankVoucherH).SerialNo
                             Rep.CreateDocument()
@@ -1216,7 +1216,7 @@ Partial Class ctrDocStatus
                         If dr = DialogResult.Retry Then
                             ' The default report for ReportType 14 is used, matching the update
                             ' handler.
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 14, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 14, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblComplexReceiptH).SerialNo
                             Rep.Tag = "PRINT"
@@ -1237,7 +1237,7 @@ Partial Class ctrDocStatus
                                 End If
                             Next
                         ElseIf dr = DialogResult.Ignore Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 14, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 14, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblComplexReceiptH).SerialNo
                             Rep.CreateDocument()
@@ -1281,7 +1281,7 @@ Partial Class ctrDocStatus
                         If dr = DialogResult.Retry Then
                             ' The default report for ReportType 13 is used for both print and
                             ' preview.
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 13, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 13, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblComplexPaymentH).SerialNo
                             Rep.Tag = "PRINT"
@@ -1300,7 +1300,7 @@ Partial Class ctrDocStatus
                                 End If
                             Next
                         ElseIf dr = DialogResult.Ignore Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 13, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 13, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblComplexPaymentH).SerialNo
                             Rep.CreateDocument()
@@ -1343,7 +1343,7 @@ Partial Class ctrDocStatus
                         Dim dr As DialogResult
                         dr = XtraMessageBox.Show("هل تريد طباعةالتقرير؟", "طباعة التقرير", MessageBoxButtons.AbortRetryIgnore, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                         If dr = DialogResult.Retry Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 5, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 5, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblObligationsH).SerialNo
                             Rep.Tag = "PRINT"
@@ -1362,7 +1362,7 @@ Partial Class ctrDocStatus
                                 End If
                             Next
                         ElseIf dr = DialogResult.Ignore Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 5, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 5, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblObligationsH).SerialNo
                             Rep.CreateDocument()
@@ -1403,7 +1403,7 @@ Partial Class ctrDocStatus
                         Dim dr As DialogResult
                         dr = XtraMessageBox.Show("هل تريد طباعةالتقرير؟", "طباعة التقرير", MessageBoxButtons.AbortRetryIgnore, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                         If dr = DialogResult.Retry Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 10, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 10, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblSalesInvoiceH).SerialNo
                             Rep.Tag = "PRINT"
@@ -1422,7 +1422,7 @@ Partial Class ctrDocStatus
                                 End If
                             Next
                         ElseIf dr = DialogResult.Ignore Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 10, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 10, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblSalesInvoiceH).SerialNo
                             Rep.CreateDocument()
@@ -1461,7 +1461,7 @@ Partial Class ctrDocStatus
                         Dim dr As DialogResult
                         dr = XtraMessageBox.Show("هل تريد طباعةالتقرير؟", "طباعة التقرير", MessageBoxButtons.AbortRetryIgnore, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                         If dr = DialogResult.Retry Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 6, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 6, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblReceiptH).SerialNo
                             Rep.Tag = "PRINT"
@@ -1480,7 +1480,7 @@ Partial Class ctrDocStatus
                                 End If
                             Next
                         ElseIf dr = DialogResult.Ignore Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 6, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 6, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblReceiptH).SerialNo
                             Rep.CreateDocument()
@@ -1532,7 +1532,7 @@ Partial Class ctrDocStatus
                             ReportID = 4
                         End If
                         If dr = DialogResult.Retry Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", ReportID, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", ReportID, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblJournalVoucherH).SerialNo
                             Rep.Tag = "PRINT"
@@ -1551,7 +1551,7 @@ Partial Class ctrDocStatus
                                 End If
                             Next
                         ElseIf dr = DialogResult.Ignore Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", ReportID, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", ReportID, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblJournalVoucherH).SerialNo
                             Rep.CreateDocument()
@@ -1591,7 +1591,7 @@ Partial Class ctrDocStatus
                         Dim dr As DialogResult
                         dr = XtraMessageBox.Show("هل تريد طباعةالتقرير؟", "طباعة التقرير", MessageBoxButtons.AbortRetryIgnore, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                         If dr = DialogResult.Retry Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 11, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 11, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblDebtNoteH).SerialNo
                             Rep.Tag = "PRINT"
@@ -1610,7 +1610,7 @@ Partial Class ctrDocStatus
                                 End If
                             Next
                         ElseIf dr = DialogResult.Ignore Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 11, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 11, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblDebtNoteH).SerialNo
                             Rep.CreateDocument()
@@ -1648,7 +1648,7 @@ Partial Class ctrDocStatus
                         Dim dr As DialogResult
                         dr = XtraMessageBox.Show("هل تريد طباعةالتقرير؟", "طباعة التقرير", MessageBoxButtons.AbortRetryIgnore, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                         If dr = DialogResult.Retry Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 12, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 12, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblCreditNoteH).SerialNo
                             Rep.Tag = "PRINT"
@@ -1667,7 +1667,7 @@ Partial Class ctrDocStatus
                                 End If
                             Next
                         ElseIf dr = DialogResult.Ignore Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 12, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 12, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblCreditNoteH).SerialNo
                             Rep.CreateDocument()
@@ -1704,7 +1704,7 @@ Partial Class ctrDocStatus
                         Dim dr As DialogResult
                         dr = XtraMessageBox.Show("هل تريد طباعةالتقرير؟", "طباعة التقرير", MessageBoxButtons.AbortRetryIgnore, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                         If dr = DialogResult.Retry Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 9, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 9, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblBankVoucherH).SerialNo
                             Rep.Tag = "PRINT"
@@ -1723,7 +1723,7 @@ Partial Class ctrDocStatus
                                 End If
                             Next
                         ElseIf dr = DialogResult.Ignore Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 9, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 9, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblBankVoucherH).SerialNo
                             Rep.CreateDocument()
@@ -1806,7 +1806,7 @@ Partial Class ctrDocStatus
                         Dim dr As DialogResult
                         dr = XtraMessageBox.Show("هل تريد طباعةالتقرير؟", "طباعة التقرير", MessageBoxButtons.AbortRetryIgnore, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                         If dr = DialogResult.Retry Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 7, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 7, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblPaymentH).SerialNo
                             Rep.Tag = "PRINT"
@@ -1826,7 +1826,7 @@ Partial Class ctrDocStatus
                                 End If
                             Next
                         ElseIf dr = DialogResult.Ignore Then
-                            Dim Report = ObjectSpace.FindObject(Of DocsReports)(CriteriaOperator.Parse("ReportType = ? AND IsDefault = ?", 7, True))
+                            Dim Report = ObjectSpace.FindObject(Of ReportAll)(CriteriaOperator.Parse("DocReportType = ? AND IsDefault = ?", 7, True))
                             Dim Rep As XafReport = CType(Report.LoadReport(ObjectSpace), XafReport)
                             Rep.FilterString = "SerialNo = " & CType(View.CurrentObject, tblPaymentH).SerialNo
                             Rep.CreateDocument()
