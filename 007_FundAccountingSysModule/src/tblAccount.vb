@@ -141,6 +141,20 @@ Public Class tblAccount
     End Property
     Private _DontShowInReport As Boolean
 
+    ''' <summary>
+    ''' Marks the intermediate account the revenue (RMIS) part posts its credit notes through;
+    ''' it looks the account up by this flag.
+    ''' </summary>
+    Public Property IntermediateAccountRMIS() As Boolean
+        Get
+            Return _IntermediateAccountRMIS
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue(Of Boolean)("IntermediateAccountRMIS", _IntermediateAccountRMIS, value)
+        End Set
+    End Property
+    Private _IntermediateAccountRMIS As Boolean
+
     Public Property BankVocuher() As Boolean
         Get
             Return _BankVocuher

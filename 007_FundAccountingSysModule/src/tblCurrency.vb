@@ -298,6 +298,30 @@ Partial Public Class tblCurrency
         End Set
     End Property
 
+    ''' <summary>
+    ''' Rate and default flag the revenue (RMIS) part uses, beside the HR and store pairs. Its
+    ''' invoices and notes take the currency marked RMISDefaultCurrency and its RMISCurrencyRate.
+    ''' </summary>
+    Private _rmisCurrencyRate As Double
+    Public Property RMISCurrencyRate() As Double
+        Get
+            Return _rmisCurrencyRate
+        End Get
+        Set(ByVal value As Double)
+            SetPropertyValue(Of Double)("RMISCurrencyRate", _rmisCurrencyRate, value)
+        End Set
+    End Property
+
+    Private _rmisDefaultCurrency As Boolean
+    Public Property RMISDefaultCurrency() As Boolean
+        Get
+            Return _rmisDefaultCurrency
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue(Of Boolean)("RMISDefaultCurrency", _rmisDefaultCurrency, value)
+        End Set
+    End Property
+
 End Class
 
 ''' <summary>

@@ -1199,4 +1199,19 @@ Public Class tblJournalVoucherD
 
     End Property
 
+    ''' <summary>
+    ''' True once this journal voucher line has been taken into an asset capitalization voucher. The
+    ''' asset lists offer only lines where it is False, and deleting the capitalization clears
+    ''' it again.
+    ''' </summary>
+    Private _selectedAssets As Boolean
+    Public Property SelectedAssets() As Boolean
+        Get
+            Return _selectedAssets
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue(Of Boolean)("SelectedAssets", _selectedAssets, value)
+        End Set
+    End Property
+
 End Class
