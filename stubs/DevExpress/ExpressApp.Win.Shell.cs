@@ -1,0 +1,879 @@
+// Stand-in for the Windows Forms templates and editors of the DevExpress application framework
+// (DevExpress.ExpressApp.Win windows, DevExpress.ExpressApp.Win.Editors), written from this
+// project's calls: a plain Windows Forms shell. The main window has a navigation list (one item per
+// navigable business class, grouped by module), the list view of the chosen class and a tool bar
+// with the actions of the active controllers; a detail view (an editor a property, references as
+// lookups) opens in its own window with Save; popups are modal dialogs with OK and Cancel; the
+// logon window asks for the logon parameters' string properties.
+using System;
+using System.Collections;
+using System.Collections.Generic;
+using System.ComponentModel;
+using System.Drawing;
+using System.Globalization;
+using System.Linq;
+using System.Reflection;
+using DevExpress.ExpressApp.Actions;
+using DevExpress.ExpressApp.DC;
+using DevExpress.ExpressApp.Editors;
+using DevExpress.ExpressApp.Model;
+using DevExpress.ExpressApp.SystemModule;
+using DevExpress.ExpressApp.Win.Editors;
+using DevExpress.ExpressApp.Win.Layout;
+using DevExpress.Persistent.Base;
+using WinForms = System.Windows.Forms;
+
+namespace DevExpress.ExpressApp.Win
+{
+    /// <summary>A window of the Windows Forms application: a frame shown in a form.</summary>
+    public partial class WinWindow : Window
+    {
+        WinForms.ToolStrip toolBar;
+        WinForms.Panel viewHost;
+        readonly List<Action> unsubscribe = new List<Action>();
+
+        public WinWindow(XafApplication application, TemplateContext context, IList<Controller> controllers, bool isMain)
+            : base(application, context, FilterControllers(controllers, isMain), isMain, true) { }
+
+        static IList<Controller> FilterControllers(IList<Controller> controllers, bool isMain)
+        {
+            var list = (controllers ?? new List<Controller>()).ToList();
+            if (!isMain) list.RemoveAll(c => c is ShowNavigationItemController);
+            return list;
+        }
+
+        public WinApplication App { get { return (WinApplication)Application; } }
+        /// <summary>The form that shows this window.</summary>
+        public WinForms.Form Form { get; private set; }
+
+        // ---- controllers ---------------------------------------------------------------------------
+        internal static bool IsActivated(Controller c) { return c.isActive && c.Active; }
+
+        /// <summary>Window controllers are active in the windows their TargetWindowType names.</summary>
+        void ActivateWindowControllers()
+        {
+            foreach (var wc in Controllers.OfType<WindowController>().ToList())
+            {
+                bool fits = wc.TargetWindowType == WindowType.Any || (wc.TargetWindowType == WindowType.Main) == IsMain;
+                wc.Active.SetItemValue("Window type", fits);
+                if (fits) Guard(wc.ActivateInternal);
+            }
+        }
+
+        void Guard(Action body)
+        {
+            try { body(); }
+            catch (Exception e) { App.HandleException(e); }
+        }
+
+        // ---- main window ---------------------------------------------------------------------------
+        ShowNavigationItemController navigation;
+        WinForms.TreeView navigationTree;
+
+        internal void ShowAsMain()
+        {
+            ActivateWindowControllers();
+            BuildNavigation();
+            var form = new WinForms.Form
+            {
+                Text = App.Title ?? App.ApplicationName ?? "",
+                Size = new Size(1000, 680),
+                StartPosition = WinForms.FormStartPosition.CenterScreen,
+            };
+            var split = new WinForms.SplitContainer { Dock = WinForms.DockStyle.Fill, SplitterDistance = 240 };
+            navigationTree = new WinForms.TreeView { Dock = WinForms.DockStyle.Fill, HideSelection = false };
+            navigationTree.AfterSelect += (s, e) =>
+            {
+                var item = e.Node == null ? null : e.Node.Tag as ChoiceActionItem;
+                if (item != null && item.Data is Type) Guard(() => ShowNavigationItem(item));
+            };
+            split.Panel1.Controls.Add(navigationTree);
+            BuildViewArea(split.Panel2, true);
+            form.Controls.Add(split);
+            FillNavigationTree();
+            AttachForm(form);
+            form.Show();
+            var first = navigationTree.Nodes.Cast<WinForms.TreeNode>().SelectMany(n => n.Nodes.Cast<WinForms.TreeNode>()).FirstOrDefault();
+            if (first != null) navigationTree.SelectedNode = first;
+        }
+
+        void AttachForm(WinForms.Form form)
+        {
+            Form = form;
+            Template = form;
+            RaiseTemplateChanged();
+            App.RegisterWindow(this);
+            form.FormClosed += (s, e) => { DetachView(); App.UnregisterWindow(this); };
+        }
+
+        /// <summary>The navigation items: a group a module, an item a navigable business class.</summary>
+        void BuildNavigation()
+        {
+            navigation = GetController<ShowNavigationItemController>();
+            if (navigation == null) { navigation = new ShowNavigationItemController(); RegisterController(navigation); }
+            var items = navigation.ShowNavigationItemAction.Items;
+            items.Clear();
+            var created = new List<ChoiceActionItem>();
+            foreach (var module in App.Modules)
+            {
+                var types = App.ExportedTypes.Where(t => App.FindModuleOf(t) == module && IsNavigable(t)).OrderBy(t => ClassCaption(t)).ToList();
+                if (types.Count == 0) continue;
+                string groupId = module.GetType().Name.EndsWith("Module") && module.GetType().Name.Length > 6 ? module.GetType().Name.Substring(0, module.GetType().Name.Length - 6) : module.GetType().Name;
+                var group = new ChoiceActionItem(groupId, groupId, null) { Model = new ModelView { Id = groupId, Caption = groupId } };
+                created.Add(group);
+                foreach (var t in types)
+                {
+                    string id = NavigationItemId(t), caption = ClassCaption(t), listViewId = App.FindListViewId(t);
+                    var classNode = new ModelView { Id = t.FullName, Name = t.FullName, TypeInfoType = t, Caption = caption };
+                    var listModel = new ModelView { Id = listViewId, Caption = caption, ModelClass = classNode };
+                    var item = new ChoiceActionItem(id, caption, t) { Model = new ModelView { Id = id, Caption = caption, View = listModel } };
+                    group.Items.Add(item);
+                    created.Add(item);
+                }
+                items.Add(group);
+            }
+            foreach (var item in created) Guard(() => navigation.RaiseNavigationItemCreated(item));
+            Guard(navigation.RaiseItemsInitialized);
+        }
+
+        static bool IsNavigable(Type t)
+        {
+            return !t.IsAbstract && (t.IsDefined(typeof(DefaultClassOptionsAttribute), false) || t.IsDefined(typeof(NavigationItemAttribute), false));
+        }
+
+        string NavigationItemId(Type t)
+        {
+            var s = App.Security as DevExpress.ExpressApp.Security.SecurityStrategyBase;
+            if (s != null && t == s.UserType) return "Users";
+            if (s != null && t == s.RoleType) return "Roles";
+            return App.FindListViewId(t);
+        }
+
+        internal static string ClassCaption(Type t)
+        {
+            var dn = (DisplayNameAttribute)Attribute.GetCustomAttribute(t, typeof(DisplayNameAttribute), true);
+            return dn != null && !string.IsNullOrEmpty(dn.DisplayName) ? dn.DisplayName : t.Name;
+        }
+
+        void FillNavigationTree()
+        {
+            navigationTree.BeginUpdate();
+            navigationTree.Nodes.Clear();
+            foreach (var group in navigation.ShowNavigationItemAction.Items.Where(i => i.Active && i.Enabled))
+            {
+                var children = group.Items.Where(i => i.Active && i.Enabled).ToList();
+                if (children.Count == 0) continue;
+                var node = new WinForms.TreeNode(group.Caption) { Tag = group };
+                foreach (var c in children) node.Nodes.Add(new WinForms.TreeNode(c.Caption) { Tag = c });
+                navigationTree.Nodes.Add(node);
+            }
+            navigationTree.ExpandAll();
+            navigationTree.EndUpdate();
+        }
+
+        /// <summary>Shows the list view of the navigation item's class in this window.</summary>
+        public void ShowNavigationItem(ChoiceActionItem item)
+        {
+            var type = item == null ? null : item.Data as Type;
+            if (type == null) return;
+            navigation.ShowNavigationItemAction.SelectedItem = item;
+            var os = App.CreateObjectSpace();
+            var lv = App.CreateListView(os, type, true);
+            var model = item.Model as ModelView;
+            if (model != null && model.View != null && !string.IsNullOrEmpty(model.View.Caption)) lv.Caption = model.View.Caption;
+            ShowView(lv, null);
+        }
+
+        // ---- views -----------------------------------------------------------------------------------
+        void BuildViewArea(WinForms.Control parent, bool withLogoff)
+        {
+            viewHost = new WinForms.Panel { Dock = WinForms.DockStyle.Fill };
+            toolBar = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden };
+            parent.Controls.Add(viewHost);
+            parent.Controls.Add(toolBar);
+            this.withLogoff = withLogoff;
+        }
+        bool withLogoff, withSave;
+
+        /// <summary>Puts the view in this window: the controllers are activated for it (Frame.SetView), its controls are created, the tool bar shows the actions.</summary>
+        public void ShowView(View view, Frame sourceFrame)
+        {
+            DetachView();
+            if (view.Application == null) view.Application = Application;
+            Guard(() => SetView(view, sourceFrame));
+            ActivateWindowControllers();
+            Guard(() => CreateViewControls(view));
+            var control = view.Control as WinForms.Control;
+            if (viewHost != null)
+            {
+                viewHost.Controls.Clear();
+                if (control != null) { control.Dock = WinForms.DockStyle.Fill; viewHost.Controls.Add(control); }
+            }
+            view.SelectionChanged += View_SelectionChanged;
+            view.CurrentObjectChanged += View_SelectionChanged;
+            if (Form != null && !IsMain) Form.Text = ViewCaption(view);
+            RebuildToolBar();
+            Guard(() => App.RaiseViewShown(new ViewShownEventArgs { TargetFrame = this, SourceFrame = sourceFrame }));
+        }
+
+        void DetachView()
+        {
+            var v = View;
+            if (v == null) return;
+            v.SelectionChanged -= View_SelectionChanged;
+            v.CurrentObjectChanged -= View_SelectionChanged;
+        }
+
+        void View_SelectionChanged(object sender, EventArgs e) { UpdateToolBarState(); }
+
+        static string ViewCaption(View view)
+        {
+            if (!string.IsNullOrEmpty(view.Caption)) return view.Caption;
+            var ov = view as ObjectView;
+            if (view is DetailView && view.CurrentObject != null) return ClassCaption(view.CurrentObject.GetType()) + " - " + view.CurrentObject;
+            return ov != null && ov.ObjectTypeInfo != null ? ClassCaption(ov.ObjectTypeInfo.Type) : view.Id;
+        }
+
+        void CreateViewControls(View view)
+        {
+            if (view.IsControlCreated) return;
+            var lv = view as ListView;
+            var dv = view as DetailView;
+            if (lv != null)
+            {
+                var editor = lv.Editor as GridListEditor;
+                if (editor == null) { editor = new GridListEditor(lv); lv.Editor = editor; }
+                editor.CreateControls();
+                editor.ProcessSelectedItem += (s, e) => Guard(() => ProcessCurrentObject(lv));
+                lv.Control = editor.Control;
+            }
+            else if (dv != null)
+            {
+                var layout = new WinLayoutManager();
+                dv.LayoutManager = layout;
+                if (dv.CurrentObject != null)
+                {
+                    var ti = dv.ObjectTypeInfo ?? XafTypesInfo.Instance.FindTypeInfo(dv.CurrentObject.GetType());
+                    foreach (var m in GridListEditor.VisibleMembers(ti, false))
+                    {
+                        if (dv.Items.OfType<PropertyEditor>().Any(p => p.PropertyName == m.Name)) continue;
+                        var pe = new WinPropertyEditor(ti.Type, m) { View = dv };
+                        dv.Items.Add(pe);
+                    }
+                }
+                foreach (var pe in dv.Items.OfType<WinPropertyEditor>()) pe.CreateControl(dv.ObjectSpace, dv.CurrentObject);
+                dv.Control = layout.LayoutControls(dv.Items);
+            }
+            else view.Control = new WinForms.Label { Text = view.Caption ?? view.Id, Dock = WinForms.DockStyle.Fill };
+            view.CreateControls();
+        }
+
+        /// <summary>Opens the list view's current object (the project's CustomProcessSelectedItem handler may take over): its detail view in a new window.</summary>
+        public void ProcessCurrentObject(ListView lv)
+        {
+            var pc = GetController<ListViewProcessCurrentObjectController>();
+            if (pc != null && IsActivated(pc) && pc.RaiseCustomProcessSelectedItem()) return;
+            var obj = lv.CurrentObject;
+            if (obj == null) return;
+            var os = lv.IsRoot ? App.CreateObjectSpace() : lv.ObjectSpace;
+            object target = null;
+            try { target = os.GetObject(obj); } catch { }
+            if (target == null) { os = lv.ObjectSpace; target = obj; }
+            var dv = App.CreateDetailView(os, target, true);
+            App.ShowViewStrategy.ShowView(new ShowViewParameters { CreatedView = dv, TargetWindow = TargetWindow.Default }, new ShowViewSource(this, null));
+        }
+
+        // ---- child windows -------------------------------------------------------------------------
+        /// <summary>Shows the view in a new window with Save and the tool bar.</summary>
+        internal void ShowInNewWindow(View view, Frame sourceFrame)
+        {
+            var form = new WinForms.Form { Size = new Size(720, 560), StartPosition = WinForms.FormStartPosition.CenterParent, Text = ViewCaption(view) };
+            withSave = view is DetailView;
+            BuildViewArea(form, false);
+            ActivateWindowControllers();
+            AttachForm(form);
+            form.FormClosing += (s, e) =>
+            {
+                var os = View == null ? null : View.ObjectSpace;
+                if (!withSave || os == null || !os.IsModified || App.IsUnattended) return;
+                var r = WinForms.MessageBox.Show(form, "Do you want to save the changes?", form.Text, WinForms.MessageBoxButtons.YesNoCancel, WinForms.MessageBoxIcon.Question);
+                if (r == WinForms.DialogResult.Cancel) e.Cancel = true;
+                else if (r == WinForms.DialogResult.Yes && !Save()) e.Cancel = true;
+            };
+            ShowView(view, sourceFrame);
+            var owner = sourceFrame is WinWindow ? ((WinWindow)sourceFrame).Form : App.MainForm;
+            if (owner != null && !owner.IsDisposed) form.Show(owner); else form.Show();
+        }
+
+        /// <summary>Shows the view in a modal dialog with OK and Cancel.</summary>
+        internal bool ShowModal(View view, Frame sourceFrame, Action accept = null, Action cancel = null)
+        {
+            var form = new WinForms.Form
+            {
+                Size = new Size(640, 480), StartPosition = WinForms.FormStartPosition.CenterParent, Text = ViewCaption(view),
+                MinimizeBox = false, MaximizeBox = false, ShowInTaskbar = false,
+            };
+            var buttons = new WinForms.FlowLayoutPanel { Dock = WinForms.DockStyle.Bottom, FlowDirection = WinForms.FlowDirection.RightToLeft, Height = 40, Padding = new WinForms.Padding(6) };
+            var dc = Controllers.OfType<DialogController>().FirstOrDefault();
+            var ok = new WinForms.Button { Text = dc != null && dc.AcceptAction.Caption != null ? dc.AcceptAction.Caption : "OK", Width = 90 };
+            var cancelButton = new WinForms.Button { Text = dc != null && dc.CancelAction.Caption != null ? dc.CancelAction.Caption : "Cancel", Width = 90, DialogResult = WinForms.DialogResult.Cancel };
+            buttons.Controls.Add(cancelButton);
+            buttons.Controls.Add(ok);
+            form.CancelButton = cancelButton;
+            form.Controls.Add(buttons);
+            var area = new WinForms.Panel { Dock = WinForms.DockStyle.Fill };
+            form.Controls.Add(area);
+            area.BringToFront();
+            BuildViewArea(area, false);
+            AttachForm(form);
+            ShowView(view, sourceFrame);
+            bool accepted = false;
+            ok.Click += (s, e) =>
+            {
+                try
+                {
+                    if (accept != null) accept();
+                    else if (dc != null)
+                    {
+                        dc.AcceptAction.DoExecute();
+                        if (dc.SaveOnAccept && View is DetailView && View.ObjectSpace != null && View.ObjectSpace.IsModified) View.ObjectSpace.CommitChanges();
+                    }
+                    accepted = true;
+                    form.DialogResult = WinForms.DialogResult.OK;
+                    form.Close();
+                }
+                catch (Exception ex) { App.HandleException(ex); }
+            };
+            form.FormClosed += (s, e) =>
+            {
+                if (accepted) return;
+                Guard(() => { if (cancel != null) cancel(); else if (dc != null) dc.CancelAction.DoExecute(); });
+            };
+            if (App.IsUnattended) { form.Show(); return false; }
+            var owner = sourceFrame is WinWindow ? ((WinWindow)sourceFrame).Form : App.MainForm;
+            if (owner != null && !owner.IsDisposed) form.ShowDialog(owner); else form.ShowDialog();
+            RefreshViews();
+            return accepted;
+        }
+
+        internal void CloseForm()
+        {
+            if (Form != null && !Form.IsDisposed) { Form.Close(); if (!Form.IsDisposed) Form.Dispose(); }
+        }
+
+        /// <summary>Commits the view's object space; False (after showing why) when the commit fails.</summary>
+        public bool Save()
+        {
+            try
+            {
+                foreach (var pe in View is DetailView ? ((DetailView)View).Items.OfType<WinPropertyEditor>().ToList() : new List<WinPropertyEditor>()) pe.WriteValue();
+                if (View != null && View.ObjectSpace != null) View.ObjectSpace.CommitChanges();
+                RefreshViews();
+                return true;
+            }
+            catch (Exception e) { App.HandleException(e); return false; }
+        }
+
+        /// <summary>Reloads the list views of the open windows.</summary>
+        void RefreshViews()
+        {
+            foreach (var w in App.Windows)
+            {
+                var lv = w.View as ListView;
+                if (lv != null && lv.Editor != null) w.Guard(lv.Editor.Refresh);
+                var dv = w.View as DetailView;
+                if (dv != null) foreach (var pe in dv.Items.OfType<WinPropertyEditor>()) pe.ReadValue();
+                w.UpdateToolBarState();
+            }
+        }
+
+        // ---- tool bar ----------------------------------------------------------------------------------
+        readonly List<KeyValuePair<WinForms.ToolStripItem, ActionBase>> buttons = new List<KeyValuePair<WinForms.ToolStripItem, ActionBase>>();
+
+        /// <summary>The actions of the active controllers that fit the current view.</summary>
+        public IList<ActionBase> VisibleActions()
+        {
+            return Controllers.Where(IsActivated).SelectMany(c => c.Actions).Where(a => a.Active && Fits(a, View)).Distinct().ToList();
+        }
+
+        static bool Fits(ActionBase a, View view)
+        {
+            if (view == null) return a.TargetViewType == ViewType.Any && a.TargetObjectType == null && string.IsNullOrEmpty(a.TargetViewId);
+            if (a.TargetViewType == ViewType.DetailView && !(view is DetailView)) return false;
+            if (a.TargetViewType == ViewType.ListView && !(view is ListView)) return false;
+            if (a.TargetViewType == ViewType.DashboardView && !(view is DashboardView)) return false;
+            if (a.TargetViewNesting == Nesting.Root && !view.IsRoot) return false;
+            if (a.TargetViewNesting == Nesting.Nested && view.IsRoot) return false;
+            if (!string.IsNullOrEmpty(a.TargetViewId) && !a.TargetViewId.Split(';', ',').Any(id => id.Trim() == view.Id)) return false;
+            var ov = view as ObjectView;
+            if (a.TargetObjectType != null && (ov == null || ov.ObjectTypeInfo == null || !a.TargetObjectType.IsAssignableFrom(ov.ObjectTypeInfo.Type))) return false;
+            return true;
+        }
+
+        static bool SelectionAllows(ActionBase a, View view)
+        {
+            int n = view == null ? 0 : view.SelectedObjects.Count;
+            if (a.SelectionDependencyType == SelectionDependencyType.RequireSingleObject) return n == 1;
+            if (a.SelectionDependencyType == SelectionDependencyType.RequireMultipleObjects) return n >= 1;
+            return true;
+        }
+
+        void RebuildToolBar()
+        {
+            if (toolBar == null) return;
+            foreach (var u in unsubscribe) u();
+            unsubscribe.Clear();
+            buttons.Clear();
+            toolBar.Items.Clear();
+            if (withSave)
+            {
+                var save = new WinForms.ToolStripButton("Save");
+                save.Click += (s, e) => Save();
+                toolBar.Items.Add(save);
+                toolBar.Items.Add(new WinForms.ToolStripSeparator());
+            }
+            foreach (var a in Controllers.Where(IsActivated).SelectMany(c => c.Actions).Distinct())
+            {
+                EventHandler<EventArgs> changed = (s, e) => { if (toolBar != null && !toolBar.IsDisposed) toolBar.BeginInvokeIfNeeded(RebuildToolBar); };
+                var action = a;
+                action.Active.ResultValueChanged += changed;
+                action.Enabled.ResultValueChanged += changed;
+                unsubscribe.Add(() => { action.Active.ResultValueChanged -= changed; action.Enabled.ResultValueChanged -= changed; });
+                if (!a.Active || !Fits(a, View)) continue;
+                var item = CreateToolItem(a);
+                if (item == null) continue;
+                foreach (var i in item) { toolBar.Items.Add(i); buttons.Add(new KeyValuePair<WinForms.ToolStripItem, ActionBase>(i, a)); }
+            }
+            if (withLogoff && IsMain)
+            {
+                var logoff = new WinForms.ToolStripButton("Log Off") { Alignment = WinForms.ToolStripItemAlignment.Right };
+                logoff.Click += (s, e) => Guard(App.LogOff);
+                toolBar.Items.Add(logoff);
+            }
+            UpdateToolBarState();
+        }
+
+        internal void UpdateToolBarState()
+        {
+            foreach (var p in buttons) p.Key.Enabled = p.Value.Enabled && SelectionAllows(p.Value, View);
+        }
+
+        static string CaptionOf(ActionBase a) { return string.IsNullOrEmpty(a.Caption) ? a.Id : a.Caption; }
+
+        IEnumerable<WinForms.ToolStripItem> CreateToolItem(ActionBase a)
+        {
+            var tip = a.ToolTip;
+            if (a is SingleChoiceAction)
+            {
+                var sca = (SingleChoiceAction)a;
+                var dd = new WinForms.ToolStripDropDownButton(CaptionOf(a)) { ToolTipText = tip };
+                dd.DropDownOpening += (s, e) => { dd.DropDownItems.Clear(); AddChoiceItems(sca, dd.DropDownItems, sca.Items); };
+                AddChoiceItems(sca, dd.DropDownItems, sca.Items);
+                return new[] { dd };
+            }
+            if (a is ParametrizedAction)
+            {
+                var pa = (ParametrizedAction)a;
+                var box = new WinForms.ToolStripTextBox { ToolTipText = pa.NullValuePrompt ?? tip };
+                var go = new WinForms.ToolStripButton(CaptionOf(a)) { ToolTipText = tip };
+                Action run = () => Execute(a, () => pa.DoExecute(ConvertValue(box.Text, pa.ValueType)));
+                go.Click += (s, e) => run();
+                box.KeyDown += (s, e) => { if (e.KeyCode == WinForms.Keys.Enter) run(); };
+                return new WinForms.ToolStripItem[] { box, go };
+            }
+            var button = new WinForms.ToolStripButton(CaptionOf(a)) { ToolTipText = tip };
+            if (a is PopupWindowShowAction) button.Click += (s, e) => Execute(a, () => ShowPopupAction((PopupWindowShowAction)a));
+            else if (a is SimpleAction) button.Click += (s, e) => Execute(a, ((SimpleAction)a).DoExecute);
+            else return null;
+            return new[] { button };
+        }
+
+        void AddChoiceItems(SingleChoiceAction a, WinForms.ToolStripItemCollection target, IEnumerable<ChoiceActionItem> items)
+        {
+            foreach (var item in items.Where(i => i.Active))
+            {
+                var mi = new WinForms.ToolStripMenuItem(item.Caption ?? item.Id) { Enabled = item.Enabled };
+                var choice = item;
+                if (item.Items.Count > 0) AddChoiceItems(a, mi.DropDownItems, item.Items);
+                else mi.Click += (s, e) => Execute(a, () => a.DoExecute(choice));
+                target.Add(mi);
+            }
+        }
+
+        static object ConvertValue(string text, Type type)
+        {
+            if (type == null || type == typeof(string) || type == typeof(object)) return text;
+            if (string.IsNullOrEmpty(text)) return null;
+            var t = Nullable.GetUnderlyingType(type) ?? type;
+            return TypeDescriptor.GetConverter(t).ConvertFromString(null, CultureInfo.CurrentCulture, text);
+        }
+
+        /// <summary>Runs an action as its button does: confirmation, execution, errors shown, views refreshed.</summary>
+        public void Execute(ActionBase a, Action body)
+        {
+            if (!a.Enabled || !SelectionAllows(a, View)) return;
+            if (!string.IsNullOrEmpty(a.ConfirmationMessage) && !App.IsUnattended &&
+                WinForms.MessageBox.Show(Form, a.ConfirmationMessage, CaptionOf(a), WinForms.MessageBoxButtons.YesNo, WinForms.MessageBoxIcon.Question) != WinForms.DialogResult.Yes) return;
+            try { body(); }
+            catch (Exception e) { App.HandleException(e); }
+            if (Form != null && !Form.IsDisposed) RefreshViews();
+        }
+
+        /// <summary>PopupWindowShowAction: the controller gives the popup's view (ShowPopup); OK calls Accept with the popup window, Cancel calls DoCancel.</summary>
+        public void ShowPopupAction(PopupWindowShowAction a)
+        {
+            var args = a.ShowPopup();
+            if (args == null || args.View == null) return;
+            var controllers = App.CreateControllers(false);
+            if (args.DialogController != null) controllers.Add(args.DialogController);
+            var popup = new WinWindow(App, TemplateContext.PopupWindow, controllers, false);
+            popup.ShowModal(args.View, this, () => a.Accept(popup), a.DoCancel);
+        }
+    }
+
+    static class ToolStripExtensions
+    {
+        public static void BeginInvokeIfNeeded(this WinForms.Control c, Action a)
+        {
+            if (c.IsHandleCreated) c.BeginInvoke(a); else a();
+        }
+    }
+
+    /// <summary>The logon window: a text box for every public writable string property of the logon parameters.</summary>
+    public static class LogonForm
+    {
+        public static IEnumerable<PropertyInfo> Fields(object parameters)
+        {
+            return parameters.GetType().GetProperties(BindingFlags.Public | BindingFlags.Instance)
+                .Where(p => p.PropertyType == typeof(string) && p.CanRead && p.GetSetMethod() != null && p.GetIndexParameters().Length == 0)
+                .Where(p => { var b = (BrowsableAttribute)Attribute.GetCustomAttribute(p, typeof(BrowsableAttribute), true); return b == null || b.Browsable; })
+                .OrderBy(p => p.Name == "UserName" ? 0 : IsPassword(p) ? 1 : 2);
+        }
+        public static bool IsPassword(PropertyInfo p)
+        {
+            var a = (PasswordPropertyTextAttribute)Attribute.GetCustomAttribute(p, typeof(PasswordPropertyTextAttribute), true);
+            return (a != null && a.Password) || p.Name.IndexOf("Password", StringComparison.OrdinalIgnoreCase) >= 0;
+        }
+        static string[] PredefinedValues(PropertyInfo p)
+        {
+            foreach (ModelDefaultAttribute a in Attribute.GetCustomAttributes(p, typeof(ModelDefaultAttribute), true))
+                if (a.PropertyName == "PredefinedValues" && !string.IsNullOrEmpty(a.PropertyValue)) return a.PropertyValue.Split(';');
+            return null;
+        }
+
+        /// <summary>Shows the dialog; on OK the fields go back into the parameters.</summary>
+        public static bool Ask(WinApplication app, object parameters, string error)
+        {
+            using (var form = new WinForms.Form
+            {
+                Text = "Log On" + (string.IsNullOrEmpty(app.Title ?? app.ApplicationName) ? "" : " - " + (app.Title ?? app.ApplicationName)),
+                FormBorderStyle = WinForms.FormBorderStyle.FixedDialog, MinimizeBox = false, MaximizeBox = false,
+                StartPosition = WinForms.FormStartPosition.CenterScreen, ClientSize = new Size(380, 60), AutoSize = true,
+            })
+            {
+                var table = new WinForms.TableLayoutPanel { ColumnCount = 2, Dock = WinForms.DockStyle.Top, AutoSize = true, Padding = new WinForms.Padding(10) };
+                table.ColumnStyles.Add(new WinForms.ColumnStyle(WinForms.SizeType.AutoSize));
+                table.ColumnStyles.Add(new WinForms.ColumnStyle(WinForms.SizeType.Absolute, 240));
+                var editors = new List<KeyValuePair<PropertyInfo, WinForms.Control>>();
+                foreach (var p in Fields(parameters))
+                {
+                    WinForms.Control editor;
+                    var values = PredefinedValues(p);
+                    var value = (string)p.GetValue(parameters, null) ?? "";
+                    if (values != null)
+                    {
+                        var combo = new WinForms.ComboBox { DropDownStyle = WinForms.ComboBoxStyle.DropDown, Width = 230 };
+                        combo.Items.AddRange(values);
+                        combo.Text = value;
+                        editor = combo;
+                    }
+                    else editor = new WinForms.TextBox { Text = value, Width = 230, UseSystemPasswordChar = IsPassword(p) };
+                    editor.Name = p.Name;
+                    int row = table.RowCount++;
+                    table.Controls.Add(new WinForms.Label { Text = SplitWords(p.Name) + ":", AutoSize = true, Anchor = WinForms.AnchorStyles.Left, Margin = new WinForms.Padding(3, 7, 8, 3) }, 0, row);
+                    table.Controls.Add(editor, 1, row);
+                    editors.Add(new KeyValuePair<PropertyInfo, WinForms.Control>(p, editor));
+                }
+                var buttons = new WinForms.FlowLayoutPanel { Dock = WinForms.DockStyle.Top, FlowDirection = WinForms.FlowDirection.RightToLeft, AutoSize = true, Padding = new WinForms.Padding(8) };
+                var cancel = new WinForms.Button { Text = "Cancel", DialogResult = WinForms.DialogResult.Cancel, Width = 90 };
+                var ok = new WinForms.Button { Text = "Log On", DialogResult = WinForms.DialogResult.OK, Width = 90 };
+                buttons.Controls.Add(cancel);
+                buttons.Controls.Add(ok);
+                form.Controls.Add(buttons);
+                form.Controls.Add(table);
+                form.AcceptButton = ok;
+                form.CancelButton = cancel;
+                var focus = editors.FirstOrDefault(e => string.IsNullOrEmpty(e.Value.Text)).Value ?? (editors.Count > 0 ? editors[0].Value : null);
+                if (focus != null) form.Shown += (s, e) => focus.Focus();
+                if (form.ShowDialog() != WinForms.DialogResult.OK) return false;
+                foreach (var e in editors) e.Key.SetValue(parameters, e.Value.Text, null);
+                return true;
+            }
+        }
+
+        internal static string SplitWords(string name)
+        {
+            var sb = new System.Text.StringBuilder();
+            for (int i = 0; i < name.Length; i++)
+            {
+                if (i > 0 && char.IsUpper(name[i]) && !char.IsUpper(name[i - 1])) sb.Append(' ');
+                sb.Append(name[i]);
+            }
+            return sb.ToString();
+        }
+    }
+}
+
+namespace DevExpress.ExpressApp.Win.Editors
+{
+    /// <summary>The list editor of a list view: a grid over the objects the view's object space gives.</summary>
+    public partial class GridListEditor : ListEditor
+    {
+        public GridListEditor() { }
+        public GridListEditor(ListView listView) { ListView = listView; }
+        public ListView ListView { get; set; }
+        /// <summary>The grid's view, when the grid control has one (the project formats its columns).</summary>
+        public object GridView { get; set; }
+        public WinForms.DataGridView Grid { get { return Control as WinForms.DataGridView; } }
+        public event EventHandler ProcessSelectedItem;
+        List<IMemberInfo> members = new List<IMemberInfo>();
+
+        /// <summary>The members shown: visible, not the ORM's own, not collections in lists.</summary>
+        public static IEnumerable<IMemberInfo> VisibleMembers(ITypeInfo typeInfo, bool forList)
+        {
+            if (typeInfo == null) yield break;
+            foreach (var m in typeInfo.Members)
+            {
+                var mi = m as DevExpress.ExpressApp.DC.MemberInfo;
+                if (mi != null)
+                {
+                    if (mi.Property.GetIndexParameters().Length > 0) continue;
+                    var ns = mi.Property.DeclaringType.Namespace ?? "";
+                    if (ns.StartsWith("DevExpress.Xpo")) continue;
+                }
+                if (!m.IsVisible || m.Name == "Oid" || m.Name == "This") continue;
+                if (m.IsList || typeof(IEnumerable).IsAssignableFrom(m.MemberType) && m.MemberType != typeof(string) && m.MemberType != typeof(byte[])) continue;
+                if (forList) { var a = m.FindAttribute<VisibleInListViewAttribute>(); if (a != null && !a.Value) continue; }
+                else { var a = m.FindAttribute<VisibleInDetailViewAttribute>(); if (a != null && !a.Value) continue; }
+                yield return m;
+            }
+        }
+
+        Type ObjectType { get { return ListView != null && ListView.ObjectTypeInfo != null ? ListView.ObjectTypeInfo.Type : ListView != null && ListView.CollectionSource != null ? ListView.CollectionSource.ObjectTypeInfoType : null; } }
+
+        public virtual void CreateControls()
+        {
+            var grid = new WinForms.DataGridView
+            {
+                ReadOnly = true, AllowUserToAddRows = false, AllowUserToDeleteRows = false, AutoGenerateColumns = false,
+                SelectionMode = WinForms.DataGridViewSelectionMode.FullRowSelect, MultiSelect = true, RowHeadersVisible = false,
+                Dock = WinForms.DockStyle.Fill, BackgroundColor = SystemColors.Window,
+                AutoSizeColumnsMode = WinForms.DataGridViewAutoSizeColumnsMode.DisplayedCells,
+            };
+            var ti = ListView == null ? null : ListView.ObjectTypeInfo ?? XafTypesInfo.Instance.FindTypeInfo(ObjectType);
+            members = VisibleMembers(ti, true).ToList();
+            foreach (var m in members)
+            {
+                var t = Nullable.GetUnderlyingType(m.MemberType) ?? m.MemberType;
+                WinForms.DataGridViewColumn col = t == typeof(bool) ? (WinForms.DataGridViewColumn)new WinForms.DataGridViewCheckBoxColumn() : new WinForms.DataGridViewTextBoxColumn();
+                col.Name = m.Name;
+                col.HeaderText = m.DisplayName ?? m.Name;
+                col.DataPropertyName = m.Name;
+                col.ValueType = m.MemberType;
+                if (t == typeof(decimal) || t == typeof(double) || t == typeof(float)) col.DefaultCellStyle.Format = "N2";
+                grid.Columns.Add(col);
+            }
+            grid.DataError += (s, e) => { e.ThrowException = false; };
+            grid.SelectionChanged += (s, e) => OnSelectionChanged();
+            grid.CellDoubleClick += (s, e) => { if (e.RowIndex >= 0) RaiseProcessSelectedItem(); };
+            grid.KeyDown += (s, e) => { if (e.KeyCode == WinForms.Keys.Enter) { e.Handled = true; RaiseProcessSelectedItem(); } };
+            Control = grid;
+            Refresh();
+        }
+
+        void RaiseProcessSelectedItem() { if (ProcessSelectedItem != null) ProcessSelectedItem(this, EventArgs.Empty); }
+
+        /// <summary>The objects of the view: the collection source's criteria through its object space.</summary>
+        public virtual IList LoadObjects()
+        {
+            var type = ObjectType;
+            var os = ListView == null ? null : ListView.ObjectSpace;
+            if (type == null || os == null) return new ArrayList();
+            var cs = ListView.CollectionSource;
+            var own = cs == null ? null : cs.List;
+            if (own != null) return own;
+            var criteria = cs == null ? null : cs.Criteria.Values.Where(c => !ReferenceEquals(c, null)).ToArray();
+            DevExpress.Data.Filtering.CriteriaOperator combined = criteria == null || criteria.Length == 0 ? null : criteria.Length == 1 ? criteria[0] : DevExpress.Data.Filtering.CriteriaOperator.And(criteria);
+            return os.GetObjects(type, combined) ?? new ArrayList();
+        }
+
+        bool refreshing;
+        public override void Refresh()
+        {
+            var grid = Grid;
+            if (grid == null) return;
+            refreshing = true;
+            try
+            {
+                var type = ObjectType ?? typeof(object);
+                var list = (IList)Activator.CreateInstance(typeof(BindingList<>).MakeGenericType(type));
+                foreach (var o in LoadObjects()) if (o != null && type.IsInstanceOfType(o)) list.Add(o);
+                grid.DataSource = list;
+            }
+            finally { refreshing = false; }
+            OnSelectionChanged();
+        }
+
+        void OnSelectionChanged()
+        {
+            var grid = Grid;
+            if (grid == null || refreshing) return;
+            var selected = new ArrayList();
+            foreach (WinForms.DataGridViewRow r in grid.SelectedRows) if (r.DataBoundItem != null) selected.Add(r.DataBoundItem);
+            if (selected.Count == 0 && grid.CurrentRow != null && grid.CurrentRow.DataBoundItem != null) selected.Add(grid.CurrentRow.DataBoundItem);
+            SelectedObjects = selected;
+            FocusedObject = grid.CurrentRow == null ? null : grid.CurrentRow.DataBoundItem;
+            if (ListView != null) ListView.SetSelection(selected);
+        }
+    }
+
+    /// <summary>A property editor of a detail view: the control for the member's type, read from and written to the current object.</summary>
+    public partial class WinPropertyEditor : PropertyEditor
+    {
+        IObjectSpace objectSpace;
+        bool reading;
+        public WinPropertyEditor(Type objectType, IMemberInfo member) : base(objectType, null)
+        {
+            MemberInfo = member;
+            PropertyName = member.Name;
+            Id = member.Name;
+            Caption = member.DisplayName ?? member.Name;
+            AllowEdit = !member.IsReadOnly;
+        }
+
+        public Type ValueType { get { return Nullable.GetUnderlyingType(MemberInfo.MemberType) ?? MemberInfo.MemberType; } }
+        bool IsNullable { get { return !MemberInfo.MemberType.IsValueType || Nullable.GetUnderlyingType(MemberInfo.MemberType) != null; } }
+
+        public void CreateControl(IObjectSpace objectSpace, object currentObject)
+        {
+            this.objectSpace = objectSpace;
+            CurrentObject = currentObject;
+            var t = ValueType;
+            WinForms.Control c;
+            if (t == typeof(bool)) c = new BooleanEdit();
+            else if (t.IsEnum) { var e = new EnumEdit(); e.Items.AddRange(Enum.GetValues(t).Cast<object>().ToArray()); c = e; }
+            else if (t == typeof(DateTime)) c = new DateTimeEdit();
+            else if (t == typeof(int) || t == typeof(long) || t == typeof(short) || t == typeof(byte)) c = new IntegerEdit();
+            else if (t == typeof(double) || t == typeof(float)) c = new DoubleEdit();
+            else if (t == typeof(decimal)) c = new DecimalEdit();
+            else if (typeof(DevExpress.Xpo.PersistentBase).IsAssignableFrom(t)) c = new LookupEdit();
+            else c = new StringEdit();
+            c.Name = PropertyName + "(" + ((IXafEditControl)c).EditorTypeName + ")";
+            c.Enabled = AllowEdit;
+            if (c is StringEdit && !(t == typeof(string))) ((StringEdit)c).ReadOnly = true;
+            Control = c;
+            ReadValue();
+            c.Validated += (s, e) => WriteValue();
+            if (c is WinForms.ComboBox) ((WinForms.ComboBox)c).SelectionChangeCommitted += (s, e) => WriteValue();
+            if (c is WinForms.CheckBox) ((WinForms.CheckBox)c).CheckedChanged += (s, e) => WriteValue();
+            if (c is WinForms.DateTimePicker) ((WinForms.DateTimePicker)c).ValueChanged += (s, e) => WriteValue();
+            RaiseControlCreated();
+        }
+
+        public override void ReadValue()
+        {
+            var c = Control as WinForms.Control;
+            if (c == null || CurrentObject == null) return;
+            reading = true;
+            try
+            {
+                object v = null;
+                try { v = MemberInfo.GetValue(CurrentObject); } catch { }
+                PropertyValue = v;
+                if (c is LookupEdit)
+                {
+                    var l = (LookupEdit)c;
+                    l.Items.Clear();
+                    l.Items.Add(LookupEdit.Empty);
+                    IList objects = null;
+                    try { objects = objectSpace == null ? null : objectSpace.GetObjects(ValueType); } catch { }
+                    if (objects != null) foreach (var o in objects) l.Items.Add(o);
+                    if (v != null && !l.Items.Contains(v)) l.Items.Add(v);
+                    l.SelectedItem = v ?? LookupEdit.Empty;
+                }
+                else if (c is EnumEdit) ((EnumEdit)c).SelectedItem = v;
+                else if (c is BooleanEdit) ((BooleanEdit)c).Checked = v is bool && (bool)v;
+                else if (c is DateTimeEdit)
+                {
+                    var d = (DateTimeEdit)c;
+                    if (v is DateTime && (DateTime)v >= d.MinDate && (DateTime)v <= d.MaxDate) { d.Value = (DateTime)v; d.Checked = true; }
+                    else d.Checked = false;
+                }
+                else c.Text = v == null ? "" : v is IFormattable ? ((IFormattable)v).ToString(v is decimal || v is double || v is float ? "N2" : null, CultureInfo.CurrentCulture) : v.ToString();
+            }
+            finally { reading = false; }
+        }
+
+        public override void WriteValue()
+        {
+            var c = Control as WinForms.Control;
+            if (reading || c == null || CurrentObject == null || !AllowEdit || MemberInfo.IsReadOnly) return;
+            object v;
+            var t = ValueType;
+            if (c is LookupEdit) { var s = ((LookupEdit)c).SelectedItem; v = s == LookupEdit.Empty ? null : s; }
+            else if (c is EnumEdit) v = ((EnumEdit)c).SelectedItem;
+            else if (c is BooleanEdit) v = ((BooleanEdit)c).Checked;
+            else if (c is DateTimeEdit) { var d = (DateTimeEdit)c; v = d.Checked ? (object)d.Value : IsNullable ? null : (object)DateTime.MinValue; }
+            else if (c is StringEdit) { if (t != typeof(string)) return; v = c.Text; }
+            else
+            {
+                var text = c.Text.Trim();
+                if (text.Length == 0) v = IsNullable ? null : Activator.CreateInstance(t);
+                else
+                {
+                    try { v = Convert.ChangeType(decimal.Parse(text, NumberStyles.Any, CultureInfo.CurrentCulture), t, CultureInfo.CurrentCulture); }
+                    catch { ReadValue(); return; }
+                }
+            }
+            object old = null;
+            try { old = MemberInfo.GetValue(CurrentObject); } catch { }
+            if (Equals(old, v)) return;
+            MemberInfo.SetValue(CurrentObject, v);
+            PropertyValue = v;
+            if (objectSpace != null)
+            {
+                objectSpace.SetModified(CurrentObject);
+                var xos = objectSpace as DevExpress.ExpressApp.Xpo.XPObjectSpace;
+                if (xos != null) xos.RaiseObjectChanged(CurrentObject, PropertyName, old, v);
+            }
+            if (View is DetailView)
+                foreach (var pe in ((DetailView)View).Items.OfType<WinPropertyEditor>()) if (pe != this) pe.ReadValue();
+        }
+    }
+
+    /// <summary>The editor controls: EditorTypeName names the kind of editor.</summary>
+    public interface IXafEditControl { string EditorTypeName { get; } }
+    public partial class StringEdit : WinForms.TextBox, IXafEditControl { public virtual string EditorTypeName { get { return "StringEdit"; } } }
+    public partial class IntegerEdit : WinForms.TextBox, IXafEditControl { public IntegerEdit() { TextAlign = WinForms.HorizontalAlignment.Right; } public virtual string EditorTypeName { get { return "IntegerEdit"; } } }
+    public partial class DoubleEdit : WinForms.TextBox, IXafEditControl { public DoubleEdit() { TextAlign = WinForms.HorizontalAlignment.Right; } public virtual string EditorTypeName { get { return "DoubleEdit"; } } }
+    public partial class DecimalEdit : WinForms.TextBox, IXafEditControl { public DecimalEdit() { TextAlign = WinForms.HorizontalAlignment.Right; } public virtual string EditorTypeName { get { return "DecimalEdit"; } } }
+    public partial class BooleanEdit : WinForms.CheckBox, IXafEditControl { public virtual string EditorTypeName { get { return "BooleanEdit"; } } }
+    public partial class DateTimeEdit : WinForms.DateTimePicker, IXafEditControl
+    {
+        public DateTimeEdit() { ShowCheckBox = true; Format = WinForms.DateTimePickerFormat.Short; }
+        public virtual string EditorTypeName { get { return "DateTimeEdit"; } }
+    }
+    public partial class EnumEdit : WinForms.ComboBox, IXafEditControl
+    {
+        public EnumEdit() { DropDownStyle = WinForms.ComboBoxStyle.DropDownList; }
+        public virtual string EditorTypeName { get { return "EnumEdit"; } }
+    }
+    /// <summary>A reference: the objects of the member's class to choose from.</summary>
+    public partial class LookupEdit : WinForms.ComboBox, IXafEditControl
+    {
+        internal static readonly object Empty = new EmptyItem();
+        sealed class EmptyItem { public override string ToString() { return ""; } }
+        public LookupEdit() { DropDownStyle = WinForms.ComboBoxStyle.DropDownList; }
+        public virtual string EditorTypeName { get { return "LookupEdit"; } }
+    }
+}
