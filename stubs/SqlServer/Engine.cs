@@ -1,0 +1,873 @@
+// Stand-in for SQL Server written for this project: runs T-SQL statements against
+// one SQLite file per catalog (variables, IF/WHILE, transactions, USE, EXEC, BACKUP).
+using System;
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using System.Text;
+using Microsoft.Data.Sqlite;
+using SQLitePCL;
+
+namespace SqlServerStandIn
+{
+    sealed class Ctx
+    {
+        public TokenWriter W;
+        public Dictionary<string, object> Params;
+        public bool InProc;
+        public bool Stop;
+    }
+
+    sealed partial class Session
+    {
+        string _db;
+        SqliteConnection _conn;
+        sqlite3 _h;
+        readonly Dictionary<string, object> _vars = new Dictionary<string, object>(StringComparer.OrdinalIgnoreCase);
+        int _tranCount;
+        long _tranId;
+        static long _nextTranId = 1;
+        readonly List<string> _savepoints = new List<string>();
+        bool _noCount;
+        long _rowCount;
+
+        public bool InTransaction => _tranCount > 0;
+
+        // ---------------------------------------------------------------- catalogs
+
+        static string FileNameFor(string name)
+        {
+            var sb = new StringBuilder();
+            foreach (char c in name) sb.Append(char.IsLetterOrDigit(c) || c == '_' || c == '-' || c == '.' ? c : '_');
+            return sb.ToString();
+        }
+
+        string PathFor(string db)
+        {
+            Directory.CreateDirectory(_dataDir);
+            string want = FileNameFor(db);
+            foreach (var f in Directory.GetFiles(_dataDir, "*.db"))
+                if (string.Equals(Path.GetFileNameWithoutExtension(f), want, StringComparison.OrdinalIgnoreCase)) return f;
+            return Path.Combine(_dataDir, want + ".db");
+        }
+
+        void UseDatabase(string name)
+        {
+            name = Functions.ObjName(name);
+            if (_conn != null && string.Equals(name, _db, StringComparison.OrdinalIgnoreCase)) return;
+            if (InTransaction) throw new SqlError(3902, "The stand-in cannot change the database inside a transaction.");
+            var conn = OpenCatalog(name);
+            CloseDb();
+            _conn = conn;
+            _h = conn.Handle;
+            _db = name;
+            string path = PathFor(name);
+            _db = Path.GetFileNameWithoutExtension(path).Equals(FileNameFor(name), StringComparison.OrdinalIgnoreCase) ? name : name;
+        }
+
+        SqliteConnection OpenCatalog(string name)
+        {
+            string path = PathFor(name);
+            var conn = new SqliteConnection(new SqliteConnectionStringBuilder { DataSource = path, Pooling = false, Mode = SqliteOpenMode.ReadWriteCreate }.ToString());
+            conn.Open();
+            var h = conn.Handle;
+            raw.sqlite3_busy_timeout(h, 30000);
+            ExecRaw(h, "PRAGMA journal_mode=WAL");
+            ExecRaw(h, "PRAGMA synchronous=NORMAL");
+            string dbName = name;
+            Functions.Register(conn, () => dbName, () => _user, () => _host);
+            foreach (var v in CatalogViews) ExecRaw(h, v);
+            ExecRaw(h, "CREATE TEMP TABLE IF NOT EXISTS sys_databases(name TEXT COLLATE NOCASE, database_id INT)");
+            ExecRaw(h, "DELETE FROM temp.sys_databases");
+            int id = 1;
+            foreach (var f in Directory.GetFiles(_dataDir, "*.db").OrderBy(x => x))
+                ExecRaw(h, "INSERT INTO temp.sys_databases VALUES ('" + Path.GetFileNameWithoutExtension(f).Replace("'", "''") + "', " + (id++) + ")");
+            return conn;
+        }
+
+        static readonly string[] CatalogViews =
+        {
+            "CREATE TEMP VIEW IF NOT EXISTS information_schema_tables AS SELECT db_name() AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, name COLLATE NOCASE AS TABLE_NAME, CASE type WHEN 'view' THEN 'VIEW' ELSE 'BASE TABLE' END AS TABLE_TYPE FROM main.sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite\\_%' ESCAPE '\\'",
+            "CREATE TEMP VIEW IF NOT EXISTS information_schema_columns AS SELECT db_name() AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, m.name COLLATE NOCASE AS TABLE_NAME, p.name COLLATE NOCASE AS COLUMN_NAME, p.cid + 1 AS ORDINAL_POSITION, p.dflt_value AS COLUMN_DEFAULT, CASE WHEN p.\"notnull\" OR p.pk THEN 'NO' ELSE 'YES' END AS IS_NULLABLE, tsql_typename(p.type) AS DATA_TYPE, tsql_charlen(p.type) AS CHARACTER_MAXIMUM_LENGTH, tsql_numprec(p.type) AS NUMERIC_PRECISION, tsql_numscale(p.type) AS NUMERIC_SCALE, NULL AS DATETIME_PRECISION, NULL AS CHARACTER_SET_NAME, NULL AS COLLATION_NAME FROM main.sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type IN ('table','view') AND m.name NOT LIKE 'sqlite\\_%' ESCAPE '\\'",
+            "CREATE TEMP VIEW IF NOT EXISTS information_schema_views AS SELECT db_name() AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, name COLLATE NOCASE AS TABLE_NAME, sql AS VIEW_DEFINITION FROM main.sqlite_master WHERE type = 'view'",
+            "CREATE TEMP VIEW IF NOT EXISTS information_schema_routines AS SELECT NULL AS SPECIFIC_CATALOG, NULL AS SPECIFIC_SCHEMA, NULL AS SPECIFIC_NAME, NULL AS ROUTINE_CATALOG, NULL AS ROUTINE_SCHEMA, NULL AS ROUTINE_NAME, NULL AS ROUTINE_TYPE, NULL AS ROUTINE_DEFINITION WHERE 0",
+            "CREATE TEMP VIEW IF NOT EXISTS information_schema_schemata AS SELECT db_name() AS CATALOG_NAME, 'dbo' AS SCHEMA_NAME, 'dbo' AS SCHEMA_OWNER",
+            "CREATE TEMP VIEW IF NOT EXISTS information_schema_table_constraints AS SELECT db_name() AS CONSTRAINT_CATALOG, 'dbo' AS CONSTRAINT_SCHEMA, 'PK_' || m.name AS CONSTRAINT_NAME, db_name() AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, m.name COLLATE NOCASE AS TABLE_NAME, 'PRIMARY KEY' AS CONSTRAINT_TYPE FROM main.sqlite_master m WHERE m.type = 'table' AND EXISTS (SELECT 1 FROM pragma_table_info(m.name) p WHERE p.pk > 0)",
+            "CREATE TEMP VIEW IF NOT EXISTS information_schema_key_column_usage AS SELECT db_name() AS CONSTRAINT_CATALOG, 'dbo' AS CONSTRAINT_SCHEMA, 'PK_' || m.name AS CONSTRAINT_NAME, db_name() AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, m.name COLLATE NOCASE AS TABLE_NAME, p.name COLLATE NOCASE AS COLUMN_NAME, p.pk AS ORDINAL_POSITION FROM main.sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type = 'table' AND p.pk > 0",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_tables AS SELECT name COLLATE NOCASE AS name, tsql_objid(name) AS object_id, 1 AS schema_id, 0 AS principal_id, 'U' AS type, 'USER_TABLE' AS type_desc, 0 AS is_ms_shipped, 0 AS parent_object_id FROM main.sqlite_master WHERE type = 'table' AND name NOT LIKE 'sqlite\\_%' ESCAPE '\\'",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_views AS SELECT name COLLATE NOCASE AS name, tsql_objid(name) AS object_id, 1 AS schema_id, 'V' AS type, 'VIEW' AS type_desc, 0 AS is_ms_shipped FROM main.sqlite_master WHERE type = 'view'",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_objects AS SELECT name COLLATE NOCASE AS name, tsql_objid(name) AS object_id, 1 AS schema_id, CASE type WHEN 'view' THEN 'V' ELSE 'U' END AS type, CASE type WHEN 'view' THEN 'VIEW' ELSE 'USER_TABLE' END AS type_desc, 0 AS parent_object_id, 0 AS is_ms_shipped FROM main.sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite\\_%' ESCAPE '\\'",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_all_objects AS SELECT * FROM sys_objects",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_columns AS SELECT tsql_objid(m.name) AS object_id, p.name COLLATE NOCASE AS name, p.cid + 1 AS column_id, tsql_typeid(p.type) AS system_type_id, tsql_typeid(p.type) AS user_type_id, tsql_collength(p.type) AS max_length, ifnull(tsql_numprec(p.type),0) AS precision, ifnull(tsql_numscale(p.type),0) AS scale, CASE WHEN p.\"notnull\" OR p.pk THEN 0 ELSE 1 END AS is_nullable, 0 AS is_identity, 0 AS is_computed FROM main.sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type IN ('table','view')",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_indexes AS SELECT tsql_objid(tbl_name) AS object_id, name COLLATE NOCASE AS name, tsql_objid(name) % 1000 + 2 AS index_id, 2 AS type, CASE WHEN sql LIKE 'CREATE UNIQUE%' THEN 1 ELSE 0 END AS is_unique, 0 AS is_primary_key FROM main.sqlite_master WHERE type = 'index' AND sql IS NOT NULL",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_schemas AS SELECT 'dbo' AS name, 1 AS schema_id UNION ALL SELECT 'sys', 4",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_procedures AS SELECT NULL AS name, NULL AS object_id, NULL AS type WHERE 0",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_triggers AS SELECT NULL AS name, NULL AS object_id, NULL AS parent_id WHERE 0",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_foreign_keys AS SELECT NULL AS name, NULL AS object_id, NULL AS parent_object_id, NULL AS referenced_object_id WHERE 0",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_sysobjects AS SELECT name COLLATE NOCASE AS name, tsql_objid(name) AS id, CASE type WHEN 'view' THEN 'V' ELSE 'U' END AS xtype, CASE type WHEN 'view' THEN 'V' ELSE 'U' END AS type, 1 AS uid, 0 AS parent_obj, NULL AS crdate FROM main.sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite\\_%' ESCAPE '\\'",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_syscolumns AS SELECT tsql_objid(m.name) AS id, p.name COLLATE NOCASE AS name, p.cid + 1 AS colid, tsql_typeid(p.type) AS xtype, tsql_collength(p.type) AS length, CASE WHEN p.\"notnull\" OR p.pk THEN 0 ELSE 1 END AS isnullable FROM main.sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type IN ('table','view')",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_sysindexes AS SELECT tsql_objid(tbl_name) AS id, name COLLATE NOCASE AS name, 2 AS indid FROM main.sqlite_master WHERE type = 'index'",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_sysdatabases AS SELECT name, database_id AS dbid FROM temp.sys_databases",
+        };
+
+        static void ExecRaw(sqlite3 h, string sql)
+        {
+            int rc = raw.sqlite3_exec(h, sql);
+            if (rc != raw.SQLITE_OK) throw new InvalidOperationException(raw.sqlite3_errmsg(h).utf8_to_string() + " in: " + sql);
+        }
+
+        void CloseDb()
+        {
+            if (_conn != null)
+            {
+                try { if (InTransaction) ExecRaw(_h, "ROLLBACK"); } catch { }
+                _tranCount = 0;
+                _conn.Dispose();
+                _conn = null; _h = null;
+            }
+        }
+
+        void ResetConnection()
+        {
+            if (InTransaction) { try { ExecRaw(_h, "ROLLBACK"); } catch { } _tranCount = 0; _savepoints.Clear(); }
+            _vars.Clear();
+            _noCount = false;
+            _prepared.Clear();
+            if (!string.Equals(_db, _loginDb, StringComparison.OrdinalIgnoreCase)) { try { UseDatabase(_loginDb); } catch { } }
+        }
+
+        // ---------------------------------------------------------------- transactions
+
+        byte[] TranBytes() => BitConverter.GetBytes(_tranId);
+
+        void BeginTran(TokenWriter w)
+        {
+            if (_tranCount == 0)
+            {
+                ExecRaw(_h, "BEGIN IMMEDIATE");
+                _tranId = System.Threading.Interlocked.Increment(ref _nextTranId);
+                _tranCount = 1;
+                _savepoints.Clear();
+                Tok.EnvChangeBytes(w, 8, TranBytes(), new byte[0]);
+            }
+            else _tranCount++;
+        }
+
+        void CommitTran(TokenWriter w)
+        {
+            if (_tranCount == 0) throw new SqlError(3902, "The COMMIT TRANSACTION request has no corresponding BEGIN TRANSACTION.");
+            if (_tranCount > 1) { _tranCount--; return; }
+            ExecRaw(_h, "COMMIT");
+            _tranCount = 0;
+            _savepoints.Clear();
+            Tok.EnvChangeBytes(w, 9, new byte[0], TranBytes());
+        }
+
+        void RollbackTran(TokenWriter w)
+        {
+            if (_tranCount == 0) throw new SqlError(3903, "The ROLLBACK TRANSACTION request has no corresponding BEGIN TRANSACTION.");
+            try { ExecRaw(_h, "ROLLBACK"); } catch { }
+            _tranCount = 0;
+            _savepoints.Clear();
+            Tok.EnvChangeBytes(w, 10, new byte[0], TranBytes());
+        }
+
+        void Savepoint(string name)
+        {
+            if (!InTransaction) throw new SqlError(628, "Cannot issue SAVE TRANSACTION when there is no active transaction.");
+            ExecRaw(_h, "SAVEPOINT \"" + name.Replace("\"", "\"\"") + "\"");
+            _savepoints.Add(name);
+        }
+
+        void RollbackToSavepoint(string name)
+        {
+            if (!_savepoints.Any(s => s.Equals(name, StringComparison.OrdinalIgnoreCase)))
+                throw new SqlError(6401, "Cannot roll back " + name + ". No transaction or savepoint of that name was found.");
+            ExecRaw(_h, "ROLLBACK TO \"" + name.Replace("\"", "\"\"") + "\"");
+        }
+
+        // ---------------------------------------------------------------- batches
+
+        bool RunBatch(string sql, Dictionary<string, object> pars, TokenWriter w, bool inProc)
+        {
+            var ctx = new Ctx { W = w, Params = pars ?? new Dictionary<string, object>(StringComparer.OrdinalIgnoreCase), InProc = inProc };
+            try
+            {
+                if (_conn == null) UseDatabase(_loginDb);
+                var stmts = new StatementParser(Lexer.Tokenize(sql)).ParseAll();
+                foreach (var s in stmts)
+                {
+                    Exec(s, ctx);
+                    if (ctx.Stop) break;
+                }
+                if (!inProc) Tok.Done(w, Tok.DoneTok, InTransaction ? Tok.DoneInXact : 0, 0, 0);
+                return true;
+            }
+            catch (Exception e)
+            {
+                var se = MapError(e);
+                if (Environment.GetEnvironmentVariable("SQLSTANDIN_TRACE") == "1") Console.Error.WriteLine("error " + se.Number + ": " + se.Message + "\n  in: " + sql);
+                Tok.Message(w, true, se.Number, se.State, se.Severity, se.Message, "localhost", "", 1);
+                Tok.Done(w, inProc ? Tok.DoneInProc : Tok.DoneTok, Tok.DoneError | (InTransaction ? Tok.DoneInXact : 0), 0, 0);
+                return false;
+            }
+        }
+
+        void StmtDone(Ctx ctx, int curCmd, long? rows)
+        {
+            int st = Tok.DoneMore;
+            if (rows.HasValue && !_noCount) st |= Tok.DoneCount;
+            if (InTransaction) st |= Tok.DoneInXact;
+            Tok.Done(ctx.W, ctx.InProc ? Tok.DoneInProc : Tok.DoneTok, st, curCmd, rows ?? 0);
+            if (rows.HasValue) _rowCount = rows.Value;
+        }
+
+        void Exec(Stmt s, Ctx ctx)
+        {
+            switch (s)
+            {
+                case BlockStmt b:
+                    foreach (var x in b.Body) { Exec(x, ctx); if (ctx.Stop) return; }
+                    break;
+                case IfStmt i:
+                    if (EvalCondition(i.Cond, ctx)) { if (i.Then != null) Exec(i.Then, ctx); }
+                    else if (i.Else != null) Exec(i.Else, ctx);
+                    break;
+                case WhileStmt wh:
+                    {
+                        int guard = 0;
+                        while (EvalCondition(wh.Cond, ctx))
+                        {
+                            if (++guard > 1000000) throw new SqlError(50000, "WHILE loop ran more than a million times in the stand-in.");
+                            if (wh.Body != null) Exec(wh.Body, ctx);
+                            if (ctx.Stop) return;
+                        }
+                        break;
+                    }
+                case SimpleStmt ss:
+                    ExecSimple(ss.Tokens, ctx);
+                    break;
+            }
+        }
+
+        bool EvalCondition(List<Token> cond, Ctx ctx)
+        {
+            var toks = new List<Token> { new Token(TK.Ident, "SELECT"), new Token(TK.Ident, "CASE"), new Token(TK.Ident, "WHEN") };
+            toks.AddRange(cond);
+            toks.Add(new Token(TK.Ident, "THEN")); toks.Add(new Token(TK.Num, "1")); toks.Add(new Token(TK.Ident, "ELSE")); toks.Add(new Token(TK.Num, "0")); toks.Add(new Token(TK.Ident, "END"));
+            var rs = Query(Rewriter.RewriteNodes(toks), ctx, out _);
+            return rs != null && rs.Rows.Count > 0 && Conv.ToLong(rs.Rows[0][0], out long l) && l != 0;
+        }
+
+        object EvalScalar(List<Token> expr, Ctx ctx)
+        {
+            if (expr.Count == 1 && expr[0].Kind == TK.Str) return expr[0].Text;
+            var toks = new List<Token> { new Token(TK.Ident, "SELECT") };
+            toks.AddRange(expr);
+            var rs = Query(Rewriter.RewriteNodes(toks), ctx, out _);
+            return rs != null && rs.Rows.Count > 0 ? rs.Rows[0][0] : null;
+        }
+
+        static int IndexAtDepth0(List<Token> toks, Func<Token, bool> pred, int start = 0)
+        {
+            int depth = 0;
+            for (int i = start; i < toks.Count; i++)
+            {
+                var t = toks[i];
+                if (t.Kind == TK.LParen) depth++;
+                else if (t.Kind == TK.RParen) depth--;
+                else if (depth == 0 && pred(t)) return i;
+            }
+            return -1;
+        }
+
+        static List<List<Token>> SplitTopCommas(List<Token> toks)
+        {
+            var res = new List<List<Token>>();
+            var cur = new List<Token>();
+            int depth = 0;
+            foreach (var t in toks)
+            {
+                if (t.Kind == TK.LParen) depth++;
+                if (t.Kind == TK.RParen) depth--;
+                if (depth == 0 && t.Kind == TK.Comma) { res.Add(cur); cur = new List<Token>(); continue; }
+                cur.Add(t);
+            }
+            if (cur.Count > 0) res.Add(cur);
+            return res;
+        }
+
+        void ExecSimple(List<Token> t, Ctx ctx)
+        {
+            if (t.Count == 0) return;
+            string k = t[0].Kind == TK.Ident ? t[0].Upper : "";
+            Token T(int i) => i < t.Count ? t[i] : null;
+            switch (k)
+            {
+                case "SELECT":
+                    if (T(1)?.Kind == TK.Var && T(2) != null && (T(2).IsOp("=") || T(2).IsOp("+=") || T(2).IsOp("-=")))
+                    { SelectAssign(t, ctx); return; }
+                    RunAndSend(t, ctx, 0xC1);
+                    return;
+                case "WITH":
+                    RunAndSend(t, ctx, 0xC1);
+                    return;
+                case "INSERT":
+                    {
+                        int ex = IndexAtDepth0(t, x => x.Is("EXEC") || x.Is("EXECUTE"));
+                        if (ex > 0) { ExecProc(t.Skip(ex).ToList(), ctx); return; }
+                        var toks = new List<Token>(t);
+                        if (!toks[1].Is("INTO")) toks.Insert(1, new Token(TK.Ident, "INTO"));
+                        RunAndSend(toks, ctx, 0xC3);
+                        return;
+                    }
+                case "UPDATE":
+                    RunAndSend(t, ctx, 0xC5);
+                    return;
+                case "DELETE":
+                    {
+                        var toks = new List<Token>(t);
+                        int p = 1;
+                        if (T(1)?.Is("TOP") == true) p = T(2)?.Kind == TK.LParen ? 5 : 3;
+                        if (p < toks.Count && !toks[p].Is("FROM")) toks.Insert(p, new Token(TK.Ident, "FROM"));
+                        RunAndSend(toks, ctx, 0xC4);
+                        return;
+                    }
+                case "TRUNCATE":
+                    {
+                        var toks = new List<Token> { new Token(TK.Ident, "DELETE"), new Token(TK.Ident, "FROM") };
+                        toks.AddRange(t.Skip(T(1)?.Is("TABLE") == true ? 2 : 1));
+                        RunAndSend(toks, ctx, 0xC4, true);
+                        return;
+                    }
+                case "CREATE": Create(t, ctx); return;
+                case "ALTER": Alter(t, ctx); return;
+                case "DROP": Drop(t, ctx); return;
+                case "SET": SetStmt(t, ctx); return;
+                case "DECLARE": Declare(t, ctx); return;
+                case "USE":
+                    {
+                        string name = string.Concat(t.Skip(1).Select(x => x.Text));
+                        string old = _db;
+                        UseDatabase(name);
+                        Tok.EnvChangeString(ctx.W, 1, _db, old ?? "");
+                        Tok.Message(ctx.W, false, 5701, 1, 0, "Changed database context to '" + _db + "'.", "localhost", "", 1);
+                        StmtDone(ctx, 0, null);
+                        return;
+                    }
+                case "BEGIN":
+                    if (T(1)?.Is("TRAN") == true || T(1)?.Is("TRANSACTION") == true || T(1)?.Is("DISTRIBUTED") == true) { BeginTran(ctx.W); StmtDone(ctx, 0, null); return; }
+                    StmtDone(ctx, 0, null);
+                    return;
+                case "COMMIT":
+                    CommitTran(ctx.W); StmtDone(ctx, 0, null); return;
+                case "ROLLBACK":
+                    {
+                        int p = 1;
+                        if (T(p)?.Is("TRAN") == true || T(p)?.Is("TRANSACTION") == true || T(p)?.Is("WORK") == true) p++;
+                        var name = T(p);
+                        if (name != null && (name.IsName || name.Kind == TK.Var) && InTransaction && _savepoints.Any(s => s.Equals(name.Text, StringComparison.OrdinalIgnoreCase)))
+                            RollbackToSavepoint(name.Text);
+                        else RollbackTran(ctx.W);
+                        StmtDone(ctx, 0, null);
+                        return;
+                    }
+                case "SAVE":
+                    {
+                        int p = 1;
+                        if (T(p)?.Is("TRAN") == true || T(p)?.Is("TRANSACTION") == true) p++;
+                        Savepoint(T(p)?.Text ?? "sp");
+                        StmtDone(ctx, 0, null);
+                        return;
+                    }
+                case "EXEC":
+                case "EXECUTE":
+                    ExecProc(t, ctx); return;
+                case "BACKUP": Backup(t, ctx); return;
+                case "RESTORE": throw new SqlError(3013, "RESTORE DATABASE is terminating abnormally: the SQL Server stand-in does not restore backups.");
+                case "PRINT":
+                    {
+                        var v = EvalScalar(t.Skip(1).ToList(), ctx);
+                        Tok.Message(ctx.W, false, 0, 1, 0, Conv.Text(v) ?? "", "localhost", "", 1);
+                        return;
+                    }
+                case "RAISERROR": RaisError(t, ctx); return;
+                case "THROW":
+                    {
+                        var args = SplitTopCommas(t.Skip(1).ToList());
+                        if (args.Count < 3) throw new SqlError(50000, "THROW");
+                        int num = (int)(Conv.ToLong(EvalScalar(args[0], ctx), out long n) ? n : 50000);
+                        throw new SqlError(num, Conv.Text(EvalScalar(args[1], ctx)), 16, (byte)(Conv.ToLong(EvalScalar(args[2], ctx), out long st) ? st : 1));
+                    }
+                case "RETURN": ctx.Stop = true; return;
+                case "GO": case "END": case "ELSE": case "BREAK": case "CONTINUE": return;
+                case "GRANT": case "DENY": case "REVOKE": case "DBCC": case "CHECKPOINT": case "WAITFOR":
+                    StmtDone(ctx, 0, null); return;
+                case "MERGE":
+                    throw new SqlError(50000, "MERGE is not supported by the SQL Server stand-in.");
+                default:
+                    if (t[0].Kind == TK.LParen) { RunAndSend(t, ctx, 0xC1); return; }
+                    throw new SqlError(102, "Incorrect syntax near '" + t[0].Text + "'.", 15);
+            }
+        }
+
+        // ---------------------------------------------------------------- statements
+
+        void RunAndSend(List<Token> toks, Ctx ctx, int curCmd, bool forceCount = false)
+        {
+            var nodes = Rewriter.RewriteNodes(toks);
+            var rs = Query(nodes, ctx, out long changes);
+            if (rs != null)
+            {
+                SendResult(ctx.W, rs);
+                StmtDone(ctx, 0xC1, rs.Rows.Count);
+            }
+            else StmtDone(ctx, curCmd, changes);
+        }
+
+        void SendResult(TokenWriter w, ResultSet rs)
+        {
+            Conv.WriteColMetadata(w, rs.Columns);
+            foreach (var row in rs.Rows) Conv.WriteRow(w, rs.Columns, row);
+        }
+
+        void SelectAssign(List<Token> t, Ctx ctx)
+        {
+            int from = IndexAtDepth0(t, x => x.Is("FROM") || x.Is("WHERE") || x.Is("ORDER") || x.Is("GROUP") || x.Is("UNION"), 1);
+            var list = from < 0 ? t.Skip(1).ToList() : t.Skip(1).Take(from - 1).ToList();
+            var items = SplitTopCommas(list);
+            var targets = new List<(string name, string op)>();
+            var q = new List<Token> { new Token(TK.Ident, "SELECT") };
+            for (int i = 0; i < items.Count; i++)
+            {
+                var it = items[i];
+                if (it.Count < 3 || it[0].Kind != TK.Var) throw new SqlError(141, "A SELECT statement that assigns a value to a variable must not be combined with data-retrieval operations.", 15);
+                targets.Add((it[0].Text, it[1].Text));
+                if (i > 0) q.Add(new Token(TK.Comma, ","));
+                q.Add(new Token(TK.LParen, "(")); q.AddRange(it.Skip(2)); q.Add(new Token(TK.RParen, ")"));
+            }
+            if (from >= 0) q.AddRange(t.Skip(from));
+            var rs = Query(Rewriter.RewriteNodes(q), ctx, out _);
+            if (rs != null && rs.Rows.Count > 0)
+            {
+                var row = rs.Rows[rs.Rows.Count - 1];
+                for (int i = 0; i < targets.Count; i++) Assign(targets[i].name, targets[i].op, row[i], ctx);
+            }
+            StmtDone(ctx, 0xC1, rs?.Rows.Count ?? 0);
+        }
+
+        void Assign(string name, string op, object value, Ctx ctx)
+        {
+            if (!_vars.ContainsKey(name) && !ctx.Params.ContainsKey(name)) throw new SqlError(137, "Must declare the scalar variable \"" + name + "\".", 15, 2);
+            if (op == "+=") value = Functions.Add(Lookup(name, ctx), value);
+            else if (op == "-=") value = Functions.Sub(Lookup(name, ctx), value);
+            if (ctx.Params.ContainsKey(name)) ctx.Params[name] = value; else _vars[name] = value;
+        }
+
+        object Lookup(string name, Ctx ctx)
+        {
+            if (name.Equals("@__rowcount", StringComparison.OrdinalIgnoreCase)) return _rowCount;
+            if (name.Equals("@__trancount", StringComparison.OrdinalIgnoreCase)) return (long)_tranCount;
+            if (ctx.Params.TryGetValue(name, out var v)) return v;
+            if (_vars.TryGetValue(name, out v)) return v;
+            throw new SqlError(137, "Must declare the scalar variable \"" + name + "\".", 15, 2);
+        }
+
+        void SetStmt(List<Token> t, Ctx ctx)
+        {
+            if (t.Count >= 3 && t[1].Kind == TK.Var && (t[2].IsOp("=") || t[2].IsOp("+=") || t[2].IsOp("-=")))
+            {
+                var v = EvalScalar(t.Skip(3).ToList(), ctx);
+                Assign(t[1].Text, t[2].Text, v, ctx);
+                StmtDone(ctx, 0, null);
+                return;
+            }
+            if (t.Count >= 3 && t[1].Is("NOCOUNT")) _noCount = t[2].Is("ON");
+            // DATEFORMAT, ANSI_*, QUOTED_IDENTIFIER, XACT_ABORT, TRANSACTION ISOLATION LEVEL, LANGUAGE, IDENTITY_INSERT...: accepted
+            StmtDone(ctx, 0, null);
+        }
+
+        void Declare(List<Token> t, Ctx ctx)
+        {
+            foreach (var item in SplitTopCommas(t.Skip(1).ToList()))
+            {
+                if (item.Count == 0) continue;
+                if (item[0].Kind != TK.Var)
+                {
+                    if (item.Count > 1 && item[1].Is("CURSOR")) throw new SqlError(50000, "Cursors are not supported by the SQL Server stand-in.");
+                    throw new SqlError(102, "Incorrect syntax near '" + item[0].Text + "'.", 15);
+                }
+                if (item.Count > 1 && item[1].Is("TABLE") || item.Count > 2 && item[1].Is("AS") && item[2].Is("TABLE"))
+                    throw new SqlError(50000, "Table variables are not supported by the SQL Server stand-in.");
+                int eq = item.FindIndex(x => x.IsOp("="));
+                object v = null;
+                if (eq > 0) v = EvalScalar(item.Skip(eq + 1).ToList(), ctx);
+                _vars[item[0].Text] = v;
+            }
+        }
+
+        void RaisError(List<Token> t, Ctx ctx)
+        {
+            var inner = t.Skip(1).ToList();
+            if (inner.Count > 0 && inner[0].Kind == TK.LParen && inner[inner.Count - 1].Kind == TK.RParen)
+            {
+                int wi = IndexAtDepth0(inner, x => x.Is("WITH"));
+                if (wi > 0) inner = inner.Take(wi).ToList();
+                inner = inner.Skip(1).Take(inner.Count - 2).ToList();
+            }
+            var args = SplitTopCommas(inner);
+            var vals = args.Select(a => EvalScalar(a, ctx)).ToList();
+            string msg = Conv.Text(vals.Count > 0 ? vals[0] : "") ?? "";
+            int number = 50000;
+            if (vals.Count > 0 && vals[0] is long l) { number = (int)l; msg = "Error " + l; }
+            int sev = vals.Count > 1 && Conv.ToLong(vals[1], out long s) ? (int)s : 16;
+            int state = vals.Count > 2 && Conv.ToLong(vals[2], out long st) ? (int)st : 1;
+            int ai = 3;
+            var sb = new StringBuilder();
+            for (int i = 0; i < msg.Length; i++)
+            {
+                if (msg[i] == '%' && i + 1 < msg.Length)
+                {
+                    int j = i + 1;
+                    while (j < msg.Length && "-+ 0#0123456789.lhI64".IndexOf(msg[j]) >= 0) j++;
+                    if (j < msg.Length && "disuxXoO".IndexOf(msg[j]) >= 0) { sb.Append(ai < vals.Count ? Conv.Text(vals[ai++]) : "(null)"); i = j; continue; }
+                    if (msg[i + 1] == '%') { sb.Append('%'); i++; continue; }
+                }
+                sb.Append(msg[i]);
+            }
+            if (sev >= 11) throw new SqlError(number, sb.ToString(), (byte)Math.Min(sev, 25), (byte)state);
+            Tok.Message(ctx.W, false, number, (byte)state, (byte)sev, sb.ToString(), "localhost", "", 1);
+        }
+
+        void ExecProc(List<Token> t, Ctx ctx)
+        {
+            int p = 1;
+            if (T(t, p)?.Kind == TK.Var && T(t, p + 1)?.IsOp("=") == true) p += 2;
+            if (T(t, p)?.Kind == TK.LParen)
+            {
+                // EXEC ('dynamic sql')
+                int close = t.FindLastIndex(x => x.Kind == TK.RParen);
+                var v = EvalScalar(t.Skip(p + 1).Take(close - p - 1).ToList(), ctx);
+                RunNested(Conv.Text(v) ?? "", ctx.Params, ctx);
+                return;
+            }
+            if (T(t, p)?.Kind == TK.Var)
+            {
+                var v = Lookup(t[p].Text, ctx);
+                RunNested(Conv.Text(v) ?? "", ctx.Params, ctx);
+                return;
+            }
+            var parts = new List<string>();
+            while (p < t.Count && (t[p].IsName || t[p].Kind == TK.Dot))
+            {
+                if (t[p].IsName) parts.Add(t[p].Text); else if (p + 1 < t.Count && t[p + 1].Kind == TK.Dot) parts.Add("");
+                p++;
+            }
+            string written = string.Join(".", parts);
+            string bare = parts.Count > 0 ? parts[parts.Count - 1] : "";
+            if (bare.Equals("sp_executesql", StringComparison.OrdinalIgnoreCase))
+            {
+                var args = SplitTopCommas(t.Skip(p).ToList());
+                if (args.Count == 0) throw new SqlError(201, "Procedure or function 'sp_executesql' expects parameter '@statement', which was not supplied.");
+                string sql = Conv.Text(EvalScalar(args[0], ctx)) ?? "";
+                string decl = args.Count > 1 ? Conv.Text(EvalScalar(args[1], ctx)) : null;
+                var declared = new List<string>();
+                if (decl != null) foreach (var tk in Lexer.Tokenize(decl)) if (tk.Kind == TK.Var) declared.Add(tk.Text);
+                var pars = new Dictionary<string, object>(StringComparer.OrdinalIgnoreCase);
+                foreach (var d in declared) pars[d] = null;
+                for (int i = 2; i < args.Count; i++)
+                {
+                    var a = args[i];
+                    if (a.Count >= 3 && a[0].Kind == TK.Var && a[1].IsOp("=")) pars[a[0].Text] = EvalScalar(a.Skip(2).Where(x => !x.Is("OUTPUT") && !x.Is("OUT")).ToList(), ctx);
+                    else if (i - 2 < declared.Count) pars[declared[i - 2]] = EvalScalar(a, ctx);
+                }
+                RunNested(sql, pars, ctx);
+                return;
+            }
+            throw new SqlError(2812, "Could not find stored procedure '" + written + "'.", 16, 62);
+        }
+
+        static Token T(List<Token> t, int i) => i < t.Count ? t[i] : null;
+
+        void RunNested(string sql, Dictionary<string, object> pars, Ctx outer)
+        {
+            var ctx = new Ctx { W = outer.W, Params = pars, InProc = outer.InProc };
+            foreach (var s in new StatementParser(Lexer.Tokenize(sql)).ParseAll())
+            {
+                Exec(s, ctx);
+                if (ctx.Stop) break;
+            }
+        }
+
+        void Backup(List<Token> t, Ctx ctx)
+        {
+            // BACKUP DATABASE name TO DISK = 'file' [, DISK = ...] [WITH ...]
+            int p = 1;
+            if (T(t, p)?.Is("DATABASE") == true || T(t, p)?.Is("LOG") == true) p++;
+            string dbName;
+            if (T(t, p)?.Kind == TK.Var) dbName = Conv.Text(Lookup(t[p].Text, ctx));
+            else dbName = T(t, p)?.Text ?? _db;
+            p++;
+            int to = IndexAtDepth0(t, x => x.Is("TO"), p);
+            if (to < 0) throw new SqlError(102, "Incorrect syntax near 'BACKUP'.", 15);
+            int eq = IndexAtDepth0(t, x => x.IsOp("="), to);
+            int end = IndexAtDepth0(t, x => x.Is("WITH") || x.Kind == TK.Comma, eq + 1);
+            var expr = t.Skip(eq + 1).Take((end < 0 ? t.Count : end) - eq - 1).ToList();
+            string file = Conv.Text(EvalScalar(expr, ctx));
+            if (string.IsNullOrEmpty(file)) throw new SqlError(3201, "Cannot open backup device ''. Operating system error 3(The system cannot find the path specified.).");
+            string path = file.Replace('\\', '/');
+            try
+            {
+                string dir = Path.GetDirectoryName(path);
+                if (!string.IsNullOrEmpty(dir)) Directory.CreateDirectory(dir);
+                if (File.Exists(path)) File.Delete(path);
+                SqliteConnection src = string.Equals(dbName, _db, StringComparison.OrdinalIgnoreCase) ? _conn : null;
+                bool own = false;
+                if (src == null)
+                {
+                    if (!File.Exists(PathFor(dbName))) throw new SqlError(911, "Database '" + dbName + "' does not exist. Make sure that the name is entered correctly.");
+                    src = OpenCatalog(dbName); own = true;
+                }
+                using (var dest = new SqliteConnection(new SqliteConnectionStringBuilder { DataSource = path, Pooling = false }.ToString()))
+                {
+                    dest.Open();
+                    src.BackupDatabase(dest);
+                }
+                if (own) src.Dispose();
+            }
+            catch (SqlError) { throw; }
+            catch (Exception e)
+            {
+                throw new SqlError(3201, "Cannot open backup device '" + file + "'. Operating system error (" + e.Message + ").");
+            }
+            long pages = File.Exists(path) ? new FileInfo(path).Length / 4096 : 0;
+            Tok.Message(ctx.W, false, 4035, 1, 0, "Processed " + pages + " pages for database '" + dbName + "', file '" + dbName + "' on file 1.", "localhost", "", 1);
+            Tok.Message(ctx.W, false, 3014, 1, 0, "BACKUP DATABASE successfully processed " + pages + " pages.", "localhost", "", 1);
+            StmtDone(ctx, 0, null);
+        }
+
+        // ---------------------------------------------------------------- running SQLite statements
+
+        ResultSet Query(List<Node> nodes, Ctx ctx, out long changes)
+        {
+            string sql = Rewriter.Emit(nodes);
+            return QuerySql(sql, ctx, out changes);
+        }
+
+        ResultSet QuerySql(string sql, Ctx ctx, out long changes)
+        {
+            if (Environment.GetEnvironmentVariable("SQLSTANDIN_TRACE") == "1") Console.Error.WriteLine("sqlite: " + sql);
+            changes = 0;
+            int rc = raw.sqlite3_prepare_v2(_h, sql, out sqlite3_stmt stmt);
+            if (rc != raw.SQLITE_OK) throw new SqliteException(raw.sqlite3_errmsg(_h).utf8_to_string(), rc);
+            using (stmt)
+            {
+                if (stmt == null || stmt.IsInvalid) return null;
+                int np = raw.sqlite3_bind_parameter_count(stmt);
+                for (int i = 1; i <= np; i++)
+                {
+                    string name = raw.sqlite3_bind_parameter_name(stmt, i).utf8_to_string();
+                    if (name == null) continue;
+                    Bind(stmt, i, Conv.ToSqlite(Lookup(name, ctx)));
+                }
+                int cols = raw.sqlite3_column_count(stmt);
+                ResultSet rs = null;
+                string[] decl = null;
+                if (cols > 0)
+                {
+                    rs = new ResultSet();
+                    decl = new string[cols];
+                    for (int c = 0; c < cols; c++)
+                    {
+                        decl[c] = raw.sqlite3_column_decltype(stmt, c).utf8_to_string();
+                        string name = raw.sqlite3_column_name(stmt, c).utf8_to_string() ?? "";
+                        if (decl[c] == null && !IsSimpleName(name)) name = "";
+                        rs.Columns.Add(new ResultColumn { Name = name });
+                    }
+                }
+                while (true)
+                {
+                    rc = raw.sqlite3_step(stmt);
+                    if (rc == raw.SQLITE_ROW)
+                    {
+                        if (rs == null) continue;
+                        var row = new object[cols];
+                        for (int c = 0; c < cols; c++)
+                        {
+                            switch (raw.sqlite3_column_type(stmt, c))
+                            {
+                                case raw.SQLITE_INTEGER: row[c] = raw.sqlite3_column_int64(stmt, c); break;
+                                case raw.SQLITE_FLOAT: row[c] = raw.sqlite3_column_double(stmt, c); break;
+                                case raw.SQLITE_TEXT: row[c] = raw.sqlite3_column_text(stmt, c).utf8_to_string(); break;
+                                case raw.SQLITE_BLOB: row[c] = raw.sqlite3_column_blob(stmt, c).ToArray(); break;
+                                default: row[c] = null; break;
+                            }
+                        }
+                        rs.Rows.Add(row);
+                        continue;
+                    }
+                    if (rc == raw.SQLITE_DONE) break;
+                    throw new SqliteException(raw.sqlite3_errmsg(_h).utf8_to_string(), rc);
+                }
+                if (rs != null) TypeColumns(rs, decl);
+                else changes = raw.sqlite3_changes(_h);
+                return rs;
+            }
+        }
+
+        static bool IsSimpleName(string s) => s.Length > 0 && s.All(c => char.IsLetterOrDigit(c) || c == '_' || c == ' ' || c == '#' || c == '$' || c == '@') && !s.Contains("  ");
+
+        static void Bind(sqlite3_stmt stmt, int i, object v)
+        {
+            switch (v)
+            {
+                case null: case DBNull _: raw.sqlite3_bind_null(stmt, i); break;
+                case long l: raw.sqlite3_bind_int64(stmt, i, l); break;
+                case double d: raw.sqlite3_bind_double(stmt, i, d); break;
+                case byte[] b: raw.sqlite3_bind_blob(stmt, i, b); break;
+                case string s: raw.sqlite3_bind_text(stmt, i, s); break;
+                default: raw.sqlite3_bind_text(stmt, i, Convert.ToString(v, System.Globalization.CultureInfo.InvariantCulture)); break;
+            }
+        }
+
+        static void TypeColumns(ResultSet rs, string[] decl)
+        {
+            for (int c = 0; c < rs.Columns.Count; c++)
+            {
+                var col = rs.Columns[c];
+                string d = decl[c];
+                if (d != null && TypeFromDecl(col, d)) { }
+                else InferType(col, rs.Rows, c);
+                if (col.Kind == ColKind.Int && rs.Rows.Any(r => r[c] is long l && (l > int.MaxValue || l < int.MinValue))) col.Kind = ColKind.BigInt;
+                if (col.Kind == ColKind.NVarChar && rs.Rows.Any(r => r[c] is string s && s.Length > 4000 || r[c] is byte[] b && b.Length > 8000)) col.Plp = true;
+                if (col.Kind == ColKind.VarBinary && rs.Rows.Any(r => r[c] is byte[] b && b.Length > 8000 || r[c] is string s && s.Length > 4000)) col.Plp = true;
+            }
+        }
+
+        static bool TypeFromDecl(ResultColumn col, string decl)
+        {
+            string d = decl.Trim().ToUpperInvariant();
+            int p = d.IndexOf('(');
+            string b = (p < 0 ? d : d.Substring(0, p)).Trim();
+            int sp = b.IndexOf(' ');
+            if (sp > 0 && b != "DOUBLE PRECISION") b = b.Substring(0, sp);
+            int a1 = -1, a2 = -1;
+            if (p >= 0)
+            {
+                var args = d.Substring(p + 1).TrimEnd(')', ' ').Split(',');
+                if (args.Length > 0) int.TryParse(args[0].Trim(), out a1);
+                if (args.Length > 1) int.TryParse(args[1].Trim(), out a2);
+            }
+            switch (b)
+            {
+                case "INT": case "INTEGER": case "MEDIUMINT": col.Kind = ColKind.Int; return true;
+                case "BIGINT": col.Kind = ColKind.BigInt; return true;
+                case "SMALLINT": col.Kind = ColKind.SmallInt; return true;
+                case "TINYINT": col.Kind = ColKind.TinyInt; return true;
+                case "BIT": case "BOOLEAN": col.Kind = ColKind.Bit; return true;
+                case "FLOAT": case "DOUBLE": case "DOUBLE PRECISION": col.Kind = ColKind.Float; return true;
+                case "REAL": col.Kind = ColKind.Real; return true;
+                case "MONEY": case "SMALLMONEY": col.Kind = ColKind.Money; return true;
+                case "DECIMAL": case "NUMERIC":
+                    col.Kind = ColKind.Decimal;
+                    col.Precision = (byte)(a1 > 0 && a1 <= 38 ? a1 : 18);
+                    col.Scale = (byte)(a2 >= 0 && a2 <= col.Precision ? a2 : 0);
+                    return true;
+                case "DATETIME": case "SMALLDATETIME": case "DATETIME2": case "DATETIMEOFFSET": col.Kind = ColKind.DateTime; return true;
+                case "DATE": col.Kind = ColKind.Date; return true;
+                case "UNIQUEIDENTIFIER": col.Kind = ColKind.Guid; return true;
+                case "VARBINARY": case "BINARY": case "IMAGE": case "BLOB": case "TIMESTAMP": case "ROWVERSION":
+                    col.Kind = ColKind.VarBinary; col.Plp = a1 == -1 && p >= 0 || b == "IMAGE"; return true;
+                case "NVARCHAR": case "VARCHAR": case "NCHAR": case "CHAR": case "NTEXT": case "TEXT": case "SYSNAME": case "XML": case "TIME": case "CLOB":
+                    col.Kind = ColKind.NVarChar; return true;
+            }
+            return false;
+        }
+
+        static void InferType(ResultColumn col, List<object[]> rows, int c)
+        {
+            bool anyLong = false, anyDouble = false, anyString = false, anyBlob = false, allDate = true, allGuid = true;
+            foreach (var r in rows)
+            {
+                switch (r[c])
+                {
+                    case null: break;
+                    case long _: anyLong = true; break;
+                    case double _: anyDouble = true; break;
+                    case string s: anyString = true; if (!Conv.IsCanonicalDate(s)) allDate = false; if (!Conv.IsCanonicalGuid(s)) allGuid = false; break;
+                    case byte[] _: anyBlob = true; break;
+                }
+            }
+            if (anyBlob && !anyString && !anyLong && !anyDouble) { col.Kind = ColKind.VarBinary; return; }
+            if (anyString && !anyLong && !anyDouble && !anyBlob)
+            {
+                col.Kind = allDate ? ColKind.DateTime : allGuid ? ColKind.Guid : ColKind.NVarChar;
+                return;
+            }
+            if (anyString || anyBlob) { col.Kind = ColKind.NVarChar; return; }
+            if (anyDouble) { col.Kind = ColKind.Float; return; }
+            if (anyLong) { col.Kind = ColKind.Int; return; }
+            col.Kind = ColKind.NVarChar;
+        }
+
+        // ---------------------------------------------------------------- errors
+
+        SqlError MapError(Exception e)
+        {
+            if (e is SqlError se) return se;
+            string m = e.Message ?? "";
+            if (e is SqliteException sx) m = StripPrefix(sx.Message);
+            string After(string prefix) => m.Substring(m.IndexOf(prefix, StringComparison.Ordinal) + prefix.Length).Trim();
+            string Unq(string s) { s = s.Trim(); if (s.Length > 1 && (s[0] == '"' || s[0] == '\'' || s[0] == '[')) s = s.Substring(1, s.Length - 2); return s; }
+            if (m.Contains("no such table:")) return new SqlError(208, "Invalid object name '" + Unq(After("no such table:")).Replace("main.", "") + "'.", 16, 1);
+            if (m.Contains("no such column:"))
+            {
+                string col = Unq(After("no such column:")); int dot = col.LastIndexOf('.'); if (dot >= 0) col = col.Substring(dot + 1);
+                return new SqlError(207, "Invalid column name '" + col + "'.", 16, 1);
+            }
+            if (m.Contains("has no column named"))
+            {
+                string col = Unq(After("has no column named")); return new SqlError(207, "Invalid column name '" + col + "'.", 16, 1);
+            }
+            if (m.Contains("UNIQUE constraint failed:"))
+            {
+                string what = After("UNIQUE constraint failed:"); string tbl = what.Split('.')[0];
+                return new SqlError(2627, "Violation of PRIMARY KEY constraint 'PK_" + tbl + "'. Cannot insert duplicate key in object 'dbo." + tbl + "'. (" + what + ")", 14, 1);
+            }
+            if (m.Contains("NOT NULL constraint failed:"))
+            {
+                string what = After("NOT NULL constraint failed:"); var parts = what.Split('.');
+                return new SqlError(515, "Cannot insert the value NULL into column '" + parts[parts.Length - 1] + "', table '" + _db + ".dbo." + parts[0] + "'; column does not allow nulls. INSERT fails.", 16, 2);
+            }
+            if (m.Contains("FOREIGN KEY constraint failed")) return new SqlError(547, "The statement conflicted with a FOREIGN KEY constraint.", 16, 0);
+            if (m.Contains("already exists"))
+            {
+                string name = m.Replace("already exists", "").Replace("table", "").Replace("index", "").Replace("view", "").Replace("trigger", "").Trim();
+                if (m.StartsWith("index")) return new SqlError(1913, "The operation failed because an index or statistics with name '" + Unq(name) + "' already exists.", 16, 1);
+                return new SqlError(2714, "There is already an object named '" + Unq(name) + "' in the database.", 16, 6);
+            }
+            if (m.Contains("duplicate column name:")) return new SqlError(2705, "Column names in each table must be unique. Column name '" + Unq(After("duplicate column name:")) + "' is specified more than once.", 16, 4);
+            if (m.Contains("syntax error"))
+            {
+                int a = m.IndexOf("near \""); string near = a >= 0 ? m.Substring(a + 6).Split('"')[0] : "";
+                return new SqlError(102, "Incorrect syntax near '" + near + "'. (" + m + ")", 15, 1);
+            }
+            if (m.Contains("no such function:")) return new SqlError(195, "'" + After("no such function:") + "' is not a recognized built-in function name.", 15, 10);
+            if (m.Contains("database is locked") || m.Contains("database table is locked")) return new SqlError(1222, "Lock request time out period exceeded.", 16, 56);
+            if (m.StartsWith("Conversion failed when converting date")) return new SqlError(241, m, 16, 1);
+            if (m.StartsWith("Conversion failed when converting the")) return new SqlError(245, m, 16, 1);
+            if (m.StartsWith("Conversion failed when converting from a character string to uniqueidentifier")) return new SqlError(8169, m, 16, 2);
+            if (m.StartsWith("Error converting data type")) return new SqlError(8114, m, 16, 5);
+            if (m.StartsWith("Invalid length parameter")) return new SqlError(537, m, 16, 1);
+            if (m.Contains("is not a recognized")) return new SqlError(155, m, 15, 1);
+            return new SqlError(50000, m, 16, 1);
+        }
+
+        static string StripPrefix(string m)
+        {
+            const string p = "SQLite Error ";
+            if (m.StartsWith(p)) { int i = m.IndexOf(": '"); if (i > 0) { m = m.Substring(i + 3); if (m.EndsWith("'.")) m = m.Substring(0, m.Length - 2); } }
+            return m;
+        }
+    }
+}
