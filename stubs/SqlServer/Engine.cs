@@ -144,7 +144,7 @@ namespace SqlServerStandIn
         {
             if (_tranCount == 0)
             {
-                ExecRaw(_h, "BEGIN IMMEDIATE");
+                ExecRaw(_h, "BEGIN");
                 _tranId = System.Threading.Interlocked.Increment(ref _nextTranId);
                 _tranCount = 1;
                 _savepoints.Clear();
