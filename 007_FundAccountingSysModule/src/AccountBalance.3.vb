@@ -1,6 +1,10 @@
 Partial Public Class AccountBalance
     Inherits DevExpress.XtraReports.UI.XtraReport
 
+    ' The data set the pivot grids are bound to, and the adapter that fills it.
+    Private ReportDataSet As New AccountBalanceDS
+    Private SP_AccountBalance_ReportTableAdapter As New AccountBalanceDSTableAdapters.SP_AccountBalance_ReportTableAdapter
+
     ''' <summary>
     ''' Runs once the user submits the parameter form, before the document is built. It fills the
     ''' data and sets up headers, grouping and layout from the chosen values.

@@ -142,7 +142,7 @@ Public Class SupplierBalanceReportOnPeriod
         ' a page 1169 wide and a subreport 827 wide give x = 584.5 - 413.5 = 171.
         Me.XrSubreport1.LocationF = New Point(CInt((PageWidth / 2) - (XrSubreport1.ReportSource.PageWidth / 2)), 0)
         ' Replaces the designer margins of 50, 50, 0, 100 once the parameters are submitted.
-        Margins = New Drawing.Printing.Margins(50, 50, 50, 50)
+        Margins = New System.Drawing.Printing.Margins(50, 50, 50, 50)
 
     End Sub
 

@@ -13,6 +13,19 @@ using DevExpress.Xpo;
 namespace DevExpress.ExpressApp.Editors
 {
     public enum ViewItemVisibility { Show, Hide, ShowEmptySpace }
+    public abstract partial class ViewItem
+    {
+        protected ViewItem(Type objectType, string id) { ObjectType = objectType; Id = id; }
+        public string Id { get; set; }
+        public Type ObjectType { get; set; }
+        public object Control { get; set; }
+        public string Caption { get; set; }
+        public View View { get; set; }
+        public object CurrentObject { get; set; }
+        public event EventHandler ControlCreated;
+        public virtual void Refresh() { }
+        protected void RaiseControlCreated() { if (ControlCreated != null) ControlCreated(this, EventArgs.Empty); }
+    }
     public abstract partial class PropertyEditor : ViewItem
     {
         protected PropertyEditor(Type objectType, object model) : base(objectType, null) { }
@@ -264,6 +277,13 @@ namespace DevExpress.ExpressApp.Xpo
         { modified = true; if (ObjectChanged != null) ObjectChanged(this, new ObjectChangedEventArgs(obj, propertyName, oldValue, newValue)); }
         public void Dispose() { }
     }
+
+    public static partial class XpoTypesInfoHelper
+    {
+        static readonly XpoTypeInfoSource source = new XpoTypeInfoSource();
+        public static XpoTypeInfoSource GetXpoTypeInfoSource() { return source; }
+    }
+    public partial class XpoTypeInfoSource { public DevExpress.Xpo.Metadata.XPDictionary XPDictionary { get { return XpoDefault.Dictionary; } } }
 
     /// <summary>Makes object spaces over a data layer built from a connection string.</summary>
     public partial class XPObjectSpaceProvider : IObjectSpaceProvider

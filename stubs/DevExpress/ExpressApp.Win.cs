@@ -759,7 +759,7 @@ namespace DevExpress.ExpressApp.Win.Layout
         public WinLayoutManager() { Container = new XafLayoutControl(); base.Container = Container; }
         public new XafLayoutControl Container { get; private set; }
         public XafLayoutControl LayoutControl { get { return Container; } }
-        public object LayoutControls(IEnumerable<ViewItem> items)
+        public object LayoutControls(IEnumerable<DevExpress.ExpressApp.Editors.ViewItem> items)
         {
             foreach (var item in items)
             {

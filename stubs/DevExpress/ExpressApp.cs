@@ -158,6 +158,8 @@ namespace DevExpress.ExpressApp
         public event EventHandler CriteriaApplied;
         public void Reload() { }
         public void ResetCollection() { }
+        public void BeginUpdateCriteria() { }
+        public void EndUpdateCriteria() { }
         public bool AllowAdd { get; set; }
         public bool AllowRemove { get; set; }
         public void Add(object obj) { }
@@ -184,6 +186,7 @@ namespace DevExpress.ExpressApp
     public partial class ShowViewParameters
     {
         public ShowViewParameters() { }
+        public ShowViewParameters(View view) { CreatedView = view; }
         public View CreatedView { get; set; }
         public TargetWindow TargetWindow { get; set; }
         public NewWindowTarget NewWindowTarget { get; set; }
@@ -331,6 +334,7 @@ namespace DevExpress.ExpressApp
         public ViewController() { }
         public ViewController(IContainer container) : base(container) { }
         public View View { get; private set; }
+        public Type TypeOfView { get; set; }
         public IObjectSpace ObjectSpace { get { return View != null ? View.ObjectSpace : null; } }
         public event EventHandler ViewControlsCreated;
         protected override void OnViewControlsCreated() { if (ViewControlsCreated != null) ViewControlsCreated(this, EventArgs.Empty); }
@@ -346,6 +350,7 @@ namespace DevExpress.ExpressApp
         }
         protected virtual bool FitsView(View view)
         {
+            if (TypeOfView != null && !TypeOfView.IsInstanceOfType(view)) return false;
             if (TargetViewType == ViewType.DetailView && !(view is DetailView)) return false;
             if (TargetViewType == ViewType.ListView && !(view is ListView)) return false;
             if (TargetViewNesting == Nesting.Root && !view.IsRoot) return false;
@@ -387,7 +392,6 @@ namespace DevExpress.ExpressApp
     {
         protected View() { }
         public string Id { get; set; }
-        public string ID { get { return Id; } set { Id = value; } }
         public string Caption { get; set; }
         public IObjectSpace ObjectSpace { get; set; }
         public virtual object CurrentObject { get; set; }
@@ -418,9 +422,9 @@ namespace DevExpress.ExpressApp
     }
     public partial class CompositeView : View
     {
-        public List<ViewItem> Items { get; } = new List<ViewItem>();
+        public List<DevExpress.ExpressApp.Editors.ViewItem> Items { get; } = new List<ViewItem>();
         public IList<T> GetItems<T>() { return Items.OfType<T>().ToList(); }
-        public ViewItem FindItem(string id) { return Items.FirstOrDefault(i => i.Id == id); }
+        public DevExpress.ExpressApp.Editors.ViewItem FindItem(string id) { return Items.FirstOrDefault(i => i.Id == id); }
     }
     public partial class ObjectView : CompositeView
     {
@@ -450,26 +454,13 @@ namespace DevExpress.ExpressApp
         IList selected = new ArrayList();
         public override IList SelectedObjects { get { return selected; } }
         public void SetSelection(IList objects) { selected = objects ?? new ArrayList(); RaiseSelectionChanged(); CurrentObject = selected.Count > 0 ? selected[0] : null; }
-        public event EventHandler<CustomizeViewItemControlEventArgs> ProcessSelectedItemEvent;
-        public void ProcessSelectedItem() { }
+        public event EventHandler ProcessSelectedItem;
+        public void RaiseProcessSelectedItem() { if (ProcessSelectedItem != null) ProcessSelectedItem(this, EventArgs.Empty); }
         public event EventHandler EditorChanged;
     }
     public partial class CustomizeViewItemControlEventArgs : EventArgs { }
     public partial class DashboardView : CompositeView { }
 
-    public abstract partial class ViewItem
-    {
-        protected ViewItem(Type objectType, string id) { ObjectType = objectType; Id = id; }
-        public string Id { get; set; }
-        public Type ObjectType { get; set; }
-        public object Control { get; set; }
-        public string Caption { get; set; }
-        public View View { get; set; }
-        public object CurrentObject { get; set; }
-        public event EventHandler ControlCreated;
-        public virtual void Refresh() { }
-        protected void RaiseControlCreated() { if (ControlCreated != null) ControlCreated(this, EventArgs.Empty); }
-    }
 
     public partial class CreateCustomObjectSpaceProviderEventArgs : EventArgs
     {

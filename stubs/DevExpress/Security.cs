@@ -22,6 +22,12 @@ namespace DevExpress.ExpressApp.Security
         T FindFirst<T>() where T : IOperationPermission;
         IEnumerable<T> GetPermissions<T>() where T : IOperationPermission;
     }
+    public partial class TypeOperationPermission : IOperationPermission
+    {
+        public TypeOperationPermission(Type objectType, string operation) { ObjectType = objectType; Operation = operation; }
+        public Type ObjectType { get; private set; }
+        public string Operation { get; private set; }
+    }
     public partial class PermissionDictionary : IPermissionDictionary
     {
         readonly List<IOperationPermission> list;
