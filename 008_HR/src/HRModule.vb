@@ -1,4 +1,5 @@
 Imports DevExpress.ExpressApp
+Imports DevExpress.ExpressApp.Updating
 Partial Public NotInheritable Class HRModule
     Inherits ModuleBase
     ''' <summary>
@@ -6,5 +7,24 @@ Partial Public NotInheritable Class HRModule
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+    End Sub
+
+    ''' <summary>
+    ''' Returns HR's one updater, built with the given object space and database version.
+    ''' </summary>
+    Public Overrides Function GetModuleUpdaters(ByVal objectSpace As IObjectSpace, ByVal versionFromDB As Version) As IEnumerable(Of ModuleUpdater)
+        Dim updater As ModuleUpdater = New Updater(objectSpace, versionFromDB)
+        Return New ModuleUpdater() {updater}
+    End Function
+
+    ''' <summary>
+    ''' Registers HR's criteria functions once the application sets the module up, before any
+    ''' view or criterion that names them is evaluated.
+    ''' </summary>
+    Public Overrides Sub Setup(ByVal application As XafApplication)
+        MyBase.Setup(application)
+        CanCancelApprovedSalary.Register()
+        GetCurrentUserBranch.Register()
+        GetCurrentUserCompany.Register()
     End Sub
 End Class

@@ -5,6 +5,42 @@ Imports DevExpress.ExpressApp.Actions
 Partial Public Class HrReportsView
     Inherits DevExpress.ExpressApp.ViewController
 
+    ''' <summary>
+    ''' Creates the report menus (InitializeComponent), registers them as this controller's
+    ''' actions and attaches each menu to its handler in the other parts of this class.
+    ''' </summary>
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Component Designer.
+        InitializeComponent()
+
+        'Place any initialization after the InitializeComponent() call.
+        Me.RegisterActions(Me.components)
+
+        AddHandler HrReports.Execute, AddressOf HrReports_Execute
+        AddHandler TimesEmployeeAttendanceReports.Execute, AddressOf TimesEmployeeAttendance_Execute
+        AddHandler AbsenceReports.Execute, AddressOf Absence_Execute
+        AddHandler LossTimeReports.Execute, AddressOf LossTimeReports_Execute
+        AddHandler OverTimeReports.Execute, AddressOf OverTimeReports_Execute
+        AddHandler BonusesAndDeductionReports.Execute, AddressOf BonusesAndDeductionReports_Execute
+        AddHandler VacationReports.Execute, AddressOf VacationReports_Execute
+        AddHandler VacationReports2.Execute, AddressOf VacationReports2_Execute
+        AddHandler LoansReports.Execute, AddressOf LoansReports_Execute
+        AddHandler SalaryReports.Execute, AddressOf SalaryReports_Execute
+        AddHandler EndOfServiceReports.Execute, AddressOf EndOfServiceReports_Execute
+        AddHandler RetirementReports.Execute, AddressOf SingleChoiceAction1_Execute
+        AddHandler EmployeesReports.Execute, AddressOf EmployeesReports_Execute
+        AddHandler ProductivityReports.Execute, AddressOf ProductivityReports_Execute
+        AddHandler SalaryTransferReports.Execute, AddressOf SalaryTransferReports_Execute
+        AddHandler AllowanceReports.Execute, AddressOf AllowanceReports_Execute
+        AddHandler SavingFundReports.Execute, AddressOf SavingFundReports_Execute
+        AddHandler EmployeePlanReports.Execute, AddressOf EmployeePlanReports_Execute
+        AddHandler LeaveReports.Execute, AddressOf LeaveReports_Execute
+        AddHandler EmployeesReports1.Execute, AddressOf EmployeesReports1_Execute_1
+        AddHandler EmployeesReports2.Execute, AddressOf EmployeesReports2_Execute_1
+    End Sub
+
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New(ByVal Container As System.ComponentModel.IContainer)
         ' MyClass.New always runs this class's own parameterless constructor, so that setup

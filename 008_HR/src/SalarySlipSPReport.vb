@@ -8,6 +8,20 @@ Imports DevExpress.XtraReports.Parameters
 Partial Public Class SalarySlipSPReport
     Inherits DevExpress.XtraReports.UI.XtraReport
 
+    ''' <summary>
+    ''' Builds the report's layout, data adapters and parameters (InitializeComponent) and attaches
+    ''' the parameter prompt handlers below.
+    ''' </summary>
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Designer.
+        InitializeComponent()
+
+        AddHandler Me.ParametersRequestBeforeShow, AddressOf SalarySlipSPReport_ParametersRequestBeforeShow
+        AddHandler Me.ParametersRequestSubmit, AddressOf SalarySlipSPReport_ParametersRequestSubmit
+    End Sub
+
     Private Sub SalarySlipSPReport_ParametersRequestBeforeShow(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs)
         Dim r As XtraReport = DirectCast(sender, SalarySlipSPReport)
     End Sub
