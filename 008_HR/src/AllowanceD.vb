@@ -165,6 +165,20 @@ Public Class AllowanceD
         End Get
     End Property
 
+    Private _allEmployees As XPCollection(Of HrEmployee)
+    ''' <summary>
+    ''' Every employee, not an association: the nested list AllowanceD_AllEmployees_ListView from
+    ''' which employees are picked for this allowance (AddAllowanceToSelectedEmployees).
+    ''' </summary>
+    Public ReadOnly Property AllEmployees() As XPCollection(Of HrEmployee)
+        Get
+            If _allEmployees Is Nothing Then
+                _allEmployees = New XPCollection(Of HrEmployee)(Session)
+            End If
+            Return _allEmployees
+        End Get
+    End Property
+
     Public Property AllowanceType As AllowanceTypeList
         Get
             Return _allowanceType

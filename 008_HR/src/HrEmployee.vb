@@ -1535,6 +1535,32 @@ Public Class HrEmployee
             SetDelayedPropertyValue(Of Department)("Department", Value)
         End Set
     End Property
+    ''' <summary>
+    ''' The employee's company; the other end is Company.HrEmployees. GetCurrentUserCompany reads
+    ''' it for the signed-in employee.
+    ''' </summary>
+    <ExplicitLoading(), DelayedAttribute(), Association("HrEmployees-Company")>
+    Public Property Company As Company
+        Get
+            Return GetDelayedPropertyValue(Of Company)("Company")
+        End Get
+        Set(ByVal Value As Company)
+            SetDelayedPropertyValue(Of Company)("Company", Value)
+        End Set
+    End Property
+    ''' <summary>
+    ''' The employee's branch; the other end is Branch.HrEmployees. GetCurrentUserBranch reads it
+    ''' for the signed-in employee.
+    ''' </summary>
+    <ExplicitLoading(), DelayedAttribute(), Association("HrEmployees-Branch")>
+    Public Property Branch As Branch
+        Get
+            Return GetDelayedPropertyValue(Of Branch)("Branch")
+        End Get
+        Set(ByVal Value As Branch)
+            SetDelayedPropertyValue(Of Branch)("Branch", Value)
+        End Set
+    End Property
     <ExplicitLoading(), DelayedAttribute(), DataSourceProperty("AvailableCityDs"), Association("HrEmployees-CityD")>
     Public Property CityD As CityD
         Get

@@ -57,6 +57,10 @@ Public Class Voucher
         RatioOfSalary = 1
         FixedSalary = 2
         CategoryOfSalary = 3
+        ' Read by OnSavingBankVoucher: a voucher of this type skips the department and salary
+        ' filters when looking for another unapproved voucher of the same payroll, bank and
+        ' currency. It is added after the stored values 0 to 3, which the criteria above use.
+        [Default] = 4
     End Enum
 
     Private _voucherDate As DateTime
