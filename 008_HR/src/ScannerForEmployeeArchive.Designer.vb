@@ -33,7 +33,7 @@ Partial Class ScannerForEmployeeArchive
         Me.scan.Category = "scan"
         Me.scan.ConfirmationMessage = Nothing
         Me.scan.Id = "scanController"
-        Me.scan.TargetObjectType = GetType(FundAccountingSys.Module.EmployeeArchive)
+        Me.scan.TargetObjectType = GetType(HR.EmployeeArchive)
         Me.scan.TargetViewType = DevExpress.ExpressApp.ViewType.DetailView
         Me.scan.ToolTip = Nothing
         Me.scan.TypeOfView = GetType(DevExpress.ExpressApp.DetailView)
