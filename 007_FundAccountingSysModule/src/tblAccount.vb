@@ -1007,7 +1007,7 @@ Public Class tblAccount
     End Property
 
     ''' <summary>
-    ''' Many-to-many ends of the account sets chosen in PredefinedReportParameter.Accounts.
+    ''' Many-to-many end of PredefinedReportParameter.Accounts: the parameter sets this account is in.
     ''' </summary>
     <Association("Accounts-PredefinedReportParameters")> _
     Public ReadOnly Property PredefinedReportParameters() As XPCollection(Of PredefinedReportParameter)
