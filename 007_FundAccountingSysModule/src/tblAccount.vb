@@ -1007,7 +1007,8 @@ Public Class tblAccount
     End Property
 
     ''' <summary>
-    ''' Many-to-many end of PredefinedReportParameter.Accounts: the parameter sets this account is in.
+    ''' Many-to-many end of PredefinedReportParameter.Accounts: the parameter sets this account
+    ''' is in.
     ''' </summary>
     <Association("Accounts-PredefinedReportParameters")> _
     Public ReadOnly Property PredefinedReportParameters() As XPCollection(Of PredefinedReportParameter)
