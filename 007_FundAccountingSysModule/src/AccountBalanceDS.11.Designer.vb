@@ -85,8 +85,8 @@ Partial Public Class AccountBalanceDS
             If (Not (ds.Tables("AccountClassificationParameter")) Is Nothing) Then
                 MyBase.Tables.Add(New AccountClassificationParameterDataTable(ds.Tables("AccountClassificationParameter")))
             End If
-            If (Not (ds.Tables("_AccountGroupParameter")) Is Nothing) Then
-                MyBase.Tables.Add(New _AccountGroupParameterDataTable(ds.Tables("_AccountGroupParameter")))
+            If (Not (ds.Tables(" AccountGroupParameter")) Is Nothing) Then
+                MyBase.Tables.Add(New _AccountGroupParameterDataTable(ds.Tables(" AccountGroupParameter")))
             End If
             If (Not (ds.Tables("SP_AccountBalance_Report")) Is Nothing) Then
                 MyBase.Tables.Add(New SP_AccountBalance_ReportDataTable(ds.Tables("SP_AccountBalance_Report")))
@@ -312,8 +312,8 @@ Partial Public Class AccountBalanceDS
             If (Not (ds.Tables("AccountClassificationParameter")) Is Nothing) Then
                 MyBase.Tables.Add(New AccountClassificationParameterDataTable(ds.Tables("AccountClassificationParameter")))
             End If
-            If (Not (ds.Tables("_AccountGroupParameter")) Is Nothing) Then
-                MyBase.Tables.Add(New _AccountGroupParameterDataTable(ds.Tables("_AccountGroupParameter")))
+            If (Not (ds.Tables(" AccountGroupParameter")) Is Nothing) Then
+                MyBase.Tables.Add(New _AccountGroupParameterDataTable(ds.Tables(" AccountGroupParameter")))
             End If
             If (Not (ds.Tables("SP_AccountBalance_Report")) Is Nothing) Then
                 MyBase.Tables.Add(New SP_AccountBalance_ReportDataTable(ds.Tables("SP_AccountBalance_Report")))
@@ -401,7 +401,7 @@ Partial Public Class AccountBalanceDS
                 Me.tableAccountClassificationParameter.InitVars
             End If
         End If
-        Me.table_AccountGroupParameter = CType(MyBase.Tables("_AccountGroupParameter"),_AccountGroupParameterDataTable)
+        Me.table_AccountGroupParameter = CType(MyBase.Tables(" AccountGroupParameter"),_AccountGroupParameterDataTable)
         If (initTable = true) Then
             If (Not (Me.table_AccountGroupParameter) Is Nothing) Then
                 Me.table_AccountGroupParameter.InitVars
@@ -1086,198 +1086,6 @@ Partial Public Class AccountBalanceDS
                 Me(Me.tableSP_AccountBalance_Report.CurrencySignColumn) = value
             End Set
         End Property
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Function IsAccountIDNull() As Boolean
-            Return Me.IsNull(Me.tableSP_AccountBalance_Report.AccountIDColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Sub SetAccountIDNull()
-            Me(Me.tableSP_AccountBalance_Report.AccountIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Function IsCurrencyIDNull() As Boolean
-            Return Me.IsNull(Me.tableSP_AccountBalance_Report.CurrencyIDColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Sub SetCurrencyIDNull()
-            Me(Me.tableSP_AccountBalance_Report.CurrencyIDColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Function IsAmountNull() As Boolean
-            Return Me.IsNull(Me.tableSP_AccountBalance_Report.AmountColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Sub SetAmountNull()
-            Me(Me.tableSP_AccountBalance_Report.AmountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Function IsLocalAmountNull() As Boolean
-            Return Me.IsNull(Me.tableSP_AccountBalance_Report.LocalAmountColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Sub SetLocalAmountNull()
-            Me(Me.tableSP_AccountBalance_Report.LocalAmountColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Function IsAccountNameNull() As Boolean
-            Return Me.IsNull(Me.tableSP_AccountBalance_Report.AccountNameColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Sub SetAccountNameNull()
-            Me(Me.tableSP_AccountBalance_Report.AccountNameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Function IsAccountNoNull() As Boolean
-            Return Me.IsNull(Me.tableSP_AccountBalance_Report.AccountNoColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Sub SetAccountNoNull()
-            Me(Me.tableSP_AccountBalance_Report.AccountNoColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Function IsfundNull() As Boolean
-            Return Me.IsNull(Me.tableSP_AccountBalance_Report.fundColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Sub SetfundNull()
-            Me(Me.tableSP_AccountBalance_Report.fundColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Function IsfundNameNull() As Boolean
-            Return Me.IsNull(Me.tableSP_AccountBalance_Report.fundNameColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Sub SetfundNameNull()
-            Me(Me.tableSP_AccountBalance_Report.fundNameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Function IsAccountTypeNameNull() As Boolean
-            Return Me.IsNull(Me.tableSP_AccountBalance_Report.AccountTypeNameColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Sub SetAccountTypeNameNull()
-            Me(Me.tableSP_AccountBalance_Report.AccountTypeNameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Function IsAccountTypeSerialnoNull() As Boolean
-            Return Me.IsNull(Me.tableSP_AccountBalance_Report.AccountTypeSerialnoColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Sub SetAccountTypeSerialnoNull()
-            Me(Me.tableSP_AccountBalance_Report.AccountTypeSerialnoColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Function IsAccountClassNameNull() As Boolean
-            Return Me.IsNull(Me.tableSP_AccountBalance_Report.AccountClassNameColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Sub SetAccountClassNameNull()
-            Me(Me.tableSP_AccountBalance_Report.AccountClassNameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Function IsAccountClassSerialnoNull() As Boolean
-            Return Me.IsNull(Me.tableSP_AccountBalance_Report.AccountClassSerialnoColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Sub SetAccountClassSerialnoNull()
-            Me(Me.tableSP_AccountBalance_Report.AccountClassSerialnoColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Function IsAccountGroupNameNull() As Boolean
-            Return Me.IsNull(Me.tableSP_AccountBalance_Report.AccountGroupNameColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Sub SetAccountGroupNameNull()
-            Me(Me.tableSP_AccountBalance_Report.AccountGroupNameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Function IsAccountGroupSerialnoNull() As Boolean
-            Return Me.IsNull(Me.tableSP_AccountBalance_Report.AccountGroupSerialnoColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Sub SetAccountGroupSerialnoNull()
-            Me(Me.tableSP_AccountBalance_Report.AccountGroupSerialnoColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Function IsCurrencyNameNull() As Boolean
-            Return Me.IsNull(Me.tableSP_AccountBalance_Report.CurrencyNameColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Sub SetCurrencyNameNull()
-            Me(Me.tableSP_AccountBalance_Report.CurrencyNameColumn) = Global.System.Convert.DBNull
-        End Sub
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Function IsCurrencySignNull() As Boolean
-            Return Me.IsNull(Me.tableSP_AccountBalance_Report.CurrencySignColumn)
-        End Function
-        
-        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
-        Public Sub SetCurrencySignNull()
-            Me(Me.tableSP_AccountBalance_Report.CurrencySignColumn) = Global.System.Convert.DBNull
-        End Sub
     End Class
     
     '''<summary>
