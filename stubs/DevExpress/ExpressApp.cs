@@ -422,7 +422,7 @@ namespace DevExpress.ExpressApp
     }
     public partial class CompositeView : View
     {
-        public List<DevExpress.ExpressApp.Editors.ViewItem> Items { get; } = new List<ViewItem>();
+        public List<DevExpress.ExpressApp.Editors.ViewItem> Items { get; } = new List<DevExpress.ExpressApp.Editors.ViewItem>();
         public IList<T> GetItems<T>() { return Items.OfType<T>().ToList(); }
         public DevExpress.ExpressApp.Editors.ViewItem FindItem(string id) { return Items.FirstOrDefault(i => i.Id == id); }
     }
