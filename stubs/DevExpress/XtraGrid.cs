@@ -210,7 +210,7 @@ namespace DevExpress.XtraGrid
                         dgc.HeaderText = string.IsNullOrEmpty(col.Caption) ? col.FieldName : col.Caption;
                         dgc.Visible = col.Visible;
                         if (col.IsWidthSet && col.Width > 0 && dgc.Width != col.Width) dgc.Width = col.Width;
-                        if (!string.IsNullOrEmpty(dgc.DataPropertyName)) dgc.ReadOnly = !col.OptionsColumn.AllowEdit || col.OptionsColumn.ReadOnly;
+                        if (!ReadOnly && !string.IsNullOrEmpty(dgc.DataPropertyName)) dgc.ReadOnly = !col.OptionsColumn.AllowEdit || col.OptionsColumn.ReadOnly;
                     }
                     catch (Exception) { }
                 }
