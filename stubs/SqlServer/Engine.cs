@@ -715,7 +715,7 @@ namespace SqlServerStandIn
             }
         }
 
-        static bool IsSimpleName(string s) => s.Length > 0 && s.All(c => char.IsLetterOrDigit(c) || c == '_' || c == ' ' || c == '#' || c == '$' || c == '@') && !s.Contains("  ");
+        static bool IsSimpleName(string s) => s.Length > 0 && s.All(c => char.IsLetterOrDigit(c) || c == '_' || c == ' ' || c == '#' || c == '$') && !s.Contains("  ") && !char.IsDigit(s[0]);
 
         static void Bind(sqlite3_stmt stmt, int i, object v)
         {

@@ -235,7 +235,7 @@ namespace SqlServerStandIn
                 else if (depth == 0 && t.Kind == TK.Semi) break;
                 else if (t.Is("CASE")) caseDepth++;
                 else if (t.Is("END") && caseDepth > 0) caseDepth--;
-                else if (depth == 0 && t.Kind == TK.Ident && Starters.Contains(t.Text))
+                else if (depth == 0 && caseDepth == 0 && t.Kind == TK.Ident && Starters.Contains(t.Text))
                 {
                     if (isCondition) break;
                     var prev = res.Count > 0 ? res[res.Count - 1] : first;

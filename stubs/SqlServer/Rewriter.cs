@@ -105,6 +105,11 @@ namespace SqlServerStandIn
                         case "@@DATEFIRST": res.Add(new Token(TK.Num, "7")); continue;
                     }
                 }
+                if (t.Kind == TK.Str && Conv.LooksDateLiteral(t.Text) && Conv.TryDate(t.Text, out var dlit))
+                {
+                    res.Add(new Token(TK.Str, Conv.DateText(dlit)) { Unicode = t.Unicode });
+                    continue;
+                }
                 if (t.Kind == TK.Str && Conv.LooksGuid(t.Text))
                 {
                     res.Add(new Token(TK.Str, Conv.GuidText(Guid.Parse(t.Text))) { Unicode = t.Unicode });

@@ -34,6 +34,8 @@ namespace SqlServerStandIn
         static readonly Regex CanonGuidRe = new Regex(@"^[0-9A-F]{8}-[0-9A-F]{4}-[0-9A-F]{4}-[0-9A-F]{4}-[0-9A-F]{12}$", RegexOptions.Compiled);
         static readonly DateTime Base1900 = new DateTime(1900, 1, 1);
 
+        static readonly Regex DateLitRe = new Regex(@"^\d{4}[-/]\d{1,2}[-/]\d{1,2}([ T]\d{1,2}:\d{2}(:\d{2}(\.\d{1,7})?)?)?$", RegexOptions.Compiled);
+        public static bool LooksDateLiteral(string s) => s != null && s.Length >= 8 && s.Length <= 27 && DateLitRe.IsMatch(s.Trim());
         public static bool LooksGuid(string s) => s != null && s.Length >= 36 && s.Length <= 38 && GuidRe.IsMatch(s);
         public static bool IsCanonicalDate(string s) => s != null && s.Length == 23 && CanonDateRe.IsMatch(s);
         public static bool IsCanonicalGuid(string s) => s != null && s.Length == 36 && CanonGuidRe.IsMatch(s);
