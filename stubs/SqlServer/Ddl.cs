@@ -120,6 +120,9 @@ namespace SqlServerStandIn
             if (b == "CHARACTER") b = "CHAR";
             if (b == "DOUBLE") b = "FLOAT";
             var a = args.Select(x => x.Equals("max", StringComparison.OrdinalIgnoreCase) ? "-1" : x).ToList();
+            // exact numerics get REAL affinity in SQLite so that whole values are not stored as
+            // integers (which would make 50 / 100 an integer division); the first word keeps the T-SQL name
+            if (b == "DECIMAL" || b == "NUMERIC" || b == "MONEY" || b == "SMALLMONEY" || b == "DEC") b = (b == "DEC" ? "DECIMAL" : b) + " FLOAT";
             string text = a.Count > 0 ? b + "(" + string.Join(",", a) + ")" : b;
             return text;
         }

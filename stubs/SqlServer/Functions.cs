@@ -407,6 +407,7 @@ namespace SqlServerStandIn
             type = (type ?? "").Trim().ToLowerInvariant();
             int p = type.IndexOf('(');
             string b = p < 0 ? type : type.Substring(0, p).Trim();
+            if (b.EndsWith(" float") && b != "float") b = b.Substring(0, b.Length - 6).Trim();
             int a1 = -2, a2 = -2;
             if (p >= 0)
             {
@@ -466,7 +467,7 @@ namespace SqlServerStandIn
                         }
                         else x = D(v);
                         double r = Math.Round(x, Math.Min(15, scale), MidpointRounding.AwayFromZero);
-                        return scale == 0 || Math.Floor(r) == r && Math.Abs(r) < 9e18 ? (object)(long)r : r;
+                        return r; // exact numerics are kept as REAL so that division stays fractional
                     }
                 case "float": case "real": case "double precision":
                     {
