@@ -340,6 +340,21 @@ namespace SqlServerStandIn
                     i += skip;
                     continue;
                 }
+                // ORDER BY ... OFFSET n ROWS [FETCH NEXT m ROWS ONLY]  ->  LIMIT m OFFSET n
+                if (n.T != null && n.T.Is("OFFSET") && next != null && i + 2 < seq.Count && (seq[i + 2].T?.Is("ROWS") == true || seq[i + 2].T?.Is("ROW") == true))
+                {
+                    string off = Emit(new List<Node> { next });
+                    int j = i + 3;
+                    string fetch = "-1";
+                    if (j + 4 < seq.Count + 1 && j < seq.Count && seq[j].T?.Is("FETCH") == true)
+                    {
+                        fetch = Emit(new List<Node> { seq[j + 2] });
+                        j += 5; // FETCH NEXT m ROWS ONLY
+                    }
+                    res.Add(Node.RawText("LIMIT " + fetch + " OFFSET " + off));
+                    i = j - 1;
+                    continue;
+                }
                 // table hints: WITH (NOLOCK) / (NOLOCK)
                 if (n.T != null && n.T.Is("WITH") && next != null && next.IsGroup && IsHintGroup(next.Kids)) { i++; continue; }
                 if (n.IsGroup && IsHintGroup(n.Kids) && res.Count > 0 && (Last(res).T?.IsName == true)) continue;

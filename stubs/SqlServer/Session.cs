@@ -275,6 +275,16 @@ namespace SqlServerStandIn
                 }
                 bool ok = RunBatch(sql ?? "", values, w, true);
                 if (bare.Equals("sp_prepexec", StringComparison.OrdinalIgnoreCase)) WriteReturnInt(w, pars[0].name, handle);
+                else if (ok)
+                {
+                    for (int i = 0; i < pars.Count; i++)
+                    {
+                        if (!pars[i].output || i < (bare.Equals("sp_executesql", StringComparison.OrdinalIgnoreCase) ? 2 : 1)) continue;
+                        string n = pars[i].name.StartsWith("@") ? pars[i].name : "@" + pars[i].name;
+                        values.TryGetValue(n, out var outValue);
+                        WriteReturnValue(w, i, pars[i].name, pars[i].type, outValue);
+                    }
+                }
                 w.Byte(Tok.ReturnStatus); w.Int(ok ? 0 : 1);
                 Tok.Done(w, Tok.DoneProc, (ok ? 0 : Tok.DoneError) | (InTransaction ? Tok.DoneInXact : 0), 0, 0);
                 return;
@@ -295,6 +305,35 @@ namespace SqlServerStandIn
             // a plain procedure: this stand-in keeps none
             Tok.Message(w, true, 2812, 62, 16, "Could not find stored procedure '" + procName + "'.", "localhost", "", 1);
             Tok.Done(w, Tok.DoneProc, Tok.DoneError, 0, 0);
+        }
+
+        void WriteReturnValue(TokenWriter w, int ordinal, string name, string type, object value)
+        {
+            var col = new ResultColumn { Name = name };
+            switch (type)
+            {
+                case "int": col.Kind = ColKind.Int; break;
+                case "bigint": col.Kind = ColKind.BigInt; break;
+                case "smallint": col.Kind = ColKind.SmallInt; break;
+                case "tinyint": col.Kind = ColKind.TinyInt; break;
+                case "bit": col.Kind = ColKind.Bit; break;
+                case "float": col.Kind = ColKind.Float; break;
+                case "real": col.Kind = ColKind.Real; break;
+                case "money": case "smallmoney": col.Kind = ColKind.Money; break;
+                case "decimal": col.Kind = ColKind.Decimal; col.Precision = 38; col.Scale = 10; break;
+                case "datetime": case "smalldatetime": case "datetime2": case "datetimeoffset": col.Kind = ColKind.DateTime; break;
+                case "date": col.Kind = ColKind.Date; break;
+                case "uniqueidentifier": col.Kind = ColKind.Guid; break;
+                case "varbinary": case "image": col.Kind = ColKind.VarBinary; col.Plp = true; break;
+                default: col.Kind = ColKind.NVarChar; col.Plp = true; break;
+            }
+            w.Byte(Tok.ReturnValue);
+            w.UShort(ordinal);
+            w.BVarChar(name);
+            w.Byte(0x01);
+            w.UInt(0); w.UShort(0x0001);
+            Conv.WriteTypeInfo(w, col);
+            Conv.WriteValue(w, col, Conv.ToSqlite(value) is DBNull ? null : Conv.ToSqlite(value));
         }
 
         void WriteReturnInt(TokenWriter w, string name, int value)

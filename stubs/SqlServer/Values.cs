@@ -91,7 +91,7 @@ namespace SqlServerStandIn
                 case int i: return (long)i;
                 case float f: return (double)f;
                 case TimeSpan t: return t.ToString();
-                case string s: return LooksGuid(s) ? s : s;
+                case string s: return LooksGuid(s) ? GuidText(Guid.Parse(s)) : s;
             }
             return v;
         }
@@ -257,7 +257,14 @@ namespace SqlServerStandIn
             {
                 w.UInt(0); // user type
                 w.UShort(0x0001 | 0x0008); // nullable, updateable unknown
-                switch (c.Kind)
+                WriteTypeInfo(w, c);
+                w.BVarChar(c.Name ?? "");
+            }
+        }
+
+        public static void WriteTypeInfo(TokenWriter w, ResultColumn c)
+        {
+            switch (c.Kind)
                 {
                     case ColKind.Int: w.Byte(0x26); w.Byte(4); break;
                     case ColKind.TinyInt: w.Byte(0x26); w.Byte(1); break;
@@ -274,8 +281,6 @@ namespace SqlServerStandIn
                     case ColKind.VarBinary: w.Byte(0xA5); w.UShort(c.Plp ? 0xFFFF : 8000); break;
                     default: w.Byte(0xE7); w.UShort(c.Plp ? 0xFFFF : 8000); w.Bytes(Tok.Collation); break;
                 }
-                w.BVarChar(c.Name ?? "");
-            }
         }
 
         public static void WriteRow(TokenWriter w, List<ResultColumn> cols, object[] row)
@@ -284,7 +289,7 @@ namespace SqlServerStandIn
             for (int i = 0; i < cols.Count; i++) WriteValue(w, cols[i], row[i]);
         }
 
-        static void WriteValue(TokenWriter w, ResultColumn c, object v)
+        public static void WriteValue(TokenWriter w, ResultColumn c, object v)
         {
             if (v is DBNull) v = null;
             switch (c.Kind)
