@@ -200,6 +200,7 @@ namespace SqlServerStandIn
                     Exec(s, ctx);
                     if (ctx.Stop) break;
                 }
+                CheckTransactionState(w);
                 if (!inProc) Tok.Done(w, Tok.DoneTok, InTransaction ? Tok.DoneInXact : 0, 0, 0);
                 return true;
             }
@@ -208,6 +209,7 @@ namespace SqlServerStandIn
                 var se = MapError(e);
                 if (Environment.GetEnvironmentVariable("SQLSTANDIN_TRACE") == "1") Console.Error.WriteLine("error " + se.Number + ": " + se.Message + "\n  in: " + sql);
                 Tok.Message(w, true, se.Number, se.State, se.Severity, se.Message, "localhost", "", 1);
+                CheckTransactionState(w);
                 Tok.Done(w, inProc ? Tok.DoneInProc : Tok.DoneTok, Tok.DoneError | (InTransaction ? Tok.DoneInXact : 0), 0, 0);
                 return false;
             }
@@ -224,6 +226,7 @@ namespace SqlServerStandIn
 
         void Exec(Stmt s, Ctx ctx)
         {
+            if (_attnPending) throw new SqlError(0, "Operation cancelled by the client.", 11);
             switch (s)
             {
                 case BlockStmt b:

@@ -5,6 +5,7 @@ using System.Collections.Generic;
 using System.IO;
 using System.Net.Sockets;
 using System.Text;
+using SQLitePCL;
 
 namespace SqlServerStandIn
 {
@@ -36,7 +37,14 @@ namespace SqlServerStandIn
             _spid = System.Threading.Interlocked.Increment(ref _nextSpid);
         }
 
-        public void Run()
+        readonly System.Collections.Concurrent.BlockingCollection<(byte type, byte[] data, byte status)> _inbox =
+            new System.Collections.Concurrent.BlockingCollection<(byte, byte[], byte)>();
+        readonly object _sendLock = new object();
+        volatile bool _executing;
+        volatile bool _attnPending;
+
+        /// <summary>Reads messages off the socket; an attention during a running request interrupts SQLite.</summary>
+        void ReaderLoop()
         {
             try
             {
@@ -44,15 +52,48 @@ namespace SqlServerStandIn
                 {
                     var msg = _reader.ReadMessage();
                     if (msg == null) break;
-                    var (type, data) = msg.Value;
-                    if ((_reader.FirstStatus & 0x18) != 0) ResetConnection();
+                    if (Environment.GetEnvironmentVariable("SQLSTANDIN_TRACE") == "1") Console.Error.WriteLine("tds message 0x" + msg.Value.type.ToString("X2") + " (" + msg.Value.data.Length + " bytes, status " + _reader.FirstStatus + ")" + (_executing ? " while executing" : ""));
+                    if (msg.Value.type == PacketType.Attention)
+                    {
+                        lock (_sendLock)
+                        {
+                            if (_executing)
+                            {
+                                _attnPending = true;
+                                var h = _h;
+                                if (h != null) raw.sqlite3_interrupt(h);
+                                continue;
+                            }
+                        }
+                    }
+                    _inbox.Add((msg.Value.type, msg.Value.data, _reader.FirstStatus));
+                }
+            }
+            catch (Exception) { }
+            finally
+            {
+                // the client went away: stop whatever is still running for it
+                lock (_sendLock) { if (_executing) { _attnPending = true; var h = _h; if (h != null) raw.sqlite3_interrupt(h); } }
+                _inbox.CompleteAdding();
+            }
+        }
+
+        public void Run()
+        {
+            var readerThread = new System.Threading.Thread(ReaderLoop) { IsBackground = true, Name = "tds-reader" };
+            readerThread.Start();
+            try
+            {
+                foreach (var (type, data, status) in _inbox.GetConsumingEnumerable())
+                {
+                    if ((status & 0x18) != 0 && type != PacketType.Login7 && type != PacketType.PreLogin) ResetConnection();
                     switch (type)
                     {
                         case PacketType.PreLogin: HandlePreLogin(data); break;
                         case PacketType.Login7: HandleLogin(data); break;
-                        case PacketType.SqlBatch: HandleBatch(data); break;
-                        case PacketType.Rpc: HandleRpc(data); break;
-                        case PacketType.TransactionManager: HandleTm(data); break;
+                        case PacketType.SqlBatch: Request(() => HandleBatch(data)); break;
+                        case PacketType.Rpc: Request(() => HandleRpc(data)); break;
+                        case PacketType.TransactionManager: Request(() => HandleTm(data)); break;
                         case PacketType.Attention:
                             {
                                 var w = new TokenWriter();
@@ -76,6 +117,44 @@ namespace SqlServerStandIn
             catch (ObjectDisposedException) { }
             catch (Exception e) { Console.Error.WriteLine("session error: " + e); }
             finally { Dispose(); }
+        }
+
+        /// <summary>Runs one client request; its reply is replaced by the attention acknowledgement if one came in meanwhile.</summary>
+        void Request(Func<TokenWriter> handler)
+        {
+            lock (_sendLock) { _executing = true; _attnPending = false; }
+            TokenWriter w;
+            try { w = handler(); }
+            catch (Exception e)
+            {
+                w = new TokenWriter();
+                var se = MapError(e);
+                Tok.Message(w, true, se.Number, se.State, se.Severity, se.Message, "localhost", "", 1);
+                Tok.Done(w, Tok.DoneTok, Tok.DoneError, 0, 0);
+            }
+            lock (_sendLock)
+            {
+                _executing = false;
+                if (_attnPending)
+                {
+                    _attnPending = false;
+                    w = new TokenWriter();
+                    CheckTransactionState(w);
+                    Tok.Done(w, Tok.DoneTok, Tok.DoneAttn, 0, 0);
+                }
+                Send(w);
+            }
+        }
+
+        /// <summary>SQLite rolls a transaction back by itself after some failures (an interrupt among them): tell the client.</summary>
+        void CheckTransactionState(TokenWriter w)
+        {
+            if (_tranCount > 0 && _h != null && raw.sqlite3_get_autocommit(_h) != 0)
+            {
+                _tranCount = 0;
+                _savepoints.Clear();
+                Tok.EnvChangeBytes(w, 10, new byte[0], TranBytes());
+            }
         }
 
         void Send(TokenWriter w) => TokenWriter.Send(_s, PacketType.TabularResult, w.ToArray(), _packetSize);
@@ -174,16 +253,16 @@ namespace SqlServerStandIn
             return 0;
         }
 
-        void HandleBatch(byte[] data)
+        TokenWriter HandleBatch(byte[] data)
         {
             int pos = SkipAllHeaders(data);
             string sql = Encoding.Unicode.GetString(data, pos, data.Length - pos);
             var w = new TokenWriter();
             RunBatch(sql, null, w, false);
-            Send(w);
+            return w;
         }
 
-        void HandleRpc(byte[] data)
+        TokenWriter HandleRpc(byte[] data)
         {
             var w = new TokenWriter();
             var r = new ByteReader(data, SkipAllHeaders(data));
@@ -224,7 +303,7 @@ namespace SqlServerStandIn
                     r.Byte(); // batch separator
                 }
             }
-            Send(w);
+            return w;
         }
 
         static string ProcIdName(int id)
@@ -367,7 +446,7 @@ namespace SqlServerStandIn
 
         // ---------------------------------------------------------------- transaction manager
 
-        void HandleTm(byte[] data)
+        TokenWriter HandleTm(byte[] data)
         {
             var r = new ByteReader(data, SkipAllHeaders(data));
             int req = r.UShort();
@@ -422,7 +501,7 @@ namespace SqlServerStandIn
                 Tok.Message(w, true, se.Number, se.State, se.Severity, se.Message, "localhost", "", 1);
                 Tok.Done(w, Tok.DoneTok, Tok.DoneError, 0, 0);
             }
-            Send(w);
+            return w;
         }
 
         public void Dispose()
