@@ -441,9 +441,14 @@ namespace SqlServerStandIn
                         int on = item.FindIndex(x => x.Is("ON"));
                         if (on > 0) { ix = item[0].Text; int q = on + 1; table = ReadName(item, ref q); }
                         else { var names = item.Where(x => x.IsName).Select(x => x.Text).ToList(); ix = names.Last(); if (names.Count > 1) table = names[names.Count - 2]; }
-                        string real = ix;
-                        if (!ObjectExists(real, "index") && table != null && ObjectExists(ix + "__" + table, "index")) real = ix + "__" + table;
-                        if (!ObjectExists(real, "index"))
+                        string real = null;
+                        if (table != null)
+                        {
+                            var rs = QuerySql("SELECT name FROM main.sqlite_master WHERE type = 'index' AND tbl_name = " + Lit(table) + " COLLATE NOCASE AND (name = " + Lit(ix) + " COLLATE NOCASE OR name = " + Lit(ix + "__" + table) + " COLLATE NOCASE) ORDER BY length(name) DESC", new Ctx { Params = new Dictionary<string, object>() }, out _);
+                            if (rs != null && rs.Rows.Count > 0) real = (string)rs.Rows[0][0];
+                        }
+                        else if (ObjectExists(ix, "index")) real = ix;
+                        if (real == null)
                         {
                             if (ifExists) continue;
                             throw new SqlError(3701, "Cannot drop the index '" + (table != null ? table + "." : "") + ix + "', because it does not exist or you do not have permission.", 11, 7);

@@ -249,6 +249,9 @@ namespace SqlServerStandIn
         bool StartsNew(string kind, Token t, Token prev, List<Token> sofar, ref bool createBody)
         {
             string w = t.Upper;
+            if (w == "IF" && prev != null && (prev.Is("TABLE") || prev.Is("VIEW") || prev.Is("INDEX") || prev.Is("PROCEDURE") || prev.Is("PROC") || prev.Is("FUNCTION")
+                || prev.Is("TRIGGER") || prev.Is("COLUMN") || prev.Is("CONSTRAINT") || prev.Is("DATABASE") || prev.Is("SCHEMA") || prev.Is("TYPE") || prev.Is("SEQUENCE")))
+                return false; // DROP TABLE IF EXISTS ...
             if (kind == "CREATE" || kind == "ALTER")
             {
                 if (sofar.Count > 0 && (sofar[0].Is("VIEW") || sofar[0].Is("PROCEDURE") || sofar[0].Is("PROC") || sofar[0].Is("FUNCTION") || sofar[0].Is("TRIGGER")))

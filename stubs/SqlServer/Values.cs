@@ -91,7 +91,10 @@ namespace SqlServerStandIn
                 case int i: return (long)i;
                 case float f: return (double)f;
                 case TimeSpan t: return t.ToString();
-                case string s: return LooksGuid(s) ? GuidText(Guid.Parse(s)) : s;
+                case string s:
+                    if (LooksGuid(s)) return GuidText(Guid.Parse(s));
+                    if (LooksDateLiteral(s) && TryDate(s, out var ds)) return DateText(ds);
+                    return s;
             }
             return v;
         }
