@@ -127,13 +127,14 @@ namespace SqlServerStandIn
             }
         }
 
-        void ResetConnection()
+        /// <summary>The reset flag of a pooled connection's first request; 0x10 (skip transaction) keeps an open transaction.</summary>
+        void ResetConnection(bool rollback)
         {
-            if (InTransaction) { try { ExecRaw(_h, "ROLLBACK"); } catch { } _tranCount = 0; _savepoints.Clear(); }
+            if (rollback && InTransaction) { try { ExecRaw(_h, "ROLLBACK"); } catch { } _tranCount = 0; _savepoints.Clear(); }
             _vars.Clear();
             _noCount = false;
             _prepared.Clear();
-            if (!string.Equals(_db, _loginDb, StringComparison.OrdinalIgnoreCase)) { try { UseDatabase(_loginDb); } catch { } }
+            if (!InTransaction && !string.Equals(_db, _loginDb, StringComparison.OrdinalIgnoreCase)) { try { UseDatabase(_loginDb); } catch { } }
         }
 
         // ---------------------------------------------------------------- transactions

@@ -86,7 +86,7 @@ namespace SqlServerStandIn
             {
                 foreach (var (type, data, status) in _inbox.GetConsumingEnumerable())
                 {
-                    if ((status & 0x18) != 0 && type != PacketType.Login7 && type != PacketType.PreLogin) ResetConnection();
+                    if ((status & 0x18) != 0 && type != PacketType.Login7 && type != PacketType.PreLogin) ResetConnection((status & 0x08) != 0);
                     switch (type)
                     {
                         case PacketType.PreLogin: HandlePreLogin(data); break;
@@ -376,7 +376,7 @@ namespace SqlServerStandIn
             }
             if (bare.Equals("sp_reset_connection", StringComparison.OrdinalIgnoreCase))
             {
-                ResetConnection();
+                ResetConnection(true);
                 w.Byte(Tok.ReturnStatus); w.Int(0);
                 Tok.Done(w, Tok.DoneProc, 0, 0, 0);
                 return;
