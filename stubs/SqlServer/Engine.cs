@@ -104,6 +104,7 @@ namespace SqlServerStandIn
             "CREATE TEMP VIEW IF NOT EXISTS sys_procedures AS SELECT NULL AS name, NULL AS object_id, NULL AS type WHERE 0",
             "CREATE TEMP VIEW IF NOT EXISTS sys_triggers AS SELECT NULL AS name, NULL AS object_id, NULL AS parent_id WHERE 0",
             "CREATE TEMP VIEW IF NOT EXISTS sys_foreign_keys AS SELECT NULL AS name, NULL AS object_id, NULL AS parent_object_id, NULL AS referenced_object_id WHERE 0",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_types AS SELECT column1 AS name, column2 AS system_type_id, CASE WHEN column1 = 'sysname' THEN 256 ELSE column2 END AS user_type_id, column3 AS max_length, column4 AS precision, column5 AS scale, 1 AS is_nullable, 1 AS schema_id, 0 AS is_user_defined FROM (VALUES ('int',56,4,10,0),('bigint',127,8,19,0),('smallint',52,2,5,0),('tinyint',48,1,3,0),('bit',104,1,1,0),('float',62,8,53,0),('real',59,4,24,0),('money',60,8,19,4),('smallmoney',122,4,10,4),('decimal',106,17,38,38),('numeric',108,17,38,38),('datetime',61,8,23,3),('smalldatetime',58,4,16,0),('date',40,3,10,0),('datetime2',42,8,27,7),('time',41,5,16,7),('uniqueidentifier',36,16,0,0),('nvarchar',231,8000,0,0),('varchar',167,8000,0,0),('nchar',239,8000,0,0),('char',175,8000,0,0),('ntext',99,16,0,0),('text',35,16,0,0),('image',34,16,0,0),('varbinary',165,8000,0,0),('binary',173,8000,0,0),('xml',241,-1,0,0),('sysname',231,256,0,0))",
             "CREATE TEMP VIEW IF NOT EXISTS sys_sysobjects AS SELECT name COLLATE NOCASE AS name, tsql_objid(name) AS id, CASE type WHEN 'view' THEN 'V' ELSE 'U' END AS xtype, CASE type WHEN 'view' THEN 'V' ELSE 'U' END AS type, 1 AS uid, 0 AS parent_obj, NULL AS crdate FROM main.sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite\\_%' ESCAPE '\\'",
             "CREATE TEMP VIEW IF NOT EXISTS sys_syscolumns AS SELECT tsql_objid(m.name) AS id, p.name COLLATE NOCASE AS name, p.cid + 1 AS colid, tsql_typeid(p.type) AS xtype, tsql_collength(p.type) AS length, CASE WHEN p.\"notnull\" OR p.pk THEN 0 ELSE 1 END AS isnullable FROM main.sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type IN ('table','view')",
             "CREATE TEMP VIEW IF NOT EXISTS sys_sysindexes AS SELECT tsql_objid(tbl_name) AS id, name COLLATE NOCASE AS name, 2 AS indid FROM main.sqlite_master WHERE type = 'index'",
@@ -685,7 +686,8 @@ namespace SqlServerStandIn
                     {
                         decl[c] = raw.sqlite3_column_decltype(stmt, c).utf8_to_string();
                         string name = raw.sqlite3_column_name(stmt, c).utf8_to_string() ?? "";
-                        if (decl[c] == null && !IsSimpleName(name)) name = "";
+                        if ((decl[c] == null && !IsSimpleName(name)) || name.Contains('(')) name = "";
+                        if (name.Length > 128) name = name.Substring(0, 128);
                         rs.Columns.Add(new ResultColumn { Name = name });
                     }
                 }

@@ -68,6 +68,37 @@ namespace SqlServerStandIn
             F("tsql_format", a => Format(a), true);
             F("tsql_noop", a => a[0], true);
             F("ident_current", a => null);
+            F("serverproperty", a =>
+            {
+                switch ((Str(a.Length > 0 ? a[0] : "")).ToLowerInvariant())
+                {
+                    case "productversion": return "15.0.2000.5";
+                    case "productlevel": return "RTM";
+                    case "edition": return "Express Edition (64-bit)";
+                    case "engineedition": return 4L;
+                    case "collation": return "SQL_Latin1_General_CP1_CI_AS";
+                    case "servername": case "machinename": return "localhost";
+                    case "instancename": return null;
+                    case "isintegratedsecurityonly": return 0L;
+                    default: return null;
+                }
+            });
+            F("databasepropertyex", a =>
+            {
+                switch ((Str(a.Length > 1 ? a[1] : "")).ToLowerInvariant())
+                {
+                    case "collation": return "SQL_Latin1_General_CP1_CI_AS";
+                    case "status": return "ONLINE";
+                    case "recovery": return "SIMPLE";
+                    case "updateability": return "READ_WRITE";
+                    case "version": return 904L;
+                    default: return null;
+                }
+            });
+            F("app_name", a => "");
+            F("schema_name", a => "dbo");
+            F("error_message", a => null);
+            F("error_number", a => null);
             F("tsql_objid", a => a[0] == null ? null : (object)ObjId(Str(a[0])), true);
             F("tsql_objname", a => a[0] == null ? null : ObjName(Str(a[0])), true);
             F("tsql_typename", a => TypeName(a[0] as string), true);

@@ -41,7 +41,9 @@ namespace SqlServerStandIn
             ["SUBSTRING"] = "tsql_substring", ["REVERSE"] = "tsql_reverse", ["SIGN"] = "sign", ["DB_NAME"] = "db_name", ["NEWSEQUENTIALID"] = "newid",
             ["PATINDEX"] = "patindex", ["FORMAT"] = "tsql_format", ["SQUARE"] = "tsql_square", ["LOG"] = "tsql_log", ["EXP"] = "tsql_exp",
             ["IDENT_CURRENT"] = "ident_current", ["SUSER_SNAME"] = "suser_sname", ["USER_NAME"] = "suser_sname", ["HOST_NAME"] = "host_name", ["UNICODE"] = "unicode",
-            ["NCHAR"] = "char", ["ASCII"] = "unicode", ["QUOTENAME"] = "quotename", ["DATEFROMPARTS"] = "datefromparts", ["SWITCHOFFSET"] = "tsql_noop",
+            ["NCHAR"] = "char", ["ASCII"] = "unicode", ["SERVERPROPERTY"] = "serverproperty", ["DATABASEPROPERTYEX"] = "databasepropertyex",
+            ["SUSER_NAME"] = "suser_sname", ["ORIGINAL_LOGIN"] = "suser_sname", ["APP_NAME"] = "app_name", ["SCHEMA_NAME"] = "schema_name",
+            ["GETUTCDATE"] = "getutcdate", ["SYSDATETIMEOFFSET"] = "getdate", ["ERROR_MESSAGE"] = "error_message", ["ERROR_NUMBER"] = "error_number", ["QUOTENAME"] = "quotename", ["DATEFROMPARTS"] = "datefromparts", ["SWITCHOFFSET"] = "tsql_noop",
         };
 
         // ------------------------------------------------------------------ flat passes
@@ -87,8 +89,12 @@ namespace SqlServerStandIn
                     string u = t.Upper;
                     if (u == "SYSOBJECTS" || u == "SYSCOLUMNS" || u == "SYSINDEXES" || u == "SYSTYPES" || u == "SYSDATABASES")
                     { res.Add(new Token(TK.QIdent, "sys_" + t.Text.ToLowerInvariant())); continue; }
+                    if (u == "CURRENT_USER" || u == "SESSION_USER" || u == "USER" && (i + 1 >= toks.Count || toks[i + 1].Kind != TK.LParen)) { res.Add(new Token(TK.Str, "dbo")); continue; }
+                    if (u == "SYSTEM_USER") { res.Add(new Token(TK.Ident, "suser_sname")); res.Add(new Token(TK.LParen, "(")); res.Add(new Token(TK.RParen, ")")); continue; }
                     if (u == "CURRENT_TIMESTAMP") { res.Add(new Token(TK.Ident, "getdate")); res.Add(new Token(TK.LParen, "(")); res.Add(new Token(TK.RParen, ")")); continue; }
                 }
+                if (t.Kind == TK.Op && t.Text == "!<") { res.Add(new Token(TK.Op, ">=")); continue; }
+                if (t.Kind == TK.Op && t.Text == "!>") { res.Add(new Token(TK.Op, "<=")); continue; }
                 if (t.Kind == TK.Var && t.Text.StartsWith("@@"))
                 {
                     switch (t.Text.ToUpperInvariant())
@@ -304,6 +310,15 @@ namespace SqlServerStandIn
                                 var kids = new List<Node> { Node.RawText("SELECT tsql_objid(name) FROM (SELECT name, type FROM main.sqlite_master UNION ALL SELECT name, type FROM temp.sqlite_master) WHERE type IN ('table','view') AND name = tsql_objname(") };
                                 kids.AddRange(args[0]);
                                 kids.Add(Node.RawText(") COLLATE NOCASE LIMIT 1"));
+                                res.Add(Node.Group(kids)); i++; continue;
+                            }
+                            break;
+                        case "OBJECT_NAME":
+                            if (args.Count >= 1)
+                            {
+                                var kids = new List<Node> { Node.RawText("SELECT name FROM main.sqlite_master WHERE type IN ('table','view','index') AND tsql_objid(name) = ") };
+                                kids.AddRange(args[0]);
+                                kids.Add(Node.RawText(" LIMIT 1"));
                                 res.Add(Node.Group(kids)); i++; continue;
                             }
                             break;

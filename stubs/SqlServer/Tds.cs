@@ -79,8 +79,8 @@ namespace SqlServerStandIn
         public void UInt(uint v) { Bytes(BitConverter.GetBytes(v)); }
         public void Long(long v) { Bytes(BitConverter.GetBytes(v)); }
         public void ULong(ulong v) { Bytes(BitConverter.GetBytes(v)); }
-        public void BVarChar(string s) { s ??= ""; Byte((byte)s.Length); Bytes(Encoding.Unicode.GetBytes(s)); }
-        public void USVarChar(string s) { s ??= ""; UShort(s.Length); Bytes(Encoding.Unicode.GetBytes(s)); }
+        public void BVarChar(string s) { s ??= ""; if (s.Length > 255) s = s.Substring(0, 255); Byte((byte)s.Length); Bytes(Encoding.Unicode.GetBytes(s)); }
+        public void USVarChar(string s) { s ??= ""; if (s.Length > 32000) s = s.Substring(0, 32000); UShort(s.Length); Bytes(Encoding.Unicode.GetBytes(s)); }
 
         public byte[] ToArray() => _ms.ToArray();
         public void Clear() => _ms.SetLength(0);
