@@ -310,8 +310,13 @@ namespace SqlServerStandIn
             switch (k)
             {
                 case "SELECT":
-                    if (T(1)?.Kind == TK.Var && T(2) != null && (T(2).IsOp("=") || T(2).IsOp("+=") || T(2).IsOp("-=")))
-                    { SelectAssign(t, ctx); return; }
+                    {
+                        int a = 1;
+                        if (T(a)?.Is("DISTINCT") == true) a++;
+                        if (T(a)?.Is("TOP") == true) { a += T(a + 1)?.Kind == TK.LParen ? 1 + (t.FindIndex(a + 1, x => x.Kind == TK.RParen) - a) : 2; }
+                        if (T(a)?.Kind == TK.Var && T(a + 1) != null && (T(a + 1).IsOp("=") || T(a + 1).IsOp("+=") || T(a + 1).IsOp("-=")))
+                        { SelectAssign(t, a, ctx); return; }
+                    }
                     RunAndSend(t, ctx, 0xC1);
                     return;
                 case "WITH":
@@ -432,17 +437,20 @@ namespace SqlServerStandIn
 
         void SendResult(TokenWriter w, ResultSet rs)
         {
-            Conv.WriteColMetadata(w, rs.Columns);
-            foreach (var row in rs.Rows) Conv.WriteRow(w, rs.Columns, row);
+            // built apart so that a failure cannot leave half a row in the reply
+            var t = new TokenWriter();
+            Conv.WriteColMetadata(t, rs.Columns);
+            foreach (var row in rs.Rows) Conv.WriteRow(t, rs.Columns, row);
+            w.Bytes(t.ToArray());
         }
 
-        void SelectAssign(List<Token> t, Ctx ctx)
+        void SelectAssign(List<Token> t, int start, Ctx ctx)
         {
-            int from = IndexAtDepth0(t, x => x.Is("FROM") || x.Is("WHERE") || x.Is("ORDER") || x.Is("GROUP") || x.Is("UNION"), 1);
-            var list = from < 0 ? t.Skip(1).ToList() : t.Skip(1).Take(from - 1).ToList();
+            int from = IndexAtDepth0(t, x => x.Is("FROM") || x.Is("WHERE") || x.Is("ORDER") || x.Is("GROUP") || x.Is("UNION"), start);
+            var list = from < 0 ? t.Skip(start).ToList() : t.Skip(start).Take(from - start).ToList();
             var items = SplitTopCommas(list);
             var targets = new List<(string name, string op)>();
-            var q = new List<Token> { new Token(TK.Ident, "SELECT") };
+            var q = t.Take(start).ToList();
             for (int i = 0; i < items.Count; i++)
             {
                 var it = items[i];

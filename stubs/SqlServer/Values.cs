@@ -321,15 +321,17 @@ namespace SqlServerStandIn
                     }
                 case ColKind.Money:
                     {
-                        if (!ToDecimal(v, out decimal m)) { w.Byte(0); return; }
+                        if (!ToDecimal(v, out decimal m) || Math.Abs(m) > 922337203685477m) { w.Byte(0); return; }
                         long units = (long)Math.Round(m * 10000m);
                         w.Byte(8); w.Int((int)(units >> 32)); w.UInt((uint)units); return;
                     }
                 case ColKind.Decimal:
                     {
                         if (!ToDecimal(v, out decimal m)) { w.Byte(0); return; }
-                        m = Math.Round(m, c.Scale, MidpointRounding.AwayFromZero);
-                        decimal scaled = decimal.Truncate(Math.Abs(m) * Pow10(c.Scale));
+                        m = Math.Round(m, Math.Min((int)c.Scale, 28), MidpointRounding.AwayFromZero);
+                        decimal scaled;
+                        try { scaled = decimal.Truncate(Math.Abs(m) * Pow10(c.Scale)); }
+                        catch (OverflowException) { w.Byte(0); return; }
                         int[] bits = decimal.GetBits(scaled);
                         w.Byte(17); w.Byte((byte)(m < 0 ? 0 : 1));
                         w.Int(bits[0]); w.Int(bits[1]); w.Int(bits[2]); w.Int(0);
@@ -386,7 +388,7 @@ namespace SqlServerStandIn
             }
         }
 
-        static decimal Pow10(int n) { decimal r = 1; for (int i = 0; i < n; i++) r *= 10; return r; }
+        static decimal Pow10(int n) { decimal r = 1; for (int i = 0; i < n && i < 28; i++) r *= 10; return r; }
 
         public static bool ToLong(object v, out long l)
         {
