@@ -71,7 +71,7 @@ namespace SqlServerStandIn
             var conn = new SqliteConnection(new SqliteConnectionStringBuilder { DataSource = path, Pooling = false, Mode = SqliteOpenMode.ReadWriteCreate }.ToString());
             conn.Open();
             var h = conn.Handle;
-            raw.sqlite3_busy_timeout(h, 30000);
+            raw.sqlite3_busy_timeout(h, 15000);
             ExecRaw(h, "PRAGMA journal_mode=WAL");
             ExecRaw(h, "PRAGMA synchronous=NORMAL");
             string dbName = name;
@@ -146,7 +146,7 @@ namespace SqlServerStandIn
         {
             if (_tranCount == 0)
             {
-                ExecRaw(_h, "BEGIN");
+                ExecRaw(_h, "BEGIN IMMEDIATE"); // takes the write lock now: no snapshot conflicts later in the transaction
                 _tranId = System.Threading.Interlocked.Increment(ref _nextTranId);
                 _tranCount = 1;
                 _savepoints.Clear();
