@@ -79,11 +79,15 @@ namespace SqlServerStandIn
                     for (int k = 0; k < parts.Count; k++)
                     {
                         if (k > 0) res.Add(new Token(TK.Dot, "."));
-                        res.Add(parts[k] ?? new Token(TK.QIdent, ""));
+                        var part = parts[k] ?? new Token(TK.QIdent, "");
+                        if (part.Kind == TK.Ident && SqliteOnlyKeywords.Contains(part.Text)) part = new Token(TK.QIdent, part.Text);
+                        res.Add(part);
                     }
                     i = j - 1;
                     continue;
                 }
+                if (t.Kind == TK.Ident && SqliteOnlyKeywords.Contains(t.Text) && (i + 1 >= toks.Count || toks[i + 1].Kind != TK.LParen))
+                { res.Add(new Token(TK.QIdent, t.Text)); continue; }
                 if (t.Kind == TK.Ident && (i == 0 || toks[i - 1].Kind != TK.Dot))
                 {
                     string u = t.Upper;
@@ -125,6 +129,15 @@ namespace SqlServerStandIn
             }
             return res;
         }
+
+        /// <summary>Words SQLite reserves that T-SQL lets stand as bare column or table names.</summary>
+        static readonly HashSet<string> SqliteOnlyKeywords = new HashSet<string>(StringComparer.OrdinalIgnoreCase)
+        {
+            "LIMIT","GLOB","REGEXP","MATCH","NOTNULL","INDEXED","RETURNING","WINDOW","FILTER","NOTHING","AUTOINCREMENT","VACUUM","PRAGMA",
+            "ANALYZE","ATTACH","DETACH","REINDEX","EXCLUSIVE","GENERATED","ALWAYS","CONFLICT","DEFERRABLE","DEFERRED","IMMEDIATE","INSTEAD",
+            "INITIALLY","RAISE","TEMP","TEMPORARY","VIRTUAL","WITHOUT","OTHERS","EXCLUDE","GROUPS","MATERIALIZED","NULLS","LAST","DO","QUERY",
+            "PLAN","ACTION","ABORT","FAIL","IGNORE","RENAME","RELEASE","EACH","AFTER","BEFORE","EXPLAIN"
+        };
 
         static bool IsSchema(Token t) => t != null && (t.Text.Equals("dbo", StringComparison.OrdinalIgnoreCase));
 
