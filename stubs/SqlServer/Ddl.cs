@@ -295,6 +295,8 @@ namespace SqlServerStandIn
             var defs = new List<string>();
             var triggers = new List<string>();
             foreach (var c in cols)
+                if (pkCols.Any(k => k.Equals(c.Name, StringComparison.OrdinalIgnoreCase))) c.NotNull = true; // SQL Server keys are never NULL
+            foreach (var c in cols)
             {
                 bool inline = c.PrimaryKey || (identityIsPk && c == identity);
                 defs.Add(ColumnSql(c, inline && (pk.cols == null || (identityIsPk && c == identity)), false, out bool trig));

@@ -30,6 +30,7 @@ namespace SqlServerStandIn
         readonly List<string> _savepoints = new List<string>();
         bool _noCount;
         long _rowCount;
+        SqlError _lastError;
 
         public bool InTransaction => _tranCount > 0;
 
@@ -75,7 +76,7 @@ namespace SqlServerStandIn
             ExecRaw(h, "PRAGMA journal_mode=WAL");
             ExecRaw(h, "PRAGMA synchronous=NORMAL");
             string dbName = name;
-            Functions.Register(conn, () => dbName, () => _user, () => _host);
+            Functions.Register(conn, () => dbName, () => _user, () => _host, () => _lastError?.Message, () => _lastError?.Number, () => _lastError?.Severity, () => _lastError?.State);
             foreach (var v in CatalogViews) ExecRaw(h, v);
             ExecRaw(h, "CREATE TEMP TABLE IF NOT EXISTS sys_databases(name TEXT COLLATE NOCASE, database_id INT)");
             ExecRaw(h, "DELETE FROM temp.sys_databases");
@@ -252,6 +253,16 @@ namespace SqlServerStandIn
                 case SimpleStmt ss:
                     ExecSimple(ss.Tokens, ctx);
                     break;
+                case TryStmt ts:
+                    try { Exec(ts.Try, ctx); }
+                    catch (Exception e) when (!_attnPending && !(e is SqlError se0 && se0.Severity >= 20))
+                    {
+                        var se = MapError(e);
+                        _lastError = se;
+                        CheckTransactionState(ctx.W);
+                        Exec(ts.Catch, ctx);
+                    }
+                    break;
             }
         }
 
@@ -405,7 +416,8 @@ namespace SqlServerStandIn
                 case "THROW":
                     {
                         var args = SplitTopCommas(t.Skip(1).ToList());
-                        if (args.Count < 3) throw new SqlError(50000, "THROW");
+                        if (args.Count == 0 && _lastError != null) throw _lastError;
+                        if (args.Count < 3) throw new SqlError(102, "Incorrect syntax near 'THROW'.", 15);
                         int num = (int)(Conv.ToLong(EvalScalar(args[0], ctx), out long n) ? n : 50000);
                         throw new SqlError(num, Conv.Text(EvalScalar(args[1], ctx)), 16, (byte)(Conv.ToLong(EvalScalar(args[2], ctx), out long st) ? st : 1));
                     }
@@ -866,6 +878,7 @@ namespace SqlServerStandIn
                 int a = m.IndexOf("near \""); string near = a >= 0 ? m.Substring(a + 6).Split('"')[0] : "";
                 return new SqlError(102, "Incorrect syntax near '" + near + "'. (" + m + ")", 15, 1);
             }
+            if (m == "incomplete input") return new SqlError(102, "Incorrect syntax near the end of the statement.", 15, 1);
             if (m.Contains("no such function:")) return new SqlError(195, "'" + After("no such function:") + "' is not a recognized built-in function name.", 15, 10);
             if (m.Contains("database is locked") || m.Contains("database table is locked")) return new SqlError(1222, "Lock request time out period exceeded.", 16, 56);
             if (m.StartsWith("Conversion failed when converting date")) return new SqlError(241, m, 16, 1);

@@ -17,7 +17,8 @@ namespace SqlServerStandIn
         static object N(object v) => v is DBNull ? null : v;
         static object R(object v) => v ?? DBNull.Value;
 
-        public static void Register(SqliteConnection c, Func<string> dbName, Func<string> userName, Func<string> hostName)
+        public static void Register(SqliteConnection c, Func<string> dbName, Func<string> userName, Func<string> hostName,
+            Func<string> errorMessage, Func<int?> errorNumber, Func<byte?> errorSeverity, Func<byte?> errorState)
         {
             void F(string name, Func<object[], object> f, bool det = false)
                 => c.CreateFunction<object>(name, args => R(f(args.Select(N).ToArray())), det);
@@ -97,8 +98,12 @@ namespace SqlServerStandIn
             });
             F("app_name", a => "");
             F("schema_name", a => "dbo");
-            F("error_message", a => null);
-            F("error_number", a => null);
+            F("error_message", a => errorMessage());
+            F("error_number", a => errorNumber() is int n ? (long)n : (object)null);
+            F("error_severity", a => errorSeverity() is byte b ? (long)b : (object)null);
+            F("error_state", a => errorState() is byte b ? (long)b : (object)null);
+            F("error_line", a => 1L);
+            F("error_procedure", a => null);
             F("tsql_objid", a => a[0] == null ? null : (object)ObjId(Str(a[0])), true);
             F("tsql_objname", a => a[0] == null ? null : ObjName(Str(a[0])), true);
             F("tsql_typename", a => TypeName(a[0] as string), true);

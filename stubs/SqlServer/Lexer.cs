@@ -122,6 +122,7 @@ namespace SqlServerStandIn
     sealed class IfStmt : Stmt { public List<Token> Cond; public Stmt Then; public Stmt Else; }
     sealed class BlockStmt : Stmt { public List<Stmt> Body = new List<Stmt>(); }
     sealed class WhileStmt : Stmt { public List<Token> Cond; public Stmt Body; }
+    sealed class TryStmt : Stmt { public BlockStmt Try = new BlockStmt(); public BlockStmt Catch = new BlockStmt(); }
 
     /// <summary>Splits a token stream into statements the way T-SQL batches are written (semicolons optional).</summary>
     sealed class StatementParser
@@ -189,27 +190,29 @@ namespace SqlServerStandIn
             }
             if (first.Is("BEGIN") && (Peek(1)?.Is("TRY") == true))
             {
-                // BEGIN TRY ... END TRY BEGIN CATCH ... END CATCH: run the TRY part; drop the CATCH part.
+                // BEGIN TRY ... END TRY BEGIN CATCH ... END CATCH
                 _p += 2;
-                var b = new BlockStmt();
+                var tr = new TryStmt();
                 while (_p < _t.Count)
                 {
                     SkipSemis();
                     if (_p >= _t.Count) break;
                     if (_t[_p].Is("END") && Peek(1)?.Is("TRY") == true) { _p += 2; break; }
-                    var s = ParseOne(true); if (s != null) b.Body.Add(s);
+                    var s = ParseOne(true); if (s != null) tr.Try.Body.Add(s);
                 }
                 SkipSemis();
                 if (_p < _t.Count && _t[_p].Is("BEGIN") && Peek(1)?.Is("CATCH") == true)
                 {
-                    int depth = 0;
+                    _p += 2;
                     while (_p < _t.Count)
                     {
-                        if (_t[_p].Is("END") && Peek(1)?.Is("CATCH") == true && depth == 0) { _p += 2; break; }
-                        _p++;
+                        SkipSemis();
+                        if (_p >= _t.Count) break;
+                        if (_t[_p].Is("END") && Peek(1)?.Is("CATCH") == true) { _p += 2; break; }
+                        var s = ParseOne(true); if (s != null) tr.Catch.Body.Add(s);
                     }
                 }
-                return b;
+                return tr;
             }
             _p++;
             var toks = new List<Token> { first };

@@ -43,7 +43,7 @@ namespace SqlServerStandIn
             ["IDENT_CURRENT"] = "ident_current", ["SUSER_SNAME"] = "suser_sname", ["USER_NAME"] = "suser_sname", ["HOST_NAME"] = "host_name", ["UNICODE"] = "unicode",
             ["NCHAR"] = "char", ["ASCII"] = "unicode", ["SERVERPROPERTY"] = "serverproperty", ["DATABASEPROPERTYEX"] = "databasepropertyex",
             ["SUSER_NAME"] = "suser_sname", ["ORIGINAL_LOGIN"] = "suser_sname", ["APP_NAME"] = "app_name", ["SCHEMA_NAME"] = "schema_name",
-            ["GETUTCDATE"] = "getutcdate", ["SYSDATETIMEOFFSET"] = "getdate", ["ERROR_MESSAGE"] = "error_message", ["ERROR_NUMBER"] = "error_number", ["QUOTENAME"] = "quotename", ["DATEFROMPARTS"] = "datefromparts", ["SWITCHOFFSET"] = "tsql_noop",
+            ["GETUTCDATE"] = "getutcdate", ["SYSDATETIMEOFFSET"] = "getdate", ["ERROR_MESSAGE"] = "error_message", ["ERROR_NUMBER"] = "error_number", ["ERROR_SEVERITY"] = "error_severity", ["ERROR_STATE"] = "error_state", ["ERROR_LINE"] = "error_line", ["ERROR_PROCEDURE"] = "error_procedure", ["QUOTENAME"] = "quotename", ["DATEFROMPARTS"] = "datefromparts", ["SWITCHOFFSET"] = "tsql_noop",
         };
 
         // ------------------------------------------------------------------ flat passes
