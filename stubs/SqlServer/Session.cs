@@ -60,8 +60,7 @@ namespace SqlServerStandIn
                             if (_executing)
                             {
                                 _attnPending = true;
-                                var h = _h;
-                                if (h != null) raw.sqlite3_interrupt(h);
+                                Interrupt();
                                 continue;
                             }
                         }
@@ -73,9 +72,15 @@ namespace SqlServerStandIn
             finally
             {
                 // the client went away: stop whatever is still running for it
-                lock (_sendLock) { if (_executing) { _attnPending = true; var h = _h; if (h != null) raw.sqlite3_interrupt(h); } }
+                lock (_sendLock) { if (_executing) { _attnPending = true; Interrupt(); } }
                 _inbox.CompleteAdding();
             }
+        }
+
+        void Interrupt()
+        {
+            try { var h = _h; if (h != null && !h.IsInvalid && !h.IsClosed) raw.sqlite3_interrupt(h); }
+            catch (Exception) { }
         }
 
         public void Run()
