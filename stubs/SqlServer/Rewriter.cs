@@ -66,7 +66,8 @@ namespace SqlServerStandIn
                         else if (j + 1 < toks.Count && toks[j + 1].Kind == TK.Dot) { parts.Add(null); j += 1; }
                         else break;
                     }
-                    if (parts.Count == 3 && (parts[1] == null || IsSchema(parts[1]))) parts.RemoveRange(0, 2);
+                    if (parts.Count == 3 && parts[0] != null && parts[1] != null && (parts[1].Text.Equals("sys", StringComparison.OrdinalIgnoreCase) || parts[1].Text.Equals("INFORMATION_SCHEMA", StringComparison.OrdinalIgnoreCase))) parts.RemoveAt(0);
+                    else if (parts.Count == 3 && (parts[1] == null || IsSchema(parts[1]))) parts.RemoveRange(0, 2);
                     else if (parts.Count == 4 && (parts[2] == null || IsSchema(parts[2]))) parts.RemoveRange(0, 3);
                     if (parts.Count >= 2 && parts[0] != null && IsSchema(parts[0]) && parts[0].Text.Equals("dbo", StringComparison.OrdinalIgnoreCase)) parts.RemoveAt(0);
                     if (parts.Count >= 2 && parts[0] != null && parts[1] != null &&
@@ -76,6 +77,8 @@ namespace SqlServerStandIn
                         var nt = new Token(TK.QIdent, prefix + parts[1].Text.ToLowerInvariant());
                         parts.RemoveAt(0); parts[0] = nt;
                     }
+                    if (parts.Count == 1 && parts[0] != null && parts[0].Kind == TK.Ident && LegacyCatalog.Contains(parts[0].Text))
+                        parts[0] = new Token(TK.QIdent, "sys_" + parts[0].Text.ToLowerInvariant());
                     for (int k = 0; k < parts.Count; k++)
                     {
                         if (k > 0) res.Add(new Token(TK.Dot, "."));
@@ -91,7 +94,7 @@ namespace SqlServerStandIn
                 if (t.Kind == TK.Ident && (i == 0 || toks[i - 1].Kind != TK.Dot))
                 {
                     string u = t.Upper;
-                    if (u == "SYSOBJECTS" || u == "SYSCOLUMNS" || u == "SYSINDEXES" || u == "SYSTYPES" || u == "SYSDATABASES")
+                    if (LegacyCatalog.Contains(u))
                     { res.Add(new Token(TK.QIdent, "sys_" + t.Text.ToLowerInvariant())); continue; }
                     if (u == "CURRENT_USER" || u == "SESSION_USER" || u == "USER" && (i + 1 >= toks.Count || toks[i + 1].Kind != TK.LParen)) { res.Add(new Token(TK.Str, "dbo")); continue; }
                     if (u == "SYSTEM_USER") { res.Add(new Token(TK.Ident, "suser_sname")); res.Add(new Token(TK.LParen, "(")); res.Add(new Token(TK.RParen, ")")); continue; }
@@ -138,6 +141,8 @@ namespace SqlServerStandIn
             "INITIALLY","RAISE","TEMP","TEMPORARY","VIRTUAL","WITHOUT","OTHERS","EXCLUDE","GROUPS","MATERIALIZED","NULLS","LAST","DO","QUERY",
             "PLAN","ACTION","ABORT","FAIL","IGNORE","RENAME","RELEASE","EACH","AFTER","BEFORE","EXPLAIN"
         };
+
+        static readonly HashSet<string> LegacyCatalog = new HashSet<string>(StringComparer.OrdinalIgnoreCase) { "SYSOBJECTS", "SYSCOLUMNS", "SYSINDEXES", "SYSTYPES", "SYSDATABASES" };
 
         static bool IsSchema(Token t) => t != null && (t.Text.Equals("dbo", StringComparison.OrdinalIgnoreCase));
 
