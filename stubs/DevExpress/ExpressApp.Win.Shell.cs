@@ -80,7 +80,7 @@ namespace DevExpress.ExpressApp.Win
                 Size = new Size(1000, 680),
                 StartPosition = WinForms.FormStartPosition.CenterScreen,
             };
-            var split = new WinForms.SplitContainer { Dock = WinForms.DockStyle.Fill, SplitterDistance = 240 };
+            var split = new WinForms.SplitContainer { Dock = WinForms.DockStyle.Fill, FixedPanel = WinForms.FixedPanel.Panel1 };
             navigationTree = new WinForms.TreeView { Dock = WinForms.DockStyle.Fill, HideSelection = false };
             navigationTree.AfterSelect += (s, e) =>
             {
@@ -90,6 +90,7 @@ namespace DevExpress.ExpressApp.Win
             split.Panel1.Controls.Add(navigationTree);
             BuildViewArea(split.Panel2, true);
             form.Controls.Add(split);
+            try { split.SplitterDistance = 240; } catch (Exception) { }
             FillNavigationTree();
             AttachForm(form);
             form.Show();
@@ -114,7 +115,8 @@ namespace DevExpress.ExpressApp.Win
             var items = navigation.ShowNavigationItemAction.Items;
             items.Clear();
             var created = new List<ChoiceActionItem>();
-            foreach (var module in App.Modules)
+            // the project's modules first, the framework's own (security) after them
+            foreach (var module in App.Modules.OrderBy(m => WinApplication.IsFrameworkAssembly(m.GetType().Assembly) ? 1 : 0))
             {
                 var types = App.ExportedTypes.Where(t => App.FindModuleOf(t) == module && IsNavigable(t)).OrderBy(t => ClassCaption(t)).ToList();
                 if (types.Count == 0) continue;
@@ -450,6 +452,7 @@ namespace DevExpress.ExpressApp.Win
                 logoff.Click += (s, e) => Guard(App.LogOff);
                 toolBar.Items.Add(logoff);
             }
+            toolBar.Visible = toolBar.Items.Count > 0;
             UpdateToolBarState();
         }
 
@@ -668,7 +671,6 @@ namespace DevExpress.ExpressApp.Win.Editors
                 ReadOnly = true, AllowUserToAddRows = false, AllowUserToDeleteRows = false, AutoGenerateColumns = false,
                 SelectionMode = WinForms.DataGridViewSelectionMode.FullRowSelect, MultiSelect = true, RowHeadersVisible = false,
                 Dock = WinForms.DockStyle.Fill, BackgroundColor = SystemColors.Window,
-                AutoSizeColumnsMode = WinForms.DataGridViewAutoSizeColumnsMode.DisplayedCells,
             };
             var ti = ListView == null ? null : ListView.ObjectTypeInfo ?? XafTypesInfo.Instance.FindTypeInfo(ObjectType);
             members = VisibleMembers(ti, true).ToList();
@@ -719,6 +721,8 @@ namespace DevExpress.ExpressApp.Win.Editors
                 var list = (IList)Activator.CreateInstance(typeof(BindingList<>).MakeGenericType(type));
                 foreach (var o in LoadObjects()) if (o != null && type.IsInstanceOfType(o)) list.Add(o);
                 grid.DataSource = list;
+                try { grid.AutoResizeColumns(WinForms.DataGridViewAutoSizeColumnsMode.AllCells); } catch (Exception) { }
+                foreach (WinForms.DataGridViewColumn c in grid.Columns) if (c.Width < 80) c.Width = 80;
             }
             finally { refreshing = false; }
             OnSelectionChanged();

@@ -745,8 +745,8 @@ namespace DevExpress.ExpressApp.Win.Layout
         {
             int row = RowCount++;
             RowStyles.Add(new WinForms.RowStyle(WinForms.SizeType.AutoSize));
-            var label = new WinForms.Label { Text = caption, AutoSize = true, Anchor = WinForms.AnchorStyles.Left, Margin = new WinForms.Padding(3, 6, 6, 3) };
-            control.Dock = WinForms.DockStyle.Fill;
+            var label = new WinForms.Label { Text = caption, AutoSize = true, Anchor = WinForms.AnchorStyles.Left | WinForms.AnchorStyles.Top, Margin = new WinForms.Padding(3, 6, 6, 3) };
+            control.Anchor = WinForms.AnchorStyles.Left | WinForms.AnchorStyles.Right | WinForms.AnchorStyles.Top;
             Controls.Add(label, 0, row);
             Controls.Add(control, 1, row);
         }
@@ -766,6 +766,8 @@ namespace DevExpress.ExpressApp.Win.Layout
                 var c = item.Control as WinForms.Control;
                 if (c != null) Container.AddItem(item.Caption ?? item.Id, c);
             }
+            Container.RowCount++;
+            Container.RowStyles.Add(new WinForms.RowStyle(WinForms.SizeType.Percent, 100));
             return Container;
         }
     }
