@@ -1224,6 +1224,19 @@ Public Class tblDataBaseDetail
         End Set
     End Property
 
+    ''' <summary>
+    ''' Set with Applied when a clearing voucher clears this line.
+    ''' </summary>
+    Dim _cleared As Boolean
+    Public Property Cleared() As Boolean
+        Get
+            Return _cleared
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue("Cleared", _cleared, value)
+        End Set
+    End Property
+
     Public Property Treated() As Boolean
         Get
             Return _treated
@@ -1305,4 +1318,14 @@ Public Class tblNoteHeader
     Public Sub New(ByVal session As Session)
         MyBase.New(session)
     End Sub
+
+    ''' <summary>
+    ''' Collection end of FileAttachement.NoteHeader: the files attached to this document.
+    ''' </summary>
+    <Association("NoteHeader-FileAttachement")> _
+    Public ReadOnly Property FileAttachements() As XPCollection(Of FileAttachement)
+        Get
+            Return GetCollection(Of FileAttachement)("FileAttachements")
+        End Get
+    End Property
 End Class
