@@ -629,19 +629,18 @@ namespace DevExpress.ExpressApp.Win
 
 namespace DevExpress.ExpressApp.Win.Editors
 {
-    /// <summary>The list editor of a list view: a grid over the objects the view's object space gives.</summary>
+    /// <summary>The list editor of a list view: a grid (GridControl with a GridView) over the objects the view's object space gives.</summary>
     public partial class GridListEditor : ListEditor
     {
         public GridListEditor() { }
         public GridListEditor(ListView listView) { ListView = listView; }
         public ListView ListView { get; set; }
-        /// <summary>The grid's view, when the grid control has one (the project formats its columns).</summary>
-        public object GridView { get; set; }
-        public WinForms.DataGridView Grid { get { return Control as WinForms.DataGridView; } }
+        /// <summary>The grid's view: its columns are the shown members (the project formats them).</summary>
+        public DevExpress.XtraGrid.Views.Grid.GridView GridView { get; private set; }
+        public DevExpress.XtraGrid.GridControl Grid { get { return Control as DevExpress.XtraGrid.GridControl; } }
         public event EventHandler ProcessSelectedItem;
-        List<IMemberInfo> members = new List<IMemberInfo>();
 
-        /// <summary>The members shown: visible, not the ORM's own, not collections in lists.</summary>
+        /// <summary>The members shown: visible, not the ORM's own, not collections.</summary>
         public static IEnumerable<IMemberInfo> VisibleMembers(ITypeInfo typeInfo, bool forList)
         {
             if (typeInfo == null) yield break;
@@ -664,17 +663,30 @@ namespace DevExpress.ExpressApp.Win.Editors
 
         Type ObjectType { get { return ListView != null && ListView.ObjectTypeInfo != null ? ListView.ObjectTypeInfo.Type : ListView != null && ListView.CollectionSource != null ? ListView.CollectionSource.ObjectTypeInfoType : null; } }
 
+        /// <summary>The repository item a column of this type edits with.</summary>
+        static DevExpress.XtraEditors.Repository.RepositoryItem RepositoryItemFor(Type t)
+        {
+            t = Nullable.GetUnderlyingType(t) ?? t;
+            if (t == typeof(bool)) return new DevExpress.XtraEditors.Repository.RepositoryItemCheckEdit();
+            if (t == typeof(DateTime)) return new DevExpress.XtraEditors.Repository.RepositoryItemDateEdit();
+            if (t == typeof(int) || t == typeof(long) || t == typeof(short) || t == typeof(byte) || t == typeof(decimal) || t == typeof(double) || t == typeof(float))
+                return new DevExpress.XtraEditors.Repository.RepositoryItemSpinEdit();
+            if (typeof(DevExpress.Xpo.PersistentBase).IsAssignableFrom(t)) return new DevExpress.XtraEditors.Repository.RepositoryItemLookUpEdit();
+            return new DevExpress.XtraEditors.Repository.RepositoryItemTextEdit();
+        }
+
         public virtual void CreateControls()
         {
-            var grid = new WinForms.DataGridView
+            var grid = new DevExpress.XtraGrid.GridControl
             {
                 ReadOnly = true, AllowUserToAddRows = false, AllowUserToDeleteRows = false, AutoGenerateColumns = false,
                 SelectionMode = WinForms.DataGridViewSelectionMode.FullRowSelect, MultiSelect = true, RowHeadersVisible = false,
                 Dock = WinForms.DockStyle.Fill, BackgroundColor = SystemColors.Window,
             };
+            GridView = new DevExpress.XtraGrid.Views.Grid.GridView();
             var ti = ListView == null ? null : ListView.ObjectTypeInfo ?? XafTypesInfo.Instance.FindTypeInfo(ObjectType);
-            members = VisibleMembers(ti, true).ToList();
-            foreach (var m in members)
+            int index = 0;
+            foreach (var m in VisibleMembers(ti, true))
             {
                 var t = Nullable.GetUnderlyingType(m.MemberType) ?? m.MemberType;
                 WinForms.DataGridViewColumn col = t == typeof(bool) ? (WinForms.DataGridViewColumn)new WinForms.DataGridViewCheckBoxColumn() : new WinForms.DataGridViewTextBoxColumn();
@@ -684,7 +696,12 @@ namespace DevExpress.ExpressApp.Win.Editors
                 col.ValueType = m.MemberType;
                 if (t == typeof(decimal) || t == typeof(double) || t == typeof(float)) col.DefaultCellStyle.Format = "N2";
                 grid.Columns.Add(col);
+                var gc = new DevExpress.XtraGrid.Columns.GridColumn { FieldName = m.Name, Name = "col" + m.Name, Caption = col.HeaderText, ColumnType = m.MemberType, ColumnEdit = RepositoryItemFor(m.MemberType) };
+                GridView.Columns.Add(gc);
+                gc.Visible = true;
+                gc.VisibleIndex = index++;
             }
+            grid.MainView = GridView;
             grid.DataError += (s, e) => { e.ThrowException = false; };
             grid.SelectionChanged += (s, e) => OnSelectionChanged();
             grid.CellDoubleClick += (s, e) => { if (e.RowIndex >= 0) RaiseProcessSelectedItem(); };
@@ -741,7 +758,7 @@ namespace DevExpress.ExpressApp.Win.Editors
         }
     }
 
-    /// <summary>A property editor of a detail view: the control for the member's type, read from and written to the current object.</summary>
+    /// <summary>A property editor of a detail view: the editor control for the member's type, read from and written to the current object.</summary>
     public partial class WinPropertyEditor : PropertyEditor
     {
         IObjectSpace objectSpace;
@@ -757,36 +774,35 @@ namespace DevExpress.ExpressApp.Win.Editors
 
         public Type ValueType { get { return Nullable.GetUnderlyingType(MemberInfo.MemberType) ?? MemberInfo.MemberType; } }
         bool IsNullable { get { return !MemberInfo.MemberType.IsValueType || Nullable.GetUnderlyingType(MemberInfo.MemberType) != null; } }
+        public DevExpress.XtraEditors.BaseEdit Editor { get { return Control as DevExpress.XtraEditors.BaseEdit; } }
 
         public void CreateControl(IObjectSpace objectSpace, object currentObject)
         {
             this.objectSpace = objectSpace;
             CurrentObject = currentObject;
             var t = ValueType;
-            WinForms.Control c;
+            DevExpress.XtraEditors.BaseEdit c;
+            bool immediate = true;
             if (t == typeof(bool)) c = new BooleanEdit();
-            else if (t.IsEnum) { var e = new EnumEdit(); e.Items.AddRange(Enum.GetValues(t).Cast<object>().ToArray()); c = e; }
+            else if (t.IsEnum) { var e = new EnumEdit(); e.SetItems(Enum.GetValues(t).Cast<object>()); c = e; }
             else if (t == typeof(DateTime)) c = new DateTimeEdit();
-            else if (t == typeof(int) || t == typeof(long) || t == typeof(short) || t == typeof(byte)) c = new IntegerEdit();
-            else if (t == typeof(double) || t == typeof(float)) c = new DoubleEdit();
-            else if (t == typeof(decimal)) c = new DecimalEdit();
+            else if (t == typeof(int) || t == typeof(long) || t == typeof(short) || t == typeof(byte)) { c = new IntegerEdit { ValueType = t }; immediate = false; }
+            else if (t == typeof(double) || t == typeof(float)) { c = new DoubleEdit { ValueType = t }; immediate = false; }
+            else if (t == typeof(decimal)) { c = new DecimalEdit { ValueType = t }; immediate = false; }
             else if (typeof(DevExpress.Xpo.PersistentBase).IsAssignableFrom(t)) c = new LookupEdit();
-            else c = new StringEdit();
-            c.Name = PropertyName + "(" + ((IXafEditControl)c).EditorTypeName + ")";
+            else { c = new StringEdit(); immediate = false; if (t != typeof(string)) AllowEdit = false; }
+            c.Name = PropertyName + "(" + c.EditorTypeName + ")";
             c.Enabled = AllowEdit;
-            if (c is StringEdit && !(t == typeof(string))) ((StringEdit)c).ReadOnly = true;
             Control = c;
             ReadValue();
-            c.Validated += (s, e) => WriteValue();
-            if (c is WinForms.ComboBox) ((WinForms.ComboBox)c).SelectionChangeCommitted += (s, e) => WriteValue();
-            if (c is WinForms.CheckBox) ((WinForms.CheckBox)c).CheckedChanged += (s, e) => WriteValue();
-            if (c is WinForms.DateTimePicker) ((WinForms.DateTimePicker)c).ValueChanged += (s, e) => WriteValue();
+            if (immediate) c.EditValueChanged += (s, e) => { if (!reading) WriteValue(); };
+            else c.Leave += (s, e) => WriteValue();
             RaiseControlCreated();
         }
 
         public override void ReadValue()
         {
-            var c = Control as WinForms.Control;
+            var c = Editor;
             if (c == null || CurrentObject == null) return;
             reading = true;
             try
@@ -794,50 +810,32 @@ namespace DevExpress.ExpressApp.Win.Editors
                 object v = null;
                 try { v = MemberInfo.GetValue(CurrentObject); } catch { }
                 PropertyValue = v;
-                if (c is LookupEdit)
+                var lookup = c as LookupEdit;
+                if (lookup != null)
                 {
-                    var l = (LookupEdit)c;
-                    l.Items.Clear();
-                    l.Items.Add(LookupEdit.Empty);
                     IList objects = null;
                     try { objects = objectSpace == null ? null : objectSpace.GetObjects(ValueType); } catch { }
-                    if (objects != null) foreach (var o in objects) l.Items.Add(o);
-                    if (v != null && !l.Items.Contains(v)) l.Items.Add(v);
-                    l.SelectedItem = v ?? LookupEdit.Empty;
+                    var items = objects == null ? new List<object>() : objects.Cast<object>().ToList();
+                    if (v != null && !items.Contains(v)) items.Add(v);
+                    lookup.SetItems(items);
                 }
-                else if (c is EnumEdit) ((EnumEdit)c).SelectedItem = v;
-                else if (c is BooleanEdit) ((BooleanEdit)c).Checked = v is bool && (bool)v;
-                else if (c is DateTimeEdit)
-                {
-                    var d = (DateTimeEdit)c;
-                    if (v is DateTime && (DateTime)v >= d.MinDate && (DateTime)v <= d.MaxDate) { d.Value = (DateTime)v; d.Checked = true; }
-                    else d.Checked = false;
-                }
-                else c.Text = v == null ? "" : v is IFormattable ? ((IFormattable)v).ToString(v is decimal || v is double || v is float ? "N2" : null, CultureInfo.CurrentCulture) : v.ToString();
+                c.EditValue = v;
             }
             finally { reading = false; }
         }
 
         public override void WriteValue()
         {
-            var c = Control as WinForms.Control;
+            var c = Editor;
             if (reading || c == null || CurrentObject == null || !AllowEdit || MemberInfo.IsReadOnly) return;
-            object v;
+            object v = c.EditValue;
             var t = ValueType;
-            if (c is LookupEdit) { var s = ((LookupEdit)c).SelectedItem; v = s == LookupEdit.Empty ? null : s; }
-            else if (c is EnumEdit) v = ((EnumEdit)c).SelectedItem;
-            else if (c is BooleanEdit) v = ((BooleanEdit)c).Checked;
-            else if (c is DateTimeEdit) { var d = (DateTimeEdit)c; v = d.Checked ? (object)d.Value : IsNullable ? null : (object)DateTime.MinValue; }
-            else if (c is StringEdit) { if (t != typeof(string)) return; v = c.Text; }
-            else
+            if (v is string && t != typeof(string)) return;
+            if (v == null && !IsNullable) v = Activator.CreateInstance(t);
+            if (v != null && !t.IsInstanceOfType(v))
             {
-                var text = c.Text.Trim();
-                if (text.Length == 0) v = IsNullable ? null : Activator.CreateInstance(t);
-                else
-                {
-                    try { v = Convert.ChangeType(decimal.Parse(text, NumberStyles.Any, CultureInfo.CurrentCulture), t, CultureInfo.CurrentCulture); }
-                    catch { ReadValue(); return; }
-                }
+                try { v = Convert.ChangeType(v, t, CultureInfo.CurrentCulture); }
+                catch { ReadValue(); return; }
             }
             object old = null;
             try { old = MemberInfo.GetValue(CurrentObject); } catch { }
@@ -855,29 +853,136 @@ namespace DevExpress.ExpressApp.Win.Editors
         }
     }
 
-    /// <summary>The editor controls: EditorTypeName names the kind of editor.</summary>
-    public interface IXafEditControl { string EditorTypeName { get; } }
-    public partial class StringEdit : WinForms.TextBox, IXafEditControl { public virtual string EditorTypeName { get { return "StringEdit"; } } }
-    public partial class IntegerEdit : WinForms.TextBox, IXafEditControl { public IntegerEdit() { TextAlign = WinForms.HorizontalAlignment.Right; } public virtual string EditorTypeName { get { return "IntegerEdit"; } } }
-    public partial class DoubleEdit : WinForms.TextBox, IXafEditControl { public DoubleEdit() { TextAlign = WinForms.HorizontalAlignment.Right; } public virtual string EditorTypeName { get { return "DoubleEdit"; } } }
-    public partial class DecimalEdit : WinForms.TextBox, IXafEditControl { public DecimalEdit() { TextAlign = WinForms.HorizontalAlignment.Right; } public virtual string EditorTypeName { get { return "DecimalEdit"; } } }
-    public partial class BooleanEdit : WinForms.CheckBox, IXafEditControl { public virtual string EditorTypeName { get { return "BooleanEdit"; } } }
-    public partial class DateTimeEdit : WinForms.DateTimePicker, IXafEditControl
+    // The editor controls are the editors of the stand-in's XtraEditors (so the project's casts to
+    // TextEdit, CheckEdit... hold), each with a Windows Forms input inside that follows EditValue.
+
+    /// <summary>Keeps a Windows Forms input and the editor's EditValue in step.</summary>
+    sealed class InputLink
     {
-        public DateTimeEdit() { ShowCheckBox = true; Format = WinForms.DateTimePickerFormat.Short; }
-        public virtual string EditorTypeName { get { return "DateTimeEdit"; } }
+        bool busy;
+        readonly DevExpress.XtraEditors.BaseEdit owner;
+        readonly Func<object> read;
+        readonly Action<object> write;
+        public InputLink(DevExpress.XtraEditors.BaseEdit owner, WinForms.Control input, Func<object> read, Action<object> write)
+        {
+            this.owner = owner; this.read = read; this.write = write;
+            input.Dock = WinForms.DockStyle.Fill;
+            owner.Controls.Add(input);
+            owner.Height = Math.Max(input.PreferredSize.Height, 22);
+            owner.GotFocus += (s, e) => input.Focus();
+        }
+        /// <summary>The input changed: EditValue takes its value.</summary>
+        public void InputChanged() { if (busy) return; busy = true; try { owner.EditValue = read(); } finally { busy = false; } }
+        /// <summary>EditValue changed: the input shows it.</summary>
+        public void ValueChanged(object value) { if (busy) return; busy = true; try { write(value); } finally { busy = false; } }
     }
-    public partial class EnumEdit : WinForms.ComboBox, IXafEditControl
+
+    static class EditFormat
     {
-        public EnumEdit() { DropDownStyle = WinForms.ComboBoxStyle.DropDownList; }
-        public virtual string EditorTypeName { get { return "EnumEdit"; } }
+        public static string Text(object v) { return v == null ? "" : v is IFormattable ? ((IFormattable)v).ToString(v is decimal || v is double || v is float ? "N2" : null, CultureInfo.CurrentCulture) : v.ToString(); }
+        public static object Number(string text, Type t)
+        {
+            text = (text ?? "").Trim();
+            if (text.Length == 0) return null;
+            decimal d;
+            if (!decimal.TryParse(text, NumberStyles.Any, CultureInfo.CurrentCulture, out d)) return text;
+            try { return Convert.ChangeType(d, t ?? typeof(decimal), CultureInfo.CurrentCulture); } catch { return text; }
+        }
     }
-    /// <summary>A reference: the objects of the member's class to choose from.</summary>
-    public partial class LookupEdit : WinForms.ComboBox, IXafEditControl
+
+    public partial class StringEdit : DevExpress.XtraEditors.TextEdit
     {
-        internal static readonly object Empty = new EmptyItem();
+        readonly WinForms.TextBox input = new WinForms.TextBox();
+        readonly InputLink link;
+        public StringEdit() { link = new InputLink(this, input, () => input.Text, v => input.Text = v == null ? "" : v.ToString()); input.TextChanged += (s, e) => link.InputChanged(); }
+        protected override void OnEditValueChanged() { base.OnEditValueChanged(); if (link != null) link.ValueChanged(EditValue); }
+        public WinForms.TextBox InputControl { get { return input; } }
+    }
+
+    /// <summary>A number typed as text; EditValue is the number (of ValueType) once it parses.</summary>
+    public partial class NumericEdit : DevExpress.XtraEditors.SpinEdit
+    {
+        readonly WinForms.TextBox input = new WinForms.TextBox { TextAlign = WinForms.HorizontalAlignment.Right };
+        readonly InputLink link;
+        public NumericEdit()
+        {
+            link = new InputLink(this, input, () => EditFormat.Number(input.Text, ValueType), v => input.Text = EditFormat.Text(v));
+            input.TextChanged += (s, e) => link.InputChanged();
+            input.Leave += (s, e) => link.ValueChanged(EditValue);
+        }
+        public Type ValueType { get; set; } = typeof(decimal);
+        protected override void OnEditValueChanged() { base.OnEditValueChanged(); if (link != null) link.ValueChanged(EditValue); }
+        public WinForms.TextBox InputControl { get { return input; } }
+    }
+    public partial class IntegerEdit : NumericEdit { }
+    public partial class DoubleEdit : NumericEdit { }
+    public partial class DecimalEdit : NumericEdit { }
+
+    public partial class BooleanEdit : DevExpress.XtraEditors.CheckEdit
+    {
+        readonly WinForms.CheckBox input = new WinForms.CheckBox();
+        readonly InputLink link;
+        public BooleanEdit() { link = new InputLink(this, input, () => input.Checked, v => input.Checked = v is bool && (bool)v); input.CheckedChanged += (s, e) => link.InputChanged(); }
+        protected override void OnEditValueChanged() { base.OnEditValueChanged(); if (link != null) link.ValueChanged(EditValue); }
+    }
+
+    /// <summary>A date; an unchecked box is no date.</summary>
+    public partial class DateTimeEdit : DevExpress.XtraEditors.DateEdit
+    {
+        readonly WinForms.DateTimePicker input = new WinForms.DateTimePicker { ShowCheckBox = true, Format = WinForms.DateTimePickerFormat.Short };
+        readonly InputLink link;
+        public DateTimeEdit()
+        {
+            link = new InputLink(this, input, () => input.Checked ? (object)input.Value : null, v =>
+            {
+                if (v is DateTime && (DateTime)v >= input.MinDate && (DateTime)v <= input.MaxDate) { input.Value = (DateTime)v; input.Checked = true; }
+                else input.Checked = false;
+            });
+            input.ValueChanged += (s, e) => link.InputChanged();
+        }
+        protected override void OnEditValueChanged() { base.OnEditValueChanged(); if (link != null) link.ValueChanged(EditValue); }
+    }
+
+    /// <summary>A choice among fixed items (EditValue is the chosen item).</summary>
+    public partial class EnumEdit : DevExpress.XtraEditors.ComboBoxEdit
+    {
+        readonly WinForms.ComboBox input = new WinForms.ComboBox { DropDownStyle = WinForms.ComboBoxStyle.DropDownList };
+        readonly InputLink link;
+        public EnumEdit()
+        {
+            link = new InputLink(this, input, () => input.SelectedItem, v => input.SelectedItem = v);
+            input.SelectionChangeCommitted += (s, e) => link.InputChanged();
+        }
+        public void SetItems(IEnumerable<object> items)
+        {
+            input.Items.Clear();
+            Properties.Items.Clear();
+            foreach (var i in items) { input.Items.Add(i); Properties.Items.Add(i); }
+        }
+        protected override void OnEditValueChanged() { base.OnEditValueChanged(); if (link != null) link.ValueChanged(EditValue); }
+    }
+
+    /// <summary>A reference: the objects of the member's class to choose from (the empty item is no object).</summary>
+    public partial class LookupEdit : DevExpress.XtraEditors.PopupBaseEdit
+    {
+        static readonly object Empty = new EmptyItem();
         sealed class EmptyItem { public override string ToString() { return ""; } }
-        public LookupEdit() { DropDownStyle = WinForms.ComboBoxStyle.DropDownList; }
-        public virtual string EditorTypeName { get { return "LookupEdit"; } }
+        readonly WinForms.ComboBox input = new WinForms.ComboBox { DropDownStyle = WinForms.ComboBoxStyle.DropDownList };
+        readonly InputLink link;
+        public LookupEdit()
+        {
+            link = new InputLink(this, input, () => input.SelectedItem == Empty ? null : input.SelectedItem, v => input.SelectedItem = v ?? Empty);
+            input.SelectionChangeCommitted += (s, e) => link.InputChanged();
+        }
+        /// <summary>The objects offered.</summary>
+        public void SetItems(IEnumerable<object> items)
+        {
+            input.Items.Clear();
+            input.Items.Add(Empty);
+            foreach (var i in items) input.Items.Add(i);
+            input.SelectedItem = EditValue ?? Empty;
+        }
+        public IList Items { get { return input.Items.Cast<object>().Where(i => i != Empty).ToList(); } }
+        protected override void OnEditValueChanged() { base.OnEditValueChanged(); if (link != null) link.ValueChanged(EditValue); }
     }
 }

@@ -717,38 +717,36 @@ namespace DevExpress.ExpressApp.Win.SystemModule
 
 namespace DevExpress.ExpressApp.Win.Layout
 {
-    /// <summary>Focus options of the layout control (set by the project, read by nobody here).</summary>
-    public partial class LayoutFocusOptions
+    /// <summary>The control of a detail view: the stand-in's layout control, its items a caption and an editor a row.</summary>
+    public partial class XafLayoutControl : DevExpress.XtraLayout.LayoutControl
     {
-        public bool AllowFocusTabbedGroups { get; set; } = true;
-        public bool AllowFocusReadonlyEditors { get; set; } = true;
-        public bool AllowFocusGroups { get; set; } = true;
-        public bool MoveFocusRightToLeft { get; set; }
-        public bool EnableAutoTabOrder { get; set; } = true;
-    }
-
-    /// <summary>The control of a detail view: a caption and an editor a row.</summary>
-    public partial class XafLayoutControl : WinForms.TableLayoutPanel
-    {
+        readonly WinForms.TableLayoutPanel table = new WinForms.TableLayoutPanel
+        {
+            ColumnCount = 2, AutoScroll = true, Dock = WinForms.DockStyle.Fill, Padding = new WinForms.Padding(6),
+        };
         public XafLayoutControl()
         {
-            ColumnCount = 2;
-            ColumnStyles.Add(new WinForms.ColumnStyle(WinForms.SizeType.AutoSize));
-            ColumnStyles.Add(new WinForms.ColumnStyle(WinForms.SizeType.Percent, 100));
-            AutoScroll = true;
+            table.ColumnStyles.Add(new WinForms.ColumnStyle(WinForms.SizeType.AutoSize));
+            table.ColumnStyles.Add(new WinForms.ColumnStyle(WinForms.SizeType.Percent, 100));
             Dock = WinForms.DockStyle.Fill;
-            Padding = new WinForms.Padding(6);
+            Controls.Add(table);
         }
-        public LayoutFocusOptions OptionsFocus { get; } = new LayoutFocusOptions();
-        /// <summary>Adds a row: the caption and the editor's control.</summary>
-        public void AddItem(string caption, WinForms.Control control)
+        /// <summary>Adds a row: the caption and the editor's control (a layout item names it).</summary>
+        public void AddRow(string caption, WinForms.Control control)
         {
-            int row = RowCount++;
-            RowStyles.Add(new WinForms.RowStyle(WinForms.SizeType.AutoSize));
+            int row = table.RowCount++;
+            table.RowStyles.Add(new WinForms.RowStyle(WinForms.SizeType.AutoSize));
             var label = new WinForms.Label { Text = caption, AutoSize = true, Anchor = WinForms.AnchorStyles.Left | WinForms.AnchorStyles.Top, Margin = new WinForms.Padding(3, 6, 6, 3) };
             control.Anchor = WinForms.AnchorStyles.Left | WinForms.AnchorStyles.Right | WinForms.AnchorStyles.Top;
-            Controls.Add(label, 0, row);
-            Controls.Add(control, 1, row);
+            table.Controls.Add(label, 0, row);
+            table.Controls.Add(control, 1, row);
+            Root.AddItem(caption, control);
+        }
+        /// <summary>Ends the rows: the space left stays below them.</summary>
+        public void EndRows()
+        {
+            table.RowCount++;
+            table.RowStyles.Add(new WinForms.RowStyle(WinForms.SizeType.Percent, 100));
         }
         public override string ToString() { return GetType().FullName; }
     }
@@ -764,10 +762,9 @@ namespace DevExpress.ExpressApp.Win.Layout
             foreach (var item in items)
             {
                 var c = item.Control as WinForms.Control;
-                if (c != null) Container.AddItem(item.Caption ?? item.Id, c);
+                if (c != null) Container.AddRow(item.Caption ?? item.Id, c);
             }
-            Container.RowCount++;
-            Container.RowStyles.Add(new WinForms.RowStyle(WinForms.SizeType.Percent, 100));
+            Container.EndRows();
             return Container;
         }
     }
