@@ -3,8 +3,8 @@
 // project's calls: a plain Windows Forms shell. The main window has a navigation list (one item per
 // navigable business class, grouped by module), the list view of the chosen class and a tool bar
 // with the actions of the active controllers; a detail view (an editor a property, references as
-// lookups) opens in its own window with Save; popups are modal dialogs with OK and Cancel; the
-// logon window asks for the logon parameters' string properties.
+// lookups, collections as nested lists) opens in its own window with Save; popups are modal dialogs
+// with OK and Cancel; the logon window asks for the logon parameters' string properties.
 using System;
 using System.Collections;
 using System.Collections.Generic;
@@ -28,9 +28,8 @@ namespace DevExpress.ExpressApp.Win
     /// <summary>A window of the Windows Forms application: a frame shown in a form.</summary>
     public partial class WinWindow : Window
     {
-        WinForms.ToolStrip toolBar;
         WinForms.Panel viewHost;
-        readonly List<Action> unsubscribe = new List<Action>();
+        ActionBar bar;
 
         public WinWindow(XafApplication application, TemplateContext context, IList<Controller> controllers, bool isMain)
             : base(application, context, FilterControllers(controllers, isMain), isMain, true) { }
@@ -45,25 +44,42 @@ namespace DevExpress.ExpressApp.Win
         public WinApplication App { get { return (WinApplication)Application; } }
         /// <summary>The form that shows this window.</summary>
         public WinForms.Form Form { get; private set; }
+        /// <summary>The window's tool bar.</summary>
+        public ActionBar ActionBar { get { return bar; } }
 
         // ---- controllers ---------------------------------------------------------------------------
         internal static bool IsActivated(Controller c) { return c.isActive && c.Active; }
 
-        /// <summary>Window controllers are active in the windows their TargetWindowType names.</summary>
-        void ActivateWindowControllers()
+        /// <summary>Window controllers are active in the windows their TargetWindowType names (Frame.SetView deactivates them, so this runs after it too).</summary>
+        internal static void ActivateWindowControllers(Frame frame, bool isMain)
         {
-            foreach (var wc in Controllers.OfType<WindowController>().ToList())
+            var app = frame.Application as WinApplication;
+            foreach (var wc in frame.Controllers.OfType<WindowController>().ToList())
             {
-                bool fits = wc.TargetWindowType == WindowType.Any || (wc.TargetWindowType == WindowType.Main) == IsMain;
+                bool fits = wc.TargetWindowType == WindowType.Any || (wc.TargetWindowType == WindowType.Main) == isMain;
                 wc.Active.SetItemValue("Window type", fits);
-                if (fits) Guard(wc.ActivateInternal);
+                if (fits) Guard(app, wc.ActivateInternal);
             }
         }
 
-        void Guard(Action body)
+        internal static void Guard(WinApplication app, Action body)
         {
             try { body(); }
-            catch (Exception e) { App.HandleException(e); }
+            catch (Exception e) { if (app != null) app.HandleException(e); else throw; }
+        }
+        void Guard(Action body) { Guard(App, body); }
+
+        /// <summary>The form a frame is shown in (a nested frame's is its parent's).</summary>
+        internal static WinForms.Form FormOf(Frame frame)
+        {
+            for (int i = 0; frame != null && i < 20; i++)
+            {
+                var w = frame as WinWindow;
+                if (w != null) return w.Form;
+                var nf = frame as NestedFrame;
+                frame = nf == null ? null : nf.ViewItemParentFrame;
+            }
+            return null;
         }
 
         // ---- main window ---------------------------------------------------------------------------
@@ -72,7 +88,7 @@ namespace DevExpress.ExpressApp.Win
 
         internal void ShowAsMain()
         {
-            ActivateWindowControllers();
+            ActivateWindowControllers(this, true);
             BuildNavigation();
             var form = new WinForms.Form
             {
@@ -104,7 +120,7 @@ namespace DevExpress.ExpressApp.Win
             Template = form;
             RaiseTemplateChanged();
             App.RegisterWindow(this);
-            form.FormClosed += (s, e) => { DetachView(); App.UnregisterWindow(this); };
+            form.FormClosed += (s, e) => { if (bar != null) bar.Detach(); App.UnregisterWindow(this); };
         }
 
         /// <summary>The navigation items: a group a module, an item a navigable business class.</summary>
@@ -120,7 +136,8 @@ namespace DevExpress.ExpressApp.Win
             {
                 var types = App.ExportedTypes.Where(t => App.FindModuleOf(t) == module && IsNavigable(t)).OrderBy(t => ClassCaption(t)).ToList();
                 if (types.Count == 0) continue;
-                string groupId = module.GetType().Name.EndsWith("Module") && module.GetType().Name.Length > 6 ? module.GetType().Name.Substring(0, module.GetType().Name.Length - 6) : module.GetType().Name;
+                var name = module.GetType().Name;
+                string groupId = name.EndsWith("Module") && name.Length > 6 ? name.Substring(0, name.Length - 6) : name;
                 var group = new ChoiceActionItem(groupId, groupId, null) { Model = new ModelView { Id = groupId, Caption = groupId } };
                 created.Add(group);
                 foreach (var t in types)
@@ -190,45 +207,31 @@ namespace DevExpress.ExpressApp.Win
         void BuildViewArea(WinForms.Control parent, bool withLogoff)
         {
             viewHost = new WinForms.Panel { Dock = WinForms.DockStyle.Fill };
-            toolBar = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden };
+            var strip = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden };
             parent.Controls.Add(viewHost);
-            parent.Controls.Add(toolBar);
-            this.withLogoff = withLogoff;
+            parent.Controls.Add(strip);
+            bar = new ActionBar(App, this, strip) { ShowLogOff = withLogoff && IsMain };
         }
-        bool withLogoff, withSave;
 
         /// <summary>Puts the view in this window: the controllers are activated for it (Frame.SetView), its controls are created, the tool bar shows the actions.</summary>
         public void ShowView(View view, Frame sourceFrame)
         {
-            DetachView();
             if (view.Application == null) view.Application = Application;
             Guard(() => SetView(view, sourceFrame));
-            ActivateWindowControllers();
-            Guard(() => CreateViewControls(view));
+            ActivateWindowControllers(this, IsMain);
+            Guard(() => CreateViewControls(App, this, view));
             var control = view.Control as WinForms.Control;
             if (viewHost != null)
             {
                 viewHost.Controls.Clear();
                 if (control != null) { control.Dock = WinForms.DockStyle.Fill; viewHost.Controls.Add(control); }
             }
-            view.SelectionChanged += View_SelectionChanged;
-            view.CurrentObjectChanged += View_SelectionChanged;
             if (Form != null && !IsMain) Form.Text = ViewCaption(view);
-            RebuildToolBar();
+            if (bar != null) bar.Rebuild();
             Guard(() => App.RaiseViewShown(new ViewShownEventArgs { TargetFrame = this, SourceFrame = sourceFrame }));
         }
 
-        void DetachView()
-        {
-            var v = View;
-            if (v == null) return;
-            v.SelectionChanged -= View_SelectionChanged;
-            v.CurrentObjectChanged -= View_SelectionChanged;
-        }
-
-        void View_SelectionChanged(object sender, EventArgs e) { UpdateToolBarState(); }
-
-        static string ViewCaption(View view)
+        internal static string ViewCaption(View view)
         {
             if (!string.IsNullOrEmpty(view.Caption)) return view.Caption;
             var ov = view as ObjectView;
@@ -236,7 +239,8 @@ namespace DevExpress.ExpressApp.Win
             return ov != null && ov.ObjectTypeInfo != null ? ClassCaption(ov.ObjectTypeInfo.Type) : view.Id;
         }
 
-        void CreateViewControls(View view)
+        /// <summary>The view's controls: a grid for a list view, a layout of editors for a detail view.</summary>
+        internal static void CreateViewControls(WinApplication app, Frame frame, View view)
         {
             if (view.IsControlCreated) return;
             var lv = view as ListView;
@@ -246,7 +250,7 @@ namespace DevExpress.ExpressApp.Win
                 var editor = lv.Editor as GridListEditor;
                 if (editor == null) { editor = new GridListEditor(lv); lv.Editor = editor; }
                 editor.CreateControls();
-                editor.ProcessSelectedItem += (s, e) => Guard(() => ProcessCurrentObject(lv));
+                editor.ProcessSelectedItem += (s, e) => Guard(app, () => ProcessCurrentObject(app, frame, lv));
                 lv.Control = editor.Control;
             }
             else if (dv != null)
@@ -257,13 +261,17 @@ namespace DevExpress.ExpressApp.Win
                 {
                     var ti = dv.ObjectTypeInfo ?? XafTypesInfo.Instance.FindTypeInfo(dv.CurrentObject.GetType());
                     foreach (var m in GridListEditor.VisibleMembers(ti, false))
-                    {
-                        if (dv.Items.OfType<PropertyEditor>().Any(p => p.PropertyName == m.Name)) continue;
-                        var pe = new WinPropertyEditor(ti.Type, m) { View = dv };
-                        dv.Items.Add(pe);
-                    }
+                        if (!dv.Items.OfType<PropertyEditor>().Any(p => p.PropertyName == m.Name)) dv.Items.Add(new WinPropertyEditor(ti.Type, m) { View = dv });
+                    foreach (var m in NestedListPropertyEditor.ListMembers(ti))
+                        if (!dv.Items.OfType<PropertyEditor>().Any(p => p.PropertyName == m.Name)) dv.Items.Add(new NestedListPropertyEditor(ti.Type, m) { View = dv });
                 }
-                foreach (var pe in dv.Items.OfType<WinPropertyEditor>()) pe.CreateControl(dv.ObjectSpace, dv.CurrentObject);
+                foreach (var item in dv.Items.ToList())
+                {
+                    var pe = item as WinPropertyEditor;
+                    if (pe != null) Guard(app, () => pe.CreateControl(dv.ObjectSpace, dv.CurrentObject));
+                    var ne = item as NestedListPropertyEditor;
+                    if (ne != null) Guard(app, () => ne.CreateControl(app, frame, dv.ObjectSpace, dv.CurrentObject));
+                }
                 dv.Control = layout.LayoutControls(dv.Items);
             }
             else view.Control = new WinForms.Label { Text = view.Caption ?? view.Id, Dock = WinForms.DockStyle.Fill };
@@ -271,48 +279,49 @@ namespace DevExpress.ExpressApp.Win
         }
 
         /// <summary>Opens the list view's current object (the project's CustomProcessSelectedItem handler may take over): its detail view in a new window.</summary>
-        public void ProcessCurrentObject(ListView lv)
+        internal static void ProcessCurrentObject(WinApplication app, Frame frame, ListView lv)
         {
-            var pc = GetController<ListViewProcessCurrentObjectController>();
+            var pc = frame.GetController<ListViewProcessCurrentObjectController>();
             if (pc != null && IsActivated(pc) && pc.RaiseCustomProcessSelectedItem()) return;
             var obj = lv.CurrentObject;
             if (obj == null) return;
-            var os = lv.IsRoot ? App.CreateObjectSpace() : lv.ObjectSpace;
+            var os = lv.IsRoot ? app.CreateObjectSpace() : lv.ObjectSpace;
             object target = null;
             try { target = os.GetObject(obj); } catch { }
             if (target == null) { os = lv.ObjectSpace; target = obj; }
-            var dv = App.CreateDetailView(os, target, true);
-            App.ShowViewStrategy.ShowView(new ShowViewParameters { CreatedView = dv, TargetWindow = TargetWindow.Default }, new ShowViewSource(this, null));
+            var dv = app.CreateDetailView(os, target, true);
+            app.ShowViewStrategy.ShowView(new ShowViewParameters { CreatedView = dv, TargetWindow = TargetWindow.Default }, new ShowViewSource(frame, null));
         }
+        public void ProcessCurrentObject(ListView lv) { ProcessCurrentObject(App, this, lv); }
 
         // ---- child windows -------------------------------------------------------------------------
-        /// <summary>Shows the view in a new window with Save and the tool bar.</summary>
+        /// <summary>Shows the view in a new window with the tool bar (Save for a detail view).</summary>
         internal void ShowInNewWindow(View view, Frame sourceFrame)
         {
-            var form = new WinForms.Form { Size = new Size(720, 560), StartPosition = WinForms.FormStartPosition.CenterParent, Text = ViewCaption(view) };
-            withSave = view is DetailView;
+            var form = new WinForms.Form { Size = new Size(760, 600), StartPosition = WinForms.FormStartPosition.CenterParent, Text = ViewCaption(view) };
             BuildViewArea(form, false);
-            ActivateWindowControllers();
+            ActivateWindowControllers(this, false);
             AttachForm(form);
             form.FormClosing += (s, e) =>
             {
                 var os = View == null ? null : View.ObjectSpace;
-                if (!withSave || os == null || !os.IsModified || App.IsUnattended) return;
+                if (!(View is DetailView) || os == null || !os.IsModified || App.IsUnattended) return;
                 var r = WinForms.MessageBox.Show(form, "Do you want to save the changes?", form.Text, WinForms.MessageBoxButtons.YesNoCancel, WinForms.MessageBoxIcon.Question);
                 if (r == WinForms.DialogResult.Cancel) e.Cancel = true;
-                else if (r == WinForms.DialogResult.Yes && !Save()) e.Cancel = true;
+                else if (r == WinForms.DialogResult.Yes && !bar.Save()) e.Cancel = true;
+                else if (r == WinForms.DialogResult.No) Guard(os.Rollback);
             };
             ShowView(view, sourceFrame);
-            var owner = sourceFrame is WinWindow ? ((WinWindow)sourceFrame).Form : App.MainForm;
+            var owner = FormOf(sourceFrame) ?? App.MainForm;
             if (owner != null && !owner.IsDisposed) form.Show(owner); else form.Show();
         }
 
-        /// <summary>Shows the view in a modal dialog with OK and Cancel.</summary>
+        /// <summary>Shows the view in a modal dialog with OK and Cancel (accept/cancel, or the window's DialogController).</summary>
         internal bool ShowModal(View view, Frame sourceFrame, Action accept = null, Action cancel = null)
         {
             var form = new WinForms.Form
             {
-                Size = new Size(640, 480), StartPosition = WinForms.FormStartPosition.CenterParent, Text = ViewCaption(view),
+                Size = new Size(680, 500), StartPosition = WinForms.FormStartPosition.CenterParent, Text = ViewCaption(view),
                 MinimizeBox = false, MaximizeBox = false, ShowInTaskbar = false,
             };
             var buttons = new WinForms.FlowLayoutPanel { Dock = WinForms.DockStyle.Bottom, FlowDirection = WinForms.FlowDirection.RightToLeft, Height = 40, Padding = new WinForms.Padding(6) };
@@ -334,6 +343,7 @@ namespace DevExpress.ExpressApp.Win
             {
                 try
                 {
+                    foreach (var pe in View is DetailView ? ((DetailView)View).Items.OfType<WinPropertyEditor>().ToList() : new List<WinPropertyEditor>()) pe.WriteValue();
                     if (accept != null) accept();
                     else if (dc != null)
                     {
@@ -352,9 +362,9 @@ namespace DevExpress.ExpressApp.Win
                 Guard(() => { if (cancel != null) cancel(); else if (dc != null) dc.CancelAction.DoExecute(); });
             };
             if (App.IsUnattended) { form.Show(); return false; }
-            var owner = sourceFrame is WinWindow ? ((WinWindow)sourceFrame).Form : App.MainForm;
+            var owner = FormOf(sourceFrame) ?? App.MainForm;
             if (owner != null && !owner.IsDisposed) form.ShowDialog(owner); else form.ShowDialog();
-            RefreshViews();
+            RefreshAll(App);
             return accepted;
         }
 
@@ -363,39 +373,52 @@ namespace DevExpress.ExpressApp.Win
             if (Form != null && !Form.IsDisposed) { Form.Close(); if (!Form.IsDisposed) Form.Dispose(); }
         }
 
-        /// <summary>Commits the view's object space; False (after showing why) when the commit fails.</summary>
-        public bool Save()
+        /// <summary>Reloads the list views (and nested lists) of the open windows and re-reads the detail views' editors.</summary>
+        internal static void RefreshAll(WinApplication app)
         {
-            try
-            {
-                foreach (var pe in View is DetailView ? ((DetailView)View).Items.OfType<WinPropertyEditor>().ToList() : new List<WinPropertyEditor>()) pe.WriteValue();
-                if (View != null && View.ObjectSpace != null) View.ObjectSpace.CommitChanges();
-                RefreshViews();
-                return true;
-            }
-            catch (Exception e) { App.HandleException(e); return false; }
-        }
-
-        /// <summary>Reloads the list views of the open windows.</summary>
-        void RefreshViews()
-        {
-            foreach (var w in App.Windows)
+            foreach (var w in app.Windows)
             {
                 var lv = w.View as ListView;
                 if (lv != null && lv.Editor != null) w.Guard(lv.Editor.Refresh);
                 var dv = w.View as DetailView;
-                if (dv != null) foreach (var pe in dv.Items.OfType<WinPropertyEditor>()) pe.ReadValue();
-                w.UpdateToolBarState();
+                if (dv != null)
+                {
+                    foreach (var pe in dv.Items.OfType<WinPropertyEditor>()) pe.ReadValue();
+                    foreach (var ne in dv.Items.OfType<NestedListPropertyEditor>()) w.Guard(ne.Refresh);
+                }
+                if (w.bar != null) w.bar.UpdateState();
             }
         }
 
-        // ---- tool bar ----------------------------------------------------------------------------------
-        readonly List<KeyValuePair<WinForms.ToolStripItem, ActionBase>> buttons = new List<KeyValuePair<WinForms.ToolStripItem, ActionBase>>();
+        // the tool bar's work, for callers that hold the window
+        public IList<ActionBase> VisibleActions() { return bar == null ? new List<ActionBase>() : bar.VisibleActions(); }
+        public void Execute(ActionBase a, Action body) { bar.Execute(a, body); }
+        public void ShowPopupAction(PopupWindowShowAction a) { bar.ShowPopupAction(a); }
+        public bool Save() { return bar.Save(); }
+    }
+
+    /// <summary>
+    /// The tool bar of a frame: New, Delete and Save (while the project leaves those actions active),
+    /// then the actions of the frame's active controllers that fit its view.
+    /// </summary>
+    public partial class ActionBar
+    {
+        readonly WinApplication app;
+        readonly Frame frame;
+        readonly WinForms.ToolStrip strip;
+        readonly List<Action> unsubscribe = new List<Action>();
+        readonly List<KeyValuePair<WinForms.ToolStripItem, Func<bool>>> states = new List<KeyValuePair<WinForms.ToolStripItem, Func<bool>>>();
+        View subscribedView;
+
+        public ActionBar(WinApplication app, Frame frame, WinForms.ToolStrip strip) { this.app = app; this.frame = frame; this.strip = strip; }
+        public bool ShowLogOff { get; set; }
+        public WinForms.ToolStrip ToolStrip { get { return strip; } }
+        View View { get { return frame.View; } }
 
         /// <summary>The actions of the active controllers that fit the current view.</summary>
         public IList<ActionBase> VisibleActions()
         {
-            return Controllers.Where(IsActivated).SelectMany(c => c.Actions).Where(a => a.Active && Fits(a, View)).Distinct().ToList();
+            return frame.Controllers.Where(WinWindow.IsActivated).SelectMany(c => c.Actions).Where(a => a.Active && Fits(a, View)).Distinct().ToList();
         }
 
         static bool Fits(ActionBase a, View view)
@@ -420,50 +443,93 @@ namespace DevExpress.ExpressApp.Win
             return true;
         }
 
-        void RebuildToolBar()
+        internal void Detach()
         {
-            if (toolBar == null) return;
             foreach (var u in unsubscribe) u();
             unsubscribe.Clear();
-            buttons.Clear();
-            toolBar.Items.Clear();
-            if (withSave)
-            {
-                var save = new WinForms.ToolStripButton("Save");
-                save.Click += (s, e) => Save();
-                toolBar.Items.Add(save);
-                toolBar.Items.Add(new WinForms.ToolStripSeparator());
-            }
-            foreach (var a in Controllers.Where(IsActivated).SelectMany(c => c.Actions).Distinct())
-            {
-                EventHandler<EventArgs> changed = (s, e) => { if (toolBar != null && !toolBar.IsDisposed) toolBar.BeginInvokeIfNeeded(RebuildToolBar); };
-                var action = a;
-                action.Active.ResultValueChanged += changed;
-                action.Enabled.ResultValueChanged += changed;
-                unsubscribe.Add(() => { action.Active.ResultValueChanged -= changed; action.Enabled.ResultValueChanged -= changed; });
-                if (!a.Active || !Fits(a, View)) continue;
-                var item = CreateToolItem(a);
-                if (item == null) continue;
-                foreach (var i in item) { toolBar.Items.Add(i); buttons.Add(new KeyValuePair<WinForms.ToolStripItem, ActionBase>(i, a)); }
-            }
-            if (withLogoff && IsMain)
-            {
-                var logoff = new WinForms.ToolStripButton("Log Off") { Alignment = WinForms.ToolStripItemAlignment.Right };
-                logoff.Click += (s, e) => Guard(App.LogOff);
-                toolBar.Items.Add(logoff);
-            }
-            toolBar.Visible = toolBar.Items.Count > 0;
-            UpdateToolBarState();
+            if (subscribedView != null) { subscribedView.SelectionChanged -= View_SelectionChanged; subscribedView.CurrentObjectChanged -= View_SelectionChanged; subscribedView = null; }
+        }
+        void View_SelectionChanged(object sender, EventArgs e) { UpdateState(); }
+
+        void Watch(BoolList list)
+        {
+            if (list == null) return;
+            EventHandler<EventArgs> changed = (s, e) => { if (!strip.IsDisposed) strip.BeginInvokeIfNeeded(Rebuild); };
+            list.ResultValueChanged += changed;
+            unsubscribe.Add(() => list.ResultValueChanged -= changed);
         }
 
-        internal void UpdateToolBarState()
+        T ActiveController<T>() where T : Controller
         {
-            foreach (var p in buttons) p.Key.Enabled = p.Value.Enabled && SelectionAllows(p.Value, View);
+            var c = frame.GetController<T>();
+            return c != null && WinWindow.IsActivated(c) ? c : null;
+        }
+
+        /// <summary>Builds the buttons again (after the view or an action's Active/Enabled changed).</summary>
+        public void Rebuild()
+        {
+            if (strip.IsDisposed) return;
+            Detach();
+            states.Clear();
+            strip.Items.Clear();
+            var view = View;
+            if (view != null) { view.SelectionChanged += View_SelectionChanged; view.CurrentObjectChanged += View_SelectionChanged; subscribedView = view; }
+            var ov = view as ObjectView;
+            if (ov != null)
+            {
+                var nc = ActiveController<NewObjectViewController>();
+                if (nc != null) { Watch(nc.NewObjectAction.Active); Watch(nc.NewObjectAction.Enabled); }
+                Watch(view.AllowNew);
+                if (nc != null && nc.NewObjectAction.Active && view.AllowNew && (view is ListView))
+                    AddSystemButton("New", () => nc.NewObjectAction.Enabled, () => NewObject(nc));
+                var dc = ActiveController<DeleteObjectsViewController>();
+                if (dc != null) { Watch(dc.DeleteAction.Active); Watch(dc.DeleteAction.Enabled); }
+                Watch(view.AllowDelete);
+                if (dc != null && dc.DeleteAction.Active && view.AllowDelete)
+                    AddSystemButton("Delete", () => dc.DeleteAction.Enabled && View != null && View.SelectedObjects.Count > 0, () => DeleteSelected(dc));
+                if (view is DetailView && view.IsRoot)
+                {
+                    var mc = ActiveController<ModificationsController>();
+                    if (mc != null) Watch(mc.SaveAction.Active);
+                    if (mc == null || mc.SaveAction.Active) AddSystemButton("Save", () => mc == null || mc.SaveAction.Enabled, () => Save());
+                }
+                if (strip.Items.Count > 0) strip.Items.Add(new WinForms.ToolStripSeparator());
+            }
+            foreach (var a in frame.Controllers.Where(WinWindow.IsActivated).SelectMany(c => c.Actions).Distinct())
+            {
+                Watch(a.Active); Watch(a.Enabled);
+                if (!a.Active || !Fits(a, view)) continue;
+                var action = a;
+                var items = CreateToolItems(a);
+                if (items == null) continue;
+                foreach (var i in items) { strip.Items.Add(i); states.Add(new KeyValuePair<WinForms.ToolStripItem, Func<bool>>(i, () => action.Enabled && SelectionAllows(action, View))); }
+            }
+            if (ShowLogOff)
+            {
+                var logoff = new WinForms.ToolStripButton("Log Off") { Alignment = WinForms.ToolStripItemAlignment.Right };
+                logoff.Click += (s, e) => WinWindow.Guard(app, app.LogOff);
+                strip.Items.Add(logoff);
+            }
+            strip.Visible = strip.Items.Count > 0;
+            UpdateState();
+        }
+
+        void AddSystemButton(string caption, Func<bool> enabled, Action run)
+        {
+            var b = new WinForms.ToolStripButton(caption);
+            b.Click += (s, e) => { if (enabled()) WinWindow.Guard(app, run); };
+            strip.Items.Add(b);
+            states.Add(new KeyValuePair<WinForms.ToolStripItem, Func<bool>>(b, enabled));
+        }
+
+        public void UpdateState()
+        {
+            foreach (var p in states) { bool e = false; try { e = p.Value(); } catch { } p.Key.Enabled = e; }
         }
 
         static string CaptionOf(ActionBase a) { return string.IsNullOrEmpty(a.Caption) ? a.Id : a.Caption; }
 
-        IEnumerable<WinForms.ToolStripItem> CreateToolItem(ActionBase a)
+        IEnumerable<WinForms.ToolStripItem> CreateToolItems(ActionBase a)
         {
             var tip = a.ToolTip;
             if (a is SingleChoiceAction)
@@ -511,15 +577,17 @@ namespace DevExpress.ExpressApp.Win
             return TypeDescriptor.GetConverter(t).ConvertFromString(null, CultureInfo.CurrentCulture, text);
         }
 
+        WinForms.Form Owner { get { return WinWindow.FormOf(frame) ?? app.MainForm; } }
+
         /// <summary>Runs an action as its button does: confirmation, execution, errors shown, views refreshed.</summary>
         public void Execute(ActionBase a, Action body)
         {
             if (!a.Enabled || !SelectionAllows(a, View)) return;
-            if (!string.IsNullOrEmpty(a.ConfirmationMessage) && !App.IsUnattended &&
-                WinForms.MessageBox.Show(Form, a.ConfirmationMessage, CaptionOf(a), WinForms.MessageBoxButtons.YesNo, WinForms.MessageBoxIcon.Question) != WinForms.DialogResult.Yes) return;
+            if (!string.IsNullOrEmpty(a.ConfirmationMessage) && !app.IsUnattended &&
+                WinForms.MessageBox.Show(Owner, a.ConfirmationMessage, CaptionOf(a), WinForms.MessageBoxButtons.YesNo, WinForms.MessageBoxIcon.Question) != WinForms.DialogResult.Yes) return;
             try { body(); }
-            catch (Exception e) { App.HandleException(e); }
-            if (Form != null && !Form.IsDisposed) RefreshViews();
+            catch (Exception e) { app.HandleException(e); }
+            WinWindow.RefreshAll(app);
         }
 
         /// <summary>PopupWindowShowAction: the controller gives the popup's view (ShowPopup); OK calls Accept with the popup window, Cancel calls DoCancel.</summary>
@@ -527,13 +595,93 @@ namespace DevExpress.ExpressApp.Win
         {
             var args = a.ShowPopup();
             if (args == null || args.View == null) return;
-            var controllers = App.CreateControllers(false);
+            var controllers = app.CreateControllers(false);
             if (args.DialogController != null) controllers.Add(args.DialogController);
-            var popup = new WinWindow(App, TemplateContext.PopupWindow, controllers, false);
-            popup.ShowModal(args.View, this, () => a.Accept(popup), a.DoCancel);
+            var popup = new WinWindow(app, TemplateContext.PopupWindow, controllers, false);
+            popup.ShowModal(args.View, frame, () => a.Accept(popup), a.DoCancel);
+        }
+
+        /// <summary>New: the controller creates the object (its ObjectCreated handlers fill it); a list view's master collection gets it; its detail view opens.</summary>
+        public void NewObject(NewObjectViewController controller)
+        {
+            var ov = View as ObjectView;
+            if (ov == null || ov.ObjectTypeInfo == null) return;
+            var obj = controller.CreateObject(ov.ObjectTypeInfo.Type);
+            var lv = View as ListView;
+            var member = lv == null ? null : lv.CollectionSource as MemberCollectionSource;
+            if (member != null) member.AddToMaster(obj);
+            var dv = app.CreateDetailView(View.ObjectSpace, obj, true);
+            app.ShowViewStrategy.ShowView(new ShowViewParameters { CreatedView = dv, TargetWindow = TargetWindow.Default }, new ShowViewSource(frame, null));
+            WinWindow.RefreshAll(app);
+        }
+
+        /// <summary>Delete: the controller's Delete (the project may override it) when it has one, otherwise the object space deletes the selected objects and commits.</summary>
+        public void DeleteSelected(DeleteObjectsViewController controller)
+        {
+            var view = View;
+            var selected = view == null ? new ArrayList() : new ArrayList(view.SelectedObjects);
+            if (selected.Count == 0) return;
+            if (!app.IsUnattended && WinForms.MessageBox.Show(Owner, "Delete the selected object(s)?", "Delete", WinForms.MessageBoxButtons.YesNo, WinForms.MessageBoxIcon.Question) != WinForms.DialogResult.Yes) return;
+            var delete = controller.GetType().GetMethod("Delete", BindingFlags.Instance | BindingFlags.Public | BindingFlags.NonPublic, null, new[] { typeof(SimpleActionExecuteEventArgs) }, null);
+            if (delete != null)
+            {
+                try { delete.Invoke(controller, new object[] { new SimpleActionExecuteEventArgs(controller.DeleteAction, view.CurrentObject) { SelectedObjects = selected } }); }
+                catch (TargetInvocationException e) { throw WinApplication.Inner(e); }
+            }
+            else
+            {
+                foreach (var o in selected) view.ObjectSpace.Delete(o);
+                if (view.IsRoot) view.ObjectSpace.CommitChanges();
+            }
+            WinWindow.RefreshAll(app);
+            if (view is DetailView && view.IsRoot)
+            {
+                var w = frame as WinWindow;
+                if (w != null) w.CloseForm();
+            }
+        }
+
+        /// <summary>Save: the editors' values go to the object, the object space commits; False (after showing why) when the commit fails.</summary>
+        public bool Save()
+        {
+            try
+            {
+                foreach (var pe in View is DetailView ? ((DetailView)View).Items.OfType<WinPropertyEditor>().ToList() : new List<WinPropertyEditor>()) pe.WriteValue();
+                if (View != null && View.ObjectSpace != null) View.ObjectSpace.CommitChanges();
+                WinWindow.RefreshAll(app);
+                return true;
+            }
+            catch (Exception e) { app.HandleException(e); return false; }
         }
     }
 
+    /// <summary>The objects of a collection property of a master object (a nested list view's source).</summary>
+    public partial class MemberCollectionSource : CollectionSourceBase
+    {
+        public MemberCollectionSource(IObjectSpace objectSpace, Type elementType, object masterObject, IMemberInfo member)
+        {
+            ObjectSpace = objectSpace; ObjectTypeInfoType = elementType; MasterObject = masterObject; MemberInfo = member;
+            ObjectTypeInfo = XafTypesInfo.Instance.FindTypeInfo(elementType);
+        }
+        public object MasterObject { get; private set; }
+        public IMemberInfo MemberInfo { get; private set; }
+        public override IList List
+        {
+            get
+            {
+                object v = null;
+                try { v = MasterObject == null ? null : MemberInfo.GetValue(MasterObject); } catch { }
+                var e = v as IEnumerable;
+                return e == null ? new ArrayList() : new ArrayList(e.Cast<object>().ToList());
+            }
+        }
+        /// <summary>Adds a new object to the master's collection.</summary>
+        public void AddToMaster(object obj)
+        {
+            var list = MasterObject == null ? null : MemberInfo.GetValue(MasterObject) as IList;
+            if (list != null && !list.Contains(obj)) list.Add(obj);
+        }
+    }
     static class ToolStripExtensions
     {
         public static void BeginInvokeIfNeeded(this WinForms.Control c, Action a)
@@ -850,6 +998,64 @@ namespace DevExpress.ExpressApp.Win.Editors
             }
             if (View is DetailView)
                 foreach (var pe in ((DetailView)View).Items.OfType<WinPropertyEditor>()) if (pe != this) pe.ReadValue();
+        }
+    }
+
+    /// <summary>A collection property of a detail view: a nested list view in its own frame (with the controllers and a tool bar).</summary>
+    public partial class NestedListPropertyEditor : ListPropertyEditor
+    {
+        GridListEditor editor;
+        ActionBar bar;
+        public NestedListPropertyEditor(Type objectType, IMemberInfo member) : base(objectType, null)
+        {
+            MemberInfo = member; PropertyName = member.Name; Id = member.Name; Caption = member.DisplayName ?? member.Name;
+        }
+
+        /// <summary>The collections a detail view shows: visible lists of persistent objects.</summary>
+        public static IEnumerable<IMemberInfo> ListMembers(ITypeInfo typeInfo)
+        {
+            if (typeInfo == null) yield break;
+            foreach (var m in typeInfo.Members)
+            {
+                if (!m.IsList || !m.IsVisible) continue;
+                var t = m.ListElementType;
+                if (t == null || !typeof(DevExpress.Xpo.PersistentBase).IsAssignableFrom(t)) continue;
+                var a = m.FindAttribute<VisibleInDetailViewAttribute>();
+                if (a != null && !a.Value) continue;
+                var mi = m as DevExpress.ExpressApp.DC.MemberInfo;
+                if (mi != null && (mi.Property.DeclaringType.Namespace ?? "").StartsWith("DevExpress.Xpo")) continue;
+                yield return m;
+            }
+        }
+
+        public void CreateControl(WinApplication app, Frame parentFrame, IObjectSpace objectSpace, object masterObject)
+        {
+            CurrentObject = masterObject;
+            var source = new MemberCollectionSource(objectSpace, MemberInfo.ListElementType, masterObject, MemberInfo);
+            ListView = app.CreateListView(ObjectType.Name + "_" + PropertyName + "_ListView", source, false);
+            if (ListView.ObjectTypeInfo == null) ListView.ObjectTypeInfo = source.ObjectTypeInfo;
+            var frame = new NestedFrame { Application = app, Context = TemplateContext.NestedFrame, ViewItemParentFrame = parentFrame };
+            frame.RegisterControllers(app.CreateControllers(false).Where(c => !(c is ShowNavigationItemController)));
+            Frame = frame;
+            var panel = new WinForms.Panel { Height = 220 };
+            var strip = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden };
+            WinWindow.Guard(app, () => frame.SetView(ListView));
+            WinWindow.ActivateWindowControllers(frame, false);
+            WinWindow.CreateViewControls(app, frame, ListView);
+            editor = ListView.Editor as GridListEditor;
+            var grid = ListView.Control as WinForms.Control;
+            if (grid != null) { grid.Dock = WinForms.DockStyle.Fill; panel.Controls.Add(grid); }
+            panel.Controls.Add(strip);
+            bar = new ActionBar(app, frame, strip);
+            bar.Rebuild();
+            Control = panel;
+            RaiseControlCreated();
+        }
+
+        public override void Refresh()
+        {
+            if (editor != null) editor.Refresh();
+            if (bar != null) bar.UpdateState();
         }
     }
 
