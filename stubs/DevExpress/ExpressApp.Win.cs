@@ -297,7 +297,9 @@ namespace DevExpress.ExpressApp.Win
             {
                 if (exiting) return false;
                 RefreshProviderDataLayer();
-                var logonObjectSpace = CreateLogonWindowObjectSpace(parameters);
+                IObjectSpace logonObjectSpace = null;
+                try { logonObjectSpace = CreateLogonWindowObjectSpace(parameters); }
+                catch (Exception e) { Trace.WriteLine("The logon window's object space could not be created: " + Inner(e).Message); }
                 var view = CreateDetailView(logonObjectSpace, parameters, true);
                 var window = CreatePopupWindow(TemplateContext.PopupWindow, "Logon");
                 window.SetView(view);
@@ -549,7 +551,6 @@ namespace DevExpress.ExpressApp.Win
             var app = Application as WinApplication;
             if (parameters == null || parameters.CreatedView == null || app == null) return;
             var view = parameters.CreatedView;
-            parameters.CreatedView = null;
             var controllers = parameters.CreateAllControllers ? app.CreateControllers(false) : new List<Controller>();
             controllers.AddRange(parameters.Controllers.Where(c => c != null && !controllers.Contains(c)));
             bool modal = parameters.TargetWindow == TargetWindow.NewModalWindow || parameters.Context == TemplateContext.PopupWindow
