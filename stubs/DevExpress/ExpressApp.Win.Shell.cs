@@ -379,7 +379,9 @@ namespace DevExpress.ExpressApp.Win
             foreach (var w in app.Windows)
             {
                 var lv = w.View as ListView;
-                if (lv != null && lv.Editor != null) w.Guard(lv.Editor.Refresh);
+                var ge = lv == null ? null : lv.Editor as GridListEditor;
+                if (ge != null) w.Guard(ge.Reload);
+                else if (lv != null && lv.Editor != null) w.Guard(lv.Editor.Refresh);
                 var dv = w.View as DetailView;
                 if (dv != null)
                 {
@@ -872,6 +874,19 @@ namespace DevExpress.ExpressApp.Win.Editors
             var criteria = cs == null ? null : cs.Criteria.Values.Where(c => !ReferenceEquals(c, null)).ToArray();
             DevExpress.Data.Filtering.CriteriaOperator combined = criteria == null || criteria.Length == 0 ? null : criteria.Length == 1 ? criteria[0] : DevExpress.Data.Filtering.CriteriaOperator.And(criteria);
             return os.GetObjects(type, combined) ?? new ArrayList();
+        }
+
+        /// <summary>Reads the shown objects again from the database (another object space may have changed them), then the list.</summary>
+        public void Reload()
+        {
+            var os = ListView == null ? null : ListView.ObjectSpace;
+            var grid = Grid;
+            if (os != null && !os.IsModified && grid != null && grid.DataSource is IList)
+                foreach (var o in ((IList)grid.DataSource).Cast<object>().ToList())
+                {
+                    try { os.ReloadObject(o); } catch { }
+                }
+            Refresh();
         }
 
         bool refreshing;
