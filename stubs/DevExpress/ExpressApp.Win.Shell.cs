@@ -789,6 +789,8 @@ namespace DevExpress.ExpressApp.Win.Editors
         public DevExpress.XtraGrid.Views.Grid.GridView GridView { get; private set; }
         public DevExpress.XtraGrid.GridControl Grid { get { return Control as DevExpress.XtraGrid.GridControl; } }
         public event EventHandler ProcessSelectedItem;
+        /// <summary>Members not shown as columns (a nested list hides the reference back to its master).</summary>
+        public HashSet<string> HiddenMembers { get; } = new HashSet<string>();
 
         /// <summary>The members shown: visible, not the ORM's own, not collections.</summary>
         public static IEnumerable<IMemberInfo> VisibleMembers(ITypeInfo typeInfo, bool forList)
@@ -838,6 +840,7 @@ namespace DevExpress.ExpressApp.Win.Editors
             int index = 0;
             foreach (var m in VisibleMembers(ti, true))
             {
+                if (HiddenMembers.Contains(m.Name)) continue;
                 var t = Nullable.GetUnderlyingType(m.MemberType) ?? m.MemberType;
                 WinForms.DataGridViewColumn col = t == typeof(bool) ? (WinForms.DataGridViewColumn)new WinForms.DataGridViewCheckBoxColumn() : new WinForms.DataGridViewTextBoxColumn();
                 col.Name = m.Name;
@@ -853,6 +856,12 @@ namespace DevExpress.ExpressApp.Win.Editors
             }
             grid.MainView = GridView;
             grid.DataError += (s, e) => { e.ThrowException = false; };
+            grid.CellFormatting += (s, e) =>
+            {
+                if (e.Value == null || e.Value is string || e.Value.GetType().IsValueType) return;
+                e.Value = DisplayText.Of(e.Value);
+                e.FormattingApplied = true;
+            };
             grid.SelectionChanged += (s, e) => OnSelectionChanged();
             grid.CellDoubleClick += (s, e) => { if (e.RowIndex >= 0) RaiseProcessSelectedItem(); };
             grid.KeyDown += (s, e) => { if (e.KeyCode == WinForms.Keys.Enter) { e.Handled = true; RaiseProcessSelectedItem(); } };
@@ -1049,6 +1058,10 @@ namespace DevExpress.ExpressApp.Win.Editors
             var source = new MemberCollectionSource(objectSpace, MemberInfo.ListElementType, masterObject, MemberInfo);
             ListView = app.CreateListView(ObjectType.Name + "_" + PropertyName + "_ListView", source, false);
             if (ListView.ObjectTypeInfo == null) ListView.ObjectTypeInfo = source.ObjectTypeInfo;
+            var hidden = new GridListEditor(ListView);
+            foreach (var m in GridListEditor.VisibleMembers(source.ObjectTypeInfo, true))
+                if (masterObject != null && !m.MemberType.IsValueType && m.MemberType != typeof(string) && m.MemberType.IsAssignableFrom(masterObject.GetType())) hidden.HiddenMembers.Add(m.Name);
+            ListView.Editor = hidden;
             var frame = new NestedFrame { Application = app, Context = TemplateContext.NestedFrame, ViewItemParentFrame = parentFrame };
             frame.RegisterControllers(app.CreateControllers(false).Where(c => !(c is ShowNavigationItemController)));
             Frame = frame;
@@ -1071,6 +1084,50 @@ namespace DevExpress.ExpressApp.Win.Editors
         {
             if (editor != null) editor.Refresh();
             if (bar != null) bar.UpdateState();
+        }
+    }
+
+    /// <summary>How an object is shown in a cell or a lookup: its default property (DefaultProperty or XafDefaultProperty), its own ToString, its Name, or its first text property.</summary>
+    public static class DisplayText
+    {
+        public static string Of(object o)
+        {
+            if (o == null) return "";
+            var t = o.GetType();
+            string prop = null;
+            foreach (Attribute a in t.GetCustomAttributes(true))
+            {
+                var dp = a as DefaultPropertyAttribute;
+                if (dp != null) { prop = dp.Name; break; }
+                if (a.GetType().Name == "XafDefaultPropertyAttribute")
+                {
+                    var p = a.GetType().GetProperty("Name") ?? a.GetType().GetProperty("PropertyName");
+                    prop = p == null ? null : p.GetValue(a, null) as string;
+                    if (prop != null) break;
+                }
+            }
+            if (prop == null)
+            {
+                var ts = t.GetMethod("ToString", Type.EmptyTypes);
+                if (ts != null && ts.DeclaringType != typeof(object) && ts.DeclaringType.Assembly != typeof(DisplayText).Assembly) return o.ToString();
+                var name = t.GetProperty("Name", BindingFlags.Public | BindingFlags.Instance);
+                if (name != null && name.PropertyType == typeof(string)) prop = "Name";
+                else
+                {
+                    var first = t.GetProperties(BindingFlags.Public | BindingFlags.Instance).FirstOrDefault(p => p.PropertyType == typeof(string) && p.GetIndexParameters().Length == 0 && p.DeclaringType.Assembly != typeof(DisplayText).Assembly);
+                    if (first != null) prop = first.Name;
+                }
+            }
+            if (prop != null)
+            {
+                try
+                {
+                    var p = t.GetProperty(prop, BindingFlags.Public | BindingFlags.Instance);
+                    if (p != null) { var v = p.GetValue(o, null); return v == null ? "" : v is string ? (string)v : Of(v); }
+                }
+                catch { }
+            }
+            return o.ToString();
         }
     }
 
@@ -1194,6 +1251,8 @@ namespace DevExpress.ExpressApp.Win.Editors
         {
             link = new InputLink(this, input, () => input.SelectedItem == Empty ? null : input.SelectedItem, v => input.SelectedItem = v ?? Empty);
             input.SelectionChangeCommitted += (s, e) => link.InputChanged();
+            input.FormattingEnabled = true;
+            input.Format += (s, e) => { e.Value = e.ListItem == Empty ? "" : DisplayText.Of(e.ListItem); };
         }
         /// <summary>The objects offered.</summary>
         public void SetItems(IEnumerable<object> items)
