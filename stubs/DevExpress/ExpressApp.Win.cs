@@ -195,6 +195,8 @@ namespace DevExpress.ExpressApp.Win
             }
             foreach (var m in Modules)
                 foreach (var t in m.AdditionalControllerTypes) if (IsControllerClass(t) && !controllerTypes.Contains(t)) controllerTypes.Add(t);
+            // a framework controller the project derives from is replaced by the project's class
+            controllerTypes.RemoveAll(t => IsFrameworkAssembly(t.Assembly) && controllerTypes.Any(d => d != t && !IsFrameworkAssembly(d.Assembly) && t.IsAssignableFrom(d)));
             // the framework's own controllers first, so a project controller finds them in OnFrameAssigned
             var sorted = controllerTypes.OrderBy(t => IsFrameworkAssembly(t.Assembly) ? 0 : 1).ToList();
             controllerTypes.Clear(); controllerTypes.AddRange(sorted);
