@@ -217,7 +217,7 @@ namespace DevExpress.ExpressApp.Win
         public void ShowView(View view, Frame sourceFrame)
         {
             if (view.Application == null) view.Application = Application;
-            Guard(() => SetView(view, sourceFrame));
+            SafeSetView(App, this, view, sourceFrame);
             ActivateWindowControllers(this, IsMain);
             Guard(() => CreateViewControls(App, this, view));
             var control = view.Control as WinForms.Control;
@@ -229,6 +229,30 @@ namespace DevExpress.ExpressApp.Win
             if (Form != null && !IsMain) Form.Text = ViewCaption(view);
             if (bar != null) bar.Rebuild();
             Guard(() => App.RaiseViewShown(new ViewShownEventArgs { TargetFrame = this, SourceFrame = sourceFrame }));
+        }
+
+        /// <summary>
+        /// Frame.SetView, so the controllers activate for the view; a detail view gets its layout
+        /// manager first (controllers read it when they activate). When a controller throws, the
+        /// error is shown and the other controllers are still activated.
+        /// </summary>
+        internal static void SafeSetView(WinApplication app, Frame frame, View view, Frame sourceFrame)
+        {
+            var cv = view as CompositeView;
+            if (view is DetailView && cv.LayoutManager == null) cv.LayoutManager = new WinLayoutManager();
+            try { frame.SetView(view, sourceFrame); return; }
+            catch (Exception e) { app.HandleException(e); }
+            if (frame.View != view)
+            {
+                try { frame.SetView(view, sourceFrame); return; }
+                catch (Exception e) { app.HandleException(e); }
+            }
+            foreach (var c in frame.Controllers.OfType<ViewController>().ToList())
+            {
+                if (c.View == view) continue;
+                try { c.OnViewChangedInternal(view); }
+                catch (Exception e) { System.Diagnostics.Trace.WriteLine(c.GetType().FullName + ": " + WinApplication.Inner(e).Message); }
+            }
         }
 
         internal static string ViewCaption(View view)
@@ -255,7 +279,7 @@ namespace DevExpress.ExpressApp.Win
             }
             else if (dv != null)
             {
-                var layout = new WinLayoutManager();
+                var layout = dv.LayoutManager as WinLayoutManager ?? new WinLayoutManager();
                 dv.LayoutManager = layout;
                 if (dv.CurrentObject != null)
                 {
@@ -1067,7 +1091,7 @@ namespace DevExpress.ExpressApp.Win.Editors
             Frame = frame;
             var panel = new WinForms.Panel { Height = 220 };
             var strip = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden };
-            WinWindow.Guard(app, () => frame.SetView(ListView));
+            WinWindow.SafeSetView(app, frame, ListView, parentFrame);
             WinWindow.ActivateWindowControllers(frame, false);
             WinWindow.CreateViewControls(app, frame, ListView);
             editor = ListView.Editor as GridListEditor;

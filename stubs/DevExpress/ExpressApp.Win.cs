@@ -510,6 +510,12 @@ namespace DevExpress.ExpressApp.Win
             if (loopContext != null) loopContext.ExitThread();
         }
 
+        protected override void Dispose(bool disposing)
+        {
+            if (disposing && openWindows.Count > 0) { exiting = true; CloseAllWindows(); }
+            base.Dispose(disposing);
+        }
+
         /// <summary>Shows an error to the user (a message box; Trace while running unattended).</summary>
         public virtual void HandleException(Exception e)
         {
