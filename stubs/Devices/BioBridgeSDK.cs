@@ -1,4 +1,4 @@
-// Stand-in for the BioBridgeSDKLib COM library (class BioBridgeSDK) of the FingerTick time clocks
+// Stand-in for the BioBridgeSDKLib COM library (class BioBridgeSDK) of the second kind of fingerprint time clock
 // that HR reads attendance logs from (TimesEmployeeController), written from HR's calls only. Its
 // methods answer 0 for success and another value for failure. No clock device is here: the
 // stand-in never connects, so Connect_TCPIP answers -1 and the program takes its "cannot
