@@ -309,7 +309,7 @@ Partial Public Class CreateReceiptVoucherController
         Me.TransferBillsToFund.ConfirmationMessage = "هل أنت متأكد ؟"
         Me.TransferBillsToFund.Id = "TransferBillsToFund"
         Me.TransferBillsToFund.ImageName = "BO_Transition"
-        Me.TransferBillsToFund.TargetObjectType = GetType(RMISSystem.Module.BusinessObjects.tblRMISRevenueInvoiceH)
+        Me.TransferBillsToFund.TargetObjectType = GetType(RMISSystem.Module.tblRMISRevenueInvoiceH)
         Me.TransferBillsToFund.TargetViewId = ""
         Me.TransferBillsToFund.TargetViewType = DevExpress.ExpressApp.ViewType.ListView
         Me.TransferBillsToFund.ToolTip = Nothing
@@ -321,7 +321,7 @@ Partial Public Class CreateReceiptVoucherController
         Me.TransferReceiptVoucher.ConfirmationMessage = "هل أنت متأكد ؟"
         Me.TransferReceiptVoucher.Id = "TransferReceiptVoucher"
         Me.TransferReceiptVoucher.ImageName = "BO_Transition"
-        Me.TransferReceiptVoucher.TargetObjectType = GetType(RMISSystem.Module.BusinessObjects.RMISReceiptVoucherH)
+        Me.TransferReceiptVoucher.TargetObjectType = GetType(RMISSystem.Module.RMISReceiptVoucherH)
         Me.TransferReceiptVoucher.TargetViewId = ""
         Me.TransferReceiptVoucher.TargetViewType = DevExpress.ExpressApp.ViewType.ListView
         Me.TransferReceiptVoucher.ToolTip = Nothing
@@ -333,7 +333,7 @@ Partial Public Class CreateReceiptVoucherController
         Me.ReceiptVoucherReport.ConfirmationMessage = Nothing
         Me.ReceiptVoucherReport.Id = "ReceiptVoucherReport"
         Me.ReceiptVoucherReport.ImageName = "BO_Report"
-        Me.ReceiptVoucherReport.TargetObjectType = GetType(RMISSystem.Module.BusinessObjects.RMISReceiptVoucherH)
+        Me.ReceiptVoucherReport.TargetObjectType = GetType(RMISSystem.Module.RMISReceiptVoucherH)
         Me.ReceiptVoucherReport.TargetViewId = ""
         Me.ReceiptVoucherReport.ToolTip = Nothing
         '
@@ -344,7 +344,7 @@ Partial Public Class CreateReceiptVoucherController
         Me.HospitalCustomerAccount.ConfirmationMessage = Nothing
         Me.HospitalCustomerAccount.Id = "HospitalCustomerAccount"
         Me.HospitalCustomerAccount.ImageName = "BO_Report"
-        Me.HospitalCustomerAccount.TargetObjectType = GetType(RMISSystem.Module.BusinessObjects.tblRMISCustomer)
+        Me.HospitalCustomerAccount.TargetObjectType = GetType(RMISSystem.Module.tblRMISCustomer)
         Me.HospitalCustomerAccount.TargetViewType = DevExpress.ExpressApp.ViewType.DetailView
         Me.HospitalCustomerAccount.ToolTip = Nothing
         Me.HospitalCustomerAccount.TypeOfView = GetType(DevExpress.ExpressApp.DetailView)
@@ -355,7 +355,7 @@ Partial Public Class CreateReceiptVoucherController
         Me.RefreshData.ConfirmationMessage = Nothing
         Me.RefreshData.Id = "RefreshData"
         Me.RefreshData.ImageName = "Action_Refresh"
-        Me.RefreshData.TargetObjectType = GetType(RMISSystem.Module.BusinessObjects.RMISFilterObject)
+        Me.RefreshData.TargetObjectType = GetType(RMISSystem.Module.RMISFilterObject)
         Me.RefreshData.ToolTip = Nothing
 
     End Sub

@@ -220,7 +220,7 @@ Partial Public Class CreateReceiptVoucherController
 
                     Dim recordCount As Integer = HeaderList.Count()
 
-                    Dim InvH As tblRMISReceiptVoucherH
+                    Dim InvH As RMISReceiptVoucherH
                     ' Open Source File
 
                     Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(strFileName)
