@@ -1,24 +1,12 @@
 // Stand-in additions for DevExpress members that the revenue part (RMIS) calls and the other
-// stand-in files lack: criteria text on ORM collections, named query parameters, the count of a
-// collection source, a view's tag, dashboard items, and the stored-report helpers of ReportsV2.
-// Written from this project's calls.
+// stand-in files lack: named query parameters, the count of a collection source, a view's tag,
+// dashboard items, and the stored-report helpers of ReportsV2. Written from this project's calls.
 using System;
-using DevExpress.Data.Filtering;
 using DevExpress.Xpo;
 using DevExpress.Xpo.DB;
 
 namespace DevExpress.Xpo
 {
-    public abstract partial class XPBaseCollection
-    {
-        /// <summary>The criteria as text; setting it parses the text into Criteria.</summary>
-        public string CriteriaString
-        {
-            get { return ReferenceEquals(Criteria, null) ? null : Criteria.ToString(); }
-            set { Criteria = CriteriaOperator.Parse(value); }
-        }
-    }
-
     public partial class Session
     {
         /// <summary>Runs the SQL with its parameters, given in the order of their names (@p0, @p1…).</summary>
