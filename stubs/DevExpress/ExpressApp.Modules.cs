@@ -252,7 +252,7 @@ namespace DevExpress.ExpressApp.Xpo
         public object GetObjectByKey(Type type, object key) { return Session.GetObjectByKey(type, key); }
         public object GetKeyValue(object obj) { return Session.GetKeyValue(obj); }
         public IList<T> GetObjects<T>() { return GetObjects<T>(null); }
-        public IList<T> GetObjects<T>(CriteriaOperator criteria) { return new XPCollection<T>(Session, criteria); }
+        public IList<T> GetObjects<T>(CriteriaOperator criteria) { return new XPCollection(Session, typeof(T), criteria).Cast<T>().ToList(); }
         public IList GetObjects(Type type, CriteriaOperator criteria) { return new XPCollection(Session, type, criteria); }
         public IList GetObjects(Type type) { return new XPCollection(Session, type); }
         public int GetObjectsCount(Type type, CriteriaOperator criteria) { return Convert.ToInt32(Session.Evaluate(type, CriteriaOperator.Parse("Count()"), criteria)); }

@@ -607,3 +607,24 @@ namespace DevExpress.Xpo.DB.Helpers
         }
     }
 }
+
+namespace DevExpress.Xpo.DB.Helpers
+{
+    /// <summary>A connection string as named parts, in their order.</summary>
+    public partial class ConnectionStringParser
+    {
+        readonly List<KeyValuePair<string, string>> parts = new List<KeyValuePair<string, string>>();
+        public ConnectionStringParser(string connectionString)
+        {
+            foreach (var p in (connectionString ?? "").Split(';'))
+            {
+                int i = p.IndexOf('=');
+                if (i > 0) parts.Add(new KeyValuePair<string, string>(p.Substring(0, i).Trim(), p.Substring(i + 1).Trim()));
+            }
+        }
+        public string GetPartByName(string name) { return parts.Where(p => string.Equals(p.Key, name, StringComparison.OrdinalIgnoreCase)).Select(p => p.Value).FirstOrDefault() ?? ""; }
+        public void RemovePartByName(string name) { parts.RemoveAll(p => string.Equals(p.Key, name, StringComparison.OrdinalIgnoreCase)); }
+        public void AddPart(string name, string value) { parts.Add(new KeyValuePair<string, string>(name, value)); }
+        public string GetConnectionString() { return string.Join(";", parts.Select(p => p.Key + "=" + p.Value)); }
+    }
+}

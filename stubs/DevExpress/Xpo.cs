@@ -2100,3 +2100,12 @@ namespace DevExpress.Xpo
         public object GetParentObject(object obj) => obj;
     }
 }
+
+namespace DevExpress.Xpo
+{
+    public partial class PersistentBase
+    {
+        /// <summary>Ends the object's current edit: its pending changes stay for the next commit.</summary>
+        protected void DoEndEditAction() { }
+    }
+}
