@@ -1,0 +1,55 @@
+Imports DevExpress.ExpressApp
+Imports DevExpress.ExpressApp.Security
+Imports DevExpress.ExpressApp.Security.Strategy
+Imports DevExpress.ExpressApp.Xpo
+Imports DevExpress.Xpo
+Imports DevExpress.Xpo.DB
+
+''' <summary>
+''' A database for one test: in memory, or a new catalog on the SQL Server stand-in, with a user
+''' logged on as the program logs on.
+''' </summary>
+Public Class TestDatabase
+    Public ReadOnly DataLayer As IDataLayer
+    Public ReadOnly ConnectionString As String
+    Public User As SecuritySystemUser
+
+    Public Sub New(Optional ByVal onServer As Boolean = False)
+        If onServer Then
+            ConnectionString = "Data Source=" & ServerAddress() & ";Initial Catalog=T" & Guid.NewGuid().ToString("N") & ";User ID=test;Password=test"
+        Else
+            ConnectionString = "XpoProvider=InMemoryDataStoreProvider"
+        End If
+        DataLayer = XpoDefault.GetDataLayer(ConnectionString, AutoCreateOption.DatabaseAndSchema)
+        ServerTime.ConStr = ConnectionString
+        UpdaterConnectionString.ConnectionStr = ConnectionString
+        LogOn("tester", "secret")
+    End Sub
+
+    ''' <summary>The SQL Server stand-in on this machine; .ci/run starts it on this port.</summary>
+    Public Shared Function ServerAddress() As String
+        Dim port As String = Environment.GetEnvironmentVariable("SQLSTANDIN_PORT")
+        Return "127.0.0.1," & If(String.IsNullOrEmpty(port), "14330", port)
+    End Function
+
+    Public Function NewSession() As UnitOfWork
+        Return New UnitOfWork(DataLayer)
+    End Function
+
+    Public Function NewObjectSpace() As XPObjectSpace
+        Return New XPObjectSpace(NewSession(), XafTypesInfo.Instance)
+    End Function
+
+    Private Sub LogOn(ByVal name As String, ByVal password As String)
+        Dim os As XPObjectSpace = NewObjectSpace()
+        Dim u As SecuritySystemUser = os.CreateObject(Of SecuritySystemUser)()
+        u.UserName = name
+        u.SetPassword(password)
+        os.CommitChanges()
+        Dim authentication As New AuthenticationStandard(GetType(SecuritySystemUser), GetType(AuthenticationStandardLogonParameters))
+        authentication.SetLogonParameters(New AuthenticationStandardLogonParameters(name, password))
+        Dim security As New SecurityStrategyComplex(GetType(SecuritySystemUser), GetType(ExtendedSecurityRole), authentication)
+        security.Logon(NewObjectSpace())
+        User = CType(security.User, SecuritySystemUser)
+    End Sub
+End Class
