@@ -24,3 +24,23 @@ Public Class ServerTests
         Assert.Equal(db.User.Oid, again.CRUser.Oid)
     End Sub
 End Class
+
+Public Class TransportVoucherServerTests
+    <Fact>
+    Public Sub ManualNumberUsedInAnotherVoucherOfThePeriodIsCountedByRawSql()
+        Dim db As New TestDatabase(onServer:=True)
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim landfill As New tblSector(uow)
+        Dim draft As New TransportVoucherConfStatus(uow) With {.SerialNo = 0}
+        uow.CommitChanges()
+        Dim other As New TransportVoucherH(uow) With {.Period = 2026}
+        Dim line As New TransportVoucherD(uow) With {.TransportVoucherH = other, .ManualVoucherNO = 77, .LandFill = landfill}
+        Dim current As New TransportVoucherH(uow) With {.Period = 2026}
+        uow.CommitChanges()
+
+        Dim check As New UniqueVoucherManualNo()
+        Assert.Equal(1, CInt(check.Evaluate("77", landfill, current.Oid.ToString(), 2026)))
+        Assert.Equal(0, CInt(check.Evaluate("78", landfill, current.Oid.ToString(), 2026)))
+        Assert.Equal(0, CInt(check.Evaluate("77", landfill, other.Oid.ToString(), 2026)))
+    End Sub
+End Class

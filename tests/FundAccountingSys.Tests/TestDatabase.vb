@@ -5,6 +5,9 @@ Imports DevExpress.ExpressApp.Xpo
 Imports DevExpress.Xpo
 Imports DevExpress.Xpo.DB
 
+' The program's state is shared (SecuritySystem, ServerTime, UpdaterConnectionString): one test at a time.
+<Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' A database for one test: in memory, or a new catalog on the SQL Server stand-in, with a user
 ''' logged on as the program logs on.
@@ -21,6 +24,8 @@ Public Class TestDatabase
             ConnectionString = "XpoProvider=InMemoryDataStoreProvider"
         End If
         DataLayer = XpoDefault.GetDataLayer(ConnectionString, AutoCreateOption.DatabaseAndSchema)
+        ' As the program's first start does: the schema of every business class of the core.
+        If onServer Then NewSession().UpdateSchema(GetType(FundAccountingSysModule).Assembly)
         ServerTime.ConStr = ConnectionString
         UpdaterConnectionString.ConnectionStr = ConnectionString
         LogOn("tester", "secret")
