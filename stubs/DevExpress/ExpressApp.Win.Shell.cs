@@ -936,6 +936,8 @@ namespace DevExpress.ExpressApp.Win.Editors
                 grid.DataSource = list;
                 try { grid.AutoResizeColumns(WinForms.DataGridViewAutoSizeColumnsMode.AllCells); } catch (Exception) { }
                 foreach (WinForms.DataGridViewColumn c in grid.Columns) if (c.Width < 80) c.Width = 80;
+                int total = grid.Columns.Cast<WinForms.DataGridViewColumn>().Sum(c => c.Width);
+                if (grid.Columns.Count > 0 && total < grid.ClientSize.Width) grid.Columns[grid.Columns.Count - 1].AutoSizeMode = WinForms.DataGridViewAutoSizeColumnMode.Fill;
             }
             finally { refreshing = false; }
             OnSelectionChanged();
