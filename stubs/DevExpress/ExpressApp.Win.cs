@@ -110,6 +110,7 @@ namespace DevExpress.ExpressApp.Win
             if (ObjectSpaceProvider == null) CreateObjectSpaceProvider();
             providerConnectionString = ObjectSpaceProvider == null ? null : ObjectSpaceProvider.ConnectionString;
             if (Model == null) Model = new ModelView { Id = "Application", Title = Title ?? ApplicationName };
+            OnCustomizeLanguagesList(new CustomizeLanguagesListEventArgs(new List<string>()));
             LoadUserDifferences();
             SetupCompleted = true;
             OnSetupComplete();
