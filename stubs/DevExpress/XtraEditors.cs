@@ -117,6 +117,12 @@ namespace DevExpress.XtraEditors
 
         public virtual string EditorTypeName => GetType().Name;
 
+        /// <summary>An in-place editor shares the column's repository item when the types fit.</summary>
+        internal void UseRepositoryItem(RepositoryItem item)
+        {
+            if (item != null && CreateRepositoryItem().GetType().IsInstanceOfType(item)) properties = item;
+        }
+
         public event EventHandler EditValueChanged;
         public event ChangingEventHandler EditValueChanging;
         public event ConvertEditValueEventHandler ParseEditValue;
@@ -124,7 +130,6 @@ namespace DevExpress.XtraEditors
         public event CustomDisplayTextEventHandler CustomDisplayText;
         public event BaseContainerValidateEditorEventHandler InvalidValue;
         public event EventHandler Modified;
-        public event EventHandler Properties_EditValueChanged;
 
         public virtual object EditValue
         {
@@ -136,6 +141,7 @@ namespace DevExpress.XtraEditors
                 EditValueChanging?.Invoke(this, changing);
                 Properties.RaiseEditValueChanging(this, changing);
                 if (changing.Cancel) return;
+                OldEditValue = editValue;
                 editValue = changing.NewValue;
                 IsModified = true;
                 OnEditValueChanged();
@@ -172,13 +178,26 @@ namespace DevExpress.XtraEditors
         public virtual void SendKey(object message, KeyEventArgs e) { }
         public virtual void SelectAll() { }
         public virtual void DeselectAll() { }
-        public void RefreshEditValue() => OnEditValueChanged();
+        public virtual void RefreshEditValue() => OnEditValueChanged();
 
         protected override void OnPaint(PaintEventArgs e)
         {
             base.OnPaint(e);
-            TextRenderer.DrawText(e.Graphics, Text ?? "", Font, ClientRectangle, ForeColor,
-                TextFormatFlags.VerticalCenter | TextFormatFlags.Left | TextFormatFlags.EndEllipsis);
+            var rect = ClientRectangle;
+            if (this is TextEdit)
+            {
+                e.Graphics.FillRectangle(ReadOnly || !Enabled ? SystemBrushes.Control : SystemBrushes.Window, rect);
+                ControlPaint.DrawBorder(e.Graphics, rect, SystemColors.ControlDark, ButtonBorderStyle.Solid);
+                if (this is PopupBaseEdit && rect.Width > 40)
+                {
+                    var button = new Rectangle(RightToLeft == RightToLeft.Yes ? rect.Left + 1 : rect.Right - 18, rect.Top + 1, 17, rect.Height - 2);
+                    ControlPaint.DrawComboButton(e.Graphics, button, ButtonState.Flat);
+                    rect = RightToLeft == RightToLeft.Yes ? new Rectangle(rect.Left + 18, rect.Top, rect.Width - 18, rect.Height) : new Rectangle(rect.Left, rect.Top, rect.Width - 18, rect.Height);
+                }
+                rect.Inflate(-3, 0);
+            }
+            var flags = TextFormatFlags.VerticalCenter | TextFormatFlags.EndEllipsis | (RightToLeft == RightToLeft.Yes ? TextFormatFlags.Right | TextFormatFlags.RightToLeft : TextFormatFlags.Left);
+            TextRenderer.DrawText(e.Graphics, Text ?? "", Font, rect, ForeColor, flags);
         }
     }
 
@@ -332,6 +351,11 @@ namespace DevExpress.XtraEditors
             set => EditValue = Properties.GetKeyValue(value);
         }
         public object GetSelectedDataRow() => Properties.GetDataSourceRowByKeyValue(EditValue);
+        public override string Text
+        {
+            get => base.Text;
+            set => EditValue = Properties.GetKeyValueByDisplayValue(value) ?? (object)value;
+        }
         public object GetColumnValue(string fieldName) => Properties.GetDataSourceValue(fieldName, ItemIndex);
         public object GetColumnValue(LookUpColumnInfo column) => GetColumnValue(column?.FieldName);
         public event EventHandler ListChanged;
@@ -377,6 +401,7 @@ namespace DevExpress.XtraEditors
         public void CheckAll() { Properties.Items.SetAll(CheckState.Checked); RefreshFromItems(); }
         public void SetItemChecked(int index, bool check) { Properties.Items[index].CheckState = check ? CheckState.Checked : CheckState.Unchecked; RefreshFromItems(); }
         internal void RefreshFromItems() => base.EditValue = Properties.GetCheckedItemsValue();
+        public override void RefreshEditValue() => RefreshFromItems();
         public IEnumerable<object> GetCheckedItems() => Properties.Items.Where(i => i.CheckState == CheckState.Checked).Select(i => i.Value);
     }
 
@@ -397,6 +422,14 @@ namespace DevExpress.XtraEditors
             set => Checked = value == CheckState.Checked;
         }
         public void Toggle() => Checked = !Checked;
+        protected override void OnClick(EventArgs e) { base.OnClick(e); if (!ReadOnly && Enabled) Toggle(); }
+        protected override void OnPaint(PaintEventArgs e)
+        {
+            var glyph = new Rectangle(RightToLeft == RightToLeft.Yes ? Width - 16 : 1, Math.Max(0, (Height - 13) / 2), 13, 13);
+            ControlPaint.DrawCheckBox(e.Graphics, glyph, (Checked ? ButtonState.Checked : ButtonState.Normal) | ButtonState.Flat);
+            var text = new Rectangle(RightToLeft == RightToLeft.Yes ? 0 : 18, 0, Math.Max(0, Width - 18), Height);
+            TextRenderer.DrawText(e.Graphics, Properties.Caption ?? "", Font, text, ForeColor, TextFormatFlags.VerticalCenter | (RightToLeft == RightToLeft.Yes ? TextFormatFlags.Right | TextFormatFlags.RightToLeft : TextFormatFlags.Left));
+        }
         protected override void OnEditValueChanged()
         {
             base.OnEditValueChanged();
@@ -503,7 +536,7 @@ namespace DevExpress.XtraEditors
         public ImageLocation ImageLocation { get; set; }
         public bool AllowFocus { get; set; } = true;
         public object ToolTip { get; set; }
-        public new BorderStyles ButtonStyle { get; set; }
+        public BorderStyles ButtonStyle { get; set; }
         public void BeginInit() { }
         public void EndInit() { }
     }
@@ -572,10 +605,7 @@ namespace DevExpress.XtraEditors
     {
         public AppearanceObject AppearanceCaption { get; } = new AppearanceObject();
         public bool ShowCaption { get; set; } = true;
-        public Locations CaptionLocation { get; set; }
     }
-
-    public enum Locations { Default, Top, Bottom, Left, Right }
 
     public partial class SplitGroupPanel : PanelControl { }
 
@@ -833,9 +863,7 @@ namespace DevExpress.XtraEditors.Controls
     public enum HighlightStyle { Default, Standard, Skinned }
     public enum PictureSizeMode { Clip, Stretch, Zoom, Squeeze, StretchHorizontal, StretchVertical }
     public enum ResizeMode { Default, FrameResize, LiveResize }
-    public enum DefaultBooleanEx { Default, True, False }
     public enum StyleIndeterminate { Unchecked, Checked, Inactive, InactiveChecked, Grayed }
-    public enum ProcessNewValueEventHandlerKind { None }
 
     public delegate void ButtonPressedEventHandler(object sender, ButtonPressedEventArgs e);
     public partial class ButtonPressedEventArgs : EventArgs
@@ -1060,6 +1088,7 @@ namespace DevExpress.XtraEditors.Repository
         public event MouseEventHandler MouseUp;
         public event EventHandler Modified;
 
+        internal bool HasCustomDisplayText => CustomDisplayText != null;
         internal void RaiseEditValueChanged(object sender, EventArgs e) => EditValueChanged?.Invoke(sender, e);
         internal void RaiseEditValueChanging(object sender, ChangingEventArgs e) => EditValueChanging?.Invoke(sender, e);
         public void RaiseClick(object sender, EventArgs e) => Click?.Invoke(sender, e);
@@ -1111,6 +1140,7 @@ namespace DevExpress.XtraEditors.Repository
                 default: edit = new TextEdit(); break;
             }
             edit.InplaceType = true;
+            edit.UseRepositoryItem(this);
             return edit;
         }
 
@@ -1426,11 +1456,20 @@ namespace DevExpress.XtraEditors.Repository
     /// <summary>Items with checks; the value is the checked items' values joined by SeparatorChar.</summary>
     public partial class RepositoryItemCheckedComboBoxEdit : RepositoryItemPopupBase
     {
+        object dataSource;
+        string displayMember = "", valueMember = "";
+        bool itemsFromDataSource;
+
         public CheckedListBoxItemCollection Items { get; } = new CheckedListBoxItemCollection();
         public char SeparatorChar { get; set; } = ',';
-        public object DataSource { get; set; }
-        public string DisplayMember { get; set; } = "";
-        public string ValueMember { get; set; } = "";
+        public object DataSource { get => dataSource; set { dataSource = value; ResetDataSourceItems(); } }
+        public string DisplayMember { get => displayMember; set { displayMember = value ?? ""; ResetDataSourceItems(); } }
+        public string ValueMember { get => valueMember; set { valueMember = value ?? ""; ResetDataSourceItems(); } }
+
+        void ResetDataSourceItems()
+        {
+            if (itemsFromDataSource) { Items.Clear(); itemsFromDataSource = false; }
+        }
         public bool SelectAllItemVisible { get; set; } = true;
         public string SelectAllItemCaption { get; set; }
         public bool ShowButtons { get; set; } = true;
@@ -1444,6 +1483,7 @@ namespace DevExpress.XtraEditors.Repository
         public void SynchronizeItemsWithDataSource()
         {
             if (DataSource == null) return;
+            itemsFromDataSource = true;
             var helper = new RepositoryItemLookUpEditBase { DataSource = DataSource, ValueMember = ValueMember, DisplayMember = DisplayMember };
             var list = helper.GetDataSourceList();
             if (list == null) return;
@@ -1458,7 +1498,13 @@ namespace DevExpress.XtraEditors.Repository
             }
         }
 
-        internal void EnsureItems() { if (Items.Count == 0 && DataSource != null) SynchronizeItemsWithDataSource(); }
+        internal void EnsureItems()
+        {
+            if (Items.Count > 0 || DataSource == null) return;
+            SynchronizeItemsWithDataSource();
+            itemsFromDataSource = true;
+            if (OwnerEdit != null && OwnerEdit.EditValue != null) SetCheckedFromValue(OwnerEdit.EditValue);
+        }
 
         string[] SplitValue(object value)
         {

@@ -184,26 +184,152 @@ namespace DevExpress.XtraGrid
         /// <summary>Column captions, visibility and order of the main view are applied to the shown columns.</summary>
         internal void SyncGridColumns()
         {
-            if (!(mainView is ColumnView view)) return;
-            foreach (DataGridViewColumn dgc in base.Columns)
+            if (!(mainView is ColumnView view) || syncingColumns) return;
+            syncingColumns = true;
+            try
             {
-                var col = view.Columns.ColumnByFieldName(dgc.DataPropertyName);
-                if (col == null) continue;
-                try
+                ApplyViewOptions();
+                // Columns the data source does not have (unbound ones) get a column of their own.
+                foreach (var col in view.Columns)
                 {
-                    dgc.HeaderText = string.IsNullOrEmpty(col.Caption) ? col.FieldName : col.Caption;
-                    dgc.Visible = col.Visible;
-                    if (col.Width > 0) dgc.Width = col.Width;
-                    dgc.ReadOnly = !col.OptionsColumn.AllowEdit || col.OptionsColumn.ReadOnly;
+                    if (!col.Visible || FindShownColumn(col) != null) continue;
+                    DataGridViewColumn added = col.ColumnEdit is RepositoryItemCheckEdit ? (DataGridViewColumn)new DataGridViewCheckBoxColumn() : new DataGridViewTextBoxColumn();
+                    added.Name = "unbound:" + col.FieldName;
+                    added.Tag = col;
+                    added.ReadOnly = true;
+                    added.SortMode = DataGridViewColumnSortMode.NotSortable;
+                    try { base.Columns.Add(added); } catch (Exception) { }
                 }
-                catch (Exception) { }
+                foreach (DataGridViewColumn dgc in base.Columns)
+                {
+                    var col = ViewColumnOf(dgc);
+                    try
+                    {
+                        if (col == null) { dgc.Visible = view.Columns.Count == 0; continue; }
+                        dgc.Tag = col;
+                        dgc.HeaderText = string.IsNullOrEmpty(col.Caption) ? col.FieldName : col.Caption;
+                        dgc.Visible = col.Visible;
+                        if (col.IsWidthSet && col.Width > 0 && dgc.Width != col.Width) dgc.Width = col.Width;
+                        if (!ReadOnly && !string.IsNullOrEmpty(dgc.DataPropertyName)) dgc.ReadOnly = !col.OptionsColumn.AllowEdit || col.OptionsColumn.ReadOnly;
+                    }
+                    catch (Exception) { }
+                }
+                int index = 0;
+                foreach (var col in view.VisibleColumns)
+                {
+                    var dgc = FindShownColumn(col);
+                    if (dgc == null) continue;
+                    try { dgc.DisplayIndex = Math.Min(index++, base.Columns.Count - 1); } catch (Exception) { }
+                }
             }
+            finally { syncingColumns = false; }
+        }
+
+        bool syncingColumns;
+
+        internal DataGridViewColumn FindShownColumn(GridColumn col)
+        {
+            foreach (DataGridViewColumn dgc in base.Columns)
+                if (ReferenceEquals(dgc.Tag, col) || (!string.IsNullOrEmpty(dgc.DataPropertyName) && dgc.DataPropertyName == col.FieldName) || dgc.Name == "unbound:" + col.FieldName) return dgc;
+            return null;
+        }
+
+        internal GridColumn ViewColumnOf(DataGridViewColumn dgc)
+        {
+            if (!(mainView is ColumnView view) || dgc == null) return null;
+            if (dgc.Tag is GridColumn tagged && view.Columns.Contains(tagged)) return tagged;
+            if (!string.IsNullOrEmpty(dgc.DataPropertyName)) return view.Columns.ColumnByFieldName(dgc.DataPropertyName);
+            return null;
+        }
+
+        /// <summary>Cells show the view's display text (column editor formats, custom display text, unbound values).</summary>
+        protected override void OnCellFormatting(DataGridViewCellFormattingEventArgs e)
+        {
+            base.OnCellFormatting(e);
+            if (e.RowIndex < 0 || e.ColumnIndex < 0 || !(mainView is ColumnView view)) return;
+            try
+            {
+                var dgc = base.Columns[e.ColumnIndex];
+                var col = ViewColumnOf(dgc);
+                if (col == null) return;
+                if (dgc is DataGridViewCheckBoxColumn)
+                {
+                    if (string.IsNullOrEmpty(dgc.DataPropertyName))
+                    {
+                        var v = view.GetRowCellValue(e.RowIndex, col);
+                        bool value = v is bool b && b;
+                        var cell = Rows[e.RowIndex].Cells[e.ColumnIndex];
+                        if (!(cell.Value is bool current) || current != value)
+                        {
+                            fillingUnbound = true;
+                            try { cell.Value = value; } finally { fillingUnbound = false; }
+                        }
+                        e.Value = value;
+                        e.FormattingApplied = true;
+                    }
+                    return;
+                }
+                if (IsCurrentCellInEditMode && CurrentCell != null && CurrentCell.RowIndex == e.RowIndex && CurrentCell.ColumnIndex == e.ColumnIndex) return;
+                if (!view.HasOwnDisplayText(col) && !string.IsNullOrEmpty(dgc.DataPropertyName)) return;
+                e.Value = view.GetRowCellDisplayText(e.RowIndex, col);
+                e.FormattingApplied = true;
+            }
+            catch (Exception) { }
+        }
+
+        protected override void OnCellClick(DataGridViewCellEventArgs e)
+        {
+            base.OnCellClick(e);
+            if (e.RowIndex < 0 || e.ColumnIndex < 0 || !(mainView is ColumnView view)) return;
+            var col = ViewColumnOf(base.Columns[e.ColumnIndex]);
+            if (col?.ColumnEdit == null) return;
+            col.ColumnEdit.RaiseClick(col.ColumnEdit, EventArgs.Empty);
+            InvalidateRowSafe(e.RowIndex);
+        }
+
+        internal void InvalidateRowSafe(int rowHandle)
+        {
+            try { if (rowHandle >= 0 && rowHandle < RowCount) InvalidateRow(rowHandle); } catch (Exception) { }
+        }
+
+        protected override void OnDataError(bool displayErrorDialogIfNoHandler, DataGridViewDataErrorEventArgs e)
+        {
+            e.ThrowException = false;
+            base.OnDataError(false, e);
+        }
+
+        /// <summary>The main view's selection, editability and column width options, applied to the shown grid.</summary>
+        void ApplyViewOptions()
+        {
+            if (!(mainView is GridView gv)) return;
+            try
+            {
+                // Only options the code has set are pushed; the grid's own settings stay otherwise.
+                if (gv.OptionsSelection.IsMultiSelectSet && MultiSelect != gv.OptionsSelection.MultiSelect) MultiSelect = gv.OptionsSelection.MultiSelect;
+                if (gv.OptionsBehavior.IsEditableSet)
+                {
+                    bool readOnly = !gv.OptionsBehavior.Editable || gv.OptionsBehavior.ReadOnly;
+                    if (ReadOnly != readOnly) ReadOnly = readOnly;
+                }
+                if (gv.OptionsView.IsColumnAutoWidthSet)
+                {
+                    var mode = gv.OptionsView.ColumnAutoWidth ? DataGridViewAutoSizeColumnsMode.Fill : DataGridViewAutoSizeColumnsMode.None;
+                    if (AutoSizeColumnsMode != mode) AutoSizeColumnsMode = mode;
+                }
+            }
+            catch (Exception) { }
+        }
+
+        protected override void OnPaint(PaintEventArgs e)
+        {
+            ApplyViewOptions();
+            base.OnPaint(e);
         }
 
         protected override void OnCurrentCellChanged(EventArgs e)
         {
             base.OnCurrentCellChanged(e);
-            if (mainView is ColumnView view && CurrentCell != null) view.SyncFocusFromControl(CurrentCell.RowIndex, CurrentCell.OwningColumn?.DataPropertyName);
+            if (mainView is ColumnView view && CurrentCell != null) view.SyncFocusFromControl(CurrentCell.RowIndex, ViewColumnOf(CurrentCell.OwningColumn));
         }
 
         protected override void OnSelectionChanged(EventArgs e)
@@ -215,15 +341,45 @@ namespace DevExpress.XtraGrid
         protected override void OnKeyDown(KeyEventArgs e)
         {
             ProcessGridKey?.Invoke(this, e);
+            if (!e.Handled) mainView?.RaiseKeyDown(e);
             if (!e.Handled) base.OnKeyDown(e);
         }
+
+        protected override void OnMouseDown(MouseEventArgs e) { mainView?.RaiseMouseDown(e); base.OnMouseDown(e); }
+        protected override void OnMouseUp(MouseEventArgs e) { mainView?.RaiseMouseUp(e); base.OnMouseUp(e); }
+        protected override void OnClick(EventArgs e) { mainView?.RaiseClick(e); base.OnClick(e); }
+        protected override void OnDoubleClick(EventArgs e) { mainView?.RaiseDoubleClick(e); base.OnDoubleClick(e); }
+
+        protected override void OnCellBeginEdit(DataGridViewCellCancelEventArgs e)
+        {
+            base.OnCellBeginEdit(e);
+            if (!e.Cancel && mainView is ColumnView view) e.Cancel = !view.RaiseShowingEditor();
+        }
+
+        protected override void OnCellValidating(DataGridViewCellValidatingEventArgs e)
+        {
+            base.OnCellValidating(e);
+            if (e.Cancel || !(mainView is ColumnView view) || !IsCurrentCellDirty) return;
+            var args = view.RaiseValidatingEditor(e.FormattedValue);
+            if (!args.Valid) { e.Cancel = true; try { Rows[e.RowIndex].ErrorText = args.ErrorText ?? ""; } catch (Exception) { } }
+        }
+
+        protected override void OnRowValidating(DataGridViewCellCancelEventArgs e)
+        {
+            base.OnRowValidating(e);
+            if (e.Cancel || !(mainView is ColumnView view) || e.RowIndex < 0) return;
+            if (!view.RaiseValidateRow(e.RowIndex)) e.Cancel = true;
+        }
+
+        bool fillingUnbound;
 
         protected override void OnCellValueChanged(DataGridViewCellEventArgs e)
         {
             base.OnCellValueChanged(e);
+            if (fillingUnbound) return;
             if (mainView is ColumnView view && e.RowIndex >= 0 && e.ColumnIndex >= 0)
             {
-                var col = view.Columns.ColumnByFieldName(base.Columns[e.ColumnIndex].DataPropertyName);
+                var col = ViewColumnOf(base.Columns[e.ColumnIndex]);
                 if (col != null) view.RaiseCellValueChanged(e.RowIndex, col, view.GetRowCellValue(e.RowIndex, col));
             }
         }
@@ -233,10 +389,8 @@ namespace DevExpress.XtraGrid
             try
             {
                 if (rowHandle < 0 || rowHandle >= RowCount) return;
-                DataGridViewColumn target = null;
-                if (column != null)
-                    foreach (DataGridViewColumn c in base.Columns)
-                        if (c.Visible && c.DataPropertyName == column.FieldName) { target = c; break; }
+                DataGridViewColumn target = column == null ? null : FindShownColumn(column);
+                if (target != null && !target.Visible) target = null;
                 if (target == null)
                     foreach (DataGridViewColumn c in base.Columns)
                         if (c.Visible) { target = c; break; }
@@ -501,7 +655,9 @@ namespace DevExpress.XtraGrid.Columns
         public string CustomizationCaption { get; set; }
         public string ToolTip { get; set; }
         public object Tag { get; set; }
-        public int Width { get; set; } = 75;
+        int width = 75;
+        public int Width { get => width; set { width = value; IsWidthSet = true; View?.OnColumnsChanged(); } }
+        internal bool IsWidthSet { get; private set; }
         public int MinWidth { get; set; } = 20;
         public int MaxWidth { get; set; }
         public int AbsoluteIndex => View == null ? -1 : View.Columns.IndexOf(this);
@@ -885,6 +1041,11 @@ namespace DevExpress.XtraGrid.Views.Base
         public event EventHandler GotFocus;
         public event EventHandler LostFocus;
         protected void RaiseDataSourceChanged() => DataSourceChanged?.Invoke(this, EventArgs.Empty);
+        internal void RaiseKeyDown(KeyEventArgs e) => KeyDown?.Invoke(this, e);
+        internal void RaiseMouseDown(MouseEventArgs e) => MouseDown?.Invoke(this, e);
+        internal void RaiseMouseUp(MouseEventArgs e) => MouseUp?.Invoke(this, e);
+        internal void RaiseClick(EventArgs e) => Click?.Invoke(this, e);
+        internal void RaiseDoubleClick(EventArgs e) => DoubleClick?.Invoke(this, e);
     }
 
     /// <summary>A view of columns over the grid's data source; row handles are indexes into the data list.</summary>
@@ -1118,6 +1279,20 @@ namespace DevExpress.XtraGrid.Views.Base
             return text;
         }
 
+        /// <summary>Whether a column's text comes from the view (a display format, a value-to-text editor or a handler) rather than the value itself.</summary>
+        internal bool HasOwnDisplayText(GridColumn column)
+        {
+            if (column == null) return false;
+            if (column.IsUnbound || CustomColumnDisplayText != null) return true;
+            if (!string.IsNullOrEmpty(column.DisplayFormat?.FormatString)) return true;
+            var item = column.ColumnEdit;
+            if (item == null) return false;
+            if (item.HasCustomDisplayText || !string.IsNullOrEmpty(item.DisplayFormat?.FormatString)) return true;
+            if (item is RepositoryItemTextEdit t && t.Mask.UseMaskAsDisplayFormat && !string.IsNullOrEmpty(t.Mask.EditMask)) return true;
+            if (item is RepositoryItemLookUpEditBase lk && lk.DataSource != null) return true;
+            return item is RepositoryItemImageComboBox || item is RepositoryItemCheckedComboBoxEdit || item is RepositoryItemRadioGroup;
+        }
+
         public string GetRowCellDisplayText(int rowHandle, string fieldName) => GetRowCellDisplayText(rowHandle, Columns.ColumnByFieldName(fieldName) ?? new GridColumn { FieldName = fieldName, View = this });
 
         public object GetFocusedRowCellValue(string fieldName) => GetRowCellValue(FocusedRowHandle, fieldName);
@@ -1177,12 +1352,23 @@ namespace DevExpress.XtraGrid.Views.Base
             int i = 0;
             foreach (PropertyDescriptor pd in props)
             {
+                if (!pd.IsBrowsable) continue;
                 if (typeof(IList).IsAssignableFrom(pd.PropertyType) && pd.PropertyType != typeof(string) && pd.PropertyType != typeof(byte[])) continue;
-                var col = new GridColumn { FieldName = pd.Name, Caption = pd.DisplayName, Name = "col" + pd.Name, ColumnType = pd.PropertyType };
+                var col = new GridColumn { FieldName = pd.Name, Caption = pd.DisplayName, Name = "col" + pd.Name, ColumnType = pd.PropertyType, ColumnEdit = DefaultEditFor(pd.PropertyType) };
                 Columns.Add(col);
                 col.VisibleIndex = i++;
             }
         }
+        /// <summary>The in-place editor a populated column gets for its field type.</summary>
+        static RepositoryItem DefaultEditFor(Type type)
+        {
+            var t = Nullable.GetUnderlyingType(type) ?? type;
+            if (t == typeof(bool)) return new RepositoryItemCheckEdit();
+            if (t == typeof(DateTime)) return new RepositoryItemDateEdit();
+            if (t == typeof(decimal) || t == typeof(double) || t == typeof(float) || t == typeof(int) || t == typeof(long) || t == typeof(short)) return new RepositoryItemSpinEdit();
+            return new RepositoryItemTextEdit();
+        }
+
         public void PopulateColumns(object dataSource) => PopulateColumns();
         public void PopulateColumns(Type type) => PopulateColumns();
 
@@ -1238,13 +1424,12 @@ namespace DevExpress.XtraGrid.Views.Base
             }
         }
 
-        internal void SyncFocusFromControl(int rowIndex, string fieldName)
+        internal void SyncFocusFromControl(int rowIndex, GridColumn col)
         {
             if (syncing) return;
             syncing = true;
             try
             {
-                var col = Columns.ColumnByFieldName(fieldName);
                 if (col != null) FocusedColumn = col;
                 FocusedRowHandle = rowIndex;
             }
@@ -1267,8 +1452,8 @@ namespace DevExpress.XtraGrid.Views.Base
         {
             var result = new SortedSet<int>(selectedRows.Where(IsValidRowHandle));
             var grid = GridControl;
-            if (grid != null && IsMultiSelect)
-                foreach (DataGridViewRow r in grid.SelectedRows) if (IsValidRowHandle(r.Index)) result.Add(r.Index);
+            if (grid != null)
+                try { foreach (DataGridViewRow r in grid.SelectedRows) if (IsValidRowHandle(r.Index)) result.Add(r.Index); } catch (Exception) { }
             if (result.Count == 0 && IsValidRowHandle(FocusedRowHandle)) result.Add(FocusedRowHandle);
             return result.ToArray();
         }
@@ -1284,12 +1469,34 @@ namespace DevExpress.XtraGrid.Views.Base
         public void BeginSelection() { }
         public void EndSelection() { }
 
-        // ---- editing ----
-        public virtual void ShowEditor()
+        internal bool RaiseShowingEditor()
         {
             var c = new CancelEventArgs();
             ShowingEditor?.Invoke(this, c);
-            if (c.Cancel || FocusedColumn == null || !IsValidRowHandle(FocusedRowHandle)) return;
+            return !c.Cancel;
+        }
+
+        internal BaseContainerValidateEditorEventArgs RaiseValidatingEditor(object value)
+        {
+            var args = new BaseContainerValidateEditorEventArgs(value);
+            ValidatingEditor?.Invoke(this, args);
+            return args;
+        }
+
+        internal bool RaiseValidateRow(int rowHandle)
+        {
+            var args = new ValidateRowEventArgs(rowHandle, GetRow(rowHandle));
+            ValidateRow?.Invoke(this, args);
+            if (args.Valid) return true;
+            var ex = new InvalidRowExceptionEventArgs(args.ErrorText, new Exception(args.ErrorText), rowHandle, args.Row);
+            InvalidRowException?.Invoke(this, ex);
+            return ex.ExceptionMode == ExceptionMode.Ignore;
+        }
+
+        // ---- editing ----
+        public virtual void ShowEditor()
+        {
+            if (!RaiseShowingEditor() || FocusedColumn == null || !IsValidRowHandle(FocusedRowHandle)) return;
             var item = FocusedColumn.ColumnEdit ?? new RepositoryItemTextEdit();
             var editor = item.CreateEditor();
             editor.EditValue = GetRowCellValue(FocusedRowHandle, FocusedColumn);
@@ -1447,8 +1654,10 @@ namespace DevExpress.XtraGrid.Views.Base
 
     public partial class ColumnViewOptionsBehavior
     {
-        public bool Editable { get; set; } = true;
-        public bool ReadOnly { get; set; }
+        bool editable = true, readOnly;
+        public bool Editable { get => editable; set { editable = value; IsEditableSet = true; } }
+        public bool ReadOnly { get => readOnly; set { readOnly = value; IsEditableSet = true; } }
+        internal bool IsEditableSet { get; private set; }
         public bool AllowIncrementalSearch { get; set; }
         public EditorShowMode EditorShowMode { get; set; }
         public bool AutoPopulateColumns { get; set; } = true;
@@ -1476,14 +1685,11 @@ namespace DevExpress.XtraGrid.Views.Grid
 {
     public enum GridMenuType { User, Summary, Column, Group, Row, AutoFilter }
     public enum NewItemRowPosition { None, Top, Bottom }
-    public enum GridGroupPanelText { Default }
     public enum ShowFilterPanelMode { Default, ShowAlways, Never }
     public enum DrawFocusRectStyle { None, CellFocus, RowFocus, RowFullFocus }
     public enum GroupFooterShowMode { Hidden, VisibleIfExpanded, VisibleAlways }
     public enum GridMultiSelectMode { RowSelect, CellSelect, CheckBoxRowSelect }
     public enum GridEditingMode { Default, Inplace, EditForm, EditFormInplace, EditFormInplaceHideCurrentRow }
-    public enum RowAutoHeight { Default }
-    public enum GridViewBorderStyle { Default }
 
     public partial class GridOptionsView
     {
@@ -1492,7 +1698,9 @@ namespace DevExpress.XtraGrid.Views.Grid
         public WaitAnimationOptions WaitAnimationOptions { get; set; }
         public bool EnableAppearanceEvenRow { get; set; }
         public bool EnableAppearanceOddRow { get; set; }
-        public bool ColumnAutoWidth { get; set; } = true;
+        bool columnAutoWidth = true;
+        public bool ColumnAutoWidth { get => columnAutoWidth; set { columnAutoWidth = value; IsColumnAutoWidthSet = true; } }
+        internal bool IsColumnAutoWidthSet { get; private set; }
         public bool ShowGroupPanel { get; set; } = true;
         public bool ShowFooter { get; set; }
         public bool ShowAutoFilterRow { get; set; }
@@ -1546,7 +1754,9 @@ namespace DevExpress.XtraGrid.Views.Grid
 
     public partial class GridOptionsSelection
     {
-        public bool MultiSelect { get; set; }
+        bool multiSelect;
+        public bool MultiSelect { get => multiSelect; set { multiSelect = value; IsMultiSelectSet = true; } }
+        internal bool IsMultiSelectSet { get; private set; }
         public GridMultiSelectMode MultiSelectMode { get; set; }
         public bool EnableAppearanceFocusedCell { get; set; } = true;
         public bool EnableAppearanceFocusedRow { get; set; } = true;
@@ -1838,12 +2048,12 @@ namespace DevExpress.XtraGrid.Views.Grid
                 if (dgv.Type == DataGridViewHitTestType.Cell)
                 {
                     hi.RowHandle = dgv.RowIndex;
-                    hi.Column = Columns.ColumnByFieldName(grid.Columns[dgv.ColumnIndex].DataPropertyName);
+                    hi.Column = grid.ViewColumnOf(grid.Columns[dgv.ColumnIndex]);
                     hi.HitTest = GridHitTest.RowCell;
                 }
                 else if (dgv.Type == DataGridViewHitTestType.ColumnHeader)
                 {
-                    hi.Column = Columns.ColumnByFieldName(grid.Columns[dgv.ColumnIndex].DataPropertyName);
+                    hi.Column = grid.ViewColumnOf(grid.Columns[dgv.ColumnIndex]);
                     hi.HitTest = GridHitTest.Column;
                 }
             }
@@ -1944,8 +2154,8 @@ namespace DevExpress.XtraGrid.Views.Grid.ViewInfo
             try
             {
                 var grid = View.GridControl;
-                foreach (DataGridViewColumn c in grid.Columns)
-                    if (c.DataPropertyName == column.FieldName) { info.Bounds = grid.GetCellDisplayRectangle(c.Index, rowHandle, false); break; }
+                var shown = grid.FindShownColumn(column);
+                if (shown != null) info.Bounds = grid.GetCellDisplayRectangle(shown.Index, rowHandle, false);
             }
             catch (Exception) { }
             info.ViewInfo.Bounds = new Rectangle(Point.Empty, info.Bounds.Size);
@@ -2044,17 +2254,5 @@ namespace DevExpress.XtraGrid.Views.BandedGrid
     {
         public AdvBandedGridView() { }
         public AdvBandedGridView(GridControl grid) : base(grid) { }
-    }
-}
-
-namespace DevExpress.XtraGrid
-{
-    public static partial class GridControlExtensions
-    {
-        internal static void InvalidateRowSafe(this GridControl grid, int rowHandle)
-        {
-            if (grid == null) return;
-            try { if (rowHandle >= 0 && rowHandle < grid.RowCount) grid.InvalidateRow(rowHandle); } catch (Exception) { }
-        }
     }
 }

@@ -30,6 +30,7 @@ namespace SqlServerStandIn
         readonly List<string> _savepoints = new List<string>();
         bool _noCount;
         long _rowCount;
+        SqlError _lastError;
 
         public bool InTransaction => _tranCount > 0;
 
@@ -71,11 +72,11 @@ namespace SqlServerStandIn
             var conn = new SqliteConnection(new SqliteConnectionStringBuilder { DataSource = path, Pooling = false, Mode = SqliteOpenMode.ReadWriteCreate }.ToString());
             conn.Open();
             var h = conn.Handle;
-            raw.sqlite3_busy_timeout(h, 30000);
+            raw.sqlite3_busy_timeout(h, 15000);
             ExecRaw(h, "PRAGMA journal_mode=WAL");
             ExecRaw(h, "PRAGMA synchronous=NORMAL");
             string dbName = name;
-            Functions.Register(conn, () => dbName, () => _user, () => _host);
+            Functions.Register(conn, () => dbName, () => _user, () => _host, () => _lastError?.Message, () => _lastError?.Number, () => _lastError?.Severity, () => _lastError?.State);
             foreach (var v in CatalogViews) ExecRaw(h, v);
             ExecRaw(h, "CREATE TEMP TABLE IF NOT EXISTS sys_databases(name TEXT COLLATE NOCASE, database_id INT)");
             ExecRaw(h, "DELETE FROM temp.sys_databases");
@@ -88,7 +89,7 @@ namespace SqlServerStandIn
         static readonly string[] CatalogViews =
         {
             "CREATE TEMP VIEW IF NOT EXISTS information_schema_tables AS SELECT db_name() AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, name COLLATE NOCASE AS TABLE_NAME, CASE type WHEN 'view' THEN 'VIEW' ELSE 'BASE TABLE' END AS TABLE_TYPE FROM main.sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite\\_%' ESCAPE '\\'",
-            "CREATE TEMP VIEW IF NOT EXISTS information_schema_columns AS SELECT db_name() AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, m.name COLLATE NOCASE AS TABLE_NAME, p.name COLLATE NOCASE AS COLUMN_NAME, p.cid + 1 AS ORDINAL_POSITION, p.dflt_value AS COLUMN_DEFAULT, CASE WHEN p.\"notnull\" OR p.pk THEN 'NO' ELSE 'YES' END AS IS_NULLABLE, tsql_typename(p.type) AS DATA_TYPE, tsql_charlen(p.type) AS CHARACTER_MAXIMUM_LENGTH, tsql_numprec(p.type) AS NUMERIC_PRECISION, tsql_numscale(p.type) AS NUMERIC_SCALE, NULL AS DATETIME_PRECISION, NULL AS CHARACTER_SET_NAME, NULL AS COLLATION_NAME FROM main.sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type IN ('table','view') AND m.name NOT LIKE 'sqlite\\_%' ESCAPE '\\'",
+            "CREATE TEMP VIEW IF NOT EXISTS information_schema_columns AS SELECT db_name() AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, m.name COLLATE NOCASE AS TABLE_NAME, p.name COLLATE NOCASE AS COLUMN_NAME, p.cid + 1 AS ORDINAL_POSITION, p.dflt_value AS COLUMN_DEFAULT, CASE WHEN p.\"notnull\" OR p.pk THEN 'NO' ELSE 'YES' END AS IS_NULLABLE, tsql_typename(p.type) AS DATA_TYPE, tsql_charlen(p.type) AS CHARACTER_MAXIMUM_LENGTH, tsql_numprec(p.type) AS NUMERIC_PRECISION, tsql_numscale(p.type) AS NUMERIC_SCALE, NULL AS DATETIME_PRECISION, NULL AS CHARACTER_SET_NAME, NULL AS COLLATION_NAME FROM main.sqlite_master m JOIN pragma_table_xinfo(m.name) p WHERE m.type IN ('table','view') AND m.name NOT LIKE 'sqlite\\_%' ESCAPE '\\'",
             "CREATE TEMP VIEW IF NOT EXISTS information_schema_views AS SELECT db_name() AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, name COLLATE NOCASE AS TABLE_NAME, sql AS VIEW_DEFINITION FROM main.sqlite_master WHERE type = 'view'",
             "CREATE TEMP VIEW IF NOT EXISTS information_schema_routines AS SELECT NULL AS SPECIFIC_CATALOG, NULL AS SPECIFIC_SCHEMA, NULL AS SPECIFIC_NAME, NULL AS ROUTINE_CATALOG, NULL AS ROUTINE_SCHEMA, NULL AS ROUTINE_NAME, NULL AS ROUTINE_TYPE, NULL AS ROUTINE_DEFINITION WHERE 0",
             "CREATE TEMP VIEW IF NOT EXISTS information_schema_schemata AS SELECT db_name() AS CATALOG_NAME, 'dbo' AS SCHEMA_NAME, 'dbo' AS SCHEMA_OWNER",
@@ -98,14 +99,16 @@ namespace SqlServerStandIn
             "CREATE TEMP VIEW IF NOT EXISTS sys_views AS SELECT name COLLATE NOCASE AS name, tsql_objid(name) AS object_id, 1 AS schema_id, 'V' AS type, 'VIEW' AS type_desc, 0 AS is_ms_shipped FROM main.sqlite_master WHERE type = 'view'",
             "CREATE TEMP VIEW IF NOT EXISTS sys_objects AS SELECT name COLLATE NOCASE AS name, tsql_objid(name) AS object_id, 1 AS schema_id, CASE type WHEN 'view' THEN 'V' ELSE 'U' END AS type, CASE type WHEN 'view' THEN 'VIEW' ELSE 'USER_TABLE' END AS type_desc, 0 AS parent_object_id, 0 AS is_ms_shipped FROM main.sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite\\_%' ESCAPE '\\'",
             "CREATE TEMP VIEW IF NOT EXISTS sys_all_objects AS SELECT * FROM sys_objects",
-            "CREATE TEMP VIEW IF NOT EXISTS sys_columns AS SELECT tsql_objid(m.name) AS object_id, p.name COLLATE NOCASE AS name, p.cid + 1 AS column_id, tsql_typeid(p.type) AS system_type_id, tsql_typeid(p.type) AS user_type_id, tsql_collength(p.type) AS max_length, ifnull(tsql_numprec(p.type),0) AS precision, ifnull(tsql_numscale(p.type),0) AS scale, CASE WHEN p.\"notnull\" OR p.pk THEN 0 ELSE 1 END AS is_nullable, 0 AS is_identity, 0 AS is_computed FROM main.sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type IN ('table','view')",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_columns AS SELECT tsql_objid(m.name) AS object_id, p.name COLLATE NOCASE AS name, p.cid + 1 AS column_id, tsql_typeid(p.type) AS system_type_id, tsql_typeid(p.type) AS user_type_id, tsql_collength(p.type) AS max_length, ifnull(tsql_numprec(p.type),0) AS precision, ifnull(tsql_numscale(p.type),0) AS scale, CASE WHEN p.\"notnull\" OR p.pk THEN 0 ELSE 1 END AS is_nullable, 0 AS is_identity, 0 AS is_computed FROM main.sqlite_master m JOIN pragma_table_xinfo(m.name) p WHERE m.type IN ('table','view')",
             "CREATE TEMP VIEW IF NOT EXISTS sys_indexes AS SELECT tsql_objid(tbl_name) AS object_id, name COLLATE NOCASE AS name, tsql_objid(name) % 1000 + 2 AS index_id, 2 AS type, CASE WHEN sql LIKE 'CREATE UNIQUE%' THEN 1 ELSE 0 END AS is_unique, 0 AS is_primary_key FROM main.sqlite_master WHERE type = 'index' AND sql IS NOT NULL",
             "CREATE TEMP VIEW IF NOT EXISTS sys_schemas AS SELECT 'dbo' AS name, 1 AS schema_id UNION ALL SELECT 'sys', 4",
             "CREATE TEMP VIEW IF NOT EXISTS sys_procedures AS SELECT NULL AS name, NULL AS object_id, NULL AS type WHERE 0",
             "CREATE TEMP VIEW IF NOT EXISTS sys_triggers AS SELECT NULL AS name, NULL AS object_id, NULL AS parent_id WHERE 0",
             "CREATE TEMP VIEW IF NOT EXISTS sys_foreign_keys AS SELECT NULL AS name, NULL AS object_id, NULL AS parent_object_id, NULL AS referenced_object_id WHERE 0",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_types AS SELECT column1 AS name, column2 AS system_type_id, CASE WHEN column1 = 'sysname' THEN 256 ELSE column2 END AS user_type_id, column3 AS max_length, column4 AS precision, column5 AS scale, 1 AS is_nullable, 1 AS schema_id, 0 AS is_user_defined FROM (VALUES ('int',56,4,10,0),('bigint',127,8,19,0),('smallint',52,2,5,0),('tinyint',48,1,3,0),('bit',104,1,1,0),('float',62,8,53,0),('real',59,4,24,0),('money',60,8,19,4),('smallmoney',122,4,10,4),('decimal',106,17,38,38),('numeric',108,17,38,38),('datetime',61,8,23,3),('smalldatetime',58,4,16,0),('date',40,3,10,0),('datetime2',42,8,27,7),('time',41,5,16,7),('uniqueidentifier',36,16,0,0),('nvarchar',231,8000,0,0),('varchar',167,8000,0,0),('nchar',239,8000,0,0),('char',175,8000,0,0),('ntext',99,16,0,0),('text',35,16,0,0),('image',34,16,0,0),('varbinary',165,8000,0,0),('binary',173,8000,0,0),('xml',241,-1,0,0),('sysname',231,256,0,0))",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_systypes AS SELECT name, system_type_id AS xtype, user_type_id AS xusertype, max_length AS length, precision AS prec, scale FROM sys_types",
             "CREATE TEMP VIEW IF NOT EXISTS sys_sysobjects AS SELECT name COLLATE NOCASE AS name, tsql_objid(name) AS id, CASE type WHEN 'view' THEN 'V' ELSE 'U' END AS xtype, CASE type WHEN 'view' THEN 'V' ELSE 'U' END AS type, 1 AS uid, 0 AS parent_obj, NULL AS crdate FROM main.sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite\\_%' ESCAPE '\\'",
-            "CREATE TEMP VIEW IF NOT EXISTS sys_syscolumns AS SELECT tsql_objid(m.name) AS id, p.name COLLATE NOCASE AS name, p.cid + 1 AS colid, tsql_typeid(p.type) AS xtype, tsql_collength(p.type) AS length, CASE WHEN p.\"notnull\" OR p.pk THEN 0 ELSE 1 END AS isnullable FROM main.sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type IN ('table','view')",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_syscolumns AS SELECT tsql_objid(m.name) AS id, p.name COLLATE NOCASE AS name, p.cid + 1 AS colid, tsql_typeid(p.type) AS xtype, tsql_collength(p.type) AS length, CASE WHEN p.\"notnull\" OR p.pk THEN 0 ELSE 1 END AS isnullable FROM main.sqlite_master m JOIN pragma_table_xinfo(m.name) p WHERE m.type IN ('table','view')",
             "CREATE TEMP VIEW IF NOT EXISTS sys_sysindexes AS SELECT tsql_objid(tbl_name) AS id, name COLLATE NOCASE AS name, 2 AS indid FROM main.sqlite_master WHERE type = 'index'",
             "CREATE TEMP VIEW IF NOT EXISTS sys_sysdatabases AS SELECT name, database_id AS dbid FROM temp.sys_databases",
         };
@@ -127,13 +130,14 @@ namespace SqlServerStandIn
             }
         }
 
-        void ResetConnection()
+        /// <summary>The reset flag of a pooled connection's first request; 0x10 (skip transaction) keeps an open transaction.</summary>
+        void ResetConnection(bool rollback)
         {
-            if (InTransaction) { try { ExecRaw(_h, "ROLLBACK"); } catch { } _tranCount = 0; _savepoints.Clear(); }
+            if (rollback && InTransaction) { try { ExecRaw(_h, "ROLLBACK"); } catch { } _tranCount = 0; _savepoints.Clear(); }
             _vars.Clear();
             _noCount = false;
             _prepared.Clear();
-            if (!string.Equals(_db, _loginDb, StringComparison.OrdinalIgnoreCase)) { try { UseDatabase(_loginDb); } catch { } }
+            if (!InTransaction && !string.Equals(_db, _loginDb, StringComparison.OrdinalIgnoreCase)) { try { UseDatabase(_loginDb); } catch { } }
         }
 
         // ---------------------------------------------------------------- transactions
@@ -144,7 +148,7 @@ namespace SqlServerStandIn
         {
             if (_tranCount == 0)
             {
-                ExecRaw(_h, "BEGIN");
+                ExecRaw(_h, "BEGIN IMMEDIATE"); // takes the write lock now: no snapshot conflicts later in the transaction
                 _tranId = System.Threading.Interlocked.Increment(ref _nextTranId);
                 _tranCount = 1;
                 _savepoints.Clear();
@@ -200,6 +204,7 @@ namespace SqlServerStandIn
                     Exec(s, ctx);
                     if (ctx.Stop) break;
                 }
+                CheckTransactionState(w);
                 if (!inProc) Tok.Done(w, Tok.DoneTok, InTransaction ? Tok.DoneInXact : 0, 0, 0);
                 return true;
             }
@@ -208,6 +213,7 @@ namespace SqlServerStandIn
                 var se = MapError(e);
                 if (Environment.GetEnvironmentVariable("SQLSTANDIN_TRACE") == "1") Console.Error.WriteLine("error " + se.Number + ": " + se.Message + "\n  in: " + sql);
                 Tok.Message(w, true, se.Number, se.State, se.Severity, se.Message, "localhost", "", 1);
+                CheckTransactionState(w);
                 Tok.Done(w, inProc ? Tok.DoneInProc : Tok.DoneTok, Tok.DoneError | (InTransaction ? Tok.DoneInXact : 0), 0, 0);
                 return false;
             }
@@ -224,6 +230,7 @@ namespace SqlServerStandIn
 
         void Exec(Stmt s, Ctx ctx)
         {
+            if (_attnPending) throw new SqlError(0, "Operation cancelled by the client.", 11);
             switch (s)
             {
                 case BlockStmt b:
@@ -246,6 +253,16 @@ namespace SqlServerStandIn
                     }
                 case SimpleStmt ss:
                     ExecSimple(ss.Tokens, ctx);
+                    break;
+                case TryStmt ts:
+                    try { Exec(ts.Try, ctx); }
+                    catch (Exception e) when (!_attnPending && !(e is SqlError se0 && se0.Severity >= 20))
+                    {
+                        var se = MapError(e);
+                        _lastError = se;
+                        CheckTransactionState(ctx.W);
+                        Exec(ts.Catch, ctx);
+                    }
                     break;
             }
         }
@@ -305,8 +322,13 @@ namespace SqlServerStandIn
             switch (k)
             {
                 case "SELECT":
-                    if (T(1)?.Kind == TK.Var && T(2) != null && (T(2).IsOp("=") || T(2).IsOp("+=") || T(2).IsOp("-=")))
-                    { SelectAssign(t, ctx); return; }
+                    {
+                        int a = 1;
+                        if (T(a)?.Is("DISTINCT") == true) a++;
+                        if (T(a)?.Is("TOP") == true) { a += T(a + 1)?.Kind == TK.LParen ? 1 + (t.FindIndex(a + 1, x => x.Kind == TK.RParen) - a) : 2; }
+                        if (T(a)?.Kind == TK.Var && T(a + 1) != null && (T(a + 1).IsOp("=") || T(a + 1).IsOp("+=") || T(a + 1).IsOp("-=")))
+                        { SelectAssign(t, a, ctx); return; }
+                    }
                     RunAndSend(t, ctx, 0xC1);
                     return;
                 case "WITH":
@@ -395,7 +417,8 @@ namespace SqlServerStandIn
                 case "THROW":
                     {
                         var args = SplitTopCommas(t.Skip(1).ToList());
-                        if (args.Count < 3) throw new SqlError(50000, "THROW");
+                        if (args.Count == 0 && _lastError != null) throw _lastError;
+                        if (args.Count < 3) throw new SqlError(102, "Incorrect syntax near 'THROW'.", 15);
                         int num = (int)(Conv.ToLong(EvalScalar(args[0], ctx), out long n) ? n : 50000);
                         throw new SqlError(num, Conv.Text(EvalScalar(args[1], ctx)), 16, (byte)(Conv.ToLong(EvalScalar(args[2], ctx), out long st) ? st : 1));
                     }
@@ -427,17 +450,20 @@ namespace SqlServerStandIn
 
         void SendResult(TokenWriter w, ResultSet rs)
         {
-            Conv.WriteColMetadata(w, rs.Columns);
-            foreach (var row in rs.Rows) Conv.WriteRow(w, rs.Columns, row);
+            // built apart so that a failure cannot leave half a row in the reply
+            var t = new TokenWriter();
+            Conv.WriteColMetadata(t, rs.Columns);
+            foreach (var row in rs.Rows) Conv.WriteRow(t, rs.Columns, row);
+            w.Bytes(t.ToArray());
         }
 
-        void SelectAssign(List<Token> t, Ctx ctx)
+        void SelectAssign(List<Token> t, int start, Ctx ctx)
         {
-            int from = IndexAtDepth0(t, x => x.Is("FROM") || x.Is("WHERE") || x.Is("ORDER") || x.Is("GROUP") || x.Is("UNION"), 1);
-            var list = from < 0 ? t.Skip(1).ToList() : t.Skip(1).Take(from - 1).ToList();
+            int from = IndexAtDepth0(t, x => x.Is("FROM") || x.Is("WHERE") || x.Is("ORDER") || x.Is("GROUP") || x.Is("UNION"), start);
+            var list = from < 0 ? t.Skip(start).ToList() : t.Skip(start).Take(from - start).ToList();
             var items = SplitTopCommas(list);
             var targets = new List<(string name, string op)>();
-            var q = new List<Token> { new Token(TK.Ident, "SELECT") };
+            var q = t.Take(start).ToList();
             for (int i = 0; i < items.Count; i++)
             {
                 var it = items[i];
@@ -681,7 +707,8 @@ namespace SqlServerStandIn
                     {
                         decl[c] = raw.sqlite3_column_decltype(stmt, c).utf8_to_string();
                         string name = raw.sqlite3_column_name(stmt, c).utf8_to_string() ?? "";
-                        if (decl[c] == null && !IsSimpleName(name)) name = "";
+                        if ((decl[c] == null && !IsSimpleName(name)) || name.Contains('(')) name = "";
+                        if (name.Length > 128) name = name.Substring(0, 128);
                         rs.Columns.Add(new ResultColumn { Name = name });
                     }
                 }
@@ -715,7 +742,7 @@ namespace SqlServerStandIn
             }
         }
 
-        static bool IsSimpleName(string s) => s.Length > 0 && s.All(c => char.IsLetterOrDigit(c) || c == '_' || c == ' ' || c == '#' || c == '$' || c == '@') && !s.Contains("  ");
+        static bool IsSimpleName(string s) => s.Length > 0 && s.All(c => char.IsLetterOrDigit(c) || c == '_' || c == ' ' || c == '#' || c == '$') && !s.Contains("  ") && !char.IsDigit(s[0]);
 
         static void Bind(sqlite3_stmt stmt, int i, object v)
         {
@@ -852,6 +879,7 @@ namespace SqlServerStandIn
                 int a = m.IndexOf("near \""); string near = a >= 0 ? m.Substring(a + 6).Split('"')[0] : "";
                 return new SqlError(102, "Incorrect syntax near '" + near + "'. (" + m + ")", 15, 1);
             }
+            if (m == "incomplete input") return new SqlError(102, "Incorrect syntax near the end of the statement.", 15, 1);
             if (m.Contains("no such function:")) return new SqlError(195, "'" + After("no such function:") + "' is not a recognized built-in function name.", 15, 10);
             if (m.Contains("database is locked") || m.Contains("database table is locked")) return new SqlError(1222, "Lock request time out period exceeded.", 16, 56);
             if (m.StartsWith("Conversion failed when converting date")) return new SqlError(241, m, 16, 1);

@@ -17,7 +17,8 @@ namespace SqlServerStandIn
         static object N(object v) => v is DBNull ? null : v;
         static object R(object v) => v ?? DBNull.Value;
 
-        public static void Register(SqliteConnection c, Func<string> dbName, Func<string> userName, Func<string> hostName)
+        public static void Register(SqliteConnection c, Func<string> dbName, Func<string> userName, Func<string> hostName,
+            Func<string> errorMessage, Func<int?> errorNumber, Func<byte?> errorSeverity, Func<byte?> errorState)
         {
             void F(string name, Func<object[], object> f, bool det = false)
                 => c.CreateFunction<object>(name, args => R(f(args.Select(N).ToArray())), det);
@@ -68,6 +69,41 @@ namespace SqlServerStandIn
             F("tsql_format", a => Format(a), true);
             F("tsql_noop", a => a[0], true);
             F("ident_current", a => null);
+            F("serverproperty", a =>
+            {
+                switch ((Str(a.Length > 0 ? a[0] : "")).ToLowerInvariant())
+                {
+                    case "productversion": return "15.0.2000.5";
+                    case "productlevel": return "RTM";
+                    case "edition": return "Express Edition (64-bit)";
+                    case "engineedition": return 4L;
+                    case "collation": return "SQL_Latin1_General_CP1_CI_AS";
+                    case "servername": case "machinename": return "localhost";
+                    case "instancename": return null;
+                    case "isintegratedsecurityonly": return 0L;
+                    default: return null;
+                }
+            });
+            F("databasepropertyex", a =>
+            {
+                switch ((Str(a.Length > 1 ? a[1] : "")).ToLowerInvariant())
+                {
+                    case "collation": return "SQL_Latin1_General_CP1_CI_AS";
+                    case "status": return "ONLINE";
+                    case "recovery": return "SIMPLE";
+                    case "updateability": return "READ_WRITE";
+                    case "version": return 904L;
+                    default: return null;
+                }
+            });
+            F("app_name", a => "");
+            F("schema_name", a => "dbo");
+            F("error_message", a => errorMessage());
+            F("error_number", a => errorNumber() is int n ? (long)n : (object)null);
+            F("error_severity", a => errorSeverity() is byte b ? (long)b : (object)null);
+            F("error_state", a => errorState() is byte b ? (long)b : (object)null);
+            F("error_line", a => 1L);
+            F("error_procedure", a => null);
             F("tsql_objid", a => a[0] == null ? null : (object)ObjId(Str(a[0])), true);
             F("tsql_objname", a => a[0] == null ? null : ObjName(Str(a[0])), true);
             F("tsql_typename", a => TypeName(a[0] as string), true);
@@ -407,6 +443,7 @@ namespace SqlServerStandIn
             type = (type ?? "").Trim().ToLowerInvariant();
             int p = type.IndexOf('(');
             string b = p < 0 ? type : type.Substring(0, p).Trim();
+            if (b.EndsWith(" float") && b != "float") b = b.Substring(0, b.Length - 6).Trim();
             int a1 = -2, a2 = -2;
             if (p >= 0)
             {
@@ -466,7 +503,7 @@ namespace SqlServerStandIn
                         }
                         else x = D(v);
                         double r = Math.Round(x, Math.Min(15, scale), MidpointRounding.AwayFromZero);
-                        return scale == 0 || Math.Floor(r) == r && Math.Abs(r) < 9e18 ? (object)(long)r : r;
+                        return r; // exact numerics are kept as REAL so that division stays fractional
                     }
                 case "float": case "real": case "double precision":
                     {

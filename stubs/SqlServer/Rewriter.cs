@@ -41,7 +41,9 @@ namespace SqlServerStandIn
             ["SUBSTRING"] = "tsql_substring", ["REVERSE"] = "tsql_reverse", ["SIGN"] = "sign", ["DB_NAME"] = "db_name", ["NEWSEQUENTIALID"] = "newid",
             ["PATINDEX"] = "patindex", ["FORMAT"] = "tsql_format", ["SQUARE"] = "tsql_square", ["LOG"] = "tsql_log", ["EXP"] = "tsql_exp",
             ["IDENT_CURRENT"] = "ident_current", ["SUSER_SNAME"] = "suser_sname", ["USER_NAME"] = "suser_sname", ["HOST_NAME"] = "host_name", ["UNICODE"] = "unicode",
-            ["NCHAR"] = "char", ["ASCII"] = "unicode", ["QUOTENAME"] = "quotename", ["DATEFROMPARTS"] = "datefromparts", ["SWITCHOFFSET"] = "tsql_noop",
+            ["NCHAR"] = "char", ["ASCII"] = "unicode", ["SERVERPROPERTY"] = "serverproperty", ["DATABASEPROPERTYEX"] = "databasepropertyex",
+            ["SUSER_NAME"] = "suser_sname", ["ORIGINAL_LOGIN"] = "suser_sname", ["APP_NAME"] = "app_name", ["SCHEMA_NAME"] = "schema_name",
+            ["GETUTCDATE"] = "getutcdate", ["SYSDATETIMEOFFSET"] = "getdate", ["ERROR_MESSAGE"] = "error_message", ["ERROR_NUMBER"] = "error_number", ["ERROR_SEVERITY"] = "error_severity", ["ERROR_STATE"] = "error_state", ["ERROR_LINE"] = "error_line", ["ERROR_PROCEDURE"] = "error_procedure", ["QUOTENAME"] = "quotename", ["DATEFROMPARTS"] = "datefromparts", ["SWITCHOFFSET"] = "tsql_noop",
         };
 
         // ------------------------------------------------------------------ flat passes
@@ -64,7 +66,8 @@ namespace SqlServerStandIn
                         else if (j + 1 < toks.Count && toks[j + 1].Kind == TK.Dot) { parts.Add(null); j += 1; }
                         else break;
                     }
-                    if (parts.Count == 3 && (parts[1] == null || IsSchema(parts[1]))) parts.RemoveRange(0, 2);
+                    if (parts.Count == 3 && parts[0] != null && parts[1] != null && (parts[1].Text.Equals("sys", StringComparison.OrdinalIgnoreCase) || parts[1].Text.Equals("INFORMATION_SCHEMA", StringComparison.OrdinalIgnoreCase))) parts.RemoveAt(0);
+                    else if (parts.Count == 3 && (parts[1] == null || IsSchema(parts[1]))) parts.RemoveRange(0, 2);
                     else if (parts.Count == 4 && (parts[2] == null || IsSchema(parts[2]))) parts.RemoveRange(0, 3);
                     if (parts.Count >= 2 && parts[0] != null && IsSchema(parts[0]) && parts[0].Text.Equals("dbo", StringComparison.OrdinalIgnoreCase)) parts.RemoveAt(0);
                     if (parts.Count >= 2 && parts[0] != null && parts[1] != null &&
@@ -74,21 +77,31 @@ namespace SqlServerStandIn
                         var nt = new Token(TK.QIdent, prefix + parts[1].Text.ToLowerInvariant());
                         parts.RemoveAt(0); parts[0] = nt;
                     }
+                    if (parts.Count == 1 && parts[0] != null && parts[0].Kind == TK.Ident && LegacyCatalog.Contains(parts[0].Text))
+                        parts[0] = new Token(TK.QIdent, "sys_" + parts[0].Text.ToLowerInvariant());
                     for (int k = 0; k < parts.Count; k++)
                     {
                         if (k > 0) res.Add(new Token(TK.Dot, "."));
-                        res.Add(parts[k] ?? new Token(TK.QIdent, ""));
+                        var part = parts[k] ?? new Token(TK.QIdent, "");
+                        if (part.Kind == TK.Ident && SqliteOnlyKeywords.Contains(part.Text)) part = new Token(TK.QIdent, part.Text);
+                        res.Add(part);
                     }
                     i = j - 1;
                     continue;
                 }
+                if (t.Kind == TK.Ident && SqliteOnlyKeywords.Contains(t.Text) && (i + 1 >= toks.Count || toks[i + 1].Kind != TK.LParen))
+                { res.Add(new Token(TK.QIdent, t.Text)); continue; }
                 if (t.Kind == TK.Ident && (i == 0 || toks[i - 1].Kind != TK.Dot))
                 {
                     string u = t.Upper;
-                    if (u == "SYSOBJECTS" || u == "SYSCOLUMNS" || u == "SYSINDEXES" || u == "SYSTYPES" || u == "SYSDATABASES")
+                    if (LegacyCatalog.Contains(u))
                     { res.Add(new Token(TK.QIdent, "sys_" + t.Text.ToLowerInvariant())); continue; }
+                    if (u == "CURRENT_USER" || u == "SESSION_USER" || u == "USER" && (i + 1 >= toks.Count || toks[i + 1].Kind != TK.LParen)) { res.Add(new Token(TK.Str, "dbo")); continue; }
+                    if (u == "SYSTEM_USER") { res.Add(new Token(TK.Ident, "suser_sname")); res.Add(new Token(TK.LParen, "(")); res.Add(new Token(TK.RParen, ")")); continue; }
                     if (u == "CURRENT_TIMESTAMP") { res.Add(new Token(TK.Ident, "getdate")); res.Add(new Token(TK.LParen, "(")); res.Add(new Token(TK.RParen, ")")); continue; }
                 }
+                if (t.Kind == TK.Op && t.Text == "!<") { res.Add(new Token(TK.Op, ">=")); continue; }
+                if (t.Kind == TK.Op && t.Text == "!>") { res.Add(new Token(TK.Op, "<=")); continue; }
                 if (t.Kind == TK.Var && t.Text.StartsWith("@@"))
                 {
                     switch (t.Text.ToUpperInvariant())
@@ -105,6 +118,11 @@ namespace SqlServerStandIn
                         case "@@DATEFIRST": res.Add(new Token(TK.Num, "7")); continue;
                     }
                 }
+                if (t.Kind == TK.Str && Conv.LooksDateLiteral(t.Text) && Conv.TryDate(t.Text, out var dlit))
+                {
+                    res.Add(new Token(TK.Str, Conv.DateText(dlit)) { Unicode = t.Unicode });
+                    continue;
+                }
                 if (t.Kind == TK.Str && Conv.LooksGuid(t.Text))
                 {
                     res.Add(new Token(TK.Str, Conv.GuidText(Guid.Parse(t.Text))) { Unicode = t.Unicode });
@@ -114,6 +132,17 @@ namespace SqlServerStandIn
             }
             return res;
         }
+
+        /// <summary>Words SQLite reserves that T-SQL lets stand as bare column or table names.</summary>
+        static readonly HashSet<string> SqliteOnlyKeywords = new HashSet<string>(StringComparer.OrdinalIgnoreCase)
+        {
+            "LIMIT","GLOB","REGEXP","MATCH","NOTNULL","INDEXED","RETURNING","WINDOW","FILTER","NOTHING","AUTOINCREMENT","VACUUM","PRAGMA",
+            "ANALYZE","ATTACH","DETACH","REINDEX","EXCLUSIVE","GENERATED","ALWAYS","CONFLICT","DEFERRABLE","DEFERRED","IMMEDIATE","INSTEAD",
+            "INITIALLY","RAISE","TEMP","TEMPORARY","VIRTUAL","WITHOUT","OTHERS","EXCLUDE","GROUPS","MATERIALIZED","NULLS","LAST","DO","QUERY",
+            "PLAN","ACTION","ABORT","FAIL","IGNORE","RENAME","RELEASE","EACH","AFTER","BEFORE","EXPLAIN"
+        };
+
+        static readonly HashSet<string> LegacyCatalog = new HashSet<string>(StringComparer.OrdinalIgnoreCase) { "SYSOBJECTS", "SYSCOLUMNS", "SYSINDEXES", "SYSTYPES", "SYSDATABASES" };
 
         static bool IsSchema(Token t) => t != null && (t.Text.Equals("dbo", StringComparison.OrdinalIgnoreCase));
 
@@ -302,6 +331,15 @@ namespace SqlServerStandIn
                                 res.Add(Node.Group(kids)); i++; continue;
                             }
                             break;
+                        case "OBJECT_NAME":
+                            if (args.Count >= 1)
+                            {
+                                var kids = new List<Node> { Node.RawText("SELECT name FROM main.sqlite_master WHERE type IN ('table','view','index') AND tsql_objid(name) = ") };
+                                kids.AddRange(args[0]);
+                                kids.Add(Node.RawText(" LIMIT 1"));
+                                res.Add(Node.Group(kids)); i++; continue;
+                            }
+                            break;
                         case "COL_LENGTH":
                             if (args.Count == 2)
                             {
@@ -333,6 +371,21 @@ namespace SqlServerStandIn
                     if (i + 1 + skip < seq.Count && seq[i + 1 + skip].T?.Is("WITH") == true && i + 2 + skip < seq.Count && seq[i + 2 + skip].T?.Is("TIES") == true) skip += 2;
                     if (!percent && !dml) limit = count;
                     i += skip;
+                    continue;
+                }
+                // ORDER BY ... OFFSET n ROWS [FETCH NEXT m ROWS ONLY]  ->  LIMIT m OFFSET n
+                if (n.T != null && n.T.Is("OFFSET") && next != null && i + 2 < seq.Count && (seq[i + 2].T?.Is("ROWS") == true || seq[i + 2].T?.Is("ROW") == true))
+                {
+                    string off = Emit(new List<Node> { next });
+                    int j = i + 3;
+                    string fetch = "-1";
+                    if (j + 4 < seq.Count + 1 && j < seq.Count && seq[j].T?.Is("FETCH") == true)
+                    {
+                        fetch = Emit(new List<Node> { seq[j + 2] });
+                        j += 5; // FETCH NEXT m ROWS ONLY
+                    }
+                    res.Add(Node.RawText("LIMIT " + fetch + " OFFSET " + off));
+                    i = j - 1;
                     continue;
                 }
                 // table hints: WITH (NOLOCK) / (NOLOCK)

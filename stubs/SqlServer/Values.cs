@@ -34,6 +34,8 @@ namespace SqlServerStandIn
         static readonly Regex CanonGuidRe = new Regex(@"^[0-9A-F]{8}-[0-9A-F]{4}-[0-9A-F]{4}-[0-9A-F]{4}-[0-9A-F]{12}$", RegexOptions.Compiled);
         static readonly DateTime Base1900 = new DateTime(1900, 1, 1);
 
+        static readonly Regex DateLitRe = new Regex(@"^\d{4}[-/]\d{1,2}[-/]\d{1,2}([ T]\d{1,2}:\d{2}(:\d{2}(\.\d{1,7})?)?)?$", RegexOptions.Compiled);
+        public static bool LooksDateLiteral(string s) => s != null && s.Length >= 8 && s.Length <= 27 && DateLitRe.IsMatch(s.Trim());
         public static bool LooksGuid(string s) => s != null && s.Length >= 36 && s.Length <= 38 && GuidRe.IsMatch(s);
         public static bool IsCanonicalDate(string s) => s != null && s.Length == 23 && CanonDateRe.IsMatch(s);
         public static bool IsCanonicalGuid(string s) => s != null && s.Length == 36 && CanonGuidRe.IsMatch(s);
@@ -89,7 +91,10 @@ namespace SqlServerStandIn
                 case int i: return (long)i;
                 case float f: return (double)f;
                 case TimeSpan t: return t.ToString();
-                case string s: return LooksGuid(s) ? s : s;
+                case string s:
+                    if (LooksGuid(s)) return GuidText(Guid.Parse(s));
+                    if (LooksDateLiteral(s) && TryDate(s, out var ds)) return DateText(ds);
+                    return s;
             }
             return v;
         }
@@ -255,7 +260,14 @@ namespace SqlServerStandIn
             {
                 w.UInt(0); // user type
                 w.UShort(0x0001 | 0x0008); // nullable, updateable unknown
-                switch (c.Kind)
+                WriteTypeInfo(w, c);
+                w.BVarChar(c.Name ?? "");
+            }
+        }
+
+        public static void WriteTypeInfo(TokenWriter w, ResultColumn c)
+        {
+            switch (c.Kind)
                 {
                     case ColKind.Int: w.Byte(0x26); w.Byte(4); break;
                     case ColKind.TinyInt: w.Byte(0x26); w.Byte(1); break;
@@ -272,8 +284,6 @@ namespace SqlServerStandIn
                     case ColKind.VarBinary: w.Byte(0xA5); w.UShort(c.Plp ? 0xFFFF : 8000); break;
                     default: w.Byte(0xE7); w.UShort(c.Plp ? 0xFFFF : 8000); w.Bytes(Tok.Collation); break;
                 }
-                w.BVarChar(c.Name ?? "");
-            }
         }
 
         public static void WriteRow(TokenWriter w, List<ResultColumn> cols, object[] row)
@@ -282,7 +292,7 @@ namespace SqlServerStandIn
             for (int i = 0; i < cols.Count; i++) WriteValue(w, cols[i], row[i]);
         }
 
-        static void WriteValue(TokenWriter w, ResultColumn c, object v)
+        public static void WriteValue(TokenWriter w, ResultColumn c, object v)
         {
             if (v is DBNull) v = null;
             switch (c.Kind)
@@ -311,15 +321,17 @@ namespace SqlServerStandIn
                     }
                 case ColKind.Money:
                     {
-                        if (!ToDecimal(v, out decimal m)) { w.Byte(0); return; }
+                        if (!ToDecimal(v, out decimal m) || Math.Abs(m) > 922337203685477m) { w.Byte(0); return; }
                         long units = (long)Math.Round(m * 10000m);
                         w.Byte(8); w.Int((int)(units >> 32)); w.UInt((uint)units); return;
                     }
                 case ColKind.Decimal:
                     {
                         if (!ToDecimal(v, out decimal m)) { w.Byte(0); return; }
-                        m = Math.Round(m, c.Scale, MidpointRounding.AwayFromZero);
-                        decimal scaled = decimal.Truncate(Math.Abs(m) * Pow10(c.Scale));
+                        m = Math.Round(m, Math.Min((int)c.Scale, 28), MidpointRounding.AwayFromZero);
+                        decimal scaled;
+                        try { scaled = decimal.Truncate(Math.Abs(m) * Pow10(c.Scale)); }
+                        catch (OverflowException) { w.Byte(0); return; }
                         int[] bits = decimal.GetBits(scaled);
                         w.Byte(17); w.Byte((byte)(m < 0 ? 0 : 1));
                         w.Int(bits[0]); w.Int(bits[1]); w.Int(bits[2]); w.Int(0);
@@ -376,7 +388,7 @@ namespace SqlServerStandIn
             }
         }
 
-        static decimal Pow10(int n) { decimal r = 1; for (int i = 0; i < n; i++) r *= 10; return r; }
+        static decimal Pow10(int n) { decimal r = 1; for (int i = 0; i < n && i < 28; i++) r *= 10; return r; }
 
         public static bool ToLong(object v, out long l)
         {
