@@ -1918,6 +1918,15 @@ namespace DevExpress.Xpo
         XPBaseCollection LoadedCollection(PersistentBase o, XPMemberInfo m) =>
             m != null && o.collections.TryGetValue(m.Name, out var c) && c.items != null ? c : null;
 
+        // a pending link change between owner and e, recorded from either side
+        LinkChange FindLink(XPMemberInfo member, PersistentBase owner, PersistentBase e, bool add)
+        {
+            var other = member.GetAssociatedMember();
+            return links.FirstOrDefault(l => l.Add == add &&
+                ((l.Member == member && ReferenceEquals(l.Owner, owner) && ReferenceEquals(l.Element, e)) ||
+                 (l.Member == other && ReferenceEquals(l.Owner, e) && ReferenceEquals(l.Element, owner))));
+        }
+
         internal void AssociationAdd(PersistentBase owner, XPMemberInfo member, object item)
         {
             var e = item as PersistentBase ?? throw new ArgumentException("Only persistent objects go into an association collection");
@@ -1928,7 +1937,7 @@ namespace DevExpress.Xpo
                 if (items.Contains(e)) return;
                 items.Add(e);
                 LoadedCollection(e, member.GetAssociatedMember())?.AddLoaded(owner);
-                var pendingRemove = links.FirstOrDefault(l => l.Member == member && l.Owner == owner && l.Element == e && !l.Add);
+                var pendingRemove = FindLink(member, owner, e, false);
                 if (pendingRemove != null) links.Remove(pendingRemove);
                 else links.Add(new LinkChange { Member = member, Owner = owner, Element = e, Add = true });
                 return;
@@ -1947,7 +1956,7 @@ namespace DevExpress.Xpo
             {
                 if (!items.Remove(e)) return;
                 LoadedCollection(e, member.GetAssociatedMember())?.RemoveLoaded(owner);
-                var pendingAdd = links.FirstOrDefault(l => l.Member == member && l.Owner == owner && l.Element == e && l.Add);
+                var pendingAdd = FindLink(member, owner, e, true);
                 if (pendingAdd != null) links.Remove(pendingAdd);
                 else links.Add(new LinkChange { Member = member, Owner = owner, Element = e, Add = false });
                 return;
