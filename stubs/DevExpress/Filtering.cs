@@ -797,11 +797,14 @@ namespace DevExpress.Data.Filtering.Helpers
             l = EvalHelpers.Normalize(l); r = EvalHelpers.Normalize(r);
             switch (type)
             {
+                // "x = ?" with a null value means "x Is Null" (and "<>" means "Is Not Null"); otherwise a null side fails as in SQL
                 case BinaryOperatorType.Equal:
-                    if (l == null || r == null) return false;
+                    if (r == null) return l == null;
+                    if (l == null) return false;
                     return EvalHelpers.Compare(l, r) == 0;
                 case BinaryOperatorType.NotEqual:
-                    if (l == null || r == null) return false;
+                    if (r == null) return l != null;
+                    if (l == null) return false;
                     return EvalHelpers.Compare(l, r) != 0;
                 case BinaryOperatorType.Greater: return l != null && r != null && EvalHelpers.Compare(l, r) > 0;
                 case BinaryOperatorType.GreaterOrEqual: return l != null && r != null && EvalHelpers.Compare(l, r) >= 0;
