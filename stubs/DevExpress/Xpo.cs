@@ -554,6 +554,7 @@ namespace DevExpress.Xpo
 
         public Session Session => session;
         public XPClassInfo ObjectClassInfo => classInfo;
+        public Type ObjectType => classInfo?.ClassType;
         public object Owner => owner;
         public bool IsAssociation => owner != null;
         public bool LoadingEnabled { get; set; } = true;
@@ -1313,6 +1314,8 @@ namespace DevExpress.Xpo
         public bool IsObjectToDelete(object theObject) => theObject is PersistentBase pb && Root.deleted.Contains(pb);
         public ICollection GetObjectsToSave() => Root.newObjects.Concat(Root.modified).Where(o => !o.isDeleted).Distinct().ToList();
         public ICollection GetObjectsToDelete() => Root.deleted.ToList();
+        public ICollection GetObjectsToSave(bool includeParent) => GetObjectsToSave();
+        public ICollection GetObjectsToDelete(bool includeParent) => GetObjectsToDelete();
         public bool IsObjectMarkedDeleted(object theObject) => theObject is PersistentBase pb && pb.isDeleted;
         public ICollection GetLoadedObjects(XPClassInfo classInfo) =>
             Root.MapFor(classInfo).Values.Where(o => classInfo.ClassType.IsInstanceOfType(o)).ToList();
@@ -1906,7 +1909,7 @@ namespace DevExpress.Xpo
                 if (back == null) throw new InvalidOperationException("Association '" + member.AssociationName + "' of " + member + " has no reference on " + elemCi?.FullName);
                 IEnumerable<PersistentBase> candidates = newSet.Contains(owner)
                     ? Enumerable.Empty<PersistentBase>()
-                    : LoadWhere(elemCi, back.Owner.IsPersistent ? back.Owner : elemCi, back.MappingField, GetKeyValue(owner), false);
+                    : LoadWhere(elemCi, TableOf(elemCi, back), back.MappingField, GetKeyValue(owner), false);
                 var inSession = MapFor(elemCi).Values.Concat(newObjects).Where(o => elemCi.ClassType.IsInstanceOfType(o));
                 foreach (var o in candidates.Concat(inSession))
                     if (!o.isDeleted && ReferenceEquals(back.GetValue(o), owner) && !result.Contains(o)) result.Add(o);
@@ -1914,6 +1917,10 @@ namespace DevExpress.Xpo
             if (existing != null) existing.items = result;
             return result;
         }
+
+        // the class (of ci's chain) whose table holds the member's column
+        static XPClassInfo TableOf(XPClassInfo ci, XPMemberInfo m) =>
+            ci.TableChain.FirstOrDefault(tc => tc.OwnMembers.Any(x => x.Name == m.Name && x.IsPersistent)) ?? ci.TableChain[0];
 
         XPBaseCollection LoadedCollection(PersistentBase o, XPMemberInfo m) =>
             m != null && o.collections.TryGetValue(m.Name, out var c) && c.items != null ? c : null;
