@@ -613,6 +613,8 @@ namespace DevExpress.Xpo
             get
             {
                 IEnumerable<object> v = Loaded.Where(o => SelectDeleted || !(o is PersistentBase pb && pb.isDeleted));
+                // an association collection given a Criteria shows only the members that meet it
+                if (IsAssociation && !ReferenceEquals(criteria, null)) v = v.Where(o => EvalHelpers.ToBool(session.EvaluateInMemory(criteria, o)));
                 if (!ReferenceEquals(filter, null)) v = v.Where(o => EvalHelpers.ToBool(session.EvaluateInMemory(filter, o)));
                 if (sorting != null && sorting.Count > 0) v = sorting.Apply(v, session);
                 if (SkipReturnedObjects > 0) v = v.Skip(SkipReturnedObjects);
