@@ -1576,6 +1576,8 @@ namespace DevExpress.Xpo
         /// <summary>Writes new, changed and deleted objects (all of them, or those in subset and the new objects they reference).</summary>
         internal void Flush(HashSet<PersistentBase> subset)
         {
+            // a commit asked for from OnSaving (or anything the commit calls) joins the running one
+            if (IsObjectsSaving) return;
             bool Included(PersistentBase o) => subset == null || subset.Contains(o);
             if (subset != null)
             {
