@@ -371,7 +371,16 @@ namespace SqlServerStandIn
                         continue; // constraints are accepted without being enforced
                     var c = ParseColumn(item);
                     string def = ColumnSql(c, false, true, out bool trig);
-                    ExecDdl("ALTER TABLE " + Q(table) + " ADD COLUMN " + def);
+                    try { ExecDdl("ALTER TABLE " + Q(table) + " ADD COLUMN " + def); }
+                    catch (Microsoft.Data.Sqlite.SqliteException e) when (e.Message.Contains("non-constant default"))
+                    {
+                        // SQLite only adds columns with constant defaults: add it bare and fill the existing rows
+                        string dflt = c.Constraints.First(k => k.StartsWith("DEFAULT "));
+                        c.Constraints.Remove(dflt);
+                        c.HasDefault = false;
+                        ExecDdl("ALTER TABLE " + Q(table) + " ADD COLUMN " + ColumnSql(c, false, true, out trig));
+                        ExecDdl("UPDATE " + Q(table) + " SET " + Q(c.Name) + " = " + dflt.Substring(8));
+                    }
                     if (trig)
                     {
                         ExecDdl("UPDATE " + Q(table) + " SET " + Q(c.Name) + " = rowid");
