@@ -15,7 +15,7 @@ namespace SqlServerStandIn
         {
             int port = 14330;
             string data = "./data";
-            if (args.Length > 0 && !int.TryParse(args[0], out port))
+            if (args.Length > 0 && (args[0] == "-h" || args[0] == "--help" || !int.TryParse(args[0], out port)))
             {
                 Console.Error.WriteLine("usage: SqlServer [port] [datafolder]");
                 return 2;
@@ -32,6 +32,7 @@ namespace SqlServerStandIn
                 Console.Error.WriteLine("cannot listen on 127.0.0.1:" + port + ": " + e.Message);
                 return 1;
             }
+            port = ((IPEndPoint)listener.LocalEndpoint).Port; // port 0 picks a free one
             Console.WriteLine("SQL Server stand-in listening on 127.0.0.1:" + port + ", data folder " + data);
             Console.Out.Flush();
             var stop = new ManualResetEvent(false);
