@@ -135,6 +135,7 @@ namespace SqlServerStandIn
         {
             if (rollback && InTransaction) { try { ExecRaw(_h, "ROLLBACK"); } catch { } _tranCount = 0; _savepoints.Clear(); }
             _vars.Clear();
+            _varTypes.Clear();
             _noCount = false;
             _prepared.Clear();
             if (!InTransaction && !string.Equals(_db, _loginDb, StringComparison.OrdinalIgnoreCase)) { try { UseDatabase(_loginDb); } catch { } }
@@ -272,7 +273,8 @@ namespace SqlServerStandIn
             var toks = new List<Token> { new Token(TK.Ident, "SELECT"), new Token(TK.Ident, "CASE"), new Token(TK.Ident, "WHEN") };
             toks.AddRange(cond);
             toks.Add(new Token(TK.Ident, "THEN")); toks.Add(new Token(TK.Num, "1")); toks.Add(new Token(TK.Ident, "ELSE")); toks.Add(new Token(TK.Num, "0")); toks.Add(new Token(TK.Ident, "END"));
-            var rs = Query(Rewriter.RewriteNodes(toks), ctx, out _);
+            var opt = Opts();
+            var rs = Query(Rewriter.RewriteNodes(toks, opt), ctx, out _, opt.DateVars);
             return rs != null && rs.Rows.Count > 0 && Conv.ToLong(rs.Rows[0][0], out long l) && l != 0;
         }
 
@@ -281,7 +283,8 @@ namespace SqlServerStandIn
             if (expr.Count == 1 && expr[0].Kind == TK.Str) return expr[0].Text;
             var toks = new List<Token> { new Token(TK.Ident, "SELECT") };
             toks.AddRange(expr);
-            var rs = Query(Rewriter.RewriteNodes(toks), ctx, out _);
+            var opt = Opts();
+            var rs = Query(Rewriter.RewriteNodes(toks, opt), ctx, out _, opt.DateVars);
             return rs != null && rs.Rows.Count > 0 ? rs.Rows[0][0] : null;
         }
 
@@ -340,7 +343,9 @@ namespace SqlServerStandIn
                         if (ex > 0) { ExecProc(t.Skip(ex).ToList(), ctx); return; }
                         var toks = new List<Token>(t);
                         if (!toks[1].Is("INTO")) toks.Insert(1, new Token(TK.Ident, "INTO"));
-                        RunAndSend(toks, ctx, 0xC3);
+                        var opt = Opts();
+                        MarkInsertDates(toks, opt);
+                        RunAndSend(toks, ctx, 0xC3, false, opt);
                         return;
                     }
                 case "UPDATE":
@@ -434,12 +439,73 @@ namespace SqlServerStandIn
             }
         }
 
+        // ---------------------------------------------------------------- date columns
+
+        HashSet<string> _dateColumns;
+        long _dateColumnsVersion = -1;
+        string _dateColumnsDb;
+
+        /// <summary>Names of the columns declared with a date type in this catalog (cached per schema version).</summary>
+        HashSet<string> DateColumns()
+        {
+            long version = -1;
+            int rc = raw.sqlite3_prepare_v2(_h, "PRAGMA schema_version", out sqlite3_stmt st);
+            if (rc == raw.SQLITE_OK) using (st) if (raw.sqlite3_step(st) == raw.SQLITE_ROW) version = raw.sqlite3_column_int64(st, 0);
+            if (_dateColumns != null && version == _dateColumnsVersion && _dateColumnsDb == _db) return _dateColumns;
+            var set = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
+            rc = raw.sqlite3_prepare_v2(_h, "SELECT DISTINCT p.name, p.type FROM main.sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type IN ('table','view')", out st);
+            if (rc == raw.SQLITE_OK)
+                using (st)
+                    while (raw.sqlite3_step(st) == raw.SQLITE_ROW)
+                    {
+                        string name = raw.sqlite3_column_text(st, 0).utf8_to_string();
+                        string type = (raw.sqlite3_column_text(st, 1).utf8_to_string() ?? "").ToUpperInvariant();
+                        string b = type.Split('(', ' ')[0];
+                        if (b == "DATETIME" || b == "DATE" || b == "SMALLDATETIME" || b == "DATETIME2" || b == "DATETIMEOFFSET") set.Add(name);
+                    }
+            _dateColumns = set; _dateColumnsVersion = version; _dateColumnsDb = _db;
+            return set;
+        }
+
+        Rewriter.Options Opts() => new Rewriter.Options { DateColumns = DateColumns() };
+
+        /// <summary>INSERT ... (cols) VALUES (...): date-looking literals and variables given to date columns are dates.</summary>
+        void MarkInsertDates(List<Token> t, Rewriter.Options opt)
+        {
+            int lp = t.FindIndex(x => x.Kind == TK.LParen);
+            int values = IndexAtDepth0(t, x => x.Is("VALUES"));
+            if (lp < 0 || values < 0 || lp > values) return;
+            int rp = t.FindIndex(lp, x => x.Kind == TK.RParen);
+            var cols = SplitTopCommas(t.Skip(lp + 1).Take(rp - lp - 1).ToList()).Select(c => c.Count > 0 ? c[c.Count - 1].Text : "").ToList();
+            int p = values + 1;
+            while (p < t.Count && t[p].Kind == TK.LParen)
+            {
+                int close = p, depth = 0;
+                for (; close < t.Count; close++) { if (t[close].Kind == TK.LParen) depth++; else if (t[close].Kind == TK.RParen && --depth == 0) break; }
+                var vals = SplitTopCommas(t.Skip(p + 1).Take(close - p - 1).ToList());
+                int offset = p + 1;
+                for (int j = 0; j < vals.Count && j < cols.Count; j++)
+                {
+                    if (vals[j].Count == 1 && opt.DateColumns.Contains(cols[j]))
+                    {
+                        var v = vals[j][0];
+                        int idx = t.IndexOf(v, offset);
+                        if (v.Kind == TK.Str && Conv.LooksDateLiteral(v.Text) && Conv.TryDate(v.Text, out var d) && idx >= 0) t[idx] = new Token(TK.Str, Conv.DateText(d));
+                        else if (v.Kind == TK.Var) opt.DateVars.Add(v.Text);
+                    }
+                }
+                p = close + 1;
+                if (p < t.Count && t[p].Kind == TK.Comma) p++;
+            }
+        }
+
         // ---------------------------------------------------------------- statements
 
-        void RunAndSend(List<Token> toks, Ctx ctx, int curCmd, bool forceCount = false)
+        void RunAndSend(List<Token> toks, Ctx ctx, int curCmd, bool forceCount = false, Rewriter.Options opt = null)
         {
-            var nodes = Rewriter.RewriteNodes(toks);
-            var rs = Query(nodes, ctx, out long changes);
+            opt ??= Opts();
+            var nodes = Rewriter.RewriteNodes(toks, opt);
+            var rs = Query(nodes, ctx, out long changes, opt.DateVars);
             if (rs != null)
             {
                 SendResult(ctx.W, rs);
@@ -473,7 +539,8 @@ namespace SqlServerStandIn
                 q.Add(new Token(TK.LParen, "(")); q.AddRange(it.Skip(2)); q.Add(new Token(TK.RParen, ")"));
             }
             if (from >= 0) q.AddRange(t.Skip(from));
-            var rs = Query(Rewriter.RewriteNodes(q), ctx, out _);
+            var opt = Opts();
+            var rs = Query(Rewriter.RewriteNodes(q, opt), ctx, out _, opt.DateVars);
             if (rs != null && rs.Rows.Count > 0)
             {
                 var row = rs.Rows[rs.Rows.Count - 1];
@@ -487,7 +554,17 @@ namespace SqlServerStandIn
             if (!_vars.ContainsKey(name) && !ctx.Params.ContainsKey(name)) throw new SqlError(137, "Must declare the scalar variable \"" + name + "\".", 15, 2);
             if (op == "+=") value = Functions.Add(Lookup(name, ctx), value);
             else if (op == "-=") value = Functions.Sub(Lookup(name, ctx), value);
-            if (ctx.Params.ContainsKey(name)) ctx.Params[name] = value; else _vars[name] = value;
+            if (ctx.Params.ContainsKey(name)) ctx.Params[name] = value; else _vars[name] = ConvertToVarType(name, value);
+        }
+
+        readonly Dictionary<string, string> _varTypes = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
+
+        /// <summary>A DECLAREd variable holds values of its declared type (so '2024-1-5' in a datetime variable is a date).</summary>
+        object ConvertToVarType(string name, object value)
+        {
+            if (value == null || !_varTypes.TryGetValue(name, out var type) || string.IsNullOrEmpty(type)) return value;
+            try { return Functions.Convert(type, Conv.ToSqlite(value) is DBNull ? null : Conv.ToSqlite(value), null); }
+            catch (Microsoft.Data.Sqlite.SqliteException e) { throw MapError(e); }
         }
 
         object Lookup(string name, Ctx ctx)
@@ -526,8 +603,11 @@ namespace SqlServerStandIn
                 if (item.Count > 1 && item[1].Is("TABLE") || item.Count > 2 && item[1].Is("AS") && item[2].Is("TABLE"))
                     throw new SqlError(50000, "Table variables are not supported by the SQL Server stand-in.");
                 int eq = item.FindIndex(x => x.IsOp("="));
+                var typeToks = item.Skip(1).Take((eq > 0 ? eq : item.Count) - 1).Where(x => !x.Is("AS")).ToList();
+                string type = string.Concat(typeToks.Select(x => x.Kind == TK.Comma ? "," : x.Text)).ToLowerInvariant();
+                _varTypes[item[0].Text] = type;
                 object v = null;
-                if (eq > 0) v = EvalScalar(item.Skip(eq + 1).ToList(), ctx);
+                if (eq > 0) v = ConvertToVarType(item[0].Text, EvalScalar(item.Skip(eq + 1).ToList(), ctx));
                 _vars[item[0].Text] = v;
             }
         }
@@ -674,13 +754,13 @@ namespace SqlServerStandIn
 
         // ---------------------------------------------------------------- running SQLite statements
 
-        ResultSet Query(List<Node> nodes, Ctx ctx, out long changes)
+        ResultSet Query(List<Node> nodes, Ctx ctx, out long changes, HashSet<string> dateVars = null)
         {
             string sql = Rewriter.Emit(nodes);
-            return QuerySql(sql, ctx, out changes);
+            return QuerySql(sql, ctx, out changes, dateVars);
         }
 
-        ResultSet QuerySql(string sql, Ctx ctx, out long changes)
+        ResultSet QuerySql(string sql, Ctx ctx, out long changes, HashSet<string> dateVars = null)
         {
             if (Environment.GetEnvironmentVariable("SQLSTANDIN_TRACE") == "1") Console.Error.WriteLine("sqlite: " + sql);
             changes = 0;
@@ -694,7 +774,9 @@ namespace SqlServerStandIn
                 {
                     string name = raw.sqlite3_bind_parameter_name(stmt, i).utf8_to_string();
                     if (name == null) continue;
-                    Bind(stmt, i, Conv.ToSqlite(Lookup(name, ctx)));
+                    var value = Conv.ToSqlite(Lookup(name, ctx));
+                    if (value is string sv && dateVars != null && dateVars.Contains(name) && Conv.LooksDateLiteral(sv) && Conv.TryDate(sv, out var dv)) value = Conv.DateText(dv);
+                    Bind(stmt, i, value);
                 }
                 int cols = raw.sqlite3_column_count(stmt);
                 ResultSet rs = null;

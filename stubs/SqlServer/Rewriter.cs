@@ -49,7 +49,30 @@ namespace SqlServerStandIn
         // ------------------------------------------------------------------ flat passes
 
         /// <summary>Name and literal clean-up on the flat token list (dbo. prefixes, catalog views, N'..', @@ variables).</summary>
-        public static List<Token> Normalize(List<Token> toks)
+        static bool IsCompare(Token t) => t != null && t.Kind == TK.Op && (t.Text == "=" || t.Text == "<>" || t.Text == "!=" || t.Text == "<" || t.Text == ">" || t.Text == "<=" || t.Text == ">=");
+
+        /// <summary>Is toks[i] (a literal or variable) compared with a date column: col op x, x op col, col BETWEEN x AND x, col IN (x, ...)?</summary>
+        static bool InDateContext(List<Token> toks, int i, HashSet<string> dateCols)
+        {
+            if (dateCols == null || dateCols.Count == 0) return false;
+            Token At(int k) => k >= 0 && k < toks.Count ? toks[k] : null;
+            bool IsDateName(Token t) => t != null && t.IsName && dateCols.Contains(t.Text);
+            if (IsCompare(At(i - 1)) && IsDateName(At(i - 2))) return true;
+            if (IsCompare(At(i + 1)) && IsDateName(At(i + 2)) && At(i + 3)?.Kind != TK.LParen && At(i + 3)?.Kind != TK.Dot) return true;
+            if (At(i - 1)?.Is("BETWEEN") == true && IsDateName(At(i - 2))) return true;
+            if (At(i - 1)?.Is("AND") == true && At(i - 3)?.Is("BETWEEN") == true && IsDateName(At(i - 4))) return true;
+            // IN ( ..., x, ... )
+            int k = i - 1;
+            while (k >= 0 && (toks[k].Kind == TK.Comma || toks[k].Kind == TK.Str || toks[k].Kind == TK.Var)) k--;
+            if (k >= 1 && toks[k].Kind == TK.LParen && toks[k - 1].Is("IN"))
+            {
+                var n = At(k - 2)?.Is("NOT") == true ? At(k - 3) : At(k - 2);
+                if (IsDateName(n)) return true;
+            }
+            return false;
+        }
+
+        public static List<Token> Normalize(List<Token> toks, Options opt = null)
         {
             var res = new List<Token>();
             for (int i = 0; i < toks.Count; i++)
@@ -118,7 +141,8 @@ namespace SqlServerStandIn
                         case "@@DATEFIRST": res.Add(new Token(TK.Num, "7")); continue;
                     }
                 }
-                if (t.Kind == TK.Str && Conv.LooksDateLiteral(t.Text) && Conv.TryDate(t.Text, out var dlit))
+                if (t.Kind == TK.Var && !t.Text.StartsWith("@@") && opt != null && InDateContext(toks, i, opt.DateColumns)) opt.DateVars.Add(t.Text);
+                if (t.Kind == TK.Str && Conv.LooksDateLiteral(t.Text) && (opt == null || InDateContext(toks, i, opt.DateColumns)) && Conv.TryDate(t.Text, out var dlit))
                 {
                     res.Add(new Token(TK.Str, Conv.DateText(dlit)) { Unicode = t.Unicode });
                     continue;
@@ -235,13 +259,17 @@ namespace SqlServerStandIn
         public sealed class Options
         {
             public bool NoCaseLiterals = true;
+            /// <summary>Names of columns declared as dates anywhere in the catalog.</summary>
+            public HashSet<string> DateColumns;
+            /// <summary>Filled in: @variables compared with or assigned to date columns.</summary>
+            public HashSet<string> DateVars = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
         }
 
         /// <summary>Full expression/query rewrite of a token list into SQLite text.</summary>
         public static string Rewrite(List<Token> toks, Options opt = null)
         {
             opt ??= new Options();
-            var tree = Build(Normalize(toks));
+            var tree = Build(Normalize(toks, opt));
             tree = RewriteSeq(tree, opt, true);
             return Emit(tree);
         }
@@ -249,7 +277,7 @@ namespace SqlServerStandIn
         public static List<Node> RewriteNodes(List<Token> toks, Options opt = null)
         {
             opt ??= new Options();
-            return RewriteSeq(Build(Normalize(toks)), opt, true);
+            return RewriteSeq(Build(Normalize(toks, opt)), opt, true);
         }
 
         static bool IsKw(Node n) => n.T != null && !n.Raw && n.T.Kind == TK.Ident && Keywords.Contains(n.T.Text);

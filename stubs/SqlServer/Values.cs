@@ -93,7 +93,6 @@ namespace SqlServerStandIn
                 case TimeSpan t: return t.ToString();
                 case string s:
                     if (LooksGuid(s)) return GuidText(Guid.Parse(s));
-                    if (LooksDateLiteral(s) && TryDate(s, out var ds)) return DateText(ds);
                     return s;
             }
             return v;
