@@ -106,6 +106,7 @@ namespace SqlServerStandIn
             public string Name;
             public string Type;        // T-SQL type text, e.g. NVARCHAR(100)
             public bool Identity;
+            public long Seed = 1, Increment = 1;
             public bool PrimaryKey;
             public List<string> Constraints = new List<string>();
             public bool NotNull;
@@ -161,7 +162,16 @@ namespace SqlServerStandIn
                 if (x.Is("IDENTITY"))
                 {
                     c.Identity = true; i++;
-                    if (i < item.Count && item[i].Kind == TK.LParen) i = MatchParen(item, i) + 1;
+                    if (i < item.Count && item[i].Kind == TK.LParen)
+                    {
+                        int close = MatchParen(item, i);
+                        var nums = item.Skip(i + 1).Take(close - i - 1).Where(k => k.Kind != TK.Comma).Select(k => k.Text).ToList();
+                        // IDENTITY(seed, increment); a leading '-' arrives as its own token
+                        var joined = string.Join(" ", nums).Replace("- ", "-").Split(' ');
+                        if (joined.Length > 0 && long.TryParse(joined[0], out var seed)) c.Seed = seed;
+                        if (joined.Length > 1 && long.TryParse(joined[1], out var inc) && inc != 0) c.Increment = inc;
+                        i = close + 1;
+                    }
                     continue;
                 }
                 if (x.Is("NOT") && i + 1 < item.Count && item[i + 1].Is("NULL")) { c.NotNull = true; i += 2; continue; }
@@ -248,6 +258,12 @@ namespace SqlServerStandIn
             return sb.ToString();
         }
 
+        /// <summary>An IDENTITY column that is not the rowid: numbered after the insert, the value noted for SCOPE_IDENTITY().</summary>
+        static string IdentityTrigger(string table, string col, bool temp, long seed, long inc) =>
+            "CREATE " + (temp ? "TEMP " : "") + "TRIGGER " + Q("__identity_" + table + "_" + col) + " AFTER INSERT ON " + Q(table) + " FOR EACH ROW WHEN NEW." + Q(col) + " IS NULL BEGIN " +
+            "UPDATE " + Q(table) + " SET " + Q(col) + " = (SELECT IFNULL(" + (inc > 0 ? "MAX" : "MIN") + "(" + Q(col) + "), " + (seed - inc) + ") + " + inc + " FROM " + Q(table) + ") WHERE rowid = NEW.rowid; " +
+            "SELECT tsql_note_identity(NEW.rowid, (SELECT " + Q(col) + " FROM " + Q(table) + " WHERE rowid = NEW.rowid)); END";
+
         void CreateTable(List<Token> t, int p, Ctx ctx)
         {
             string name = ReadName(t, ref p);
@@ -301,7 +317,7 @@ namespace SqlServerStandIn
                 bool inline = c.PrimaryKey || (identityIsPk && c == identity);
                 defs.Add(ColumnSql(c, inline && (pk.cols == null || (identityIsPk && c == identity)), false, out bool trig));
                 if (trig && !(identityIsPk && c == identity))
-                    triggers.Add("CREATE " + (temp ? "TEMP " : "") + "TRIGGER " + Q("__identity_" + name + "_" + c.Name) + " AFTER INSERT ON " + Q(name) + " FOR EACH ROW WHEN NEW." + Q(c.Name) + " IS NULL BEGIN UPDATE " + Q(name) + " SET " + Q(c.Name) + " = (SELECT IFNULL(MAX(" + Q(c.Name) + "), 0) + 1 FROM " + Q(name) + ") WHERE rowid = NEW.rowid; END");
+                    triggers.Add(IdentityTrigger(name, c.Name, temp, c.Seed, c.Increment));
             }
             foreach (var tc in tableConstraints)
             {
@@ -315,6 +331,8 @@ namespace SqlServerStandIn
             }
             ExecDdl("CREATE " + (temp ? "TEMP " : "") + "TABLE " + Q(name) + " (" + string.Join(", ", defs) + ")");
             foreach (var tr in triggers) ExecDdl(tr);
+            if (identityIsPk && identity.Seed != 1)
+                ExecDdl("INSERT INTO " + (temp ? "temp." : "main.") + "sqlite_sequence (name, seq) VALUES (" + Lit(name) + ", " + (identity.Seed - 1) + ")");
             StmtDone(ctx, 0, null);
         }
 
@@ -384,7 +402,7 @@ namespace SqlServerStandIn
                     if (trig)
                     {
                         ExecDdl("UPDATE " + Q(table) + " SET " + Q(c.Name) + " = rowid");
-                        ExecDdl("CREATE TRIGGER " + Q("__identity_" + table + "_" + c.Name) + " AFTER INSERT ON " + Q(table) + " FOR EACH ROW WHEN NEW." + Q(c.Name) + " IS NULL BEGIN UPDATE " + Q(table) + " SET " + Q(c.Name) + " = (SELECT IFNULL(MAX(" + Q(c.Name) + "), 0) + 1 FROM " + Q(table) + ") WHERE rowid = NEW.rowid; END");
+                        ExecDdl(IdentityTrigger(table, c.Name, false, c.Seed, c.Increment));
                     }
                 }
                 StmtDone(ctx, 0, null);

@@ -69,6 +69,13 @@ namespace SqlServerStandIn
             F("tsql_format", a => Format(a), true);
             F("tsql_noop", a => a[0], true);
             F("ident_current", a => null);
+            long notedRowid = long.MinValue, notedValue = 0;
+            F("tsql_note_identity", a => { notedRowid = L(a[0]); notedValue = L(a[1]); return null; });
+            F("tsql_identity", a =>
+            {
+                long last = SQLitePCL.raw.sqlite3_last_insert_rowid(c.Handle);
+                return last == notedRowid ? notedValue : last;
+            });
             F("serverproperty", a =>
             {
                 switch ((Str(a.Length > 0 ? a[0] : "")).ToLowerInvariant())

@@ -34,7 +34,7 @@ namespace SqlServerStandIn
         static readonly Dictionary<string, string> FuncRenames = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase)
         {
             ["ISNULL"] = "ifnull", ["LEN"] = "tsql_len", ["DATALENGTH"] = "tsql_datalength", ["LEFT"] = "tsql_left", ["RIGHT"] = "tsql_right",
-            ["COUNT_BIG"] = "count", ["SCOPE_IDENTITY"] = "last_insert_rowid", ["GETUTCDATE"] = "getutcdate", ["SYSDATETIME"] = "getdate",
+            ["COUNT_BIG"] = "count", ["SCOPE_IDENTITY"] = "tsql_identity", ["GETUTCDATE"] = "getutcdate", ["SYSDATETIME"] = "getdate",
             ["SYSUTCDATETIME"] = "getutcdate", ["CEILING"] = "tsql_ceiling", ["FLOOR"] = "tsql_floor", ["POWER"] = "tsql_power", ["SQRT"] = "tsql_sqrt",
             ["ROUND"] = "tsql_round", ["CHARINDEX"] = "charindex", ["STR"] = "str", ["SPACE"] = "space", ["REPLICATE"] = "replicate", ["YEAR"] = "year",
             ["MONTH"] = "month", ["DAY"] = "day", ["STUFF"] = "stuff", ["EOMONTH"] = "eomonth", ["ISNUMERIC"] = "isnumeric", ["ISDATE"] = "isdate",
@@ -129,7 +129,7 @@ namespace SqlServerStandIn
                 {
                     switch (t.Text.ToUpperInvariant())
                     {
-                        case "@@IDENTITY": res.Add(new Token(TK.Ident, "last_insert_rowid")); res.Add(new Token(TK.LParen, "(")); res.Add(new Token(TK.RParen, ")")); continue;
+                        case "@@IDENTITY": res.Add(new Token(TK.Ident, "tsql_identity")); res.Add(new Token(TK.LParen, "(")); res.Add(new Token(TK.RParen, ")")); continue;
                         case "@@ROWCOUNT": res.Add(new Token(TK.Var, "@__rowcount")); continue;
                         case "@@TRANCOUNT": res.Add(new Token(TK.Var, "@__trancount")); continue;
                         case "@@ERROR": case "@@FETCH_STATUS": res.Add(new Token(TK.Num, "0")); continue;
