@@ -554,6 +554,7 @@ namespace DevExpress.Xpo
 
         public Session Session => session;
         public XPClassInfo ObjectClassInfo => classInfo;
+        public Type ObjectType => classInfo?.ClassType;
         public object Owner => owner;
         public bool IsAssociation => owner != null;
         public bool LoadingEnabled { get; set; } = true;
@@ -612,6 +613,8 @@ namespace DevExpress.Xpo
             get
             {
                 IEnumerable<object> v = Loaded.Where(o => SelectDeleted || !(o is PersistentBase pb && pb.isDeleted));
+                // an association collection given a Criteria shows only the members that meet it
+                if (IsAssociation && !ReferenceEquals(criteria, null)) v = v.Where(o => EvalHelpers.ToBool(session.EvaluateInMemory(criteria, o)));
                 if (!ReferenceEquals(filter, null)) v = v.Where(o => EvalHelpers.ToBool(session.EvaluateInMemory(filter, o)));
                 if (sorting != null && sorting.Count > 0) v = sorting.Apply(v, session);
                 if (SkipReturnedObjects > 0) v = v.Skip(SkipReturnedObjects);
@@ -1313,6 +1316,8 @@ namespace DevExpress.Xpo
         public bool IsObjectToDelete(object theObject) => theObject is PersistentBase pb && Root.deleted.Contains(pb);
         public ICollection GetObjectsToSave() => Root.newObjects.Concat(Root.modified).Where(o => !o.isDeleted).Distinct().ToList();
         public ICollection GetObjectsToDelete() => Root.deleted.ToList();
+        public ICollection GetObjectsToSave(bool includeParent) => GetObjectsToSave();
+        public ICollection GetObjectsToDelete(bool includeParent) => GetObjectsToDelete();
         public bool IsObjectMarkedDeleted(object theObject) => theObject is PersistentBase pb && pb.isDeleted;
         public ICollection GetLoadedObjects(XPClassInfo classInfo) =>
             Root.MapFor(classInfo).Values.Where(o => classInfo.ClassType.IsInstanceOfType(o)).ToList();
@@ -1571,6 +1576,8 @@ namespace DevExpress.Xpo
         /// <summary>Writes new, changed and deleted objects (all of them, or those in subset and the new objects they reference).</summary>
         internal void Flush(HashSet<PersistentBase> subset)
         {
+            // a commit asked for from OnSaving (or anything the commit calls) joins the running one
+            if (IsObjectsSaving) return;
             bool Included(PersistentBase o) => subset == null || subset.Contains(o);
             if (subset != null)
             {
@@ -1906,7 +1913,7 @@ namespace DevExpress.Xpo
                 if (back == null) throw new InvalidOperationException("Association '" + member.AssociationName + "' of " + member + " has no reference on " + elemCi?.FullName);
                 IEnumerable<PersistentBase> candidates = newSet.Contains(owner)
                     ? Enumerable.Empty<PersistentBase>()
-                    : LoadWhere(elemCi, back.Owner.IsPersistent ? back.Owner : elemCi, back.MappingField, GetKeyValue(owner), false);
+                    : LoadWhere(elemCi, TableOf(elemCi, back), back.MappingField, GetKeyValue(owner), false);
                 var inSession = MapFor(elemCi).Values.Concat(newObjects).Where(o => elemCi.ClassType.IsInstanceOfType(o));
                 foreach (var o in candidates.Concat(inSession))
                     if (!o.isDeleted && ReferenceEquals(back.GetValue(o), owner) && !result.Contains(o)) result.Add(o);
@@ -1915,8 +1922,21 @@ namespace DevExpress.Xpo
             return result;
         }
 
+        // the class (of ci's chain) whose table holds the member's column
+        static XPClassInfo TableOf(XPClassInfo ci, XPMemberInfo m) =>
+            ci.TableChain.FirstOrDefault(tc => tc.OwnMembers.Any(x => x.Name == m.Name && x.IsPersistent)) ?? ci.TableChain[0];
+
         XPBaseCollection LoadedCollection(PersistentBase o, XPMemberInfo m) =>
             m != null && o.collections.TryGetValue(m.Name, out var c) && c.items != null ? c : null;
+
+        // a pending link change between owner and e, recorded from either side
+        LinkChange FindLink(XPMemberInfo member, PersistentBase owner, PersistentBase e, bool add)
+        {
+            var other = member.GetAssociatedMember();
+            return links.FirstOrDefault(l => l.Add == add &&
+                ((l.Member == member && ReferenceEquals(l.Owner, owner) && ReferenceEquals(l.Element, e)) ||
+                 (l.Member == other && ReferenceEquals(l.Owner, e) && ReferenceEquals(l.Element, owner))));
+        }
 
         internal void AssociationAdd(PersistentBase owner, XPMemberInfo member, object item)
         {
@@ -1928,7 +1948,7 @@ namespace DevExpress.Xpo
                 if (items.Contains(e)) return;
                 items.Add(e);
                 LoadedCollection(e, member.GetAssociatedMember())?.AddLoaded(owner);
-                var pendingRemove = links.FirstOrDefault(l => l.Member == member && l.Owner == owner && l.Element == e && !l.Add);
+                var pendingRemove = FindLink(member, owner, e, false);
                 if (pendingRemove != null) links.Remove(pendingRemove);
                 else links.Add(new LinkChange { Member = member, Owner = owner, Element = e, Add = true });
                 return;
@@ -1947,7 +1967,7 @@ namespace DevExpress.Xpo
             {
                 if (!items.Remove(e)) return;
                 LoadedCollection(e, member.GetAssociatedMember())?.RemoveLoaded(owner);
-                var pendingAdd = links.FirstOrDefault(l => l.Member == member && l.Owner == owner && l.Element == e && l.Add);
+                var pendingAdd = FindLink(member, owner, e, true);
                 if (pendingAdd != null) links.Remove(pendingAdd);
                 else links.Add(new LinkChange { Member = member, Owner = owner, Element = e, Add = false });
                 return;
