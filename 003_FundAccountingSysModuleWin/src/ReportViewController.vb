@@ -19,7 +19,7 @@ Imports FundAccountingSys.Module
 ''' preview opens only when the user asks for it or the document does not qualify.
 ''' </summary>
 Public Class ReportViewController
-    Inherits ViewController
+    Inherits DevExpress.ExpressApp.ViewController
     Private components As System.ComponentModel.IContainer
     Private reportServiceController As DevExpress.ExpressApp.Reports.Win.WinReportServiceController
     <System.Diagnostics.DebuggerNonUserCode()>

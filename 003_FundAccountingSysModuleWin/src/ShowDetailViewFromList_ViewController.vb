@@ -6,7 +6,7 @@ Imports DevExpress.ExpressApp.Actions
 ''' Stops the default detail view from opening on double-click or Enter in the listed list views.
 ''' </summary>
 Public Class ShowDetailViewFromList_ViewController
-    Inherits ViewController
+    Inherits DevExpress.ExpressApp.ViewController
 
     Private components As System.ComponentModel.IContainer
 

@@ -51,6 +51,9 @@ End Class
     Inherits AuthenticationStandardLogonParameters
     Implements IDatabaseNameParameter
     Public Shared CurrentDatabaseName As String
+    ''' <summary>The object space the logon window works in.</summary>
+    <System.ComponentModel.Browsable(False)> _
+    Public Property ObjectSpace As IObjectSpace
     Dim databaseName_Renamed As String
     Public Sub New()
         ' Defaults to the first list entry. A list with no semicolon yields the whole

@@ -2,7 +2,7 @@ Imports System
 Imports DevExpress.ExpressApp.Utils
 Imports DevExpress.XtraLayout
 Imports DevExpress.ExpressApp
-Namespace FundAccountingSys.Module.Win
+Namespace Global.FundAccountingSys.Module.Win
     ''' <summary>
     ''' This makes the layout in detail views highlight the focused item and focus an editor when
     ''' its label is clicked.
