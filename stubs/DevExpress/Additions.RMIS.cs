@@ -1,7 +1,11 @@
 // Stand-in additions for DevExpress members that the revenue part (RMIS) calls and the other
-// stand-in files lack: named query parameters, the count of a collection source, a view's tag,
-// dashboard items, and the stored-report helpers of ReportsV2. Written from this project's calls.
+// stand-in files lack: named query parameters, the objects and count of a collection source, a
+// view's tag, dashboard items, and the stored-report helpers of ReportsV2. Written from this
+// project's calls.
 using System;
+using System.Collections;
+using System.Linq;
+using DevExpress.Data.Filtering;
 using DevExpress.Xpo;
 using DevExpress.Xpo.DB;
 
@@ -23,6 +27,21 @@ namespace DevExpress.ExpressApp
     {
         /// <summary>The number of objects the source holds under its criteria.</summary>
         public int GetCount() { var list = List; return list == null ? 0 : list.Count; }
+    }
+
+    public partial class CollectionSource
+    {
+        /// <summary>The objects of the source's type in its object space that meet all its criteria.</summary>
+        public override IList List
+        {
+            get
+            {
+                if (ObjectSpace == null || ObjectTypeInfoType == null) return null;
+                var criteria = Criteria.Values.Where(c => !ReferenceEquals(c, null)).ToArray();
+                CriteriaOperator combined = criteria.Length == 0 ? null : criteria.Length == 1 ? criteria[0] : CriteriaOperator.And(criteria);
+                return ObjectSpace.GetObjects(ObjectTypeInfoType, combined);
+            }
+        }
     }
 
     public partial class View
