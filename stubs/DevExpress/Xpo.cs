@@ -1461,7 +1461,29 @@ namespace DevExpress.Xpo
             return v;
         }
 
-        object StoredKey(PersistentBase o) => o == null ? null : GetKeyValue(o);
+        // the key of an object whose identity the store assigns during this very batch
+        sealed class DeferredKey
+        {
+            public PersistentBase Target;
+        }
+
+        bool PendingIdentity(PersistentBase o)
+        {
+            if (!newSet.Contains(o)) return false;
+            var km = o.ClassInfo.TableMapRoot.KeyProperty ?? o.ClassInfo.KeyProperty;
+            return km != null && km.IsIdentity;
+        }
+
+        object StoredKey(PersistentBase o) => o == null ? null : PendingIdentity(o) ? new DeferredKey { Target = o } : GetKeyValue(o);
+
+        // run inside the store's transaction: only the identities assigned meanwhile are filled in
+        void ResolveDeferred(ModificationStatement s)
+        {
+            for (int i = 0; i < s.Values.Count; i++)
+                if (s.Values[i] is DeferredKey d) s.Values[i] = GetKeyValue(d.Target);
+            for (int i = 0; i < s.Where.Count; i++)
+                if (s.Where[i].Value is DeferredKey d) s.Where[i] = new KeyValuePair<string, object>(s.Where[i].Key, GetKeyValue(d.Target));
+        }
 
         void FillColumns(ModificationStatement st, PersistentBase o, List<ColumnSpec> cols, bool isNew, bool skipIdentity)
         {
@@ -1474,7 +1496,7 @@ namespace DevExpress.Xpo
                     case ColumnKind.Key:
                         if (skipIdentity && c.IsIdentity) continue;
                         if (!isNew) continue; // the key is in the where clause
-                        v = GetKeyValue(o);
+                        v = StoredKey(o);
                         break;
                     case ColumnKind.Value: v = ToStorage(c.Member, c.Member.GetValue(o)); break;
                     case ColumnKind.Reference: v = StoredKey(c.Member.GetValue(o) as PersistentBase); break;
@@ -1511,12 +1533,10 @@ namespace DevExpress.Xpo
                     st.Done = s => { if (s.IdentityResult != null) km.SetValueDirect(o, s.IdentityResult); };
                 }
                 var keyName = cols.FirstOrDefault(c => c.Kind == ColumnKind.Key)?.Name ?? km?.MappingField;
-                st.Prepare = s =>
-                {
-                    FillColumns(s, o, cols, isNew, identityInsert);
-                    s.Where.Clear();
-                    if (!isNew) s.Where.Add(new KeyValuePair<string, object>(keyName, GetKeyValue(o)));
-                };
+                // values are read now, before the store's transaction opens (getters may query)
+                FillColumns(st, o, cols, isNew, identityInsert);
+                if (!isNew) st.Where.Add(new KeyValuePair<string, object>(keyName, GetKeyValue(o)));
+                st.Prepare = ResolveDeferred;
                 if (tc == chain[0] && cols.Any(c => c.Kind == ColumnKind.Lock))
                 {
                     var prev = st.Done;
@@ -1643,22 +1663,19 @@ namespace DevExpress.Xpo
             var other = l.Member.GetAssociatedMember();
             var table = l.Member.IntermediateTableName;
             var st = new ModificationStatement { Kind = l.Add ? ModificationKind.Insert : ModificationKind.Delete, Table = table };
-            st.Prepare = s =>
+            if (l.Add)
             {
-                s.Columns.Clear(); s.Values.Clear(); s.Where.Clear();
-                if (l.Add)
-                {
-                    s.Columns.Add("Oid"); s.Values.Add(XpoDefault.NewGuid());
-                    s.Columns.Add(l.Member.Name); s.Values.Add(GetKeyValue(l.Element));
-                    s.Columns.Add(other.Name); s.Values.Add(GetKeyValue(l.Owner));
-                    s.Columns.Add("OptimisticLockField"); s.Values.Add(0);
-                }
-                else
-                {
-                    s.Where.Add(new KeyValuePair<string, object>(l.Member.Name, GetKeyValue(l.Element)));
-                    s.Where.Add(new KeyValuePair<string, object>(other.Name, GetKeyValue(l.Owner)));
-                }
-            };
+                st.Columns.Add("Oid"); st.Values.Add(XpoDefault.NewGuid());
+                st.Columns.Add(l.Member.Name); st.Values.Add(StoredKey(l.Element));
+                st.Columns.Add(other.Name); st.Values.Add(StoredKey(l.Owner));
+                st.Columns.Add("OptimisticLockField"); st.Values.Add(0);
+            }
+            else
+            {
+                st.Where.Add(new KeyValuePair<string, object>(l.Member.Name, GetKeyValue(l.Element)));
+                st.Where.Add(new KeyValuePair<string, object>(other.Name, GetKeyValue(l.Owner)));
+            }
+            st.Prepare = ResolveDeferred;
             return st;
         }
 
