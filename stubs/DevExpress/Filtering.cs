@@ -613,7 +613,15 @@ namespace DevExpress.Data.Filtering.Helpers
             System.Reflection.PropertyInfo pi = null;
             try { pi = t.GetProperty(name, flags); }
             catch (System.Reflection.AmbiguousMatchException) { pi = t.GetProperties(flags).FirstOrDefault(x => x.Name == name && x.GetIndexParameters().Length == 0) ?? t.GetProperties(flags).First(x => string.Equals(x.Name, name, StringComparison.OrdinalIgnoreCase) && x.GetIndexParameters().Length == 0); }
-            if (pi != null && pi.GetIndexParameters().Length == 0) return pi.GetValue(obj, null);
+            if (pi != null && pi.GetIndexParameters().Length == 0)
+            {
+                try { return pi.GetValue(obj, null); }
+                catch (System.Reflection.TargetInvocationException e) when (e.InnerException != null)
+                {
+                    System.Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(e.InnerException).Throw();
+                    throw;
+                }
+            }
             var fi = t.GetField(name, flags);
             if (fi != null) return fi.GetValue(obj);
             if (string.Equals(name, "Count", StringComparison.OrdinalIgnoreCase) && obj is IEnumerable en) return en.Cast<object>().Count();

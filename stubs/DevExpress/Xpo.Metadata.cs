@@ -579,7 +579,12 @@ namespace DevExpress.Xpo.Metadata
         public object GetValue(object theObject)
         {
             if (theObject == null) return null;
-            return property != null ? property.GetValue(theObject, null) : fieldInfo.GetValue(theObject);
+            try { return property != null ? property.GetValue(theObject, null) : fieldInfo.GetValue(theObject); }
+            catch (TargetInvocationException e) when (e.InnerException != null)
+            {
+                System.Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(e.InnerException).Throw();
+                throw;
+            }
         }
 
         public void SetValue(object theObject, object theValue)
@@ -588,7 +593,15 @@ namespace DevExpress.Xpo.Metadata
             theValue = ConvertTo(theValue, memberType);
             if (fieldInfo != null) { fieldInfo.SetValue(theObject, theValue); return; }
             var setter = property.GetSetMethod(true);
-            if (setter != null) { setter.Invoke(theObject, new[] { theValue }); return; }
+            if (setter != null)
+            {
+                try { setter.Invoke(theObject, new[] { theValue }); }
+                catch (TargetInvocationException e) when (e.InnerException != null)
+                {
+                    System.Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(e.InnerException).Throw();
+                }
+                return;
+            }
             var bf = FindBackingField();
             if (bf != null) bf.SetValue(theObject, theValue);
         }

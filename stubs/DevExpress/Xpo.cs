@@ -1771,7 +1771,11 @@ namespace DevExpress.Xpo
             PersistentBase obj;
             creatingForLoad = true;
             try { obj = (PersistentBase)Activator.CreateInstance(actual.ClassType, this); }
-            catch (System.Reflection.TargetInvocationException e) { throw e.InnerException ?? e; }
+            catch (System.Reflection.TargetInvocationException e) when (e.InnerException != null)
+            {
+                System.Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(e.InnerException).Throw();
+                throw;
+            }
             finally { creatingForLoad = false; }
             obj.loadingCount = 1;
             try
