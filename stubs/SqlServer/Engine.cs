@@ -62,8 +62,6 @@ namespace SqlServerStandIn
             _conn = conn;
             _h = conn.Handle;
             _db = name;
-            string path = PathFor(name);
-            _db = Path.GetFileNameWithoutExtension(path).Equals(FileNameFor(name), StringComparison.OrdinalIgnoreCase) ? name : name;
         }
 
         SqliteConnection OpenCatalog(string name)

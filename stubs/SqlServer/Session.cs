@@ -193,7 +193,6 @@ namespace SqlServerStandIn
 
         void HandleLogin(byte[] data)
         {
-            var r = new ByteReader(data);
             string Field(int pos)
             {
                 int off = BitConverter.ToUInt16(data, pos), len = BitConverter.ToUInt16(data, pos + 2);

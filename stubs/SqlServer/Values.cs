@@ -267,22 +267,22 @@ namespace SqlServerStandIn
         public static void WriteTypeInfo(TokenWriter w, ResultColumn c)
         {
             switch (c.Kind)
-                {
-                    case ColKind.Int: w.Byte(0x26); w.Byte(4); break;
-                    case ColKind.TinyInt: w.Byte(0x26); w.Byte(1); break;
-                    case ColKind.SmallInt: w.Byte(0x26); w.Byte(2); break;
-                    case ColKind.BigInt: w.Byte(0x26); w.Byte(8); break;
-                    case ColKind.Bit: w.Byte(0x68); w.Byte(1); break;
-                    case ColKind.Float: w.Byte(0x6D); w.Byte(8); break;
-                    case ColKind.Real: w.Byte(0x6D); w.Byte(4); break;
-                    case ColKind.Money: w.Byte(0x6E); w.Byte(8); break;
-                    case ColKind.Decimal: w.Byte(0x6A); w.Byte(17); w.Byte(c.Precision); w.Byte(c.Scale); break;
-                    case ColKind.DateTime: w.Byte(0x6F); w.Byte(8); break;
-                    case ColKind.Date: w.Byte(0x28); break;
-                    case ColKind.Guid: w.Byte(0x24); w.Byte(16); break;
-                    case ColKind.VarBinary: w.Byte(0xA5); w.UShort(c.Plp ? 0xFFFF : 8000); break;
-                    default: w.Byte(0xE7); w.UShort(c.Plp ? 0xFFFF : 8000); w.Bytes(Tok.Collation); break;
-                }
+            {
+                case ColKind.Int: w.Byte(0x26); w.Byte(4); break;
+                case ColKind.TinyInt: w.Byte(0x26); w.Byte(1); break;
+                case ColKind.SmallInt: w.Byte(0x26); w.Byte(2); break;
+                case ColKind.BigInt: w.Byte(0x26); w.Byte(8); break;
+                case ColKind.Bit: w.Byte(0x68); w.Byte(1); break;
+                case ColKind.Float: w.Byte(0x6D); w.Byte(8); break;
+                case ColKind.Real: w.Byte(0x6D); w.Byte(4); break;
+                case ColKind.Money: w.Byte(0x6E); w.Byte(8); break;
+                case ColKind.Decimal: w.Byte(0x6A); w.Byte(17); w.Byte(c.Precision); w.Byte(c.Scale); break;
+                case ColKind.DateTime: w.Byte(0x6F); w.Byte(8); break;
+                case ColKind.Date: w.Byte(0x28); break;
+                case ColKind.Guid: w.Byte(0x24); w.Byte(16); break;
+                case ColKind.VarBinary: w.Byte(0xA5); w.UShort(c.Plp ? 0xFFFF : 8000); break;
+                default: w.Byte(0xE7); w.UShort(c.Plp ? 0xFFFF : 8000); w.Bytes(Tok.Collation); break;
+            }
         }
 
         public static void WriteRow(TokenWriter w, List<ResultColumn> cols, object[] row)
