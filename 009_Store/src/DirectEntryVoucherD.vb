@@ -315,4 +315,17 @@ Public ReadOnly Property AvailableItems() As XPCollection(Of ItemH)
             End If
         End Get
     End Property
+    ''' <summary>
+    ''' Quantity of this line already taken back by posted return vouchers; a new return offers
+    ''' Quantity minus this.
+    ''' </summary>
+    Private _ReturnedQuantity As Double
+    <VisibleInDetailView(False), VisibleInListView(False), VisibleInLookupListView(False)> Public Property ReturnedQuantity() As Double
+        Get
+            Return _ReturnedQuantity
+        End Get
+        Set(ByVal value As Double)
+            SetPropertyValue(Of Double)("ReturnedQuantity", _ReturnedQuantity, value)
+        End Set
+    End Property
 End Class

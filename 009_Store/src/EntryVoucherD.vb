@@ -209,4 +209,17 @@ Public Class EntryVoucherD
             SetPropertyValue(Of Double)("ShippedQuantity", _ShippedQuantity, value)
         End Set
     End Property
+    ''' <summary>
+    ''' Quantity of this line already taken back by posted return vouchers; a new return offers
+    ''' Quantity minus this.
+    ''' </summary>
+    Private _ReturnedQuantity As Double
+    <VisibleInDetailView(False), VisibleInListView(False), VisibleInLookupListView(False)> Public Property ReturnedQuantity() As Double
+        Get
+            Return _ReturnedQuantity
+        End Get
+        Set(ByVal value As Double)
+            SetPropertyValue(Of Double)("ReturnedQuantity", _ReturnedQuantity, value)
+        End Set
+    End Property
 End Class

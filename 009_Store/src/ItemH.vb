@@ -278,6 +278,15 @@ Public Property Unit() As Unit
         End Get
     End Property
     ''' <summary>
+    ''' The item's recorded price changes, old and new value each.
+    ''' </summary>
+    <Association("ItemHPriceArchives-ItemH")> _
+    Public ReadOnly Property ItemHPriceArchives() As XPCollection(Of ItemHPriceArchive)
+        Get
+            Return GetCollection(Of ItemHPriceArchive)("ItemHPriceArchives")
+        End Get
+    End Property
+    ''' <summary>
     ''' Accounts whose tblAccountGroup appears in any StoreAccountGroup row. The list is rebuilt
     ''' from the database on every read.
     ''' </summary>

@@ -212,4 +212,21 @@ Public Class Multi_Tasking_Controller
         End If
     End Sub
 
+    ''' <summary>
+    ''' Sets the font size of the window to the number entered, for example 10 gives 10 points. The
+    ''' size becomes the default font of the editors made from now on, and the current view's
+    ''' controls take it at once.
+    ''' </summary>
+    Private Sub ChangeFontSize_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.ParametrizedActionExecuteEventArgs) Handles ChangeFontSize.Execute
+        If IsNothing(e.ParameterCurrentValue) OrElse CSng(e.ParameterCurrentValue) <= 0 Then
+            Exit Sub
+        End If
+        Dim NewFont As New System.Drawing.Font(DevExpress.Utils.AppearanceObject.DefaultFont.FontFamily, CSng(e.ParameterCurrentValue))
+        DevExpress.Utils.AppearanceObject.DefaultFont = NewFont
+        Dim ViewControl As System.Windows.Forms.Control = TryCast(Me.View.Control, System.Windows.Forms.Control)
+        If Not IsNothing(ViewControl) Then
+            ViewControl.Font = NewFont
+        End If
+    End Sub
+
 End Class

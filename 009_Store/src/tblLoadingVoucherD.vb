@@ -602,6 +602,19 @@ Public Property TransactionType() As TransType
         End Set
     End Property
     ''' <summary>
+    ''' Set once the line has been taken into an assets capitalization voucher, so it is not offered
+    ''' again; cleared when that capitalization line is deleted.
+    ''' </summary>
+    Private _selectedAssets As Boolean
+    Public Property SelectedAssets() As Boolean
+        Get
+            Return _selectedAssets
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue(Of Boolean)("SelectedAssets", _selectedAssets, value)
+        End Set
+    End Property
+    ''' <summary>
     ''' Debit is 0, so a new line starts as Debit.
     ''' </summary>
     Public Enum TransType
