@@ -44,10 +44,18 @@ Partial Public Class AssetsDetailFundRep
     Friend WithEvents AssetsBasicDeffinitionTableAdapter1 As AssetsDetailsTableAdapters.AssetsBasicDeffinitionTableAdapter
 
 	''' <summary>
+	''' Builds the bands, controls, parameters and data adapters laid out by the designer.
+	''' </summary>
+	Public Sub New()
+		MyBase.New()
+		Me.InitializeComponent()
+	End Sub
+
+	''' <summary>
 	''' Overwrites both dates with the current-year defaults every time it runs, discarding earlier
 	''' entries.
 	''' </summary>
-	Private Sub rptMonthly_Financial_Report_parametersrequestbeforeshow(ByVal sender As Object, ByVal e As ParametersRequestEventArgs)
+	Private Sub rptMonthly_Financial_Report_parametersrequestbeforeshow(ByVal sender As Object, ByVal e As ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
 		Dim report As XtraReport = CType(sender, AssetsDetailFundRep)
 
 
@@ -60,7 +68,7 @@ Partial Public Class AssetsDetailFundRep
 		report.Parameters("EndDate").Value = periodEnd
 	End Sub
 
-	Private Sub BankBalanceReport_ParametersRequestSubmit(ByVal sender As Object, ByVal e As ParametersRequestEventArgs)
+	Private Sub BankBalanceReport_ParametersRequestSubmit(ByVal sender As Object, ByVal e As ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit
 		' Throws InvalidCastException if sender is not an AssetsDetailFundRep.
 		Dim report As XtraReport = CType(sender, AssetsDetailFundRep)
 

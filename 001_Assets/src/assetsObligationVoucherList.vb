@@ -79,7 +79,7 @@ Public Class assetsObligationVoucherList
         cs.Criteria.Add("SelectedAssets", New BinaryOperator("SelectedAssets", False))
         cs.Criteria.Add("oid", CriteriaOperator.And(cc))
         cs.EndUpdateCriteria()
-        Dim detailView As ListView = Application.CreateListView("FundAccountingSys.Module.assetsObligationVoucherList", cs, False)
+        Dim detailView As DevExpress.ExpressApp.ListView = Application.CreateListView("FundAccountingSys.Module.assetsObligationVoucherList", cs, False)
         Dim cntr As SimpleAction
         Dim showViewParameters As New ShowViewParameters(detailView)
         showViewParameters.TargetWindow = TargetWindow.NewModalWindow
@@ -94,12 +94,12 @@ Public Class assetsObligationVoucherList
     End Sub
 
     Private Sub View_ControlsCreated(ByVal sender As Object, ByVal e As EventArgs)
-        If IsNothing(TryCast(Me.View, ListView)) Then
+        If IsNothing(TryCast(Me.View, DevExpress.ExpressApp.ListView)) Then
             Exit Sub
         End If
         ' Only the popup list uses this view Id, so double-click copying is limited to the popup.
         If Me.View.Id.Equals("FundAccountingSys.Module.assetsObligationVoucherList") Then
-            AddHandler (TryCast(Me.View, ListView)).ProcessSelectedItem, AddressOf DoublClick_Handler
+            AddHandler (TryCast(Me.View, DevExpress.ExpressApp.ListView)).ProcessSelectedItem, AddressOf DoublClick_Handler
         End If
 
     End Sub

@@ -53,13 +53,13 @@ Public Class assetsReturnsCustodyVoucherStatus
     Private _statusForigenName As String
     Private _makePositive As Boolean
     Private _Inverte As Boolean
-    Private _serialNo As [Long]
-    Public Property SerialNo() As [Long]
+    Private _serialNo As Long
+    Public Property SerialNo() As Long
         Get
             Return _serialNo
         End Get
-        Set(ByVal value As [Long])
-            SetPropertyValue(Of [Long])("SerialNo", _serialNo, value)
+        Set(ByVal value As Long)
+            SetPropertyValue(Of Long)("SerialNo", _serialNo, value)
         End Set
     End Property
 
