@@ -90,9 +90,9 @@ Public Class assetsAsset
         MyBase.OnChanged(propertyName, oldValue, newValue)
         Select Case propertyName
             Case "assetsClassification"
-                ' Both branches end with the sub classification cleared, since the refresh clears
-                ' it too. Clearing it raises the sub classification change below, which clears
-                ' Group, which in turn clears SubGroup.
+                ' A first classification keeps a sub classification already chosen; any other
+                ' change clears it. Clearing it raises the sub classification change below, which
+                ' clears Group, which in turn clears SubGroup. The refresh only refilters the list.
                 If IsNothing(oldValue) And Not (IsNothing(newValue)) And Not (IsNothing(assetsSubClassification)) Then
                     RefreshAvailableAssetsSubClassification()
                 Else
@@ -589,7 +589,6 @@ Public Class assetsAsset
         End Get
     End Property
     Private Sub RefreshAvailableSubDepartments()
-        Me.SubDepartment = Nothing
         ' The list is only filtered once it has been built, so its first read applies the filter.
         If fAvailableSubDepartments Is Nothing Then Return
         If Not Me.Department Is Nothing Then
@@ -635,7 +634,6 @@ Public Class assetsAsset
         End Get
     End Property
     Private Sub RefreshAvailableAssetsSubClassification()
-        Me.assetsSubClassification = Nothing
         If fAvailableAssetsSubClassification Is Nothing Then Return
         If Not Me.assetsClassification Is Nothing Then
             fAvailableAssetsSubClassification.Criteria = CriteriaOperator.Parse("[assetsClassification] = ?", Me.assetsClassification.Oid)
@@ -658,7 +656,6 @@ Public Class assetsAsset
         End Get
     End Property
     Private Sub RefreshAvailableAssetsGroup()
-        Me.Group = Nothing
         If fAvailableAssetsGroup Is Nothing Then Return
         If Not Me.assetsSubClassification Is Nothing Then
             fAvailableAssetsGroup.Criteria = CriteriaOperator.Parse("[assetsSubClassification] = ?", Me.assetsSubClassification.Oid)
@@ -681,7 +678,6 @@ Public Class assetsAsset
         End Get
     End Property
     Private Sub RefreshAvailableAssetsSubGroup()
-        Me.SubGroup = Nothing
         If fAvailableAssetsSubGroup Is Nothing Then Return
         If Not Me.Group Is Nothing Then
             fAvailableAssetsSubGroup.Criteria = CriteriaOperator.Parse("[assetsGroup] = ?", Me.Group.Oid)
