@@ -47,30 +47,30 @@ Public Class assetsCapitalizationVoucherH
                 SerialNo = Session.Evaluate(GetType(assetsCapitalizationVoucherH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1
 
                 PreviousSerialNo = _SerialNo
-
-                ' Sets SelectedAssets on each source line used by this voucher. The source is
-                ' found by header SerialNo = VoucherNo, and then by line SerialNo =
-                ' DetailsVoucherNo within that header. Both must exist, or the save stops with an
-                ' exception. Any type other than loading or obligation is handled as a journal
-                ' voucher.
-                For Each item As assetsCapitalizationVoucherD In assetsCapitalizationVoucherDs
-                    If item.VoucherType = CaptionHelper.GetLocalizedText("Texts", "LoadingVoucherType") Then
-                        Dim loadingdoc As Store.tblLoadingVoucherH = Session.FindObject(Of Store.tblLoadingVoucherH)(New BinaryOperator("SerialNo", item.VoucherNo))
-                        Dim Loadingitem As Store.tblLoadingVoucherD = Session.FindObject(Of Store.tblLoadingVoucherD)(CriteriaOperator.Parse("SerialNo = ? AND tblLoadingVoucherH = ?", item.DetailsVoucherNo, loadingdoc.Oid))
-                        Loadingitem.SelectedAssets = True
-
-                    ElseIf item.VoucherType = CaptionHelper.GetLocalizedText("Texts", "ObligationsVoucherType") Then
-                        Dim Obligationsdoc As FundAccountingSys.Module.tblObligationsH = Session.FindObject(Of FundAccountingSys.Module.tblObligationsH)(New BinaryOperator("SerialNo", item.VoucherNo))
-                        Dim Obligationsitem As FundAccountingSys.Module.tblObligationsD = Session.FindObject(Of FundAccountingSys.Module.tblObligationsD)(CriteriaOperator.Parse("SerialNo = ? AND tblObligationsH = ?", item.DetailsVoucherNo, Obligationsdoc.Oid))
-                        Obligationsitem.SelectedAssets = True
-
-                    Else
-                        Dim journaldoc As FundAccountingSys.Module.tblJournalVoucherH = Session.FindObject(Of FundAccountingSys.Module.tblJournalVoucherH)(New BinaryOperator("SerialNo", item.VoucherNo))
-                        Dim Journalitem As FundAccountingSys.Module.tblJournalVoucherD = Session.FindObject(Of FundAccountingSys.Module.tblJournalVoucherD)(CriteriaOperator.Parse("SerialNo = ? AND tblJournalVoucherH = ?", item.DetailsVoucherNo, journaldoc.Oid))
-                        Journalitem.SelectedAssets = True
-                    End If
-                Next
             End If
+
+            ' Sets SelectedAssets on each source line used by this voucher, the first voucher
+            ' too. The source is found by header SerialNo = VoucherNo, and then by line SerialNo =
+            ' DetailsVoucherNo within that header. Both must exist, or the save stops with an
+            ' exception. Any type other than loading or obligation is handled as a journal
+            ' voucher.
+            For Each item As assetsCapitalizationVoucherD In assetsCapitalizationVoucherDs
+                If item.VoucherType = CaptionHelper.GetLocalizedText("Texts", "LoadingVoucherType") Then
+                    Dim loadingdoc As Store.tblLoadingVoucherH = Session.FindObject(Of Store.tblLoadingVoucherH)(New BinaryOperator("SerialNo", item.VoucherNo))
+                    Dim Loadingitem As Store.tblLoadingVoucherD = Session.FindObject(Of Store.tblLoadingVoucherD)(CriteriaOperator.Parse("SerialNo = ? AND tblLoadingVoucherH = ?", item.DetailsVoucherNo, loadingdoc.Oid))
+                    Loadingitem.SelectedAssets = True
+
+                ElseIf item.VoucherType = CaptionHelper.GetLocalizedText("Texts", "ObligationsVoucherType") Then
+                    Dim Obligationsdoc As FundAccountingSys.Module.tblObligationsH = Session.FindObject(Of FundAccountingSys.Module.tblObligationsH)(New BinaryOperator("SerialNo", item.VoucherNo))
+                    Dim Obligationsitem As FundAccountingSys.Module.tblObligationsD = Session.FindObject(Of FundAccountingSys.Module.tblObligationsD)(CriteriaOperator.Parse("SerialNo = ? AND tblObligationsH = ?", item.DetailsVoucherNo, Obligationsdoc.Oid))
+                    Obligationsitem.SelectedAssets = True
+
+                Else
+                    Dim journaldoc As FundAccountingSys.Module.tblJournalVoucherH = Session.FindObject(Of FundAccountingSys.Module.tblJournalVoucherH)(New BinaryOperator("SerialNo", item.VoucherNo))
+                    Dim Journalitem As FundAccountingSys.Module.tblJournalVoucherD = Session.FindObject(Of FundAccountingSys.Module.tblJournalVoucherD)(CriteriaOperator.Parse("SerialNo = ? AND tblJournalVoucherH = ?", item.DetailsVoucherNo, journaldoc.Oid))
+                    Journalitem.SelectedAssets = True
+                End If
+            Next
         End If
 
         ' This runs for both new and existing headers, so every save records the current user and
