@@ -25,18 +25,18 @@ Public Class assetsDepreciationVoucherItem
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
         If Session.IsNewObject(Me) Then
-            ' Both queries read assetsAsset, not this class, so the number follows the highest
-            ' asset SerialNo.
-            If Session.Evaluate(GetType(assetsAsset), CriteriaOperator.Parse("COUNT()"), Nothing) > 0 Then
-                Me.SerialNo = 1 + Session.Evaluate(GetType(assetsAsset), CriteriaOperator.Parse("MAX(SerialNo)"), Nothing)
+            ' Both queries read this class, as every numbered class here does, so items are
+            ' numbered 1, 2, 3 among themselves.
+            If Session.Evaluate(GetType(assetsDepreciationVoucherItem), CriteriaOperator.Parse("COUNT()"), Nothing) > 0 Then
+                Me.SerialNo = 1 + Session.Evaluate(GetType(assetsDepreciationVoucherItem), CriteriaOperator.Parse("MAX(SerialNo)"), Nothing)
             End If
         End If
     End Sub
     Public Overrides Sub AfterConstruction()
         MyBase.AfterConstruction()
-        ' This is the initial number. For example, a highest asset SerialNo of 41 gives 42. With
-        ' no asset rows, MAX has no value and the sum evaluates to 1.
-        Me.SerialNo = 1 + Session.Evaluate(GetType(assetsAsset), CriteriaOperator.Parse("MAX(SerialNo)"), Nothing)
+        ' This is the initial number. For example, a highest item SerialNo of 41 gives 42. With
+        ' no item rows, MAX has no value and the sum evaluates to 1.
+        Me.SerialNo = 1 + Session.Evaluate(GetType(assetsDepreciationVoucherItem), CriteriaOperator.Parse("MAX(SerialNo)"), Nothing)
     End Sub
     Private _serialNo As Long
     Public Property SerialNo() As Long
