@@ -129,9 +129,9 @@ Public Class DirectEntryVoucherH
     ''' </summary>
     Public Overrides Sub AfterConstruction()
         MyBase.AfterConstruction()
-        ' Provisional negative serial, the lowest SerialNo found by this query minus one.
-        ' OnSaving may replace it.
-        Me.SerialNo = Session.Evaluate(GetType(EntryVoucherH), CriteriaOperator.Parse("MIN(SerialNo)"), CriteriaOperator.And()) - 1
+        ' Provisional negative serial, the lowest stored SerialNo minus one. OnSaving may
+        ' replace it.
+        Me.SerialNo = Session.Evaluate(GetType(DirectEntryVoucherH), CriteriaOperator.Parse("MIN(SerialNo)"), CriteriaOperator.And()) - 1
         ' Keeps the provisional serial negative: a result of 0 or more becomes -1.
         If _serialNo >= 0 Then
             _serialNo = -1

@@ -103,10 +103,10 @@ Imports DevExpress.ExpressApp.ConditionalAppearance
         Get
             Dim result As Boolean = False
 
-            ' Returns whether the stored flag equals the status flag, not the stored flag itself,
-            ' so a stored False with a status False gives True. Needs PurchaseVoucherStatus to be
-            ' set.
-            result = _MakePositive = PurchaseVoucherStatus.MakePositive
+            ' The flag follows the current status, so a voucher in a final status reads True.
+            ' Needs PurchaseVoucherStatus to be set.
+            _MakePositive = PurchaseVoucherStatus.MakePositive
+            result = _MakePositive
             Return result
 
         End Get

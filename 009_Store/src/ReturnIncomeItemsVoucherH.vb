@@ -628,10 +628,10 @@ Public Class ReturnIncomeItemsVoucherStatus
         MyBase.OnSaving()
 
         If Session.IsNewObject(Me) Then
-            ' The count and MAX are read from ReturnItemsVoucherStatus records, not from this
-            ' class. Numbers for these statuses follow that table.
-            If Session.Evaluate(GetType(ReturnItemsVoucherStatus), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
-                Me.SerialNo = 1 + Session.Evaluate(GetType(ReturnItemsVoucherStatus), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+            ' The count and MAX are read from this class's own records, so the first status
+            ' is 1, the one new return vouchers pick as their default.
+            If Session.Evaluate(GetType(ReturnIncomeItemsVoucherStatus), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
+                Me.SerialNo = 1 + Session.Evaluate(GetType(ReturnIncomeItemsVoucherStatus), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
             End If
         End If
 
@@ -645,9 +645,9 @@ Public Class ReturnIncomeItemsVoucherStatus
         MyBase.AfterConstruction()
         'Put your initialization code here
 #Region "Max Serial"
-        ' On an empty ReturnItemsVoucherStatus table, the MAX is Nothing and the late-bound sum
-        ' gives 1. A status with SerialNo 1 is the one new return vouchers pick as their default.
-        _serialNo = 1 + Session.Evaluate(GetType(ReturnItemsVoucherStatus), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+        ' On an empty ReturnIncomeItemsVoucherStatus table, the MAX is Nothing and the late-bound
+        ' sum gives 1. A status with SerialNo 1 is the one new return vouchers pick as their default.
+        _serialNo = 1 + Session.Evaluate(GetType(ReturnIncomeItemsVoucherStatus), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
 
 #End Region
         _cRUser = Session.GetObjectByKey(Of Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)
