@@ -1,7 +1,8 @@
 ''' <summary>
-''' Where a purchase voucher comes from, as stored in PurchaseVoucherH.PurchaseVoucherType: a
-''' voucher entered by hand is Regular (0, the value a new voucher has); the others are made from a
-''' supplies order or from returned items.
+''' The kinds of purchase voucher compared with PurchaseVoucherH.PurchaseVoucherType, numbered in
+''' their order: Regular is 0, the value a new voucher has, bought directly with a supplier on each
+''' line; 1 and 2 are the values the quotation-request and bid-request actions target, transmitted
+''' once CanTransmit is set.
 ''' </summary>
 Public Enum PurchaseVoucherHeaderTypes
     Regular
