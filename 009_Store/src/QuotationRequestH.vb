@@ -201,12 +201,12 @@ Public Class QuotationRequestH
         Get
             ' Needs PurchaseVoucherH and its PurchaseVoucherStatus to be set, or the read
             ' throws. Unless MakePositive is true, every read recomputes the total as the sum
-            ' of LocalPrice × Quantity. Example: lines (215.625, 10) and (100, 2) give 2156.25
-            ' + 200 = 2356.25.
+            ' of the lines' LocalPrice, which already holds quantity × price, as the lines and
+            ' UpdateTotalPrice sum it. Example: lines 215.625 and 100 give 315.625.
             If Not Me.PurchaseVoucherH.PurchaseVoucherStatus.MakePositive = True Then
                 _totalPrice = 0.0
                 For Each item In QuotationRequestDs
-                    _totalPrice += item.LocalPrice * item.Quantity
+                    _totalPrice += item.LocalPrice
                 Next
             End If
             Return _totalPrice
