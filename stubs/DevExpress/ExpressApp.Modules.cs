@@ -50,6 +50,7 @@ namespace DevExpress.ExpressApp.Editors
         public object FocusedObject { get; set; }
         public virtual void Refresh() { }
     }
+    public partial class ActionContainerViewItem : ViewItem { public ActionContainerViewItem(string id) : base(null, id) { } }
     public partial class ControlViewItem : ViewItem { public ControlViewItem(string id, object control) : base(null, id) { Control = control; } }
     public partial class StaticText : ViewItem { public StaticText(Type t, string id) : base(t, id) { } public string Text { get; set; } }
 }
@@ -100,7 +101,16 @@ namespace DevExpress.ExpressApp.SystemModule
     }
     public partial class DeleteObjectsViewController : ViewController
     {
+        public DeleteObjectsViewController() { DeleteAction.Execute += (s, e) => Delete(e); }
         public DevExpress.ExpressApp.Actions.SimpleAction DeleteAction { get; } = new DevExpress.ExpressApp.Actions.SimpleAction(null, "Delete", "Edit");
+        /// <summary>Deletes the selected objects and saves.</summary>
+        protected virtual void Delete(DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs args)
+        {
+            var os = View == null ? null : View.ObjectSpace;
+            if (os == null) return;
+            foreach (var o in args.SelectedObjects.Cast<object>().ToList()) os.Delete(o);
+            os.CommitChanges();
+        }
     }
     public partial class LinkUnlinkController : ViewController
     {
@@ -313,7 +323,7 @@ namespace DevExpress.ExpressApp.Security.ClientServer
 
 namespace DevExpress.ExpressApp.Reports
 {
-    public partial class ReportsModule : ModuleBase { public Type ReportDataType { get; set; } }
+    public partial class ReportsModule : ModuleBase { public Type ReportDataType { get; set; } public bool EnableInplaceReports { get; set; } }
     /// <summary>The report class whose layout is stored in ReportData.</summary>
     public partial class XafReport : DevExpress.XtraReports.UI.XtraReport
     {
@@ -437,7 +447,7 @@ namespace DevExpress.ExpressApp.ScriptRecorder { public partial class ScriptReco
 namespace DevExpress.ExpressApp.ScriptRecorder.Win { public partial class ScriptRecorderWindowsFormsModule : DevExpress.ExpressApp.ScriptRecorder.ScriptRecorderModuleBase { } }
 namespace DevExpress.ExpressApp.Scheduler { public partial class SchedulerModuleBase : ModuleBase { } }
 namespace DevExpress.ExpressApp.Scheduler.Win { public partial class SchedulerWindowsFormsModule : DevExpress.ExpressApp.Scheduler.SchedulerModuleBase { } }
-namespace DevExpress.ExpressApp.PivotChart { public partial class PivotChartModuleBase : ModuleBase { } }
+namespace DevExpress.ExpressApp.PivotChart { public partial class PivotChartModuleBase : ModuleBase { public bool ShowAdditionalNavigation { get; set; } } }
 namespace DevExpress.ExpressApp.PivotChart.Win { public partial class PivotChartWindowsFormsModule : DevExpress.ExpressApp.PivotChart.PivotChartModuleBase { } }
 namespace DevExpress.ExpressApp.DC.Xpo { }
 namespace DevExpress.ExpressApp.Persistent.Base { }

@@ -175,5 +175,5 @@ namespace DevExpress.Persistent.Validation
 
 namespace DevExpress.ExpressApp.Validation
 {
-    public partial class ValidationModule : ModuleBase { }
+    public partial class ValidationModule : ModuleBase { public bool AllowValidationDetailsAccess { get; set; } public bool IgnoreWarningAndInformationRules { get; set; } }
 }
