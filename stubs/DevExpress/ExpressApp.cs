@@ -53,6 +53,7 @@ namespace DevExpress.ExpressApp
         public List<Type> AdditionalExportedTypes { get; } = new List<Type>();
         public List<Type> RequiredModuleTypes { get; } = new List<Type>();
         public List<Type> AdditionalControllerTypes { get; } = new List<Type>();
+        public List<Type> ResourcesExportedToModel { get; } = new List<Type>();
         public XafApplication Application { get; set; }
         public virtual void Setup(XafApplication application) { Application = application; }
         public virtual void Setup(ApplicationModulesManager moduleManager) { }
