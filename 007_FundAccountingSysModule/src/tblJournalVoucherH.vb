@@ -306,6 +306,20 @@ Public Class tblJournalVoucherH
         End Set
 
     End Property
+    ''' <summary>
+    ''' The serial of the inventory voucher this journal voucher posts; the store's price change
+    ''' looks the journal voucher up by it.
+    ''' </summary>
+    Private _inventoryVoucherNo As String
+    Public Property InventoryVoucherNo As String
+        Get
+            Return _inventoryVoucherNo
+        End Get
+        Set(ByVal value As String)
+            SetPropertyValue("InventoryVoucherNo", _inventoryVoucherNo, value)
+        End Set
+    End Property
+
     Private _manualRef As String
     Public Property ManualRef As String
 

@@ -280,7 +280,7 @@ namespace DevExpress.ExpressApp.Xpo
         public void Rollback() { Session.RollbackTransaction(); modified = false; }
         public bool Refresh() { if (Reloaded != null) Reloaded(this, EventArgs.Empty); return true; }
         public void Delete(object obj) { Session.Delete(obj); modified = true; if (ObjectDeleted != null) ObjectDeleted(this, new ObjectsManipulatingEventArgs(new[] { obj })); }
-        public void SetModified(object obj) { modified = true; }
+        public void SetModified(object obj) { modified = true; if (obj != null) Session.Save(obj); }
         public bool IsNewObject(object obj) { return Session.IsNewObject(obj); }
         public IObjectSpace CreateNestedObjectSpace() { return new XPObjectSpace(Session.BeginNestedUnitOfWork(), TypesInfo); }
         public void RaiseObjectChanged(object obj, string propertyName, object oldValue, object newValue)
