@@ -310,6 +310,7 @@ namespace DevExpress.Xpo
             if (IsLoading) { propertyValueHolder = newValue; return true; }
             var oldValue = propertyValueHolder;
             if (ValuesEqual(oldValue, newValue)) return false;
+            session.Root.BeforeChange(this);
             propertyValueHolder = newValue;
             AfterSet(propertyName, oldValue, newValue);
             return true;
@@ -322,6 +323,7 @@ namespace DevExpress.Xpo
             values.TryGetValue(propertyName, out var oldValue);
             if (IsLoading) { values[propertyName] = newValue; return true; }
             if (ValuesEqual(oldValue, newValue)) return false;
+            session.Root.BeforeChange(this);
             values[propertyName] = newValue;
             AfterSet(propertyName, oldValue, newValue);
             return true;
@@ -1322,8 +1324,71 @@ namespace DevExpress.Xpo
         public ICollection GetLoadedObjects(XPClassInfo classInfo) =>
             Root.MapFor(classInfo).Values.Where(o => classInfo.ClassType.IsInstanceOfType(o)).ToList();
 
+        // ---------------------------------------------------------------- nested units of work (undo scopes)
+        readonly List<NestedUnitOfWork> scopes = new List<NestedUnitOfWork>();
+        NestedUnitOfWork ActiveScope => scopes.Count > 0 ? scopes[scopes.Count - 1] : null;
+
+        internal void OpenScope(NestedUnitOfWork scope)
+        {
+            scopes.Add(scope);
+            scope.linksAtStart = links.ToList();
+        }
+
+        internal void BeforeChange(PersistentBase o)
+        {
+            var scope = ActiveScope;
+            if (scope == null || scope.snapshots.ContainsKey(o) || scope.created.Contains(o)) return;
+            var st = new NestedUnitOfWork.ObjectState
+            {
+                Values = new Dictionary<string, object>(o.values),
+                GCRecord = o.gcRecord,
+                IsDeleted = o.isDeleted,
+                WasModified = modifiedSet.Contains(o),
+                WasDeleted = deleted.Contains(o)
+            };
+            for (var t = o.GetType(); t != null && t != typeof(PersistentBase); t = t.BaseType)
+                foreach (var f in t.GetFields(System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.DeclaredOnly))
+                    if (!f.IsInitOnly && !typeof(XPBaseCollection).IsAssignableFrom(f.FieldType))
+                        st.Fields.Add(new KeyValuePair<System.Reflection.FieldInfo, object>(f, f.GetValue(o)));
+            scope.snapshots[o] = st;
+        }
+
+        internal void CloseScope(NestedUnitOfWork scope, bool undo)
+        {
+            if (!scopes.Remove(scope)) return;
+            if (undo)
+            {
+                foreach (var o in scope.created)
+                {
+                    if (newSet.Remove(o)) newObjects.Remove(o);
+                    if (modifiedSet.Remove(o)) modified.Remove(o);
+                    deleted.Remove(o);
+                    o.isDeleted = true;
+                }
+                foreach (var kv in scope.snapshots)
+                {
+                    var o = kv.Key; var st = kv.Value;
+                    foreach (var f in st.Fields) f.Key.SetValue(o, f.Value);
+                    o.values.Clear();
+                    foreach (var v in st.Values) o.values[v.Key] = v.Value;
+                    o.gcRecord = st.GCRecord;
+                    o.isDeleted = st.IsDeleted;
+                    if (!st.WasModified && modifiedSet.Remove(o)) modified.Remove(o);
+                    if (!st.WasDeleted) deleted.Remove(o);
+                }
+                links.Clear();
+                links.AddRange((List<LinkChange>)scope.linksAtStart);
+                // collections are worked out again from the restored objects
+                foreach (var o in identityMap.Values.SelectMany(m => m.Values).Concat(newObjects).ToList())
+                    foreach (var c in o.collections.Values) c.items = null;
+            }
+            scope.snapshots.Clear();
+            scope.created.Clear();
+        }
+
         internal void RegisterNew(PersistentBase o)
         {
+            ActiveScope?.created.Add(o);
             newObjects.Add(o);
             newSet.Add(o);
             var km = o.ClassInfo.KeyProperty;
@@ -1400,6 +1465,7 @@ namespace DevExpress.Xpo
         {
             if (!(theObject is PersistentBase o) || o.isDeleted) return;
             var r = Root;
+            r.BeforeChange(o);
             ObjectDeleting?.Invoke(this, new ObjectManipulationEventArgs(this, o));
             o.CallOnDeleting();
             var ci = o.ClassInfo;
@@ -2129,12 +2195,26 @@ namespace DevExpress.Xpo
     /// <summary>A unit of work inside another: shares the parent's objects; its commit hands the changes to the parent, which writes them.</summary>
     public partial class NestedUnitOfWork : UnitOfWork
     {
-        public NestedUnitOfWork(Session parent) : base(parent) { }
+        // what changed while this unit of work was open, so that its rollback can undo it
+        internal sealed class ObjectState
+        {
+            public List<KeyValuePair<System.Reflection.FieldInfo, object>> Fields = new List<KeyValuePair<System.Reflection.FieldInfo, object>>();
+            public Dictionary<string, object> Values;
+            public int? GCRecord;
+            public bool IsDeleted, WasModified, WasDeleted;
+        }
+        internal readonly Dictionary<PersistentBase, ObjectState> snapshots = new Dictionary<PersistentBase, ObjectState>();
+        internal readonly List<PersistentBase> created = new List<PersistentBase>();
+        internal object linksAtStart;
+
+        public NestedUnitOfWork(Session parent) : base(parent) { Root.OpenScope(this); }
         public Session Parent => ParentSession;
-        public override void CommitChanges() { }
-        public override void CommitTransaction() { }
-        // the parent keeps the changes made through this unit of work (they share the objects)
-        public override void RollbackTransaction() { }
+        // the objects are the parent's: committing hands the changes over (the parent writes them)
+        public override void CommitChanges() => Root.CloseScope(this, false);
+        public override void CommitTransaction() => Root.CloseScope(this, false);
+        // undoes what was created, changed or deleted while this unit of work was open
+        public override void RollbackTransaction() => Root.CloseScope(this, true);
+        protected override void Dispose(bool disposing) { Root.CloseScope(this, false); base.Dispose(disposing); }
         public T GetNestedObject<T>(T obj) => obj;
         public object GetNestedObject(object obj) => obj;
         public T GetParentObject<T>(T obj) => obj;
