@@ -1433,6 +1433,7 @@ namespace DevExpress.Xpo
             foreach (var o in r.newObjects) { o.isDeleted = true; var k = NormKey(GetKeyValue(o)); if (k != null) r.MapFor(o.ClassInfo).Remove(k); }
             var toReload = r.modified.Concat(r.deleted).Distinct().ToList();
             r.newObjects.Clear(); r.newSet.Clear(); r.modified.Clear(); r.modifiedSet.Clear(); r.deleted.Clear(); r.links.Clear();
+            r.scopes.Clear();
             foreach (var o in toReload) { o.isDeleted = o.gcRecord != null; r.ReloadObject(o); }
             foreach (var o in r.identityMap.Values.SelectMany(m => m.Values).ToList()) foreach (var c in o.collections.Values) c.items = null;
             r.explicitTransaction = false;
