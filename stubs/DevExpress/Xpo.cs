@@ -690,7 +690,12 @@ namespace DevExpress.Xpo
         object ICollection.SyncRoot => this;
 
         // IBindingList
-        object IBindingList.AddNew() => classInfo.CreateNewObject(session);
+        object IBindingList.AddNew()
+        {
+            var o = classInfo.CreateNewObject(session);
+            BaseAdd(o);
+            return o;
+        }
         void IBindingList.AddIndex(PropertyDescriptor property) { }
         void IBindingList.ApplySort(PropertyDescriptor property, ListSortDirection direction) =>
             Sorting = new SortingCollection(new SortProperty(property.Name, direction == ListSortDirection.Ascending ? SortingDirection.Ascending : SortingDirection.Descending));
