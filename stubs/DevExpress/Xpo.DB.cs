@@ -90,6 +90,9 @@ namespace DevExpress.Xpo.DB
         int ExecuteNonQuery(string sql, QueryParameterCollection parameters);
         object ExecuteScalar(string sql, QueryParameterCollection parameters);
         SelectedData ExecuteSproc(string name, OperandValue[] parameters);
+        /// <summary>COUNT/MAX/MIN/SUM/AVG of a column (null column: COUNT(*)) over the rows where each
+        /// equals-column matches and notNullColumn, when given, is NULL.</summary>
+        object SelectAggregate(string table, string function, string column, IList<KeyValuePair<string, object>> equals, string nullColumn);
     }
 
     public enum ModificationKind { Insert, Update, Delete }
@@ -338,6 +341,25 @@ namespace DevExpress.Xpo.DB
             return " WHERE " + string.Join(" AND ", parts);
         }
 
+        public object SelectAggregate(string table, string function, string column, IList<KeyValuePair<string, object>> equals, string nullColumn)
+        {
+            var args = new List<object>();
+            var where = new List<string>();
+            if (nullColumn != null) where.Add(Q(nullColumn) + " IS NULL");
+            foreach (var e in equals)
+            {
+                where.Add(Q(e.Key) + " = @p" + args.Count.ToString(CultureInfo.InvariantCulture));
+                args.Add(e.Value);
+            }
+            var sql = "SELECT " + function + "(" + (column == null ? "*" : Q(column)) + ") FROM " + Q(table) + (where.Count > 0 ? " WHERE " + string.Join(" AND ", where) : "");
+            using (var c = Open())
+            using (var cmd = Command(c, null, sql, args))
+            {
+                var v = cmd.ExecuteScalar();
+                return v is DBNull ? null : v;
+            }
+        }
+
         public SelectedData ExecuteQuery(string sql, QueryParameterCollection parameters)
         {
             using (var c = Open())
@@ -495,6 +517,32 @@ namespace DevExpress.Xpo.DB
 
         static bool Matches(Dictionary<string, object> row, ModificationStatement st) =>
             st.Where.All(w => Data.Filtering.Helpers.EvalHelpers.AreEqual(Get(row, w.Key), w.Value));
+
+        public object SelectAggregate(string table, string function, string column, IList<KeyValuePair<string, object>> equals, string nullColumn)
+        {
+            List<object> values;
+            lock (sync)
+            {
+                if (!tables.TryGetValue(table, out var t)) values = new List<object>();
+                else
+                    values = t.Rows.Where(r => (nullColumn == null || Get(r, nullColumn) == null) &&
+                                               equals.All(e => Data.Filtering.Helpers.EvalHelpers.AreEqual(Get(r, e.Key), e.Value)))
+                                   .Select(r => column == null ? (object)1 : Get(r, column)).ToList();
+            }
+            if (function == "COUNT") return column == null ? values.Count : values.Count(v => v != null);
+            var present = values.Where(v => v != null).ToList();
+            if (present.Count == 0) return null;
+            switch (function)
+            {
+                case "MAX": return present.Aggregate((a, b) => Data.Filtering.Helpers.EvalHelpers.Compare(b, a) > 0 ? b : a);
+                case "MIN": return present.Aggregate((a, b) => Data.Filtering.Helpers.EvalHelpers.Compare(b, a) < 0 ? b : a);
+                case "SUM": return present.Aggregate((a, b) => Data.Filtering.Helpers.CriteriaEvaluator.Binary(Data.Filtering.BinaryOperatorType.Plus, a, b));
+                case "AVG":
+                    if (present.Any(v => v is double || v is float)) return present.Average(v => Convert.ToDouble(v));
+                    return present.Average(v => Convert.ToDecimal(v));
+            }
+            throw new NotSupportedException(function);
+        }
 
         static bool IsGetDate(string sql) =>
             System.Text.RegularExpressions.Regex.IsMatch(sql ?? "", @"^\s*select\s+getdate\s*\(\s*\)\s*;?\s*$", System.Text.RegularExpressions.RegexOptions.IgnoreCase);

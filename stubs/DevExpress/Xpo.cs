@@ -2156,11 +2156,88 @@ namespace DevExpress.Xpo
 
         public object Evaluate(XPClassInfo classInfo, CriteriaOperator expression, CriteriaOperator criteria, PersistentCriteriaEvaluationBehavior behavior)
         {
+            if (behavior == PersistentCriteriaEvaluationBehavior.BeforeTransaction && TryEvaluateInStore(classInfo, expression, criteria, out var stored))
+                return stored;
             var objs = LoadQuery(classInfo, criteria, false, behavior);
             var prev = currentEvaluating;
             currentEvaluating = this;
             try { return CriteriaEvaluator.EvaluateOverSet(expression, objs); }
             finally { currentEvaluating = prev; }
+        }
+
+        // "Max(SerialNo)", "Count()" ... over one table with no or simple "Column = value" criteria:
+        // the store works it out from the stored rows, without loading the objects
+        bool TryEvaluateInStore(XPClassInfo ci, CriteriaOperator expression, CriteriaOperator criteria, out object result)
+        {
+            result = null;
+            if (!(expression is AggregateOperand ag) || !ag.IsTopLevel || !ReferenceEquals(ag.Condition, null)) return false;
+            string function;
+            switch (ag.AggregateType)
+            {
+                case Aggregate.Count: function = "COUNT"; break;
+                case Aggregate.Max: function = "MAX"; break;
+                case Aggregate.Min: function = "MIN"; break;
+                case Aggregate.Sum: function = "SUM"; break;
+                case Aggregate.Avg: function = "AVG"; break;
+                default: return false;
+            }
+            if (!ci.IsPersistent || ci.TableChain.Count != 1 || ci.KeyProperty == null || ci.KeyProperty.IsStruct) return false;
+            var dl = DL;
+            if (dl.HasObjectType(ci.TableChain[0])) return false;
+            var cols = dl.Columns(ci);
+            string column = null;
+            if (function != "COUNT" || !ReferenceEquals(ag.AggregatedExpression, null))
+            {
+                if (!(ag.AggregatedExpression is OperandProperty p)) return false;
+                var m = ci.FindMember(p.PropertyName);
+                var spec = cols.FirstOrDefault(c => c.Member == m && (c.Kind == ColumnKind.Value || c.Kind == ColumnKind.Key));
+                if (spec == null || m.Converter != null) return false;
+                var t = Nullable.GetUnderlyingType(m.MemberType) ?? m.MemberType;
+                bool numeric = t == typeof(int) || t == typeof(long) || t == typeof(short) || t == typeof(byte) || t == typeof(decimal) || t == typeof(double) || t == typeof(float);
+                if (!numeric && !(t == typeof(DateTime) && (function == "MAX" || function == "MIN"))) return false;
+                if (t == typeof(DateTime)) return false; // unset dates are stored as NULL: leave dates to the objects
+                column = spec.Name;
+            }
+            var equals = new List<KeyValuePair<string, object>>();
+            if (!CollectEquals(ci, cols, criteria, equals)) return false;
+            dl.EnsureClass(ci);
+            var gc = cols.FirstOrDefault(c => c.Kind == ColumnKind.GCRecord)?.Name;
+            result = Store.SelectAggregate(ci.TableName, function, column, equals, gc);
+            if (result != null && function == "COUNT") result = Convert.ToInt32(result);
+            return true;
+        }
+
+        bool CollectEquals(XPClassInfo ci, List<ColumnSpec> cols, CriteriaOperator criteria, List<KeyValuePair<string, object>> equals)
+        {
+            switch (criteria)
+            {
+                case null: return true;
+                case GroupOperator g when g.OperatorType == GroupOperatorType.And:
+                    return g.Operands.All(o => CollectEquals(ci, cols, o, equals));
+                case BinaryOperator b when b.OperatorType == BinaryOperatorType.Equal && b.LeftOperand is OperandProperty p && b.RightOperand is OperandValue v && !(v is OperandParameter):
+                    {
+                        var m = ci.FindMember(p.PropertyName);
+                        var spec = cols.FirstOrDefault(c => c.Member == m && c.Kind != ColumnKind.StructField);
+                        if (spec == null || m.Converter != null) return false;
+                        object value = v.Value;
+                        if (value == null || value is DBNull) return false;
+                        if (spec.Kind == ColumnKind.Reference)
+                        {
+                            var rk = m.ReferenceType.TableMapRoot.KeyProperty ?? m.ReferenceType.KeyProperty;
+                            if (rk == null) return false;
+                            try { value = XPMemberInfo.ConvertTo(value is PersistentBase pb ? GetKeyValue(pb) : value, rk.MemberType); } catch (Exception) { return false; }
+                        }
+                        else
+                        {
+                            var t = Nullable.GetUnderlyingType(m.MemberType) ?? m.MemberType;
+                            if (t == typeof(string) || t == typeof(DateTime) || t == typeof(TimeSpan) || t == typeof(bool)) return false; // collation, NULL dates: leave to the objects
+                            try { value = ToStorage(m, XPMemberInfo.ConvertTo(value, m.MemberType)); } catch (Exception) { return false; }
+                        }
+                        equals.Add(new KeyValuePair<string, object>(spec.Name, value));
+                        return true;
+                    }
+            }
+            return false;
         }
 
         public object EvaluateInTransaction(Type objectType, CriteriaOperator expression, CriteriaOperator criteria) =>
