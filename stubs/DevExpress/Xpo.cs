@@ -1404,13 +1404,10 @@ namespace DevExpress.Xpo
 
         internal void MarkModified(PersistentBase o)
         {
+            // a plain Session outside a transaction remembers them too: Save() of one writes it
             if (o.IsLoading || o.isDeleted || newSet.Contains(o) || modifiedSet.Contains(o)) return;
-            if (!InTransaction && !TrackAlways) return;
             modified.Add(o); modifiedSet.Add(o);
         }
-
-        // a plain Session outside a transaction still remembers changed objects so that Save() of one saves it
-        bool TrackAlways => true;
 
         // ---------------------------------------------------------------- transactions
         protected virtual bool AlwaysInTransaction => false;
