@@ -310,6 +310,7 @@ namespace DevExpress.Xpo
             if (IsLoading) { propertyValueHolder = newValue; return true; }
             var oldValue = propertyValueHolder;
             if (ValuesEqual(oldValue, newValue)) return false;
+            session.Root.BeforeChange(this);
             propertyValueHolder = newValue;
             AfterSet(propertyName, oldValue, newValue);
             return true;
@@ -322,6 +323,7 @@ namespace DevExpress.Xpo
             values.TryGetValue(propertyName, out var oldValue);
             if (IsLoading) { values[propertyName] = newValue; return true; }
             if (ValuesEqual(oldValue, newValue)) return false;
+            session.Root.BeforeChange(this);
             values[propertyName] = newValue;
             AfterSet(propertyName, oldValue, newValue);
             return true;
@@ -688,7 +690,12 @@ namespace DevExpress.Xpo
         object ICollection.SyncRoot => this;
 
         // IBindingList
-        object IBindingList.AddNew() => classInfo.CreateNewObject(session);
+        object IBindingList.AddNew()
+        {
+            var o = classInfo.CreateNewObject(session);
+            BaseAdd(o);
+            return o;
+        }
         void IBindingList.AddIndex(PropertyDescriptor property) { }
         void IBindingList.ApplySort(PropertyDescriptor property, ListSortDirection direction) =>
             Sorting = new SortingCollection(new SortProperty(property.Name, direction == ListSortDirection.Ascending ? SortingDirection.Ascending : SortingDirection.Descending));
@@ -1322,8 +1329,71 @@ namespace DevExpress.Xpo
         public ICollection GetLoadedObjects(XPClassInfo classInfo) =>
             Root.MapFor(classInfo).Values.Where(o => classInfo.ClassType.IsInstanceOfType(o)).ToList();
 
+        // ---------------------------------------------------------------- nested units of work (undo scopes)
+        readonly List<NestedUnitOfWork> scopes = new List<NestedUnitOfWork>();
+        NestedUnitOfWork ActiveScope => scopes.Count > 0 ? scopes[scopes.Count - 1] : null;
+
+        internal void OpenScope(NestedUnitOfWork scope)
+        {
+            scopes.Add(scope);
+            scope.linksAtStart = links.ToList();
+        }
+
+        internal void BeforeChange(PersistentBase o)
+        {
+            var scope = ActiveScope;
+            if (scope == null || scope.snapshots.ContainsKey(o) || scope.created.Contains(o)) return;
+            var st = new NestedUnitOfWork.ObjectState
+            {
+                Values = new Dictionary<string, object>(o.values),
+                GCRecord = o.gcRecord,
+                IsDeleted = o.isDeleted,
+                WasModified = modifiedSet.Contains(o),
+                WasDeleted = deleted.Contains(o)
+            };
+            for (var t = o.GetType(); t != null && t != typeof(PersistentBase); t = t.BaseType)
+                foreach (var f in t.GetFields(System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.DeclaredOnly))
+                    if (!f.IsInitOnly && !typeof(XPBaseCollection).IsAssignableFrom(f.FieldType))
+                        st.Fields.Add(new KeyValuePair<System.Reflection.FieldInfo, object>(f, f.GetValue(o)));
+            scope.snapshots[o] = st;
+        }
+
+        internal void CloseScope(NestedUnitOfWork scope, bool undo)
+        {
+            if (!scopes.Remove(scope)) return;
+            if (undo)
+            {
+                foreach (var o in scope.created)
+                {
+                    if (newSet.Remove(o)) newObjects.Remove(o);
+                    if (modifiedSet.Remove(o)) modified.Remove(o);
+                    deleted.Remove(o);
+                    o.isDeleted = true;
+                }
+                foreach (var kv in scope.snapshots)
+                {
+                    var o = kv.Key; var st = kv.Value;
+                    foreach (var f in st.Fields) f.Key.SetValue(o, f.Value);
+                    o.values.Clear();
+                    foreach (var v in st.Values) o.values[v.Key] = v.Value;
+                    o.gcRecord = st.GCRecord;
+                    o.isDeleted = st.IsDeleted;
+                    if (!st.WasModified && modifiedSet.Remove(o)) modified.Remove(o);
+                    if (!st.WasDeleted) deleted.Remove(o);
+                }
+                links.Clear();
+                links.AddRange((List<LinkChange>)scope.linksAtStart);
+                // collections are worked out again from the restored objects
+                foreach (var o in identityMap.Values.SelectMany(m => m.Values).Concat(newObjects).ToList())
+                    foreach (var c in o.collections.Values) c.items = null;
+            }
+            scope.snapshots.Clear();
+            scope.created.Clear();
+        }
+
         internal void RegisterNew(PersistentBase o)
         {
+            ActiveScope?.created.Add(o);
             newObjects.Add(o);
             newSet.Add(o);
             var km = o.ClassInfo.KeyProperty;
@@ -1334,13 +1404,10 @@ namespace DevExpress.Xpo
 
         internal void MarkModified(PersistentBase o)
         {
+            // a plain Session outside a transaction remembers them too: Save() of one writes it
             if (o.IsLoading || o.isDeleted || newSet.Contains(o) || modifiedSet.Contains(o)) return;
-            if (!InTransaction && !TrackAlways) return;
             modified.Add(o); modifiedSet.Add(o);
         }
-
-        // a plain Session outside a transaction still remembers changed objects so that Save() of one saves it
-        bool TrackAlways => true;
 
         // ---------------------------------------------------------------- transactions
         protected virtual bool AlwaysInTransaction => false;
@@ -1368,6 +1435,7 @@ namespace DevExpress.Xpo
             foreach (var o in r.newObjects) { o.isDeleted = true; var k = NormKey(GetKeyValue(o)); if (k != null) r.MapFor(o.ClassInfo).Remove(k); }
             var toReload = r.modified.Concat(r.deleted).Distinct().ToList();
             r.newObjects.Clear(); r.newSet.Clear(); r.modified.Clear(); r.modifiedSet.Clear(); r.deleted.Clear(); r.links.Clear();
+            r.scopes.Clear();
             foreach (var o in toReload) { o.isDeleted = o.gcRecord != null; r.ReloadObject(o); }
             foreach (var o in r.identityMap.Values.SelectMany(m => m.Values).ToList()) foreach (var c in o.collections.Values) c.items = null;
             r.explicitTransaction = false;
@@ -1400,6 +1468,7 @@ namespace DevExpress.Xpo
         {
             if (!(theObject is PersistentBase o) || o.isDeleted) return;
             var r = Root;
+            r.BeforeChange(o);
             ObjectDeleting?.Invoke(this, new ObjectManipulationEventArgs(this, o));
             o.CallOnDeleting();
             var ci = o.ClassInfo;
@@ -2084,11 +2153,88 @@ namespace DevExpress.Xpo
 
         public object Evaluate(XPClassInfo classInfo, CriteriaOperator expression, CriteriaOperator criteria, PersistentCriteriaEvaluationBehavior behavior)
         {
+            if (behavior == PersistentCriteriaEvaluationBehavior.BeforeTransaction && TryEvaluateInStore(classInfo, expression, criteria, out var stored))
+                return stored;
             var objs = LoadQuery(classInfo, criteria, false, behavior);
             var prev = currentEvaluating;
             currentEvaluating = this;
             try { return CriteriaEvaluator.EvaluateOverSet(expression, objs); }
             finally { currentEvaluating = prev; }
+        }
+
+        // "Max(SerialNo)", "Count()" ... over one table with no or simple "Column = value" criteria:
+        // the store works it out from the stored rows, without loading the objects
+        bool TryEvaluateInStore(XPClassInfo ci, CriteriaOperator expression, CriteriaOperator criteria, out object result)
+        {
+            result = null;
+            if (!(expression is AggregateOperand ag) || !ag.IsTopLevel || !ReferenceEquals(ag.Condition, null)) return false;
+            string function;
+            switch (ag.AggregateType)
+            {
+                case Aggregate.Count: function = "COUNT"; break;
+                case Aggregate.Max: function = "MAX"; break;
+                case Aggregate.Min: function = "MIN"; break;
+                case Aggregate.Sum: function = "SUM"; break;
+                case Aggregate.Avg: function = "AVG"; break;
+                default: return false;
+            }
+            if (!ci.IsPersistent || ci.TableChain.Count != 1 || ci.KeyProperty == null || ci.KeyProperty.IsStruct) return false;
+            var dl = DL;
+            if (dl.HasObjectType(ci.TableChain[0])) return false;
+            var cols = dl.Columns(ci);
+            string column = null;
+            if (function != "COUNT" || !ReferenceEquals(ag.AggregatedExpression, null))
+            {
+                if (!(ag.AggregatedExpression is OperandProperty p)) return false;
+                var m = ci.FindMember(p.PropertyName);
+                var spec = cols.FirstOrDefault(c => c.Member == m && (c.Kind == ColumnKind.Value || c.Kind == ColumnKind.Key));
+                if (spec == null || m.Converter != null) return false;
+                var t = Nullable.GetUnderlyingType(m.MemberType) ?? m.MemberType;
+                bool numeric = t == typeof(int) || t == typeof(long) || t == typeof(short) || t == typeof(byte) || t == typeof(decimal) || t == typeof(double) || t == typeof(float);
+                if (!numeric && !(t == typeof(DateTime) && (function == "MAX" || function == "MIN"))) return false;
+                if (t == typeof(DateTime)) return false; // unset dates are stored as NULL: leave dates to the objects
+                column = spec.Name;
+            }
+            var equals = new List<KeyValuePair<string, object>>();
+            if (!CollectEquals(ci, cols, criteria, equals)) return false;
+            dl.EnsureClass(ci);
+            var gc = cols.FirstOrDefault(c => c.Kind == ColumnKind.GCRecord)?.Name;
+            result = Store.SelectAggregate(ci.TableName, function, column, equals, gc);
+            if (result != null && function == "COUNT") result = Convert.ToInt32(result);
+            return true;
+        }
+
+        bool CollectEquals(XPClassInfo ci, List<ColumnSpec> cols, CriteriaOperator criteria, List<KeyValuePair<string, object>> equals)
+        {
+            switch (criteria)
+            {
+                case null: return true;
+                case GroupOperator g when g.OperatorType == GroupOperatorType.And:
+                    return g.Operands.All(o => CollectEquals(ci, cols, o, equals));
+                case BinaryOperator b when b.OperatorType == BinaryOperatorType.Equal && b.LeftOperand is OperandProperty p && b.RightOperand is OperandValue v && !(v is OperandParameter):
+                    {
+                        var m = ci.FindMember(p.PropertyName);
+                        var spec = cols.FirstOrDefault(c => c.Member == m && c.Kind != ColumnKind.StructField);
+                        if (spec == null || m.Converter != null) return false;
+                        object value = v.Value;
+                        if (value == null || value is DBNull) return false;
+                        if (spec.Kind == ColumnKind.Reference)
+                        {
+                            var rk = m.ReferenceType.TableMapRoot.KeyProperty ?? m.ReferenceType.KeyProperty;
+                            if (rk == null) return false;
+                            try { value = XPMemberInfo.ConvertTo(value is PersistentBase pb ? GetKeyValue(pb) : value, rk.MemberType); } catch (Exception) { return false; }
+                        }
+                        else
+                        {
+                            var t = Nullable.GetUnderlyingType(m.MemberType) ?? m.MemberType;
+                            if (t == typeof(string) || t == typeof(DateTime) || t == typeof(TimeSpan) || t == typeof(bool)) return false; // collation, NULL dates: leave to the objects
+                            try { value = ToStorage(m, XPMemberInfo.ConvertTo(value, m.MemberType)); } catch (Exception) { return false; }
+                        }
+                        equals.Add(new KeyValuePair<string, object>(spec.Name, value));
+                        return true;
+                    }
+            }
+            return false;
         }
 
         public object EvaluateInTransaction(Type objectType, CriteriaOperator expression, CriteriaOperator criteria) =>
@@ -2129,12 +2275,26 @@ namespace DevExpress.Xpo
     /// <summary>A unit of work inside another: shares the parent's objects; its commit hands the changes to the parent, which writes them.</summary>
     public partial class NestedUnitOfWork : UnitOfWork
     {
-        public NestedUnitOfWork(Session parent) : base(parent) { }
+        // what changed while this unit of work was open, so that its rollback can undo it
+        internal sealed class ObjectState
+        {
+            public List<KeyValuePair<System.Reflection.FieldInfo, object>> Fields = new List<KeyValuePair<System.Reflection.FieldInfo, object>>();
+            public Dictionary<string, object> Values;
+            public int? GCRecord;
+            public bool IsDeleted, WasModified, WasDeleted;
+        }
+        internal readonly Dictionary<PersistentBase, ObjectState> snapshots = new Dictionary<PersistentBase, ObjectState>();
+        internal readonly List<PersistentBase> created = new List<PersistentBase>();
+        internal object linksAtStart;
+
+        public NestedUnitOfWork(Session parent) : base(parent) { Root.OpenScope(this); }
         public Session Parent => ParentSession;
-        public override void CommitChanges() { }
-        public override void CommitTransaction() { }
-        // the parent keeps the changes made through this unit of work (they share the objects)
-        public override void RollbackTransaction() { }
+        // the objects are the parent's: committing hands the changes over (the parent writes them)
+        public override void CommitChanges() => Root.CloseScope(this, false);
+        public override void CommitTransaction() => Root.CloseScope(this, false);
+        // undoes what was created, changed or deleted while this unit of work was open
+        public override void RollbackTransaction() => Root.CloseScope(this, true);
+        protected override void Dispose(bool disposing) { Root.CloseScope(this, false); base.Dispose(disposing); }
         public T GetNestedObject<T>(T obj) => obj;
         public object GetNestedObject(object obj) => obj;
         public T GetParentObject<T>(T obj) => obj;
