@@ -21,7 +21,7 @@ Public Class TestDatabase
         If onServer Then
             ConnectionString = "Data Source=" & ServerAddress() & ";Initial Catalog=T" & Guid.NewGuid().ToString("N") & ";User ID=test;Password=test"
         Else
-            ConnectionString = "XpoProvider=InMemoryDataStoreProvider"
+            ConnectionString = "XpoProvider=InMemoryDataStoreProvider;data source=" & Guid.NewGuid().ToString("N")
         End If
         DataLayer = XpoDefault.GetDataLayer(ConnectionString, AutoCreateOption.DatabaseAndSchema)
         ' As the program's first start does: the schema of every business class of the core.
