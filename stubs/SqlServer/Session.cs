@@ -372,6 +372,15 @@ namespace SqlServerStandIn
                 Tok.Done(w, Tok.DoneProc, (ok ? 0 : Tok.DoneError) | (InTransaction ? Tok.DoneInXact : 0), 0, 0);
                 return;
             }
+            if (bare.Equals("sp_prepare", StringComparison.OrdinalIgnoreCase) && pars.Count >= 3)
+            {
+                int handle = _nextHandle++;
+                _prepared[handle] = (pars[2].value as string ?? "", pars[1].value as string);
+                WriteReturnInt(w, pars[0].name, handle);
+                w.Byte(Tok.ReturnStatus); w.Int(0);
+                Tok.Done(w, Tok.DoneProc, 0, 0, 0);
+                return;
+            }
             if (bare.Equals("sp_unprepare", StringComparison.OrdinalIgnoreCase))
             {
                 w.Byte(Tok.ReturnStatus); w.Int(0);
