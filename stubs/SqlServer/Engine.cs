@@ -347,10 +347,12 @@ namespace SqlServerStandIn
                         return;
                     }
                 case "UPDATE":
-                    RunAndSend(t, ctx, 0xC5);
+                    RunAndSend(JoinedUpdate(t) ?? t, ctx, 0xC5);
                     return;
                 case "DELETE":
                     {
+                        var joined = JoinedDelete(t);
+                        if (joined != null) { RunAndSend(joined, ctx, 0xC4); return; }
                         var toks = new List<Token>(t);
                         int p = 1;
                         if (T(1)?.Is("TOP") == true) p = T(2)?.Kind == TK.LParen ? 5 : 3;
@@ -435,6 +437,123 @@ namespace SqlServerStandIn
                     if (t[0].Kind == TK.LParen) { RunAndSend(t, ctx, 0xC1); return; }
                     throw new SqlError(102, "Incorrect syntax near '" + t[0].Text + "'.", 15);
             }
+        }
+
+        // ---------------------------------------------------------------- UPDATE/DELETE with T-SQL joins
+
+        sealed class FromItem { public List<Token> Ref = new List<Token>(); public List<Token> On; public string Name, Alias; }
+
+        /// <summary>Splits a FROM clause made of inner joins and commas; null if it holds outer joins or APPLY.</summary>
+        static List<FromItem> ParseFrom(List<Token> from)
+        {
+            var items = new List<FromItem>();
+            var cur = new FromItem();
+            List<Token> target = cur.Ref;
+            int depth = 0;
+            for (int i = 0; i < from.Count; i++)
+            {
+                var x = from[i];
+                if (x.Kind == TK.LParen) depth++;
+                if (x.Kind == TK.RParen) depth--;
+                if (depth == 0 && x.Kind == TK.Ident)
+                {
+                    if (x.Is("LEFT") || x.Is("RIGHT") || x.Is("FULL") || x.Is("OUTER") || x.Is("APPLY")) return null;
+                    if (x.Is("INNER") || x.Is("CROSS")) continue;
+                    if (x.Is("JOIN")) { items.Add(cur); cur = new FromItem(); target = cur.Ref; continue; }
+                    if (x.Is("ON")) { cur.On = new List<Token>(); target = cur.On; continue; }
+                }
+                if (depth == 0 && x.Kind == TK.Comma) { items.Add(cur); cur = new FromItem(); target = cur.Ref; continue; }
+                target.Add(x);
+            }
+            items.Add(cur);
+            foreach (var it in items)
+            {
+                var r = it.Ref.Where(k => !k.Is("AS")).ToList();
+                // hints like WITH (NOLOCK) are dropped later by the rewriter
+                int w = r.FindIndex(k => k.Is("WITH"));
+                if (w >= 0) r = r.Take(w).ToList();
+                if (r.Count == 0) return null;
+                if (r[0].Kind == TK.LParen) { it.Alias = r[r.Count - 1].IsName ? r[r.Count - 1].Text : null; continue; }
+                int q = 0; it.Name = ReadName(r, ref q);
+                if (q < r.Count && r[q].IsName) it.Alias = r[q].Text;
+            }
+            return items;
+        }
+
+        static bool Matches(FromItem it, string target) =>
+            (it.Alias != null && it.Alias.Equals(target, StringComparison.OrdinalIgnoreCase)) || (it.Alias == null && it.Name != null && it.Name.Equals(target, StringComparison.OrdinalIgnoreCase))
+            || (it.Name != null && it.Name.Equals(target, StringComparison.OrdinalIgnoreCase));
+
+        static List<Token> Words(string sql) => Lexer.Tokenize(sql);
+
+        /// <summary>UPDATE x SET ... FROM T x JOIN U ON ... WHERE ...  ->  UPDATE T AS x SET ... FROM U WHERE (on) AND (where).</summary>
+        List<Token> JoinedUpdate(List<Token> t)
+        {
+            int set = IndexAtDepth0(t, x => x.Is("SET"));
+            if (set < 2) return null;
+            int p = 1;
+            if (t[p].Is("TOP")) return null;
+            string target = ReadName(t, ref p);
+            if (target == null || p != set) return null;
+            int from = IndexAtDepth0(t, x => x.Is("FROM"), set);
+            if (from < 0) return null;
+            int where = IndexAtDepth0(t, x => x.Is("WHERE") || x.Is("OPTION"), from);
+            var fromToks = t.Skip(from + 1).Take((where < 0 ? t.Count : where) - from - 1).ToList();
+            var items = ParseFrom(fromToks);
+            if (items == null) return null;
+            var tgt = items.FirstOrDefault(it => Matches(it, target));
+            if (tgt == null || tgt.Name == null) return null;
+            var res = new List<Token> { t[0] };
+            res.Add(new Token(TK.QIdent, tgt.Name));
+            if (tgt.Alias != null) { res.Add(new Token(TK.Ident, "AS")); res.Add(new Token(TK.QIdent, tgt.Alias)); }
+            res.AddRange(t.Skip(set).Take(from - set));
+            var others = items.Where(it => it != tgt).ToList();
+            var conds = new List<List<Token>>();
+            if (others.Count > 0)
+            {
+                res.Add(new Token(TK.Ident, "FROM"));
+                for (int i = 0; i < others.Count; i++)
+                {
+                    if (i > 0) res.Add(new Token(TK.Comma, ","));
+                    res.AddRange(others[i].Ref);
+                }
+            }
+            foreach (var it in items) if (it.On != null && it.On.Count > 0) conds.Add(it.On);
+            if (where >= 0 && t[where].Is("WHERE")) conds.Add(t.Skip(where + 1).ToList());
+            if (conds.Count > 0)
+            {
+                res.Add(new Token(TK.Ident, "WHERE"));
+                for (int i = 0; i < conds.Count; i++)
+                {
+                    if (i > 0) res.Add(new Token(TK.Ident, "AND"));
+                    res.Add(new Token(TK.LParen, "(")); res.AddRange(conds[i]); res.Add(new Token(TK.RParen, ")"));
+                }
+            }
+            return res;
+        }
+
+        /// <summary>DELETE [FROM] x FROM T x JOIN ... WHERE ...  ->  DELETE FROM T WHERE rowid IN (SELECT x.rowid FROM T x JOIN ... WHERE ...).</summary>
+        List<Token> JoinedDelete(List<Token> t)
+        {
+            int p = 1;
+            if (T(t, p)?.Is("TOP") == true) return null;
+            if (T(t, p)?.Is("FROM") == true) p++;
+            string target = ReadName(t, ref p);
+            if (target == null || T(t, p)?.Is("FROM") != true) return null;
+            int from = p;
+            int where = IndexAtDepth0(t, x => x.Is("WHERE") || x.Is("OPTION"), from);
+            var fromToks = t.Skip(from + 1).Take((where < 0 ? t.Count : where) - from - 1).ToList();
+            var items = ParseFrom(fromToks);
+            FromItem tgt = items?.FirstOrDefault(it => Matches(it, target));
+            string table = tgt?.Name ?? target;
+            string refName = tgt?.Alias ?? table;
+            var res = Words("DELETE FROM");
+            res.Add(new Token(TK.QIdent, table));
+            res.AddRange(Words("WHERE rowid IN (SELECT"));
+            res.Add(new Token(TK.QIdent, refName)); res.Add(new Token(TK.Dot, ".")); res.Add(new Token(TK.Ident, "rowid"));
+            res.AddRange(t.Skip(from));
+            res.Add(new Token(TK.RParen, ")"));
+            return res;
         }
 
         // ---------------------------------------------------------------- date columns
