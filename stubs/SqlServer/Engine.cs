@@ -1086,6 +1086,7 @@ namespace SqlServerStandIn
             if (m.StartsWith("Conversion failed when converting from a character string to uniqueidentifier")) return new SqlError(8169, m, 16, 2);
             if (m.StartsWith("Error converting data type")) return new SqlError(8114, m, 16, 5);
             if (m.StartsWith("Invalid length parameter")) return new SqlError(537, m, 16, 1);
+            if (m.StartsWith("Divide by zero")) return new SqlError(8134, m, 16, 1);
             if (m.Contains("is not a recognized")) return new SqlError(155, m, 15, 1);
             return new SqlError(50000, m, 16, 1);
         }

@@ -28,6 +28,8 @@ namespace SqlServerStandIn
             F("newid", a => Conv.GuidText(Guid.NewGuid()));
             F("tsql_add", a => Add(a[0], a[1]), true);
             F("tsql_sub", a => Sub(a[0], a[1]), true);
+            F("tsql_div", a => Div(a[0], a[1], false), true);
+            F("tsql_mod", a => Div(a[0], a[1], true), true);
             F("tsql_convert", a => Convert(a[0] as string, a[1], a.Length > 2 ? a[2] : null), true);
             F("dateadd", a => DateAdd(a[0] as string, a[1], a[2]), true);
             F("datediff", a => DateDiff(a[0] as string, a[1], a[2]), true);
@@ -172,6 +174,21 @@ namespace SqlServerStandIn
             IsNumeric(a, out double x, out bool xi); IsNumeric(b, out double y, out bool yi);
             if (xi && yi) return (long)x - (long)y;
             return x - y;
+        }
+
+        /// <summary>T-SQL '/' and '%': integer division for integers, error 8134 for a zero divisor.</summary>
+        static object Div(object a, object b, bool mod)
+        {
+            if (a == null || b == null) return null;
+            IsNumeric(a, out double x, out bool xi); IsNumeric(b, out double y, out bool yi);
+            if (y == 0) throw new SqliteException("Divide by zero error encountered.", 1);
+            if (xi && yi)
+            {
+                long lx = (long)x, ly = (long)y;
+                if (ly == -1 && lx == long.MinValue) return mod ? 0L : lx;
+                return mod ? lx % ly : lx / ly;
+            }
+            return mod ? x % y : x / y;
         }
 
         static string Left(string s, int n) => n <= 0 ? "" : n >= s.Length ? s : s.Substring(0, n);

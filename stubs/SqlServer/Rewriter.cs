@@ -524,13 +524,47 @@ namespace SqlServerStandIn
                 cur.Add(n);
             }
             terms.Add(cur);
-            if (ops.Count == 0) return seg;
+            for (int k = 0; k < terms.Count; k++) terms[k] = FoldMul(terms[k]);
+            if (ops.Count == 0) return terms[0];
             List<Node> acc = terms[0];
             for (int k = 0; k < ops.Count; k++)
             {
                 var kids = new List<Node>(acc) { Comma() };
                 kids.AddRange(terms[k + 1]);
                 acc = new List<Node> { Node.Tok(new Token(TK.Ident, ops[k] == "+" ? "tsql_add" : "tsql_sub")), Node.Group(kids) };
+            }
+            return acc;
+        }
+
+        /// <summary>Division and modulo become tsql_div / tsql_mod (SQL Server's divide-by-zero error 8134), left to right with '*'.</summary>
+        static List<Node> FoldMul(List<Node> term)
+        {
+            var operands = new List<List<Node>>();
+            var ops = new List<string>();
+            var cur = new List<Node>();
+            foreach (var n in term)
+            {
+                if (n.T != null && !n.Raw && n.T.Kind == TK.Op && (n.T.Text == "*" || n.T.Text == "/" || n.T.Text == "%") && cur.Count > 0 && IsOperandEnd(cur[cur.Count - 1]))
+                {
+                    operands.Add(cur); ops.Add(n.T.Text); cur = new List<Node>();
+                    continue;
+                }
+                cur.Add(n);
+            }
+            operands.Add(cur);
+            if (!ops.Any(o => o == "/" || o == "%") || operands.Any(o => o.Count == 0)) return term;
+            var acc = operands[0];
+            for (int k = 0; k < ops.Count; k++)
+            {
+                if (ops[k] == "*")
+                {
+                    acc = new List<Node>(acc) { Node.Tok(new Token(TK.Op, "*")) };
+                    acc.AddRange(operands[k + 1]);
+                    continue;
+                }
+                var kids = new List<Node>(acc) { Comma() };
+                kids.AddRange(operands[k + 1]);
+                acc = new List<Node> { Node.Tok(new Token(TK.Ident, ops[k] == "/" ? "tsql_div" : "tsql_mod")), Node.Group(kids) };
             }
             return acc;
         }
