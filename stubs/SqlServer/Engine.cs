@@ -556,6 +556,126 @@ namespace SqlServerStandIn
             return res;
         }
 
+        // ---------------------------------------------------------------- declared types of aggregates
+
+        Dictionary<string, Dictionary<string, string>> _colTypes;
+        long _colTypesVersion = -1;
+        string _colTypesDb;
+
+        /// <summary>Declared type of every column, per table (cached per schema version).</summary>
+        Dictionary<string, Dictionary<string, string>> ColumnTypes()
+        {
+            long version = SchemaVersion();
+            if (_colTypes != null && version == _colTypesVersion && _colTypesDb == _db) return _colTypes;
+            var map = new Dictionary<string, Dictionary<string, string>>(StringComparer.OrdinalIgnoreCase);
+            int rc = raw.sqlite3_prepare_v2(_h, "SELECT m.name, p.name, p.type FROM main.sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type IN ('table','view')", out sqlite3_stmt st);
+            if (rc == raw.SQLITE_OK)
+                using (st)
+                    while (raw.sqlite3_step(st) == raw.SQLITE_ROW)
+                    {
+                        string t = raw.sqlite3_column_text(st, 0).utf8_to_string(), c = raw.sqlite3_column_text(st, 1).utf8_to_string(), ty = raw.sqlite3_column_text(st, 2).utf8_to_string();
+                        if (t == null || c == null) continue;
+                        if (!map.TryGetValue(t, out var cols)) map[t] = cols = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
+                        cols[c] = ty;
+                    }
+            _colTypes = map; _colTypesVersion = version; _colTypesDb = _db;
+            return map;
+        }
+
+        long SchemaVersion()
+        {
+            long version = -1;
+            int rc = raw.sqlite3_prepare_v2(_h, "PRAGMA schema_version", out sqlite3_stmt st);
+            if (rc == raw.SQLITE_OK) using (st) if (raw.sqlite3_step(st) == raw.SQLITE_ROW) version = raw.sqlite3_column_int64(st, 0);
+            return version;
+        }
+
+        /// <summary>
+        /// For SELECT items such as SUM(Amount), ISNULL(MAX(SerialNo), 0) or ISNULL(SUM(ISNULL(x, 0)), 0), the declared
+        /// type of the column underneath, so that sums of money come back as money as SQL Server returns them.
+        /// </summary>
+        string[] AggregateTypeHints(List<Token> t)
+        {
+            int p = 1;
+            if (T(t, p)?.Is("DISTINCT") == true || T(t, p)?.Is("ALL") == true) p++;
+            if (T(t, p)?.Is("TOP") == true) { p += T(t, p + 1)?.Kind == TK.LParen ? 1 + (t.FindIndex(p + 1, x => x.Kind == TK.RParen) - p) : 2; if (T(t, p)?.Is("PERCENT") == true) p++; }
+            int from = IndexAtDepth0(t, x => x.Is("FROM") || x.Is("WHERE") || x.Is("GROUP") || x.Is("ORDER") || x.Is("UNION") || x.Is("INTO"), p);
+            var items = SplitTopCommas(t.Skip(p).Take((from < 0 ? t.Count : from) - p).ToList());
+            if (items.Any(it => it.Any(x => x.IsOp("*")) && it.Count <= 3 && !it.Any(x => x.Kind == TK.LParen))) return null; // * expands to several columns
+            if (from < 0 || !t[from].Is("FROM")) return null;
+            // tables named in the FROM clause (with their aliases)
+            var map = ColumnTypes();
+            var tables = new List<(string name, string alias)>();
+            int end = IndexAtDepth0(t, x => x.Is("WHERE") || x.Is("GROUP") || x.Is("ORDER") || x.Is("UNION") || x.Is("HAVING"), from + 1);
+            var fromToks = t.Skip(from + 1).Take((end < 0 ? t.Count : end) - from - 1).ToList();
+            for (int i = 0; i < fromToks.Count; i++)
+            {
+                if (!fromToks[i].IsName || (i > 0 && fromToks[i - 1].Kind == TK.Dot)) continue;
+                int q = i; string name = ReadName(fromToks, ref q);
+                if (name == null || !map.ContainsKey(name)) { i = q - 1; continue; }
+                if (q < fromToks.Count && fromToks[q].Is("AS")) q++;
+                string alias = q < fromToks.Count && fromToks[q].IsName && !Rewriter.Keywords.Contains(fromToks[q].Text) ? fromToks[q].Text : null;
+                tables.Add((name, alias));
+                i = q - 1;
+            }
+            if (tables.Count == 0) return null;
+            string ColumnDecl(List<Token> e)
+            {
+                // a or x.a
+                if (e.Count == 1 && e[0].IsName) { foreach (var tb in tables) if (map[tb.name].TryGetValue(e[0].Text, out var d)) return d; return null; }
+                if (e.Count == 3 && e[0].IsName && e[1].Kind == TK.Dot && e[2].IsName)
+                {
+                    foreach (var tb in tables)
+                        if ((tb.alias ?? tb.name).Equals(e[0].Text, StringComparison.OrdinalIgnoreCase) || tb.name.Equals(e[0].Text, StringComparison.OrdinalIgnoreCase))
+                            if (map[tb.name].TryGetValue(e[2].Text, out var d)) return d;
+                    return null;
+                }
+                return null;
+            }
+            string TypeOf(List<Token> e)
+            {
+                if (e.Count >= 3 && e[0].Kind == TK.Ident && e[1].Kind == TK.LParen && e[e.Count - 1].Kind == TK.RParen)
+                {
+                    var args = SplitTopCommas(e.Skip(2).Take(e.Count - 3).ToList());
+                    string f = e[0].Upper;
+                    if ((f == "SUM" || f == "MIN" || f == "MAX" || f == "AVG") && args.Count == 1)
+                    {
+                        var inner = args[0].Count > 0 && args[0][0].Is("DISTINCT") ? args[0].Skip(1).ToList() : args[0];
+                        string d = TypeOf(inner);
+                        if (d == null) return null;
+                        string b = d.Split('(', ' ')[0].ToUpperInvariant();
+                        if ((f == "SUM" || f == "AVG") && (b == "TINYINT" || b == "SMALLINT" || b == "BIT")) return "INT";
+                        if ((f == "SUM" || f == "AVG") && (b == "DATETIME" || b.Contains("CHAR") || b.Contains("TEXT") || b == "UNIQUEIDENTIFIER")) return null;
+                        return d;
+                    }
+                    if ((f == "ISNULL" || f == "COALESCE") && args.Count >= 2)
+                    {
+                        string d = TypeOf(args[0]);
+                        if (d == null) return null;
+                        var alt = args[1];
+                        bool numericAlt = alt.Count == 1 && alt[0].Kind == TK.Num || alt.Count == 2 && alt[0].IsOp("-") && alt[1].Kind == TK.Num;
+                        string b = d.Split('(', ' ')[0].ToUpperInvariant();
+                        bool numericType = b.Contains("INT") || b == "MONEY" || b == "SMALLMONEY" || b == "DECIMAL" || b == "NUMERIC" || b == "FLOAT" || b == "REAL" || b == "BIT";
+                        return numericAlt && numericType ? d : null;
+                    }
+                    return null;
+                }
+                return ColumnDecl(e);
+            }
+            var hints = new string[items.Count];
+            for (int i = 0; i < items.Count; i++)
+            {
+                var it = items[i];
+                // drop "AS alias" / "alias"
+                int asPos = it.FindLastIndex(x => x.Is("AS"));
+                if (asPos > 0) it = it.Take(asPos).ToList();
+                else if (it.Count >= 2 && it[it.Count - 1].IsName && it[it.Count - 2].Kind == TK.RParen) it = it.Take(it.Count - 1).ToList();
+                if (it.Count == 0 || it[0].Kind != TK.Ident || !(it[0].Is("SUM") || it[0].Is("MIN") || it[0].Is("MAX") || it[0].Is("AVG") || it[0].Is("ISNULL") || it[0].Is("COALESCE"))) continue;
+                hints[i] = TypeOf(it);
+            }
+            return hints;
+        }
+
         // ---------------------------------------------------------------- date columns
 
         HashSet<string> _dateColumns;
@@ -591,9 +711,23 @@ namespace SqlServerStandIn
         {
             int lp = t.FindIndex(x => x.Kind == TK.LParen);
             int values = IndexAtDepth0(t, x => x.Is("VALUES"));
-            if (lp < 0 || values < 0 || lp > values) return;
-            int rp = t.FindIndex(lp, x => x.Kind == TK.RParen);
-            var cols = SplitTopCommas(t.Skip(lp + 1).Take(rp - lp - 1).ToList()).Select(c => c.Count > 0 ? c[c.Count - 1].Text : "").ToList();
+            if (lp < 0 || values < 0) return;
+            List<string> cols;
+            if (lp > values)
+            {
+                // no column list: the table's own column order
+                int q = 2; string table = ReadName(t, ref q);
+                cols = new List<string>();
+                if (table == null) return;
+                var rs = QuerySql("SELECT name FROM pragma_table_info(" + Lit(table) + ") ORDER BY cid", new Ctx { Params = new Dictionary<string, object>() }, out _);
+                if (rs == null) return;
+                foreach (var r in rs.Rows) cols.Add(r[0] as string ?? "");
+            }
+            else
+            {
+                int rp = t.FindIndex(lp, x => x.Kind == TK.RParen);
+                cols = SplitTopCommas(t.Skip(lp + 1).Take(rp - lp - 1).ToList()).Select(c => c.Count > 0 ? c[c.Count - 1].Text : "").ToList();
+            }
             int p = values + 1;
             while (p < t.Count && t[p].Kind == TK.LParen)
             {
@@ -622,7 +756,9 @@ namespace SqlServerStandIn
         {
             opt ??= Opts();
             var nodes = Rewriter.RewriteNodes(toks, opt);
-            var rs = Query(nodes, ctx, out long changes, opt.DateVars);
+            string[] hints = null;
+            try { if (toks.Count > 0 && toks[0].Is("SELECT")) hints = AggregateTypeHints(toks); } catch (Exception) { hints = null; }
+            var rs = Query(nodes, ctx, out long changes, opt.DateVars, hints);
             if (rs != null)
             {
                 SendResult(ctx.W, rs);
@@ -871,13 +1007,13 @@ namespace SqlServerStandIn
 
         // ---------------------------------------------------------------- running SQLite statements
 
-        ResultSet Query(List<Node> nodes, Ctx ctx, out long changes, HashSet<string> dateVars = null)
+        ResultSet Query(List<Node> nodes, Ctx ctx, out long changes, HashSet<string> dateVars = null, string[] typeHints = null)
         {
             string sql = Rewriter.Emit(nodes);
-            return QuerySql(sql, ctx, out changes, dateVars);
+            return QuerySql(sql, ctx, out changes, dateVars, typeHints);
         }
 
-        ResultSet QuerySql(string sql, Ctx ctx, out long changes, HashSet<string> dateVars = null)
+        ResultSet QuerySql(string sql, Ctx ctx, out long changes, HashSet<string> dateVars = null, string[] typeHints = null)
         {
             if (Environment.GetEnvironmentVariable("SQLSTANDIN_TRACE") == "1") Console.Error.WriteLine("sqlite: " + sql);
             changes = 0;
@@ -935,7 +1071,12 @@ namespace SqlServerStandIn
                     if (rc == raw.SQLITE_DONE) break;
                     throw new SqliteException(raw.sqlite3_errmsg(_h).utf8_to_string(), rc);
                 }
-                if (rs != null) TypeColumns(rs, decl);
+                if (rs != null)
+                {
+                    if (typeHints != null && typeHints.Length == decl.Length)
+                        for (int c = 0; c < decl.Length; c++) if (decl[c] == null && typeHints[c] != null) decl[c] = typeHints[c];
+                    TypeColumns(rs, decl);
+                }
                 else changes = raw.sqlite3_changes(_h);
                 return rs;
             }
