@@ -440,6 +440,20 @@ Public Class BIS_CYCLES
         dtResult = dtResult.AddDays(-dtResult.Day)
         Return dtResult
     End Function
+    ''' <summary>
+    ''' Whether the cycle's bills have been made, stored like BIS_READINGS.BillStatus. A new cycle
+    ''' starts with False; CreateBill is offered only for cycles where it is still False.
+    ''' </summary>
+    Dim _BillStatus As Boolean
+    <ImmediatePostData()> _
+    Public Property BillStatus() As Boolean
+        Get
+            Return _BillStatus
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue(Of Boolean)("BillStatus", _BillStatus, value)
+        End Set
+    End Property
     Private _tblAccount As FundAccountingSys.Module.tblAccount
     <ImmediatePostData(True)> _
     Public Property tblAccount() As FundAccountingSys.Module.tblAccount

@@ -44,4 +44,12 @@ Public NotInheritable Class BillingModule
         Me.RequiredModuleTypes.Add(GetType(DevExpress.ExpressApp.Reports.ReportsModule))
     End Sub
 
+    ''' <summary>
+    ''' Returns one updater, built with the given object space and database version.
+    ''' </summary>
+    Public Overrides Function GetModuleUpdaters(ByVal objectSpace As IObjectSpace, ByVal versionFromDB As Version) As IEnumerable(Of DevExpress.ExpressApp.Updating.ModuleUpdater)
+        Dim updater As DevExpress.ExpressApp.Updating.ModuleUpdater = New Updater(objectSpace, versionFromDB)
+        Return New DevExpress.ExpressApp.Updating.ModuleUpdater() {updater}
+    End Function
+
 End Class

@@ -13,8 +13,28 @@ Public Class Updater
     Public Sub New(ByVal objectSpace As IObjectSpace, ByVal currentDBVersion As Version)
         MyBase.New(objectSpace, currentDBVersion)
     End Sub
+    ''' <summary>
+    ''' Stores the layouts of the reports that REPORTS_ACTIONS_ViewController finds by Name and
+    ''' previews (the ReportsV2 one, CAccounts, is not among them). They are only in the object
+    ''' space until the caller commits it.
+    ''' </summary>
     Public Overrides Sub UpdateDatabaseAfterUpdateSchema()
         MyBase.UpdateDatabaseAfterUpdateSchema()
+        CreateReport("BILLS_REPORT")
+        CreateReport("Readings")
+        CreateReport("RVC2")
+        CreateReport("CustomerAgreements")
+        CreateReport("CustomerDebts")
+        CreateReport("AccountsTest")
+        CreateReport("CustomerDebits-Details")
+        CreateReport("CreditNoteReport")
+        CreateReport("DebitNoteReport")
+        CreateReport("Request_Report")
+        CreateReport("FundTransaction1")
+        CreateReport("InvoiceReport")
+        CreateReport("تقرير مطالبات - فاتورة")
+        CreateReport("تقرير مطالبات - إيراد 1")
+        CreateReport("تقرير مطالبات - إيراد 2")
     End Sub
     ''' <summary>
     ''' Always loads the layout from the embedded resource "Billing.&lt;reportName&gt;.repx", so a
