@@ -53,6 +53,12 @@ Public Class BIS_AGREEMENTS
                         MyBase.AGREEMENT_ID = 0
                     End If
                 End If
+            Case "AGREEMENT_ID"
+                ' AGREE_ID keeps the number given, so the MAX(AGREE_ID) above sees it for the
+                ' next agreement of the service type.
+                If Not (IsLoading Or IsSaving) Then
+                    AGREE_ID = MyBase.AGREEMENT_ID
+                End If
         End Select
     End Sub
 

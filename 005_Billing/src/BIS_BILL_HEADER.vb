@@ -29,14 +29,8 @@ Public Class BIS_BILL_HEADER
         MyBase.AfterConstruction()
         ' SerialNo runs across all bills regardless of service, unlike BILL_NO below.
         Me.SerialNo = CLng(1 + Session.Evaluate(GetType(BIS_BILL_HEADER), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()))
-        ' SERVICE_TYPE must already be set when this runs, because its Oid is read to build the
-        ' query. This raw SQL names the table and columns directly, so renaming the class or the
-        ' property breaks it without any XPO mapping catching it.
-        Dim lastbillno As Integer = CInt(Session.ExecuteQuery("SELECT MAX(BILL_NO) FROM BIS_BILL_HEADER WHERE SERVICE_TYPE = '" _
-                                                              & Me.SERVICE_TYPE.Oid.ToString & "'").ResultSet(0).Rows(0).Values(0))
-        ' Bill numbers restart per service. For example, if the service's highest BILL_NO is 41,
-        ' this bill gets 42.
-        Me.BILL_NO = 1 + lastbillno
+        ' BILL_NO is numbered per service, so it is given in OnChanged once SERVICE_TYPE is
+        ' chosen: a new bill has no service type yet at this point.
     End Sub
     Private _bIS_EDIT_READING_NOTE As BIS_EDIT_READING_NOTE
     Private fSerialNo As Long
@@ -453,6 +447,17 @@ Public Class BIS_BILL_HEADER
     Protected Overrides Sub OnChanged(propertyName As String, oldValue As Object, newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
         Select Case propertyName
+            Case "SERVICE_TYPE"
+                ' Skipped while loading or saving, so stored bills keep their numbers.
+                If Not (IsLoading Or IsSaving) AndAlso Not IsNothing(SERVICE_TYPE) Then
+                    ' This raw SQL names the table and columns directly, so renaming the class or
+                    ' the property breaks it without any XPO mapping catching it.
+                    Dim lastbillno As Integer = CInt(Session.ExecuteQuery("SELECT MAX(BILL_NO) FROM BIS_BILL_HEADER WHERE SERVICE_TYPE = '" _
+                                                                          & Me.SERVICE_TYPE.Oid.ToString & "'").ResultSet(0).Rows(0).Values(0))
+                    ' Bill numbers restart per service. For example, if the service's highest
+                    ' BILL_NO is 41, this bill gets 42.
+                    Me.BILL_NO = 1 + lastbillno
+                End If
             Case "AGREEMENT_NO"
                 ' Selecting an agreement copies its counter number and consumption type onto the
                 ' bill. Clearing it leaves the copied values in place.
