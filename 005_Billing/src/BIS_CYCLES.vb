@@ -53,6 +53,11 @@ Public Class BIS_CYCLES
         CRDate = System.DateTime.Now
         LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
         LUDate = System.DateTime.Now
+        ' The rules below open a new cycle; a stored cycle (the open one among them) saves its
+        ' edits with the stamps only.
+        If Not Session.IsNewObject(Me) Then
+            Exit Sub
+        End If
         ' Finds cycles of this service type that are still open. The result only matters once a
         ' previous cycle exists.
         Dim CryteriaPhrase As String = "select * from BIS_CYCLES WHERE CSTATUS = 'o' and SERVICE_TYPE = '" & SERVICE_TYPE.Oid.ToString & "'"
