@@ -400,7 +400,7 @@ Partial Public Class ValidationH_ViewController
     Private Sub Date_Control_Created(ByVal sender As Object, ByVal e As KeyEventArgs)
         Dim editor As Control = TryCast(sender, DateTimeEdit)
         Dim editor2 As Control = TryCast(sender, TextEdit)
-        Dim editor3 As Control = TryCast(sender, LookupEdit)
+        Dim editor3 As Control = TryCast(sender, DevExpress.ExpressApp.Win.Editors.LookupEdit)
 
         If Not IsNothing(editor) Then
             ' And evaluates both sides, so EditorTypeName is read even when the key is not

@@ -352,15 +352,17 @@ namespace DevExpress.ExpressApp.Reports
             var os = ObjectSpace ?? (Application == null ? null : Application.CreateObjectSpace());
             var report = reportData.LoadReport(os);
             if (!ReferenceEquals(criteria, null)) report.FilterString = criteria.ToString();
-            report.ShowPreview();
+            if (!OnCustomShowPreview(report)) report.ShowPreview();
         }
+        /// <summary>True when a handler showed the report itself.</summary>
+        protected virtual bool OnCustomShowPreview(DevExpress.XtraReports.UI.XtraReport report) { return false; }
         public virtual void ShowPreview(string reportContainerHandle) { ShowPreview(reportContainerHandle, null); }
         public virtual void ShowPreview(string reportContainerHandle, CriteriaOperator criteria)
         {
             var report = DevExpress.ExpressApp.ReportsV2.ReportDataProvider.ReportsStorage.LoadReport(reportContainerHandle, ObjectSpace);
             if (report == null) return;
             if (!ReferenceEquals(criteria, null)) report.FilterString = criteria.ToString();
-            report.ShowPreview();
+            if (!OnCustomShowPreview(report)) report.ShowPreview();
         }
     }
 }
@@ -425,7 +427,17 @@ namespace DevExpress.ExpressApp.Templates { }
 namespace DevExpress.ExpressApp.Reports.Win
 {
     public partial class ReportsWindowsFormsModule : ModuleBase { }
-    public partial class WinReportServiceController : DevExpress.ExpressApp.Reports.ReportServiceController { }
+    public partial class WinReportServiceController : DevExpress.ExpressApp.Reports.ReportServiceController
+    {
+        public event EventHandler<CustomShowPreviewEventArgs> CustomShowPreview;
+        protected override bool OnCustomShowPreview(DevExpress.XtraReports.UI.XtraReport report)
+        {
+            if (CustomShowPreview == null) return false;
+            var args = new CustomShowPreviewEventArgs(report);
+            CustomShowPreview(this, args);
+            return args.Handled;
+        }
+    }
     public partial class CustomShowPreviewEventArgs : System.ComponentModel.HandledEventArgs
     {
         public CustomShowPreviewEventArgs(DevExpress.XtraReports.UI.XtraReport report) { Report = report; }

@@ -125,6 +125,16 @@ namespace DevExpress.Persistent.BaseImpl
         [Size(SizeAttribute.Unlimited)] public string Description { get { return description; } set { SetPropertyValue("Description", ref description, value); } }
     }
 
+    /// <summary>A stored analysis: a name, the class it reads and its criteria.</summary>
+    public partial class Analysis : BaseObject
+    {
+        public Analysis(Session session) : base(session) { }
+        string name; string objectTypeName; string criteria;
+        public string Name { get { return name; } set { SetPropertyValue("Name", ref name, value); } }
+        public string ObjectTypeName { get { return objectTypeName; } set { SetPropertyValue("ObjectTypeName", ref objectTypeName, value); } }
+        [Size(SizeAttribute.Unlimited)] public string Criteria { get { return criteria; } set { SetPropertyValue("Criteria", ref criteria, value); } }
+    }
+
     /// <summary>A stored report: its layout, its name and the class it lists.</summary>
     public partial class ReportData : BaseObject
     {

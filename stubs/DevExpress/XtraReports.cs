@@ -898,6 +898,8 @@ namespace DevExpress.XtraReports.UI
     /// bands from DataSource/DataMember; ShowPreview lists the resulting texts in a plain window.
     /// </summary>
     [DesignTimeVisible(false), ToolboxItem(false)]
+    public partial class ReportPrintOptions { public bool PrintOnEmptyDataSource { get; set; } = true; }
+    public partial class XtraReport { public ReportPrintOptions ReportPrintOptions { get; } = new ReportPrintOptions(); }
     public partial class XtraReport : Component, ISupportInitialize, IReport
     {
         PrintingSystem printingSystem;
