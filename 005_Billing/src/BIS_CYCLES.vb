@@ -53,6 +53,11 @@ Public Class BIS_CYCLES
         CRDate = System.DateTime.Now
         LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
         LUDate = System.DateTime.Now
+        ' The rules below open a new cycle; a stored cycle (the open one among them) saves its
+        ' edits with the stamps only.
+        If Not Session.IsNewObject(Me) Then
+            Exit Sub
+        End If
         ' Finds cycles of this service type that are still open. The result only matters once a
         ' previous cycle exists.
         Dim CryteriaPhrase As String = "select * from BIS_CYCLES WHERE CSTATUS = 'o' and SERVICE_TYPE = '" & SERVICE_TYPE.Oid.ToString & "'"
@@ -440,6 +445,20 @@ Public Class BIS_CYCLES
         dtResult = dtResult.AddDays(-dtResult.Day)
         Return dtResult
     End Function
+    ''' <summary>
+    ''' Whether the cycle's bills have been made, stored like BIS_READINGS.BillStatus. A new cycle
+    ''' starts with False; CreateBill is offered only for cycles where it is still False.
+    ''' </summary>
+    Dim _BillStatus As Boolean
+    <ImmediatePostData()> _
+    Public Property BillStatus() As Boolean
+        Get
+            Return _BillStatus
+        End Get
+        Set(ByVal value As Boolean)
+            SetPropertyValue(Of Boolean)("BillStatus", _BillStatus, value)
+        End Set
+    End Property
     Private _tblAccount As FundAccountingSys.Module.tblAccount
     <ImmediatePostData(True)> _
     Public Property tblAccount() As FundAccountingSys.Module.tblAccount

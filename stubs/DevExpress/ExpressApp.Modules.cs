@@ -50,6 +50,7 @@ namespace DevExpress.ExpressApp.Editors
         public object FocusedObject { get; set; }
         public virtual void Refresh() { }
     }
+    public partial class ActionContainerViewItem : ViewItem { public ActionContainerViewItem(string id) : base(null, id) { } }
     public partial class ControlViewItem : ViewItem { public ControlViewItem(string id, object control) : base(null, id) { Control = control; } }
     public partial class StaticText : ViewItem { public StaticText(Type t, string id) : base(t, id) { } public string Text { get; set; } }
 }
@@ -100,7 +101,16 @@ namespace DevExpress.ExpressApp.SystemModule
     }
     public partial class DeleteObjectsViewController : ViewController
     {
+        public DeleteObjectsViewController() { DeleteAction.Execute += (s, e) => Delete(e); }
         public DevExpress.ExpressApp.Actions.SimpleAction DeleteAction { get; } = new DevExpress.ExpressApp.Actions.SimpleAction(null, "Delete", "Edit");
+        /// <summary>Deletes the selected objects and saves.</summary>
+        protected virtual void Delete(DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs args)
+        {
+            var os = View == null ? null : View.ObjectSpace;
+            if (os == null) return;
+            foreach (var o in args.SelectedObjects.Cast<object>().ToList()) os.Delete(o);
+            os.CommitChanges();
+        }
     }
     public partial class LinkUnlinkController : ViewController
     {
@@ -270,7 +280,7 @@ namespace DevExpress.ExpressApp.Xpo
         public void Rollback() { Session.RollbackTransaction(); modified = false; }
         public bool Refresh() { if (Reloaded != null) Reloaded(this, EventArgs.Empty); return true; }
         public void Delete(object obj) { Session.Delete(obj); modified = true; if (ObjectDeleted != null) ObjectDeleted(this, new ObjectsManipulatingEventArgs(new[] { obj })); }
-        public void SetModified(object obj) { modified = true; }
+        public void SetModified(object obj) { modified = true; if (obj != null) Session.Save(obj); }
         public bool IsNewObject(object obj) { return Session.IsNewObject(obj); }
         public IObjectSpace CreateNestedObjectSpace() { return new XPObjectSpace(Session.BeginNestedUnitOfWork(), TypesInfo); }
         public void RaiseObjectChanged(object obj, string propertyName, object oldValue, object newValue)
@@ -313,7 +323,7 @@ namespace DevExpress.ExpressApp.Security.ClientServer
 
 namespace DevExpress.ExpressApp.Reports
 {
-    public partial class ReportsModule : ModuleBase { public Type ReportDataType { get; set; } }
+    public partial class ReportsModule : ModuleBase { public Type ReportDataType { get; set; } public bool EnableInplaceReports { get; set; } }
     /// <summary>The report class whose layout is stored in ReportData.</summary>
     public partial class XafReport : DevExpress.XtraReports.UI.XtraReport
     {
@@ -342,15 +352,17 @@ namespace DevExpress.ExpressApp.Reports
             var os = ObjectSpace ?? (Application == null ? null : Application.CreateObjectSpace());
             var report = reportData.LoadReport(os);
             if (!ReferenceEquals(criteria, null)) report.FilterString = criteria.ToString();
-            report.ShowPreview();
+            if (!OnCustomShowPreview(report)) report.ShowPreview();
         }
+        /// <summary>True when a handler showed the report itself.</summary>
+        protected virtual bool OnCustomShowPreview(DevExpress.XtraReports.UI.XtraReport report) { return false; }
         public virtual void ShowPreview(string reportContainerHandle) { ShowPreview(reportContainerHandle, null); }
         public virtual void ShowPreview(string reportContainerHandle, CriteriaOperator criteria)
         {
             var report = DevExpress.ExpressApp.ReportsV2.ReportDataProvider.ReportsStorage.LoadReport(reportContainerHandle, ObjectSpace);
             if (report == null) return;
             if (!ReferenceEquals(criteria, null)) report.FilterString = criteria.ToString();
-            report.ShowPreview();
+            if (!OnCustomShowPreview(report)) report.ShowPreview();
         }
     }
 }
@@ -415,7 +427,17 @@ namespace DevExpress.ExpressApp.Templates { }
 namespace DevExpress.ExpressApp.Reports.Win
 {
     public partial class ReportsWindowsFormsModule : ModuleBase { }
-    public partial class WinReportServiceController : DevExpress.ExpressApp.Reports.ReportServiceController { }
+    public partial class WinReportServiceController : DevExpress.ExpressApp.Reports.ReportServiceController
+    {
+        public event EventHandler<CustomShowPreviewEventArgs> CustomShowPreview;
+        protected override bool OnCustomShowPreview(DevExpress.XtraReports.UI.XtraReport report)
+        {
+            if (CustomShowPreview == null) return false;
+            var args = new CustomShowPreviewEventArgs(report);
+            CustomShowPreview(this, args);
+            return args.Handled;
+        }
+    }
     public partial class CustomShowPreviewEventArgs : System.ComponentModel.HandledEventArgs
     {
         public CustomShowPreviewEventArgs(DevExpress.XtraReports.UI.XtraReport report) { Report = report; }
@@ -437,7 +459,7 @@ namespace DevExpress.ExpressApp.ScriptRecorder { public partial class ScriptReco
 namespace DevExpress.ExpressApp.ScriptRecorder.Win { public partial class ScriptRecorderWindowsFormsModule : DevExpress.ExpressApp.ScriptRecorder.ScriptRecorderModuleBase { } }
 namespace DevExpress.ExpressApp.Scheduler { public partial class SchedulerModuleBase : ModuleBase { } }
 namespace DevExpress.ExpressApp.Scheduler.Win { public partial class SchedulerWindowsFormsModule : DevExpress.ExpressApp.Scheduler.SchedulerModuleBase { } }
-namespace DevExpress.ExpressApp.PivotChart { public partial class PivotChartModuleBase : ModuleBase { } }
+namespace DevExpress.ExpressApp.PivotChart { public partial class PivotChartModuleBase : ModuleBase { public bool ShowAdditionalNavigation { get; set; } } }
 namespace DevExpress.ExpressApp.PivotChart.Win { public partial class PivotChartWindowsFormsModule : DevExpress.ExpressApp.PivotChart.PivotChartModuleBase { } }
 namespace DevExpress.ExpressApp.DC.Xpo { }
 namespace DevExpress.ExpressApp.Persistent.Base { }
