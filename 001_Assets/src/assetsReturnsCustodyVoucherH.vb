@@ -72,18 +72,17 @@ Public Class assetsReturnsCustodyVoucherH
                 Me.SerialNo = CLng(Me.Session.Evaluate(GetType(assetsReturnsCustodyVoucherH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1)
                 Me.PreviousSerialNo = Me._serialNo
 
-
-                ' Each return line flags the custody record with the same SerialNo and asset as
-                ' selected. With no matching record, FindObject returns Nothing and the save
-                ' throws.
-                For Each l As assetsReturnsCustodyVoucherD In assetsReturnsCustodyVoucherDs
-                    Dim oldObject As assetsCustody
-                    oldObject = Session.FindObject(Of assetsCustody)(CriteriaOperator.Parse("SerialNo = ? and assetsAsset=? ", l.CustodyNo, l.Asset))
-                    oldObject.SelectedAssets = True
-
-                Next
-
             End If
+
+            ' Each return line flags the custody record with the same SerialNo and asset as
+            ' selected, on the first voucher too. With no matching record, FindObject returns
+            ' Nothing and the save throws.
+            For Each l As assetsReturnsCustodyVoucherD In assetsReturnsCustodyVoucherDs
+                Dim oldObject As assetsCustody
+                oldObject = Session.FindObject(Of assetsCustody)(CriteriaOperator.Parse("SerialNo = ? and assetsAsset=? ", l.CustodyNo, l.Asset))
+                oldObject.SelectedAssets = True
+
+            Next
         End If
 
 
