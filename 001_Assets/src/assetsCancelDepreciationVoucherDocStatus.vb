@@ -5,8 +5,8 @@ Imports DevExpress.Persistent.Base
 Imports DevExpress.Persistent.BaseImpl
 
 ''' <summary>
-''' Holds only the Oid key inherited from BaseObject and declares no persistent fields of its
-''' own.
+''' A status entry of a cancel-depreciation voucher. Its only field is the voucher it belongs to,
+''' which the approval history lists the entries by.
 ''' </summary>
 <DefaultClassOptions()> _
 Public Class assetsCancelDepreciationVoucherDocStatus
@@ -14,4 +14,13 @@ Public Class assetsCancelDepreciationVoucherDocStatus
     Public Sub New(ByVal session As Session)
         MyBase.New(session)
     End Sub
+    Dim _assetsCancelDepreciationVoucherH As assetsCancelDepreciationVoucherH
+    Public Property assetsCancelDepreciationVoucherH() As assetsCancelDepreciationVoucherH
+        Get
+            Return _assetsCancelDepreciationVoucherH
+        End Get
+        Set(ByVal value As assetsCancelDepreciationVoucherH)
+            SetPropertyValue(Of assetsCancelDepreciationVoucherH)("assetsCancelDepreciationVoucherH", _assetsCancelDepreciationVoucherH, value)
+        End Set
+    End Property
 End Class
