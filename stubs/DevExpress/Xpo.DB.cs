@@ -295,6 +295,8 @@ namespace DevExpress.Xpo.DB
                 foreach (var st in statements)
                 {
                     st.Prepare?.Invoke(st);
+                    // A table that holds no changed column of the object (only its key) has nothing to update.
+                    if (st.Kind == ModificationKind.Update && !st.Columns.Any()) { st.Done?.Invoke(st); continue; }
                     var args = new List<object>();
                     string sql;
                     switch (st.Kind)
