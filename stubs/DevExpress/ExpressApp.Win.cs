@@ -319,6 +319,7 @@ namespace DevExpress.ExpressApp.Win
                 }
                 catch (Exception e)
                 {
+                    if (exiting) return false;
                     var ex = Inner(e);
                     bool handled = OnLogonFailed(parameters, ex);
                     error = ex.Message;
@@ -434,9 +435,26 @@ namespace DevExpress.ExpressApp.Win
             if (reason == null) return;
             var updater = new DatabaseUpdater(ObjectSpaceProvider, Modules);
             var args = new DatabaseVersionMismatchEventArgs(updater, new CompatibilityDatabaseIsOldError { Message = reason });
+            int posted = PostedMessages();
             OnDatabaseVersionMismatch(args);
             if (!args.Handled) updater.Update();
             WriteModuleVersions();
+            // The application may end itself here (Application.Exit posts its quit message).
+            if (posted >= 0 && PostedMessages() > posted) { exiting = true; throw new OperationCanceledException("The application is exiting."); }
+        }
+
+        /// <summary>The messages posted to this thread's Windows Forms queue, or -1 where that cannot be read.</summary>
+        static int PostedMessages()
+        {
+            try
+            {
+                const BindingFlags all = BindingFlags.Public | BindingFlags.NonPublic | BindingFlags.Static | BindingFlags.Instance;
+                var driver = typeof(WinForms.Form).Assembly.GetType("System.Windows.Forms.XplatUI").GetField("driver", all).GetValue(null);
+                var queue = driver.GetType().GetMethod("ThreadQueue", all).Invoke(driver, new object[] { System.Threading.Thread.CurrentThread });
+                var posted = queue.GetType().GetField("lqueue", all).GetValue(queue);
+                return (int)posted.GetType().GetProperty("Count", all).GetValue(posted, null);
+            }
+            catch (Exception) { return -1; }
         }
 
         void WriteModuleVersions()

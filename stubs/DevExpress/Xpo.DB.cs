@@ -197,7 +197,7 @@ namespace DevExpress.Xpo.DB
         {
             if (v == null) return DBNull.Value;
             if (v is Enum) return Convert.ToInt32(v);
-            if (v is DateTime d && d == DateTime.MinValue) return DBNull.Value;
+            if (v is DateTime d && d < System.Data.SqlTypes.SqlDateTime.MinValue.Value) return DBNull.Value;
             if (v is TimeSpan ts) return ts.TotalSeconds;
             // SqlClient has no unsigned types: they go as the numeric column's decimal.
             if (v is ulong || v is uint || v is ushort || v is sbyte) return Convert.ToDecimal(v);
