@@ -210,3 +210,17 @@ namespace DevExpress.ExpressApp.Model
         public string PropertyValue { get; private set; }
     }
 }
+
+namespace DevExpress.ExpressApp.DC
+{
+    /// <summary>
+    /// Names the property that represents an object of the class in captions and lookups, as
+    /// System.ComponentModel.DefaultPropertyAttribute does (MonthlyVariables: SalaryMonth).
+    /// </summary>
+    [AttributeUsage(AttributeTargets.Class | AttributeTargets.Interface, Inherited = true)]
+    public sealed class XafDefaultPropertyAttribute : Attribute
+    {
+        public XafDefaultPropertyAttribute(string name) { Name = name; }
+        public string Name { get; private set; }
+    }
+}

@@ -9,6 +9,7 @@ using System.Linq;
 using DevExpress.Data.Filtering;
 using DevExpress.ExpressApp.DC;
 using DevExpress.Xpo;
+using DevExpress.Xpo.DB;
 
 namespace DevExpress.ExpressApp.Editors
 {
@@ -463,3 +464,87 @@ namespace DevExpress.ExpressApp.PivotChart { public partial class PivotChartModu
 namespace DevExpress.ExpressApp.PivotChart.Win { public partial class PivotChartWindowsFormsModule : DevExpress.ExpressApp.PivotChart.PivotChartModuleBase { } }
 namespace DevExpress.ExpressApp.DC.Xpo { }
 namespace DevExpress.ExpressApp.Persistent.Base { }
+
+namespace DevExpress.ExpressApp.Utils
+{
+    public partial class CaptionHelper
+    {
+        /// <summary>
+        /// The text of a localization item with its placeholders ({0}, {1}...) filled from args
+        /// (HrEmployee: HasAllowanceForSameCadre with the cadre's name).
+        /// </summary>
+        public static string GetLocalizedText(string group, string itemName, params object[] args)
+        {
+            string text = GetLocalizedText(group, itemName);
+            return args == null || args.Length == 0 ? text : string.Format(text, args);
+        }
+    }
+}
+
+namespace DevExpress.ExpressApp.Editors
+{
+    /// <summary>A dashboard's item: a frame that shows a view of its own.</summary>
+    public partial class DashboardViewItem : ViewItem
+    {
+        public DashboardViewItem(Type objectType, string id) : base(objectType, id) { }
+        public Frame Frame { get; set; }
+        /// <summary>Creates the controls of the frame's view and takes its control as the item's.</summary>
+        public void CreateControl()
+        {
+            if (Frame != null && Frame.View != null)
+            {
+                if (!Frame.View.IsControlCreated) Frame.View.CreateControls();
+                Control = Frame.View.Control;
+            }
+            RaiseControlCreated();
+        }
+    }
+}
+
+namespace DevExpress.ExpressApp.ReportsV2
+{
+    /// <summary>A stored report (ReportDataV2).</summary>
+    public partial interface IReportDataV2 { }
+
+    /// <summary>Makes the object spaces that stored reports are read from.</summary>
+    public partial interface IReportObjectSpaceProvider
+    {
+        IObjectSpace CreateObjectSpace(Type type);
+    }
+
+    /// <summary>Object spaces of the application the reports module was set up with.</summary>
+    public partial class ApplicationReportObjectSpaceProvider : IReportObjectSpaceProvider
+    {
+        readonly XafApplication application;
+        public ApplicationReportObjectSpaceProvider(XafApplication application) { this.application = application; }
+        public IObjectSpace CreateObjectSpace(Type type) { return application.CreateObjectSpace(type); }
+    }
+
+    public static partial class ReportDataProvider
+    {
+        public static IReportObjectSpaceProvider ReportObjectSpaceProvider { get; set; }
+    }
+
+    public partial class ReportsStorage
+    {
+        public string GetReportContainerHandle(IReportDataV2 reportData) { return GetReportContainerHandle(reportData as DevExpress.Persistent.BaseImpl.ReportDataV2); }
+    }
+
+    /// <summary>Prepares a stored report's data before it is printed without a preview. The
+    /// stand-in's reports read their data when the document is made, so nothing is left to do.</summary>
+    public partial class ReportDataSourceHelper
+    {
+        public void SetupBeforePrint(DevExpress.XtraReports.UI.XtraReport report) { }
+    }
+
+    public partial class ReportsModuleV2
+    {
+        public ReportDataSourceHelper ReportsDataSourceHelper { get; } = new ReportDataSourceHelper();
+        /// <summary>Stored reports are read through the application's object spaces.</summary>
+        public override void Setup(XafApplication application)
+        {
+            base.Setup(application);
+            ReportDataProvider.ReportObjectSpaceProvider = new ApplicationReportObjectSpaceProvider(application);
+        }
+    }
+}

@@ -11,6 +11,7 @@ using DevExpress.ExpressApp.DC;
 using DevExpress.ExpressApp.Model;
 using DevExpress.ExpressApp.Updating;
 using DevExpress.Xpo;
+using DevExpress.Xpo.DB;
 
 namespace DevExpress.ExpressApp
 {
@@ -648,5 +649,47 @@ namespace DevExpress.ExpressApp
     {
         public UserFriendlyException(string message) : base(message) { }
         public UserFriendlyException(Exception inner) : base(inner.Message, inner) { }
+    }
+}
+
+namespace DevExpress.ExpressApp
+{
+    public partial class Frame
+    {
+        /// <summary>Puts the view in the frame; the controllers are always updated for it here.</summary>
+        public bool SetView(View view, bool updateControllers, Frame sourceFrame)
+        {
+            return SetView(view, sourceFrame);
+        }
+    }
+}
+
+namespace DevExpress.ExpressApp
+{
+    public partial class CollectionSourceBase
+    {
+        /// <summary>The number of objects the source holds under its criteria.</summary>
+        public int GetCount() { var list = List; return list == null ? 0 : list.Count; }
+    }
+
+    public partial class CollectionSource
+    {
+        /// <summary>The objects of the source's type in its object space that meet all its criteria.</summary>
+        public override IList List
+        {
+            get
+            {
+                if (ObjectSpace == null || ObjectTypeInfoType == null) return null;
+                var criteria = Criteria.Values.Where(c => !ReferenceEquals(c, null)).ToArray();
+                CriteriaOperator combined = criteria.Length == 0 ? null : criteria.Length == 1 ? criteria[0] : CriteriaOperator.And(criteria);
+                return ObjectSpace.GetObjects(ObjectTypeInfoType, combined);
+            }
+        }
+    }
+
+    public partial class View
+    {
+        /// <summary>Any object the code keeps with the view.</summary>
+        public object Tag { get; set; }
     }
 }

@@ -8,6 +8,7 @@ using System.ComponentModel;
 using System.Linq;
 using DevExpress.Data.Filtering;
 using DevExpress.Xpo;
+using DevExpress.Xpo.DB;
 
 namespace DevExpress.Persistent.Base
 {
@@ -220,4 +221,9 @@ namespace DevExpress.Persistent.AuditTrail
         public static AuditTrailService Instance { get; } = new AuditTrailService();
         public IAuditTimestampStrategy TimestampStrategy { get; set; }
     }
+}
+
+namespace DevExpress.Persistent.BaseImpl
+{
+    public partial class ReportDataV2 : DevExpress.ExpressApp.ReportsV2.IReportDataV2 { }
 }

@@ -225,3 +225,27 @@ namespace DevExpress.ExpressApp.Security.Strategy
 }
 
 namespace DevExpress.ExpressApp.Security.ClientServer { }
+
+namespace DevExpress.ExpressApp.Security
+{
+    /// <summary>
+    /// Asks whether the current user may perform an operation ("Read", "UpdateStatus"...) on a type,
+    /// optionally on one object or member of it. It is answered by the processor the security
+    /// strategy has registered for it.
+    /// </summary>
+    public partial class ClientPermissionRequest : IPermissionRequest
+    {
+        public ClientPermissionRequest(Type objectType, object targetObject, string memberName, string operation)
+        {
+            ObjectType = objectType; TargetObject = targetObject; MemberName = memberName; Operation = operation;
+        }
+        public Type ObjectType { get; private set; }
+        public object TargetObject { get; private set; }
+        public string MemberName { get; private set; }
+        public string Operation { get; private set; }
+        public object GetHashObject()
+        {
+            return string.Format("{0} - {1} - {2} - {3}", ObjectType == null ? "" : ObjectType.FullName, TargetObject, MemberName, Operation);
+        }
+    }
+}

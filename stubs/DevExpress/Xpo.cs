@@ -2310,3 +2310,32 @@ namespace DevExpress.Xpo
         protected void DoEndEditAction() { }
     }
 }
+
+namespace DevExpress.Xpo
+{
+    public partial class Session
+    {
+        /// <summary>
+        /// Runs a stored procedure that takes no parameters (AddBounsesForEmps,
+        /// AllowOrNotOfCreateNewObject, PromotSelectedEmployees...). Visual Basic finds no single
+        /// best overload among the two ParamArray forms for a call with the name alone, so this
+        /// form takes it.
+        /// </summary>
+        public DevExpress.Xpo.DB.SelectedData ExecuteSproc(string sprocName)
+        {
+            return ExecuteSproc(sprocName, new DevExpress.Data.Filtering.OperandValue[0]);
+        }
+    }
+}
+
+namespace DevExpress.Xpo
+{
+    public partial class Session
+    {
+        /// <summary>Runs the SQL with its parameters, given in the order of their names (@p0, @p1…).</summary>
+        public SelectedData ExecuteQuery(string sql, QueryParameterCollection parameters, string[] parameterNames)
+        {
+            return ExecuteQuery(sql, parameters);
+        }
+    }
+}
