@@ -418,6 +418,7 @@ Public Class FundAccountingSysWindowsFormsApplication
 
     Public Shared Function CreateApplication() As FundAccountingSysWindowsFormsApplication
         Dim app As New FundAccountingSysWindowsFormsApplication()
+        AddHandler app.CustomizeLanguagesList, AddressOf FundAccountingSysWindowsFormsApplication_CustomizeLanguagesList
         ' Replaces the designer's AuthenticationStandard1 with the Win module's
         ' authentication, which carries the database choice at logon.
         CType(app.Security, SecurityStrategyComplex).Authentication = New FundAccountingSys.Module.Win.WinChangeDatabaseStandardAuthentication()
