@@ -66,6 +66,25 @@ Public NotInheritable Class FundAccountingSysModule
 
     End Sub
 
+    ''' <summary>
+    ''' Every permission request of the program is answered by its processor in this assembly,
+    ''' built on the current user's permissions.
+    ''' </summary>
+    Public Overrides Sub Setup(ByVal application As XafApplication)
+        MyBase.Setup(application)
+        Dim security As DevExpress.ExpressApp.Security.SecurityStrategyComplex = TryCast(application.Security, DevExpress.ExpressApp.Security.SecurityStrategyComplex)
+        If security IsNot Nothing Then AddHandler security.CustomizeRequestProcessors, AddressOf RegisterRequestProcessors
+    End Sub
+
+    Public Shared Sub RegisterRequestProcessors(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Security.CustomizeRequestProcessorsEventArgs)
+        For Each processorType As Type In GetType(FundAccountingSysModule).Assembly.GetTypes()
+            Dim baseType As Type = processorType.BaseType
+            If baseType IsNot Nothing AndAlso baseType.IsGenericType AndAlso baseType.GetGenericTypeDefinition() Is GetType(DevExpress.ExpressApp.Security.PermissionRequestProcessorBase(Of )) Then
+                e.Processors(baseType.GetGenericArguments()(0)) = CType(Activator.CreateInstance(processorType, e.Permissions), DevExpress.ExpressApp.Security.IPermissionRequestProcessor)
+            End If
+        Next
+    End Sub
+
     Public Overrides Function GetModuleUpdaters(ByVal objectSpace As IObjectSpace, ByVal versionFromDB As Version) As IEnumerable(Of DevExpress.ExpressApp.Updating.ModuleUpdater)
         Dim updater As DevExpress.ExpressApp.Updating.ModuleUpdater = New Updater(objectSpace, versionFromDB)
         Return New DevExpress.ExpressApp.Updating.ModuleUpdater() {updater}

@@ -16,6 +16,7 @@ Public Class TestDatabase
     Public ReadOnly DataLayer As IDataLayer
     Public ReadOnly ConnectionString As String
     Public User As SecuritySystemUser
+    Public Security As SecurityStrategyComplex
 
     Public Sub New(Optional ByVal onServer As Boolean = False)
         If onServer Then
@@ -53,8 +54,8 @@ Public Class TestDatabase
         os.CommitChanges()
         Dim authentication As New AuthenticationStandard(GetType(SecuritySystemUser), GetType(AuthenticationStandardLogonParameters))
         authentication.SetLogonParameters(New AuthenticationStandardLogonParameters(name, password))
-        Dim security As New SecurityStrategyComplex(GetType(SecuritySystemUser), GetType(ExtendedSecurityRole), authentication)
-        security.Logon(NewObjectSpace())
-        User = CType(security.User, SecuritySystemUser)
+        Security = New SecurityStrategyComplex(GetType(SecuritySystemUser), GetType(ExtendedSecurityRole), authentication)
+        Security.Logon(NewObjectSpace())
+        User = CType(Security.User, SecuritySystemUser)
     End Sub
 End Class
