@@ -234,6 +234,8 @@ namespace DevExpress.ExpressApp.Xpo
         public XPObjectSpace(ITypesInfo typesInfo, object xpoTypeInfoSource, Func<UnitOfWork> createUnitOfWork) { Session = createUnitOfWork(); TypesInfo = typesInfo; }
         public UnitOfWork Session { get; private set; }
         public ITypesInfo TypesInfo { get; private set; }
+        /// <summary>The object space of the database update: the updaters' objects are not validated.</summary>
+        public bool IsUpdating { get; set; }
         public event EventHandler Committed;
         public event EventHandler<CancelEventArgs> Committing;
         public event EventHandler<ObjectChangedEventArgs> ObjectChanged;
@@ -274,6 +276,9 @@ namespace DevExpress.ExpressApp.Xpo
             var c = new CancelEventArgs();
             if (Committing != null) Committing(this, c);
             if (c.Cancel) return;
+            // The rule attributes of the objects to save are checked as the validation module does on save.
+            if (DevExpress.Persistent.Validation.Validator.ValidateOnCommit && !IsUpdating)
+                DevExpress.Persistent.Validation.Validator.RuleSet.ValidateAll(Session.GetObjectsToSave(), DevExpress.Persistent.Validation.DefaultContexts.Save);
             Session.CommitChanges();
             modified = false;
             if (Committed != null) Committed(this, EventArgs.Empty);
@@ -308,7 +313,7 @@ namespace DevExpress.ExpressApp.Xpo
             get { return dataLayer ?? (dataLayer = XpoDefault.GetDataLayer(ConnectionString, DevExpress.Xpo.DB.AutoCreateOption.DatabaseAndSchema)); }
         }
         public virtual IObjectSpace CreateObjectSpace() { return new XPObjectSpace(new UnitOfWork(DataLayer), XafTypesInfo.Instance); }
-        public IObjectSpace CreateUpdatingObjectSpace(bool allowUpdateSchema) { return CreateObjectSpace(); }
+        public IObjectSpace CreateUpdatingObjectSpace(bool allowUpdateSchema) { var os = CreateObjectSpace(); var xos = os as DevExpress.ExpressApp.Xpo.XPObjectSpace; if (xos != null) xos.IsUpdating = true; return os; }
         public void UpdateSchema() { new UnitOfWork(DataLayer).UpdateSchema(); }
     }
 }

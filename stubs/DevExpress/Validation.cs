@@ -86,10 +86,22 @@ namespace DevExpress.Persistent.Validation
     /// <summary>Checks the rule attributes of an object for a context.</summary>
     public partial class RuleSet
     {
-        /// <summary>Evaluates a criteria string over an object; set by the ORM layer.</summary>
-        public static Func<object, string, bool> CriteriaFits = (o, c) => true;
-        /// <summary>Counts the other objects of the type with the same property value; set by the object space.</summary>
-        public static Func<object, string, object, int> CountOthers = (o, p, v) => 0;
+        /// <summary>Evaluates a criteria string over a persistent object.</summary>
+        public static Func<object, string, bool> CriteriaFits = (o, c) =>
+        {
+            var p = o as DevExpress.Xpo.PersistentBase;
+            if (p == null) return true;
+            var v = p.Evaluate(c);
+            return v != null && !(v is DBNull) && Convert.ToBoolean(v);
+        };
+        /// <summary>Counts the other stored objects of the object's class with the same property value.</summary>
+        public static Func<object, string, object, int> CountOthers = (o, p, v) =>
+        {
+            var b = o as DevExpress.Persistent.BaseImpl.BaseObject;
+            if (b == null) return 0;
+            return Convert.ToInt32(b.Session.Evaluate(o.GetType(), DevExpress.Data.Filtering.CriteriaOperator.Parse("Count()"),
+                DevExpress.Data.Filtering.CriteriaOperator.Parse("[" + p + "] = ? And [Oid] <> ?", v, b.Oid)));
+        };
 
         public RuleSetValidationResult ValidateTarget(object target, string context)
         {
@@ -170,10 +182,20 @@ namespace DevExpress.Persistent.Validation
             if (r.State == ValidationState.Invalid) throw new ValidationException(r);
         }
     }
-    public static partial class Validator { public static RuleSet RuleSet { get; } = new RuleSet(); }
+    public static partial class Validator
+    {
+        public static RuleSet RuleSet { get; } = new RuleSet();
+        /// <summary>Set by the validation module: object spaces check the rules when they save.</summary>
+        public static bool ValidateOnCommit { get; set; }
+    }
 }
 
 namespace DevExpress.ExpressApp.Validation
 {
-    public partial class ValidationModule : ModuleBase { public bool AllowValidationDetailsAccess { get; set; } public bool IgnoreWarningAndInformationRules { get; set; } }
+    public partial class ValidationModule : ModuleBase
+    {
+        public bool AllowValidationDetailsAccess { get; set; }
+        public bool IgnoreWarningAndInformationRules { get; set; }
+        public override void Setup(XafApplication application) { base.Setup(application); DevExpress.Persistent.Validation.Validator.ValidateOnCommit = true; }
+    }
 }
