@@ -44,3 +44,17 @@ Public Class TransportVoucherServerTests
         Assert.Equal(0, CInt(check.Evaluate("77", landfill, other.Oid.ToString(), 2026)))
     End Sub
 End Class
+
+Public Class TransportVoucherTotalTests
+    <Fact>
+    Public Sub TheHeaderTotalIsThePersistentAliasSumOfItsStoredLines()
+        Dim db As New TestDatabase()
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim v As New TransportVoucherH(uow)
+        Dim a As New TransportVoucherD(uow) With {.TransportVoucherH = v, .Quantity = 2, .Price = 20}
+        Dim b As New TransportVoucherD(uow) With {.TransportVoucherH = v, .Quantity = 3, .Price = 20}
+        uow.CommitChanges()
+        Assert.Equal(100.0, v.TotalAmount)
+        Assert.Equal(5.0, v.TotalQuantity)
+    End Sub
+End Class
