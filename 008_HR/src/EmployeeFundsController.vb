@@ -51,7 +51,7 @@ Partial Public Class EmployeeFundsController
         Dim currentUser As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser = currentSession.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
 
         ' The procedure name is passed exactly as the database defines it.
-        currentSession.ExecuteSproc("AddFundsForAlleEmployee", New OperandValue() {New OperandValue(FundH.Oid), New OperandValue(currentUser.Oid)})
+        currentSession.ExecuteSproc("AddFundsForAllEmployee", New OperandValue() {New OperandValue(FundH.Oid), New OperandValue(currentUser.Oid)})
 
         DevExpress.XtraEditors.XtraMessageBox.Show("تم إضافة هذا الصندوق لجميع الموظفين")
     End Sub

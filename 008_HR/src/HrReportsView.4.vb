@@ -102,13 +102,13 @@ Partial Public Class HrReportsView
         End If
     End Sub
     ''' <summary>
-    ''' Runs on a voucher view. Bank is dereferenced before any branch, so a voucher without a bank
-    ''' throws for every choice, including 58 and 1.
+    ''' Runs on a voucher view. Only choice 57 reads the voucher's bank (a treasurer voucher has
+    ''' none).
     ''' </summary>
     Private Sub SalaryTransferReports_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SingleChoiceActionExecuteEventArgs)
         Dim currentVoucher As Voucher = View.CurrentObject
-        Dim CurrentOid As String = currentVoucher.Bank.Oid.ToString()
         If e.SelectedChoiceActionItem.Data = 57 Then
+            Dim CurrentOid As String = currentVoucher.Bank.Oid.ToString()
             ' ⁄ÿÌ… ›Ê—„«  € ÌÌ— «·—Ê« »
             Dim rd As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "Bank Voucher Excel"))
             ' Only this choice limits rows to the voucher's bank. The criteria walk from each row

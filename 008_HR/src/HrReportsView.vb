@@ -41,6 +41,32 @@ Partial Public Class HrReportsView
         AddHandler EmployeesReports2.Execute, AddressOf EmployeesReports2_Execute_1
     End Sub
 
+    ''' <summary>
+    ''' A report group of the Hr Reports menu opens its reports unless the licence plan hides it,
+    ''' as HideNavigationItems hides a navigation item: a LicenseProgramDescription of the general
+    ''' settings' licence type named after the group (its Data) with Visible off; the user Admin
+    ''' sees every group.
+    ''' </summary>
+    Protected Overrides Sub OnActivated()
+        MyBase.OnActivated()
+        canViewHrReports = CanViewReports("PayrollReports")
+        canViewTAReports = CanViewReports("TimeAttendanceReports")
+        canViewVacationReports = CanViewReports("VacationReports")
+        canViewLoanReports = CanViewReports("LoanReports")
+        canViewOtherReports = CanViewReports("OtherReports")
+        canViewBounsesReports = CanViewReports("DeductionReports")
+        canViewAmwalReports = CanViewReports("AmwalReports")
+        canViewTsAdminReports = CanViewReports("TSAdmin")
+    End Sub
+
+    Private Function CanViewReports(ByVal groupName As String) As Boolean
+        If SecuritySystem.CurrentUserName = "Admin" Then Return True
+        Dim setting As GeneralSetting = ObjectSpace.FindObject(Of GeneralSetting)(New DevExpress.Data.Filtering.BinaryOperator("SerialNo", 1))
+        If setting Is Nothing OrElse setting.LicenseSystemType Is Nothing Then Return True
+        Dim description As LicenseProgramDescription = ObjectSpace.FindObject(Of LicenseProgramDescription)(New DevExpress.Data.Filtering.BinaryOperator("LicenseProgramType", setting.LicenseSystemType) And New DevExpress.Data.Filtering.BinaryOperator("NavigationName", groupName))
+        Return description Is Nothing OrElse description.Visible
+    End Function
+
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New(ByVal Container As System.ComponentModel.IContainer)
         ' MyClass.New always runs this class's own parameterless constructor, so that setup

@@ -336,6 +336,16 @@ Partial Public Class Updater
         Catch ex As Exception
 
         End Try
+        ' The objects the jobs call that no block above installs, the same way.
+        For Each name As String In New String() {"ApprovedBankVoucher", "CancelBankVoucherSP", "CreateAutoSalaryObligation", "SalarySlipSP", "SP_SchoolsReport"}
+            Try
+                sql = My.Computer.FileSystem.ReadAllText("scripts\Schema\" & name & ".sql")
+                ExecuteNonQueryCommand(sql, True)
+                My.Computer.FileSystem.DeleteFile("scripts\Schema\" & name & ".sql")
+            Catch ex As Exception
+
+            End Try
+        Next
 
     End Sub
 End Class
