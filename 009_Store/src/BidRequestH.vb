@@ -109,4 +109,12 @@ Public Class BidRequestH
             SetPropertyValue("PurchaseVoucherH", _PurchaseVoucherH, value)
         End Set
     End Property
+
+    ' Lines of this request: the purchase voucher's items and quantities.
+    <Association("BidRequestDs-BidRequestH")> _
+    Public ReadOnly Property BidRequestDs() As XPCollection(Of BidRequestD)
+        Get
+            Return GetCollection(Of BidRequestD)("BidRequestDs")
+        End Get
+    End Property
 End Class

@@ -57,6 +57,14 @@ Public Class Updater
             ' here can read them.
             UpdateShcema()
         End If
+        ' The procedures the store's actions call, one CREATE OR ALTER script each, are installed on
+        ' every new or updated database. The folder is relative to the working directory.
+        Dim StoreScripts As String = IO.Path.Combine("scripts", "Store")
+        If My.Computer.FileSystem.DirectoryExists(StoreScripts) Then
+            For Each ScriptFile As String In My.Computer.FileSystem.GetFiles(StoreScripts, FileIO.SearchOption.SearchTopLevelOnly, "*.sql")
+                ExecuteNonQueryCommand(My.Computer.FileSystem.ReadAllText(ScriptFile), True)
+            Next
+        End If
         ' The settings row is identified by SerialNo = 1 and is created only when it is missing.
         ' Later runs therefore never reset values a user has changed.
         Dim VersionCount As Integer = ObjectSpace.GetObjectsCount(GetType(StoreSetting), CriteriaOperator.Parse("SerialNo = 1"))
