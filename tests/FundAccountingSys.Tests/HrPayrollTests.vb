@@ -1,0 +1,295 @@
+Imports DevExpress.Data.Filtering
+Imports DevExpress.ExpressApp
+Imports DevExpress.ExpressApp.Actions
+Imports DevExpress.ExpressApp.Win
+Imports DevExpress.ExpressApp.Xpo
+Imports DevExpress.Xpo
+Imports HR
+Imports Xunit
+
+''' <summary>
+''' A catalog on the SQL Server stand-in with HR's tables and the SQL objects HR's updater installs
+''' from the program's scripts folder (a copy: the updater deletes each script it ran), a user in
+''' a supervisor role, the HR currency and two employees at work.
+''' </summary>
+Friend Class HrCatalog
+    Public ReadOnly Db As New TestDatabase(onServer:=True)
+    Public ReadOnly App As New WinApplication()
+    Public Ahmad As HrEmployee, Sara As HrEmployee
+
+    Public Sub New()
+        Db.NewSession().UpdateSchema(GetType(HRModule).Assembly)
+        Dim work As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Microsoft.VisualBasic.FileIO.FileSystem.CopyDirectory(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "scripts"), IO.Path.Combine(work, "scripts"))
+        Dim previous As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = work
+        Try
+            Call New Updater(Db.NewObjectSpace(), New Version(1, 0)).UpdateDatabaseAfterUpdateSchema()
+        Finally
+            Environment.CurrentDirectory = previous
+        End Try
+        App.Security = Db.Security
+        Db.User.Roles.Add(New FundAccountingSys.Module.ExtendedSecurityRole(Db.User.Session) With {.Name = "HR", .IsSupervisor = True})
+        Db.User.Session.CommitTransaction()
+
+        Dim uow As UnitOfWork = Db.NewSession()
+        Dim currency As New tblCurrency(uow) With {.NativeName = "Dinar", .HrDefaultCurrency = True, .HrCurrencyRate = 1, .CurrencyRate = 1}
+        uow.CommitChanges()
+        Ahmad = New HrEmployee(uow) With {.CardNo = "101", .NativeName = "Ahmad", .SalaryType = HrEmployee.SalaryTypeList.FixedSalary, .SalaryAmount = 3000}
+        Sara = New HrEmployee(uow) With {.CardNo = "102", .NativeName = "Sara", .SalaryType = HrEmployee.SalaryTypeList.FixedSalary, .SalaryAmount = 2000}
+        uow.CommitChanges()
+    End Sub
+
+    ''' <summary>The controller in a frame on a detail view of the object, as the program shows it.</summary>
+    Public Function Show(Of T As Controller)(ByVal controller As T, ByVal os As IObjectSpace, ByVal obj As Object) As T
+        Dim frame As New Frame(App, TemplateContext.View, controller)
+        frame.SetView(App.CreateDetailView(os, os.GetObject(obj)))
+        Return controller
+    End Function
+
+    Public Shared Sub Run(ByVal controller As Controller, ByVal actionId As String)
+        CType(controller.Actions(actionId), SimpleAction).DoExecute()
+    End Sub
+
+    ''' <summary>The salary line of an employee in a fresh session.</summary>
+    Public Function Line(ByVal employee As HrEmployee) As EmployeeSalaryD
+        Return Db.NewSession().FindObject(Of EmployeeSalaryD)(CriteriaOperator.Parse("HrEmployee.Oid = ?", employee.Oid))
+    End Function
+End Class
+
+Public Class HrSalaryTests
+    <Fact>
+    Public Sub ASalaryRunCalculatesEachLineFromSalaryBonusesAndLoansAndApprovingItPaysTheInstallments()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim kind As New BonusesAndDeductionsKind(uow) With {.NativeName = "Bonus", .AllowanceType = BonusesAndDeductionsKind.AllowanceTypeList.TotalPlus}
+        uow.CommitChanges()
+        Dim bonus As New EmployeeBonusesAndDeductions(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .BonusesAndDeductionsKind = kind, .DueDate = Date.Today, .Amount = 250}
+        Dim loan As New EmployeeLoanH(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid), .LoanAmount = 1000, .InstallmentAmount = 300, .LoanInstallmentDate = Date.Today, .Status = EmployeeLoanH.LoanStatusList.Approved}
+        uow.CommitChanges()
+        Dim run As New EmployeeSalaryH(uow)
+        uow.CommitChanges()
+
+        Assert.Equal(3000.0, hr.Line(hr.Ahmad).BasicSalary)
+        Assert.Equal(250.0, hr.Line(hr.Ahmad).Bonuses)
+        Assert.Equal(3250.0, hr.Line(hr.Ahmad).NetSalary)
+        Assert.Equal(300.0, hr.Line(hr.Sara).CurrentLoans)
+        Assert.Equal(1700.0, hr.Line(hr.Sara).NetSalary)
+
+        Dim approval As ApprovedCalSalary = hr.Show(New ApprovedCalSalary(), hr.Db.NewObjectSpace(), run)
+        HrCatalog.Run(approval, "ApproveLastCalculation")
+        Dim check As UnitOfWork = hr.Db.NewSession()
+        Assert.True(check.GetObjectByKey(Of EmployeeSalaryH)(run.Oid).Approved)
+        Assert.True(check.GetObjectByKey(Of EmployeeSalaryH)(run.Oid).AllowCNew)
+        Assert.Equal(300.0, check.GetObjectByKey(Of EmployeeLoanH)(loan.Oid).TotalLoansPayments)
+        Assert.Equal(run.SalaryMonth, CLng(check.GetObjectByKey(Of EmployeeBonusesAndDeductions)(bonus.Oid).SalaryMonth))
+    End Sub
+
+    <Fact>
+    Public Sub CancellingAnUnapprovedRunRemovesItsLinesAndReleasesItsBonusesAndInstallments()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim kind As New BonusesAndDeductionsKind(uow) With {.NativeName = "Deduction", .AllowanceType = BonusesAndDeductionsKind.AllowanceTypeList.NetMinus}
+        uow.CommitChanges()
+        Dim deduction As New EmployeeBonusesAndDeductions(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .BonusesAndDeductionsKind = kind, .DueDate = Date.Today, .Amount = 100}
+        Dim loan As New EmployeeLoanH(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid), .LoanAmount = 1000, .InstallmentAmount = 300, .LoanInstallmentDate = Date.Today, .Status = EmployeeLoanH.LoanStatusList.Approved}
+        uow.CommitChanges()
+        Dim run As New EmployeeSalaryH(uow)
+        uow.CommitChanges()
+        Assert.Equal(2900.0, hr.Line(hr.Ahmad).NetSalary)
+
+        HrCatalog.Run(hr.Show(New ApprovedCalSalary(), hr.Db.NewObjectSpace(), run), "CancelCalculatedSalary")
+        Dim check As UnitOfWork = hr.Db.NewSession()
+        Assert.Null(hr.Line(hr.Ahmad))
+        Assert.Null(check.GetObjectByKey(Of EmployeeSalaryH)(run.Oid))
+        Assert.Equal(0L, CLng(check.GetObjectByKey(Of EmployeeBonusesAndDeductions)(deduction.Oid).SalaryMonth))
+        Assert.Equal(0, check.GetObjectByKey(Of EmployeeLoanH)(loan.Oid).EmployeeLoanDs.Count)
+    End Sub
+End Class
+
+Public Class HrBulkTests
+    <Fact>
+    Public Sub TheBonusFormsValueGoesToTheTickedEmployeesAndBecomesTheirBonuses()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim kind As New BonusesAndDeductionsKind(uow) With {.NativeName = "Eid", .AllowanceType = BonusesAndDeductionsKind.AllowanceTypeList.TotalPlus}
+        Dim form As New TestObjectForBonus(uow) With {.Id = 1, .BonusValue = 75, .BonusKind = kind, .DueDate = Date.Today, .Notes = "Eid bonus"}
+        uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid).Selected = True
+        uow.CommitChanges()
+
+        HrCatalog.Run(hr.Show(New AddBonus2(), hr.Db.NewObjectSpace(), form), "AddBonus")
+        Assert.Equal(75.0, hr.Db.NewSession().GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid).BonusValue)
+        Assert.Equal(0.0, hr.Db.NewSession().GetObjectByKey(Of HrEmployee)(hr.Sara.Oid).BonusValue)
+
+        hr.Db.NewSession().ExecuteSproc("AddBounsesForEmps")
+        Dim bonuses As New XPCollection(Of EmployeeBonusesAndDeductions)(hr.Db.NewSession())
+        Assert.Equal(1, bonuses.Count)
+        Assert.Equal(hr.Ahmad.Oid, bonuses(0).HrEmployee.Oid)
+        Assert.Equal(75.0, bonuses(0).Amount)
+        Assert.Equal("Eid bonus", bonuses(0).Note)
+        Assert.Equal(0.0, hr.Db.NewSession().GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid).BonusValue)
+    End Sub
+
+    <Fact>
+    Public Sub AFundIsAddedToEveryEmployeeOnceAndStoppedForAll()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim fund As New EmployeeFundH(uow) With {.NativeName = "Social", .EmployeeFundType = EmployeeFundH.EmployeeFundTypeList.Ratio, .EmployeeFundRatio = 5}
+        uow.CommitChanges()
+        uow.ExecuteSproc("AddFundsForAllEmployee", New OperandValue(fund.Oid), New OperandValue(hr.Db.User.Oid))
+        uow.ExecuteSproc("AddFundsForAllEmployee", New OperandValue(fund.Oid), New OperandValue(hr.Db.User.Oid))
+        Assert.Equal(2, New XPCollection(Of EmployeeFunds)(hr.Db.NewSession(), CriteriaOperator.Parse("FundStatus = 0")).Count)
+
+        uow.ExecuteSproc("StopFundForAllEmployee", New OperandValue(fund.Oid), New OperandValue(hr.Db.User.Oid))
+        Assert.Equal(0, New XPCollection(Of EmployeeFunds)(hr.Db.NewSession(), CriteriaOperator.Parse("FundStatus = 0")).Count)
+        Assert.Equal(2, New XPCollection(Of EmployeeFunds)(hr.Db.NewSession(), CriteriaOperator.Parse("FundStatus = 1")).Count)
+    End Sub
+
+    <Fact>
+    Public Sub PromotingTheTickedEmployeesMovesThemOneDegreeUpOrToTheNextScale()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim cadre As New Cadre(uow) With {.NativeName = "A", .SerialNo = 1}
+        Dim grade2 As New ScaleH(uow) With {.NativeName = "Grade 2", .SerialNo = 2, .Cadre = cadre}
+        Dim grade1 As New ScaleH(uow) With {.NativeName = "Grade 1", .SerialNo = 1, .Cadre = cadre}
+        Dim step1 As New ScaleD(uow) With {.NativeName = "2/1", .SerialNo = 1, .ScaleH = grade2}
+        Dim step2 As New ScaleD(uow) With {.NativeName = "2/2", .SerialNo = 2, .ScaleH = grade2}
+        Dim top1 As New ScaleD(uow) With {.NativeName = "1/1", .SerialNo = 1, .ScaleH = grade1}
+        uow.CommitChanges()
+        For Each e As HrEmployee In New HrEmployee() {uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), uow.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid)}
+            e.Cadre = cadre
+            e.ScaleH = grade2
+            e.Selected = True
+        Next
+        uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid).ScaleD = step1
+        uow.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid).ScaleD = step2
+        uow.CommitChanges()
+
+        Dim os As IObjectSpace = hr.Db.NewObjectSpace()
+        Dim frame As New Frame(hr.App, TemplateContext.View, New PromotAllEmp())
+        frame.SetView(hr.App.CreateListView(os, GetType(HrEmployee), True))
+        HrCatalog.Run(frame.GetController(Of PromotAllEmp)(), "PromotAllEmployees")
+        Dim check As UnitOfWork = hr.Db.NewSession()
+        Assert.Equal(step2.Oid, check.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid).ScaleD.Oid)
+        Assert.Equal(grade1.Oid, check.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid).ScaleH.Oid)
+        Assert.Equal(top1.Oid, check.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid).ScaleD.Oid)
+        Assert.Equal(2, New XPCollection(Of EmployeePromotion)(check).Count)
+        Assert.False(check.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid).Selected)
+    End Sub
+
+    <Fact>
+    Public Sub ResettingTheCalendarGivesEachDayOfTheYearAndAHolidayForAllMarksItsDays()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim setting As New GeneralSetting(uow) With {.SerialNo = 1, .DefaultHoliday = GeneralSetting.HolidayList.Friday}
+        Dim table As New WorkingTable(uow) With {.NativeName = "Morning", .DefaultStartTime = New TimeSpan(8, 0, 0), .DefaultEndTime = New TimeSpan(16, 0, 0)}
+        uow.CommitChanges()
+        HrCatalog.Run(hr.Show(New RefreshCalendarTable(), hr.Db.NewObjectSpace(), table), "RefreshCalenderTableBtn")
+        Dim days As New XPCollection(Of CalendarTable)(hr.Db.NewSession())
+        Assert.Equal(If(Date.IsLeapYear(Date.Today.Year), 366, 365), days.Count)
+        Dim friday As Date = Date.Today.AddDays((DayOfWeek.Friday - Date.Today.DayOfWeek + 7) Mod 7)
+        Assert.Equal(CalendarTable.DayStatusList.Holiday, days.First(Function(d) d.DateOfDay.Date = friday).Status)
+        Assert.Equal(New TimeSpan(16, 0, 0), days.First(Function(d) d.DateOfDay.Date = friday.AddDays(1)).EndTime)
+
+        ' The holiday form's dates as Add Holiday leaves them: from the end of the day before.
+        Dim holiday As New HolidayForAll(uow) With {.StartDate = friday.AddDays(1).AddSeconds(-1), .EndDate = friday.AddDays(2).AddHours(23), .Notes = "Feast"}
+        uow.CommitChanges()
+        uow.ExecuteSproc("AddHoliday", New OperandValue("Feast"), New OperandValue(0))
+        Dim after As New XPCollection(Of CalendarTable)(hr.Db.NewSession(), CriteriaOperator.Parse("Note = 'Feast'"))
+        Assert.Equal(2, after.Count)
+        Assert.True(after.All(Function(d) d.Status = CalendarTable.DayStatusList.Holiday))
+    End Sub
+
+    <Fact>
+    Public Sub ATemporaryPlanCoversTheFormsDaysAndSavingItPlansTheTickedEmployees()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim table As New WorkingTable(uow) With {.NativeName = "Evening", .DefaultStartTime = New TimeSpan(14, 0, 0), .DefaultEndTime = New TimeSpan(22, 0, 0)}
+        Dim form As New TempCreateEmployeePlan(uow) With {.SerialNo = 1, .StartDate = Date.Today, .EndDate = Date.Today.AddDays(2), .DefualtWorkingTable = table}
+        uow.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid).Selected = True
+        uow.CommitChanges()
+
+        HrCatalog.Run(hr.Show(New CreateEmployeePlanController(), hr.Db.NewObjectSpace(), form), "CreateTempPlan")
+        Assert.Equal(3, New XPCollection(Of TempPlan)(hr.Db.NewSession()).Count)
+        uow.ExecuteSproc("CreateEmployeePlanSP")
+        Dim plans As New XPCollection(Of EmployeePlan)(hr.Db.NewSession())
+        Assert.Equal(3, plans.Count)
+        Assert.True(plans.All(Function(p) p.Employee.Oid = hr.Sara.Oid AndAlso p.WorkingTable.Oid = table.Oid))
+    End Sub
+End Class
+
+Public Class HrTimeAttendanceTests
+    ''' <summary>A morning working table for every employee, on the clock's period of two days.</summary>
+    Private Shared Function MorningTable(ByVal hr As HrCatalog, ByVal uow As UnitOfWork, ByVal day As Date) As WorkingTable
+        Dim setting As New GeneralSetting(uow) With {.SerialNo = 1, .DefaultHoliday = GeneralSetting.HolidayList.Friday}
+        Dim table As New WorkingTable(uow) With {.NativeName = "Morning", .TableSymbol = "M", .DefaultStartTime = New TimeSpan(8, 0, 0), .DefaultEndTime = New TimeSpan(16, 0, 0)}
+        Dim period As New WorkPeriod(uow) With {.Name = "Day", .DefaultWorkTable = table}
+        uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid).WorkPeriod = period
+        uow.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid).WorkPeriod = period
+        Dim range As New TimesEmployeeTableView(uow) With {.SerialNo = 1, .StartDate = day, .EndDate = day.AddDays(1)}
+        uow.CommitChanges()
+        Return table
+    End Function
+
+    ''' <summary>Monday of next week, a working day.</summary>
+    Private Shared ReadOnly Monday As Date = Date.Today.AddDays(7 - Date.Today.DayOfWeek + 1)
+
+    <Fact>
+    Public Sub TimeCardsAreMadeFromTheClockPunchesWithTheirWorkedOvertimeAndLossMinutes()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        MorningTable(hr, uow, Monday)
+        Dim device As New DeviceManagement(uow) With {.DeviceName = "Clock1", .ConnectionType = DeviceManagement.ConnectionTypeList.TextFile}
+        uow.CommitChanges()
+        ' As ReadClockData stores a punch: card 101 in at 07:55 and out at 17:30, then 08:30 to 15:00.
+        For Each punch As Date In New Date() {Monday.AddMinutes(475), Monday.AddMinutes(1050), Monday.AddDays(1).AddMinutes(510), Monday.AddDays(1).AddHours(15)}
+            uow.ExecuteNonQuery("INSERT INTO [ClockData] ([Oid],[SerialNo],[ActionDate],[ActionType],[EmployeeCardId],[DeviceId],[ActionTime],[Processed]) VALUES (newid() ,(SELECT isnull(MAX(SerialNo),0) +1 FROM ClockData) ,'" & punch.ToString("yyyy-MM-dd HH:mm:ss") & "',0,101,1," & punch.TimeOfDay.TotalSeconds & ",0)")
+        Next
+
+        ' The three procedures Create Employees Times Card runs, on their own connection.
+        Using connection As New SqlClient.SqlConnection(UpdaterConnectionString.ConnectionStr)
+            connection.Open()
+            For Each name As String In New String() {"CreateEmployeeCalendar", "CreateEmployeeTimesTableCard", "EmployeeWorkingTimes"}
+                Dim command As New SqlClient.SqlCommand(name, connection) With {.CommandType = CommandType.StoredProcedure}
+                If name = "CreateEmployeeTimesTableCard" Then command.Parameters.Add("@DeviceManagementOid", SqlDbType.UniqueIdentifier).Value = device.Oid
+                command.ExecuteNonQuery()
+            Next
+        End Using
+        Dim cards As New XPCollection(Of TimesEmployeeTable)(hr.Db.NewSession())
+        Assert.Equal(4, cards.Count)
+        Dim first As TimesEmployeeTable = cards.First(Function(c) c.HrEmployee.Oid = hr.Ahmad.Oid AndAlso c.DateOfIn.Date = Monday)
+        Assert.Equal("07:55", first.ActionInText)
+        Assert.Equal(575L, first.TotalWorkingMinutes)
+        Assert.Equal(95L, first.TotalOvertimeMinutes)
+        Assert.Equal(90L, cards.First(Function(c) c.HrEmployee.Oid = hr.Ahmad.Oid AndAlso c.DateOfIn.Date = Monday.AddDays(1)).TotalLossTimeMinutes)
+        Assert.True(cards.Where(Function(c) c.HrEmployee.Oid = hr.Sara.Oid).All(Function(c) c.ActionInText Is Nothing AndAlso c.DayStatus = TimesEmployeeTable.DayStatusList.WorkingDay))
+    End Sub
+
+    <Fact>
+    Public Sub AcceptingAVacationMakesTheEmployeesTimeCardsOfItsDaysVacationDays()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim annual As New VacationType(uow) With {.NativeName = "Annual", .NoDaysAllowed = 30, .IsPaid = True}
+        Dim card As New TimesEmployeeTable(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid), .DateOfIn = Monday, .DayStatus = TimesEmployeeTable.DayStatusList.WorkingDay}
+        Dim vacation As New Vacation(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid), .VacationType = annual, .StartDate = Monday, .EndDate = Monday}
+        uow.CommitChanges()
+
+        HrCatalog.Run(hr.Show(New SubmitVacation(), hr.Db.NewObjectSpace(), vacation), "BtnHrAcceptVacation")
+        Dim check As UnitOfWork = hr.Db.NewSession()
+        Assert.Equal(Vacation.OpinionList.Acceptable, check.GetObjectByKey(Of Vacation)(vacation.Oid).HrOpinion)
+        Assert.Equal(TimesEmployeeTable.DayStatusList.Vacation, check.GetObjectByKey(Of TimesEmployeeTable)(card.Oid).DayStatus)
+        Assert.Equal(TimesEmployeeTable.VacationStatusList.Vacation, check.GetObjectByKey(Of TimesEmployeeTable)(card.Oid).VacationStatus)
+    End Sub
+
+    <Fact>
+    Public Sub TheDatabaseIsBackedUpIntoTheSettingsFolder()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Dim setting As New GeneralSetting(uow) With {.SerialNo = 1, .BackupPath = folder}
+        uow.CommitChanges()
+        IO.Directory.CreateDirectory(folder)
+        uow.ExecuteNonQuery("BackUpDatabaseSP")
+        Assert.Single(IO.Directory.GetFiles(folder, "*_" & Date.Today.Day & "_" & Date.Today.Month & "_" & Date.Today.Year & ".bak"))
+    End Sub
+End Class
