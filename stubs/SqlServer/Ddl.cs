@@ -95,8 +95,10 @@ namespace SqlServerStandIn
                     }
                 case "SCHEMA": case "USER": case "LOGIN": case "ROLE": case "STATISTICS": case "TYPE": case "SYNONYM":
                     StmtDone(ctx, 0, null); return;
-                case "PROCEDURE": case "PROC": case "FUNCTION": case "TRIGGER":
-                    throw new SqlError(50000, "The SQL Server stand-in does not keep procedures, functions or triggers (CREATE " + kw.Upper + ").");
+                case "PROCEDURE": case "PROC": CreateModule(t, p, "P", ctx); return;
+                case "TRIGGER": CreateModule(t, p, "TR", ctx); return;
+                case "FUNCTION":
+                    throw new SqlError(50000, "The SQL Server stand-in does not keep functions (CREATE FUNCTION).");
             }
             throw new SqlError(102, "Incorrect syntax near '" + kw.Text + "'.", 15);
         }
@@ -460,6 +462,7 @@ namespace SqlServerStandIn
                             throw new SqlError(3701, "Cannot drop the " + what.ToLowerInvariant() + " '" + name + "', because it does not exist or you do not have permission.", 11, 5);
                         }
                         ExecDdl("DROP " + what + " " + Q(name));
+                        if (what == "TABLE") ModuleWrite("DELETE FROM main." + Modules + " WHERE type = 'TR' AND parent = @m0", name);
                     }
                     StmtDone(ctx, 0, null);
                     return;
@@ -486,7 +489,9 @@ namespace SqlServerStandIn
                     }
                     StmtDone(ctx, 0, null);
                     return;
-                case "PROCEDURE": case "PROC": case "FUNCTION": case "TRIGGER":
+                case "PROCEDURE": case "PROC": DropModules(t, p, ifExists, "P", ctx); return;
+                case "TRIGGER": DropModules(t, p, ifExists, "TR", ctx); return;
+                case "FUNCTION":
                     {
                         if (ifExists) { StmtDone(ctx, 0, null); return; }
                         int q = p; string name = ReadName(t, ref q);

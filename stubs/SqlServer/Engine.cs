@@ -16,6 +16,9 @@ namespace SqlServerStandIn
         public Dictionary<string, object> Params;
         public bool InProc;
         public bool Stop;
+        public int Loop;                 // 1 after BREAK, 2 after CONTINUE
+        public long ReturnValue;         // RETURN n of a procedure
+        public List<ResultSet> Capture;  // INSERT ... EXEC: the procedure's result sets are kept, not sent
     }
 
     sealed partial class Session
@@ -23,7 +26,7 @@ namespace SqlServerStandIn
         string _db;
         SqliteConnection _conn;
         sqlite3 _h;
-        readonly Dictionary<string, object> _vars = new Dictionary<string, object>(StringComparer.OrdinalIgnoreCase);
+        Dictionary<string, object> _vars = new Dictionary<string, object>(StringComparer.OrdinalIgnoreCase);
         int _tranCount;
         long _tranId;
         static long _nextTranId = 1;
@@ -75,6 +78,7 @@ namespace SqlServerStandIn
             ExecRaw(h, "PRAGMA synchronous=NORMAL");
             string dbName = name;
             Functions.Register(conn, () => dbName, () => _user, () => _host, () => _lastError?.Message, () => _lastError?.Number, () => _lastError?.Severity, () => _lastError?.State);
+            EnsureModules(h);
             foreach (var v in CatalogViews) ExecRaw(h, v);
             ExecRaw(h, "CREATE TEMP TABLE IF NOT EXISTS sys_databases(name TEXT COLLATE NOCASE, database_id INT)");
             ExecRaw(h, "DELETE FROM temp.sys_databases");
@@ -86,28 +90,29 @@ namespace SqlServerStandIn
 
         static readonly string[] CatalogViews =
         {
-            "CREATE TEMP VIEW IF NOT EXISTS information_schema_tables AS SELECT db_name() AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, name COLLATE NOCASE AS TABLE_NAME, CASE type WHEN 'view' THEN 'VIEW' ELSE 'BASE TABLE' END AS TABLE_TYPE FROM main.sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite\\_%' ESCAPE '\\'",
-            "CREATE TEMP VIEW IF NOT EXISTS information_schema_columns AS SELECT db_name() AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, m.name COLLATE NOCASE AS TABLE_NAME, p.name COLLATE NOCASE AS COLUMN_NAME, p.cid + 1 AS ORDINAL_POSITION, p.dflt_value AS COLUMN_DEFAULT, CASE WHEN p.\"notnull\" OR p.pk THEN 'NO' ELSE 'YES' END AS IS_NULLABLE, tsql_typename(p.type) AS DATA_TYPE, tsql_charlen(p.type) AS CHARACTER_MAXIMUM_LENGTH, tsql_numprec(p.type) AS NUMERIC_PRECISION, tsql_numscale(p.type) AS NUMERIC_SCALE, NULL AS DATETIME_PRECISION, NULL AS CHARACTER_SET_NAME, NULL AS COLLATION_NAME FROM main.sqlite_master m JOIN pragma_table_xinfo(m.name) p WHERE m.type IN ('table','view') AND m.name NOT LIKE 'sqlite\\_%' ESCAPE '\\'",
+            "CREATE TEMP VIEW IF NOT EXISTS information_schema_tables AS SELECT db_name() AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, name COLLATE NOCASE AS TABLE_NAME, CASE type WHEN 'view' THEN 'VIEW' ELSE 'BASE TABLE' END AS TABLE_TYPE FROM main.sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite\\_%' ESCAPE '\\' AND name <> '__tsql_modules'",
+            "CREATE TEMP VIEW IF NOT EXISTS information_schema_columns AS SELECT db_name() AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, m.name COLLATE NOCASE AS TABLE_NAME, p.name COLLATE NOCASE AS COLUMN_NAME, p.cid + 1 AS ORDINAL_POSITION, p.dflt_value AS COLUMN_DEFAULT, CASE WHEN p.\"notnull\" OR p.pk THEN 'NO' ELSE 'YES' END AS IS_NULLABLE, tsql_typename(p.type) AS DATA_TYPE, tsql_charlen(p.type) AS CHARACTER_MAXIMUM_LENGTH, tsql_numprec(p.type) AS NUMERIC_PRECISION, tsql_numscale(p.type) AS NUMERIC_SCALE, NULL AS DATETIME_PRECISION, NULL AS CHARACTER_SET_NAME, NULL AS COLLATION_NAME FROM main.sqlite_master m JOIN pragma_table_xinfo(m.name) p WHERE m.type IN ('table','view') AND m.name NOT LIKE 'sqlite\\_%' ESCAPE '\\' AND m.name <> '__tsql_modules'",
             "CREATE TEMP VIEW IF NOT EXISTS information_schema_views AS SELECT db_name() AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, name COLLATE NOCASE AS TABLE_NAME, sql AS VIEW_DEFINITION FROM main.sqlite_master WHERE type = 'view'",
-            "CREATE TEMP VIEW IF NOT EXISTS information_schema_routines AS SELECT NULL AS SPECIFIC_CATALOG, NULL AS SPECIFIC_SCHEMA, NULL AS SPECIFIC_NAME, NULL AS ROUTINE_CATALOG, NULL AS ROUTINE_SCHEMA, NULL AS ROUTINE_NAME, NULL AS ROUTINE_TYPE, NULL AS ROUTINE_DEFINITION WHERE 0",
+            "CREATE TEMP VIEW IF NOT EXISTS information_schema_routines AS SELECT db_name() AS SPECIFIC_CATALOG, 'dbo' AS SPECIFIC_SCHEMA, name AS SPECIFIC_NAME, db_name() AS ROUTINE_CATALOG, 'dbo' AS ROUTINE_SCHEMA, name AS ROUTINE_NAME, 'PROCEDURE' AS ROUTINE_TYPE, definition AS ROUTINE_DEFINITION FROM main.__tsql_modules WHERE type = 'P'",
             "CREATE TEMP VIEW IF NOT EXISTS information_schema_schemata AS SELECT db_name() AS CATALOG_NAME, 'dbo' AS SCHEMA_NAME, 'dbo' AS SCHEMA_OWNER",
             "CREATE TEMP VIEW IF NOT EXISTS information_schema_table_constraints AS SELECT db_name() AS CONSTRAINT_CATALOG, 'dbo' AS CONSTRAINT_SCHEMA, 'PK_' || m.name AS CONSTRAINT_NAME, db_name() AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, m.name COLLATE NOCASE AS TABLE_NAME, 'PRIMARY KEY' AS CONSTRAINT_TYPE FROM main.sqlite_master m WHERE m.type = 'table' AND EXISTS (SELECT 1 FROM pragma_table_info(m.name) p WHERE p.pk > 0)",
             "CREATE TEMP VIEW IF NOT EXISTS information_schema_key_column_usage AS SELECT db_name() AS CONSTRAINT_CATALOG, 'dbo' AS CONSTRAINT_SCHEMA, 'PK_' || m.name AS CONSTRAINT_NAME, db_name() AS TABLE_CATALOG, 'dbo' AS TABLE_SCHEMA, m.name COLLATE NOCASE AS TABLE_NAME, p.name COLLATE NOCASE AS COLUMN_NAME, p.pk AS ORDINAL_POSITION FROM main.sqlite_master m JOIN pragma_table_info(m.name) p WHERE m.type = 'table' AND p.pk > 0",
-            "CREATE TEMP VIEW IF NOT EXISTS sys_tables AS SELECT name COLLATE NOCASE AS name, tsql_objid(name) AS object_id, 1 AS schema_id, 0 AS principal_id, 'U' AS type, 'USER_TABLE' AS type_desc, 0 AS is_ms_shipped, 0 AS parent_object_id FROM main.sqlite_master WHERE type = 'table' AND name NOT LIKE 'sqlite\\_%' ESCAPE '\\'",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_tables AS SELECT name COLLATE NOCASE AS name, tsql_objid(name) AS object_id, 1 AS schema_id, 0 AS principal_id, 'U' AS type, 'USER_TABLE' AS type_desc, 0 AS is_ms_shipped, 0 AS parent_object_id FROM main.sqlite_master WHERE type = 'table' AND name NOT LIKE 'sqlite\\_%' ESCAPE '\\' AND name <> '__tsql_modules'",
             "CREATE TEMP VIEW IF NOT EXISTS sys_views AS SELECT name COLLATE NOCASE AS name, tsql_objid(name) AS object_id, 1 AS schema_id, 'V' AS type, 'VIEW' AS type_desc, 0 AS is_ms_shipped FROM main.sqlite_master WHERE type = 'view'",
-            "CREATE TEMP VIEW IF NOT EXISTS sys_objects AS SELECT name COLLATE NOCASE AS name, tsql_objid(name) AS object_id, 1 AS schema_id, CASE type WHEN 'view' THEN 'V' ELSE 'U' END AS type, CASE type WHEN 'view' THEN 'VIEW' ELSE 'USER_TABLE' END AS type_desc, 0 AS parent_object_id, 0 AS is_ms_shipped FROM main.sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite\\_%' ESCAPE '\\'",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_objects AS SELECT name COLLATE NOCASE AS name, tsql_objid(name) AS object_id, 1 AS schema_id, CASE type WHEN 'view' THEN 'V' ELSE 'U' END AS type, CASE type WHEN 'view' THEN 'VIEW' ELSE 'USER_TABLE' END AS type_desc, 0 AS parent_object_id, 0 AS is_ms_shipped FROM main.sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite\\_%' ESCAPE '\\' AND name <> '__tsql_modules' UNION ALL SELECT name, tsql_objid(name), 1, type, CASE type WHEN 'P' THEN 'SQL_STORED_PROCEDURE' ELSE 'SQL_TRIGGER' END, CASE WHEN parent IS NULL THEN 0 ELSE tsql_objid(parent) END, 0 FROM main.__tsql_modules",
             "CREATE TEMP VIEW IF NOT EXISTS sys_all_objects AS SELECT * FROM sys_objects",
-            "CREATE TEMP VIEW IF NOT EXISTS sys_columns AS SELECT tsql_objid(m.name) AS object_id, p.name COLLATE NOCASE AS name, p.cid + 1 AS column_id, tsql_typeid(p.type) AS system_type_id, tsql_typeid(p.type) AS user_type_id, tsql_collength(p.type) AS max_length, ifnull(tsql_numprec(p.type),0) AS precision, ifnull(tsql_numscale(p.type),0) AS scale, CASE WHEN p.\"notnull\" OR p.pk THEN 0 ELSE 1 END AS is_nullable, 0 AS is_identity, 0 AS is_computed FROM main.sqlite_master m JOIN pragma_table_xinfo(m.name) p WHERE m.type IN ('table','view')",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_columns AS SELECT tsql_objid(m.name) AS object_id, p.name COLLATE NOCASE AS name, p.cid + 1 AS column_id, tsql_typeid(p.type) AS system_type_id, tsql_typeid(p.type) AS user_type_id, tsql_collength(p.type) AS max_length, ifnull(tsql_numprec(p.type),0) AS precision, ifnull(tsql_numscale(p.type),0) AS scale, CASE WHEN p.\"notnull\" OR p.pk THEN 0 ELSE 1 END AS is_nullable, 0 AS is_identity, 0 AS is_computed FROM main.sqlite_master m JOIN pragma_table_xinfo(m.name) p WHERE m.type IN ('table','view') AND m.name <> '__tsql_modules'",
             "CREATE TEMP VIEW IF NOT EXISTS sys_indexes AS SELECT tsql_objid(tbl_name) AS object_id, name COLLATE NOCASE AS name, tsql_objid(name) % 1000 + 2 AS index_id, 2 AS type, CASE WHEN sql LIKE 'CREATE UNIQUE%' THEN 1 ELSE 0 END AS is_unique, 0 AS is_primary_key FROM main.sqlite_master WHERE type = 'index' AND sql IS NOT NULL",
             "CREATE TEMP VIEW IF NOT EXISTS sys_schemas AS SELECT 'dbo' AS name, 1 AS schema_id UNION ALL SELECT 'sys', 4",
-            "CREATE TEMP VIEW IF NOT EXISTS sys_procedures AS SELECT NULL AS name, NULL AS object_id, NULL AS type WHERE 0",
-            "CREATE TEMP VIEW IF NOT EXISTS sys_triggers AS SELECT NULL AS name, NULL AS object_id, NULL AS parent_id WHERE 0",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_procedures AS SELECT name, tsql_objid(name) AS object_id, 1 AS schema_id, 'P' AS type, 'SQL_STORED_PROCEDURE' AS type_desc, 0 AS is_ms_shipped FROM main.__tsql_modules WHERE type = 'P'",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_triggers AS SELECT name, tsql_objid(name) AS object_id, tsql_objid(parent) AS parent_id, 1 AS parent_class, 'TR' AS type, 'SQL_TRIGGER' AS type_desc, 0 AS is_disabled, 0 AS is_instead_of_trigger FROM main.__tsql_modules WHERE type = 'TR'",
             "CREATE TEMP VIEW IF NOT EXISTS sys_foreign_keys AS SELECT NULL AS name, NULL AS object_id, NULL AS parent_object_id, NULL AS referenced_object_id WHERE 0",
             "CREATE TEMP VIEW IF NOT EXISTS sys_types AS SELECT column1 AS name, column2 AS system_type_id, CASE WHEN column1 = 'sysname' THEN 256 ELSE column2 END AS user_type_id, column3 AS max_length, column4 AS precision, column5 AS scale, 1 AS is_nullable, 1 AS schema_id, 0 AS is_user_defined FROM (VALUES ('int',56,4,10,0),('bigint',127,8,19,0),('smallint',52,2,5,0),('tinyint',48,1,3,0),('bit',104,1,1,0),('float',62,8,53,0),('real',59,4,24,0),('money',60,8,19,4),('smallmoney',122,4,10,4),('decimal',106,17,38,38),('numeric',108,17,38,38),('datetime',61,8,23,3),('smalldatetime',58,4,16,0),('date',40,3,10,0),('datetime2',42,8,27,7),('time',41,5,16,7),('uniqueidentifier',36,16,0,0),('nvarchar',231,8000,0,0),('varchar',167,8000,0,0),('nchar',239,8000,0,0),('char',175,8000,0,0),('ntext',99,16,0,0),('text',35,16,0,0),('image',34,16,0,0),('varbinary',165,8000,0,0),('binary',173,8000,0,0),('xml',241,-1,0,0),('sysname',231,256,0,0))",
             "CREATE TEMP VIEW IF NOT EXISTS sys_systypes AS SELECT name, system_type_id AS xtype, user_type_id AS xusertype, max_length AS length, precision AS prec, scale FROM sys_types",
-            "CREATE TEMP VIEW IF NOT EXISTS sys_sysobjects AS SELECT name COLLATE NOCASE AS name, tsql_objid(name) AS id, CASE type WHEN 'view' THEN 'V' ELSE 'U' END AS xtype, CASE type WHEN 'view' THEN 'V' ELSE 'U' END AS type, 1 AS uid, 0 AS parent_obj, NULL AS crdate FROM main.sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite\\_%' ESCAPE '\\'",
-            "CREATE TEMP VIEW IF NOT EXISTS sys_syscolumns AS SELECT tsql_objid(m.name) AS id, p.name COLLATE NOCASE AS name, p.cid + 1 AS colid, tsql_typeid(p.type) AS xtype, tsql_collength(p.type) AS length, CASE WHEN p.\"notnull\" OR p.pk THEN 0 ELSE 1 END AS isnullable FROM main.sqlite_master m JOIN pragma_table_xinfo(m.name) p WHERE m.type IN ('table','view')",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_sysobjects AS SELECT name COLLATE NOCASE AS name, tsql_objid(name) AS id, CASE type WHEN 'view' THEN 'V' ELSE 'U' END AS xtype, CASE type WHEN 'view' THEN 'V' ELSE 'U' END AS type, 1 AS uid, 0 AS parent_obj, NULL AS crdate FROM main.sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite\\_%' ESCAPE '\\' AND name <> '__tsql_modules' UNION ALL SELECT name, tsql_objid(name), type, type, 1, CASE WHEN parent IS NULL THEN 0 ELSE tsql_objid(parent) END, NULL FROM main.__tsql_modules",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_syscolumns AS SELECT tsql_objid(m.name) AS id, p.name COLLATE NOCASE AS name, p.cid + 1 AS colid, tsql_typeid(p.type) AS xtype, tsql_collength(p.type) AS length, CASE WHEN p.\"notnull\" OR p.pk THEN 0 ELSE 1 END AS isnullable FROM main.sqlite_master m JOIN pragma_table_xinfo(m.name) p WHERE m.type IN ('table','view') AND m.name <> '__tsql_modules'",
             "CREATE TEMP VIEW IF NOT EXISTS sys_sysindexes AS SELECT tsql_objid(tbl_name) AS id, name COLLATE NOCASE AS name, 2 AS indid FROM main.sqlite_master WHERE type = 'index'",
+            "CREATE TEMP VIEW IF NOT EXISTS sys_sql_modules AS SELECT tsql_objid(name) AS object_id, definition FROM main.__tsql_modules",
             "CREATE TEMP VIEW IF NOT EXISTS sys_sysdatabases AS SELECT name, database_id AS dbid FROM temp.sys_databases",
         };
 
@@ -197,12 +202,7 @@ namespace SqlServerStandIn
             try
             {
                 if (_conn == null) UseDatabase(_loginDb);
-                var stmts = new StatementParser(Lexer.Tokenize(sql)).ParseAll();
-                foreach (var s in stmts)
-                {
-                    Exec(s, ctx);
-                    if (ctx.Stop) break;
-                }
+                RunStatements(new StatementParser(Lexer.Tokenize(sql)).ParseAll(), ctx);
                 CheckTransactionState(w);
                 if (!inProc) Tok.Done(w, Tok.DoneTok, InTransaction ? Tok.DoneInXact : 0, 0, 0);
                 return true;
@@ -227,13 +227,26 @@ namespace SqlServerStandIn
             if (rows.HasValue) _rowCount = rows.Value;
         }
 
+        /// <summary>A batch's statements; one that begins with a procedure's name calls it, as EXEC does.</summary>
+        void RunStatements(List<Stmt> stmts, Ctx ctx)
+        {
+            for (int i = 0; i < stmts.Count && !ctx.Stop; i++)
+            {
+                if (i == 0 && stmts[i] is SimpleStmt ss && ss.Tokens[0].IsName && !IsStatementWord(ss.Tokens[0]))
+                    ExecProc(new List<Token> { new Token(TK.Ident, "EXEC") }.Concat(ss.Tokens).ToList(), ctx);
+                else Exec(stmts[i], ctx);
+            }
+        }
+
+        static bool IsStatementWord(Token t) => t.Kind == TK.Ident && (StatementParser.Starters.Contains(t.Text) || t.Is("PRINT") || t.Is("TRUNCATE") || t.Is("RETURN"));
+
         void Exec(Stmt s, Ctx ctx)
         {
             if (_attnPending) throw new SqlError(0, "Operation cancelled by the client.", 11);
             switch (s)
             {
                 case BlockStmt b:
-                    foreach (var x in b.Body) { Exec(x, ctx); if (ctx.Stop) return; }
+                    foreach (var x in b.Body) { Exec(x, ctx); if (ctx.Stop || ctx.Loop != 0) return; }
                     break;
                 case IfStmt i:
                     if (EvalCondition(i.Cond, ctx)) { if (i.Then != null) Exec(i.Then, ctx); }
@@ -247,6 +260,8 @@ namespace SqlServerStandIn
                             if (++guard > 1000000) throw new SqlError(50000, "WHILE loop ran more than a million times in the stand-in.");
                             if (wh.Body != null) Exec(wh.Body, ctx);
                             if (ctx.Stop) return;
+                            if (ctx.Loop == 1) { ctx.Loop = 0; break; }
+                            ctx.Loop = 0;
                         }
                         break;
                     }
@@ -338,7 +353,7 @@ namespace SqlServerStandIn
                 case "INSERT":
                     {
                         int ex = IndexAtDepth0(t, x => x.Is("EXEC") || x.Is("EXECUTE"));
-                        if (ex > 0) { ExecProc(t.Skip(ex).ToList(), ctx); return; }
+                        if (ex > 0) { InsertExec(t, ex, ctx); return; }
                         var toks = new List<Token>(t);
                         if (!toks[1].Is("INTO")) toks.Insert(1, new Token(TK.Ident, "INTO"));
                         var opt = Opts();
@@ -427,8 +442,12 @@ namespace SqlServerStandIn
                         int num = (int)(Conv.ToLong(EvalScalar(args[0], ctx), out long n) ? n : 50000);
                         throw new SqlError(num, Conv.Text(EvalScalar(args[1], ctx)), 16, (byte)(Conv.ToLong(EvalScalar(args[2], ctx), out long st) ? st : 1));
                     }
-                case "RETURN": ctx.Stop = true; return;
-                case "GO": case "END": case "ELSE": case "BREAK": case "CONTINUE": return;
+                case "RETURN":
+                    if (t.Count > 1) ctx.ReturnValue = Conv.ToLong(EvalScalar(t.Skip(1).ToList(), ctx), out long rv) ? rv : 0;
+                    ctx.Stop = true; return;
+                case "BREAK": ctx.Loop = 1; return;
+                case "CONTINUE": ctx.Loop = 2; return;
+                case "GO": case "END": case "ELSE": return;
                 case "GRANT": case "DENY": case "REVOKE": case "DBCC": case "CHECKPOINT": case "WAITFOR":
                     StmtDone(ctx, 0, null); return;
                 case "MERGE":
@@ -759,7 +778,8 @@ namespace SqlServerStandIn
             string[] hints = null;
             try { if (toks.Count > 0 && toks[0].Is("SELECT")) hints = AggregateTypeHints(toks); } catch (Exception) { hints = null; }
             var rs = Query(nodes, ctx, out long changes, opt.DateVars, hints);
-            if (rs != null)
+            if (rs != null && ctx.Capture != null) { ctx.Capture.Add(rs); StmtDone(ctx, 0xC1, rs.Rows.Count); }
+            else if (rs != null)
             {
                 SendResult(ctx.W, rs);
                 StmtDone(ctx, 0xC1, rs.Rows.Count);
@@ -810,7 +830,7 @@ namespace SqlServerStandIn
             if (ctx.Params.ContainsKey(name)) ctx.Params[name] = value; else _vars[name] = ConvertToVarType(name, value);
         }
 
-        readonly Dictionary<string, string> _varTypes = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
+        Dictionary<string, string> _varTypes = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
 
         /// <summary>A DECLAREd variable holds values of its declared type (so '2024-1-5' in a datetime variable is a date).</summary>
         object ConvertToVarType(string name, object value)
@@ -901,7 +921,8 @@ namespace SqlServerStandIn
         void ExecProc(List<Token> t, Ctx ctx)
         {
             int p = 1;
-            if (T(t, p)?.Kind == TK.Var && T(t, p + 1)?.IsOp("=") == true) p += 2;
+            string rcVar = null;
+            if (T(t, p)?.Kind == TK.Var && T(t, p + 1)?.IsOp("=") == true) { rcVar = t[p].Text; p += 2; }
             if (T(t, p)?.Kind == TK.LParen)
             {
                 // EXEC ('dynamic sql')
@@ -943,19 +964,16 @@ namespace SqlServerStandIn
                 RunNested(sql, pars, ctx);
                 return;
             }
-            throw new SqlError(2812, "Could not find stored procedure '" + written + "'.", 16, 62);
+            var def = FindProc(bare) ?? throw new SqlError(2812, "Could not find stored procedure '" + written + "'.", 16, 62);
+            CallProc(def, t.Skip(p).ToList(), rcVar, ctx);
         }
 
         static Token T(List<Token> t, int i) => i < t.Count ? t[i] : null;
 
         void RunNested(string sql, Dictionary<string, object> pars, Ctx outer)
         {
-            var ctx = new Ctx { W = outer.W, Params = pars, InProc = outer.InProc };
-            foreach (var s in new StatementParser(Lexer.Tokenize(sql)).ParseAll())
-            {
-                Exec(s, ctx);
-                if (ctx.Stop) break;
-            }
+            var ctx = new Ctx { W = outer.W, Params = pars, InProc = outer.InProc, Capture = outer.Capture };
+            RunStatements(new StatementParser(Lexer.Tokenize(sql)).ParseAll(), ctx);
         }
 
         void Backup(List<Token> t, Ctx ctx)

@@ -131,7 +131,7 @@ namespace SqlServerStandIn
         int _p;
         public StatementParser(List<Token> tokens) { _t = tokens; }
 
-        static readonly HashSet<string> Starters = new HashSet<string>(StringComparer.OrdinalIgnoreCase)
+        public static readonly HashSet<string> Starters = new HashSet<string>(StringComparer.OrdinalIgnoreCase)
         {
             "SELECT","INSERT","UPDATE","DELETE","CREATE","ALTER","DROP","DECLARE","SET","EXEC","EXECUTE","USE","BACKUP","RESTORE",
             "PRINT","IF","BEGIN","COMMIT","ROLLBACK","SAVE","WHILE","RETURN","TRUNCATE","WITH","GO","RAISERROR","THROW","MERGE","GRANT","DENY","REVOKE","END","ELSE","DBCC","CHECKPOINT","WAITFOR","BREAK","CONTINUE"
@@ -230,9 +230,18 @@ namespace SqlServerStandIn
             int caseDepth = 0;
             string kind = first?.Upper ?? "";
             bool createBody = false; // CREATE VIEW ... AS SELECT
+            bool module = false;
             while (_p < _t.Count)
             {
                 var t = _t[_p];
+                // CREATE [OR ALTER] / ALTER PROCEDURE, VIEW, FUNCTION, TRIGGER: the body runs to the end of the batch
+                if (!module && (kind == "CREATE" || kind == "ALTER") && res.Count < 3)
+                {
+                    var head = res.Append(t).SkipWhile(x => x.Is("OR") || x.Is("ALTER")).FirstOrDefault();
+                    module = head != null && (head.Is("VIEW") || head.Is("PROCEDURE") || head.Is("PROC") || head.Is("FUNCTION") || head.Is("TRIGGER"));
+                    if (!module && t.Is("ALTER") && res.Count == 1 && res[0].Is("OR")) { res.Add(t); _p++; continue; }
+                }
+                if (module) { if (t.Is("GO")) break; res.Add(t); _p++; continue; }
                 if (t.Kind == TK.LParen) depth++;
                 else if (t.Kind == TK.RParen) depth--;
                 else if (depth == 0 && t.Kind == TK.Semi) break;
@@ -255,19 +264,11 @@ namespace SqlServerStandIn
             if (w == "IF" && prev != null && (prev.Is("TABLE") || prev.Is("VIEW") || prev.Is("INDEX") || prev.Is("PROCEDURE") || prev.Is("PROC") || prev.Is("FUNCTION")
                 || prev.Is("TRIGGER") || prev.Is("COLUMN") || prev.Is("CONSTRAINT") || prev.Is("DATABASE") || prev.Is("SCHEMA") || prev.Is("TYPE") || prev.Is("SEQUENCE")))
                 return false; // DROP TABLE IF EXISTS ...
-            if (kind == "CREATE" || kind == "ALTER")
-            {
-                if (sofar.Count > 0 && (sofar[0].Is("VIEW") || sofar[0].Is("PROCEDURE") || sofar[0].Is("PROC") || sofar[0].Is("FUNCTION") || sofar[0].Is("TRIGGER")))
-                {
-                    // the body runs to the end of the batch (T-SQL requires it to be alone in its batch)
-                    return false;
-                }
-            }
             switch (w)
             {
                 case "SELECT":
                     if (prev != null && (prev.Is("UNION") || prev.Is("ALL") || prev.Is("EXCEPT") || prev.Is("INTERSECT") || prev.Kind == TK.LParen)) return false;
-                    if (kind == "INSERT" && !sofar.Any(x => x.Is("VALUES") || x.Is("SELECT"))) return false;
+                    if (kind == "INSERT" && !sofar.Any(x => x.Is("VALUES") || x.Is("SELECT") || x.Is("EXEC") || x.Is("EXECUTE"))) return false;
                     if (kind == "WITH" && !sofar.Any(x => x.Is("SELECT") && true) ) return false;
                     if (kind == "WITH") return false;
                     return true;

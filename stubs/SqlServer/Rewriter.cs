@@ -353,7 +353,10 @@ namespace SqlServerStandIn
                         case "OBJECT_ID":
                             if (args.Count >= 1)
                             {
-                                var kids = new List<Node> { Node.RawText("SELECT tsql_objid(name) FROM (SELECT name, type FROM main.sqlite_master UNION ALL SELECT name, type FROM temp.sqlite_master) WHERE type IN ('table','view') AND name = tsql_objname(") };
+                                // OBJECT_ID(name [, 'U' | 'V' | 'P' | 'TR'])
+                                string kind = args.Count > 1 && args[1].Count == 1 && args[1][0].T?.Kind == TK.Str ? args[1][0].T.Text.Trim().ToUpperInvariant() : null;
+                                string types = kind == "U" ? "'table'" : kind == "V" ? "'view'" : kind == "P" ? "'P'" : kind == "TR" ? "'TR'" : "'table','view','P','TR'";
+                                var kids = new List<Node> { Node.RawText("SELECT tsql_objid(name) FROM (SELECT name, type FROM main.sqlite_master UNION ALL SELECT name, type FROM temp.sqlite_master UNION ALL SELECT name, type FROM main.__tsql_modules) WHERE type IN (" + types + ") AND name = tsql_objname(") };
                                 kids.AddRange(args[0]);
                                 kids.Add(Node.RawText(") COLLATE NOCASE LIMIT 1"));
                                 res.Add(Node.Group(kids)); i++; continue;

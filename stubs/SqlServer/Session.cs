@@ -394,7 +394,8 @@ namespace SqlServerStandIn
                 Tok.Done(w, Tok.DoneProc, 0, 0, 0);
                 return;
             }
-            // a plain procedure: this stand-in keeps none
+            var def = FindProc(bare);
+            if (def != null) { RpcProc(def, pars, w); return; }
             Tok.Message(w, true, 2812, 62, 16, "Could not find stored procedure '" + procName + "'.", "localhost", "", 1);
             Tok.Done(w, Tok.DoneProc, Tok.DoneError, 0, 0);
         }
