@@ -1060,7 +1060,7 @@ namespace SqlServerStandIn
                     {
                         decl[c] = raw.sqlite3_column_decltype(stmt, c).utf8_to_string();
                         string name = raw.sqlite3_column_name(stmt, c).utf8_to_string() ?? "";
-                        if ((decl[c] == null && !IsSimpleName(name)) || name.Contains('(')) name = "";
+                        if (((decl[c] == null && !IsSimpleName(name)) || name.Contains('(')) && !sql.Contains("AS \"" + name.Replace("\"", "\"\"") + "\"")) name = "";
                         if (name.Length > 128) name = name.Substring(0, 128);
                         rs.Columns.Add(new ResultColumn { Name = name });
                     }

@@ -277,7 +277,7 @@ namespace SqlServerStandIn
                     return true;
                 case "UPDATE":
                 case "DELETE":
-                    if (prev != null && prev.Is("ON")) return false;
+                    if (prev != null && prev.Is("ON") && (kind == "CREATE" || kind == "ALTER")) return false; // ON DELETE CASCADE
                     if (kind == "WITH") return false;
                     return true;
                 case "INSERT":

@@ -425,13 +425,9 @@ namespace SqlServerStandIn
                 res.Add(n);
             }
 
-            if (limit != null)
-            {
-                res.Add(Node.RawText("LIMIT " + limit));
-            }
-
             // 3. + and - into typed operators, string literal collation
             res = RewriteChains(res);
+            if (limit != null) res.Add(Node.RawText("LIMIT " + limit));
             if (opt.NoCaseLiterals) MarkLiterals(res);
             return res;
         }
@@ -496,8 +492,11 @@ namespace SqlServerStandIn
                 // segment [i, j)
                 int j = i;
                 var seg = new List<Node>();
-                while (j < seq.Count && !IsBoundary(seq[j]))
+                while (j < seq.Count)
                 {
+                    // f(...) OVER (...) is one operand
+                    if (seg.Count > 0 && seq[j].T != null && !seq[j].Raw && seq[j].T.Is("OVER") && j + 1 < seq.Count && seq[j + 1].IsGroup) { seg.Add(seq[j]); seg.Add(seq[j + 1]); j += 2; continue; }
+                    if (IsBoundary(seq[j])) break;
                     // an implicit alias ends the expression: "expr alias"
                     if (seg.Count > 0 && seq[j].T != null && !seq[j].Raw && (seq[j].T.Kind == TK.Ident || seq[j].T.Kind == TK.QIdent || seq[j].T.Kind == TK.Str)
                         && IsOperandEnd(seg[seg.Count - 1]) && !(seg[seg.Count - 1].T != null && seg[seg.Count - 1].T.Kind == TK.Dot))
