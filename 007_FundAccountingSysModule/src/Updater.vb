@@ -18,6 +18,15 @@ Public Class Updater
     End Sub
     Public Overrides Sub UpdateDatabaseAfterUpdateSchema()
         MyBase.UpdateDatabaseAfterUpdateSchema()
+        ' The procedures the vouchers' jobs call (PostGLDocs, the posting and report procedures),
+        ' one CREATE OR ALTER file each, run on every new or updated database.
+        ' Like the Assets scripts, a missing folder skips this step.
+        Try
+            For Each script As String In System.IO.Directory.GetFiles(System.IO.Path.Combine("scripts", "FundAccountingSys"), "*.sql")
+                ExecuteNonQueryCommand(My.Computer.FileSystem.ReadAllText(script), True)
+            Next
+        Catch ex As System.IO.IOException
+        End Try
     End Sub
     ''' <summary>
     ''' Returns the role named "Exporter", creating it with CanExport set when none exists, so
