@@ -20,6 +20,7 @@ Public Class Updater
     ''' </summary>
     Public Overrides Sub UpdateDatabaseAfterUpdateSchema()
         MyBase.UpdateDatabaseAfterUpdateSchema()
+        UpdateBillingScripts()
         CreateReport("BILLS_REPORT")
         CreateReport("Readings")
         CreateReport("RVC2")
@@ -35,6 +36,20 @@ Public Class Updater
         CreateReport("تقرير مطالبات - فاتورة")
         CreateReport("تقرير مطالبات - إيراد 1")
         CreateReport("تقرير مطالبات - إيراد 2")
+    End Sub
+    ''' <summary>
+    ''' Runs the part's SQL objects (its procedures and the AREANAME view), one rerunnable file
+    ''' each, on every new or updated database. The folder path is relative, like the Assets
+    ''' scripts, so it resolves against the process's current directory.
+    ''' </summary>
+    Private Sub UpdateBillingScripts()
+        Try
+            For Each script As String In IO.Directory.GetFiles(IO.Path.Combine("scripts", "Billing"), "*.sql")
+                ExecuteNonQueryCommand(My.Computer.FileSystem.ReadAllText(script), True)
+            Next
+        Catch ex As Exception
+
+        End Try
     End Sub
     ''' <summary>
     ''' Always loads the layout from the embedded resource "Billing.&lt;reportName&gt;.repx", so a
