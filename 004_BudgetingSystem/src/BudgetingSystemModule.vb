@@ -1,9 +1,10 @@
 Imports System.ComponentModel
 Imports DevExpress.ExpressApp
+Imports DevExpress.ExpressApp.Updating
 ''' <summary>
 ''' The budgeting module. Its business classes and its controllers (BSDocStatus,
-''' BSApprovalHistory) are found in this assembly once the application adds the module. It has no
-''' updater of its own.
+''' BSApprovalHistory) are found in this assembly once the application adds the module. Its updater
+''' installs the vouchers' stage history triggers.
 ''' </summary>
 Public NotInheritable Class BudgetingSystemModule
     Inherits ModuleBase
@@ -34,4 +35,8 @@ Public NotInheritable Class BudgetingSystemModule
     Public Sub New()
         InitializeComponent()
     End Sub
+
+    Public Overrides Function GetModuleUpdaters(ByVal objectSpace As IObjectSpace, ByVal versionFromDB As Version) As IEnumerable(Of ModuleUpdater)
+        Return New ModuleUpdater() {New Updater(objectSpace, versionFromDB)}
+    End Function
 End Class
