@@ -1,5 +1,6 @@
 Imports System.ComponentModel
 Imports DevExpress.ExpressApp
+Imports DevExpress.ExpressApp.Updating
 
 ''' <summary>
 ''' The revenue module. Its business classes and controllers are found in this assembly; it loads
@@ -37,4 +38,11 @@ Public NotInheritable Class RMISSystemModule
     Public Sub New()
         InitializeComponent()
     End Sub
+    ''' <summary>
+    ''' Returns the part's one updater, which installs the revenue procedures and views.
+    ''' </summary>
+    Public Overrides Function GetModuleUpdaters(ByVal objectSpace As IObjectSpace, ByVal versionFromDB As Version) As IEnumerable(Of ModuleUpdater)
+        Dim updater As ModuleUpdater = New Updater(objectSpace, versionFromDB)
+        Return New ModuleUpdater() {updater}
+    End Function
 End Class

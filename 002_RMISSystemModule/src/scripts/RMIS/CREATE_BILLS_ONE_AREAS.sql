@@ -1,0 +1,11 @@
+CREATE OR ALTER PROCEDURE CREATE_BILLS_ONE_AREAS
+    @Revenue uniqueidentifier,
+    @Area nvarchar(100),
+    @User uniqueidentifier
+AS
+BEGIN
+    -- The periodic bills of revenue @Revenue for the agreements of area @Area.
+    DECLARE @AllAreas bit = 0
+    DECLARE @BySubRevenue bit = 0
+    EXEC RMISCreatePeriodicBillsAllAreas @Revenue, @AllAreas, @User, @Area, @BySubRevenue
+END
