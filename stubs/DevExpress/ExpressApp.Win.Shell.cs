@@ -231,28 +231,12 @@ namespace DevExpress.ExpressApp.Win
             Guard(() => App.RaiseViewShown(new ViewShownEventArgs { TargetFrame = this, SourceFrame = sourceFrame }));
         }
 
-        /// <summary>
-        /// Frame.SetView, so the controllers activate for the view; a detail view gets its layout
-        /// manager first (controllers read it when they activate). When a controller throws, the
-        /// error is shown and the other controllers are still activated.
-        /// </summary>
+        /// <summary>Frame.SetView, so the controllers activate for the view (each on its own: an error is shown, the others go on); a detail view gets its layout manager first (controllers read it when they activate).</summary>
         internal static void SafeSetView(WinApplication app, Frame frame, View view, Frame sourceFrame)
         {
             var cv = view as CompositeView;
             if (view is DetailView && cv.LayoutManager == null) cv.LayoutManager = new WinLayoutManager();
-            try { frame.SetView(view, sourceFrame); return; }
-            catch (Exception e) { app.HandleException(e); }
-            if (frame.View != view)
-            {
-                try { frame.SetView(view, sourceFrame); return; }
-                catch (Exception e) { app.HandleException(e); }
-            }
-            foreach (var c in frame.Controllers.OfType<ViewController>().ToList())
-            {
-                if (c.View == view) continue;
-                try { c.OnViewChangedInternal(view); }
-                catch (Exception e) { System.Diagnostics.Trace.WriteLine(c.GetType().FullName + ": " + WinApplication.Inner(e).Message); }
-            }
+            frame.SetView(view, sourceFrame);
         }
 
         internal static string ViewCaption(View view)

@@ -205,8 +205,9 @@ namespace DevExpress.ExpressApp.Win
 
         static bool IsControllerClass(Type t)
         {
-            return t != null && t.IsClass && !t.IsAbstract && !t.IsGenericTypeDefinition && t.IsPublic | t.IsNestedPublic
-                && typeof(Controller).IsAssignableFrom(t) && t.GetConstructor(Type.EmptyTypes) != null
+            // every controller class of a module, Friend ones too (007's ctrDocStatus)
+            return t != null && t.IsClass && !t.IsAbstract && !t.IsGenericTypeDefinition && !t.IsNestedPrivate
+                && typeof(Controller).IsAssignableFrom(t) && t.GetConstructor(BindingFlags.Instance | BindingFlags.Public | BindingFlags.NonPublic, null, Type.EmptyTypes, null) != null
                 && t != typeof(DialogController);
         }
 
@@ -231,7 +232,7 @@ namespace DevExpress.ExpressApp.Win
             var list = new List<Controller>();
             foreach (var t in controllerTypes)
             {
-                try { list.Add((Controller)Activator.CreateInstance(t)); }
+                try { list.Add((Controller)Activator.CreateInstance(t, true)); }
                 catch (Exception e) { Trace.WriteLine("Controller " + t.FullName + " could not be created: " + Inner(e).Message); }
             }
             return list;
@@ -536,7 +537,7 @@ namespace DevExpress.ExpressApp.Win
         }
 
         /// <summary>Shows an error to the user (a message box; Trace while running unattended).</summary>
-        public virtual void HandleException(Exception e)
+        public override void HandleException(Exception e)
         {
             if (e == null) return;
             ShowMessage(Inner(e).Message, true);

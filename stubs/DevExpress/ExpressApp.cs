@@ -266,12 +266,18 @@ namespace DevExpress.ExpressApp
         public bool SetView(View view) { return SetView(view, null); }
         public bool SetView(View view, Frame sourceFrame)
         {
-            if (View != null) foreach (var c in controllers.ToArray()) c.DeactivateInternal();
+            if (View != null) foreach (var c in controllers.ToArray()) Guarded(c.DeactivateInternal);
             View = view;
             if (view != null) view.Frame = this;
-            foreach (var c in controllers.ToArray()) c.OnViewChangedInternal(view);
+            // each controller on its own: one that throws is shown and the others still activate
+            foreach (var c in controllers.ToArray()) Guarded(() => c.OnViewChangedInternal(view));
             if (ViewChanged != null) ViewChanged(this, EventArgs.Empty);
             return true;
+        }
+        internal void Guarded(Action body)
+        {
+            try { body(); }
+            catch (Exception e) { if (Application != null) Application.HandleException(e); else throw; }
         }
         public IEnumerable<ActionBase> Actions { get { return controllers.Where(c => c.Active).SelectMany(c => c.Actions); } }
         public virtual void Dispose() { if (Disposed != null) Disposed(this, EventArgs.Empty); }
@@ -415,7 +421,14 @@ namespace DevExpress.ExpressApp
         public void SaveModel() { }
         public void LoadModel() { }
         public void Close() { if (Closing != null) Closing(this, EventArgs.Empty); if (Closed != null) Closed(this, EventArgs.Empty); }
-        public virtual void CreateControls() { IsControlCreated = true; if (ControlsCreated != null) ControlsCreated(this, EventArgs.Empty); }
+        public virtual void CreateControls()
+        {
+            IsControlCreated = true;
+            if (ControlsCreated == null) return;
+            // each handler on its own, as the controllers' activation: an error is shown, the others run
+            foreach (EventHandler h in ControlsCreated.GetInvocationList())
+                if (Frame != null) Frame.Guarded(() => h(this, EventArgs.Empty)); else h(this, EventArgs.Empty);
+        }
         public virtual void Dispose() { }
         public virtual void BreakLinksToControls() { }
         protected void RaiseCurrentObjectChanged() { if (CurrentObjectChanged != null) CurrentObjectChanged(this, EventArgs.Empty); }
@@ -576,6 +589,8 @@ namespace DevExpress.ExpressApp
         public Frame CreateFrame(TemplateContext context) { return new Frame(this, context); }
         public object FindModelView(string id) { return null; }
         public virtual bool SetupCompleted { get; protected set; }
+        /// <summary>Shows an error as the framework shows it (the Windows Forms application: a message box).</summary>
+        public virtual void HandleException(Exception e) { if (e != null) throw e; }
     }
     public enum CheckCompatibilityType { DatabaseSchema, ModuleInfo }
     public partial class LayoutManager { }

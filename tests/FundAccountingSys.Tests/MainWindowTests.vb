@@ -1,0 +1,92 @@
+Imports DevExpress.ExpressApp
+Imports DevExpress.ExpressApp.Security.Strategy
+Imports DevExpress.ExpressApp.SystemModule
+Imports DevExpress.ExpressApp.Win
+Imports DevExpress.Xpo
+Imports DevExpress.Xpo.DB
+Imports FundAccountingSys.Win
+Imports Xunit
+
+''' <summary>
+''' The program started as Sub Main starts it, on a new catalog (built by its first logon), logged
+''' on as a clerk whose role has every flag, with the general settings row an installed database holds.
+''' </summary>
+Public Class MainWindowFixture
+    Implements IDisposable
+    Public ReadOnly App As FundAccountingSysWindowsFormsApplication
+    Private ReadOnly catalog As String = "Main" & Guid.NewGuid().ToString("N")
+
+    Public Sub New()
+        Start()
+        Dim uow As New UnitOfWork(XpoDefault.GetDataLayer(UpdaterConnectionString.ConnectionStr, AutoCreateOption.None))
+        Dim role As New ExtendedSecurityRole(uow) With {.Name = "Clerks"}
+        For Each p In GetType(ExtendedSecurityRole).GetProperties()
+            If p.PropertyType Is GetType(Boolean) AndAlso p.CanWrite AndAlso p.DeclaringType Is GetType(ExtendedSecurityRole) Then p.SetValue(role, True, Nothing)
+        Next
+        Dim user As New SecuritySystemUser(uow) With {.UserName = "clerk"}
+        user.SetPassword("pw")
+        user.Roles.Add(role)
+        Dim settings As New HR.GeneralSetting(uow) With {.SerialNo = 1}
+        uow.CommitChanges()
+        App = Start()
+    End Sub
+
+    Private Function Start() As FundAccountingSysWindowsFormsApplication
+        Dim app As FundAccountingSysWindowsFormsApplication = FundAccountingSysWindowsFormsApplication.CreateApplication()
+        app.LogonDialog = Function(parameters, errorText)
+                              If errorText IsNot Nothing Then Return False
+                              Dim logon As ChangeDatabaseStandardAuthenticationLogonParameters = CType(parameters, ChangeDatabaseStandardAuthenticationLogonParameters)
+                              logon.UserName = "clerk"
+                              logon.Password = "pw"
+                              logon.DatabaseName = catalog
+                              Return True
+                          End Function
+        app.Setup()
+        app.Start()
+        Return app
+    End Function
+
+    ''' <summary>Shows the list view of the class in the main window, as its navigation item does.</summary>
+    Public Function ShowList(ByVal type As Type) As ListView
+        Dim main As WinWindow = CType(App.MainWindow, WinWindow)
+        Dim nav As ShowNavigationItemController = main.GetController(Of ShowNavigationItemController)()
+        Dim item = nav.ShowNavigationItemAction.Items.SelectMany(Function(g) g.Items).First(Function(i) Object.Equals(i.Data, type))
+        main.ShowNavigationItem(item)
+        Return CType(main.View, ListView)
+    End Function
+
+    ''' <summary>New on the main window's list: the window of the new object's detail view.</summary>
+    Public Function NewFromList(ByVal type As Type) As WinWindow
+        ShowList(type)
+        Dim main As WinWindow = CType(App.MainWindow, WinWindow)
+        main.ActionBar.NewObject(main.GetController(Of NewObjectViewController)())
+        Return App.Windows.Last()
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        App.Exit()
+    End Sub
+End Class
+
+''' <summary>The main window runs the parts' views and controllers as the framework does.</summary>
+Public Class MainWindowTests
+    Implements IClassFixture(Of MainWindowFixture)
+    Private ReadOnly fixture As MainWindowFixture
+
+    Public Sub New(ByVal fixture As MainWindowFixture)
+        Me.fixture = fixture
+    End Sub
+
+    <Fact>
+    Public Sub ADetailViewsFrameHoldsTheFriendStatusControllerThatTheSecurityControllerGates()
+        Dim window As WinWindow = fixture.NewFromList(GetType(tblPaymentH))
+        Try
+            Dim status As Controller = window.Controllers.Single(Function(c) c.GetType().Name = "ctrDocStatus")
+            ' SecuredUpdateStatusController found it in the frame and gated its actions by the role's permissions
+            Assert.True(status.Actions("saUpdateStatusApprove").Active.Contains("Security"))
+            Assert.Contains(status.Actions("saUpdateStatus"), window.VisibleActions())
+        Finally
+            window.Form.Close()
+        End Try
+    End Sub
+End Class
