@@ -5,6 +5,7 @@ using System.Collections.Generic;
 using System.ComponentModel;
 using System.Linq;
 using System.Reflection;
+using System.Xml.Linq;
 
 namespace DevExpress.ExpressApp.DC
 {
@@ -222,5 +223,113 @@ namespace DevExpress.ExpressApp.DC
     {
         public XafDefaultPropertyAttribute(string name) { Name = name; }
         public string Name { get; private set; }
+    }
+}
+
+namespace DevExpress.ExpressApp.Model
+{
+    public partial class ModelView
+    {
+        /// <summary>ListView, DetailView or DashboardView (a view node of a model file).</summary>
+        public string Kind { get; set; }
+        /// <summary>The detail view a list view opens.</summary>
+        public string DetailViewId { get; set; }
+        /// <summary>The filter of a list view's objects.</summary>
+        public string Criteria { get; set; }
+        /// <summary>A detail view's nested list views, by the collection member they show.</summary>
+        public Dictionary<string, string> NestedListViews { get; } = new Dictionary<string, string>();
+        public ModelView Clone()
+        {
+            var c = (ModelView)MemberwiseClone();
+            return c;
+        }
+    }
+
+    /// <summary>
+    /// The application model the modules define in their model files (Model.DesignedDiffs.xafml,
+    /// embedded in each module's assembly): the views with their ids and classes, the default views
+    /// of a class, and the navigation items. Views a file does not name get the generated ids
+    /// (Class_ListView, Class_DetailView, Class_Member_ListView).
+    /// </summary>
+    public partial class ApplicationModel
+    {
+        readonly Dictionary<string, ModelView> views = new Dictionary<string, ModelView>();
+        readonly Dictionary<string, string> defaultListViews = new Dictionary<string, string>();
+        readonly Dictionary<string, string> defaultDetailViews = new Dictionary<string, string>();
+        /// <summary>The navigation items: a group node (Id, Caption) holding item nodes (Id, Caption, View).</summary>
+        public List<KeyValuePair<ModelView, List<ModelView>>> NavigationGroups { get; } = new List<KeyValuePair<ModelView, List<ModelView>>>();
+
+        /// <summary>Reads the model files embedded in the assemblies.</summary>
+        public void Load(IEnumerable<Assembly> assemblies)
+        {
+            foreach (var asm in assemblies.Distinct())
+            {
+                string[] names;
+                try { names = asm.GetManifestResourceNames(); } catch { continue; }
+                foreach (var name in names.Where(n => n.EndsWith(".xafml", StringComparison.OrdinalIgnoreCase)))
+                    using (var s = asm.GetManifestResourceStream(name)) Load(System.Xml.Linq.XDocument.Load(s).Root);
+            }
+        }
+
+        static string A(System.Xml.Linq.XElement e, string name) { var a = e.Attribute(name); return a == null ? null : a.Value; }
+        static Type FindType(string name)
+        {
+            if (string.IsNullOrEmpty(name)) return null;
+            foreach (var asm in AppDomain.CurrentDomain.GetAssemblies())
+            {
+                Type t = null;
+                try { t = asm.GetType(name); } catch { }
+                if (t != null) return t;
+            }
+            return null;
+        }
+        static ModelView ClassNode(Type t) { return t == null ? null : new ModelView { Id = t.FullName, Name = t.FullName, TypeInfoType = t, Caption = t.Name }; }
+
+        void Load(System.Xml.Linq.XElement root)
+        {
+            if (root == null) return;
+            foreach (var c in root.Elements("BOModel").Elements("Class"))
+            {
+                var name = A(c, "Name");
+                if (A(c, "DefaultListView") != null) defaultListViews[name] = A(c, "DefaultListView");
+                if (A(c, "DefaultDetailView") != null) defaultDetailViews[name] = A(c, "DefaultDetailView");
+            }
+            foreach (var v in root.Elements("Views").Elements())
+            {
+                var node = new ModelView { Kind = v.Name.LocalName, Id = A(v, "Id"), Caption = A(v, "Caption"), DetailViewId = A(v, "DetailViewID"), Criteria = A(v, "Criteria") };
+                node.ModelClass = ClassNode(FindType(A(v, "ClassName")));
+                bool b;
+                if (bool.TryParse(A(v, "AllowEdit") ?? "", out b)) node.AllowEdit = b;
+                if (bool.TryParse(A(v, "AllowNew") ?? "", out b)) node.AllowNew = b;
+                if (bool.TryParse(A(v, "AllowDelete") ?? "", out b)) node.AllowDelete = b;
+                foreach (var pe in v.Elements("Items").Elements("PropertyEditor"))
+                    if (A(pe, "View") != null) node.NestedListViews[A(pe, "PropertyName") ?? A(pe, "Id")] = A(pe, "View");
+                views[node.Id] = node;
+            }
+            foreach (var g in root.Elements("NavigationItems").Elements("Items").Elements("Item"))
+            {
+                var group = new ModelView { Id = A(g, "Id"), Caption = A(g, "Caption") ?? A(g, "Id") };
+                var items = g.Elements("Items").Elements("Item")
+                    .Select(i => new ModelView { Id = A(i, "Id"), Caption = A(i, "Caption") ?? A(i, "Id"), Name = A(i, "ViewId") }).ToList();
+                NavigationGroups.Add(new KeyValuePair<ModelView, List<ModelView>>(group, items));
+            }
+        }
+
+        /// <summary>The view node of the id (a copy: a view changes its own), or Nothing when no model file names it.</summary>
+        public ModelView FindView(string id)
+        {
+            ModelView v;
+            return id != null && views.TryGetValue(id, out v) ? v.Clone() : null;
+        }
+        /// <summary>The class a view the model names shows.</summary>
+        public Type FindViewClass(string id)
+        {
+            ModelView v;
+            if (id != null && views.TryGetValue(id, out v) && v.ModelClass != null) return v.ModelClass.TypeInfoType;
+            var list = defaultListViews.FirstOrDefault(p => p.Value == id).Key ?? defaultDetailViews.FirstOrDefault(p => p.Value == id).Key;
+            return FindType(list);
+        }
+        public string DefaultListView(Type t) { string id; return t != null && defaultListViews.TryGetValue(t.FullName, out id) ? id : null; }
+        public string DefaultDetailView(Type t) { string id; return t != null && defaultDetailViews.TryGetValue(t.FullName, out id) ? id : null; }
     }
 }

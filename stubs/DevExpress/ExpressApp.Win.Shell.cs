@@ -101,7 +101,7 @@ namespace DevExpress.ExpressApp.Win
             navigationTree.AfterSelect += (s, e) =>
             {
                 var item = e.Node == null ? null : e.Node.Tag as ChoiceActionItem;
-                if (item != null && item.Data is Type) Guard(() => ShowNavigationItem(item));
+                if (item != null && item.Data != null) Guard(() => ShowNavigationItem(item));
             };
             split.Panel1.Controls.Add(navigationTree);
             BuildViewArea(split.Panel2, true);
@@ -151,6 +151,22 @@ namespace DevExpress.ExpressApp.Win
                 }
                 items.Add(group);
             }
+            // the navigation items of the model files: an item a view the code names (a list, a detail view, a dashboard)
+            foreach (var g in App.ApplicationModel.NavigationGroups)
+            {
+                var group = items.FirstOrDefault(i => i.Id == g.Key.Id);
+                if (group == null) { group = new ChoiceActionItem(g.Key.Id, g.Key.Caption, null) { Model = g.Key }; items.Add(group); created.Add(group); }
+                foreach (var node in g.Value)
+                {
+                    var type = App.ApplicationModel.FindViewClass(node.Name);
+                    var view = App.ApplicationModel.FindView(node.Name) ?? new ModelView { Id = node.Name };
+                    if (view.ModelClass == null && type != null) view.ModelClass = new ModelView { Id = type.FullName, Name = type.FullName, TypeInfoType = type, Caption = ClassCaption(type) };
+                    if (view.Caption == null) view.Caption = node.Caption;
+                    var item = new ChoiceActionItem(node.Id, node.Caption, node.Name) { Model = new ModelView { Id = node.Id, Caption = node.Caption, View = view } };
+                    group.Items.Add(item);
+                    created.Add(item);
+                }
+            }
             foreach (var item in created) Guard(() => navigation.RaiseNavigationItemCreated(item));
             Guard(navigation.RaiseItemsInitialized);
         }
@@ -193,14 +209,21 @@ namespace DevExpress.ExpressApp.Win
         /// <summary>Shows the list view of the navigation item's class in this window.</summary>
         public void ShowNavigationItem(ChoiceActionItem item)
         {
-            var type = item == null ? null : item.Data as Type;
-            if (type == null) return;
+            if (item == null || item.Data == null) return;
             navigation.ShowNavigationItemAction.SelectedItem = item;
             var os = App.CreateObjectSpace();
-            var lv = App.CreateListView(os, type, true);
             var model = item.Model as ModelView;
-            if (model != null && model.View != null && !string.IsNullOrEmpty(model.View.Caption)) lv.Caption = model.View.Caption;
-            ShowView(lv, null);
+            var viewId = item.Data as string;
+            var type = item.Data as Type ?? App.ApplicationModel.FindViewClass(viewId);
+            var kind = viewId == null ? "ListView" : (App.ApplicationModel.FindView(viewId) ?? new ModelView()).Kind ?? (viewId.Contains("_DetailView") ? "DetailView" : "ListView");
+            View view;
+            if (kind == "DashboardView") view = App.CreateDashboardView(os, viewId, true);
+            else if (type == null) return;
+            else if (kind == "DetailView") view = App.CreateDetailView(os, viewId, true, os.CreateObject(type));
+            else view = App.CreateListView(viewId ?? App.FindListViewId(type), App.CreateCollectionSource(os, type, viewId ?? App.FindListViewId(type)), true);
+            if (model != null && model.View != null && !string.IsNullOrEmpty(model.View.Caption)) view.Caption = model.View.Caption;
+            if (view is DetailView) App.ShowViewStrategy.ShowView(new ShowViewParameters { CreatedView = view, TargetWindow = TargetWindow.Default }, new ShowViewSource(this, null));
+            else ShowView(view, null);
         }
 
         // ---- views -----------------------------------------------------------------------------------
@@ -297,10 +320,16 @@ namespace DevExpress.ExpressApp.Win
             object target = null;
             try { target = os.GetObject(obj); } catch { }
             if (target == null) { os = lv.ObjectSpace; target = obj; }
-            var dv = app.CreateDetailView(os, target, true);
+            var dv = app.CreateDetailView(os, DetailViewIdOf(app, lv, target.GetType()), true, target);
             app.ShowViewStrategy.ShowView(new ShowViewParameters { CreatedView = dv, TargetWindow = TargetWindow.Default }, new ShowViewSource(frame, null));
         }
         public void ProcessCurrentObject(ListView lv) { ProcessCurrentObject(App, this, lv); }
+        /// <summary>The detail view a list view opens: its model's, else the class's.</summary>
+        internal static string DetailViewIdOf(XafApplication app, ListView lv, Type type)
+        {
+            var m = lv == null ? null : lv.Model as ModelView;
+            return m != null && !string.IsNullOrEmpty(m.DetailViewId) ? m.DetailViewId : app.FindDetailViewId(type);
+        }
 
         // ---- child windows -------------------------------------------------------------------------
         /// <summary>Shows the view in a new window with the tool bar (Save for a detail view).</summary>
@@ -620,7 +649,7 @@ namespace DevExpress.ExpressApp.Win
             var lv = View as ListView;
             var member = lv == null ? null : lv.CollectionSource as MemberCollectionSource;
             if (member != null) member.AddToMaster(obj);
-            var dv = app.CreateDetailView(View.ObjectSpace, obj, true);
+            var dv = app.CreateDetailView(View.ObjectSpace, WinWindow.DetailViewIdOf(app, lv, obj.GetType()), true, obj);
             app.ShowViewStrategy.ShowView(new ShowViewParameters { CreatedView = dv, TargetWindow = TargetWindow.Default }, new ShowViewSource(frame, null));
             WinWindow.RefreshAll(app);
         }
@@ -1066,7 +1095,10 @@ namespace DevExpress.ExpressApp.Win.Editors
         {
             CurrentObject = masterObject;
             var source = new MemberCollectionSource(objectSpace, MemberInfo.ListElementType, masterObject, MemberInfo);
-            ListView = app.CreateListView(ObjectType.Name + "_" + PropertyName + "_ListView", source, false);
+            string id = null;
+            var masterModel = View == null ? null : ((ObjectView)View).Model as ModelView;
+            if (masterModel == null || !masterModel.NestedListViews.TryGetValue(PropertyName, out id)) id = app.FindNestedListViewId(ObjectType, PropertyName);
+            ListView = app.CreateListView(id, source, false);
             if (ListView.ObjectTypeInfo == null) ListView.ObjectTypeInfo = source.ObjectTypeInfo;
             var hidden = new GridListEditor(ListView);
             foreach (var m in GridListEditor.VisibleMembers(source.ObjectTypeInfo, true))

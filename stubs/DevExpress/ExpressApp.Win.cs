@@ -98,6 +98,7 @@ namespace DevExpress.ExpressApp.Win
         {
             if (SetupCompleted) return;
             CollectModules();
+            ApplicationModel.Load(Modules.Select(m => m.GetType().Assembly));
             foreach (var m in Modules.ToList())
             {
                 m.Setup(this);

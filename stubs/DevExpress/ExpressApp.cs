@@ -174,7 +174,7 @@ namespace DevExpress.ExpressApp
     }
     public partial class CollectionSource : CollectionSourceBase
     {
-        public CollectionSource(IObjectSpace objectSpace, Type objectType) { ObjectSpace = objectSpace; ObjectTypeInfoType = objectType; }
+        public CollectionSource(IObjectSpace objectSpace, Type objectType) { ObjectSpace = objectSpace; ObjectTypeInfoType = objectType; ObjectTypeInfo = objectType == null ? null : XafTypesInfo.Instance.FindTypeInfo(objectType); }
         public CollectionSource(IObjectSpace objectSpace, Type objectType, bool isServerMode) : this(objectSpace, objectType) { IsServerMode = isServerMode; }
         public CollectionSource(IObjectSpace objectSpace, Type objectType, CollectionSourceMode mode) : this(objectSpace, objectType) { }
     }
@@ -559,26 +559,48 @@ namespace DevExpress.ExpressApp
         public virtual IObjectSpace CreateObjectSpace(Type objectType) { return CreateObjectSpace(); }
         public T CreateController<T>() where T : Controller, new() { return new T(); }
         public Controller CreateController(Type controllerType) { return (Controller)Activator.CreateInstance(controllerType); }
-        public string FindListViewId(Type type) { return type.Name + "_ListView"; }
-        public string FindDetailViewId(Type type) { return type.Name + "_DetailView"; }
+        /// <summary>The views, default views and navigation items of the modules' model files.</summary>
+        public ApplicationModel ApplicationModel { get; } = new ApplicationModel();
+        public string FindListViewId(Type type) { return ApplicationModel.DefaultListView(type) ?? type.Name + "_ListView"; }
+        public string FindDetailViewId(Type type) { return ApplicationModel.DefaultDetailView(type) ?? type.Name + "_DetailView"; }
         public string FindLookupListViewId(Type type) { return type.Name + "_LookupListView"; }
         public string GetDetailViewId(Type type) { return FindDetailViewId(type); }
+        /// <summary>The id of a nested list view of the class's member: the class's prefix (that of its default detail view) and the member.</summary>
+        public string FindNestedListViewId(Type type, string member)
+        {
+            var dv = FindDetailViewId(type);
+            var prefix = dv.EndsWith("_DetailView") ? dv.Substring(0, dv.Length - "_DetailView".Length) : type.Name;
+            return prefix + "_" + member + "_ListView";
+        }
+        /// <summary>The model node of a view: the model file's node when it names the view, else a plain node.</summary>
+        ModelView ViewModel(string id, Type type)
+        {
+            var m = ApplicationModel.FindView(id) ?? new ModelView { Id = id };
+            if (m.ModelClass == null && type != null) m.ModelClass = new ModelView { Id = type.FullName, Name = type.FullName, TypeInfoType = type, Caption = type.Name };
+            return m;
+        }
         public CollectionSourceBase CreateCollectionSource(IObjectSpace objectSpace, Type objectType, string listViewId)
-        { var cs = new CollectionSource(objectSpace, objectType); cs.ObjectTypeInfo = XafTypesInfo.Instance.FindTypeInfo(objectType); return cs; }
+        {
+            var cs = new CollectionSource(objectSpace, objectType);
+            var m = ApplicationModel.FindView(listViewId);
+            if (m != null && !string.IsNullOrEmpty(m.Criteria)) cs.Criteria["Model"] = CriteriaOperator.Parse(m.Criteria);
+            return cs;
+        }
         public CollectionSourceBase CreateCollectionSource(IObjectSpace objectSpace, Type objectType, string listViewId, CollectionSourceMode mode) { return CreateCollectionSource(objectSpace, objectType, listViewId); }
         public CollectionSourceBase CreateCollectionSource(IObjectSpace objectSpace, Type objectType, string listViewId, bool isServerMode, CollectionSourceMode mode) { return CreateCollectionSource(objectSpace, objectType, listViewId); }
         public ListView CreateListView(string listViewId, CollectionSourceBase collectionSource, bool isRoot)
-        { return new ListView(new ModelView { Id = listViewId }, collectionSource, this, isRoot) { Id = listViewId }; }
+        { return new ListView(ViewModel(listViewId, collectionSource == null ? null : collectionSource.ObjectTypeInfoType), collectionSource, this, isRoot) { Id = listViewId }; }
         public ListView CreateListView(IObjectSpace objectSpace, Type objectType, bool isRoot)
         { var id = FindListViewId(objectType); return CreateListView(id, CreateCollectionSource(objectSpace, objectType, id), isRoot); }
         public ListView CreateListView(Type objectType, bool isRoot) { return CreateListView(CreateObjectSpace(), objectType, isRoot); }
         public DetailView CreateDetailView(IObjectSpace objectSpace, object obj) { return CreateDetailView(objectSpace, obj, true); }
-        public DetailView CreateDetailView(IObjectSpace objectSpace, object obj, bool isRoot)
-        { return new DetailView(new ModelView { Id = FindDetailViewId(obj.GetType()) }, objectSpace, obj, this, isRoot) { Id = FindDetailViewId(obj.GetType()) }; }
+        public DetailView CreateDetailView(IObjectSpace objectSpace, object obj, bool isRoot) { return CreateDetailView(objectSpace, FindDetailViewId(obj.GetType()), isRoot, obj); }
         public DetailView CreateDetailView(IObjectSpace objectSpace, string detailViewId, bool isRoot, object obj)
-        { return new DetailView(new ModelView { Id = detailViewId }, objectSpace, obj, this, isRoot) { Id = detailViewId }; }
-        public DetailView CreateDetailView(IObjectSpace objectSpace, string detailViewId, bool isRoot) { return new DetailView(new ModelView { Id = detailViewId }, objectSpace, null, this, isRoot) { Id = detailViewId }; }
+        { return new DetailView(ViewModel(detailViewId, obj == null ? ApplicationModel.FindViewClass(detailViewId) : obj.GetType()), objectSpace, obj, this, isRoot) { Id = detailViewId }; }
+        public DetailView CreateDetailView(IObjectSpace objectSpace, string detailViewId, bool isRoot) { return CreateDetailView(objectSpace, detailViewId, isRoot, null); }
         public DetailView CreateDetailView(IObjectSpace objectSpace, object obj, View sourceView) { return CreateDetailView(objectSpace, obj, true); }
+        public DashboardView CreateDashboardView(IObjectSpace objectSpace, string dashboardViewId, bool isRoot)
+        { return new DashboardView { Id = dashboardViewId, ObjectSpace = objectSpace, IsRoot = isRoot, Application = this, Caption = ViewModel(dashboardViewId, null).Caption }; }
         public virtual void ShowViewStrategy_ShowView(ShowViewParameters p, ShowViewSource s) { ShowViewStrategy?.ShowView(p, s); }
         public virtual void Exit() { }
         public virtual void LogOff() { OnLoggedOff(); }
@@ -587,7 +609,6 @@ namespace DevExpress.ExpressApp
         public virtual Window CreateWindow(TemplateContext context, ICollection<Controller> controllers, bool isMain) { return new Window(this, context, controllers == null ? new List<Controller>() : controllers.ToList(), isMain, true); }
         public virtual Window CreatePopupWindow(TemplateContext context, string id, params Controller[] controllers) { return new Window(this, context, controllers.ToList(), false, true); }
         public Frame CreateFrame(TemplateContext context) { return new Frame(this, context); }
-        public object FindModelView(string id) { return null; }
         public virtual bool SetupCompleted { get; protected set; }
         /// <summary>Shows an error as the framework shows it (the Windows Forms application: a message box).</summary>
         public virtual void HandleException(Exception e) { if (e != null) throw e; }

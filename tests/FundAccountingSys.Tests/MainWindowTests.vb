@@ -89,4 +89,34 @@ Public Class MainWindowTests
             window.Form.Close()
         End Try
     End Sub
+    <Fact>
+    Public Sub TheViewsTheControllersNameAreTheOnesTheWindowsShow()
+        ' a payment's list opens the form the status workflow names
+        Dim window As WinWindow = fixture.NewFromList(GetType(tblPaymentH))
+        Try
+            Assert.Equal("FundAccountingSys.Module.tblPaymentH_DetailView", window.View.Id)
+        Finally
+            window.Form.Close()
+        End Try
+        ' HR's Salary item opens the salary runs' list, where the approval of the last calculation is offered
+        Dim main As WinWindow = CType(fixture.App.MainWindow, WinWindow)
+        Dim nav As ShowNavigationItemController = main.GetController(Of ShowNavigationItemController)()
+        main.ShowNavigationItem(nav.ShowNavigationItemAction.Items.Single(Function(g) g.Id = "HR").Items.Single(Function(i) i.Id = "Salary"))
+        Assert.Equal("CalculateSalary_EmployeeSalaryHeader_ListView", main.View.Id)
+        Assert.Contains("ApproveLastCalculation", main.VisibleActions().Select(Function(a) a.Id))
+    End Sub
+
+    <Fact>
+    Public Sub AnApprovalHistoryPopupListsTheStatusRowsOfItsClass()
+        Dim window As WinWindow = fixture.NewFromList(GetType(tblPaymentH))
+        Try
+            Dim history = CType(window.VisibleActions().Single(Function(a) a.Id = "ApprovalsPaymentHistoryAction"), DevExpress.ExpressApp.Actions.PopupWindowShowAction)
+            window.ShowPopupAction(history)
+            Dim popup As WinWindow = fixture.App.Windows.Last()
+            Assert.Equal(GetType(tblPaymentDocStatus), CType(popup.View, ListView).ObjectTypeInfo.Type)
+            popup.Form.Close()
+        Finally
+            window.Form.Close()
+        End Try
+    End Sub
 End Class
