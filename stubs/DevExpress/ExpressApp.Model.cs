@@ -333,3 +333,15 @@ namespace DevExpress.ExpressApp.Model
         public string DefaultDetailView(Type t) { string id; return t != null && defaultDetailViews.TryGetValue(t.FullName, out id) ? id : null; }
     }
 }
+
+namespace DevExpress.ExpressApp.Model
+{
+    /// <summary>The model node of a dashboard view (not an object view: it shows no class).</summary>
+    public partial class ModelDashboardView : IModelView
+    {
+        public IModelApplication Application { get { return null; } }
+        public string Id { get; set; }
+        public string Caption { get; set; }
+        public bool AllowEdit { get; set; } = true;
+    }
+}

@@ -162,7 +162,8 @@ namespace DevExpress.ExpressApp.Win
                     var view = App.ApplicationModel.FindView(node.Name) ?? new ModelView { Id = node.Name };
                     if (view.ModelClass == null && type != null) view.ModelClass = new ModelView { Id = type.FullName, Name = type.FullName, TypeInfoType = type, Caption = ClassCaption(type) };
                     if (view.Caption == null) view.Caption = node.Caption;
-                    var item = new ChoiceActionItem(node.Id, node.Caption, node.Name) { Model = new ModelView { Id = node.Id, Caption = node.Caption, View = view } };
+                    IModelView shown = view.Kind == "DashboardView" ? (IModelView)new ModelDashboardView { Id = view.Id, Caption = view.Caption } : view;
+                    var item = new ChoiceActionItem(node.Id, node.Caption, node.Name) { Model = new ModelView { Id = node.Id, Caption = node.Caption, View = shown } };
                     group.Items.Add(item);
                     created.Add(item);
                 }
