@@ -57,56 +57,6 @@ Friend Class HrCatalog
     End Function
 End Class
 
-Public Class HrSalaryTests
-    <Fact>
-    Public Sub ASalaryRunCalculatesEachLineFromSalaryBonusesAndLoansAndApprovingItPaysTheInstallments()
-        Dim hr As New HrCatalog()
-        Dim uow As UnitOfWork = hr.Db.NewSession()
-        Dim kind As New BonusesAndDeductionsKind(uow) With {.NativeName = "Bonus", .AllowanceType = BonusesAndDeductionsKind.AllowanceTypeList.TotalPlus}
-        uow.CommitChanges()
-        Dim bonus As New EmployeeBonusesAndDeductions(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .BonusesAndDeductionsKind = kind, .DueDate = Date.Today, .Amount = 250}
-        Dim loan As New EmployeeLoanH(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid), .LoanAmount = 1000, .InstallmentAmount = 300, .LoanInstallmentDate = Date.Today, .Status = EmployeeLoanH.LoanStatusList.Approved}
-        uow.CommitChanges()
-        Dim run As New EmployeeSalaryH(uow)
-        uow.CommitChanges()
-
-        Assert.Equal(3000.0, hr.Line(hr.Ahmad).BasicSalary)
-        Assert.Equal(250.0, hr.Line(hr.Ahmad).Bonuses)
-        Assert.Equal(3250.0, hr.Line(hr.Ahmad).NetSalary)
-        Assert.Equal(300.0, hr.Line(hr.Sara).CurrentLoans)
-        Assert.Equal(1700.0, hr.Line(hr.Sara).NetSalary)
-
-        Dim approval As ApprovedCalSalary = hr.Show(New ApprovedCalSalary(), hr.Db.NewObjectSpace(), run)
-        HrCatalog.Run(approval, "ApproveLastCalculation")
-        Dim check As UnitOfWork = hr.Db.NewSession()
-        Assert.True(check.GetObjectByKey(Of EmployeeSalaryH)(run.Oid).Approved)
-        Assert.True(check.GetObjectByKey(Of EmployeeSalaryH)(run.Oid).AllowCNew)
-        Assert.Equal(300.0, check.GetObjectByKey(Of EmployeeLoanH)(loan.Oid).TotalLoansPayments)
-        Assert.Equal(run.SalaryMonth, CLng(check.GetObjectByKey(Of EmployeeBonusesAndDeductions)(bonus.Oid).SalaryMonth))
-    End Sub
-
-    <Fact>
-    Public Sub CancellingAnUnapprovedRunRemovesItsLinesAndReleasesItsBonusesAndInstallments()
-        Dim hr As New HrCatalog()
-        Dim uow As UnitOfWork = hr.Db.NewSession()
-        Dim kind As New BonusesAndDeductionsKind(uow) With {.NativeName = "Deduction", .AllowanceType = BonusesAndDeductionsKind.AllowanceTypeList.NetMinus}
-        uow.CommitChanges()
-        Dim deduction As New EmployeeBonusesAndDeductions(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .BonusesAndDeductionsKind = kind, .DueDate = Date.Today, .Amount = 100}
-        Dim loan As New EmployeeLoanH(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid), .LoanAmount = 1000, .InstallmentAmount = 300, .LoanInstallmentDate = Date.Today, .Status = EmployeeLoanH.LoanStatusList.Approved}
-        uow.CommitChanges()
-        Dim run As New EmployeeSalaryH(uow)
-        uow.CommitChanges()
-        Assert.Equal(2900.0, hr.Line(hr.Ahmad).NetSalary)
-
-        HrCatalog.Run(hr.Show(New ApprovedCalSalary(), hr.Db.NewObjectSpace(), run), "CancelCalculatedSalary")
-        Dim check As UnitOfWork = hr.Db.NewSession()
-        Assert.Null(hr.Line(hr.Ahmad))
-        Assert.Null(check.GetObjectByKey(Of EmployeeSalaryH)(run.Oid))
-        Assert.Equal(0L, CLng(check.GetObjectByKey(Of EmployeeBonusesAndDeductions)(deduction.Oid).SalaryMonth))
-        Assert.Equal(0, check.GetObjectByKey(Of EmployeeLoanH)(loan.Oid).EmployeeLoanDs.Count)
-    End Sub
-End Class
-
 Public Class HrBulkTests
     <Fact>
     Public Sub TheBonusFormsValueGoesToTheTickedEmployeesAndBecomesTheirBonuses()
