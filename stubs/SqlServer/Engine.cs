@@ -353,26 +353,35 @@ namespace SqlServerStandIn
                 case "INSERT":
                     {
                         int ex = IndexAtDepth0(t, x => x.Is("EXEC") || x.Is("EXECUTE"));
-                        if (ex > 0) { InsertExec(t, ex, ctx); return; }
                         var toks = new List<Token>(t);
                         if (!toks[1].Is("INTO")) toks.Insert(1, new Token(TK.Ident, "INTO"));
+                        int q = 2;
+                        string table = ReadName(toks, ref q);
+                        if (ex > 0) { WithTriggers(table, "INSERT", null, ctx, () => InsertExec(t, ex, ctx)); return; }
                         var opt = Opts();
                         MarkInsertDates(toks, opt);
-                        RunAndSend(toks, ctx, 0xC3, false, opt);
+                        WithTriggers(table, "INSERT", null, ctx, () => RunAndSend(toks, ctx, 0xC3, false, opt));
                         return;
                     }
                 case "UPDATE":
-                    RunAndSend(JoinedUpdate(t) ?? t, ctx, 0xC5);
-                    return;
+                    {
+                        var toks = JoinedUpdate(t) ?? t;
+                        int q = T(1)?.Is("TOP") == true ? MatchParen(toks, 2) + 1 : 1;
+                        WithTriggers(ReadName(toks, ref q), "UPDATE", SetColumns(t), ctx, () => RunAndSend(toks, ctx, 0xC5));
+                        return;
+                    }
                 case "DELETE":
                     {
-                        var joined = JoinedDelete(t);
-                        if (joined != null) { RunAndSend(joined, ctx, 0xC4); return; }
-                        var toks = new List<Token>(t);
-                        int p = 1;
-                        if (T(1)?.Is("TOP") == true) p = T(2)?.Kind == TK.LParen ? 5 : 3;
-                        if (p < toks.Count && !toks[p].Is("FROM")) toks.Insert(p, new Token(TK.Ident, "FROM"));
-                        RunAndSend(toks, ctx, 0xC4);
+                        var toks = JoinedDelete(t);
+                        if (toks == null)
+                        {
+                            toks = new List<Token>(t);
+                            int p = 1;
+                            if (T(1)?.Is("TOP") == true) p = T(2)?.Kind == TK.LParen ? 5 : 3;
+                            if (p < toks.Count && !toks[p].Is("FROM")) toks.Insert(p, new Token(TK.Ident, "FROM"));
+                        }
+                        int q = toks.FindIndex(x => x.Is("FROM")) + 1;
+                        WithTriggers(ReadName(toks, ref q), "DELETE", null, ctx, () => RunAndSend(toks, ctx, 0xC4));
                         return;
                     }
                 case "TRUNCATE":
@@ -410,6 +419,12 @@ namespace SqlServerStandIn
                         var name = T(p);
                         if (name != null && (name.IsName || name.Kind == TK.Var) && InTransaction && _savepoints.Any(s => s.Equals(name.Text, StringComparison.OrdinalIgnoreCase)))
                             RollbackToSavepoint(name.Text);
+                        else if (_trgLevel > 0)
+                        {
+                            // a trigger's ROLLBACK undoes its statement's transaction and ends the batch
+                            if (InTransaction) RollbackTran(ctx.W);
+                            throw new SqlError(3609, "The transaction ended in the trigger. The batch has been aborted.", 16, 1);
+                        }
                         else RollbackTran(ctx.W);
                         StmtDone(ctx, 0, null);
                         return;

@@ -1,5 +1,6 @@
 // Stand-in for SQL Server written for this project: stored procedures (CREATE / ALTER /
-// DROP PROCEDURE, EXEC, RPC by name) kept as T-SQL text in the catalog's own file.
+// DROP PROCEDURE, EXEC, RPC by name) and AFTER triggers (inserted / deleted, UPDATE(col)),
+// kept as T-SQL text in the catalog's own file.
 using System;
 using System.Collections.Generic;
 using System.Linq;
@@ -289,6 +290,122 @@ namespace SqlServerStandIn
             }
             w.Byte(Tok.ReturnStatus); w.Int(ok ? (int)ret : -6);
             Tok.Done(w, Tok.DoneProc, (ok ? 0 : Tok.DoneError) | (InTransaction ? Tok.DoneInXact : 0), 0, 0);
+        }
+
+        // ---------------------------------------------------------------- triggers
+
+        int _trgLevel;
+        readonly List<string> _firing = new List<string>();
+        readonly Dictionary<string, string> _captures = new Dictionary<string, string>(StringComparer.OrdinalIgnoreCase);
+
+        /// <summary>Columns named on the left of UPDATE ... SET (for UPDATE(col) in a trigger).</summary>
+        static HashSet<string> SetColumns(List<Token> t)
+        {
+            var cols = new HashSet<string>(StringComparer.OrdinalIgnoreCase);
+            int set = IndexAtDepth0(t, x => x.Is("SET"));
+            if (set < 0) return cols;
+            int end = IndexAtDepth0(t, x => x.Is("FROM") || x.Is("WHERE") || x.Is("OUTPUT") || x.Is("OPTION"), set + 1);
+            foreach (var item in SplitTopCommas(t.Skip(set + 1).Take((end < 0 ? t.Count : end) - set - 1).ToList()))
+            {
+                int eq = item.FindIndex(x => x.IsOp("=") || x.IsOp("+=") || x.IsOp("-="));
+                if (eq > 0) cols.Add(item[eq - 1].Text);
+            }
+            return cols;
+        }
+
+        /// <summary>
+        /// An INSERT, UPDATE or DELETE on a table with AFTER triggers: the statement's rows are noted by SQLite
+        /// triggers of this connection, then each T-SQL trigger runs once with inserted and deleted; an error
+        /// undoes the statement. A trigger's own statements on its table do not fire it again.
+        /// </summary>
+        void WithTriggers(string table, string op, HashSet<string> setCols, Ctx ctx, Action run)
+        {
+            var triggers = new List<(string name, List<Token> body, HashSet<string> events)>();
+            if (table != null && !table.StartsWith("#") && !(_firing.Count > 0 && _firing[_firing.Count - 1].Equals(table, StringComparison.OrdinalIgnoreCase)))
+            {
+                var rs = ModuleRows("type = 'TR' AND parent = @m0 ORDER BY rowid", table);
+                foreach (var r in rs?.Rows ?? new List<object[]>())
+                {
+                    var t = Lexer.Tokenize((string)r[3]);
+                    int on = t.FindIndex(x => x.Is("ON")), q = on + 1;
+                    ReadName(t, ref q);
+                    int a = IndexAtDepth0(t, x => x.Is("AS"), q);
+                    var events = new HashSet<string>(t.Skip(q).Take(a - q).Where(x => x.Is("INSERT") || x.Is("UPDATE") || x.Is("DELETE")).Select(x => x.Upper));
+                    if (events.Contains(op)) triggers.Add(((string)r[0], t.Skip(a + 1).ToList(), events));
+                }
+            }
+            if (triggers.Count == 0) { run(); return; }
+            var cols = Capture(table);
+            string ins = Q("__cap_ins_" + table), del = Q("__cap_del_" + table), list = string.Join(", ", cols.Select(c => Q(c.name)));
+            ExecDdl("DELETE FROM temp." + ins + "; DELETE FROM temp." + del);
+            ExecDdl("SAVEPOINT __dml");
+            try
+            {
+                run();
+                long rows = _rowCount;
+                _trgLevel++;
+                string inserted = Q("__inserted_" + _trgLevel), deleted = Q("__deleted_" + _trgLevel);
+                string defs = string.Join(", ", cols.Select(c => Q(c.name) + " " + c.type));
+                ExecDdl("DROP TABLE IF EXISTS temp." + inserted + "; DROP TABLE IF EXISTS temp." + deleted);
+                ExecDdl("CREATE TEMP TABLE " + inserted + " (" + defs + "); CREATE TEMP TABLE " + deleted + " (" + defs + ")");
+                ExecDdl("INSERT INTO temp." + inserted + " (" + list + ") SELECT " + list + " FROM main." + Q(table) + " WHERE rowid IN (SELECT rid FROM temp." + ins + ")");
+                ExecDdl("INSERT INTO temp." + deleted + " SELECT * FROM temp." + del);
+                ExecDdl("DELETE FROM temp." + ins + "; DELETE FROM temp." + del);
+                _firing.Add(table);
+                try
+                {
+                    foreach (var tr in triggers)
+                    {
+                        // inserted / deleted of this level; UPDATE(col) answered from the statement
+                        var body = new List<Token>();
+                        for (int i = 0; i < tr.body.Count; i++)
+                        {
+                            var x = tr.body[i];
+                            bool dotted = i > 0 && tr.body[i - 1].Kind == TK.Dot;
+                            if (x.Kind == TK.Ident && !dotted && (x.Is("inserted") || x.Is("deleted"))) { body.Add(new Token(TK.QIdent, "__" + x.Text.ToLowerInvariant() + "_" + _trgLevel)); continue; }
+                            if (x.Is("UPDATE") && T(tr.body, i + 1)?.Kind == TK.LParen && T(tr.body, i + 3)?.Kind == TK.RParen)
+                            {
+                                bool upd = op == "INSERT" || op == "UPDATE" && setCols.Contains(tr.body[i + 2].Text);
+                                body.Add(new Token(TK.LParen, "(")); body.Add(new Token(TK.Num, upd ? "1" : "0")); body.Add(new Token(TK.Op, "=")); body.Add(new Token(TK.Num, "1")); body.Add(new Token(TK.RParen, ")"));
+                                i += 3; continue;
+                            }
+                            body.Add(x);
+                        }
+                        _rowCount = rows;
+                        RunProc(new ProcDef { Name = tr.name, Body = new StatementParser(body).ParseAll() }, new List<object>(), new Dictionary<string, object>(), new Ctx { W = ctx.W }, out _);
+                    }
+                }
+                finally
+                {
+                    _firing.RemoveAt(_firing.Count - 1);
+                    _trgLevel--;
+                }
+                _rowCount = rows;
+                ExecDdl("RELEASE __dml");
+            }
+            catch (Exception)
+            {
+                try { ExecDdl("ROLLBACK TO __dml; RELEASE __dml"); } catch (Exception) { }
+                throw;
+            }
+        }
+
+        /// <summary>This connection's SQLite triggers that note the rows a statement inserts, updates or deletes in a table.</summary>
+        List<(string name, string type)> Capture(string table)
+        {
+            var rs = QuerySql("SELECT name, type FROM pragma_table_info(" + Lit(table) + ") ORDER BY cid", new Ctx { Params = new Dictionary<string, object>() }, out _);
+            var cols = rs.Rows.Select(r => ((string)r[0], (string)r[1] ?? "")).ToList();
+            string sig = string.Join(",", cols.Select(c => c.Item1 + " " + c.Item2));
+            if (_captures.TryGetValue(table, out var old) && old == sig) return cols;
+            string ins = Q("__cap_ins_" + table), del = Q("__cap_del_" + table), tb = "main." + Q(table);
+            string olds = string.Join(", ", cols.Select(c => "OLD." + Q(c.Item1)));
+            ExecDdl("DROP TABLE IF EXISTS temp." + ins + "; DROP TABLE IF EXISTS temp." + del + "; DROP TRIGGER IF EXISTS temp." + Q("__cap_i_" + table) + "; DROP TRIGGER IF EXISTS temp." + Q("__cap_u_" + table) + "; DROP TRIGGER IF EXISTS temp." + Q("__cap_d_" + table));
+            ExecDdl("CREATE TEMP TABLE " + ins + " (rid INTEGER); CREATE TEMP TABLE " + del + " (" + string.Join(", ", cols.Select(c => Q(c.Item1) + " " + c.Item2)) + ")");
+            ExecDdl("CREATE TEMP TRIGGER " + Q("__cap_i_" + table) + " AFTER INSERT ON " + tb + " BEGIN INSERT INTO " + ins + " VALUES (NEW.rowid); END");
+            ExecDdl("CREATE TEMP TRIGGER " + Q("__cap_u_" + table) + " AFTER UPDATE ON " + tb + " BEGIN INSERT INTO " + ins + " VALUES (NEW.rowid); INSERT INTO " + del + " VALUES (" + olds + "); END");
+            ExecDdl("CREATE TEMP TRIGGER " + Q("__cap_d_" + table) + " AFTER DELETE ON " + tb + " BEGIN INSERT INTO " + del + " VALUES (" + olds + "); END");
+            _captures[table] = sig;
+            return cols;
         }
     }
 }
