@@ -92,9 +92,10 @@ namespace DevExpress.ExpressApp.SystemModule
         public event EventHandler<CollectTypesEventArgs> CollectCreatableItemTypes;
         public DevExpress.ExpressApp.Actions.SingleChoiceAction NewObjectAction { get; } = new DevExpress.ExpressApp.Actions.SingleChoiceAction(null, "New", "ObjectsCreation");
         /// <summary>Creates an object of the view's type and lets the project's handlers fill it.</summary>
-        public object CreateObject(Type type)
+        public object CreateObject(Type type) { return CreateObject(type, ObjectSpace); }
+        /// <summary>Creates the object in the given object space (a root list's New gets an object space of its own).</summary>
+        public object CreateObject(Type type, IObjectSpace os)
         {
-            var os = ObjectSpace;
             var obj = os.CreateObject(type);
             if (ObjectCreated != null) ObjectCreated(this, new ObjectCreatedEventArgs(obj, os));
             return obj;

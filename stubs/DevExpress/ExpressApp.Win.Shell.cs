@@ -343,10 +343,13 @@ namespace DevExpress.ExpressApp.Win
             form.FormClosing += (s, e) =>
             {
                 var os = View == null ? null : View.ObjectSpace;
-                if (!(View is DetailView) || os == null || !os.IsModified || App.IsUnattended) return;
-                var r = WinForms.MessageBox.Show(form, "Do you want to save the changes?", form.Text, WinForms.MessageBoxButtons.YesNoCancel, WinForms.MessageBoxIcon.Question);
+                if (!(View is DetailView) || os == null || !os.IsModified) return;
+                if (App.IsUnattended && View.LinkToMaster == null) return;
+                var r = App.IsUnattended ? WinForms.DialogResult.No : WinForms.MessageBox.Show(form, "Do you want to save the changes?", form.Text, WinForms.MessageBoxButtons.YesNoCancel, WinForms.MessageBoxIcon.Question);
                 if (r == WinForms.DialogResult.Cancel) e.Cancel = true;
                 else if (r == WinForms.DialogResult.Yes && !bar.Save()) e.Cancel = true;
+                // a nested list's new object was never linked: it is dropped, the master's changes stay
+                else if (r == WinForms.DialogResult.No && View.LinkToMaster != null) { var obj = View.CurrentObject; View.LinkToMaster = null; Guard(() => os.Delete(obj)); }
                 else if (r == WinForms.DialogResult.No) Guard(os.Rollback);
             };
             ShowView(view, sourceFrame);
@@ -381,7 +384,7 @@ namespace DevExpress.ExpressApp.Win
             {
                 try
                 {
-                    foreach (var pe in View is DetailView ? ((DetailView)View).Items.OfType<WinPropertyEditor>().ToList() : new List<WinPropertyEditor>()) pe.WriteValue();
+                    WinPropertyEditor.PostAll(App);
                     if (accept != null) accept();
                     else if (dc != null)
                     {
@@ -622,6 +625,7 @@ namespace DevExpress.ExpressApp.Win
         /// <summary>Runs an action as its button does: confirmation, execution, errors shown, views refreshed.</summary>
         public void Execute(ActionBase a, Action body)
         {
+            WinPropertyEditor.PostAll(app);
             if (!a.Enabled || !SelectionAllows(a, View)) return;
             if (!string.IsNullOrEmpty(a.ConfirmationMessage) && !app.IsUnattended &&
                 WinForms.MessageBox.Show(Owner, a.ConfirmationMessage, CaptionOf(a), WinForms.MessageBoxButtons.YesNo, WinForms.MessageBoxIcon.Question) != WinForms.DialogResult.Yes) return;
@@ -641,16 +645,22 @@ namespace DevExpress.ExpressApp.Win
             popup.ShowModal(args.View, frame, () => a.Accept(popup), a.DoCancel);
         }
 
-        /// <summary>New: the controller creates the object (its ObjectCreated handlers fill it); a list view's master collection gets it; its detail view opens.</summary>
+        /// <summary>
+        /// New: the controller creates the object (its ObjectCreated handlers fill it) in an object
+        /// space of its own for a root list, in the master's for a nested list; its detail view opens.
+        /// A nested list's master collection gets the object when its detail view is saved.
+        /// </summary>
         public void NewObject(NewObjectViewController controller)
         {
+            WinPropertyEditor.PostAll(app);
             var ov = View as ObjectView;
             if (ov == null || ov.ObjectTypeInfo == null) return;
-            var obj = controller.CreateObject(ov.ObjectTypeInfo.Type);
             var lv = View as ListView;
+            var os = View.IsRoot ? app.CreateObjectSpace() : View.ObjectSpace;
+            var obj = controller.CreateObject(ov.ObjectTypeInfo.Type, os);
             var member = lv == null ? null : lv.CollectionSource as MemberCollectionSource;
-            if (member != null) member.AddToMaster(obj);
-            var dv = app.CreateDetailView(View.ObjectSpace, WinWindow.DetailViewIdOf(app, lv, obj.GetType()), true, obj);
+            var dv = app.CreateDetailView(os, WinWindow.DetailViewIdOf(app, lv, obj.GetType()), true, obj);
+            if (member != null) dv.LinkToMaster = () => member.AddToMaster(obj);
             app.ShowViewStrategy.ShowView(new ShowViewParameters { CreatedView = dv, TargetWindow = TargetWindow.Default }, new ShowViewSource(frame, null));
             WinWindow.RefreshAll(app);
         }
@@ -686,7 +696,8 @@ namespace DevExpress.ExpressApp.Win
         {
             try
             {
-                foreach (var pe in View is DetailView ? ((DetailView)View).Items.OfType<WinPropertyEditor>().ToList() : new List<WinPropertyEditor>()) pe.WriteValue();
+                WinPropertyEditor.PostAll(app);
+                if (View != null && View.LinkToMaster != null) { View.LinkToMaster(); View.LinkToMaster = null; }
                 if (View != null && View.ObjectSpace != null) View.ObjectSpace.CommitChanges();
                 WinWindow.RefreshAll(app);
                 return true;
@@ -1007,8 +1018,9 @@ namespace DevExpress.ExpressApp.Win.Editors
             c.Enabled = AllowEdit;
             Control = c;
             ReadValue();
+            // a choice is written at once; typed text when the editor is left, or before a button runs (PostPending)
             if (immediate) c.EditValueChanged += (s, e) => { if (!reading) WriteValue(); };
-            else c.Leave += (s, e) => WriteValue();
+            else { c.EditValueChanged += (s, e) => { if (!reading) pending = true; }; c.Leave += (s, e) => PostPending(); }
             RaiseControlCreated();
         }
 
@@ -1036,8 +1048,22 @@ namespace DevExpress.ExpressApp.Win.Editors
             finally { reading = false; }
         }
 
+        bool pending;
+        /// <summary>Writes the value the user typed and has not yet left.</summary>
+        public void PostPending() { if (pending) WriteValue(); }
+        /// <summary>Writes the typed values of every open detail view (before a button of any tool bar runs).</summary>
+        internal static void PostAll(WinApplication app)
+        {
+            foreach (var w in app.Windows)
+            {
+                var dv = w.View as DetailView;
+                if (dv != null) foreach (var pe in dv.Items.OfType<WinPropertyEditor>().ToList()) WinWindow.Guard(app, pe.PostPending);
+            }
+        }
+
         public override void WriteValue()
         {
+            pending = false;
             var c = Editor;
             if (reading || c == null || CurrentObject == null || !AllowEdit || MemberInfo.IsReadOnly) return;
             object v = c.EditValue;

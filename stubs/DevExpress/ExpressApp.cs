@@ -727,5 +727,7 @@ namespace DevExpress.ExpressApp
     {
         /// <summary>Any object the code keeps with the view.</summary>
         public object Tag { get; set; }
+        /// <summary>A new object's detail view opened from a nested list: links the object to its master when the view is saved.</summary>
+        internal Action LinkToMaster { get; set; }
     }
 }

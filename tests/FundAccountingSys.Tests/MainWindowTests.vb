@@ -119,4 +119,30 @@ Public Class MainWindowTests
             window.Form.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ANewObjectWorksInItsOwnObjectSpaceAndANestedOneJoinsItsMasterWhenSaved()
+        Dim main As WinWindow = CType(fixture.App.MainWindow, WinWindow)
+        Dim window As WinWindow = fixture.NewFromList(GetType(Store.ItemSet))
+        Try
+            Assert.NotSame(main.View.ObjectSpace, window.View.ObjectSpace)
+            Dim itemSet As Store.ItemSet = CType(window.View.CurrentObject, Store.ItemSet)
+            itemSet.NativeName = "Stationery"
+            ' New on the item set's nested list of subsets, as its tool bar button does
+            Dim subsets = CType(window.View, DetailView).Items.OfType(Of DevExpress.ExpressApp.Editors.ListPropertyEditor)().Single(Function(p) p.PropertyName = "ItemSubSets")
+            Dim strip = CType(subsets.Control, System.Windows.Forms.Control).Controls.OfType(Of System.Windows.Forms.ToolStrip)().Single()
+            strip.Items.Cast(Of System.Windows.Forms.ToolStripItem)().Single(Function(i) i.Text = "New").PerformClick()
+            Dim line As WinWindow = fixture.App.Windows.Last()
+            Dim subset As Store.ItemSubSet = CType(line.View.CurrentObject, Store.ItemSubSet)
+            Assert.Empty(itemSet.ItemSubSets)
+            subset.NativeName = "Pens"
+            Assert.True(line.Save())
+            Assert.Same(itemSet, subset.ItemSet)
+            Dim os As IObjectSpace = fixture.App.CreateObjectSpace()
+            Assert.Equal("Stationery", os.FindObject(Of Store.ItemSubSet)(DevExpress.Data.Filtering.CriteriaOperator.Parse("NativeName = 'Pens'")).ItemSet.NativeName)
+            line.Form.Close()
+        Finally
+            window.Form.Close()
+        End Try
+    End Sub
 End Class
