@@ -9,7 +9,7 @@ Imports Xunit
 
 ''' <summary>
 ''' A catalog on the SQL Server stand-in with HR's tables and the SQL objects HR's updater installs
-''' from the program's scripts folder (a copy: the updater deletes each script it ran), a user in
+''' from its scripts folder (a copy: the updater deletes each script it ran), a user in
 ''' a supervisor role, the HR currency and two employees at work.
 ''' </summary>
 Friend Class HrCatalog
@@ -20,7 +20,8 @@ Friend Class HrCatalog
     Public Sub New()
         Db.NewSession().UpdateSchema(GetType(HRModule).Assembly)
         Dim work As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-        Microsoft.VisualBasic.FileIO.FileSystem.CopyDirectory(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "scripts"), IO.Path.Combine(work, "scripts"))
+        ' HR's own scripts folder (the program's start in other tests runs the updater in this bin).
+        Microsoft.VisualBasic.FileIO.FileSystem.CopyDirectory(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "008_HR", "src", "scripts"), IO.Path.Combine(work, "scripts"))
         Dim previous As String = Environment.CurrentDirectory
         Environment.CurrentDirectory = work
         Try
