@@ -10,8 +10,11 @@ BEGIN
     DECLARE @Customer uniqueidentifier = (SELECT tblRMISCustomer FROM tblRMISRevenueInvoiceH WHERE Oid = @Invoice)
     DECLARE @Line uniqueidentifier, @Revenue uniqueidentifier, @Amount float, @Currency uniqueidentifier,
         @SubRevenue uniqueidentifier, @SubSubRevenue uniqueidentifier, @Agreement uniqueidentifier
+    CREATE TABLE #lines (Oid uniqueidentifier, RevenueName uniqueidentifier, RevenueTotalAmount float, Currency uniqueidentifier,
+        SubRevenue uniqueidentifier, SubSubRevenue uniqueidentifier, AGREEMENTNO uniqueidentifier, SerialNo bigint)
+    INSERT INTO #lines (Oid, RevenueName, RevenueTotalAmount, Currency, SubRevenue, SubSubRevenue, AGREEMENTNO, SerialNo)
     SELECT Oid, RevenueName, RevenueTotalAmount, Currency, SubRevenue, SubSubRevenue, AGREEMENTNO, SerialNo
-    INTO #lines FROM tblRMISRevenueInvoiceD WHERE tblRMISRevenueInvoiceH = @Invoice AND GCRecord IS NULL
+    FROM tblRMISRevenueInvoiceD WHERE tblRMISRevenueInvoiceH = @Invoice AND GCRecord IS NULL
     WHILE EXISTS (SELECT 1 FROM #lines)
     BEGIN
         SELECT TOP 1 @Line = Oid, @Revenue = RevenueName, @Amount = RevenueTotalAmount, @Currency = Currency,

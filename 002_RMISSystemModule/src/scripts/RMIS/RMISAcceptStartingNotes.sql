@@ -9,11 +9,14 @@ BEGIN
     DECLARE @Currency uniqueidentifier = (SELECT TOP 1 Oid FROM tblCurrency WHERE RMISDefaultCurrency = 1)
     DECLARE @Rate float = (SELECT TOP 1 ISNULL(RMISCurrencyRate, 1) FROM tblCurrency WHERE RMISDefaultCurrency = 1)
     IF @Rate IS NULL SET @Rate = 1
+    CREATE TABLE #notes (Oid uniqueidentifier, SerialNo bigint, NOTE_DATE datetime, CUSTOMER uniqueidentifier, REVENUE uniqueidentifier,
+        SUB_REVENUE uniqueidentifier, SUB_SUB_REVENUE uniqueidentifier, Agreement_No uniqueidentifier, STARTING_BALANCE float, Entry bigint)
+    INSERT INTO #notes (Oid, SerialNo, NOTE_DATE, CUSTOMER, REVENUE, SUB_REVENUE, SUB_SUB_REVENUE, Agreement_No, STARTING_BALANCE, Entry)
     SELECT h.Oid, h.SerialNo, h.NOTE_DATE, h.CUSTOMER, h.REVENUE, h.SUB_REVENUE, h.SUB_SUB_REVENUE, h.Agreement_No,
-        h.STARTING_BALANCE, @Base + ROW_NUMBER() OVER (ORDER BY h.SerialNo) AS Entry
-    INTO #notes
+        h.STARTING_BALANCE, ROW_NUMBER() OVER (ORDER BY h.SerialNo)
     FROM RMIS_STARTING_NOTE_H h
     WHERE h.GCRecord IS NULL AND h.tblConfRMISStartingNoteStatus = (SELECT Oid FROM tblConfRMISStartingNoteStatus WHERE SerialNo = 0 AND GCRecord IS NULL)
+    UPDATE #notes SET Entry = Entry + @Base
     INSERT INTO RMISDBDetail (Oid, SerialNo, NoteDate, TransactionDate, NoteOid, TranferStatus, InvoiceStatus,
         customerNo, CustomerName, tblCurrency, CurrencyRate, TotalAmount, LocalTotalAmount, LocaAmount, PrevPayment,
         RevenueName, SubRevenue, SubSubRevenue, AgreementNo, TransactionType, NoteNo, DocumentName, DocumentName2,

@@ -22,13 +22,14 @@ BEGIN
     INSERT INTO #bills (Invoice, Line, Agreement, Customer, SubRevenue, SubSubRevenue, Amount, InvoiceNo)
     SELECT NEWID(), NEWID(), a.Oid, a.RMIS_CUSTOMER, a.SUB_REVENUE, a.SUB_SUB_REVENUE,
         CASE WHEN @BySubRevenue = 1 THEN ISNULL(ss.ServicePrice, ISNULL(s.ServicePrice, 0)) ELSE ISNULL(r.ServicePrice, 0) END,
-        @Base + ROW_NUMBER() OVER (ORDER BY a.SerialNo)
+        ROW_NUMBER() OVER (ORDER BY a.SerialNo)
     FROM RMIS_AGREEMENTS a
         JOIN tblRMISRevenue r ON r.Oid = a.REVENUE
         LEFT JOIN RMISRevenueSub s ON s.Oid = a.SUB_REVENUE
         LEFT JOIN RMISRevenueSubSub ss ON ss.Oid = a.SUB_SUB_REVENUE
     WHERE a.REVENUE = @Revenue AND a.AGREEMENT_STATUS = 1 AND a.GCRecord IS NULL AND a.RMIS_CUSTOMER IS NOT NULL
         AND (@Area IS NULL OR a.AREA_NAM = @Area)
+    UPDATE #bills SET InvoiceNo = InvoiceNo + @Base
     INSERT INTO RMISDocHeader (Oid, VoucherType, SerialNo, TempSerialNo, OptimisticLockField, ObjectType)
     SELECT Invoice, 2, InvoiceNo, 0, 0, (SELECT OID FROM XPObjectType WHERE TypeName = 'RMISSystem.Module.tblRMISRevenueInvoiceH')
     FROM #bills

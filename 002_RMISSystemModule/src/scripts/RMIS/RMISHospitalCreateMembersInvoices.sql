@@ -20,9 +20,10 @@ BEGIN
         INSERT INTO XPObjectType (TypeName, AssemblyName) VALUES ('RMISSystem.Module.tblRMISRevenueInvoiceH', 'RMISSystem.Module')
     CREATE TABLE #bills (Invoice uniqueidentifier, Line uniqueidentifier, Customer uniqueidentifier, InvoiceNo bigint, TypeNo bigint)
     INSERT INTO #bills (Invoice, Line, Customer, InvoiceNo, TypeNo)
-    SELECT NEWID(), NEWID(), Oid, @Base + ROW_NUMBER() OVER (ORDER BY SerialNo), @TypeBase + ROW_NUMBER() OVER (ORDER BY SerialNo)
+    SELECT NEWID(), NEWID(), Oid, ROW_NUMBER() OVER (ORDER BY SerialNo), ROW_NUMBER() OVER (ORDER BY SerialNo)
     FROM tblRMISCustomer
     WHERE GCRecord IS NULL AND ((@InvoiceType = 3 AND MemberNo <> 0) OR (@InvoiceType = 4 AND StudentNo <> 0))
+    UPDATE #bills SET InvoiceNo = InvoiceNo + @Base, TypeNo = TypeNo + @TypeBase
     INSERT INTO RMISDocHeader (Oid, VoucherType, SerialNo, TempSerialNo, OptimisticLockField, ObjectType)
     SELECT Invoice, 2, InvoiceNo, 0, 0, (SELECT OID FROM XPObjectType WHERE TypeName = 'RMISSystem.Module.tblRMISRevenueInvoiceH')
     FROM #bills
