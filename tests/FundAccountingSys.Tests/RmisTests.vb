@@ -419,3 +419,70 @@ Public Class RmisDistributionTests
         Assert.Equal({90.0, 90.0}, settled.Select(Function(r) CDbl(r.Values(1))).ToArray())
     End Sub
 End Class
+
+Public Class RmisHospitalTests
+    <Fact>
+    Public Sub ASavedHospitalInvoiceIsAtOnceThePatientsDebt()
+        Dim books As New RmisBooks()
+        Dim os As XPObjectSpace = books.Db.NewObjectSpace()
+        Dim invoice As tblRMISRevenueInvoiceH = os.CreateObject(Of tblRMISRevenueInvoiceH)()
+        invoice.tblRMISCustomer = os.GetObjectByKey(Of tblRMISCustomer)(books.Customer)
+        Dim line As tblRMISRevenueInvoiceD = os.CreateObject(Of tblRMISRevenueInvoiceD)()
+        line.tblRMISRevenueInvoiceH = invoice
+        line.RevenueName = os.GetObjectByKey(Of tblRMISRevenue)(books.Revenue)
+        line.RevenueTotalAmount = 70
+        books.Show(os, "HospitalCreateInvoice_DetailView", invoice, New ObjectSaved_ViewController())
+        os.CommitChanges()
+        Dim debt = books.Rows("select TotalAmount, InvoiceStatus, Account from RMISDBDetail where InvoiceOid = @p0 and TransactionType = 'D'", invoice.Oid)(0)
+        Assert.Equal(70.0, CDbl(debt.Values(0)))
+        Assert.Equal(1, CInt(debt.Values(1)))
+        Assert.Equal(books.Receivable, debt.Values(2))
+    End Sub
+
+    <Fact>
+    Public Sub MembersInvoicesGiveEveryMemberAPeriodicInvoiceOfTheAmount()
+        Dim books As New RmisBooks()
+        Dim uow As UnitOfWork = books.Db.NewSession()
+        Dim member As New tblRMISCustomer(uow) With {.NativeName = "Member", .MemberNo = 7, .Customer_Type = CustomerTypeEnum.عضو}
+        Dim bills As New RMIS_CREATE_BILLS(uow) With {.REVENUE = uow.GetObjectByKey(Of tblRMISRevenue)(books.Revenue), .TotalAmount = 25, .Remark = "2026 dues"}
+        bills.Currency = uow.FindObject(Of tblCurrency)(CriteriaOperator.Parse("RMISDefaultCurrency = True"))
+        uow.CommitChanges()
+        ' MembersStudentsInvoiceCreated, on the members' screen:
+        uow.ExecuteSproc("RMISHospitalCreateMembersInvoices", New OperandValue(bills.REVENUE.Oid), New OperandValue(bills.TotalAmount), New OperandValue(bills.Currency.Oid), New OperandValue(bills.CRUser.Oid), New OperandValue(bills.Remark), New OperandValue(bills.Oid))
+        Dim invoice As tblRMISRevenueInvoiceH = books.Db.NewSession().FindObject(Of tblRMISRevenueInvoiceH)(Nothing)
+        Assert.Equal(member.Oid, invoice.tblRMISCustomer.Oid)
+        Assert.Equal(InvoiceType.Members, invoice.RInvoiceType)
+        Assert.Equal(1L, invoice.RTSerialNo)
+        Assert.Equal(25.0, CDbl(books.Rows("select TotalAmount from RMISDBDetail where InvoiceOid = @p0 and TransactionType = 'D' and Invoice_Type = 3", invoice.Oid)(0).Values(0)))
+    End Sub
+
+    <Fact>
+    Public Sub AnOutPatientInvoiceIsPaidOnTheSpotByAnEmergencyReceiptOfItsTotal()
+        Dim books As New RmisBooks()
+        Dim os As XPObjectSpace = books.Db.NewObjectSpace()
+        Dim invoice As tblRMISRevenueInvoiceH = os.CreateObject(Of tblRMISRevenueInvoiceH)()
+        invoice.tblRMISCustomer = os.GetObjectByKey(Of tblRMISCustomer)(books.Customer)
+        invoice.RInvoiceType = InvoiceType.Out_Patient
+        Dim line As tblRMISRevenueInvoiceD = os.CreateObject(Of tblRMISRevenueInvoiceD)()
+        line.tblRMISRevenueInvoiceH = invoice
+        line.RevenueName = os.GetObjectByKey(Of tblRMISRevenue)(books.Revenue)
+        line.RevenueTotalAmount = 40
+        os.CommitChanges()
+        ' OutPatientInvoiceSaved: the invoice's receipt voucher, then its entries as the handler posts them.
+        Dim receiptNo As Long = CLng(os.Session.ExecuteSproc("HospitalOutPatientRevenueInvoicses", New OperandValue(invoice.Oid), New OperandValue(books.Db.User.Oid)).ResultSet(1).Rows(0).Values(0))
+        Dim voucher As RMISReceiptVoucherH = os.Session.FindObject(Of RMISReceiptVoucherH)(CriteriaOperator.Parse("SerialNo=?", receiptNo.ToString))
+        Assert.Equal(ReceiptVoucherType.إيصال_طواريء, voucher.ReceiptType)
+        Assert.Equal(40.0, voucher.RMISReceipVoucherDs(0).Amount)
+        Dim debt As RMISDBDetail = os.FindObject(Of RMISDBDetail)(CriteriaOperator.Parse("NoteNo = ? and DocumentName = 'Revenue Invoice' and TransactionType = 'D'", invoice.SerialNo.ToString))
+        Assert.Equal(InvoiceStatus.مسدد, debt.InvoiceStatus)
+        Dim entry As Long = CLng(books.Rows("select max(SerialNo) from RMISDBDetail")(0).Values(0)) + 1
+        os.Session.ExecuteSproc("RECEIPT_VOUCHER2", New OperandValue(books.Db.User.Oid), New OperandValue(debt.CustomerName.Oid), New OperandValue(debt.NoteDate), New OperandValue(debt.InvoiceStatus), New OperandValue(debt.AmountToPaid), New OperandValue(debt.RevenueName.Oid), New OperandValue(debt.AgreementNo), New OperandValue(debt.tblCurrency.Oid), New OperandValue(debt.CurrencyRate), New OperandValue(debt.NoteNo), New OperandValue(debt.DocumentName), New OperandValue(voucher.SerialNo), New OperandValue(entry))
+        Dim cash As RMISReceipVoucherD = voucher.RMISReceipVoucherDs(0)
+        os.Session.ExecuteSproc("RECEIPT_VOUCHER_DETAIL1", New OperandValue(books.Db.User.Oid), New OperandValue(voucher.Customer.Oid), New OperandValue(cash.Amount), New OperandValue(cash.Currency.Oid), New OperandValue(cash.PaymentMethod.Oid), New OperandValue(cash.CurrencyRate), New OperandValue(voucher.SerialNo))
+        Dim entries = books.Rows("select TransactionType, Account, TotalAmount, VoucherType from RMISDBDetail where DocumentName = 'Receipt Voucher' and NoteNo = @p0 order by TransactionType", voucher.SerialNo)
+        Assert.Equal({"C", "D"}, entries.Select(Function(r) CStr(r.Values(0))).ToArray())
+        Assert.Equal({books.Receivable, books.Cash}, entries.Select(Function(r) CType(r.Values(1), Guid)).ToArray())
+        Assert.Equal({40.0, 40.0}, entries.Select(Function(r) CDbl(r.Values(2))).ToArray())
+        Assert.Equal({5, 5}, entries.Select(Function(r) CInt(r.Values(3))).ToArray())
+    End Sub
+End Class
