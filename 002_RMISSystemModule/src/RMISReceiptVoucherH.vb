@@ -450,8 +450,8 @@ Public Property LocalTotalDetail() As Double
         End If
     End Sub
     ''' <summary>
-    ''' Adds the detail rows whose PaymentMethod SerialNo is 0 into CashTotal. Each row must have a
-    ''' PaymentMethod, since its SerialNo is read directly.
+    ''' Adds the detail rows whose PaymentMethod SerialNo is 0 into CashTotal. A row with no
+    ''' PaymentMethod yet (a line just added to the voucher) counts in none of the totals.
     ''' </summary>
     Public Sub UpdateCashTotal(ByVal forceChangeEvents As Boolean)
         Dim oldCashTotal As Decimal? = _CashTotal
@@ -459,7 +459,7 @@ Public Property LocalTotalDetail() As Double
         ' add up as 10.46 + 5.00 = 15.46.
         Dim sum As Decimal = 0
         For Each obj As RMISReceipVoucherD In RMISReceipVoucherDs
-            If obj.PaymentMethod.SerialNo = 0 Then
+            If obj.PaymentMethod IsNot Nothing AndAlso obj.PaymentMethod.SerialNo = 0 Then
                 sum += CDbl(Format(obj.LocalCrAmount, "0.00"))
             End If
         Next
@@ -477,7 +477,7 @@ Public Property LocalTotalDetail() As Double
         Dim oldChequesTotal As Decimal? = _ChequesTotal
         Dim sum As Decimal = 0
         For Each obj As RMISReceipVoucherD In RMISReceipVoucherDs
-            If obj.PaymentMethod.SerialNo = 1 Then
+            If obj.PaymentMethod IsNot Nothing AndAlso obj.PaymentMethod.SerialNo = 1 Then
                 sum += CDbl(Format(obj.LocalCrAmount, "0.00"))
             End If
         Next
@@ -493,7 +493,7 @@ Public Property LocalTotalDetail() As Double
         Dim oldTransferTotal As Decimal? = _TransferTotal
         Dim sum As Decimal = 0
         For Each obj As RMISReceipVoucherD In RMISReceipVoucherDs
-            If obj.PaymentMethod.SerialNo = 2 Then
+            If obj.PaymentMethod IsNot Nothing AndAlso obj.PaymentMethod.SerialNo = 2 Then
                 sum += CDbl(Format(obj.LocalCrAmount, "0.00"))
             End If
         Next

@@ -182,6 +182,20 @@ End Class
 
 Public Class RmisReceiptVoucherTests
     <Fact>
+    Public Sub APaymentLineJustAddedToAVoucherCountsInNoTotalUntilItHasAPaymentMethod()
+        Dim db As New TestDatabase()
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim voucher As New RMISReceiptVoucherH(uow)
+        Dim cash As New RMISReceipVoucherD(uow) With {.PaymentMethod = New tblPaymentMethod(uow) With {.SerialNo = 0}, .LocalCrAmount = 50}
+        cash.RMISReceiptVoucherH = voucher
+        Dim added As New RMISReceipVoucherD(uow)
+        added.RMISReceiptVoucherH = voucher
+        Assert.Equal(2, voucher.RMISReceipVoucherDs.Count)
+        Assert.Equal(50.0, voucher.CashTotal)
+        Assert.Equal(0.0, voucher.ChequesTotal)
+    End Sub
+
+    <Fact>
     Public Sub AReceiptVoucherFromTheRevenueScreenPaysTheDebtAndItsTransferDebitsTheCashierAndCreditsTheReceivable()
         Dim books As New RmisBooks()
         Dim invoiceNo As Long = books.AcceptedInvoice(200)
