@@ -338,6 +338,30 @@ namespace SqlServerStandIn
             StmtDone(ctx, 0, null);
         }
 
+        /// <summary>SELECT ... INTO t FROM ...: a new table (temp for #t) with the columns' declared types, then the rows.</summary>
+        void SelectInto(List<Token> t, int into, Ctx ctx)
+        {
+            int q = into + 1;
+            string name = ReadName(t, ref q);
+            var select = t.Take(into).Concat(t.Skip(q)).ToList();
+            var opt = Opts();
+            string sql = Rewriter.Emit(Rewriter.RewriteNodes(select, opt));
+            var cols = new List<string>();
+            int rc = raw.sqlite3_prepare_v2(_h, sql, out sqlite3_stmt st);
+            if (rc != raw.SQLITE_OK) throw new Microsoft.Data.Sqlite.SqliteException(raw.sqlite3_errmsg(_h).utf8_to_string(), rc);
+            using (st)
+                for (int c = 0; c < raw.sqlite3_column_count(st); c++)
+                {
+                    string d = raw.sqlite3_column_decltype(st, c).utf8_to_string();
+                    bool text = d == null || TextTypes.Contains(d.Split('(')[0].Trim());
+                    cols.Add(Q(raw.sqlite3_column_name(st, c).utf8_to_string()) + (d != null ? " " + d : "") + (text ? " COLLATE NOCASE" : ""));
+                }
+            if (ObjectExists(name)) throw new SqlError(2714, "There is already an object named '" + name + "' in the database.", 16, 6);
+            ExecDdl("CREATE " + (name.StartsWith("#") ? "TEMP " : "") + "TABLE " + Q(name) + " (" + string.Join(", ", cols) + ")");
+            QuerySql("INSERT INTO " + Q(name) + " " + sql, ctx, out long n, opt.DateVars);
+            StmtDone(ctx, 0xC1, n);
+        }
+
         void CreateIndex(List<Token> t, int p, bool unique, Ctx ctx)
         {
             string ix = t[p].Text; p++;

@@ -344,6 +344,8 @@ namespace SqlServerStandIn
                         if (T(a)?.Is("TOP") == true) { a += T(a + 1)?.Kind == TK.LParen ? 1 + (t.FindIndex(a + 1, x => x.Kind == TK.RParen) - a) : 2; }
                         if (T(a)?.Kind == TK.Var && T(a + 1) != null && (T(a + 1).IsOp("=") || T(a + 1).IsOp("+=") || T(a + 1).IsOp("-=")))
                         { SelectAssign(t, a, ctx); return; }
+                        int into = IndexAtDepth0(t, x => x.Is("INTO") || x.Is("FROM"), a);
+                        if (into > 0 && t[into].Is("INTO")) { SelectInto(t, into, ctx); return; }
                     }
                     RunAndSend(t, ctx, 0xC1);
                     return;

@@ -298,7 +298,7 @@ namespace SqlServerStandIn
                     return true;
                 case "EXEC":
                 case "EXECUTE":
-                    if (kind == "INSERT") return false;
+                    if (kind == "INSERT" && !sofar.Any(x => x.Is("VALUES") || x.Is("SELECT"))) return false; // INSERT t EXEC p
                     return true;
                 default:
                     return true;
