@@ -299,6 +299,7 @@ namespace DevExpress.ExpressApp.Model
                 var node = new ModelView { Kind = v.Name.LocalName, Id = A(v, "Id"), Caption = A(v, "Caption"), DetailViewId = A(v, "DetailViewID"), Criteria = A(v, "Criteria") };
                 node.ModelClass = ClassNode(FindType(A(v, "ClassName")));
                 bool b;
+                node.AllowEdit = node.Kind != "ListView";
                 if (bool.TryParse(A(v, "AllowEdit") ?? "", out b)) node.AllowEdit = b;
                 if (bool.TryParse(A(v, "AllowNew") ?? "", out b)) node.AllowNew = b;
                 if (bool.TryParse(A(v, "AllowDelete") ?? "", out b)) node.AllowDelete = b;

@@ -886,12 +886,19 @@ namespace DevExpress.ExpressApp.Win.Editors
             };
             GridView = new DevExpress.XtraGrid.Views.Grid.GridView();
             var ti = ListView == null ? null : ListView.ObjectTypeInfo ?? XafTypesInfo.Instance.FindTypeInfo(ObjectType);
+            // a list whose model allows editing is edited in its cells (its rows often open no detail view)
+            var model = ListView == null ? null : ListView.Model as ModelView;
+            bool editable = model != null && model.AllowEdit;
+            grid.ReadOnly = !editable;
             int index = 0;
             foreach (var m in VisibleMembers(ti, true))
             {
                 if (HiddenMembers.Contains(m.Name)) continue;
                 var t = Nullable.GetUnderlyingType(m.MemberType) ?? m.MemberType;
-                WinForms.DataGridViewColumn col = t == typeof(bool) ? (WinForms.DataGridViewColumn)new WinForms.DataGridViewCheckBoxColumn() : new WinForms.DataGridViewTextBoxColumn();
+                WinForms.DataGridViewColumn col = t == typeof(bool) ? (WinForms.DataGridViewColumn)new WinForms.DataGridViewCheckBoxColumn()
+                    : editable && !m.IsReadOnly && typeof(DevExpress.Xpo.PersistentBase).IsAssignableFrom(t) ? LookupColumn(t)
+                    : new WinForms.DataGridViewTextBoxColumn();
+                col.ReadOnly = m.IsReadOnly;
                 col.Name = m.Name;
                 col.HeaderText = m.DisplayName ?? m.Name;
                 col.DataPropertyName = m.Name;
@@ -905,8 +912,19 @@ namespace DevExpress.ExpressApp.Win.Editors
             }
             grid.MainView = GridView;
             grid.DataError += (s, e) => { e.ThrowException = false; };
+            grid.CurrentCellDirtyStateChanged += (s, e) => { if (grid.IsCurrentCellDirty && !(grid.CurrentCell is WinForms.DataGridViewTextBoxCell)) grid.CommitEdit(WinForms.DataGridViewDataErrorContexts.Commit); };
+            grid.CellValueChanged += (s, e) =>
+            {
+                if (e.RowIndex < 0 || e.ColumnIndex < 0 || ListView == null || ListView.ObjectSpace == null) return;
+                var obj = grid.Rows[e.RowIndex].DataBoundItem;
+                if (obj == null) return;
+                ListView.ObjectSpace.SetModified(obj);
+                var xos = ListView.ObjectSpace as DevExpress.ExpressApp.Xpo.XPObjectSpace;
+                if (xos != null) xos.RaiseObjectChanged(obj, grid.Columns[e.ColumnIndex].DataPropertyName, null, grid.Rows[e.RowIndex].Cells[e.ColumnIndex].Value);
+            };
             grid.CellFormatting += (s, e) =>
             {
+                if (e.ColumnIndex >= 0 && grid.Columns[e.ColumnIndex] is WinForms.DataGridViewComboBoxColumn) return;
                 if (e.Value == null || e.Value is string || e.Value.GetType().IsValueType) return;
                 e.Value = DisplayText.Of(e.Value);
                 e.FormattingApplied = true;
@@ -919,6 +937,36 @@ namespace DevExpress.ExpressApp.Win.Editors
         }
 
         void RaiseProcessSelectedItem() { if (ProcessSelectedItem != null) ProcessSelectedItem(this, EventArgs.Empty); }
+
+        /// <summary>An editable reference column: the objects of the class (and no object) to choose from.</summary>
+        WinForms.DataGridViewComboBoxColumn LookupColumn(Type t)
+        {
+            var col = new WinForms.DataGridViewComboBoxColumn { ValueMember = "Key", DisplayMember = "Value", DisplayStyle = WinForms.DataGridViewComboBoxDisplayStyle.ComboBox, FlatStyle = WinForms.FlatStyle.Flat };
+            var items = new List<KeyValuePair<object, string>>();
+            try
+            {
+                var os = ListView == null ? null : ListView.ObjectSpace;
+                if (os != null) foreach (var o in os.GetObjects(t)) items.Add(new KeyValuePair<object, string>(o, DisplayText.Of(o)));
+            }
+            catch { }
+            col.DataSource = items;
+            return col;
+        }
+
+        static readonly System.Runtime.CompilerServices.ConditionalWeakTable<object, object> begun = new System.Runtime.CompilerServices.ConditionalWeakTable<object, object>();
+        /// <summary>A new row is edited as the grid edits it: BeginEdit once for each new object (the lines number themselves there).</summary>
+        void BeginEditNew(object o)
+        {
+            var ed = o as IEditableObject;
+            var os = ListView == null ? null : ListView.ObjectSpace;
+            object mark;
+            if (ed == null || os == null || begun.TryGetValue(o, out mark)) return;
+            bool isNew = false;
+            try { isNew = os.IsNewObject(o); } catch { }
+            if (!isNew) return;
+            begun.Add(o, o);
+            ed.BeginEdit();
+        }
 
         /// <summary>The objects of the view: the collection source's criteria through its object space.</summary>
         public virtual IList LoadObjects()
@@ -957,7 +1005,7 @@ namespace DevExpress.ExpressApp.Win.Editors
             {
                 var type = ObjectType ?? typeof(object);
                 var list = (IList)Activator.CreateInstance(typeof(BindingList<>).MakeGenericType(type));
-                foreach (var o in LoadObjects()) if (o != null && type.IsInstanceOfType(o)) list.Add(o);
+                foreach (var o in LoadObjects()) if (o != null && type.IsInstanceOfType(o)) { BeginEditNew(o); list.Add(o); }
                 grid.DataSource = list;
                 try { grid.AutoResizeColumns(WinForms.DataGridViewAutoSizeColumnsMode.AllCells); } catch (Exception) { }
                 foreach (WinForms.DataGridViewColumn c in grid.Columns) if (c.Width < 80) c.Width = 80;
@@ -1087,7 +1135,11 @@ namespace DevExpress.ExpressApp.Win.Editors
                 if (xos != null) xos.RaiseObjectChanged(CurrentObject, PropertyName, old, v);
             }
             if (View is DetailView)
+            {
                 foreach (var pe in ((DetailView)View).Items.OfType<WinPropertyEditor>()) if (pe != this) pe.ReadValue();
+                // the master's code may have replaced or filtered a collection the view shows
+                foreach (var ne in ((DetailView)View).Items.OfType<NestedListPropertyEditor>()) ne.Refresh();
+            }
         }
     }
 

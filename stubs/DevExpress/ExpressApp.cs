@@ -589,7 +589,11 @@ namespace DevExpress.ExpressApp
         public CollectionSourceBase CreateCollectionSource(IObjectSpace objectSpace, Type objectType, string listViewId, CollectionSourceMode mode) { return CreateCollectionSource(objectSpace, objectType, listViewId); }
         public CollectionSourceBase CreateCollectionSource(IObjectSpace objectSpace, Type objectType, string listViewId, bool isServerMode, CollectionSourceMode mode) { return CreateCollectionSource(objectSpace, objectType, listViewId); }
         public ListView CreateListView(string listViewId, CollectionSourceBase collectionSource, bool isRoot)
-        { return new ListView(ViewModel(listViewId, collectionSource == null ? null : collectionSource.ObjectTypeInfoType), collectionSource, this, isRoot) { Id = listViewId }; }
+        {
+            var model = ViewModel(listViewId, collectionSource == null ? null : collectionSource.ObjectTypeInfoType);
+            if (model.Kind == null) model.AllowEdit = false;   // a list is edited in its cells only where the model says so
+            return new ListView(model, collectionSource, this, isRoot) { Id = listViewId };
+        }
         public ListView CreateListView(IObjectSpace objectSpace, Type objectType, bool isRoot)
         { var id = FindListViewId(objectType); return CreateListView(id, CreateCollectionSource(objectSpace, objectType, id), isRoot); }
         public ListView CreateListView(Type objectType, bool isRoot) { return CreateListView(CreateObjectSpace(), objectType, isRoot); }
