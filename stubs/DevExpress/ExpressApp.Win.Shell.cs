@@ -231,7 +231,7 @@ namespace DevExpress.ExpressApp.Win
         void BuildViewArea(WinForms.Control parent, bool withLogoff)
         {
             viewHost = new WinForms.Panel { Dock = WinForms.DockStyle.Fill };
-            var strip = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden };
+            var strip = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden, LayoutStyle = WinForms.ToolStripLayoutStyle.Flow };
             parent.Controls.Add(viewHost);
             parent.Controls.Add(strip);
             bar = new ActionBar(App, this, strip) { ShowLogOff = withLogoff && IsMain };
@@ -478,6 +478,27 @@ namespace DevExpress.ExpressApp.Win
             return true;
         }
 
+        /// <summary>
+        /// The action's TargetObjectsCriteria over the selected objects (true for one of them, or for
+        /// all, as its mode says): True enables it; Nothing where the view's class lacks a member the
+        /// criteria names (the action is not for this view).
+        /// </summary>
+        static bool? CriteriaAllows(ActionBase a, View view)
+        {
+            if (string.IsNullOrEmpty(a.TargetObjectsCriteria)) return true;
+            var objects = view == null ? new List<object>() : view.SelectedObjects.Cast<object>().Where(o => o != null).ToList();
+            DevExpress.Data.Filtering.CriteriaOperator criteria;
+            try { criteria = DevExpress.Data.Filtering.CriteriaOperator.Parse(a.TargetObjectsCriteria); } catch { return true; }
+            if (objects.Count == 0) return false;
+            try
+            {
+                var fits = objects.Select(o => DevExpress.Data.Filtering.Helpers.CriteriaEvaluator.Fit(criteria, o)).ToList();
+                return a.TargetObjectsCriteriaMode == TargetObjectsCriteriaMode.TrueForAll ? fits.All(f => f) : fits.Any(f => f);
+            }
+            catch (DevExpress.Data.Filtering.Helpers.InvalidPropertyPathException) { return null; }
+            catch { return false; }
+        }
+
         static bool SelectionAllows(ActionBase a, View view)
         {
             int n = view == null ? 0 : view.SelectedObjects.Count;
@@ -541,11 +562,11 @@ namespace DevExpress.ExpressApp.Win
             foreach (var a in frame.Controllers.Where(WinWindow.IsActivated).SelectMany(c => c.Actions).Distinct())
             {
                 Watch(a.Active); Watch(a.Enabled);
-                if (!a.Active || !Fits(a, view)) continue;
+                if (!a.Active || !Fits(a, view) || CriteriaAllows(a, view) == null) continue;
                 var action = a;
                 var items = CreateToolItems(a);
                 if (items == null) continue;
-                foreach (var i in items) { strip.Items.Add(i); states.Add(new KeyValuePair<WinForms.ToolStripItem, Func<bool>>(i, () => action.Enabled && SelectionAllows(action, View))); }
+                foreach (var i in items) { strip.Items.Add(i); states.Add(new KeyValuePair<WinForms.ToolStripItem, Func<bool>>(i, () => action.Enabled && SelectionAllows(action, View) && CriteriaAllows(action, View) == true)); }
             }
             if (ShowLogOff)
             {
@@ -586,7 +607,7 @@ namespace DevExpress.ExpressApp.Win
             if (a is ParametrizedAction)
             {
                 var pa = (ParametrizedAction)a;
-                var box = new WinForms.ToolStripTextBox { ToolTipText = pa.NullValuePrompt ?? tip };
+                var box = new WinForms.ToolStripTextBox { ToolTipText = pa.NullValuePrompt ?? tip, AutoSize = false, Width = 110 };
                 var go = new WinForms.ToolStripButton(CaptionOf(a)) { ToolTipText = tip };
                 Action run = () => Execute(a, () => pa.DoExecute(ConvertValue(box.Text, pa.ValueType)));
                 go.Click += (s, e) => run();
@@ -626,7 +647,7 @@ namespace DevExpress.ExpressApp.Win
         public void Execute(ActionBase a, Action body)
         {
             WinPropertyEditor.PostAll(app);
-            if (!a.Enabled || !SelectionAllows(a, View)) return;
+            if (!a.Enabled || !SelectionAllows(a, View) || CriteriaAllows(a, View) != true) return;
             if (!string.IsNullOrEmpty(a.ConfirmationMessage) && !app.IsUnattended &&
                 WinForms.MessageBox.Show(Owner, a.ConfirmationMessage, CaptionOf(a), WinForms.MessageBoxButtons.YesNo, WinForms.MessageBoxIcon.Question) != WinForms.DialogResult.Yes) return;
             try { body(); }
@@ -925,6 +946,8 @@ namespace DevExpress.ExpressApp.Win.Editors
             grid.CellFormatting += (s, e) =>
             {
                 if (e.ColumnIndex >= 0 && grid.Columns[e.ColumnIndex] is WinForms.DataGridViewComboBoxColumn) return;
+                // an enum value that is not a member is shown as its number
+                if (e.Value is Enum && !Enum.IsDefined(e.Value.GetType(), e.Value)) { e.Value = Convert.ToInt64(e.Value).ToString(CultureInfo.CurrentCulture); e.FormattingApplied = true; return; }
                 if (e.Value == null || e.Value is string || e.Value.GetType().IsValueType) return;
                 e.Value = DisplayText.Of(e.Value);
                 e.FormattingApplied = true;
@@ -1187,7 +1210,7 @@ namespace DevExpress.ExpressApp.Win.Editors
             frame.RegisterControllers(app.CreateControllers(false).Where(c => !(c is ShowNavigationItemController)));
             Frame = frame;
             var panel = new WinForms.Panel { Height = 220 };
-            var strip = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden };
+            var strip = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden, LayoutStyle = WinForms.ToolStripLayoutStyle.Flow };
             WinWindow.SafeSetView(app, frame, ListView, parentFrame);
             WinWindow.ActivateWindowControllers(frame, false);
             WinWindow.CreateViewControls(app, frame, ListView);

@@ -275,7 +275,11 @@ namespace DevExpress.ExpressApp.Win
             if (!LogonAndShowStartupWindow()) { Exit(); return; }
             if (Unattended || exiting) return;
             loopContext = new WinForms.ApplicationContext();
-            WinForms.Application.Run(loopContext);
+            // an exception in an event the program handles (a choice, a setter, a repaint) is shown and the program goes on
+            System.Threading.ThreadExceptionEventHandler shown = (s, e) => HandleException(e.Exception);
+            WinForms.Application.ThreadException += shown;
+            try { WinForms.Application.Run(loopContext); }
+            finally { WinForms.Application.ThreadException -= shown; }
             loopContext = null;
         }
 
