@@ -231,7 +231,7 @@ namespace DevExpress.ExpressApp.Win
         void BuildViewArea(WinForms.Control parent, bool withLogoff)
         {
             viewHost = new WinForms.Panel { Dock = WinForms.DockStyle.Fill };
-            var strip = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden };
+            var strip = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden, LayoutStyle = WinForms.ToolStripLayoutStyle.Flow };
             parent.Controls.Add(viewHost);
             parent.Controls.Add(strip);
             bar = new ActionBar(App, this, strip) { ShowLogOff = withLogoff && IsMain };
@@ -478,6 +478,27 @@ namespace DevExpress.ExpressApp.Win
             return true;
         }
 
+        /// <summary>
+        /// The action's TargetObjectsCriteria over the selected objects (true for one of them, or for
+        /// all, as its mode says): True enables it; Nothing where the view's class lacks a member the
+        /// criteria names (the action is not for this view).
+        /// </summary>
+        static bool? CriteriaAllows(ActionBase a, View view)
+        {
+            if (string.IsNullOrEmpty(a.TargetObjectsCriteria)) return true;
+            var objects = view == null ? new List<object>() : view.SelectedObjects.Cast<object>().Where(o => o != null).ToList();
+            DevExpress.Data.Filtering.CriteriaOperator criteria;
+            try { criteria = DevExpress.Data.Filtering.CriteriaOperator.Parse(a.TargetObjectsCriteria); } catch { return true; }
+            if (objects.Count == 0) return false;
+            try
+            {
+                var fits = objects.Select(o => DevExpress.Data.Filtering.Helpers.CriteriaEvaluator.Fit(criteria, o)).ToList();
+                return a.TargetObjectsCriteriaMode == TargetObjectsCriteriaMode.TrueForAll ? fits.All(f => f) : fits.Any(f => f);
+            }
+            catch (DevExpress.Data.Filtering.Helpers.InvalidPropertyPathException) { return null; }
+            catch { return false; }
+        }
+
         static bool SelectionAllows(ActionBase a, View view)
         {
             int n = view == null ? 0 : view.SelectedObjects.Count;
@@ -541,11 +562,11 @@ namespace DevExpress.ExpressApp.Win
             foreach (var a in frame.Controllers.Where(WinWindow.IsActivated).SelectMany(c => c.Actions).Distinct())
             {
                 Watch(a.Active); Watch(a.Enabled);
-                if (!a.Active || !Fits(a, view)) continue;
+                if (!a.Active || !Fits(a, view) || CriteriaAllows(a, view) == null) continue;
                 var action = a;
                 var items = CreateToolItems(a);
                 if (items == null) continue;
-                foreach (var i in items) { strip.Items.Add(i); states.Add(new KeyValuePair<WinForms.ToolStripItem, Func<bool>>(i, () => action.Enabled && SelectionAllows(action, View))); }
+                foreach (var i in items) { strip.Items.Add(i); states.Add(new KeyValuePair<WinForms.ToolStripItem, Func<bool>>(i, () => action.Enabled && SelectionAllows(action, View) && CriteriaAllows(action, View) == true)); }
             }
             if (ShowLogOff)
             {
@@ -586,7 +607,7 @@ namespace DevExpress.ExpressApp.Win
             if (a is ParametrizedAction)
             {
                 var pa = (ParametrizedAction)a;
-                var box = new WinForms.ToolStripTextBox { ToolTipText = pa.NullValuePrompt ?? tip };
+                var box = new WinForms.ToolStripTextBox { ToolTipText = pa.NullValuePrompt ?? tip, AutoSize = false, Width = 110 };
                 var go = new WinForms.ToolStripButton(CaptionOf(a)) { ToolTipText = tip };
                 Action run = () => Execute(a, () => pa.DoExecute(ConvertValue(box.Text, pa.ValueType)));
                 go.Click += (s, e) => run();
@@ -626,7 +647,7 @@ namespace DevExpress.ExpressApp.Win
         public void Execute(ActionBase a, Action body)
         {
             WinPropertyEditor.PostAll(app);
-            if (!a.Enabled || !SelectionAllows(a, View)) return;
+            if (!a.Enabled || !SelectionAllows(a, View) || CriteriaAllows(a, View) != true) return;
             if (!string.IsNullOrEmpty(a.ConfirmationMessage) && !app.IsUnattended &&
                 WinForms.MessageBox.Show(Owner, a.ConfirmationMessage, CaptionOf(a), WinForms.MessageBoxButtons.YesNo, WinForms.MessageBoxIcon.Question) != WinForms.DialogResult.Yes) return;
             try { body(); }
@@ -886,12 +907,19 @@ namespace DevExpress.ExpressApp.Win.Editors
             };
             GridView = new DevExpress.XtraGrid.Views.Grid.GridView();
             var ti = ListView == null ? null : ListView.ObjectTypeInfo ?? XafTypesInfo.Instance.FindTypeInfo(ObjectType);
+            // a list whose model allows editing is edited in its cells (its rows often open no detail view)
+            var model = ListView == null ? null : ListView.Model as ModelView;
+            bool editable = model != null && model.AllowEdit;
+            grid.ReadOnly = !editable;
             int index = 0;
             foreach (var m in VisibleMembers(ti, true))
             {
                 if (HiddenMembers.Contains(m.Name)) continue;
                 var t = Nullable.GetUnderlyingType(m.MemberType) ?? m.MemberType;
-                WinForms.DataGridViewColumn col = t == typeof(bool) ? (WinForms.DataGridViewColumn)new WinForms.DataGridViewCheckBoxColumn() : new WinForms.DataGridViewTextBoxColumn();
+                WinForms.DataGridViewColumn col = t == typeof(bool) ? (WinForms.DataGridViewColumn)new WinForms.DataGridViewCheckBoxColumn()
+                    : editable && !m.IsReadOnly && typeof(DevExpress.Xpo.PersistentBase).IsAssignableFrom(t) ? LookupColumn(t)
+                    : new WinForms.DataGridViewTextBoxColumn();
+                col.ReadOnly = m.IsReadOnly;
                 col.Name = m.Name;
                 col.HeaderText = m.DisplayName ?? m.Name;
                 col.DataPropertyName = m.Name;
@@ -905,8 +933,21 @@ namespace DevExpress.ExpressApp.Win.Editors
             }
             grid.MainView = GridView;
             grid.DataError += (s, e) => { e.ThrowException = false; };
+            grid.CurrentCellDirtyStateChanged += (s, e) => { if (grid.IsCurrentCellDirty && !(grid.CurrentCell is WinForms.DataGridViewTextBoxCell)) grid.CommitEdit(WinForms.DataGridViewDataErrorContexts.Commit); };
+            grid.CellValueChanged += (s, e) =>
+            {
+                if (e.RowIndex < 0 || e.ColumnIndex < 0 || ListView == null || ListView.ObjectSpace == null) return;
+                var obj = grid.Rows[e.RowIndex].DataBoundItem;
+                if (obj == null) return;
+                ListView.ObjectSpace.SetModified(obj);
+                var xos = ListView.ObjectSpace as DevExpress.ExpressApp.Xpo.XPObjectSpace;
+                if (xos != null) xos.RaiseObjectChanged(obj, grid.Columns[e.ColumnIndex].DataPropertyName, null, grid.Rows[e.RowIndex].Cells[e.ColumnIndex].Value);
+            };
             grid.CellFormatting += (s, e) =>
             {
+                if (e.ColumnIndex >= 0 && grid.Columns[e.ColumnIndex] is WinForms.DataGridViewComboBoxColumn) return;
+                // an enum value that is not a member is shown as its number
+                if (e.Value is Enum && !Enum.IsDefined(e.Value.GetType(), e.Value)) { e.Value = Convert.ToInt64(e.Value).ToString(CultureInfo.CurrentCulture); e.FormattingApplied = true; return; }
                 if (e.Value == null || e.Value is string || e.Value.GetType().IsValueType) return;
                 e.Value = DisplayText.Of(e.Value);
                 e.FormattingApplied = true;
@@ -919,6 +960,36 @@ namespace DevExpress.ExpressApp.Win.Editors
         }
 
         void RaiseProcessSelectedItem() { if (ProcessSelectedItem != null) ProcessSelectedItem(this, EventArgs.Empty); }
+
+        /// <summary>An editable reference column: the objects of the class (and no object) to choose from.</summary>
+        WinForms.DataGridViewComboBoxColumn LookupColumn(Type t)
+        {
+            var col = new WinForms.DataGridViewComboBoxColumn { ValueMember = "Key", DisplayMember = "Value", DisplayStyle = WinForms.DataGridViewComboBoxDisplayStyle.ComboBox, FlatStyle = WinForms.FlatStyle.Flat };
+            var items = new List<KeyValuePair<object, string>>();
+            try
+            {
+                var os = ListView == null ? null : ListView.ObjectSpace;
+                if (os != null) foreach (var o in os.GetObjects(t)) items.Add(new KeyValuePair<object, string>(o, DisplayText.Of(o)));
+            }
+            catch { }
+            col.DataSource = items;
+            return col;
+        }
+
+        static readonly System.Runtime.CompilerServices.ConditionalWeakTable<object, object> begun = new System.Runtime.CompilerServices.ConditionalWeakTable<object, object>();
+        /// <summary>A new row is edited as the grid edits it: BeginEdit once for each new object (the lines number themselves there).</summary>
+        void BeginEditNew(object o)
+        {
+            var ed = o as IEditableObject;
+            var os = ListView == null ? null : ListView.ObjectSpace;
+            object mark;
+            if (ed == null || os == null || begun.TryGetValue(o, out mark)) return;
+            bool isNew = false;
+            try { isNew = os.IsNewObject(o); } catch { }
+            if (!isNew) return;
+            begun.Add(o, o);
+            ed.BeginEdit();
+        }
 
         /// <summary>The objects of the view: the collection source's criteria through its object space.</summary>
         public virtual IList LoadObjects()
@@ -957,7 +1028,7 @@ namespace DevExpress.ExpressApp.Win.Editors
             {
                 var type = ObjectType ?? typeof(object);
                 var list = (IList)Activator.CreateInstance(typeof(BindingList<>).MakeGenericType(type));
-                foreach (var o in LoadObjects()) if (o != null && type.IsInstanceOfType(o)) list.Add(o);
+                foreach (var o in LoadObjects()) if (o != null && type.IsInstanceOfType(o)) { BeginEditNew(o); list.Add(o); }
                 grid.DataSource = list;
                 try { grid.AutoResizeColumns(WinForms.DataGridViewAutoSizeColumnsMode.AllCells); } catch (Exception) { }
                 foreach (WinForms.DataGridViewColumn c in grid.Columns) if (c.Width < 80) c.Width = 80;
@@ -1087,7 +1158,11 @@ namespace DevExpress.ExpressApp.Win.Editors
                 if (xos != null) xos.RaiseObjectChanged(CurrentObject, PropertyName, old, v);
             }
             if (View is DetailView)
+            {
                 foreach (var pe in ((DetailView)View).Items.OfType<WinPropertyEditor>()) if (pe != this) pe.ReadValue();
+                // the master's code may have replaced or filtered a collection the view shows
+                foreach (var ne in ((DetailView)View).Items.OfType<NestedListPropertyEditor>()) ne.Refresh();
+            }
         }
     }
 
@@ -1135,7 +1210,7 @@ namespace DevExpress.ExpressApp.Win.Editors
             frame.RegisterControllers(app.CreateControllers(false).Where(c => !(c is ShowNavigationItemController)));
             Frame = frame;
             var panel = new WinForms.Panel { Height = 220 };
-            var strip = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden };
+            var strip = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden, LayoutStyle = WinForms.ToolStripLayoutStyle.Flow };
             WinWindow.SafeSetView(app, frame, ListView, parentFrame);
             WinWindow.ActivateWindowControllers(frame, false);
             WinWindow.CreateViewControls(app, frame, ListView);
