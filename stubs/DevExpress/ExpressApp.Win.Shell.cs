@@ -1095,6 +1095,40 @@ namespace DevExpress.ExpressApp.Win.Editors
             RaiseControlCreated();
         }
 
+        /// <summary>
+        /// The objects a lookup offers: the collection its DataSourceProperty names (the class's
+        /// objects when that is empty), else the class's objects that meet its DataSourceCriteria
+        /// ('@This.Member' is the current object's member).
+        /// </summary>
+        IEnumerable LookupObjects()
+        {
+            if (objectSpace == null) return null;
+            var dsp = MemberInfo.FindAttribute<DataSourcePropertyAttribute>();
+            if (dsp != null && !string.IsNullOrEmpty(dsp.DataSourceProperty))
+            {
+                object list = null;
+                var owner = XafTypesInfo.Instance.FindTypeInfo(CurrentObject.GetType()).FindMember(dsp.DataSourceProperty);
+                try { list = owner == null ? null : owner.GetValue(CurrentObject); } catch { }
+                var e = list as IEnumerable;
+                if (e != null && e.Cast<object>().Any()) return e;
+            }
+            var dsc = MemberInfo.FindAttribute<DataSourceCriteriaAttribute>();
+            if (dsc != null && !string.IsNullOrEmpty(dsc.Criteria))
+            {
+                var values = new List<object>();
+                var text = System.Text.RegularExpressions.Regex.Replace(dsc.Criteria, @"'@This\.([\w.]+)'", m =>
+                {
+                    var member = XafTypesInfo.Instance.FindTypeInfo(CurrentObject.GetType()).FindMember(m.Groups[1].Value);
+                    object v = null;
+                    try { v = member == null ? null : member.GetValue(CurrentObject); } catch { }
+                    values.Add(v);
+                    return "?";
+                });
+                return objectSpace.GetObjects(ValueType, DevExpress.Data.Filtering.CriteriaOperator.Parse(text, values.ToArray()));
+            }
+            return objectSpace.GetObjects(ValueType);
+        }
+
         public override void ReadValue()
         {
             var c = Editor;
@@ -1108,9 +1142,9 @@ namespace DevExpress.ExpressApp.Win.Editors
                 var lookup = c as LookupEdit;
                 if (lookup != null)
                 {
-                    IList objects = null;
-                    try { objects = objectSpace == null ? null : objectSpace.GetObjects(ValueType); } catch { }
-                    var items = objects == null ? new List<object>() : objects.Cast<object>().ToList();
+                    IEnumerable objects = null;
+                    try { objects = LookupObjects(); } catch { }
+                    var items = objects == null ? new List<object>() : objects.Cast<object>().Where(o => o != null && ValueType.IsInstanceOfType(o)).ToList();
                     if (v != null && !items.Contains(v)) items.Add(v);
                     lookup.SetItems(items);
                 }
@@ -1361,6 +1395,9 @@ namespace DevExpress.ExpressApp.Win.Editors
                 else input.Checked = false;
             });
             input.ValueChanged += (s, e) => link.InputChanged();
+            // ticking the box stores the date it shows
+            input.MouseUp += (s, e) => link.InputChanged();
+            input.KeyUp += (s, e) => link.InputChanged();
         }
         protected override void OnEditValueChanged() { base.OnEditValueChanged(); if (link != null) link.ValueChanged(EditValue); }
     }
@@ -1373,7 +1410,7 @@ namespace DevExpress.ExpressApp.Win.Editors
         public EnumEdit()
         {
             link = new InputLink(this, input, () => input.SelectedItem, v => input.SelectedItem = v);
-            input.SelectionChangeCommitted += (s, e) => link.InputChanged();
+            input.SelectedIndexChanged += (s, e) => link.InputChanged();   // a choice made with the keyboard too
         }
         public void SetItems(IEnumerable<object> items)
         {
@@ -1394,17 +1431,23 @@ namespace DevExpress.ExpressApp.Win.Editors
         public LookupEdit()
         {
             link = new InputLink(this, input, () => input.SelectedItem == Empty ? null : input.SelectedItem, v => input.SelectedItem = v ?? Empty);
-            input.SelectionChangeCommitted += (s, e) => link.InputChanged();
+            input.SelectedIndexChanged += (s, e) => { if (!filling) link.InputChanged(); };   // a choice made with the keyboard too
             input.FormattingEnabled = true;
             input.Format += (s, e) => { e.Value = e.ListItem == Empty ? "" : DisplayText.Of(e.ListItem); };
         }
         /// <summary>The objects offered.</summary>
+        bool filling;
         public void SetItems(IEnumerable<object> items)
         {
-            input.Items.Clear();
-            input.Items.Add(Empty);
-            foreach (var i in items) input.Items.Add(i);
-            input.SelectedItem = EditValue ?? Empty;
+            filling = true;
+            try
+            {
+                input.Items.Clear();
+                input.Items.Add(Empty);
+                foreach (var i in items) input.Items.Add(i);
+                input.SelectedItem = EditValue ?? Empty;
+            }
+            finally { filling = false; }
         }
         public IList Items { get { return input.Items.Cast<object>().Where(i => i != Empty).ToList(); } }
         protected override void OnEditValueChanged() { base.OnEditValueChanged(); if (link != null) link.ValueChanged(EditValue); }
