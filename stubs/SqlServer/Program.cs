@@ -1,6 +1,7 @@
 // Stand-in for SQL Server written for this project: a small TDS server that keeps
 // one SQLite file per catalog. Usage: SqlServer [port] [datafolder]
 // (defaults 14330 and ./data); it listens on 127.0.0.1 only.
+// SqlServer --run datafolder catalog script.sql runs a T-SQL script on a catalog and ends.
 using System;
 using System.IO;
 using System.Net;
@@ -15,9 +16,14 @@ namespace SqlServerStandIn
         {
             int port = 14330;
             string data = "./data";
+            if (args.Length == 4 && args[0] == "--run")
+            {
+                SQLitePCL.Batteries_V2.Init();
+                return Session.RunScript(Path.GetFullPath(args[1]), args[2], args[3]);
+            }
             if (args.Length > 0 && (args[0] == "-h" || args[0] == "--help" || !int.TryParse(args[0], out port)))
             {
-                Console.Error.WriteLine("usage: SqlServer [port] [datafolder]");
+                Console.Error.WriteLine("usage: SqlServer [port] [datafolder]\n       SqlServer --run datafolder catalog script.sql");
                 return 2;
             }
             if (args.Length > 1) data = args[1];

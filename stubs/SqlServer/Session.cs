@@ -27,6 +27,36 @@ namespace SqlServerStandIn
         static int _nextSpid = 51;
         readonly int _spid;
 
+        Session(string dataDir) { _dataDir = dataDir; }
+
+        /// <summary>Runs a script file on a catalog of the data folder in one transaction; 1 and the error if it fails.</summary>
+        public static int RunScript(string dataDir, string catalog, string file)
+        {
+            using (var s = new Session(dataDir))
+            {
+                if (!File.Exists(s.PathFor(catalog)))
+                {
+                    Console.Error.WriteLine("Cannot open database \"" + catalog + "\": no " + catalog + ".db in " + dataDir + ".");
+                    return 1;
+                }
+                try
+                {
+                    s.UseDatabase(catalog);
+                    ExecRaw(s._h, "BEGIN IMMEDIATE");
+                    s.RunStatements(new StatementParser(Lexer.Tokenize(File.ReadAllText(file))).ParseAll(), new Ctx { W = new TokenWriter(), Params = new Dictionary<string, object>() });
+                    ExecRaw(s._h, "COMMIT");
+                }
+                catch (Exception e)
+                {
+                    var se = s.MapError(e);
+                    Console.Error.WriteLine("Msg " + se.Number + ", Level " + se.Severity + ": " + se.Message);
+                    return 1;
+                }
+                Console.WriteLine("ran " + file + " on catalog " + catalog);
+                return 0;
+            }
+        }
+
         public Session(TcpClient client, string dataDir)
         {
             _client = client;

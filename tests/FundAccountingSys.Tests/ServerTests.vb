@@ -28,10 +28,9 @@ End Class
 Public Class TransportVoucherServerTests
     <Fact>
     Public Sub ManualNumberUsedInAnotherVoucherOfThePeriodIsCountedByRawSql()
-        Dim db As New TestDatabase(onServer:=True)
+        Dim db As New TestDatabase(installed:=True)
         Dim uow As UnitOfWork = db.NewSession()
         Dim landfill As New tblSector(uow)
-        Dim draft As New TransportVoucherConfStatus(uow) With {.SerialNo = 0}
         uow.CommitChanges()
         Dim other As New TransportVoucherH(uow) With {.Period = 2026}
         Dim line As New TransportVoucherD(uow) With {.TransportVoucherH = other, .ManualVoucherNO = 77, .LandFill = landfill}

@@ -1,12 +1,10 @@
 Imports DevExpress.ExpressApp.Security
-Imports DevExpress.ExpressApp.Security.Strategy
 Imports DevExpress.ExpressApp.SystemModule
-Imports DevExpress.Xpo
-Imports DevExpress.Xpo.DB
 Imports FundAccountingSys.Win
+Imports System.IO
 Imports Xunit
 
-''' <summary>The program's start: first on an empty catalog, then logons, as Sub Main runs it.</summary>
+''' <summary>The program's start as README gives it: a new catalog, the stand-in's new catalog script, then logons.</summary>
 Public Class StartTests
     Private ReadOnly catalog As String = "Start" & Guid.NewGuid().ToString("N")
     Private lastError As String
@@ -27,29 +25,38 @@ Public Class StartTests
         Return app
     End Function
 
+    ''' <summary>README's step: dotnet stubs/SqlServer/bin/Debug/SqlServer.dll --run DATA CATALOG stubs/SqlServer/NewCatalog.sql (.ci/run names DATA).</summary>
+    Private Function RunNewCatalogScript() As Integer
+        Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", ".."))
+        Dim data As String = Environment.GetEnvironmentVariable("SQLSTANDIN_DATA")
+        If String.IsNullOrEmpty(data) Then data = Path.Combine(root, "data")
+        Dim run As New ProcessStartInfo("dotnet", String.Format("""{0}"" --run ""{1}"" {2} ""{3}""", Path.Combine(root, "stubs", "SqlServer", "bin", "Debug", "SqlServer.dll"), data, catalog, TestDatabase.NewCatalogScript())) With {.UseShellExecute = False}
+        Using p As Process = Process.Start(run)
+            p.WaitForExit()
+            Return p.ExitCode
+        End Using
+    End Function
+
     <Fact>
-    Public Sub FirstStartBuildsTheDatabaseAndEndsThenOnlyTheRightPasswordOpensTheMainWindow()
-        Dim first As FundAccountingSysWindowsFormsApplication = StartAs("tester", "pw")
+    Public Sub FirstStartBuildsTheCatalogTheScriptGivesItsRowsThenAdminAndClerkReachTheMainWindow()
+        Dim first As FundAccountingSysWindowsFormsApplication = StartAs("Admin", "pw")
         Assert.False(first.IsLoggedOn)
 
-        ' The data of an installed database: a user and the general settings row.
-        Dim uow As New UnitOfWork(XpoDefault.GetDataLayer(UpdaterConnectionString.ConnectionStr, AutoCreateOption.None))
-        Dim user As New SecuritySystemUser(uow) With {.UserName = "tester"}
-        user.SetPassword("pw")
-        Dim settings As New HR.GeneralSetting(uow) With {.SerialNo = 1}
-        uow.CommitChanges()
+        Assert.Equal(0, RunNewCatalogScript())
 
-        Dim refused As FundAccountingSysWindowsFormsApplication = StartAs("tester", "wrong")
+        Dim refused As FundAccountingSysWindowsFormsApplication = StartAs("clerk", "wrong")
         Assert.False(refused.IsLoggedOn)
-        Assert.StartsWith("Login failed for 'tester'", lastError)
+        Assert.StartsWith("Login failed for 'clerk'", lastError)
 
-        Dim app As FundAccountingSysWindowsFormsApplication = StartAs("tester", "pw")
-        Assert.True(app.IsLoggedOn)
-        Assert.NotNull(app.MainForm)
-        Dim groups = app.MainWindow.GetController(Of ShowNavigationItemController)().ShowNavigationItemAction.Items.Select(Function(i) i.Id).ToList()
-        For Each part As String In {"FundAccountingSys", "HR", "RMISSystem", "BudgetingSystem", "Store", "Assets", "Billing"}
-            Assert.Contains(part, groups)
+        For Each user As String In {"Admin", "clerk"}
+            Dim app As FundAccountingSysWindowsFormsApplication = StartAs(user, "pw")
+            Assert.True(app.IsLoggedOn)
+            Assert.NotNull(app.MainForm)
+            Dim groups = app.MainWindow.GetController(Of ShowNavigationItemController)().ShowNavigationItemAction.Items.Select(Function(i) i.Id).ToList()
+            For Each part As String In {"FundAccountingSys", "HR", "RMISSystem", "BudgetingSystem", "Store", "Assets", "Billing"}
+                Assert.Contains(part, groups)
+            Next
+            app.Exit()
         Next
-        app.Exit()
     End Sub
 End Class
