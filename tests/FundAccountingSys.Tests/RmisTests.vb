@@ -307,6 +307,32 @@ Public Class RmisNoteTests
     End Sub
 End Class
 
+Public Class RmisCancellationTests
+    <Fact>
+    Public Sub TransferringACancellationNoteCancelsItsDebtsAndTheirInvoicesAndReversesThemInTheLedger()
+        Dim books As New RmisBooks()
+        Dim invoiceNo As Long = books.AcceptedInvoice(45)
+        Dim uow As UnitOfWork = books.Db.NewSession()
+        uow.ExecuteSproc("RMISTransferRevenueInvoices", New OperandValue(books.Db.User.Oid), New OperandValue(" RMIS فواتير دورية"), New OperandValue(0))
+        Dim note As New RMISCancellationNoteH(uow) With {.Customer = uow.GetObjectByKey(Of tblRMISCustomer)(books.Customer), .CancelationReason = "moved away"}
+        For Each debt As RMISDBDetail In note.AvailableDetails
+            note.RMISDBDetails.Add(debt)
+        Next
+        uow.CommitChanges()
+        Assert.Equal(1, note.RMISDBDetails.Count)
+
+        Dim os As XPObjectSpace = books.Db.NewObjectSpace()
+        RmisBooks.Execute(books.Show(os, "RMISCancellationNoteH_DetailView", os.GetObjectByKey(Of RMISCancellationNoteH)(note.Oid), New CreateReceiptVoucherController()), "TransferCancellationNote")
+
+        Assert.Equal(1L, books.Rows("select s.SerialNo from RMISCancellationNoteH h join tblConfRMISCancellationNoteStatus s on s.Oid = h.tblConfRMISCancellationNoteStatus where h.Oid = @p0", note.Oid)(0).Values(0))
+        Assert.Equal(3L, books.Rows("select s.SerialNo from tblRMISRevenueInvoiceH h join RMISDocHeader d on d.Oid = h.Oid join tblConfRMISRevenueInvoiceStatus s on s.Oid = h.tblConfRMISRevenueInvoiceStatus where d.SerialNo = @p0", invoiceNo)(0).Values(0))
+        Assert.Equal({4L, 4L}, books.Rows("select TranferStatus from RMISDBDetail where DocumentName = 'Revenue Invoice' and NoteNo = @p0", invoiceNo).Select(Function(r) CLng(r.Values(0))).ToArray())
+        Dim reversal = books.Rows("select d.tblAccount, d.LocalDrAmount, d.LocalCrAmount from tblJournalVoucherD d join tblJournalVoucherH h on h.Oid = d.tblJournalVoucherH where h.Description = @p0 order by d.SerialNo", "إشعار إلغاء")
+        Assert.Equal({books.Income, books.Receivable}, reversal.Select(Function(l) CType(l.Values(0), Guid)).ToArray())
+        Assert.Equal({45.0, 0.0}, reversal.Select(Function(l) CDbl(l.Values(1))).ToArray())
+    End Sub
+End Class
+
 Public Class RmisRequestTests
     <Fact>
     Public Sub ASavedClaimMarksItsDebtsAsClaimedAndTheStatusUpdateIsStored()
