@@ -344,12 +344,12 @@ namespace DevExpress.ExpressApp.Win
             {
                 var os = View == null ? null : View.ObjectSpace;
                 if (!(View is DetailView) || os == null || !os.IsModified) return;
-                if (App.IsUnattended && View.LinkToMaster == null) return;
+                if (App.IsUnattended && View.DropUnsaved == null) return;
                 var r = App.IsUnattended ? WinForms.DialogResult.No : WinForms.MessageBox.Show(form, "Do you want to save the changes?", form.Text, WinForms.MessageBoxButtons.YesNoCancel, WinForms.MessageBoxIcon.Question);
                 if (r == WinForms.DialogResult.Cancel) e.Cancel = true;
                 else if (r == WinForms.DialogResult.Yes && !bar.Save()) e.Cancel = true;
-                // a nested list's new object was never linked: it is dropped, the master's changes stay
-                else if (r == WinForms.DialogResult.No && View.LinkToMaster != null) { var obj = View.CurrentObject; View.LinkToMaster = null; Guard(() => os.Delete(obj)); }
+                // a nested list's new object is dropped, the master's changes stay
+                else if (r == WinForms.DialogResult.No && View.DropUnsaved != null) { var drop = View.DropUnsaved; View.DropUnsaved = null; Guard(drop); }
                 else if (r == WinForms.DialogResult.No) Guard(os.Rollback);
             };
             ShowView(view, sourceFrame);
@@ -668,8 +668,8 @@ namespace DevExpress.ExpressApp.Win
 
         /// <summary>
         /// New: the controller creates the object (its ObjectCreated handlers fill it) in an object
-        /// space of its own for a root list, in the master's for a nested list; its detail view opens.
-        /// A nested list's master collection gets the object when its detail view is saved.
+        /// space of its own for a root list, in the master's for a nested list (whose collection gets
+        /// it at once, and loses it again when its window closes unsaved); its detail view opens.
         /// </summary>
         public void NewObject(NewObjectViewController controller)
         {
@@ -681,7 +681,12 @@ namespace DevExpress.ExpressApp.Win
             var obj = controller.CreateObject(ov.ObjectTypeInfo.Type, os);
             var member = lv == null ? null : lv.CollectionSource as MemberCollectionSource;
             var dv = app.CreateDetailView(os, WinWindow.DetailViewIdOf(app, lv, obj.GetType()), true, obj);
-            if (member != null) dv.LinkToMaster = () => member.AddToMaster(obj);
+            if (member != null)
+            {
+                // linked at once (the lines' code reads its master while it is edited), dropped if its window closes unsaved
+                member.AddToMaster(obj);
+                dv.DropUnsaved = () => { member.RemoveFromMaster(obj); os.Delete(obj); };
+            }
             app.ShowViewStrategy.ShowView(new ShowViewParameters { CreatedView = dv, TargetWindow = TargetWindow.Default }, new ShowViewSource(frame, null));
             WinWindow.RefreshAll(app);
         }
@@ -718,7 +723,7 @@ namespace DevExpress.ExpressApp.Win
             try
             {
                 WinPropertyEditor.PostAll(app);
-                if (View != null && View.LinkToMaster != null) { View.LinkToMaster(); View.LinkToMaster = null; }
+                if (View != null) View.DropUnsaved = null;
                 if (View != null && View.ObjectSpace != null) View.ObjectSpace.CommitChanges();
                 WinWindow.RefreshAll(app);
                 return true;
@@ -746,6 +751,12 @@ namespace DevExpress.ExpressApp.Win
                 var e = v as IEnumerable;
                 return e == null ? new ArrayList() : new ArrayList(e.Cast<object>().ToList());
             }
+        }
+        /// <summary>Takes an object out of the master's collection.</summary>
+        public void RemoveFromMaster(object obj)
+        {
+            var list = MasterObject == null ? null : MemberInfo.GetValue(MasterObject) as IList;
+            if (list != null && list.Contains(obj)) list.Remove(obj);
         }
         /// <summary>Adds a new object to the master's collection.</summary>
         public void AddToMaster(object obj)

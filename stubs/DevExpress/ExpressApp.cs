@@ -731,7 +731,7 @@ namespace DevExpress.ExpressApp
     {
         /// <summary>Any object the code keeps with the view.</summary>
         public object Tag { get; set; }
-        /// <summary>A new object's detail view opened from a nested list: links the object to its master when the view is saved.</summary>
-        internal Action LinkToMaster { get; set; }
+        /// <summary>A new object's detail view opened from a nested list: takes the object out of its master again when the view is closed unsaved.</summary>
+        internal Action DropUnsaved { get; set; }
     }
 }

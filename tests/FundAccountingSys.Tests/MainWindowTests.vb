@@ -121,7 +121,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub ANewObjectWorksInItsOwnObjectSpaceAndANestedOneJoinsItsMasterWhenSaved()
+    Public Sub ANewObjectWorksInItsOwnObjectSpaceAndANestedOneClosedUnsavedLeavesItsMaster()
         Dim main As WinWindow = CType(fixture.App.MainWindow, WinWindow)
         Dim window As WinWindow = fixture.NewFromList(GetType(Store.ItemSet))
         Try
@@ -134,10 +134,15 @@ Public Class MainWindowTests
             strip.Items.Cast(Of System.Windows.Forms.ToolStripItem)().Single(Function(i) i.Text = "New").PerformClick()
             Dim line As WinWindow = fixture.App.Windows.Last()
             Dim subset As Store.ItemSubSet = CType(line.View.CurrentObject, Store.ItemSubSet)
-            Assert.Empty(itemSet.ItemSubSets)
             subset.NativeName = "Pens"
             Assert.True(line.Save())
             Assert.Same(itemSet, subset.ItemSet)
+            ' a second one, closed unsaved, leaves the set
+            strip.Items.Cast(Of System.Windows.Forms.ToolStripItem)().Single(Function(i) i.Text = "New").PerformClick()
+            Dim abandoned As WinWindow = fixture.App.Windows.Last()
+            Assert.Equal(2, itemSet.ItemSubSets.Count)
+            abandoned.Form.Close()
+            Assert.Equal(1, itemSet.ItemSubSets.Count)
             Dim os As IObjectSpace = fixture.App.CreateObjectSpace()
             Assert.Equal("Stationery", os.FindObject(Of Store.ItemSubSet)(DevExpress.Data.Filtering.CriteriaOperator.Parse("NativeName = 'Pens'")).ItemSet.NativeName)
             line.Form.Close()
