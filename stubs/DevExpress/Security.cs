@@ -127,6 +127,7 @@ namespace DevExpress.ExpressApp.Security
             if (roles.Any(r => r.IsAdministrative)) return true;
             var permissions = new PermissionDictionary(roles.SelectMany(r => r.GetPermissions()));
             var processors = new Dictionary<Type, IPermissionRequestProcessor>();
+            processors[typeof(ClientPermissionRequest)] = new ClientPermissionRequestProcessor(permissions);
             var args = new CustomizeRequestProcessorsEventArgs(processors, permissions);
             if (CustomizeRequestProcessors != null) CustomizeRequestProcessors(this, args);
             IPermissionRequestProcessor processor;
@@ -199,7 +200,22 @@ namespace DevExpress.ExpressApp.Security.Strategy
         [Association("Role-TypePermissions"), DevExpress.Xpo.Aggregated]
         public XPCollection<SecuritySystemTypePermissionObject> TypePermissions { get { return GetCollection<SecuritySystemTypePermissionObject>("TypePermissions"); } }
         public IEnumerable<IOperationPermission> GetPermissions() { return GetPermissionsCore(); }
-        protected virtual IEnumerable<IOperationPermission> GetPermissionsCore() { return new List<IOperationPermission>(); }
+        /// <summary>The type permissions' operations: a TypeOperationPermission for each Allow* flag set.</summary>
+        protected virtual IEnumerable<IOperationPermission> GetPermissionsCore()
+        {
+            var list = new List<IOperationPermission>();
+            foreach (var p in TypePermissions)
+            {
+                var t = p.TargetType;
+                if (t == null) continue;
+                if (p.AllowRead) list.Add(new TypeOperationPermission(t, SecurityOperations.Read));
+                if (p.AllowWrite) list.Add(new TypeOperationPermission(t, SecurityOperations.Write));
+                if (p.AllowCreate) list.Add(new TypeOperationPermission(t, SecurityOperations.Create));
+                if (p.AllowDelete) list.Add(new TypeOperationPermission(t, SecurityOperations.Delete));
+                if (p.AllowNavigate) list.Add(new TypeOperationPermission(t, SecurityOperations.Navigate));
+            }
+            return list;
+        }
     }
 
     public partial class SecuritySystemTypePermissionObject : DevExpress.Persistent.BaseImpl.BaseObject
@@ -246,6 +262,17 @@ namespace DevExpress.ExpressApp.Security
         public object GetHashObject()
         {
             return string.Format("{0} - {1} - {2} - {3}", ObjectType == null ? "" : ObjectType.FullName, TargetObject, MemberName, Operation);
+        }
+    }
+    /// <summary>The strategy's own answer to a ClientPermissionRequest: a type operation permission of the request's type (or a base of it) and operation.</summary>
+    public partial class ClientPermissionRequestProcessor : PermissionRequestProcessorBase<ClientPermissionRequest>
+    {
+        readonly IPermissionDictionary permissions;
+        public ClientPermissionRequestProcessor(IPermissionDictionary permissions) { this.permissions = permissions; }
+        public override bool IsGranted(ClientPermissionRequest request)
+        {
+            return permissions.GetPermissions<TypeOperationPermission>().Any(p => p.ObjectType != null && request.ObjectType != null
+                && p.ObjectType.IsAssignableFrom(request.ObjectType) && p.Operation == request.Operation);
         }
     }
 }

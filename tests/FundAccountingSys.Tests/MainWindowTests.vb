@@ -9,7 +9,7 @@ Imports Xunit
 
 ''' <summary>
 ''' The program started as Sub Main starts it, on a new catalog (built by its first logon), logged
-''' on as a clerk whose role has every flag, with the general settings row an installed database holds.
+''' on as the clerk of README's new catalog script (a role with every flag) on the rows an installed database holds.
 ''' </summary>
 Public Class MainWindowFixture
     Implements IDisposable
@@ -18,16 +18,12 @@ Public Class MainWindowFixture
 
     Public Sub New()
         Start()
-        Dim uow As New UnitOfWork(XpoDefault.GetDataLayer(UpdaterConnectionString.ConnectionStr, AutoCreateOption.None))
-        Dim role As New ExtendedSecurityRole(uow) With {.Name = "Clerks"}
-        For Each p In GetType(ExtendedSecurityRole).GetProperties()
-            If p.PropertyType Is GetType(Boolean) AndAlso p.CanWrite AndAlso p.DeclaringType Is GetType(ExtendedSecurityRole) Then p.SetValue(role, True, Nothing)
-        Next
-        Dim user As New SecuritySystemUser(uow) With {.UserName = "clerk"}
-        user.SetPassword("pw")
-        user.Roles.Add(role)
-        Dim settings As New HR.GeneralSetting(uow) With {.SerialNo = 1}
-        uow.CommitChanges()
+        ' what an installed database holds (README's new catalog script): its clerk logs on
+        Using connection As New System.Data.SqlClient.SqlConnection(UpdaterConnectionString.ConnectionStr)
+            connection.Open()
+            Dim script As New System.Data.SqlClient.SqlCommand(System.IO.File.ReadAllText(TestDatabase.NewCatalogScript()), connection)
+            script.ExecuteNonQuery()
+        End Using
         App = Start()
     End Sub
 
