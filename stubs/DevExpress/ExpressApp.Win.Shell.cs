@@ -551,7 +551,9 @@ namespace DevExpress.ExpressApp.Win
                 Watch(view.AllowDelete);
                 if (dc != null && dc.DeleteAction.Active && view.AllowDelete)
                     AddSystemButton("Delete", () => dc.DeleteAction.Enabled && View != null && View.SelectedObjects.Count > 0, () => DeleteSelected(dc));
-                if (view is DetailView && view.IsRoot)
+                // a root detail view, or a root list edited in its cells, saves its object space
+                var lm = view is ListView ? ((ListView)view).Model : null;
+                if (view.IsRoot && (view is DetailView || lm != null && lm.AllowEdit))
                 {
                     var mc = ActiveController<ModificationsController>();
                     if (mc != null) Watch(mc.SaveAction.Active);
