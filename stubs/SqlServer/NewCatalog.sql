@@ -5,7 +5,8 @@
 -- It holds the users Admin (an administrative role) and clerk (a role with every flag; ctrDocStatus
 -- hides the stage actions from administrative roles), both with the password pw; the general settings
 -- row; the current year's period; the default currency; the months; the voucher counters; the header
--- reports; the payment methods and journal voucher types; and the status stages of every document
+-- reports; the payment methods and journal voucher types; clerk's right to move the store documents
+-- (UpdateStatus on their classes); and the status stages of every document
 -- kind of every part (Assets' own statuses come from its updater). No business documents.
 -- One batch: it ends with an error, and changes nothing, on a catalog that already has users.
 SET NOCOUNT ON
@@ -25,7 +26,8 @@ INSERT INTO #types VALUES
     (N'FundAccountingSys.Module.tblCurrency', N'FundAccountingSys.Module'),
     (N'FundAccountingSys.Module.tblPaymentMethod', N'FundAccountingSys.Module'),
     (N'FundAccountingSys.Module.tblJVoucherType', N'FundAccountingSys.Module'),
-    (N'DevExpress.Persistent.BaseImpl.ReportData', N'DevExpress')
+    (N'DevExpress.Persistent.BaseImpl.ReportData', N'DevExpress'),
+    (N'FundAccountingSys.Module.CustomTypePermissionObject', N'FundAccountingSys.Module')
 INSERT INTO XPObjectType (TypeName, AssemblyName)
     SELECT TypeName, AssemblyName FROM #types t WHERE NOT EXISTS (SELECT * FROM XPObjectType x WHERE x.TypeName = t.TypeName)
 
@@ -70,6 +72,16 @@ INSERT INTO HrEmployee (Oid, IsEmployee, Currency) VALUES (@Clerk, 1, @Currency)
 INSERT INTO SecuritySystemUserUsers_SecuritySystemRoleRoles (Oid, Roles, Users, OptimisticLockField) VALUES
     (NEWID(), @Admins, @Admin, 0),
     (NEWID(), @Clerks, @Clerk, 0)
+-- the clerks' type permissions: the store documents' custom operation UpdateStatus (ctrStoreDocStatus asks
+-- for it) and reading the priority transactions (Multi_Tasking_Controller)
+CREATE TABLE #perm (Oid uniqueidentifier, TargetType nvarchar(200), UpdateStatus bit)
+INSERT INTO #perm VALUES (NEWID(), N'Store.InventoryVoucherH', 1), (NEWID(), N'Store.EquipmentsRequestH', 1),
+    (NEWID(), N'Store.PurchaseVoucherH', 1), (NEWID(), N'Store.ProcurementOrderH', 1), (NEWID(), N'Store.EntryVoucherH', 1),
+    (NEWID(), N'Store.PurchaseInvoiceH', 1), (NEWID(), N'Store.ReturnItemsVoucherH', 1), (NEWID(), N'Store.DirectEntryVoucherH', 1),
+    (NEWID(), N'Store.StoreVouchersPriorityTrans', 0)
+INSERT INTO SecuritySystemTypePermissionObject (Oid, TargetTypeFullName, AllowRead, AllowWrite, AllowCreate, AllowDelete, AllowNavigate, Owner, OptimisticLockField, ObjectType)
+    SELECT Oid, TargetType, 1, UpdateStatus, UpdateStatus, 0, UpdateStatus, @Clerks, 0, (SELECT OID FROM XPObjectType WHERE TypeName = N'FundAccountingSys.Module.CustomTypePermissionObject') FROM #perm
+INSERT INTO CustomTypePermissionObject (Oid, UpdateStatus, AllowPrint) SELECT Oid, UpdateStatus, 0 FROM #perm
 
 -- Settings rows: HR's general settings (every part reads them) and RMIS's (a municipality).
 DECLARE @Settings uniqueidentifier = NEWID()
