@@ -231,7 +231,7 @@ namespace DevExpress.ExpressApp.Win
         void BuildViewArea(WinForms.Control parent, bool withLogoff)
         {
             viewHost = new WinForms.Panel { Dock = WinForms.DockStyle.Fill };
-            var strip = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden };
+            var strip = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden, LayoutStyle = WinForms.ToolStripLayoutStyle.Flow };
             parent.Controls.Add(viewHost);
             parent.Controls.Add(strip);
             bar = new ActionBar(App, this, strip) { ShowLogOff = withLogoff && IsMain };
@@ -344,12 +344,12 @@ namespace DevExpress.ExpressApp.Win
             {
                 var os = View == null ? null : View.ObjectSpace;
                 if (!(View is DetailView) || os == null || !os.IsModified) return;
-                if (App.IsUnattended && View.LinkToMaster == null) return;
+                if (App.IsUnattended && View.DropUnsaved == null) return;
                 var r = App.IsUnattended ? WinForms.DialogResult.No : WinForms.MessageBox.Show(form, "Do you want to save the changes?", form.Text, WinForms.MessageBoxButtons.YesNoCancel, WinForms.MessageBoxIcon.Question);
                 if (r == WinForms.DialogResult.Cancel) e.Cancel = true;
                 else if (r == WinForms.DialogResult.Yes && !bar.Save()) e.Cancel = true;
-                // a nested list's new object was never linked: it is dropped, the master's changes stay
-                else if (r == WinForms.DialogResult.No && View.LinkToMaster != null) { var obj = View.CurrentObject; View.LinkToMaster = null; Guard(() => os.Delete(obj)); }
+                // a nested list's new object is dropped, the master's changes stay
+                else if (r == WinForms.DialogResult.No && View.DropUnsaved != null) { var drop = View.DropUnsaved; View.DropUnsaved = null; Guard(drop); }
                 else if (r == WinForms.DialogResult.No) Guard(os.Rollback);
             };
             ShowView(view, sourceFrame);
@@ -478,6 +478,27 @@ namespace DevExpress.ExpressApp.Win
             return true;
         }
 
+        /// <summary>
+        /// The action's TargetObjectsCriteria over the selected objects (true for one of them, or for
+        /// all, as its mode says): True enables it; Nothing where the view's class lacks a member the
+        /// criteria names (the action is not for this view).
+        /// </summary>
+        static bool? CriteriaAllows(ActionBase a, View view)
+        {
+            if (string.IsNullOrEmpty(a.TargetObjectsCriteria)) return true;
+            var objects = view == null ? new List<object>() : view.SelectedObjects.Cast<object>().Where(o => o != null).ToList();
+            DevExpress.Data.Filtering.CriteriaOperator criteria;
+            try { criteria = DevExpress.Data.Filtering.CriteriaOperator.Parse(a.TargetObjectsCriteria); } catch { return true; }
+            if (objects.Count == 0) return false;
+            try
+            {
+                var fits = objects.Select(o => DevExpress.Data.Filtering.Helpers.CriteriaEvaluator.Fit(criteria, o)).ToList();
+                return a.TargetObjectsCriteriaMode == TargetObjectsCriteriaMode.TrueForAll ? fits.All(f => f) : fits.Any(f => f);
+            }
+            catch (DevExpress.Data.Filtering.Helpers.InvalidPropertyPathException) { return null; }
+            catch { return false; }
+        }
+
         static bool SelectionAllows(ActionBase a, View view)
         {
             int n = view == null ? 0 : view.SelectedObjects.Count;
@@ -530,7 +551,9 @@ namespace DevExpress.ExpressApp.Win
                 Watch(view.AllowDelete);
                 if (dc != null && dc.DeleteAction.Active && view.AllowDelete)
                     AddSystemButton("Delete", () => dc.DeleteAction.Enabled && View != null && View.SelectedObjects.Count > 0, () => DeleteSelected(dc));
-                if (view is DetailView && view.IsRoot)
+                // a root detail view, or a root list edited in its cells, saves its object space
+                var lm = view is ListView ? ((ListView)view).Model : null;
+                if (view.IsRoot && (view is DetailView || lm != null && lm.AllowEdit))
                 {
                     var mc = ActiveController<ModificationsController>();
                     if (mc != null) Watch(mc.SaveAction.Active);
@@ -541,11 +564,11 @@ namespace DevExpress.ExpressApp.Win
             foreach (var a in frame.Controllers.Where(WinWindow.IsActivated).SelectMany(c => c.Actions).Distinct())
             {
                 Watch(a.Active); Watch(a.Enabled);
-                if (!a.Active || !Fits(a, view)) continue;
+                if (!a.Active || !Fits(a, view) || CriteriaAllows(a, view) == null) continue;
                 var action = a;
                 var items = CreateToolItems(a);
                 if (items == null) continue;
-                foreach (var i in items) { strip.Items.Add(i); states.Add(new KeyValuePair<WinForms.ToolStripItem, Func<bool>>(i, () => action.Enabled && SelectionAllows(action, View))); }
+                foreach (var i in items) { strip.Items.Add(i); states.Add(new KeyValuePair<WinForms.ToolStripItem, Func<bool>>(i, () => action.Enabled && SelectionAllows(action, View) && CriteriaAllows(action, View) == true)); }
             }
             if (ShowLogOff)
             {
@@ -586,7 +609,7 @@ namespace DevExpress.ExpressApp.Win
             if (a is ParametrizedAction)
             {
                 var pa = (ParametrizedAction)a;
-                var box = new WinForms.ToolStripTextBox { ToolTipText = pa.NullValuePrompt ?? tip };
+                var box = new WinForms.ToolStripTextBox { ToolTipText = pa.NullValuePrompt ?? tip, AutoSize = false, Width = 110 };
                 var go = new WinForms.ToolStripButton(CaptionOf(a)) { ToolTipText = tip };
                 Action run = () => Execute(a, () => pa.DoExecute(ConvertValue(box.Text, pa.ValueType)));
                 go.Click += (s, e) => run();
@@ -626,7 +649,7 @@ namespace DevExpress.ExpressApp.Win
         public void Execute(ActionBase a, Action body)
         {
             WinPropertyEditor.PostAll(app);
-            if (!a.Enabled || !SelectionAllows(a, View)) return;
+            if (!a.Enabled || !SelectionAllows(a, View) || CriteriaAllows(a, View) != true) return;
             if (!string.IsNullOrEmpty(a.ConfirmationMessage) && !app.IsUnattended &&
                 WinForms.MessageBox.Show(Owner, a.ConfirmationMessage, CaptionOf(a), WinForms.MessageBoxButtons.YesNo, WinForms.MessageBoxIcon.Question) != WinForms.DialogResult.Yes) return;
             try { body(); }
@@ -647,8 +670,8 @@ namespace DevExpress.ExpressApp.Win
 
         /// <summary>
         /// New: the controller creates the object (its ObjectCreated handlers fill it) in an object
-        /// space of its own for a root list, in the master's for a nested list; its detail view opens.
-        /// A nested list's master collection gets the object when its detail view is saved.
+        /// space of its own for a root list, in the master's for a nested list (whose collection gets
+        /// it at once, and loses it again when its window closes unsaved); its detail view opens.
         /// </summary>
         public void NewObject(NewObjectViewController controller)
         {
@@ -660,7 +683,12 @@ namespace DevExpress.ExpressApp.Win
             var obj = controller.CreateObject(ov.ObjectTypeInfo.Type, os);
             var member = lv == null ? null : lv.CollectionSource as MemberCollectionSource;
             var dv = app.CreateDetailView(os, WinWindow.DetailViewIdOf(app, lv, obj.GetType()), true, obj);
-            if (member != null) dv.LinkToMaster = () => member.AddToMaster(obj);
+            if (member != null)
+            {
+                // linked at once (the lines' code reads its master while it is edited), dropped if its window closes unsaved
+                member.AddToMaster(obj);
+                dv.DropUnsaved = () => { member.RemoveFromMaster(obj); os.Delete(obj); };
+            }
             app.ShowViewStrategy.ShowView(new ShowViewParameters { CreatedView = dv, TargetWindow = TargetWindow.Default }, new ShowViewSource(frame, null));
             WinWindow.RefreshAll(app);
         }
@@ -697,7 +725,7 @@ namespace DevExpress.ExpressApp.Win
             try
             {
                 WinPropertyEditor.PostAll(app);
-                if (View != null && View.LinkToMaster != null) { View.LinkToMaster(); View.LinkToMaster = null; }
+                if (View != null) View.DropUnsaved = null;
                 if (View != null && View.ObjectSpace != null) View.ObjectSpace.CommitChanges();
                 WinWindow.RefreshAll(app);
                 return true;
@@ -725,6 +753,12 @@ namespace DevExpress.ExpressApp.Win
                 var e = v as IEnumerable;
                 return e == null ? new ArrayList() : new ArrayList(e.Cast<object>().ToList());
             }
+        }
+        /// <summary>Takes an object out of the master's collection.</summary>
+        public void RemoveFromMaster(object obj)
+        {
+            var list = MasterObject == null ? null : MemberInfo.GetValue(MasterObject) as IList;
+            if (list != null && list.Contains(obj)) list.Remove(obj);
         }
         /// <summary>Adds a new object to the master's collection.</summary>
         public void AddToMaster(object obj)
@@ -886,12 +920,19 @@ namespace DevExpress.ExpressApp.Win.Editors
             };
             GridView = new DevExpress.XtraGrid.Views.Grid.GridView();
             var ti = ListView == null ? null : ListView.ObjectTypeInfo ?? XafTypesInfo.Instance.FindTypeInfo(ObjectType);
+            // a list whose model allows editing is edited in its cells (its rows often open no detail view)
+            var model = ListView == null ? null : ListView.Model as ModelView;
+            bool editable = model != null && model.AllowEdit;
+            grid.ReadOnly = !editable;
             int index = 0;
             foreach (var m in VisibleMembers(ti, true))
             {
                 if (HiddenMembers.Contains(m.Name)) continue;
                 var t = Nullable.GetUnderlyingType(m.MemberType) ?? m.MemberType;
-                WinForms.DataGridViewColumn col = t == typeof(bool) ? (WinForms.DataGridViewColumn)new WinForms.DataGridViewCheckBoxColumn() : new WinForms.DataGridViewTextBoxColumn();
+                WinForms.DataGridViewColumn col = t == typeof(bool) ? (WinForms.DataGridViewColumn)new WinForms.DataGridViewCheckBoxColumn()
+                    : editable && !m.IsReadOnly && typeof(DevExpress.Xpo.PersistentBase).IsAssignableFrom(t) ? LookupColumn(t)
+                    : new WinForms.DataGridViewTextBoxColumn();
+                col.ReadOnly = m.IsReadOnly;
                 col.Name = m.Name;
                 col.HeaderText = m.DisplayName ?? m.Name;
                 col.DataPropertyName = m.Name;
@@ -905,8 +946,21 @@ namespace DevExpress.ExpressApp.Win.Editors
             }
             grid.MainView = GridView;
             grid.DataError += (s, e) => { e.ThrowException = false; };
+            grid.CurrentCellDirtyStateChanged += (s, e) => { if (grid.IsCurrentCellDirty && !(grid.CurrentCell is WinForms.DataGridViewTextBoxCell)) grid.CommitEdit(WinForms.DataGridViewDataErrorContexts.Commit); };
+            grid.CellValueChanged += (s, e) =>
+            {
+                if (e.RowIndex < 0 || e.ColumnIndex < 0 || ListView == null || ListView.ObjectSpace == null) return;
+                var obj = grid.Rows[e.RowIndex].DataBoundItem;
+                if (obj == null) return;
+                ListView.ObjectSpace.SetModified(obj);
+                var xos = ListView.ObjectSpace as DevExpress.ExpressApp.Xpo.XPObjectSpace;
+                if (xos != null) xos.RaiseObjectChanged(obj, grid.Columns[e.ColumnIndex].DataPropertyName, null, grid.Rows[e.RowIndex].Cells[e.ColumnIndex].Value);
+            };
             grid.CellFormatting += (s, e) =>
             {
+                if (e.ColumnIndex >= 0 && grid.Columns[e.ColumnIndex] is WinForms.DataGridViewComboBoxColumn) return;
+                // an enum value that is not a member is shown as its number
+                if (e.Value is Enum && !Enum.IsDefined(e.Value.GetType(), e.Value)) { e.Value = Convert.ToInt64(e.Value).ToString(CultureInfo.CurrentCulture); e.FormattingApplied = true; return; }
                 if (e.Value == null || e.Value is string || e.Value.GetType().IsValueType) return;
                 e.Value = DisplayText.Of(e.Value);
                 e.FormattingApplied = true;
@@ -919,6 +973,36 @@ namespace DevExpress.ExpressApp.Win.Editors
         }
 
         void RaiseProcessSelectedItem() { if (ProcessSelectedItem != null) ProcessSelectedItem(this, EventArgs.Empty); }
+
+        /// <summary>An editable reference column: the objects of the class (and no object) to choose from.</summary>
+        WinForms.DataGridViewComboBoxColumn LookupColumn(Type t)
+        {
+            var col = new WinForms.DataGridViewComboBoxColumn { ValueMember = "Key", DisplayMember = "Value", DisplayStyle = WinForms.DataGridViewComboBoxDisplayStyle.ComboBox, FlatStyle = WinForms.FlatStyle.Flat };
+            var items = new List<KeyValuePair<object, string>>();
+            try
+            {
+                var os = ListView == null ? null : ListView.ObjectSpace;
+                if (os != null) foreach (var o in os.GetObjects(t)) items.Add(new KeyValuePair<object, string>(o, DisplayText.Of(o)));
+            }
+            catch { }
+            col.DataSource = items;
+            return col;
+        }
+
+        static readonly System.Runtime.CompilerServices.ConditionalWeakTable<object, object> begun = new System.Runtime.CompilerServices.ConditionalWeakTable<object, object>();
+        /// <summary>A new row is edited as the grid edits it: BeginEdit once for each new object (the lines number themselves there).</summary>
+        void BeginEditNew(object o)
+        {
+            var ed = o as IEditableObject;
+            var os = ListView == null ? null : ListView.ObjectSpace;
+            object mark;
+            if (ed == null || os == null || begun.TryGetValue(o, out mark)) return;
+            bool isNew = false;
+            try { isNew = os.IsNewObject(o); } catch { }
+            if (!isNew) return;
+            begun.Add(o, o);
+            ed.BeginEdit();
+        }
 
         /// <summary>The objects of the view: the collection source's criteria through its object space.</summary>
         public virtual IList LoadObjects()
@@ -957,7 +1041,7 @@ namespace DevExpress.ExpressApp.Win.Editors
             {
                 var type = ObjectType ?? typeof(object);
                 var list = (IList)Activator.CreateInstance(typeof(BindingList<>).MakeGenericType(type));
-                foreach (var o in LoadObjects()) if (o != null && type.IsInstanceOfType(o)) list.Add(o);
+                foreach (var o in LoadObjects()) if (o != null && type.IsInstanceOfType(o)) { BeginEditNew(o); list.Add(o); }
                 grid.DataSource = list;
                 try { grid.AutoResizeColumns(WinForms.DataGridViewAutoSizeColumnsMode.AllCells); } catch (Exception) { }
                 foreach (WinForms.DataGridViewColumn c in grid.Columns) if (c.Width < 80) c.Width = 80;
@@ -1024,6 +1108,40 @@ namespace DevExpress.ExpressApp.Win.Editors
             RaiseControlCreated();
         }
 
+        /// <summary>
+        /// The objects a lookup offers: the collection its DataSourceProperty names (the class's
+        /// objects when that is empty), else the class's objects that meet its DataSourceCriteria
+        /// ('@This.Member' is the current object's member).
+        /// </summary>
+        IEnumerable LookupObjects()
+        {
+            if (objectSpace == null) return null;
+            var dsp = MemberInfo.FindAttribute<DataSourcePropertyAttribute>();
+            if (dsp != null && !string.IsNullOrEmpty(dsp.DataSourceProperty))
+            {
+                object list = null;
+                var owner = XafTypesInfo.Instance.FindTypeInfo(CurrentObject.GetType()).FindMember(dsp.DataSourceProperty);
+                try { list = owner == null ? null : owner.GetValue(CurrentObject); } catch { }
+                var e = list as IEnumerable;
+                if (e != null && e.Cast<object>().Any()) return e;
+            }
+            var dsc = MemberInfo.FindAttribute<DataSourceCriteriaAttribute>();
+            if (dsc != null && !string.IsNullOrEmpty(dsc.Criteria))
+            {
+                var values = new List<object>();
+                var text = System.Text.RegularExpressions.Regex.Replace(dsc.Criteria, @"'@This\.([\w.]+)'", m =>
+                {
+                    var member = XafTypesInfo.Instance.FindTypeInfo(CurrentObject.GetType()).FindMember(m.Groups[1].Value);
+                    object v = null;
+                    try { v = member == null ? null : member.GetValue(CurrentObject); } catch { }
+                    values.Add(v);
+                    return "?";
+                });
+                return objectSpace.GetObjects(ValueType, DevExpress.Data.Filtering.CriteriaOperator.Parse(text, values.ToArray()));
+            }
+            return objectSpace.GetObjects(ValueType);
+        }
+
         public override void ReadValue()
         {
             var c = Editor;
@@ -1037,9 +1155,9 @@ namespace DevExpress.ExpressApp.Win.Editors
                 var lookup = c as LookupEdit;
                 if (lookup != null)
                 {
-                    IList objects = null;
-                    try { objects = objectSpace == null ? null : objectSpace.GetObjects(ValueType); } catch { }
-                    var items = objects == null ? new List<object>() : objects.Cast<object>().ToList();
+                    IEnumerable objects = null;
+                    try { objects = LookupObjects(); } catch { }
+                    var items = objects == null ? new List<object>() : objects.Cast<object>().Where(o => o != null && ValueType.IsInstanceOfType(o)).ToList();
                     if (v != null && !items.Contains(v)) items.Add(v);
                     lookup.SetItems(items);
                 }
@@ -1087,7 +1205,11 @@ namespace DevExpress.ExpressApp.Win.Editors
                 if (xos != null) xos.RaiseObjectChanged(CurrentObject, PropertyName, old, v);
             }
             if (View is DetailView)
+            {
                 foreach (var pe in ((DetailView)View).Items.OfType<WinPropertyEditor>()) if (pe != this) pe.ReadValue();
+                // the master's code may have replaced or filtered a collection the view shows
+                foreach (var ne in ((DetailView)View).Items.OfType<NestedListPropertyEditor>()) ne.Refresh();
+            }
         }
     }
 
@@ -1135,7 +1257,7 @@ namespace DevExpress.ExpressApp.Win.Editors
             frame.RegisterControllers(app.CreateControllers(false).Where(c => !(c is ShowNavigationItemController)));
             Frame = frame;
             var panel = new WinForms.Panel { Height = 220 };
-            var strip = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden };
+            var strip = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden, LayoutStyle = WinForms.ToolStripLayoutStyle.Flow };
             WinWindow.SafeSetView(app, frame, ListView, parentFrame);
             WinWindow.ActivateWindowControllers(frame, false);
             WinWindow.CreateViewControls(app, frame, ListView);
@@ -1286,6 +1408,9 @@ namespace DevExpress.ExpressApp.Win.Editors
                 else input.Checked = false;
             });
             input.ValueChanged += (s, e) => link.InputChanged();
+            // ticking the box stores the date it shows
+            input.MouseUp += (s, e) => link.InputChanged();
+            input.KeyUp += (s, e) => link.InputChanged();
         }
         protected override void OnEditValueChanged() { base.OnEditValueChanged(); if (link != null) link.ValueChanged(EditValue); }
     }
@@ -1298,7 +1423,7 @@ namespace DevExpress.ExpressApp.Win.Editors
         public EnumEdit()
         {
             link = new InputLink(this, input, () => input.SelectedItem, v => input.SelectedItem = v);
-            input.SelectionChangeCommitted += (s, e) => link.InputChanged();
+            input.SelectedIndexChanged += (s, e) => link.InputChanged();   // a choice made with the keyboard too
         }
         public void SetItems(IEnumerable<object> items)
         {
@@ -1319,17 +1444,23 @@ namespace DevExpress.ExpressApp.Win.Editors
         public LookupEdit()
         {
             link = new InputLink(this, input, () => input.SelectedItem == Empty ? null : input.SelectedItem, v => input.SelectedItem = v ?? Empty);
-            input.SelectionChangeCommitted += (s, e) => link.InputChanged();
+            input.SelectedIndexChanged += (s, e) => { if (!filling) link.InputChanged(); };   // a choice made with the keyboard too
             input.FormattingEnabled = true;
             input.Format += (s, e) => { e.Value = e.ListItem == Empty ? "" : DisplayText.Of(e.ListItem); };
         }
         /// <summary>The objects offered.</summary>
+        bool filling;
         public void SetItems(IEnumerable<object> items)
         {
-            input.Items.Clear();
-            input.Items.Add(Empty);
-            foreach (var i in items) input.Items.Add(i);
-            input.SelectedItem = EditValue ?? Empty;
+            filling = true;
+            try
+            {
+                input.Items.Clear();
+                input.Items.Add(Empty);
+                foreach (var i in items) input.Items.Add(i);
+                input.SelectedItem = EditValue ?? Empty;
+            }
+            finally { filling = false; }
         }
         public IList Items { get { return input.Items.Cast<object>().Where(i => i != Empty).ToList(); } }
         protected override void OnEditValueChanged() { base.OnEditValueChanged(); if (link != null) link.ValueChanged(EditValue); }

@@ -589,7 +589,11 @@ namespace DevExpress.ExpressApp
         public CollectionSourceBase CreateCollectionSource(IObjectSpace objectSpace, Type objectType, string listViewId, CollectionSourceMode mode) { return CreateCollectionSource(objectSpace, objectType, listViewId); }
         public CollectionSourceBase CreateCollectionSource(IObjectSpace objectSpace, Type objectType, string listViewId, bool isServerMode, CollectionSourceMode mode) { return CreateCollectionSource(objectSpace, objectType, listViewId); }
         public ListView CreateListView(string listViewId, CollectionSourceBase collectionSource, bool isRoot)
-        { return new ListView(ViewModel(listViewId, collectionSource == null ? null : collectionSource.ObjectTypeInfoType), collectionSource, this, isRoot) { Id = listViewId }; }
+        {
+            var model = ViewModel(listViewId, collectionSource == null ? null : collectionSource.ObjectTypeInfoType);
+            if (model.Kind == null) model.AllowEdit = false;   // a list is edited in its cells only where the model says so
+            return new ListView(model, collectionSource, this, isRoot) { Id = listViewId };
+        }
         public ListView CreateListView(IObjectSpace objectSpace, Type objectType, bool isRoot)
         { var id = FindListViewId(objectType); return CreateListView(id, CreateCollectionSource(objectSpace, objectType, id), isRoot); }
         public ListView CreateListView(Type objectType, bool isRoot) { return CreateListView(CreateObjectSpace(), objectType, isRoot); }
@@ -727,7 +731,7 @@ namespace DevExpress.ExpressApp
     {
         /// <summary>Any object the code keeps with the view.</summary>
         public object Tag { get; set; }
-        /// <summary>A new object's detail view opened from a nested list: links the object to its master when the view is saved.</summary>
-        internal Action LinkToMaster { get; set; }
+        /// <summary>A new object's detail view opened from a nested list: takes the object out of its master again when the view is closed unsaved.</summary>
+        internal Action DropUnsaved { get; set; }
     }
 }
