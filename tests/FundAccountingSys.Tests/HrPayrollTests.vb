@@ -58,6 +58,94 @@ Friend Class HrCatalog
     End Function
 End Class
 
+Public Class HrSalaryTests
+    <Fact>
+    Public Sub ASalaryRunCalculatesEachLineFromSalaryBonusesAndLoansAndApprovingItPaysTheInstallments()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim kind As New BonusesAndDeductionsKind(uow) With {.NativeName = "Bonus", .AllowanceType = BonusesAndDeductionsKind.AllowanceTypeList.TotalPlus}
+        uow.CommitChanges()
+        Dim bonus As New EmployeeBonusesAndDeductions(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .BonusesAndDeductionsKind = kind, .DueDate = Date.Today, .Amount = 250}
+        Dim loan As New EmployeeLoanH(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid), .LoanAmount = 1000, .InstallmentAmount = 300, .LoanInstallmentDate = Date.Today, .Status = EmployeeLoanH.LoanStatusList.Approved}
+        uow.CommitChanges()
+        Dim run As New EmployeeSalaryH(uow)
+        uow.CommitChanges()
+
+        Assert.Equal(3000.0, hr.Line(hr.Ahmad).BasicSalary)
+        Assert.Equal(250.0, hr.Line(hr.Ahmad).Bonuses)
+        Assert.Equal(3250.0, hr.Line(hr.Ahmad).NetSalary)
+        Assert.Equal(300.0, hr.Line(hr.Sara).CurrentLoans)
+        Assert.Equal(1700.0, hr.Line(hr.Sara).NetSalary)
+
+        Dim approval As ApprovedCalSalary = hr.Show(New ApprovedCalSalary(), hr.Db.NewObjectSpace(), run)
+        HrCatalog.Run(approval, "ApproveLastCalculation")
+        Dim check As UnitOfWork = hr.Db.NewSession()
+        Assert.True(check.GetObjectByKey(Of EmployeeSalaryH)(run.Oid).Approved)
+        Assert.True(check.GetObjectByKey(Of EmployeeSalaryH)(run.Oid).AllowCNew)
+        Assert.Equal(300.0, check.GetObjectByKey(Of EmployeeLoanH)(loan.Oid).TotalLoansPayments)
+        Assert.Equal(run.SalaryMonth, CLng(check.GetObjectByKey(Of EmployeeBonusesAndDeductions)(bonus.Oid).SalaryMonth))
+    End Sub
+
+    <Fact>
+    Public Sub CancellingAnUnapprovedRunRemovesItsLinesAndReleasesItsBonusesAndInstallments()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim kind As New BonusesAndDeductionsKind(uow) With {.NativeName = "Deduction", .AllowanceType = BonusesAndDeductionsKind.AllowanceTypeList.NetMinus}
+        uow.CommitChanges()
+        Dim deduction As New EmployeeBonusesAndDeductions(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .BonusesAndDeductionsKind = kind, .DueDate = Date.Today, .Amount = 100}
+        Dim loan As New EmployeeLoanH(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid), .LoanAmount = 1000, .InstallmentAmount = 300, .LoanInstallmentDate = Date.Today, .Status = EmployeeLoanH.LoanStatusList.Approved}
+        uow.CommitChanges()
+        Dim run As New EmployeeSalaryH(uow)
+        uow.CommitChanges()
+        Assert.Equal(2900.0, hr.Line(hr.Ahmad).NetSalary)
+
+        HrCatalog.Run(hr.Show(New ApprovedCalSalary(), hr.Db.NewObjectSpace(), run), "CancelCalculatedSalary")
+        Dim check As UnitOfWork = hr.Db.NewSession()
+        Assert.Null(hr.Line(hr.Ahmad))
+        Assert.Null(check.GetObjectByKey(Of EmployeeSalaryH)(run.Oid))
+        Assert.Equal(0L, CLng(check.GetObjectByKey(Of EmployeeBonusesAndDeductions)(deduction.Oid).SalaryMonth))
+        Assert.Equal(0, check.GetObjectByKey(Of EmployeeLoanH)(loan.Oid).EmployeeLoanDs.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AVoucherPaysTheRunsLinesOfItsBankApprovingItRecordsThePaymentAndTheObligationTotalsTheLines()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim bank As New tblBank(uow) With {.BankNativeName = "Arab Bank"}
+        Dim account As New tblAccount(uow) With {.NativeName = "Salaries"}
+        Dim fund As New tblFund(uow) With {.NativeName = "General"}
+        Dim center As New tblCostCenter(uow) With {.CostCenterNativeName = "Admin"}
+        Dim activity As New tblActivity(uow) With {.NativeName = "Operations"}
+        For Each e As HrEmployee In New HrEmployee() {uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), uow.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid)}
+            e.Bank = bank
+            e.tblAccount = account
+            e.tblFund = fund
+            e.tblCostCenter = center
+            e.tblActivity = activity
+        Next
+        uow.CommitChanges()
+        Dim run As New EmployeeSalaryH(uow)
+        uow.CommitChanges()
+        HrCatalog.Run(hr.Show(New ApprovedCalSalary(), hr.Db.NewObjectSpace(), run), "ApproveLastCalculation")
+
+        Dim voucher As New Voucher(uow) With {.EmployeeSalaryH = run, .Bank = bank, .SalaryCurrency = run.Currency, .VoucherType = Voucher.VoucherTypeList.RatioOfSalary, .SalaryRatio = 50}
+        uow.CommitChanges()
+        Dim check As UnitOfWork = hr.Db.NewSession()
+        Assert.Equal(2500.0, check.GetObjectByKey(Of Voucher)(voucher.Oid).SumSalary)
+        Assert.Equal(1500.0, check.GetObjectByKey(Of Voucher)(voucher.Oid).VoucherDetails.First(Function(d) d.Employee.Oid = hr.Ahmad.Oid).PaidEmployeeSalary)
+
+        ' What Approved Bank Voucher and Create Auto Salary Obligation run.
+        uow.ExecuteSproc("ApprovedBankVoucher", New OperandValue(voucher.Oid))
+        uow.ExecuteSproc("CreateAutoSalaryObligation", New OperandValue(run.Oid))
+        Assert.Equal(1000.0, hr.Line(hr.Sara).VoucherAmount)
+        Dim obligation As tblObligationsH = hr.Db.NewSession().FindObject(Of tblObligationsH)(Nothing)
+        Assert.Equal(5000.0, obligation.AmountDrTotal)
+        Assert.Equal(1, obligation.tblObligationsDs.Count)
+        Assert.Equal(account.Oid, obligation.tblObligationsDs(0).tblAccount.Oid)
+        Assert.True(hr.Db.NewSession().GetObjectByKey(Of EmployeeSalaryH)(run.Oid).ObligationCreated)
+    End Sub
+End Class
+
 Public Class HrBulkTests
     <Fact>
     Public Sub TheBonusFormsValueGoesToTheTickedEmployeesAndBecomesTheirBonuses()
