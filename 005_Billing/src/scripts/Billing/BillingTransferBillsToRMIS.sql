@@ -8,8 +8,10 @@ BEGIN
     -- The cycle's bills not transferred yet (BILL_STATUS 1) become the revenue system's accepted
     -- collection invoices: one invoice for each bill, a line for each bill line with the
     -- agreement's revenue, and the customer's debt of the bill's total (RMISDBDetail 'D',
-    -- 'Revenue Invoice'), which receipt vouchers then settle. The bills and the cycle are marked
-    -- transferred.
+    -- 'Revenue Invoice', on the revenue's receivable account), which receipt vouchers then
+    -- settle. Its ledger side is Billing's own transfer to the fund, so the debt is made
+    -- transferred (TranferStatus 2) and the revenue system's transfer leaves it. The bills and
+    -- the cycle are marked transferred.
     DECLARE @Bill uniqueidentifier, @Invoice uniqueidentifier, @Serial bigint, @DebtSerial bigint, @InvoiceType int,
         @Currency uniqueidentifier, @Rate float, @Status uniqueidentifier
 
@@ -38,7 +40,7 @@ BEGIN
             tblRMISCustomer, TranferStatus, RInvoiceType, CRDate, CRUser, LUDate, LUUser, tblConfRMISRevenueInvoiceStatus,
             CustomerTotalAmount, Remarks)
         SELECT @Invoice, b.TOTAL_AMOUNT, 1, GETDATE(), 1, @Currency, @Rate, 1,
-            b.CUSTOMERS, 1, 0, GETDATE(), @User, GETDATE(), @User, @Status,
+            b.CUSTOMERS, 2, 0, GETDATE(), @User, GETDATE(), @User, @Status,
             b.TOTAL_AMOUNT, N'فاتورة ' + CAST(b.BILL_NO AS nvarchar(20)) + N' دورة ' + ISNULL(c.CYCLE_NO, N'')
         FROM BIS_BILL_HEADER b LEFT JOIN BIS_CYCLES c ON c.Oid = b.CYCLE_NO
         WHERE b.Oid = @Bill
@@ -48,7 +50,7 @@ BEGIN
             SERVICE_TYPE, TranferStatus, BillNo, Account, Fund, FundSource, Activity, CRDate, CRUser, LUDate, LUUser, OptimisticLockField)
         SELECT NEWID(), d.DETAIL_SERIAL, d.TOTAL_AMOUNT, d.TOTAL_AMOUNT, d.TOTAL_AMOUNT * @Rate, b.CUSTOMERS,
             a.REVENUE, b.AGREEMENT_NO, @Rate, @Currency, 1, @Invoice, a.SUB_REVENUE, a.SUB_SUB_REVENUE,
-            @ServiceType, 1, b.BILL_NO, d.tblAccount, d.tblFund, d.tblFundSource, d.tblActivity, GETDATE(), @User, GETDATE(), @User, 0
+            @ServiceType, 2, b.BILL_NO, d.tblAccount, d.tblFund, d.tblFundSource, d.tblActivity, GETDATE(), @User, GETDATE(), @User, 0
         FROM BIS_BILL_DETAIL d
         INNER JOIN BIS_BILL_HEADER b ON b.Oid = d.BIS_BILL_HEADER
         LEFT JOIN RMIS_AGREEMENTS a ON a.Oid = b.AGREEMENT_NO
@@ -56,12 +58,15 @@ BEGIN
 
         INSERT INTO RMISDBDetail (Oid, SerialNo, NoteDate, TransactionDate, TranferStatus, InvoiceStatus, InvoiceOid, customerNo, CustomerName,
             tblCurrency, CurrencyRate, TotalAmount, LocalTotalAmount, RevenueName, SubRevenue, SubSubRevenue, PrevPayment, AmountToPaid,
-            TransactionType, NoteNo, DocumentName, AgreementNo, Invoice_Type, Remarks, CRDate, CRUser, LUDate, LUUser, OptimisticLockField)
-        SELECT NEWID(), @DebtSerial, GETDATE(), GETDATE(), 1, 1, @Invoice, cu.SerialNo, b.CUSTOMERS,
+            TransactionType, NoteNo, DocumentName, DocumentName2, AgreementNo, Invoice_Type, Account, Fund, Remarks, CRDate, CRUser,
+            LUDate, LUUser, OptimisticLockField)
+        SELECT NEWID(), @DebtSerial, GETDATE(), GETDATE(), 2, 1, @Invoice, cu.SerialNo, b.CUSTOMERS,
             @Currency, @Rate, b.TOTAL_AMOUNT, b.TOTAL_AMOUNT * @Rate, a.REVENUE, a.SUB_REVENUE, a.SUB_SUB_REVENUE, 0, b.TOTAL_AMOUNT,
-            'D', @Serial, 'Revenue Invoice', b.AGREEMENT_NO, 0, N'فاتورة ' + CAST(b.BILL_NO AS nvarchar(20)), GETDATE(), @User, GETDATE(), @User, 0
+            'D', @Serial, 'Revenue Invoice', N'فاتورة إيرادات', b.AGREEMENT_NO, 0, r.DebitAccount, r.DebitFund,
+            N'فاتورة ' + CAST(b.BILL_NO AS nvarchar(20)), GETDATE(), @User, GETDATE(), @User, 0
         FROM BIS_BILL_HEADER b
         LEFT JOIN RMIS_AGREEMENTS a ON a.Oid = b.AGREEMENT_NO
+        LEFT JOIN tblRMISRevenue r ON r.Oid = a.REVENUE
         LEFT JOIN tblRMISCustomer cu ON cu.Oid = b.CUSTOMERS
         WHERE b.Oid = @Bill
 

@@ -5,11 +5,13 @@ CREATE OR ALTER PROCEDURE BillingTrnasferBillsToFund
 AS
 BEGIN
     SET NOCOUNT ON
-    -- The cycle's bills (all but cancelled ones) go to the general ledger in one journal voucher
-    -- numbered after the last one: a credit line for each account, fund, fund source and activity
-    -- of the bill lines with their sum, and one debit line of the total on the cycle's account, or
-    -- else the debit account of the service type's revenue. The revenue system's debts of these
-    -- bills are marked transferred under the voucher, and the cycle transferred to the fund.
+    -- The cycle's bills (all but cancelled ones) go to the general ledger in one journal voucher: a
+    -- credit line for each account, fund, fund source and activity of the bill lines with their
+    -- sum, and one debit line of the total on the cycle's account, or else the debit account of
+    -- the service type's revenue. It is made as a new automatic voucher (the temporary number and
+    -- the status SerialNo 0 a new voucher takes), so the ledger's own workflow audits and posts
+    -- it. The revenue system's debts of these bills are marked with it, and the cycle
+    -- transferred to the fund.
     DECLARE @Voucher uniqueidentifier, @Serial bigint, @VoucherType int, @Currency uniqueidentifier, @Rate float, @Total float
 
     SELECT @Total = ISNULL(SUM(d.TOTAL_AMOUNT), 0)
@@ -20,7 +22,8 @@ BEGIN
     IF @Total <> 0
     BEGIN
         SET @Voucher = NEWID()
-        SELECT @Serial = ISNULL(MAX(SerialNo), 0) + 1 FROM tblJournalVoucherH
+        SELECT @Serial = ISNULL(MIN(PreviousSerialNo), 0) - 1 FROM tblJournalVoucherH
+        IF @Serial = 0 SET @Serial = -1
         SELECT @VoucherType = OID FROM XPObjectType WHERE TypeName = 'FundAccountingSys.Module.tblJournalVoucherH'
         IF @VoucherType IS NULL
         BEGIN
@@ -60,12 +63,8 @@ BEGIN
             AND b.GCRecord IS NULL AND d.GCRecord IS NULL
         GROUP BY d.tblAccount, d.tblFund, d.tblFundSource, d.tblActivity
 
-        UPDATE RMISDBDetail SET TranferStatus = 2, FundJVoucherNo = @Serial, LUDate = GETDATE(), LUUser = @User
+        UPDATE RMISDBDetail SET FundJVoucherNo = @Serial, LUDate = GETDATE(), LUUser = @User
         WHERE TransactionType = 'D' AND InvoiceOid IN (SELECT i.tblRMISRevenueInvoiceH FROM tblRMISRevenueInvoiceD i
-            INNER JOIN BIS_BILL_HEADER b ON b.BILL_NO = i.BillNo AND b.SERVICE_TYPE = i.SERVICE_TYPE
-            WHERE b.CYCLE_NO = @Cycle AND i.GCRecord IS NULL)
-        UPDATE tblRMISRevenueInvoiceH SET TranferStatus = 2, LUDate = GETDATE(), LUUser = @User
-        WHERE Oid IN (SELECT i.tblRMISRevenueInvoiceH FROM tblRMISRevenueInvoiceD i
             INNER JOIN BIS_BILL_HEADER b ON b.BILL_NO = i.BillNo AND b.SERVICE_TYPE = i.SERVICE_TYPE
             WHERE b.CYCLE_NO = @Cycle AND i.GCRecord IS NULL)
     END

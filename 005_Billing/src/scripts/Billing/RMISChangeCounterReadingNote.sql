@@ -10,8 +10,10 @@ BEGIN
     SET NOCOUNT ON
     -- A saved change-reading note puts the difference of its bill's charge on the customer's
     -- account in the revenue system: a new debit note of the meter-reading kind (DebitNoteType 4)
-    -- with one line on the agreement's revenue, and the debt it adds (RMISDBDetail 'D', 'Debit
-    -- Note'). A note that changes nothing adds nothing.
+    -- with one line on the agreement's revenue, and its entries (RMISDBDetail, 'Debit Note'): the
+    -- debt it adds on the revenue's receivable account ('D') and the revenue it adds ('C'), which
+    -- the revenue system's transfer of the note takes to the ledger. A note that changes nothing
+    -- adds nothing.
     IF ISNULL(@TotalAmount, 0) = 0
         RETURN
 
@@ -35,9 +37,17 @@ BEGIN
 
     INSERT INTO RMISDBDetail (Oid, SerialNo, NoteDate, TransactionDate, TranferStatus, InvoiceStatus, customerNo, CustomerName,
         tblCurrency, CurrencyRate, TotalAmount, LocalTotalAmount, RevenueName, SubRevenue, SubSubRevenue, PrevPayment, AmountToPaid,
-        TransactionType, NoteNo, DocumentName, AgreementNo, Remarks, CRDate, CRUser, LUDate, LUUser, OptimisticLockField)
-    SELECT NEWID(), @DebtSerial, GETDATE(), GETDATE(), 1, 1, (SELECT SerialNo FROM tblRMISCustomer WHERE Oid = @Customer), @Customer,
+        TransactionType, NoteNo, DocumentName, DocumentName2, AgreementNo, Account, SubAccount, Fund, FundSource, Activity, Remarks,
+        CRDate, CRUser, LUDate, LUUser, OptimisticLockField)
+    SELECT NEWID(), @DebtSerial, GETDATE(), GETDATE(), 1, CASE WHEN t.TransactionType = 'D' THEN 1 END, c.SerialNo, @Customer,
         @Currency, @Rate, @TotalAmount, @TotalAmount * @Rate, @Revenue, a.SUB_REVENUE, a.SUB_SUB_REVENUE, 0, @TotalAmount,
-        'D', @Serial, 'Debit Note', @Agreement, @Remarks, GETDATE(), @User, GETDATE(), @User, 0
-    FROM RMIS_AGREEMENTS a WHERE a.Oid = @Agreement
+        t.TransactionType, @Serial, 'Debit Note', N'إشعار مدين', @Agreement,
+        CASE WHEN t.TransactionType = 'D' THEN r.DebitAccount ELSE r.tblAccount END, r.SubAccount,
+        CASE WHEN t.TransactionType = 'D' THEN r.DebitFund ELSE r.Fund END, r.FundSource, r.Activity, @Remarks,
+        GETDATE(), @User, GETDATE(), @User, 0
+    FROM (SELECT 'D' AS TransactionType UNION ALL SELECT 'C') t
+    CROSS JOIN tblRMISCustomer c
+    LEFT JOIN RMIS_AGREEMENTS a ON a.Oid = @Agreement
+    LEFT JOIN tblRMISRevenue r ON r.Oid = @Revenue
+    WHERE c.Oid = @Customer
 END
