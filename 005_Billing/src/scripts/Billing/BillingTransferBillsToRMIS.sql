@@ -5,7 +5,7 @@ CREATE OR ALTER PROCEDURE BillingTransferBillsToRMIS
 AS
 BEGIN
     SET NOCOUNT ON
-    -- The cycle's bills not transferred yet (BILL_STATUS 1) become the revenue system's accepted
+    -- The cycle's bills neither transferred nor cancelled (BILL_STATUS not 2 or 3) become the revenue system's accepted
     -- collection invoices: one invoice for each bill, a line for each bill line with the
     -- agreement's revenue, and the customer's debt of the bill's total (RMISDBDetail 'D',
     -- 'Revenue Invoice', on the revenue's receivable account), which receipt vouchers then
@@ -27,7 +27,7 @@ BEGIN
 
     SET @Bill = NULL
     SELECT TOP 1 @Bill = Oid FROM BIS_BILL_HEADER
-    WHERE CYCLE_NO = @Cycle AND SERVICE_TYPE = @ServiceType AND BILL_STATUS = 1 AND GCRecord IS NULL ORDER BY BILL_NO
+    WHERE CYCLE_NO = @Cycle AND SERVICE_TYPE = @ServiceType AND ISNULL(BILL_STATUS, 0) NOT IN (2, 3) AND GCRecord IS NULL ORDER BY BILL_NO
     WHILE @Bill IS NOT NULL
     BEGIN
         SET @Invoice = NEWID()
@@ -76,7 +76,7 @@ BEGIN
 
         SET @Bill = NULL
         SELECT TOP 1 @Bill = Oid FROM BIS_BILL_HEADER
-        WHERE CYCLE_NO = @Cycle AND SERVICE_TYPE = @ServiceType AND BILL_STATUS = 1 AND GCRecord IS NULL ORDER BY BILL_NO
+        WHERE CYCLE_NO = @Cycle AND SERVICE_TYPE = @ServiceType AND ISNULL(BILL_STATUS, 0) NOT IN (2, 3) AND GCRecord IS NULL ORDER BY BILL_NO
     END
 
     UPDATE BIS_CYCLES SET TRANSFERVal = 't', TRANSFERVal_STR = N'مرحل', LUDate = GETDATE(), LUUser = @User WHERE Oid = @Cycle
