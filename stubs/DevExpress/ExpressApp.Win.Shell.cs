@@ -101,7 +101,7 @@ namespace DevExpress.ExpressApp.Win
             navigationTree.AfterSelect += (s, e) =>
             {
                 var item = e.Node == null ? null : e.Node.Tag as ChoiceActionItem;
-                if (item != null && item.Data is Type) Guard(() => ShowNavigationItem(item));
+                if (item != null && item.Data != null) Guard(() => ShowNavigationItem(item));
             };
             split.Panel1.Controls.Add(navigationTree);
             BuildViewArea(split.Panel2, true);
@@ -151,6 +151,23 @@ namespace DevExpress.ExpressApp.Win
                 }
                 items.Add(group);
             }
+            // the navigation items of the model files: an item a view the code names (a list, a detail view, a dashboard)
+            foreach (var g in App.ApplicationModel.NavigationGroups)
+            {
+                var group = items.FirstOrDefault(i => i.Id == g.Key.Id);
+                if (group == null) { group = new ChoiceActionItem(g.Key.Id, g.Key.Caption, null) { Model = g.Key }; items.Add(group); created.Add(group); }
+                foreach (var node in g.Value)
+                {
+                    var type = App.ApplicationModel.FindViewClass(node.Name);
+                    var view = App.ApplicationModel.FindView(node.Name) ?? new ModelView { Id = node.Name };
+                    if (view.ModelClass == null && type != null) view.ModelClass = new ModelView { Id = type.FullName, Name = type.FullName, TypeInfoType = type, Caption = ClassCaption(type) };
+                    if (view.Caption == null) view.Caption = node.Caption;
+                    IModelView shown = view.Kind == "DashboardView" ? (IModelView)new ModelDashboardView { Id = view.Id, Caption = view.Caption } : view;
+                    var item = new ChoiceActionItem(node.Id, node.Caption, node.Name) { Model = new ModelView { Id = node.Id, Caption = node.Caption, View = shown } };
+                    group.Items.Add(item);
+                    created.Add(item);
+                }
+            }
             foreach (var item in created) Guard(() => navigation.RaiseNavigationItemCreated(item));
             Guard(navigation.RaiseItemsInitialized);
         }
@@ -193,21 +210,28 @@ namespace DevExpress.ExpressApp.Win
         /// <summary>Shows the list view of the navigation item's class in this window.</summary>
         public void ShowNavigationItem(ChoiceActionItem item)
         {
-            var type = item == null ? null : item.Data as Type;
-            if (type == null) return;
+            if (item == null || item.Data == null) return;
             navigation.ShowNavigationItemAction.SelectedItem = item;
             var os = App.CreateObjectSpace();
-            var lv = App.CreateListView(os, type, true);
             var model = item.Model as ModelView;
-            if (model != null && model.View != null && !string.IsNullOrEmpty(model.View.Caption)) lv.Caption = model.View.Caption;
-            ShowView(lv, null);
+            var viewId = item.Data as string;
+            var type = item.Data as Type ?? App.ApplicationModel.FindViewClass(viewId);
+            var kind = viewId == null ? "ListView" : (App.ApplicationModel.FindView(viewId) ?? new ModelView()).Kind ?? (viewId.Contains("_DetailView") ? "DetailView" : "ListView");
+            View view;
+            if (kind == "DashboardView") view = App.CreateDashboardView(os, viewId, true);
+            else if (type == null) return;
+            else if (kind == "DetailView") view = App.CreateDetailView(os, viewId, true, os.CreateObject(type));
+            else view = App.CreateListView(viewId ?? App.FindListViewId(type), App.CreateCollectionSource(os, type, viewId ?? App.FindListViewId(type)), true);
+            if (model != null && model.View != null && !string.IsNullOrEmpty(model.View.Caption)) view.Caption = model.View.Caption;
+            if (view is DetailView) App.ShowViewStrategy.ShowView(new ShowViewParameters { CreatedView = view, TargetWindow = TargetWindow.Default }, new ShowViewSource(this, null));
+            else ShowView(view, null);
         }
 
         // ---- views -----------------------------------------------------------------------------------
         void BuildViewArea(WinForms.Control parent, bool withLogoff)
         {
             viewHost = new WinForms.Panel { Dock = WinForms.DockStyle.Fill };
-            var strip = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden };
+            var strip = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden, LayoutStyle = WinForms.ToolStripLayoutStyle.Flow };
             parent.Controls.Add(viewHost);
             parent.Controls.Add(strip);
             bar = new ActionBar(App, this, strip) { ShowLogOff = withLogoff && IsMain };
@@ -231,28 +255,12 @@ namespace DevExpress.ExpressApp.Win
             Guard(() => App.RaiseViewShown(new ViewShownEventArgs { TargetFrame = this, SourceFrame = sourceFrame }));
         }
 
-        /// <summary>
-        /// Frame.SetView, so the controllers activate for the view; a detail view gets its layout
-        /// manager first (controllers read it when they activate). When a controller throws, the
-        /// error is shown and the other controllers are still activated.
-        /// </summary>
+        /// <summary>Frame.SetView, so the controllers activate for the view (each on its own: an error is shown, the others go on); a detail view gets its layout manager first (controllers read it when they activate).</summary>
         internal static void SafeSetView(WinApplication app, Frame frame, View view, Frame sourceFrame)
         {
             var cv = view as CompositeView;
             if (view is DetailView && cv.LayoutManager == null) cv.LayoutManager = new WinLayoutManager();
-            try { frame.SetView(view, sourceFrame); return; }
-            catch (Exception e) { app.HandleException(e); }
-            if (frame.View != view)
-            {
-                try { frame.SetView(view, sourceFrame); return; }
-                catch (Exception e) { app.HandleException(e); }
-            }
-            foreach (var c in frame.Controllers.OfType<ViewController>().ToList())
-            {
-                if (c.View == view) continue;
-                try { c.OnViewChangedInternal(view); }
-                catch (Exception e) { System.Diagnostics.Trace.WriteLine(c.GetType().FullName + ": " + WinApplication.Inner(e).Message); }
-            }
+            frame.SetView(view, sourceFrame);
         }
 
         internal static string ViewCaption(View view)
@@ -313,10 +321,16 @@ namespace DevExpress.ExpressApp.Win
             object target = null;
             try { target = os.GetObject(obj); } catch { }
             if (target == null) { os = lv.ObjectSpace; target = obj; }
-            var dv = app.CreateDetailView(os, target, true);
+            var dv = app.CreateDetailView(os, DetailViewIdOf(app, lv, target.GetType()), true, target);
             app.ShowViewStrategy.ShowView(new ShowViewParameters { CreatedView = dv, TargetWindow = TargetWindow.Default }, new ShowViewSource(frame, null));
         }
         public void ProcessCurrentObject(ListView lv) { ProcessCurrentObject(App, this, lv); }
+        /// <summary>The detail view a list view opens: its model's, else the class's.</summary>
+        internal static string DetailViewIdOf(XafApplication app, ListView lv, Type type)
+        {
+            var m = lv == null ? null : lv.Model as ModelView;
+            return m != null && !string.IsNullOrEmpty(m.DetailViewId) ? m.DetailViewId : app.FindDetailViewId(type);
+        }
 
         // ---- child windows -------------------------------------------------------------------------
         /// <summary>Shows the view in a new window with the tool bar (Save for a detail view).</summary>
@@ -329,10 +343,13 @@ namespace DevExpress.ExpressApp.Win
             form.FormClosing += (s, e) =>
             {
                 var os = View == null ? null : View.ObjectSpace;
-                if (!(View is DetailView) || os == null || !os.IsModified || App.IsUnattended) return;
-                var r = WinForms.MessageBox.Show(form, "Do you want to save the changes?", form.Text, WinForms.MessageBoxButtons.YesNoCancel, WinForms.MessageBoxIcon.Question);
+                if (!(View is DetailView) || os == null || !os.IsModified) return;
+                if (App.IsUnattended && View.LinkToMaster == null) return;
+                var r = App.IsUnattended ? WinForms.DialogResult.No : WinForms.MessageBox.Show(form, "Do you want to save the changes?", form.Text, WinForms.MessageBoxButtons.YesNoCancel, WinForms.MessageBoxIcon.Question);
                 if (r == WinForms.DialogResult.Cancel) e.Cancel = true;
                 else if (r == WinForms.DialogResult.Yes && !bar.Save()) e.Cancel = true;
+                // a nested list's new object was never linked: it is dropped, the master's changes stay
+                else if (r == WinForms.DialogResult.No && View.LinkToMaster != null) { var obj = View.CurrentObject; View.LinkToMaster = null; Guard(() => os.Delete(obj)); }
                 else if (r == WinForms.DialogResult.No) Guard(os.Rollback);
             };
             ShowView(view, sourceFrame);
@@ -367,7 +384,7 @@ namespace DevExpress.ExpressApp.Win
             {
                 try
                 {
-                    foreach (var pe in View is DetailView ? ((DetailView)View).Items.OfType<WinPropertyEditor>().ToList() : new List<WinPropertyEditor>()) pe.WriteValue();
+                    WinPropertyEditor.PostAll(App);
                     if (accept != null) accept();
                     else if (dc != null)
                     {
@@ -461,6 +478,27 @@ namespace DevExpress.ExpressApp.Win
             return true;
         }
 
+        /// <summary>
+        /// The action's TargetObjectsCriteria over the selected objects (true for one of them, or for
+        /// all, as its mode says): True enables it; Nothing where the view's class lacks a member the
+        /// criteria names (the action is not for this view).
+        /// </summary>
+        static bool? CriteriaAllows(ActionBase a, View view)
+        {
+            if (string.IsNullOrEmpty(a.TargetObjectsCriteria)) return true;
+            var objects = view == null ? new List<object>() : view.SelectedObjects.Cast<object>().Where(o => o != null).ToList();
+            DevExpress.Data.Filtering.CriteriaOperator criteria;
+            try { criteria = DevExpress.Data.Filtering.CriteriaOperator.Parse(a.TargetObjectsCriteria); } catch { return true; }
+            if (objects.Count == 0) return false;
+            try
+            {
+                var fits = objects.Select(o => DevExpress.Data.Filtering.Helpers.CriteriaEvaluator.Fit(criteria, o)).ToList();
+                return a.TargetObjectsCriteriaMode == TargetObjectsCriteriaMode.TrueForAll ? fits.All(f => f) : fits.Any(f => f);
+            }
+            catch (DevExpress.Data.Filtering.Helpers.InvalidPropertyPathException) { return null; }
+            catch { return false; }
+        }
+
         static bool SelectionAllows(ActionBase a, View view)
         {
             int n = view == null ? 0 : view.SelectedObjects.Count;
@@ -524,11 +562,11 @@ namespace DevExpress.ExpressApp.Win
             foreach (var a in frame.Controllers.Where(WinWindow.IsActivated).SelectMany(c => c.Actions).Distinct())
             {
                 Watch(a.Active); Watch(a.Enabled);
-                if (!a.Active || !Fits(a, view)) continue;
+                if (!a.Active || !Fits(a, view) || CriteriaAllows(a, view) == null) continue;
                 var action = a;
                 var items = CreateToolItems(a);
                 if (items == null) continue;
-                foreach (var i in items) { strip.Items.Add(i); states.Add(new KeyValuePair<WinForms.ToolStripItem, Func<bool>>(i, () => action.Enabled && SelectionAllows(action, View))); }
+                foreach (var i in items) { strip.Items.Add(i); states.Add(new KeyValuePair<WinForms.ToolStripItem, Func<bool>>(i, () => action.Enabled && SelectionAllows(action, View) && CriteriaAllows(action, View) == true)); }
             }
             if (ShowLogOff)
             {
@@ -569,7 +607,7 @@ namespace DevExpress.ExpressApp.Win
             if (a is ParametrizedAction)
             {
                 var pa = (ParametrizedAction)a;
-                var box = new WinForms.ToolStripTextBox { ToolTipText = pa.NullValuePrompt ?? tip };
+                var box = new WinForms.ToolStripTextBox { ToolTipText = pa.NullValuePrompt ?? tip, AutoSize = false, Width = 110 };
                 var go = new WinForms.ToolStripButton(CaptionOf(a)) { ToolTipText = tip };
                 Action run = () => Execute(a, () => pa.DoExecute(ConvertValue(box.Text, pa.ValueType)));
                 go.Click += (s, e) => run();
@@ -608,7 +646,8 @@ namespace DevExpress.ExpressApp.Win
         /// <summary>Runs an action as its button does: confirmation, execution, errors shown, views refreshed.</summary>
         public void Execute(ActionBase a, Action body)
         {
-            if (!a.Enabled || !SelectionAllows(a, View)) return;
+            WinPropertyEditor.PostAll(app);
+            if (!a.Enabled || !SelectionAllows(a, View) || CriteriaAllows(a, View) != true) return;
             if (!string.IsNullOrEmpty(a.ConfirmationMessage) && !app.IsUnattended &&
                 WinForms.MessageBox.Show(Owner, a.ConfirmationMessage, CaptionOf(a), WinForms.MessageBoxButtons.YesNo, WinForms.MessageBoxIcon.Question) != WinForms.DialogResult.Yes) return;
             try { body(); }
@@ -627,16 +666,22 @@ namespace DevExpress.ExpressApp.Win
             popup.ShowModal(args.View, frame, () => a.Accept(popup), a.DoCancel);
         }
 
-        /// <summary>New: the controller creates the object (its ObjectCreated handlers fill it); a list view's master collection gets it; its detail view opens.</summary>
+        /// <summary>
+        /// New: the controller creates the object (its ObjectCreated handlers fill it) in an object
+        /// space of its own for a root list, in the master's for a nested list; its detail view opens.
+        /// A nested list's master collection gets the object when its detail view is saved.
+        /// </summary>
         public void NewObject(NewObjectViewController controller)
         {
+            WinPropertyEditor.PostAll(app);
             var ov = View as ObjectView;
             if (ov == null || ov.ObjectTypeInfo == null) return;
-            var obj = controller.CreateObject(ov.ObjectTypeInfo.Type);
             var lv = View as ListView;
+            var os = View.IsRoot ? app.CreateObjectSpace() : View.ObjectSpace;
+            var obj = controller.CreateObject(ov.ObjectTypeInfo.Type, os);
             var member = lv == null ? null : lv.CollectionSource as MemberCollectionSource;
-            if (member != null) member.AddToMaster(obj);
-            var dv = app.CreateDetailView(View.ObjectSpace, obj, true);
+            var dv = app.CreateDetailView(os, WinWindow.DetailViewIdOf(app, lv, obj.GetType()), true, obj);
+            if (member != null) dv.LinkToMaster = () => member.AddToMaster(obj);
             app.ShowViewStrategy.ShowView(new ShowViewParameters { CreatedView = dv, TargetWindow = TargetWindow.Default }, new ShowViewSource(frame, null));
             WinWindow.RefreshAll(app);
         }
@@ -672,7 +717,8 @@ namespace DevExpress.ExpressApp.Win
         {
             try
             {
-                foreach (var pe in View is DetailView ? ((DetailView)View).Items.OfType<WinPropertyEditor>().ToList() : new List<WinPropertyEditor>()) pe.WriteValue();
+                WinPropertyEditor.PostAll(app);
+                if (View != null && View.LinkToMaster != null) { View.LinkToMaster(); View.LinkToMaster = null; }
                 if (View != null && View.ObjectSpace != null) View.ObjectSpace.CommitChanges();
                 WinWindow.RefreshAll(app);
                 return true;
@@ -861,12 +907,19 @@ namespace DevExpress.ExpressApp.Win.Editors
             };
             GridView = new DevExpress.XtraGrid.Views.Grid.GridView();
             var ti = ListView == null ? null : ListView.ObjectTypeInfo ?? XafTypesInfo.Instance.FindTypeInfo(ObjectType);
+            // a list whose model allows editing is edited in its cells (its rows often open no detail view)
+            var model = ListView == null ? null : ListView.Model as ModelView;
+            bool editable = model != null && model.AllowEdit;
+            grid.ReadOnly = !editable;
             int index = 0;
             foreach (var m in VisibleMembers(ti, true))
             {
                 if (HiddenMembers.Contains(m.Name)) continue;
                 var t = Nullable.GetUnderlyingType(m.MemberType) ?? m.MemberType;
-                WinForms.DataGridViewColumn col = t == typeof(bool) ? (WinForms.DataGridViewColumn)new WinForms.DataGridViewCheckBoxColumn() : new WinForms.DataGridViewTextBoxColumn();
+                WinForms.DataGridViewColumn col = t == typeof(bool) ? (WinForms.DataGridViewColumn)new WinForms.DataGridViewCheckBoxColumn()
+                    : editable && !m.IsReadOnly && typeof(DevExpress.Xpo.PersistentBase).IsAssignableFrom(t) ? LookupColumn(t)
+                    : new WinForms.DataGridViewTextBoxColumn();
+                col.ReadOnly = m.IsReadOnly;
                 col.Name = m.Name;
                 col.HeaderText = m.DisplayName ?? m.Name;
                 col.DataPropertyName = m.Name;
@@ -880,8 +933,21 @@ namespace DevExpress.ExpressApp.Win.Editors
             }
             grid.MainView = GridView;
             grid.DataError += (s, e) => { e.ThrowException = false; };
+            grid.CurrentCellDirtyStateChanged += (s, e) => { if (grid.IsCurrentCellDirty && !(grid.CurrentCell is WinForms.DataGridViewTextBoxCell)) grid.CommitEdit(WinForms.DataGridViewDataErrorContexts.Commit); };
+            grid.CellValueChanged += (s, e) =>
+            {
+                if (e.RowIndex < 0 || e.ColumnIndex < 0 || ListView == null || ListView.ObjectSpace == null) return;
+                var obj = grid.Rows[e.RowIndex].DataBoundItem;
+                if (obj == null) return;
+                ListView.ObjectSpace.SetModified(obj);
+                var xos = ListView.ObjectSpace as DevExpress.ExpressApp.Xpo.XPObjectSpace;
+                if (xos != null) xos.RaiseObjectChanged(obj, grid.Columns[e.ColumnIndex].DataPropertyName, null, grid.Rows[e.RowIndex].Cells[e.ColumnIndex].Value);
+            };
             grid.CellFormatting += (s, e) =>
             {
+                if (e.ColumnIndex >= 0 && grid.Columns[e.ColumnIndex] is WinForms.DataGridViewComboBoxColumn) return;
+                // an enum value that is not a member is shown as its number
+                if (e.Value is Enum && !Enum.IsDefined(e.Value.GetType(), e.Value)) { e.Value = Convert.ToInt64(e.Value).ToString(CultureInfo.CurrentCulture); e.FormattingApplied = true; return; }
                 if (e.Value == null || e.Value is string || e.Value.GetType().IsValueType) return;
                 e.Value = DisplayText.Of(e.Value);
                 e.FormattingApplied = true;
@@ -894,6 +960,36 @@ namespace DevExpress.ExpressApp.Win.Editors
         }
 
         void RaiseProcessSelectedItem() { if (ProcessSelectedItem != null) ProcessSelectedItem(this, EventArgs.Empty); }
+
+        /// <summary>An editable reference column: the objects of the class (and no object) to choose from.</summary>
+        WinForms.DataGridViewComboBoxColumn LookupColumn(Type t)
+        {
+            var col = new WinForms.DataGridViewComboBoxColumn { ValueMember = "Key", DisplayMember = "Value", DisplayStyle = WinForms.DataGridViewComboBoxDisplayStyle.ComboBox, FlatStyle = WinForms.FlatStyle.Flat };
+            var items = new List<KeyValuePair<object, string>>();
+            try
+            {
+                var os = ListView == null ? null : ListView.ObjectSpace;
+                if (os != null) foreach (var o in os.GetObjects(t)) items.Add(new KeyValuePair<object, string>(o, DisplayText.Of(o)));
+            }
+            catch { }
+            col.DataSource = items;
+            return col;
+        }
+
+        static readonly System.Runtime.CompilerServices.ConditionalWeakTable<object, object> begun = new System.Runtime.CompilerServices.ConditionalWeakTable<object, object>();
+        /// <summary>A new row is edited as the grid edits it: BeginEdit once for each new object (the lines number themselves there).</summary>
+        void BeginEditNew(object o)
+        {
+            var ed = o as IEditableObject;
+            var os = ListView == null ? null : ListView.ObjectSpace;
+            object mark;
+            if (ed == null || os == null || begun.TryGetValue(o, out mark)) return;
+            bool isNew = false;
+            try { isNew = os.IsNewObject(o); } catch { }
+            if (!isNew) return;
+            begun.Add(o, o);
+            ed.BeginEdit();
+        }
 
         /// <summary>The objects of the view: the collection source's criteria through its object space.</summary>
         public virtual IList LoadObjects()
@@ -932,7 +1028,7 @@ namespace DevExpress.ExpressApp.Win.Editors
             {
                 var type = ObjectType ?? typeof(object);
                 var list = (IList)Activator.CreateInstance(typeof(BindingList<>).MakeGenericType(type));
-                foreach (var o in LoadObjects()) if (o != null && type.IsInstanceOfType(o)) list.Add(o);
+                foreach (var o in LoadObjects()) if (o != null && type.IsInstanceOfType(o)) { BeginEditNew(o); list.Add(o); }
                 grid.DataSource = list;
                 try { grid.AutoResizeColumns(WinForms.DataGridViewAutoSizeColumnsMode.AllCells); } catch (Exception) { }
                 foreach (WinForms.DataGridViewColumn c in grid.Columns) if (c.Width < 80) c.Width = 80;
@@ -993,9 +1089,44 @@ namespace DevExpress.ExpressApp.Win.Editors
             c.Enabled = AllowEdit;
             Control = c;
             ReadValue();
+            // a choice is written at once; typed text when the editor is left, or before a button runs (PostPending)
             if (immediate) c.EditValueChanged += (s, e) => { if (!reading) WriteValue(); };
-            else c.Leave += (s, e) => WriteValue();
+            else { c.EditValueChanged += (s, e) => { if (!reading) pending = true; }; c.Leave += (s, e) => PostPending(); }
             RaiseControlCreated();
+        }
+
+        /// <summary>
+        /// The objects a lookup offers: the collection its DataSourceProperty names (the class's
+        /// objects when that is empty), else the class's objects that meet its DataSourceCriteria
+        /// ('@This.Member' is the current object's member).
+        /// </summary>
+        IEnumerable LookupObjects()
+        {
+            if (objectSpace == null) return null;
+            var dsp = MemberInfo.FindAttribute<DataSourcePropertyAttribute>();
+            if (dsp != null && !string.IsNullOrEmpty(dsp.DataSourceProperty))
+            {
+                object list = null;
+                var owner = XafTypesInfo.Instance.FindTypeInfo(CurrentObject.GetType()).FindMember(dsp.DataSourceProperty);
+                try { list = owner == null ? null : owner.GetValue(CurrentObject); } catch { }
+                var e = list as IEnumerable;
+                if (e != null && e.Cast<object>().Any()) return e;
+            }
+            var dsc = MemberInfo.FindAttribute<DataSourceCriteriaAttribute>();
+            if (dsc != null && !string.IsNullOrEmpty(dsc.Criteria))
+            {
+                var values = new List<object>();
+                var text = System.Text.RegularExpressions.Regex.Replace(dsc.Criteria, @"'@This\.([\w.]+)'", m =>
+                {
+                    var member = XafTypesInfo.Instance.FindTypeInfo(CurrentObject.GetType()).FindMember(m.Groups[1].Value);
+                    object v = null;
+                    try { v = member == null ? null : member.GetValue(CurrentObject); } catch { }
+                    values.Add(v);
+                    return "?";
+                });
+                return objectSpace.GetObjects(ValueType, DevExpress.Data.Filtering.CriteriaOperator.Parse(text, values.ToArray()));
+            }
+            return objectSpace.GetObjects(ValueType);
         }
 
         public override void ReadValue()
@@ -1011,9 +1142,9 @@ namespace DevExpress.ExpressApp.Win.Editors
                 var lookup = c as LookupEdit;
                 if (lookup != null)
                 {
-                    IList objects = null;
-                    try { objects = objectSpace == null ? null : objectSpace.GetObjects(ValueType); } catch { }
-                    var items = objects == null ? new List<object>() : objects.Cast<object>().ToList();
+                    IEnumerable objects = null;
+                    try { objects = LookupObjects(); } catch { }
+                    var items = objects == null ? new List<object>() : objects.Cast<object>().Where(o => o != null && ValueType.IsInstanceOfType(o)).ToList();
                     if (v != null && !items.Contains(v)) items.Add(v);
                     lookup.SetItems(items);
                 }
@@ -1022,8 +1153,22 @@ namespace DevExpress.ExpressApp.Win.Editors
             finally { reading = false; }
         }
 
+        bool pending;
+        /// <summary>Writes the value the user typed and has not yet left.</summary>
+        public void PostPending() { if (pending) WriteValue(); }
+        /// <summary>Writes the typed values of every open detail view (before a button of any tool bar runs).</summary>
+        internal static void PostAll(WinApplication app)
+        {
+            foreach (var w in app.Windows)
+            {
+                var dv = w.View as DetailView;
+                if (dv != null) foreach (var pe in dv.Items.OfType<WinPropertyEditor>().ToList()) WinWindow.Guard(app, pe.PostPending);
+            }
+        }
+
         public override void WriteValue()
         {
+            pending = false;
             var c = Editor;
             if (reading || c == null || CurrentObject == null || !AllowEdit || MemberInfo.IsReadOnly) return;
             object v = c.EditValue;
@@ -1047,7 +1192,11 @@ namespace DevExpress.ExpressApp.Win.Editors
                 if (xos != null) xos.RaiseObjectChanged(CurrentObject, PropertyName, old, v);
             }
             if (View is DetailView)
+            {
                 foreach (var pe in ((DetailView)View).Items.OfType<WinPropertyEditor>()) if (pe != this) pe.ReadValue();
+                // the master's code may have replaced or filtered a collection the view shows
+                foreach (var ne in ((DetailView)View).Items.OfType<NestedListPropertyEditor>()) ne.Refresh();
+            }
         }
     }
 
@@ -1082,7 +1231,10 @@ namespace DevExpress.ExpressApp.Win.Editors
         {
             CurrentObject = masterObject;
             var source = new MemberCollectionSource(objectSpace, MemberInfo.ListElementType, masterObject, MemberInfo);
-            ListView = app.CreateListView(ObjectType.Name + "_" + PropertyName + "_ListView", source, false);
+            string id = null;
+            var masterModel = View == null ? null : ((ObjectView)View).Model as ModelView;
+            if (masterModel == null || !masterModel.NestedListViews.TryGetValue(PropertyName, out id)) id = app.FindNestedListViewId(ObjectType, PropertyName);
+            ListView = app.CreateListView(id, source, false);
             if (ListView.ObjectTypeInfo == null) ListView.ObjectTypeInfo = source.ObjectTypeInfo;
             var hidden = new GridListEditor(ListView);
             foreach (var m in GridListEditor.VisibleMembers(source.ObjectTypeInfo, true))
@@ -1092,7 +1244,7 @@ namespace DevExpress.ExpressApp.Win.Editors
             frame.RegisterControllers(app.CreateControllers(false).Where(c => !(c is ShowNavigationItemController)));
             Frame = frame;
             var panel = new WinForms.Panel { Height = 220 };
-            var strip = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden };
+            var strip = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden, LayoutStyle = WinForms.ToolStripLayoutStyle.Flow };
             WinWindow.SafeSetView(app, frame, ListView, parentFrame);
             WinWindow.ActivateWindowControllers(frame, false);
             WinWindow.CreateViewControls(app, frame, ListView);
@@ -1243,6 +1395,9 @@ namespace DevExpress.ExpressApp.Win.Editors
                 else input.Checked = false;
             });
             input.ValueChanged += (s, e) => link.InputChanged();
+            // ticking the box stores the date it shows
+            input.MouseUp += (s, e) => link.InputChanged();
+            input.KeyUp += (s, e) => link.InputChanged();
         }
         protected override void OnEditValueChanged() { base.OnEditValueChanged(); if (link != null) link.ValueChanged(EditValue); }
     }
@@ -1255,7 +1410,7 @@ namespace DevExpress.ExpressApp.Win.Editors
         public EnumEdit()
         {
             link = new InputLink(this, input, () => input.SelectedItem, v => input.SelectedItem = v);
-            input.SelectionChangeCommitted += (s, e) => link.InputChanged();
+            input.SelectedIndexChanged += (s, e) => link.InputChanged();   // a choice made with the keyboard too
         }
         public void SetItems(IEnumerable<object> items)
         {
@@ -1276,17 +1431,23 @@ namespace DevExpress.ExpressApp.Win.Editors
         public LookupEdit()
         {
             link = new InputLink(this, input, () => input.SelectedItem == Empty ? null : input.SelectedItem, v => input.SelectedItem = v ?? Empty);
-            input.SelectionChangeCommitted += (s, e) => link.InputChanged();
+            input.SelectedIndexChanged += (s, e) => { if (!filling) link.InputChanged(); };   // a choice made with the keyboard too
             input.FormattingEnabled = true;
             input.Format += (s, e) => { e.Value = e.ListItem == Empty ? "" : DisplayText.Of(e.ListItem); };
         }
         /// <summary>The objects offered.</summary>
+        bool filling;
         public void SetItems(IEnumerable<object> items)
         {
-            input.Items.Clear();
-            input.Items.Add(Empty);
-            foreach (var i in items) input.Items.Add(i);
-            input.SelectedItem = EditValue ?? Empty;
+            filling = true;
+            try
+            {
+                input.Items.Clear();
+                input.Items.Add(Empty);
+                foreach (var i in items) input.Items.Add(i);
+                input.SelectedItem = EditValue ?? Empty;
+            }
+            finally { filling = false; }
         }
         public IList Items { get { return input.Items.Cast<object>().Where(i => i != Empty).ToList(); } }
         protected override void OnEditValueChanged() { base.OnEditValueChanged(); if (link != null) link.ValueChanged(EditValue); }
