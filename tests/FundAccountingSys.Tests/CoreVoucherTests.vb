@@ -1,0 +1,314 @@
+Imports DevExpress.Data.Filtering
+Imports DevExpress.ExpressApp
+Imports DevExpress.ExpressApp.Actions
+Imports DevExpress.ExpressApp.Win
+Imports DevExpress.Xpo
+Imports DevExpress.Xpo.DB
+Imports Xunit
+
+''' <summary>
+''' The accounting vouchers' workflow (ctrDocStatus and the posting controllers, as the main window
+''' runs them) and the procedures they call, on the catalog of the started program.
+''' </summary>
+Public Class CoreVoucherTests
+    Implements IClassFixture(Of MainWindowFixture)
+    Private ReadOnly fixture As MainWindowFixture
+    Private ReadOnly uow As UnitOfWork
+    Private ReadOnly cash, payables, revenue, expenses As tblAccount
+    Private ReadOnly fund As tblFund
+    Private ReadOnly supplier As tblSupplier
+
+    Public Sub New(ByVal fixture As MainWindowFixture)
+        Me.fixture = fixture
+        uow = New UnitOfWork(XpoDefault.GetDataLayer(UpdaterConnectionString.ConnectionStr, AutoCreateOption.None))
+        cash = Account(1001) : payables = Account(2001) : revenue = Account(4001) : expenses = Account(5001)
+        fund = If(uow.FindObject(Of tblFund)(CriteriaOperator.Parse("SerialNo = 1")), New tblFund(uow) With {.SerialNo = 1, .NativeName = "Fund"})
+        supplier = If(uow.FindObject(Of tblSupplier)(CriteriaOperator.Parse("NativeName = 'Supplier'")), New tblSupplier(uow) With {.NativeName = "Supplier", .tblFund = fund})
+        supplier.tblAccount = payables
+        uow.CommitChanges()
+    End Sub
+
+    Private Function Account(ByVal no As Integer) As tblAccount
+        Return If(uow.FindObject(Of tblAccount)(CriteriaOperator.Parse("SerialNo = ?", no)), New tblAccount(uow) With {.SerialNo = no, .NativeName = "Account " & no})
+    End Function
+
+    ''' <summary>One workflow step as ctrDocStatus takes it: the voucher committed, then PostGLDocs by its kind.</summary>
+    Private Sub Post(ByVal voucher As DevExpress.Persistent.BaseImpl.BaseObject, ByVal kind As String)
+        uow.CommitChanges()
+        uow.ExecuteSproc("PostGLDocs", New OperandValue(voucher.Oid), New OperandValue(kind))
+        uow.Reload(voucher)
+    End Sub
+
+    Private Function Ledger(ByVal voucherName As String, ByVal serial As Long) As List(Of tblDataBaseDetail)
+        Dim rows As New XPCollection(Of tblDataBaseDetail)(New UnitOfWork(uow.DataLayer), CriteriaOperator.Parse("VoucherName = ? And SerialNo = ?", voucherName, serial))
+        Return rows.Cast(Of tblDataBaseDetail)().OrderBy(Function(r) r.TransactionType).ToList()
+    End Function
+
+    ''' <summary>The detail view window of a saved object, opened from its list as a double click does.</summary>
+    Private Function Open(ByVal type As Type, ByVal key As Guid) As WinWindow
+        Dim lv As ListView = fixture.ShowList(type)
+        lv.SetSelection(New ArrayList From {lv.ObjectSpace.GetObjectByKey(type, key)})
+        CType(fixture.App.MainWindow, WinWindow).ProcessCurrentObject(lv)
+        Return fixture.App.Windows.Last()
+    End Function
+
+    ''' <summary>Runs a tool bar action of the window as its button does, once the action is offered there.</summary>
+    Private Shared Sub Run(ByVal window As WinWindow, ByVal id As String)
+        Dim action As SimpleAction = CType(window.VisibleActions().Single(Function(a) a.Id = id), SimpleAction)
+        Assert.True(action.Available, id & " is not offered")
+        window.Execute(action, AddressOf action.DoExecute)
+    End Sub
+
+    <Fact>
+    Public Sub APaymentOfAPostedObligationGoesThroughItsFiveStagesToItsNumberAndLedgerRows()
+        Dim obligation As New tblObligationsH(uow) With {.tblSupplier = supplier, .tblAccount = payables, .tblFund = fund, .Description = "Stationery"}
+        Dim line As New tblObligationsD(uow) With {.tblObligationsH = obligation, .tblAccount = expenses, .tblFund = fund}
+        line.DrAmount = 40
+        Post(obligation, "Obligation")
+        Post(obligation, "Obligation")
+        Dim owed As tblDataBaseDetail = Ledger("Obligation", obligation.SerialNo).Single(Function(r) r.TransactionType = "C"c)
+
+        Dim window As WinWindow = fixture.NewFromList(GetType(tblPaymentH))
+        Dim os As IObjectSpace = window.View.ObjectSpace
+        Dim payment As tblPaymentH = CType(window.View.CurrentObject, tblPaymentH)
+        payment.tblSupplier = os.GetObject(supplier)
+        payment.tblAccount = os.GetObject(payables)
+        payment.tblFund = os.GetObject(fund)
+        payment.tblDataBaseDetails.Add(os.GetObject(owed))
+        ' the payment's total follows its linked rows when they are read again (the list shows them)
+        Assert.Single(payment.tblDataBaseDetails)
+        Assert.Equal(40.0, payment.PaidInvoiceTotal)
+        Dim paid As tblPaymentD = os.CreateObject(Of tblPaymentD)()
+        paid.tblPaymentH = payment
+        paid.tblPaymentMethod = os.FindObject(Of tblPaymentMethod)(CriteriaOperator.Parse("SerialNo = 0"))
+        paid.tblAccount = os.GetObject(cash)
+        paid.tblAccountRef = os.GetObject(CType(fund, BasicDefinitionObject))
+        paid.tblFund = os.GetObject(fund)
+        paid.CrAmount = 40
+        Assert.True(window.Save())
+        Dim key As Guid = payment.Oid
+        window.Form.Close()
+
+        ' each stage is offered to its role once the voucher is opened at the status before it; at
+        ' status 1 (Transmit has no payment branch) the director's Update Status moves it on
+        For Each stage As String In {"saUpdateStatusAudit", "saUpdateStatus", "saUpdateStatusTransmitPayment", "saUpdateStatusAcceptPayment", "saUpdateStatusApprove"}
+            For Each role As ExtendedSecurityRole In CType(SecuritySystem.CurrentUser, DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser).Roles
+                If stage = "saUpdateStatus" Then
+                    role.IsDirector = True
+                Else
+                    role.IsAuditor = True : role.IsPaymentTransmitter = True : role.IsPaymentAccepter = True : role.IsApprover = True
+                End If
+            Next
+            window = Open(GetType(tblPaymentH), key)
+            Run(window, stage)
+            window.Form.Close()
+        Next
+
+        Dim check As New UnitOfWork(uow.DataLayer)
+        Dim posted As tblPaymentH = check.GetObjectByKey(Of tblPaymentH)(key)
+        Assert.Equal(5L, posted.tblConfPaymentStatus.SerialNo)
+        Assert.True(posted.SerialNo > 0)
+        Assert.Equal(5, posted.tblPaymentDocStatuses.Count)
+        Dim rows As List(Of tblDataBaseDetail) = Ledger("Payment", posted.SerialNo)
+        Assert.Equal({"C"c, "D"c}, rows.Select(Function(r) r.TransactionType).ToArray())
+        Assert.Equal(cash.Oid, rows(0).AccountID.Oid)
+        Assert.Equal(supplier.Oid, rows(1).SupplierID.Oid)
+        Assert.All(rows, Sub(r) Assert.Equal(40.0, r.localAmount))
+    End Sub
+
+    <Fact>
+    Public Sub EveryKindOfVoucherIsNumberedAtItsPostingStageAndPostedBalancedUnderItsName()
+        Dim currency As tblCurrency = uow.FindObject(Of tblCurrency)(CriteriaOperator.Parse("isDefault = True"))
+        Dim vouchers As New List(Of Tuple(Of DevExpress.Persistent.BaseImpl.BaseObject, String, String, Double))
+        Dim jv As New tblJournalVoucherH(uow) With {.Description = "Accrual"}
+        For Each side In {tblJournalVoucherD.TransType.Debit, tblJournalVoucherD.TransType.Credit}
+            Dim l As New tblJournalVoucherD(uow) With {.tblJournalVoucherH = jv, .tblAccount = If(side = tblJournalVoucherD.TransType.Debit, expenses, cash), .tblFund = fund, .tblCurrency = currency, .CurrencyRate = 1, .transactionType = side}
+            l.Amount = 100
+        Next
+        vouchers.Add(Tuple.Create(Of DevExpress.Persistent.BaseImpl.BaseObject, String, String, Double)(jv, "Journal", "Journal Voucher", 100))
+        Dim receipt As New tblReceiptH(uow) With {.tblSupplier = supplier, .tblAccount = payables, .tblFund = fund}
+        Dim r As New tblReceiptD(uow) With {.tblReceiptH = receipt, .tblAccount = cash, .tblFund = fund, .tblCurrency = currency, .CurrencyRate = 1, .DrAmount = 25, .localDrAmount = 25}
+        vouchers.Add(Tuple.Create(Of DevExpress.Persistent.BaseImpl.BaseObject, String, String, Double)(receipt, "Receipt", "Receipt", 25))
+        Dim sale As New tblSalesInvoiceH(uow) With {.tblSupplier = supplier, .tblAccount = payables, .tblFund = fund}
+        Dim s As New tblSalesInvoiceD(uow) With {.tblSalesInvoiceH = sale, .tblAccount = revenue, .tblFund = fund, .CrAmount = 60, .LocalCrAmount = 60}
+        vouchers.Add(Tuple.Create(Of DevExpress.Persistent.BaseImpl.BaseObject, String, String, Double)(sale, "SalesInvoice", "SalesInvoice", 60))
+        Dim debit As New tblDebtNoteH(uow) With {.tblSupplier = supplier, .tblAccount = payables, .tblFund = fund}
+        Dim dn As New tblDebtNoteD(uow) With {.tblDebtNoteH = debit, .tblAccount = revenue, .tblFund = fund, .CrAmount = 7, .LocalCrAmount = 7}
+        vouchers.Add(Tuple.Create(Of DevExpress.Persistent.BaseImpl.BaseObject, String, String, Double)(debit, "DebitNote", "DebeitNote", 7))
+        Dim credit As New tblCreditNoteH(uow) With {.tblSupplier = supplier, .tblAccount = payables, .tblFund = fund}
+        Dim cn As New tblCreditNoteD(uow) With {.tblCreditNoteH = credit, .tblAccount = expenses, .tblFund = fund, .DrAmount = 8, .LocalDrAmount = 8}
+        vouchers.Add(Tuple.Create(Of DevExpress.Persistent.BaseImpl.BaseObject, String, String, Double)(credit, "CreditNote", "Credit", 8))
+        ' a bank voucher's lines take the side opposite to its transaction type (a credit to the bank here)
+        Dim bank As New tblBankVoucherH(uow) With {.tblAccount = cash, .tblFund = fund, .tblCurrency = currency, .CurrencyRate = 1,
+            .TransactionType = New TransactionType(uow) With {.NativeName = "Bank payment", .transactionType = TransactionType.TransType.Credit}}
+        Dim b As New tblBankVoucherD(uow) With {.tblBankVoucherH = bank, .tblAccount = expenses, .tblFund = fund, .tblCurrency = currency, .CurrencyRate = 1, .Amount = 9}
+        vouchers.Add(Tuple.Create(Of DevExpress.Persistent.BaseImpl.BaseObject, String, String, Double)(bank, "BankVoucher", "Bank Voucher", 9))
+        Dim complexReceipt As New tblComplexReceiptH(uow)
+        Dim cr1 As New tblComplexReceiptD(uow) With {.Debit_tblComplexReceiptH = complexReceipt, .tblAccount = cash, .tblFund = fund, .tblCurrency = currency, .CurrencyRate = 1, .Amount = 11, .LocalAmount = 11}
+        Dim cr2 As New tblComplexReceiptD(uow) With {.Credit_tblComplexReceiptH = complexReceipt, .tblAccount = revenue, .tblFund = fund, .tblCurrency = currency, .CurrencyRate = 1, .Amount = 11, .LocalAmount = 11}
+        vouchers.Add(Tuple.Create(Of DevExpress.Persistent.BaseImpl.BaseObject, String, String, Double)(complexReceipt, "ComplexReceipt", "ComplexReceipt", 11))
+        Dim complexPayment As New tblComplexPaymentH(uow)
+        Dim cp1 As New tblComplexPaymentD(uow) With {.Debit_tblComplexPaymentH = complexPayment, .tblAccount = payables, .tblSupplier = supplier, .tblFund = fund, .tblCurrency = currency, .CurrencyRate = 1, .Amount = 12, .LocalAmount = 12}
+        Dim cp2 As New tblComplexPaymentD(uow) With {.Credit_tblComplexPaymentH = complexPayment, .tblAccount = cash, .tblFund = fund, .tblCurrency = currency, .CurrencyRate = 1, .Amount = 12, .LocalAmount = 12}
+        vouchers.Add(Tuple.Create(Of DevExpress.Persistent.BaseImpl.BaseObject, String, String, Double)(complexPayment, "ComplexPayment", "ComplexPayment", 12))
+
+        For Each v In vouchers
+            Dim draft As Long = CLng(v.Item1.GetMemberValue("SerialNo"))
+            Post(v.Item1, v.Item2)
+            Assert.True(CLng(v.Item1.GetMemberValue("SerialNo")) < 0, v.Item2 & " is numbered before its posting stage")
+            Post(v.Item1, v.Item2)
+            Dim serial As Long = CLng(v.Item1.GetMemberValue("SerialNo"))
+            Assert.True(serial > 0, v.Item2 & " is not numbered")
+            Assert.Equal(draft, CLng(v.Item1.GetMemberValue("PreviousSerialNo")))
+            ' a posted voucher goes no further
+            Post(v.Item1, v.Item2)
+            Assert.Equal(serial, CLng(v.Item1.GetMemberValue("SerialNo")))
+            Dim rows As List(Of tblDataBaseDetail) = Ledger(v.Item3, serial)
+            Assert.Equal({"C"c, "D"c}, rows.Select(Function(x) x.TransactionType).ToArray())
+            Assert.All(rows, Sub(x) Assert.Equal(v.Item4, x.localAmount))
+        Next
+        ' numbers follow on within a kind: the payment test's obligation or this journal voucher came first
+        Dim second As New tblJournalVoucherH(uow) With {.Description = "Second"}
+        Post(second, "Journal") : Post(second, "Journal")
+        Assert.Equal(jv.SerialNo + 1, second.SerialNo)
+    End Sub
+
+    <Fact>
+    Public Sub AnAllocationJournalIsSplitByItsSetupIntoADraftObligationVoucher()
+        Dim setup As New AllocationJournalSetUp(uow) With {.NativeName = "Overheads", .AccountC = payables, .AccountRef = supplier, .Fund = fund}
+        Dim staff As New AllocationJournalExpensesDebit(uow) With {.AllocationJournalSetUp = setup, .SerialNo = 1, .Account = expenses, .Fund = fund, .AllocationPrecentage = 60}
+        Dim works As New AllocationJournalProjectDebit(uow) With {.AllocationJournalSetUp = setup, .SerialNo = 1, .Account = expenses, .Fund = fund, .AllocationPrecentage = 40}
+        Dim journal As New AllocationJournal(uow) With {.AllocationSetup = setup, .Amount = 1000, .Description = "March overheads"}
+        uow.CommitChanges()
+
+        Dim window As WinWindow = Open(GetType(AllocationJournal), journal.Oid)
+        Run(window, "CalculateAllocation")
+        Run(window, "CreateObligationVoucher")
+        window.Form.Close()
+
+        Dim check As New UnitOfWork(uow.DataLayer)
+        Dim obligation As tblObligationsH = check.GetObjectByKey(Of AllocationJournal)(journal.Oid).ObligationVOucher
+        Assert.True(obligation.SerialNo < 0)
+        Assert.Equal(0L, obligation.tblConfObligationStatus.SerialNo)
+        Assert.Equal(supplier.Oid, obligation.tblSupplier.Oid)
+        Assert.Equal(payables.Oid, obligation.tblAccount.Oid)
+        Assert.Equal({400.0, 600.0}, obligation.tblObligationsDs.Cast(Of tblObligationsD)().Select(Function(l) l.DrAmount).OrderBy(Function(a) a).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub APostedVoucherCanBeAskedToBeInvertedOnce()
+        Dim jv As New tblJournalVoucherH(uow) With {.Description = "To invert"}
+        Post(jv, "Journal") : Post(jv, "Journal")
+        Dim window As WinWindow = Open(GetType(tblJournalVoucherH), jv.Oid)
+        Run(window, "Invert Voucher")
+        window.Form.Close()
+        Assert.True(New UnitOfWork(uow.DataLayer).GetObjectByKey(Of tblJournalVoucherH)(jv.Oid).UnderInvert)
+    End Sub
+
+    <Fact>
+    Public Sub APostedClaimBillsItsMunicipalityForItsTransportVouchers()
+        Dim settings As TransportVoucherSettings = If(uow.FindObject(Of TransportVoucherSettings)(Nothing), New TransportVoucherSettings(uow))
+        settings.SalesInvoiceAccount = revenue
+        Dim claim As New Claim(uow) With {.Municipality = supplier}
+        For Each amount In {35.0, 70.0}
+            Dim voucher As New TransportVoucherH(uow) With {.Municipality = supplier, .Claim = claim}
+            Dim line As New TransportVoucherD(uow) With {.TransportVoucherH = voucher, .Quantity = 5}
+            line.Amount = amount
+        Next
+        uow.CommitChanges()
+
+        Dim window As WinWindow = Open(GetType(Claim), claim.Oid)
+        Run(window, "PostClaim")
+        window.Form.Close()
+
+        Dim check As New UnitOfWork(uow.DataLayer)
+        Assert.Equal(1L, check.GetObjectByKey(Of Claim)(claim.Oid).ClaimConfStatus.SerialNo)
+        Dim rows As List(Of tblDataBaseDetail) = Ledger("Claim", claim.SerialNo)
+        Assert.Equal(revenue.Oid, rows(0).AccountID.Oid)
+        Assert.Equal(supplier.Oid, rows(1).SupplierID.Oid)
+        Assert.All(rows, Sub(x) Assert.Equal(105.0, x.Amount))
+    End Sub
+
+    ''' <summary>The procedures behind the fuel and transport actions (which end in a message box), called with the arguments those actions pass.</summary>
+    <Fact>
+    Public Sub FuelAndTransportVouchersBecomeObligationsAndSalesInvoicesOnce()
+        Dim settings As TransportVoucherSettings = If(uow.FindObject(Of TransportVoucherSettings)(Nothing), New TransportVoucherSettings(uow))
+        settings.SupplierToObligate = supplier
+        settings.SalesInvoiceAccount = revenue
+        Dim car As New tblAsset(uow) With {.AssetNativeName = "Truck"}
+        Dim diesel As New FuleType(uow) With {.NativeName = "Diesel", .Account = expenses}
+        Dim fuel As New FuelConsumption(uow) With {.Car = car}
+        For Each amount In {10.0, 20.0}
+            Dim l As New FuelConsumptionD(uow) With {.FuelConsumption = fuel, .Supplier = supplier, .FuleType = diesel}
+            l.Amount = amount
+        Next
+        Dim landfill As New tblSector(uow) With {.NativeName = "Landfill", .tblAccount = expenses}
+        Dim municipality As New tblSupplier(uow) With {.NativeName = "Municipality", .tblAccount = payables, .tblFund = fund}
+        For Each amount In {35.0, 70.0}
+            Dim voucher As New TransportVoucherH(uow) With {.Car = car, .Municipality = municipality}
+            Dim line As New TransportVoucherD(uow) With {.TransportVoucherH = voucher, .LandFill = landfill, .Quantity = 5}
+            line.Amount = amount
+        Next
+        uow.CommitChanges()
+
+        ' Create Obligation Fule Consumption: one obligation for the fuel supplier, the voucher posted
+        Dim made = uow.ExecuteSproc("PostFuelConsumption_CreateObligationVouchers", New OperandValue() {0, New OperandValue(fuel.SerialNo), New OperandValue(Date.Now)})
+        Assert.Equal("1", made.ResultSet(0).Rows(0).Values(0).ToString())
+        uow.Reload(fuel)
+        Assert.True(fuel.SerialNo > 0)
+        Assert.Equal(30.0, fuel.Obligations.Cast(Of tblObligationsH)().Single().tblObligationsDs.Cast(Of tblObligationsD)().Sum(Function(l) l.DrAmount))
+
+        ' Create Obligation Vouchers from the list (mode 1, up to a date), then Create Sales Invoices
+        made = uow.ExecuteSproc("PostTransportDocs_CreateObligationVouchers", New OperandValue() {1, 0, Date.Today})
+        Assert.Equal("2", made.ResultSet(0).Rows(0).Values(0).ToString())
+        made = uow.ExecuteSproc("PostTransportDocs", New OperandValue() {Date.Today})
+        Assert.Equal("1", made.ResultSet(0).Rows(0).Values(0).ToString())
+        Dim check As New UnitOfWork(uow.DataLayer)
+        Dim vouchers = New XPCollection(Of TransportVoucherH)(check, CriteriaOperator.Parse("Municipality = ?", municipality.Oid)).Cast(Of TransportVoucherH)().ToList()
+        Assert.All(vouchers, Sub(v) Assert.True(v.ObligationPosted AndAlso v.SalesInvoicePosted AndAlso v.SerialNo > 0))
+        Assert.Equal(105.0, vouchers(0).SalesInvoice.tblSalesInvoiceDs.Cast(Of tblSalesInvoiceD)().Sum(Function(l) l.CrAmount))
+        ' nothing is left to post a second time
+        Assert.Equal("-1", uow.ExecuteSproc("PostTransportDocs_CreateObligationVouchers", New OperandValue() {1, 0, Date.Today}).ResultSet(0).Rows(0).Values(0).ToString())
+        Assert.Equal("0", uow.ExecuteSproc("PostTransportDocs", New OperandValue() {Date.Today}).ResultSet(0).Rows(0).Values(0).ToString())
+    End Sub
+
+    ''' <summary>The balance reports' procedures, called as their TableAdapters call them, into the reports' DataSet tables.</summary>
+    <Fact>
+    Public Sub TheBalanceReportsReadThePostedLedger()
+        Dim office As tblAccount = Account(5002)
+        Dim client As New tblSupplier(uow) With {.NativeName = "Client", .tblAccount = payables, .tblFund = fund}
+        Dim sale As New tblSalesInvoiceH(uow) With {.tblSupplier = client, .tblAccount = payables, .tblFund = fund}
+        Dim s As New tblSalesInvoiceD(uow) With {.tblSalesInvoiceH = sale, .tblAccount = revenue, .tblFund = fund, .CrAmount = 90, .LocalCrAmount = 90}
+        Dim jv As New tblJournalVoucherH(uow) With {.Description = "Rent"}
+        For Each side In {tblJournalVoucherD.TransType.Debit, tblJournalVoucherD.TransType.Credit}
+            Dim l As New tblJournalVoucherD(uow) With {.tblJournalVoucherH = jv, .tblAccount = If(side = tblJournalVoucherD.TransType.Debit, office, cash), .tblFund = fund,
+                .tblCurrency = uow.FindObject(Of tblCurrency)(CriteriaOperator.Parse("isDefault = True")), .CurrencyRate = 1, .transactionType = side}
+            l.Amount = 15
+        Next
+        Post(sale, "SalesInvoice") : Post(sale, "SalesInvoice")
+        Post(jv, "Journal") : Post(jv, "Journal")
+
+        Using connection As New System.Data.SqlClient.SqlConnection(UpdaterConnectionString.ConnectionStr)
+            Dim balances As New AccountBalanceDS.SP_AccountBalance_ReportDataTable()
+            Fill(connection, "dbo.SP_AccountBalance_Report", balances, "@To", Date.Today.AddDays(1), "@Account", office.SerialNo,
+                 "@AccountTypeFrom", 0, "@AccountTypeTo", 0, "@AccountclassificationFrom", 0, "@AccountclassificationTo", 0, "@AccountGroupFrom", 0, "@AccountGroupTo", 0,
+                 "@FundFrom", 0, "@FundTo", 0, "@ActivityFrom", 0, "@ActivityTo", 0, "@CostCenterFrom", 0, "@CostCenterTo", 0, "@ProjectFrom", 0, "@ProjectTo", 0,
+                 "@SectorFrom", 0, "@SectorTo", 0, "@FundSourceFrom", 0, "@FundSourceTo", 0, "@ShowAllAccounts", False, "@ShowZeroBalance", True, "@ShowLocalAmounts", True)
+            Assert.Equal(15D, balances.Single().Amount)
+            Dim suppliers As New DataSet_DBDetail.SP_SupplierBalance_Report_OnPeriodDataTable()
+            Fill(connection, "dbo.SP_SupplierBalance_Report_OnPeriod", suppliers, "@From", Date.Today, "@To", Date.Today.AddDays(1), "@BalanceType", 1, "@Account", 0,
+                 "@FromFund", 0, "@ToFund", 0, "@SupplierCategory", 0, "@SupplierType", 0, "@ShowAllAccounts", True, "@ShowAllFunds", True, "@ShowZeroBalance", False,
+                 "@ShowLocalAmounts", True, "@currency", 0, "@SupplierNo", client.SerialNo, "@CurrentPeriod", CLng(Date.Today.Year))
+            Assert.Equal(90D, suppliers.Single().NetAmount)
+            Assert.Equal(0D, suppliers.Single().PrevAmount)
+        End Using
+    End Sub
+
+    Private Shared Sub Fill(ByVal connection As System.Data.SqlClient.SqlConnection, ByVal procedure As String, ByVal table As System.Data.DataTable, ParamArray namesAndValues() As Object)
+        Dim command As New System.Data.SqlClient.SqlCommand(procedure, connection) With {.CommandType = System.Data.CommandType.StoredProcedure}
+        For i As Integer = 0 To namesAndValues.Length - 1 Step 2
+            command.Parameters.AddWithValue(CStr(namesAndValues(i)), namesAndValues(i + 1))
+        Next
+        Call New System.Data.SqlClient.SqlDataAdapter(command).Fill(table)
+    End Sub
+End Class
