@@ -114,6 +114,17 @@ Partial Public Class ShowDetailViewFromList_ViewController
         End If
     End Sub
     ''' <summary>
+    ''' The frame keeps its controllers from view to view, so the handler leaves with the view that
+    ''' attached it; the next list opens its rows again.
+    ''' </summary>
+    Protected Overrides Sub OnDeactivated()
+        Dim processCurrentObjectController As ListViewProcessCurrentObjectController = Frame.GetController(Of ListViewProcessCurrentObjectController)()
+        If processCurrentObjectController IsNot Nothing Then
+            RemoveHandler processCurrentObjectController.CustomProcessSelectedItem, AddressOf processCurrentObjectController_CustomProcessSelectedItem
+        End If
+        MyBase.OnDeactivated()
+    End Sub
+    ''' <summary>
     ''' Replaces the default processing of a selected list row, such as a double-click or Enter.
     ''' </summary>
     Private Sub processCurrentObjectController_CustomProcessSelectedItem(sender As Object, e As CustomProcessListViewSelectedItemEventArgs)
