@@ -87,7 +87,24 @@ Public NotInheritable Class FundAccountingSysModule
 
     Public Overrides Function GetModuleUpdaters(ByVal objectSpace As IObjectSpace, ByVal versionFromDB As Version) As IEnumerable(Of DevExpress.ExpressApp.Updating.ModuleUpdater)
         Dim updater As DevExpress.ExpressApp.Updating.ModuleUpdater = New Updater(objectSpace, versionFromDB)
-        Return New DevExpress.ExpressApp.Updating.ModuleUpdater() {updater}
+        ' The part's report classes, listed with the framework's predefined reports.
+        Dim reports As New DevExpress.ExpressApp.ReportsV2.PredefinedReportsUpdater(Application, objectSpace, versionFromDB)
+        reports.AddPredefinedReport(Of AccountBalance)("أرصدة الحسابات")
+        reports.AddPredefinedReport(Of AssetBalance)("أرصدة الأصول")
+        reports.AddPredefinedReport(Of BankBalanceReport)("تقرير أرصدة البنوك بكافة العملات")
+        reports.AddPredefinedReport(Of BankBalanceReportOnPeriod)("تقرير أرصدة البنوك خلال فترة")
+        reports.AddPredefinedReport(Of CashBoxBalance)("أرصدة الصناديق")
+        reports.AddPredefinedReport(Of CashBoxBalanceOnPeriod)("أرصدة الصناديق خلال فترة")
+        reports.AddPredefinedReport(Of SupplierBalanceReport)("أرصدة الموردين")
+        reports.AddPredefinedReport(Of SupplierBalanceReportOnPeriod)("أرصدة الموردين خلال فترة")
+        reports.AddPredefinedReport(Of SupplierBalanceReport_Light)("كشف حساب مورد")
+        reports.AddPredefinedReport(Of OtherSubAccountBalanceReport)("أرصدة حسابات فرعية أخرى")
+        reports.AddPredefinedReport(Of rptFundsBalance_Sheet)("ميزان مراجعة الموازنات")
+        reports.AddPredefinedReport(Of rptprojects_vouchers)("سندات المشاريع")
+        reports.AddPredefinedReport(Of CarsCostReport)("تكلفة السيارات")
+        reports.AddPredefinedReport(Of LandsFillReport)("كشف سيارة للمكبات")
+        reports.AddPredefinedReport(Of TransportVoucher)("كشف سند اجمالي")
+        Return New DevExpress.ExpressApp.Updating.ModuleUpdater() {updater, reports}
     End Function
 
     ''' <summary>

@@ -1051,13 +1051,21 @@ namespace DevExpress.XtraReports.UI
         public void ExportToText(string path) { EnsureDocument(); PrintingSystem.ExportToText(path); }
         public void ExportToHtml(string path) { EnsureDocument(); PrintingSystem.ExportToHtml(path); }
 
-        /// <summary>Report layouts (.repx) are not read by the stand-in; the stream is left as it is.</summary>
-        public void LoadLayout(System.IO.Stream stream) { }
-        public void LoadLayout(string fileName) { }
-        public void SaveLayout(System.IO.Stream stream) { }
-        public void SaveLayout(string fileName) { }
+        /// <summary>The layout (.repx, XML) this report was read from, written back by SaveLayout.</summary>
+        internal string LayoutXml { get; set; }
 
-        public static XtraReport FromFile(string path, bool loadState) => new XtraReport();
+        /// <summary>Reads a layout (.repx in the report serializer's XML form): the report's properties, parameters, calculated fields and bands. A null stream leaves the report as it is.</summary>
+        public void LoadLayout(System.IO.Stream stream) { if (stream != null) Native.LayoutSerializer.Load(this, stream); }
+        public void LoadLayout(string fileName) { using (var s = System.IO.File.OpenRead(fileName)) LoadLayout(s); }
+        public void SaveLayout(System.IO.Stream stream) => Native.LayoutSerializer.Save(this, stream);
+        public void SaveLayout(string fileName) { using (var s = System.IO.File.Create(fileName)) SaveLayout(s); }
+
+        public static XtraReport FromFile(string path, bool loadState)
+        {
+            var r = new XtraReport();
+            r.LoadLayout(path);
+            return r;
+        }
 
         public void FillDataSource() { }
 
@@ -1172,9 +1180,21 @@ namespace DevExpress.XtraReports.Native
             ps.RaiseAfterBuildPages();
         }
 
+        /// <summary>
+        /// Asks a report's parameters object (an XafReport's ParametersObjectType) and, once the user
+        /// accepts it, calls the continuation with the report's Filtering set; given by the reports module.
+        /// </summary>
+        public static Action<XtraReport, Action> ParametersObjectRequest { get; set; }
+
         /// <summary>Runs the report if no document exists yet and shows the listing in a plain window.</summary>
         public static void Show(XtraReport report, bool modal)
         {
+            var x = report as DevExpress.ExpressApp.Reports.XafReport;
+            if (x != null && x.ParametersObjectType != null && !x.ParametersObjectAsked && report.Document == null && ParametersObjectRequest != null)
+            {
+                ParametersObjectRequest(report, () => { x.ParametersObjectAsked = true; Show(report, modal); });
+                return;
+            }
             var doc = report.EnsureDocument();
             PreviewWindow.Show(doc.Title, doc.Lines, doc.Rows, modal);
         }
@@ -1196,40 +1216,37 @@ namespace DevExpress.XtraReports.Native
         }
 
         /// <summary>
-        /// For a lookup parameter, an editor of the editors library (found by name in this assembly, if
-        /// present) with its lookup list, so that report code reading the editor's display text works.
+        /// For a lookup parameter, a LookUpEdit with its lookup list (the values and display texts the
+        /// settings give), so that report code reading the editor's display text works.
         /// </summary>
         static object CreateLookUpEditor(Parameter p)
         {
             if (p.LookUpSettings == null) return null;
             if (PreviewWindow.Headless && Environment.OSVersion.Platform == PlatformID.Unix) return null; // no display: no controls
-            var type = typeof(XtraReport).Assembly.GetType("DevExpress.XtraEditors.LookUpEdit", false);
-            if (type == null || type.GetConstructor(Type.EmptyTypes) == null) return null;
             try
             {
-                var editor = Activator.CreateInstance(type);
-                var props = type.GetProperty("Properties")?.GetValue(editor, null);
-                if (props != null)
+                var editor = new DevExpress.XtraEditors.LookUpEdit();
+                var props = editor.Properties;
+                if (p.LookUpSettings is DynamicListLookUpSettings dyn)
                 {
-                    if (p.LookUpSettings is DynamicListLookUpSettings dyn)
-                    {
-                        FillFromAdapter(dyn.DataAdapter, dyn.DataSource, dyn.DataMember);
-                        TrySet(props, "DataSource", ResolveList(dyn.DataSource, dyn.DataMember));
-                        TrySet(props, "DisplayMember", dyn.DisplayMember);
-                        TrySet(props, "ValueMember", dyn.ValueMember);
-                    }
-                    else if (p.LookUpSettings is StaticListLookUpSettings st)
-                    {
-                        TrySet(props, "DataSource", st.LookUpValues.ToList());
-                        TrySet(props, "DisplayMember", "Description");
-                        TrySet(props, "ValueMember", "Value");
-                    }
+                    FillFromAdapter(dyn.DataAdapter, dyn.DataSource, dyn.DataMember);
+                    props.DataSource = ResolveList(dyn.DataSource, dyn.DataMember);
+                    props.DisplayMember = LastSegment(dyn.DisplayMember);
+                    props.ValueMember = LastSegment(dyn.ValueMember);
                 }
-                TrySet(editor, "EditValue", p.Value);
+                else if (p.LookUpSettings is StaticListLookUpSettings st)
+                {
+                    props.DataSource = st.LookUpValues.ToList();
+                    props.DisplayMember = "Description";
+                    props.ValueMember = "Value";
+                }
+                editor.EditValue = p.Value;
                 return editor;
             }
             catch (Exception) { return null; }
         }
+
+        static string LastSegment(string member) => string.IsNullOrEmpty(member) ? member : member.Substring(member.LastIndexOf('.') + 1);
 
         static void TrySet(object target, string property, object value)
         {
@@ -1307,6 +1324,25 @@ namespace DevExpress.XtraReports.Native
             }
             rows.Add(dataSource);
             return rows;
+        }
+
+        /// <summary>The rows of a report over the objects of a class (XafReport): its DataType's objects in its object space, under Filtering and FilterString.</summary>
+        static List<object> ObjectRows(XtraReport report, ReportDocument doc)
+        {
+            var x = report as DevExpress.ExpressApp.Reports.XafReport;
+            if (x == null || report.DataSource != null || x.DataType == null || x.ObjectSpace == null) return null;
+            try
+            {
+                var criteria = x.Filtering;
+                if (!string.IsNullOrWhiteSpace(report.FilterString)) criteria = DevExpress.Data.Filtering.CriteriaOperator.And(criteria, DevExpress.Data.Filtering.CriteriaOperator.Parse(report.FilterString));
+                return x.ObjectSpace.GetObjects(x.DataType, criteria).Cast<object>().ToList();
+            }
+            catch (Exception ex)
+            {
+                doc.Errors.Add("Objects of " + x.DataType.FullName + ": " + ex.Message);
+                doc.Lines.Add("(error reading " + x.DataType.Name + ": " + ex.Message + ")");
+                return new List<object>();
+            }
         }
 
         /// <summary>Keeps the rows for which the filter criteria ("SerialNo = 57", "[Oid] = '42' And ...") hold.</summary>
@@ -1483,7 +1519,7 @@ namespace DevExpress.XtraReports.Native
                 if (pe.Cancel) { Line("(report canceled in BeforePrint)"); return; }
 
                 FillFromAdapter(report.DataAdapter, report.DataSource, report.DataMember);
-                rows = GetRows(report.DataSource, report.DataMember, report.FilterString, doc);
+                rows = ObjectRows(report, doc) ?? GetRows(report.DataSource, report.DataMember, report.FilterString, doc);
 
                 var bands = report.Bands.ToList();
                 headers = bands.OfType<GroupHeaderBand>().OrderByDescending(b => b.Level).ToList();
@@ -1806,6 +1842,14 @@ namespace DevExpress.XtraReports.Native
             {
                 if (!drb.Visible) return;
                 var inner = new XtraReport { DataSource = drb.DataSource ?? report.DataSource, DataMember = drb.DataMember, DataAdapter = drb.DataAdapter, FilterString = drb.FilterString, Name = drb.Name };
+                object master = row >= 0 && row < rows.Count ? rows[row] : null;
+                if (drb.DataSource == null && master != null && !string.IsNullOrEmpty(drb.DataMember))
+                {
+                    // the band lists the current row's collection (an object's member) or its child rows (a data relation)
+                    var relation = drb.DataMember.Substring(drb.DataMember.LastIndexOf('.') + 1);
+                    if (master is DataRowView drv && drv.Row.Table.ChildRelations.Contains(relation)) { inner.DataSource = drv.CreateChildView(relation); inner.DataMember = null; }
+                    else if (!(master is DataRowView) && GetFieldValue(report, master, drb.DataMember) is IEnumerable items && !(items is string)) { inner.DataSource = items.Cast<object>().ToList(); inner.DataMember = null; }
+                }
                 foreach (var b in drb.Bands.ToList()) inner.Bands.Add(b);
                 var subDoc = new ReportDocument { Title = drb.Name };
                 new Runner(inner, subDoc, depth + 1).Run();
@@ -2292,6 +2336,7 @@ namespace DevExpress.XtraReports.Native
     using System.Data;
     using System.Globalization;
     using System.Windows.Forms;
+    using DevExpress.XtraEditors.Repository;
 
     /// <summary>The window that asks for the report's visible parameters before the report runs.</summary>
     public static partial class ParametersForm
@@ -2321,7 +2366,20 @@ namespace DevExpress.XtraReports.Native
                     table.Controls.Add(new Label { Text = p.Description ?? p.Name, AutoSize = true, Anchor = AnchorStyles.Left, Margin = new Padding(3, 6, 3, 3) });
                     Control editor;
                     Action read;
-                    if (info.Editor is Control supplied)
+                    if (info.Editor is DevExpress.XtraEditors.LookUpEdit lookup)
+                    {
+                        // the lookup's list in a drop-down; the choice goes to the editor too, where the report's code reads its text
+                        var combo = new ComboBox { DropDownStyle = ComboBoxStyle.DropDownList, Name = p.Name };
+                        var props = lookup.Properties;
+                        var list = props.GetDataSourceList();
+                        if (list != null)
+                            foreach (var row in list)
+                                combo.Items.Add(new Item { Value = RepositoryItemLookUpEditBase.ReadMember(row, props.ValueMember), Text = System.Convert.ToString(RepositoryItemLookUpEditBase.ReadMember(row, string.IsNullOrEmpty(props.DisplayMember) ? props.ValueMember : props.DisplayMember)) });
+                        foreach (Item item in combo.Items) if (ReportEngine.Compare(item.Value, p.Value) == 0) { combo.SelectedItem = item; break; }
+                        editor = combo;
+                        read = () => { if (combo.SelectedItem is Item it) { lookup.EditValue = it.Value; p.Value = Convert(it.Value, p.Type); } };
+                    }
+                    else if (info.Editor is Control supplied)
                     {
                         editor = supplied;
                         TrySetEditValue(supplied, p.Value);
@@ -2422,5 +2480,289 @@ namespace DevExpress.XtraReports.Native
             if (value is string s) return Parameter.ConvertText(s, type);
             try { return System.Convert.ChangeType(value, type, CultureInfo.CurrentCulture); } catch (Exception) { return value; }
         }
+    }
+}
+
+namespace DevExpress.XtraReports.Native
+{
+    using System.Globalization;
+    using System.IO;
+    using System.Reflection;
+    using System.Xml.Linq;
+    using DevExpress.XtraReports.UI;
+
+    /// <summary>
+    /// Report layouts (.repx) in the XML form of the report serializer: the root element is the report
+    /// (its properties as attributes), child elements are its collections (Parameters, CalculatedFields,
+    /// Bands, Controls, Rows, Cells, DataBindings, GroupFields...) with one Item element per entry, and
+    /// nested objects (Summary). An item's ControlType names its class (short names are the report
+    /// controls'); attribute values are converted to the property's type, a Type by its full name.
+    /// </summary>
+    public static partial class LayoutSerializer
+    {
+        public static void Load(XtraReport report, Stream stream)
+        {
+            string xml;
+            using (var reader = new StreamReader(stream, System.Text.Encoding.UTF8, true, 4096, true)) xml = reader.ReadToEnd();
+            if (string.IsNullOrWhiteSpace(xml)) return;
+            var root = XDocument.Parse(xml).Root;
+            Apply(report, root);
+            report.LayoutXml = xml;
+        }
+
+        /// <summary>Writes the layout the report was read from; a report made in code gets a layout of its class, name and data type.</summary>
+        public static void Save(XtraReport report, Stream stream)
+        {
+            var xml = report.LayoutXml;
+            if (xml == null)
+            {
+                var root = new XElement("XtraReportsLayoutSerializer", new XAttribute("ControlType", report.GetType().FullName));
+                if (report.Name != null) root.Add(new XAttribute("Name", report.Name));
+                var dataType = report.GetType().GetProperty("DataType")?.GetValue(report, null) as Type;
+                if (dataType != null) root.Add(new XAttribute("DataType", dataType.FullName));
+                xml = root.ToString();
+            }
+            var bytes = System.Text.Encoding.UTF8.GetBytes(xml);
+            stream.Write(bytes, 0, bytes.Length);
+        }
+
+        static void Apply(object target, XElement element)
+        {
+            foreach (var a in element.Attributes())
+            {
+                var name = a.Name.LocalName;
+                if (name == "ControlType" || name == "Ref" || name == "SerializerVersion") continue;
+                var prop = Property(target, name);
+                if (prop == null || !prop.CanWrite) continue;
+                prop.SetValue(target, ConvertText(a.Value, prop.PropertyType), null);
+            }
+            foreach (var child in element.Elements())
+            {
+                var prop = Property(target, child.Name.LocalName);
+                if (prop == null) continue;
+                var value = prop.GetValue(target, null);
+                if (value is IList list && !(value is Array))
+                {
+                    var itemType = ItemType(list);
+                    foreach (var item in child.Elements())
+                    {
+                        var obj = Create(item, itemType);
+                        if (obj == null) continue;
+                        Apply(obj, item);
+                        list.Add(obj);
+                    }
+                }
+                else if (value != null && !(value is string) && !prop.PropertyType.IsValueType) Apply(value, child);
+                else if (prop.CanWrite)
+                {
+                    var obj = Create(child, prop.PropertyType);
+                    if (obj == null) continue;
+                    Apply(obj, child);
+                    prop.SetValue(target, obj, null);
+                }
+            }
+        }
+
+        static PropertyInfo Property(object target, string name)
+        {
+            // the most derived declaration (a class may hide its base's property)
+            for (var t = target.GetType(); t != null; t = t.BaseType)
+            {
+                var p = t.GetProperty(name, BindingFlags.Public | BindingFlags.Instance | BindingFlags.DeclaredOnly);
+                if (p != null && p.GetIndexParameters().Length == 0) return p;
+            }
+            return null;
+        }
+
+        static Type ItemType(IList list)
+        {
+            for (var t = list.GetType(); t != null; t = t.BaseType)
+                if (t.IsGenericType && t.GetGenericArguments().Length == 1) return t.GetGenericArguments()[0];
+            return typeof(object);
+        }
+
+        static object Create(XElement element, Type declared)
+        {
+            var typeName = (string)element.Attribute("ControlType");
+            var type = string.IsNullOrEmpty(typeName) ? declared : FindType(typeName);
+            if (type == null || type.IsAbstract || type.GetConstructor(Type.EmptyTypes) == null) return null;
+            return Activator.CreateInstance(type);
+        }
+
+        /// <summary>A type by its full (or assembly-qualified) name, or a report control's short name.</summary>
+        public static Type FindType(string name)
+        {
+            if (string.IsNullOrEmpty(name)) return null;
+            var t = Type.GetType(name, false);
+            if (t != null) return t;
+            var simple = name.Split(',')[0].Trim();
+            t = typeof(XtraReport).Assembly.GetType(simple, false) ?? typeof(XtraReport).Assembly.GetType("DevExpress.XtraReports.UI." + simple, false);
+            if (t != null) return t;
+            foreach (var asm in AppDomain.CurrentDomain.GetAssemblies())
+            {
+                try { t = asm.GetType(simple, false); } catch (Exception) { t = null; }
+                if (t != null) return t;
+            }
+            return null;
+        }
+
+        static object ConvertText(string text, Type type)
+        {
+            var target = Nullable.GetUnderlyingType(type) ?? type;
+            if (target == typeof(Type)) return FindType(text);
+            if (target == typeof(string)) return text;
+            if (target == typeof(object)) return text;
+            if (target.IsEnum) return Enum.Parse(target, text.Replace(' ', ','), true);
+            var converter = TypeDescriptor.GetConverter(target);
+            if (converter != null && converter.CanConvertFrom(typeof(string))) return converter.ConvertFromString(null, CultureInfo.InvariantCulture, text);
+            return Convert.ChangeType(text, target, CultureInfo.InvariantCulture);
+        }
+    }
+}
+
+namespace DevExpress.ExpressApp.Reports
+{
+    using System.Linq;
+    using DevExpress.ExpressApp.Actions;
+    using DevExpress.ExpressApp.DC;
+    using DevExpress.XtraReports.Native;
+
+    // The framework's reports module (V1: layouts stored in ReportData, shown by ReportServiceController),
+    // the parts of it the reports stand-in runs: the report's parameters object, the Show Report action.
+
+    public partial class XafReport
+    {
+        /// <summary>The parameters object (a ReportParametersObjectBase) asked before the report runs; its GetCriteria filters the report's objects.</summary>
+        public Type ParametersObjectType { get; set; }
+        internal bool ParametersObjectAsked { get; set; }
+    }
+
+    public partial class ReportsModule
+    {
+        /// <summary>The module exports its ReportDataType, as the framework's reports module does.</summary>
+        public override void CustomizeTypesInfo(ITypesInfo typesInfo)
+        {
+            base.CustomizeTypesInfo(typesInfo);
+            if (ReportDataType != null && !AdditionalExportedTypes.Contains(ReportDataType)) AdditionalExportedTypes.Add(ReportDataType);
+        }
+
+        /// <summary>A report with a parameters object asks it in a popup detail view before it runs.</summary>
+        public override void Setup(XafApplication application)
+        {
+            base.Setup(application);
+            ReportEngine.ParametersObjectRequest = (report, run) => AskParametersObject(application, (XafReport)report, run);
+        }
+
+        static void AskParametersObject(XafApplication application, XafReport report, Action run)
+        {
+            var os = report.ObjectSpace ?? application.CreateObjectSpace();
+            var parameters = (ReportParametersObjectBase)Activator.CreateInstance(report.ParametersObjectType, os, report.DataType);
+            var view = application.CreateDetailView(os, parameters, true);
+            var dialog = new DialogController { SaveOnAccept = false };
+            dialog.AcceptAction.Execute += (s, e) =>
+            {
+                report.Filtering = parameters.GetCriteria();
+                run();
+            };
+            var svp = new ShowViewParameters(view) { TargetWindow = TargetWindow.NewModalWindow, CreateAllControllers = false };
+            svp.Controllers.Add(dialog);
+            application.ShowViewStrategy.ShowView(svp, new ShowViewSource(null, null));
+        }
+    }
+
+    /// <summary>Show Report on the lists of stored reports (ReportData and its classes): the report's preview.</summary>
+    public partial class ShowReportController : ViewController
+    {
+        public ShowReportController()
+        {
+            TargetObjectType = typeof(DevExpress.Persistent.BaseImpl.ReportData);
+            TargetViewType = ViewType.ListView;
+            ShowReportAction = new SimpleAction(this, "ShowReport", "Reports") { Caption = "Show Report", SelectionDependencyType = SelectionDependencyType.RequireSingleObject };
+            ShowReportAction.Execute += (s, e) =>
+            {
+                var data = e.CurrentObject as DevExpress.Persistent.BaseImpl.ReportData;
+                if (data == null) return;
+                var service = (ReportServiceController)Frame.GetController<DevExpress.ExpressApp.Reports.Win.WinReportServiceController>() ?? Frame.GetController<ReportServiceController>();
+                service.ShowPreview(data);
+            };
+        }
+        public SimpleAction ShowReportAction { get; private set; }
+    }
+}
+
+namespace DevExpress.ExpressApp.ReportsV2
+{
+    using System.Collections.Generic;
+    using System.Linq;
+    using DevExpress.Data.Filtering;
+    using DevExpress.ExpressApp.Actions;
+    using DevExpress.ExpressApp.DC;
+    using DevExpress.ExpressApp.Updating;
+    using DevExpress.Persistent.BaseImpl;
+
+    // The framework's reports module V2: report classes registered as predefined reports by the
+    // modules' updaters, listed with the stored reports, shown by Show Report.
+
+    /// <summary>Stores a ReportDataV2 (the reports module's ReportDataType) for each report class a module adds; the row's predefined type is the class.</summary>
+    public partial class PredefinedReportsUpdater : ModuleUpdater
+    {
+        readonly XafApplication application;
+        readonly List<Tuple<Type, string, Type, Type>> reports = new List<Tuple<Type, string, Type, Type>>();
+
+        public PredefinedReportsUpdater(XafApplication application, IObjectSpace objectSpace, Version currentDBVersion) : base(objectSpace, currentDBVersion) { this.application = application; }
+
+        public void AddPredefinedReport<T>(string displayName, Type dataType = null, bool isInplaceReport = false) where T : DevExpress.XtraReports.UI.XtraReport
+        {
+            AddPredefinedReport<T>(displayName, dataType, null, isInplaceReport);
+        }
+
+        public void AddPredefinedReport<T>(string displayName, Type dataType, Type parametersObjectType, bool isInplaceReport = false) where T : DevExpress.XtraReports.UI.XtraReport
+        {
+            reports.Add(Tuple.Create(typeof(T), displayName, dataType, parametersObjectType));
+        }
+
+        public override void UpdateDatabaseAfterUpdateSchema()
+        {
+            base.UpdateDatabaseAfterUpdateSchema();
+            var module = application == null ? null : application.Modules.OfType<ReportsModuleV2>().FirstOrDefault();
+            var dataType = module != null && module.ReportDataType != null ? module.ReportDataType : typeof(ReportDataV2);
+            foreach (var r in reports)
+            {
+                var name = r.Item1.AssemblyQualifiedName;
+                var data = (ReportDataV2)ObjectSpace.FindObject(dataType, CriteriaOperator.Parse("PredefinedReportTypeName = ?", name)) ?? (ReportDataV2)ObjectSpace.CreateObject(dataType);
+                data.PredefinedReportType = r.Item1;
+                data.DisplayName = r.Item2;
+                data.DataTypeName = r.Item3 == null ? null : r.Item3.FullName;
+            }
+            ObjectSpace.CommitChanges();
+        }
+    }
+
+    public partial class ReportsModuleV2
+    {
+        /// <summary>The module exports its ReportDataType, as the framework's reports module does.</summary>
+        public override void CustomizeTypesInfo(ITypesInfo typesInfo)
+        {
+            base.CustomizeTypesInfo(typesInfo);
+            if (ReportDataType != null && !AdditionalExportedTypes.Contains(ReportDataType)) AdditionalExportedTypes.Add(ReportDataType);
+        }
+    }
+
+    /// <summary>Show Report on the lists of reports (ReportDataV2 and its classes): a predefined report's class, or the stored layout, in the preview.</summary>
+    public partial class ShowReportV2Controller : ViewController
+    {
+        public ShowReportV2Controller()
+        {
+            TargetObjectType = typeof(ReportDataV2);
+            TargetViewType = ViewType.ListView;
+            ShowReportAction = new SimpleAction(this, "ShowReportV2", "Reports") { Caption = "Show Report", SelectionDependencyType = SelectionDependencyType.RequireSingleObject };
+            ShowReportAction.Execute += (s, e) =>
+            {
+                var data = e.CurrentObject as ReportDataV2;
+                if (data == null) return;
+                Frame.GetController<ReportServiceController>().ShowPreview(ReportDataProvider.ReportsStorage.GetReportContainerHandle(data));
+            };
+        }
+        public SimpleAction ShowReportAction { get; private set; }
     }
 }

@@ -149,7 +149,7 @@ Namespace DataSet_DBDetailTableAdapters
          Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "4.0.0.0")>  _
         Private Sub InitConnection()
             Me._connection = New Global.System.Data.SqlClient.SqlConnection()
-            Me._connection.ConnectionString = My.MySettings.Default.LocalConnectionString
+            Me._connection.ConnectionString = Global.FundAccountingSys.Module.UpdaterConnectionString.ConnectionStr
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
