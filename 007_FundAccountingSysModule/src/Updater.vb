@@ -27,6 +27,10 @@ Public Class Updater
             Next
         Catch ex As System.IO.IOException
         End Try
+        ' The headers every report's constructor loads as its header subreport.
+        CreateReport("Header")
+        CreateReport("LandscapeHeader")
+        CreateReport("A4Header")
     End Sub
     ''' <summary>
     ''' Returns the role named "Exporter", creating it with CanExport set when none exists, so

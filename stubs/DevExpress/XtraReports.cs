@@ -1152,11 +1152,16 @@ namespace DevExpress.XtraReports.Native
         /// <summary>When false, no parameter window is shown even on a desktop (values stay as the code set them).</summary>
         public static bool PromptForParameters { get; set; } = true;
 
-        public static ReportDocument Run(XtraReport report, bool requestParameters)
+        public static ReportDocument Run(XtraReport report, bool requestParameters) => Run(report, requestParameters, null, null);
+
+        /// <summary>Runs the report; parameters already asked (by the preview's parameter window) are submitted without asking again.</summary>
+        static ReportDocument Run(XtraReport report, bool requestParameters, ParametersRequestEventArgs asked, List<string> askedLines)
         {
-            var doc = new ReportDocument { Title = report.DisplayName ?? report.Name ?? report.GetType().Name };
+            var doc = new ReportDocument { Title = TitleOf(report) };
             doc.Lines.Add("Report: " + doc.Title);
-            if (requestParameters && !RequestParameters(report, doc))
+            if (askedLines != null) doc.Lines.AddRange(askedLines);
+            if (asked != null) Guard(doc, "ParametersRequestSubmit", () => report.OnParametersRequestSubmit(asked));
+            else if (requestParameters && !RequestParameters(report, doc))
             {
                 doc.Canceled = true;
                 doc.Lines.Add("(canceled at the parameter request)");
@@ -1195,23 +1200,50 @@ namespace DevExpress.XtraReports.Native
                 ParametersObjectRequest(report, () => { x.ParametersObjectAsked = true; Show(report, modal); });
                 return;
             }
+            if (report.Document == null && ShowAskingParameters(report, modal)) return;
             var doc = report.EnsureDocument();
             PreviewWindow.Show(doc.Title, doc.Lines, doc.Rows, modal);
         }
 
         // ------------------------------------------------------------ parameters
 
-        static bool RequestParameters(XtraReport report, ReportDocument doc)
+        static string TitleOf(XtraReport report) => report.DisplayName ?? report.Name ?? report.GetType().Name;
+
+        static ParametersRequestEventArgs BeforeShow(XtraReport report, ReportDocument doc)
         {
             var infos = report.Parameters.Where(p => p != null && p.Visible)
                 .Select(p => new DevExpress.XtraReports.Parameters.ParameterInfo(p, CreateLookUpEditor(p))).ToArray();
             var e = new ParametersRequestEventArgs(infos);
             Guard(doc, "ParametersRequestBeforeShow", () => report.OnParametersRequestBeforeShow(e));
-            if (report.RequestParameters && infos.Length > 0 && PromptForParameters && !PreviewWindow.Headless)
-            {
-                if (!ParametersForm.Ask(doc.Title, infos)) return false;
-            }
+            return e;
+        }
+
+        static bool Asks(XtraReport report, ParametersRequestEventArgs e) =>
+            report.RequestParameters && e.ParametersInformation.Length > 0 && PromptForParameters && !PreviewWindow.Headless;
+
+        /// <summary>A document made by code (CreateDocument): the parameters are asked in a modal window.</summary>
+        static bool RequestParameters(XtraReport report, ReportDocument doc)
+        {
+            var e = BeforeShow(report, doc);
+            if (Asks(report, e) && !ParametersForm.Ask(doc.Title, e.ParametersInformation)) return false;
             Guard(doc, "ParametersRequestSubmit", () => report.OnParametersRequestSubmit(e));
+            return true;
+        }
+
+        /// <summary>
+        /// A preview of a report with no document yet asks its parameters first, in a window of its own
+        /// (as the preview's parameters panel does); Submit makes the document and shows it.
+        /// </summary>
+        static bool ShowAskingParameters(XtraReport report, bool modal)
+        {
+            var first = new ReportDocument { Title = TitleOf(report) };
+            var e = BeforeShow(report, first);
+            if (!Asks(report, e)) return false;
+            ParametersForm.Show(first.Title, e.ParametersInformation, () =>
+            {
+                report.Document = Run(report, false, e, first.Lines.Where(l => l.StartsWith("(error")).ToList());
+                PreviewWindow.Show(report.Document.Title, report.Document.Lines, report.Document.Rows, modal);
+            });
             return true;
         }
 
@@ -1528,9 +1560,13 @@ namespace DevExpress.XtraReports.Native
                 SortRows(detail);
                 ComputeGroups();
 
-                PrintBand(bands.OfType<TopMarginBand>().FirstOrDefault(), -1);
-                PrintBand(bands.OfType<ReportHeaderBand>().FirstOrDefault(), -1);
-                PrintBand(bands.OfType<PageHeaderBand>().FirstOrDefault(), -1);
+                // the bands above the rows show the first row's values
+                int first = rows.Count > 0 ? 0 : -1;
+                report.CurrentRowIndex = first;
+                report.CurrentRow = first >= 0 ? rows[0] : null;
+                PrintBand(bands.OfType<TopMarginBand>().FirstOrDefault(), first);
+                PrintBand(bands.OfType<ReportHeaderBand>().FirstOrDefault(), first);
+                PrintBand(bands.OfType<PageHeaderBand>().FirstOrDefault(), first);
 
                 int number = 0;
                 for (int i = 0; i < rows.Count; i++)
@@ -1862,8 +1898,9 @@ namespace DevExpress.XtraReports.Native
             void PrintPivot(XRPivotGrid pivot, List<string> extra)
             {
                 var pad = indent + "  ";
-                FillFromAdapter(pivot.DataAdapter, pivot.DataSource, pivot.DataMember);
-                var data = GetRows(pivot.DataSource, pivot.DataMember, pivot.Prefilter, doc).Where(r => r != null).ToList();
+                var source = pivot.DataSource ?? report.DataSource; // a pivot grid without its own source reads the report's
+                FillFromAdapter(pivot.DataAdapter, source, pivot.DataMember);
+                var data = GetRows(source, pivot.DataMember, pivot.Prefilter, doc).Where(r => r != null).ToList();
                 Func<PivotArea, List<XRPivotGridField>> area = a => pivot.Fields.Where(f => f.Visible && f.Area == a)
                     .OrderBy(f => f.AreaIndex < 0 ? int.MaxValue : f.AreaIndex).ThenBy(f => f.Index).ToList();
                 var rowFields = area(PivotArea.RowArea);
@@ -2354,12 +2391,45 @@ namespace DevExpress.XtraReports.Native
         /// <summary>Shows one editor per parameter (the editor the report's code supplied, when it is a control). OK writes the values back.</summary>
         public static bool Ask(string title, ParameterInfo[] infos)
         {
-            using (var form = new Form { Text = (title ?? "Report") + " - Parameters", Width = 520, StartPosition = FormStartPosition.CenterScreen, FormBorderStyle = FormBorderStyle.FixedDialog, MinimizeBox = false, MaximizeBox = false, Name = "ParametersForm" })
+            List<Action> readers;
+            using (var form = Build(title, infos, out readers))
+            {
+                Current = form;
+                try
+                {
+                    if (form.ShowDialog() != DialogResult.OK) return false;
+                }
+                finally { Current = null; form.Controls.Clear(); }
+                foreach (var read in readers) { try { read(); } catch (Exception) { } }
+                return true;
+            }
+        }
+
+        /// <summary>The same window, not modal: Submit writes the values back, closes it and calls submitted.</summary>
+        public static void Show(string title, ParameterInfo[] infos, Action submitted)
+        {
+            List<Action> readers;
+            var form = Build(title, infos, out readers);
+            ((Button)form.AcceptButton).DialogResult = DialogResult.None;
+            ((Button)form.AcceptButton).Click += (s, e) =>
+            {
+                foreach (var read in readers) { try { read(); } catch (Exception) { } }
+                form.Hide();
+                try { submitted(); } finally { form.Close(); }
+            };
+            form.FormClosed += (s, e) => { if (Current == form) Current = null; };
+            Current = form;
+            if (!Application.MessageLoop) form.Show(); else form.Show(Application.OpenForms.Cast<Form>().FirstOrDefault(f => f.Visible && f != form));
+        }
+
+        static Form Build(string title, ParameterInfo[] infos, out List<Action> readers)
+        {
+                var form = new Form { Text = (title ?? "Report") + " - Parameters", Width = 520, StartPosition = FormStartPosition.CenterScreen, FormBorderStyle = FormBorderStyle.FixedDialog, MinimizeBox = false, MaximizeBox = false, Name = "ParametersForm" };
             {
                 var table = new TableLayoutPanel { Dock = DockStyle.Fill, ColumnCount = 2, AutoScroll = true, Padding = new Padding(8) };
                 table.ColumnStyles.Add(new ColumnStyle(SizeType.Percent, 40));
                 table.ColumnStyles.Add(new ColumnStyle(SizeType.Percent, 60));
-                var readers = new List<Action>();
+                readers = new List<Action>();
                 foreach (var info in infos)
                 {
                     var p = info.Parameter;
@@ -2404,7 +2474,7 @@ namespace DevExpress.XtraReports.Native
                         var picker = new DateTimePicker { Format = DateTimePickerFormat.Short, Name = p.Name };
                         if (p.Value is DateTime d && d >= picker.MinDate && d <= picker.MaxDate) picker.Value = d;
                         editor = picker;
-                        read = () => p.Value = picker.Value.Date;
+                        read = () => { if (!(p.Value is DateTime shown && shown.Date == picker.Value.Date)) p.Value = picker.Value.Date; }; // an unchanged date keeps its time of day
                     }
                     else
                     {
@@ -2426,14 +2496,7 @@ namespace DevExpress.XtraReports.Native
                 form.Controls.Add(table);
                 form.Controls.Add(buttons);
                 form.Height = Math.Min(700, 110 + infos.Length * 32);
-                Current = form;
-                try
-                {
-                    if (form.ShowDialog() != DialogResult.OK) return false;
-                }
-                finally { Current = null; table.Controls.Clear(); }
-                foreach (var read in readers) { try { read(); } catch (Exception) { } }
-                return true;
+                return form;
             }
         }
 
