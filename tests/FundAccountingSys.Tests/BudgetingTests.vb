@@ -1,3 +1,7 @@
+Imports DevExpress.ExpressApp
+Imports DevExpress.ExpressApp.Actions
+Imports DevExpress.ExpressApp.Updating
+Imports DevExpress.ExpressApp.Win
 Imports DevExpress.Xpo
 Imports BudgetingSystem
 Imports Xunit
@@ -18,5 +22,61 @@ Public Class BudgetAmendmentTests
         Assert.Equal(-1, first.SerialNo)
         Assert.Equal(-2, v.SerialNo)
         Assert.Equal(200.5, v.CrTotal)
+    End Sub
+End Class
+
+Public Class BudgetWorkflowTests
+    ''' <summary>A catalog with the budgeting tables and the triggers its module's updater installs.</summary>
+    Private Shared Function NewBudgetCatalog() As TestDatabase
+        Dim db As New TestDatabase(onServer:=True)
+        db.NewSession().UpdateSchema(GetType(BSExpensesVocuherH).Assembly)
+        Dim folder As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        Try
+            For Each updater As ModuleUpdater In New BudgetingSystemModule().GetModuleUpdaters(db.NewObjectSpace(), New Version(1, 0))
+                updater.UpdateDatabaseAfterUpdateSchema()
+            Next
+        Finally
+            Environment.CurrentDirectory = folder
+        End Try
+        Return db
+    End Function
+
+    <Fact>
+    Public Sub AuditAndTransmitMoveAnExpensesVoucherUpItsStagesNumberItFromItsCounterAndKeepItsHistory()
+        Dim db As TestDatabase = NewBudgetCatalog()
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim month As New OpenedClosedMonths(uow) With {.MonthOrder = Now.Month, .PaymentVoucher = True}
+        Dim counter As New tblCounter(uow) With {.SerialNo = 4, .InitialCounter = 100}
+        Dim entered As New BSConfExpensesVocuher(uow) With {.SerialNo = 0, .StatusNativeName = "مدخل"}
+        Dim audited As New BSConfExpensesVocuher(uow) With {.SerialNo = 1, .StatusNativeName = "مدقق"}
+        Dim posted As New BSConfExpensesVocuher(uow) With {.SerialNo = 2, .StatusNativeName = "مرحل", .MakePositive = True}
+        uow.CommitChanges()
+
+        Dim app As New WinApplication() With {.Security = db.Security}
+        Dim os As IObjectSpace = db.NewObjectSpace()
+        Dim voucher As BSExpensesVocuherH = os.CreateObject(Of BSExpensesVocuherH)()
+        os.CommitChanges()
+        Dim controller As New BSDocStatus()
+        Dim frame As New Frame(app, TemplateContext.View, controller)
+        Dim view As DetailView = app.CreateDetailView(os, "BudgetingSystem.BSExpensesVocuherH_DetailView", True, voucher)
+        frame.SetView(view)
+
+        CType(controller.Actions("BSAudit"), SimpleAction).DoExecute()
+        Assert.Equal(1L, voucher.BSConfExpensesVocuher.SerialNo)
+        Assert.Equal(-1, voucher.SerialNo)
+        CType(controller.Actions("BSTransmit"), SimpleAction).DoExecute()
+        Assert.Equal(2L, voucher.BSConfExpensesVocuher.SerialNo)
+        Assert.Equal(100, voucher.SerialNo)
+        Assert.Equal(-1L, voucher.PreviousSerialNo)
+        Assert.False(view.Model.AllowEdit)
+        CType(controller.Actions("BSInvertVoucher"), SimpleAction).DoExecute()
+
+        Dim saved As BSExpensesVocuherH = db.NewSession().GetObjectByKey(Of BSExpensesVocuherH)(voucher.Oid)
+        Assert.True(saved.UnderInvert)
+        Dim history = saved.BSExpensesVocuherDocStatuses.OrderBy(Function(s) s.NewStatus.SerialNo).Select(Function(s) s.NewStatus.StatusNativeName)
+        Assert.Equal({"مدخل", "مدقق", "مرحل"}, history.ToArray())
+        Assert.Equal(Today, saved.PostingDate.Date)
+        Assert.Equal(db.User.UserName, saved.PosterName)
     End Sub
 End Class

@@ -28,14 +28,14 @@ BEGIN
             (SELECT TOP 1 t.Oid FROM tblJVoucherType t JOIN BasicDefinitionObject b ON b.Oid = t.Oid WHERE b.SerialNo = 1),
             (SELECT TOP 1 Oid FROM tblConfJournalVoucherStatus WHERE MakePositive = 1 ORDER BY SerialNo DESC), 1, 1, 0, 0, 0
         INSERT INTO tblJournalVoucherD (Oid, tblJournalVoucherH, SerialNo, tblAccount, transactionType, Amount, CurrencyRate, LocalDrAmount, LocalCrAmount, tblCurrency, tblFund, tblCostCenter, tblActivity, tblProject, tblFundSource, tblSector, LineDescription, CRDate, CRUser, LUDate, LUUser, SelectedAssets, OptimisticLockField)
-        SELECT NEWID(), @jv, ROW_NUMBER() OVER (ORDER BY x.Cr, x.Line), x.Account, CASE WHEN x.Dr > 0 THEN 0 ELSE 1 END, ROUND(x.Dr + x.Cr, 3), 1, ROUND(x.Dr, 3), ROUND(x.Cr, 3),
+        SELECT NEWID(), @jv, ROW_NUMBER() OVER (ORDER BY x.n, x.Line), x.Account, CASE WHEN x.Dr > 0 THEN 0 ELSE 1 END, ROUND(x.Dr + x.Cr, 3), 1, ROUND(x.Dr, 3), ROUND(x.Cr, 3),
             (SELECT TOP 1 Oid FROM tblCurrency WHERE isDefault = 1), x.Fund, x.CostCenter, x.Activity, x.Project, x.FundSource, x.Sector, x.Line, GETDATE(), @user, GETDATE(), @user, 0, 0
         FROM (
-            SELECT a.AccountFixedAssets AS Account, d.EquivalentAmount AS Dr, 0 AS Cr, a.AssetsFund AS Fund, a.AssetsCostCenter AS CostCenter, a.AssetsActivity AS Activity, a.AssetsProject AS Project, a.AssetsFundSource AS FundSource, a.AssetsSector AS Sector, b.NativeName AS Line
+            SELECT 1 AS n, a.AccountFixedAssets AS Account, d.EquivalentAmount AS Dr, 0 AS Cr, a.AssetsFund AS Fund, a.AssetsCostCenter AS CostCenter, a.AssetsActivity AS Activity, a.AssetsProject AS Project, a.AssetsFundSource AS FundSource, a.AssetsSector AS Sector, b.NativeName AS Line
             FROM assetsCapitalizationVoucherD d JOIN assetsAsset a ON a.Oid = d.Asset JOIN AssetsBasicDeffinition b ON b.Oid = a.Oid
             WHERE d.assetsCapitalizationVoucherH = @h AND d.GCRecord IS NULL
             UNION ALL
-            SELECT (SELECT TOP 1 AssetsMediatorFixedAssetsAccount FROM assetsSettings WHERE GCRecord IS NULL ORDER BY SerialNo) AS Account, 0 AS Dr, d.EquivalentAmount AS Cr, a.AssetsFund AS Fund, a.AssetsCostCenter AS CostCenter, a.AssetsActivity AS Activity, a.AssetsProject AS Project, a.AssetsFundSource AS FundSource, a.AssetsSector AS Sector, b.NativeName AS Line
+            SELECT 2 AS n, (SELECT TOP 1 AssetsMediatorFixedAssetsAccount FROM assetsSettings WHERE GCRecord IS NULL ORDER BY SerialNo) AS Account, 0 AS Dr, d.EquivalentAmount AS Cr, a.AssetsFund AS Fund, a.AssetsCostCenter AS CostCenter, a.AssetsActivity AS Activity, a.AssetsProject AS Project, a.AssetsFundSource AS FundSource, a.AssetsSector AS Sector, b.NativeName AS Line
             FROM assetsCapitalizationVoucherD d JOIN assetsAsset a ON a.Oid = d.Asset JOIN AssetsBasicDeffinition b ON b.Oid = a.Oid
             WHERE d.assetsCapitalizationVoucherH = @h AND d.GCRecord IS NULL
         ) x
