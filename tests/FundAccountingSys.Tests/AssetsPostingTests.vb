@@ -105,10 +105,10 @@ Public Class AssetBooks
         Dim sourceLine As tblJournalVoucherD = Os.CreateObject(Of tblJournalVoucherD)()
         sourceLine.tblJournalVoucherH = source
         sourceLine.tblAccount = Clearing
-        Os.CommitChanges()
+        Os.Session.CommitChanges()
         source.SerialNo = 1000 + sourceLines
         sourceLine.SerialNo = 1
-        Os.CommitChanges()
+        Os.Session.CommitChanges()
         Dim voucher As assetsCapitalizationVoucherH = Os.CreateObject(Of assetsCapitalizationVoucherH)()
         voucher.FinancialDate = day
         Dim line As assetsCapitalizationVoucherD = Os.CreateObject(Of assetsCapitalizationVoucherD)()
