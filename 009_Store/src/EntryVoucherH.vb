@@ -36,15 +36,15 @@ Imports DevExpress.ExpressApp
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
 
-        ' On a new voucher the serial number is taken again at save time as MAX(SerialNo) + 1. The
-        ' value given in AfterConstruction may have been used by another voucher saved in the
-        ' meantime. For example, construction saw a maximum of 7 and assigned 8; if 8 was saved
-        ' first, this voucher is saved as 9.
+        ' On a new voucher the draft number is taken again at save time, one below the lowest
+        ' PreviousSerialNo, as the other vouchers the store's Update action numbers are. The value
+        ' given in AfterConstruction may have been used by another voucher saved in the meantime.
+        ' The final, positive number comes with the Entry Voucher action.
         If MyBase.Session.IsNewObject(Me) = True Then
             ' When no vouchers exist yet, this step is skipped and the number from
             ' AfterConstruction is kept.
             If MyBase.Session.Evaluate(GetType(EntryVoucherH), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
-                Me.SerialNo = 1 + MyBase.Session.Evaluate(GetType(EntryVoucherH), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+                Me.SerialNo = MyBase.Session.Evaluate(GetType(EntryVoucherH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1
             End If
 
         End If
@@ -67,9 +67,10 @@ Imports DevExpress.ExpressApp
     ''' </summary>
     Public Overrides Sub AfterConstruction()
         MyBase.AfterConstruction()
-        ' This is a provisional number; OnSaving may replace it if other vouchers were saved
-        ' since.
-        Me.SerialNo = 1 + MyBase.Session.Evaluate(GetType(EntryVoucherH), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+        ' This is a provisional draft number; OnSaving may replace it if other vouchers were
+        ' saved since. A result of 0 is turned into -1.
+        Me.SerialNo = MyBase.Session.Evaluate(GetType(EntryVoucherH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1
+        If Me._serialNo = 0 Then Me._serialNo = -1
         ' Keeps the number first assigned, so it can be compared with the one finally saved.
         Me._previousSerialNo = Me._serialNo
         Me._cRUser = MyBase.Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
