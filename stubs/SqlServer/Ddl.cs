@@ -95,8 +95,10 @@ namespace SqlServerStandIn
                     }
                 case "SCHEMA": case "USER": case "LOGIN": case "ROLE": case "STATISTICS": case "TYPE": case "SYNONYM":
                     StmtDone(ctx, 0, null); return;
-                case "PROCEDURE": case "PROC": case "FUNCTION": case "TRIGGER":
-                    throw new SqlError(50000, "The SQL Server stand-in does not keep procedures, functions or triggers (CREATE " + kw.Upper + ").");
+                case "PROCEDURE": case "PROC": CreateModule(t, p, "P", ctx); return;
+                case "TRIGGER": CreateModule(t, p, "TR", ctx); return;
+                case "FUNCTION":
+                    throw new SqlError(50000, "The SQL Server stand-in does not keep functions (CREATE FUNCTION).");
             }
             throw new SqlError(102, "Incorrect syntax near '" + kw.Text + "'.", 15);
         }
@@ -336,6 +338,30 @@ namespace SqlServerStandIn
             StmtDone(ctx, 0, null);
         }
 
+        /// <summary>SELECT ... INTO t FROM ...: a new table (temp for #t) with the columns' declared types, then the rows.</summary>
+        void SelectInto(List<Token> t, int into, Ctx ctx)
+        {
+            int q = into + 1;
+            string name = ReadName(t, ref q);
+            var select = t.Take(into).Concat(t.Skip(q)).ToList();
+            var opt = Opts();
+            string sql = Rewriter.Emit(Rewriter.RewriteNodes(select, opt));
+            var cols = new List<string>();
+            int rc = raw.sqlite3_prepare_v2(_h, sql, out sqlite3_stmt st);
+            if (rc != raw.SQLITE_OK) throw new Microsoft.Data.Sqlite.SqliteException(raw.sqlite3_errmsg(_h).utf8_to_string(), rc);
+            using (st)
+                for (int c = 0; c < raw.sqlite3_column_count(st); c++)
+                {
+                    string d = raw.sqlite3_column_decltype(st, c).utf8_to_string();
+                    bool text = d == null || TextTypes.Contains(d.Split('(')[0].Trim());
+                    cols.Add(Q(raw.sqlite3_column_name(st, c).utf8_to_string()) + (d != null ? " " + d : "") + (text ? " COLLATE NOCASE" : ""));
+                }
+            if (ObjectExists(name)) throw new SqlError(2714, "There is already an object named '" + name + "' in the database.", 16, 6);
+            ExecDdl("CREATE " + (name.StartsWith("#") ? "TEMP " : "") + "TABLE " + Q(name) + " (" + string.Join(", ", cols) + ")");
+            QuerySql("INSERT INTO " + Q(name) + " " + sql, ctx, out long n, opt.DateVars);
+            StmtDone(ctx, 0xC1, n);
+        }
+
         void CreateIndex(List<Token> t, int p, bool unique, Ctx ctx)
         {
             string ix = t[p].Text; p++;
@@ -460,6 +486,7 @@ namespace SqlServerStandIn
                             throw new SqlError(3701, "Cannot drop the " + what.ToLowerInvariant() + " '" + name + "', because it does not exist or you do not have permission.", 11, 5);
                         }
                         ExecDdl("DROP " + what + " " + Q(name));
+                        if (what == "TABLE") ModuleWrite("DELETE FROM main." + Modules + " WHERE type = 'TR' AND parent = @m0", name);
                     }
                     StmtDone(ctx, 0, null);
                     return;
@@ -486,7 +513,9 @@ namespace SqlServerStandIn
                     }
                     StmtDone(ctx, 0, null);
                     return;
-                case "PROCEDURE": case "PROC": case "FUNCTION": case "TRIGGER":
+                case "PROCEDURE": case "PROC": DropModules(t, p, ifExists, "P", ctx); return;
+                case "TRIGGER": DropModules(t, p, ifExists, "TR", ctx); return;
+                case "FUNCTION":
                     {
                         if (ifExists) { StmtDone(ctx, 0, null); return; }
                         int q = p; string name = ReadName(t, ref q);

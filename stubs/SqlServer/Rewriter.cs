@@ -353,7 +353,10 @@ namespace SqlServerStandIn
                         case "OBJECT_ID":
                             if (args.Count >= 1)
                             {
-                                var kids = new List<Node> { Node.RawText("SELECT tsql_objid(name) FROM (SELECT name, type FROM main.sqlite_master UNION ALL SELECT name, type FROM temp.sqlite_master) WHERE type IN ('table','view') AND name = tsql_objname(") };
+                                // OBJECT_ID(name [, 'U' | 'V' | 'P' | 'TR'])
+                                string kind = args.Count > 1 && args[1].Count == 1 && args[1][0].T?.Kind == TK.Str ? args[1][0].T.Text.Trim().ToUpperInvariant() : null;
+                                string types = kind == "U" ? "'table'" : kind == "V" ? "'view'" : kind == "P" ? "'P'" : kind == "TR" ? "'TR'" : "'table','view','P','TR'";
+                                var kids = new List<Node> { Node.RawText("SELECT tsql_objid(name) FROM (SELECT name, type FROM main.sqlite_master UNION ALL SELECT name, type FROM temp.sqlite_master UNION ALL SELECT name, type FROM main.__tsql_modules) WHERE type IN (" + types + ") AND name = tsql_objname(") };
                                 kids.AddRange(args[0]);
                                 kids.Add(Node.RawText(") COLLATE NOCASE LIMIT 1"));
                                 res.Add(Node.Group(kids)); i++; continue;
@@ -422,13 +425,9 @@ namespace SqlServerStandIn
                 res.Add(n);
             }
 
-            if (limit != null)
-            {
-                res.Add(Node.RawText("LIMIT " + limit));
-            }
-
             // 3. + and - into typed operators, string literal collation
             res = RewriteChains(res);
+            if (limit != null) res.Add(Node.RawText("LIMIT " + limit));
             if (opt.NoCaseLiterals) MarkLiterals(res);
             return res;
         }
@@ -493,8 +492,11 @@ namespace SqlServerStandIn
                 // segment [i, j)
                 int j = i;
                 var seg = new List<Node>();
-                while (j < seq.Count && !IsBoundary(seq[j]))
+                while (j < seq.Count)
                 {
+                    // f(...) OVER (...) is one operand
+                    if (seg.Count > 0 && seq[j].T != null && !seq[j].Raw && seq[j].T.Is("OVER") && j + 1 < seq.Count && seq[j + 1].IsGroup) { seg.Add(seq[j]); seg.Add(seq[j + 1]); j += 2; continue; }
+                    if (IsBoundary(seq[j])) break;
                     // an implicit alias ends the expression: "expr alias"
                     if (seg.Count > 0 && seq[j].T != null && !seq[j].Raw && (seq[j].T.Kind == TK.Ident || seq[j].T.Kind == TK.QIdent || seq[j].T.Kind == TK.Str)
                         && IsOperandEnd(seg[seg.Count - 1]) && !(seg[seg.Count - 1].T != null && seg[seg.Count - 1].T.Kind == TK.Dot))
