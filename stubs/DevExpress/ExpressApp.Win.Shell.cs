@@ -344,12 +344,12 @@ namespace DevExpress.ExpressApp.Win
             {
                 var os = View == null ? null : View.ObjectSpace;
                 if (!(View is DetailView) || os == null || !os.IsModified) return;
-                if (App.IsUnattended && View.LinkToMaster == null) return;
+                if (App.IsUnattended && View.DropUnsaved == null) return;
                 var r = App.IsUnattended ? WinForms.DialogResult.No : WinForms.MessageBox.Show(form, "Do you want to save the changes?", form.Text, WinForms.MessageBoxButtons.YesNoCancel, WinForms.MessageBoxIcon.Question);
                 if (r == WinForms.DialogResult.Cancel) e.Cancel = true;
                 else if (r == WinForms.DialogResult.Yes && !bar.Save()) e.Cancel = true;
-                // a nested list's new object was never linked: it is dropped, the master's changes stay
-                else if (r == WinForms.DialogResult.No && View.LinkToMaster != null) { var obj = View.CurrentObject; View.LinkToMaster = null; Guard(() => os.Delete(obj)); }
+                // a nested list's new object is dropped, the master's changes stay
+                else if (r == WinForms.DialogResult.No && View.DropUnsaved != null) { var drop = View.DropUnsaved; View.DropUnsaved = null; Guard(drop); }
                 else if (r == WinForms.DialogResult.No) Guard(os.Rollback);
             };
             ShowView(view, sourceFrame);
@@ -668,8 +668,8 @@ namespace DevExpress.ExpressApp.Win
 
         /// <summary>
         /// New: the controller creates the object (its ObjectCreated handlers fill it) in an object
-        /// space of its own for a root list, in the master's for a nested list; its detail view opens.
-        /// A nested list's master collection gets the object when its detail view is saved.
+        /// space of its own for a root list, in the master's for a nested list (whose collection gets
+        /// it at once, and loses it again when its window closes unsaved); its detail view opens.
         /// </summary>
         public void NewObject(NewObjectViewController controller)
         {
@@ -681,7 +681,12 @@ namespace DevExpress.ExpressApp.Win
             var obj = controller.CreateObject(ov.ObjectTypeInfo.Type, os);
             var member = lv == null ? null : lv.CollectionSource as MemberCollectionSource;
             var dv = app.CreateDetailView(os, WinWindow.DetailViewIdOf(app, lv, obj.GetType()), true, obj);
-            if (member != null) dv.LinkToMaster = () => member.AddToMaster(obj);
+            if (member != null)
+            {
+                // linked at once (the lines' code reads its master while it is edited), dropped if its window closes unsaved
+                member.AddToMaster(obj);
+                dv.DropUnsaved = () => { member.RemoveFromMaster(obj); os.Delete(obj); };
+            }
             app.ShowViewStrategy.ShowView(new ShowViewParameters { CreatedView = dv, TargetWindow = TargetWindow.Default }, new ShowViewSource(frame, null));
             WinWindow.RefreshAll(app);
         }
@@ -718,7 +723,7 @@ namespace DevExpress.ExpressApp.Win
             try
             {
                 WinPropertyEditor.PostAll(app);
-                if (View != null && View.LinkToMaster != null) { View.LinkToMaster(); View.LinkToMaster = null; }
+                if (View != null) View.DropUnsaved = null;
                 if (View != null && View.ObjectSpace != null) View.ObjectSpace.CommitChanges();
                 WinWindow.RefreshAll(app);
                 return true;
@@ -746,6 +751,12 @@ namespace DevExpress.ExpressApp.Win
                 var e = v as IEnumerable;
                 return e == null ? new ArrayList() : new ArrayList(e.Cast<object>().ToList());
             }
+        }
+        /// <summary>Takes an object out of the master's collection.</summary>
+        public void RemoveFromMaster(object obj)
+        {
+            var list = MasterObject == null ? null : MemberInfo.GetValue(MasterObject) as IList;
+            if (list != null && list.Contains(obj)) list.Remove(obj);
         }
         /// <summary>Adds a new object to the master's collection.</summary>
         public void AddToMaster(object obj)
@@ -1095,6 +1106,40 @@ namespace DevExpress.ExpressApp.Win.Editors
             RaiseControlCreated();
         }
 
+        /// <summary>
+        /// The objects a lookup offers: the collection its DataSourceProperty names (the class's
+        /// objects when that is empty), else the class's objects that meet its DataSourceCriteria
+        /// ('@This.Member' is the current object's member).
+        /// </summary>
+        IEnumerable LookupObjects()
+        {
+            if (objectSpace == null) return null;
+            var dsp = MemberInfo.FindAttribute<DataSourcePropertyAttribute>();
+            if (dsp != null && !string.IsNullOrEmpty(dsp.DataSourceProperty))
+            {
+                object list = null;
+                var owner = XafTypesInfo.Instance.FindTypeInfo(CurrentObject.GetType()).FindMember(dsp.DataSourceProperty);
+                try { list = owner == null ? null : owner.GetValue(CurrentObject); } catch { }
+                var e = list as IEnumerable;
+                if (e != null && e.Cast<object>().Any()) return e;
+            }
+            var dsc = MemberInfo.FindAttribute<DataSourceCriteriaAttribute>();
+            if (dsc != null && !string.IsNullOrEmpty(dsc.Criteria))
+            {
+                var values = new List<object>();
+                var text = System.Text.RegularExpressions.Regex.Replace(dsc.Criteria, @"'@This\.([\w.]+)'", m =>
+                {
+                    var member = XafTypesInfo.Instance.FindTypeInfo(CurrentObject.GetType()).FindMember(m.Groups[1].Value);
+                    object v = null;
+                    try { v = member == null ? null : member.GetValue(CurrentObject); } catch { }
+                    values.Add(v);
+                    return "?";
+                });
+                return objectSpace.GetObjects(ValueType, DevExpress.Data.Filtering.CriteriaOperator.Parse(text, values.ToArray()));
+            }
+            return objectSpace.GetObjects(ValueType);
+        }
+
         public override void ReadValue()
         {
             var c = Editor;
@@ -1108,9 +1153,9 @@ namespace DevExpress.ExpressApp.Win.Editors
                 var lookup = c as LookupEdit;
                 if (lookup != null)
                 {
-                    IList objects = null;
-                    try { objects = objectSpace == null ? null : objectSpace.GetObjects(ValueType); } catch { }
-                    var items = objects == null ? new List<object>() : objects.Cast<object>().ToList();
+                    IEnumerable objects = null;
+                    try { objects = LookupObjects(); } catch { }
+                    var items = objects == null ? new List<object>() : objects.Cast<object>().Where(o => o != null && ValueType.IsInstanceOfType(o)).ToList();
                     if (v != null && !items.Contains(v)) items.Add(v);
                     lookup.SetItems(items);
                 }
@@ -1361,6 +1406,9 @@ namespace DevExpress.ExpressApp.Win.Editors
                 else input.Checked = false;
             });
             input.ValueChanged += (s, e) => link.InputChanged();
+            // ticking the box stores the date it shows
+            input.MouseUp += (s, e) => link.InputChanged();
+            input.KeyUp += (s, e) => link.InputChanged();
         }
         protected override void OnEditValueChanged() { base.OnEditValueChanged(); if (link != null) link.ValueChanged(EditValue); }
     }
@@ -1373,7 +1421,7 @@ namespace DevExpress.ExpressApp.Win.Editors
         public EnumEdit()
         {
             link = new InputLink(this, input, () => input.SelectedItem, v => input.SelectedItem = v);
-            input.SelectionChangeCommitted += (s, e) => link.InputChanged();
+            input.SelectedIndexChanged += (s, e) => link.InputChanged();   // a choice made with the keyboard too
         }
         public void SetItems(IEnumerable<object> items)
         {
@@ -1394,17 +1442,23 @@ namespace DevExpress.ExpressApp.Win.Editors
         public LookupEdit()
         {
             link = new InputLink(this, input, () => input.SelectedItem == Empty ? null : input.SelectedItem, v => input.SelectedItem = v ?? Empty);
-            input.SelectionChangeCommitted += (s, e) => link.InputChanged();
+            input.SelectedIndexChanged += (s, e) => { if (!filling) link.InputChanged(); };   // a choice made with the keyboard too
             input.FormattingEnabled = true;
             input.Format += (s, e) => { e.Value = e.ListItem == Empty ? "" : DisplayText.Of(e.ListItem); };
         }
         /// <summary>The objects offered.</summary>
+        bool filling;
         public void SetItems(IEnumerable<object> items)
         {
-            input.Items.Clear();
-            input.Items.Add(Empty);
-            foreach (var i in items) input.Items.Add(i);
-            input.SelectedItem = EditValue ?? Empty;
+            filling = true;
+            try
+            {
+                input.Items.Clear();
+                input.Items.Add(Empty);
+                foreach (var i in items) input.Items.Add(i);
+                input.SelectedItem = EditValue ?? Empty;
+            }
+            finally { filling = false; }
         }
         public IList Items { get { return input.Items.Cast<object>().Where(i => i != Empty).ToList(); } }
         protected override void OnEditValueChanged() { base.OnEditValueChanged(); if (link != null) link.ValueChanged(EditValue); }
