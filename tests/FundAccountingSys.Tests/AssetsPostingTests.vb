@@ -23,9 +23,11 @@ Public Class AssetBooks
 
     Public Sub New()
         Db.NewSession().UpdateSchema(GetType(assetsAsset).Assembly, GetType(HR.HrEmployee).Assembly, GetType(Store.StoreModule).Assembly)
+        ' The scripts of this checkout (a program started from the tests' folder has run and deleted
+        ' the copies there).
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
         Dim scripts As String = IO.Directory.CreateDirectory(IO.Path.Combine(folder, "scripts", "Assets")).FullName
-        For Each script As String In IO.Directory.GetFiles(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "scripts", "Assets"))
+        For Each script As String In IO.Directory.GetFiles(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "001_Assets", "src", "scripts", "Assets"))
             IO.File.Copy(script, IO.Path.Combine(scripts, IO.Path.GetFileName(script)))
         Next
         Dim current As String = Environment.CurrentDirectory
@@ -36,6 +38,7 @@ Public Class AssetBooks
             Next
         Finally
             Environment.CurrentDirectory = current
+            IO.Directory.Delete(folder, True)
         End Try
 
         Os = Db.NewObjectSpace()
@@ -249,6 +252,7 @@ Public Class AssetPostingTests
         books.Capitalize(1, 900, #1/10/2026#)
         Dim first As HR.HrEmployee = books.Os.CreateObject(Of HR.HrEmployee)()
         Dim second As HR.HrEmployee = books.Os.CreateObject(Of HR.HrEmployee)()
+        books.Os.Session.CommitChanges()
         Dim toFirst As assetsCustodyVoucherH = CustodyVoucher(books, first)
         Dim toSecond As assetsCustodyVoucherH = CustodyVoucher(books, second)
         books.Os.CommitChanges()
@@ -274,6 +278,7 @@ Public Class AssetPostingTests
         Dim books As New AssetBooks()
         books.Capitalize(1, 900, #1/10/2026#)
         Dim employee As HR.HrEmployee = books.Os.CreateObject(Of HR.HrEmployee)()
+        books.Os.Session.CommitChanges()
         Dim custody As assetsCustodyVoucherH = CustodyVoucher(books, employee)
         books.Os.CommitChanges()
         Dim controller As New ctrFixedAssetsDocStatus()
