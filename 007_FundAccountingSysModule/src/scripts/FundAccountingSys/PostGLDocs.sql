@@ -277,7 +277,8 @@ BEGIN
         SELECT @Status = ClaimConfStatus, @Serial = SerialNo, @User = LUUser FROM Claim WHERE Oid = @DocOid
         SELECT @StatusNo = SerialNo FROM ClaimConfStatus WHERE Oid = @Status
         SELECT @NewStatus = Oid, @MakePositive = MakePositive FROM ClaimConfStatus WHERE SerialNo = @StatusNo + 1 AND GCRecord IS NULL
-        IF @NewStatus IS NULL RETURN
+        -- only an entered claim is posted (a claim is numbered from the start; its form locks after)
+        IF @NewStatus IS NULL OR @StatusNo <> 0 RETURN
         UPDATE Claim SET ClaimConfStatus = @NewStatus WHERE Oid = @DocOid
         IF @MakePositive = 1
         BEGIN
