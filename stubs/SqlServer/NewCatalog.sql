@@ -87,6 +87,24 @@ INSERT INTO CustomTypePermissionObject (Oid, UpdateStatus, AllowPrint) SELECT Oi
 DECLARE @Settings uniqueidentifier = NEWID()
 INSERT INTO BasicDefinition (Oid, SerialNo, OptimisticLockField, ObjectType) VALUES (@Settings, 1, 0, (SELECT OID FROM XPObjectType WHERE TypeName = N'HR.GeneralSetting'))
 INSERT INTO GeneralSetting (Oid) VALUES (@Settings)
+-- the values the HR updater gives the row on every update of an installed database (008 Updater.vb:87)
+UPDATE GeneralSetting SET ArabicForMonthlyBalance = N'رصيد شهري',
+    ArabicForRatioFromBasic = N' نسبة من الأساسي ',
+    ArabicForRatioFromTotal = N' نسبة من الإجمالي ',
+    ArabicForRatioFromNet = N' نسبة من الصافي ',
+    ArabicForAdditionValues = N'إضافات',
+    ArabicForDeductionValues = N'حسومات',
+    ArabicForDeductVacation = N' (خصم بدل إجازة سنوية) ',
+    ArabicForDeductSickVacation = N' (خصم بدل إجازة مرضية) ',
+    ArabicForOverTime = N'عمل إضافي',
+    ArabicForLossTime = N'نقص العمل',
+    ArabicForLeaves = N'مغادرات',
+    ArabicForPaid = N' تسديد ',
+    ArabicFor_ForMonth = N' عن شهر ',
+    ArabicForUpdateOn = N' تعديل على ',
+    ArabicForNewEmployeeOrStoped = N' موظف جديد أو كان متوقف ',
+    MaximumYear = 2090,
+    MinimumYear = 2005
 INSERT INTO RMIS_Settings (Oid, Company_Type, OptimisticLockField) VALUES (NEWID(), 2, 0)
 
 -- The report headers every report loads as its header subreport.
