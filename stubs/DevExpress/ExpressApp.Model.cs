@@ -238,6 +238,10 @@ namespace DevExpress.ExpressApp.Model
         public string Criteria { get; set; }
         /// <summary>A detail view's nested list views, by the collection member they show.</summary>
         public Dictionary<string, string> NestedListViews { get; } = new Dictionary<string, string>();
+        /// <summary>A list view's columns, in order (any member, one hidden from lists too); none: the class's visible members.</summary>
+        public List<string> Columns { get; } = new List<string>();
+        /// <summary>The columns the model does not let the user edit in the grid.</summary>
+        public HashSet<string> ReadOnlyColumns { get; } = new HashSet<string>();
         public ModelView Clone()
         {
             var c = (ModelView)MemberwiseClone();
@@ -258,6 +262,8 @@ namespace DevExpress.ExpressApp.Model
         readonly Dictionary<string, string> defaultDetailViews = new Dictionary<string, string>();
         /// <summary>The navigation items: a group node (Id, Caption) holding item nodes (Id, Caption, View).</summary>
         public List<KeyValuePair<ModelView, List<ModelView>>> NavigationGroups { get; } = new List<KeyValuePair<ModelView, List<ModelView>>>();
+        /// <summary>The texts of the model files' Localization groups ("Messages", "Texts"), by "group/item".</summary>
+        public static Dictionary<string, string> LocalizedTexts { get; } = new Dictionary<string, string>();
 
         /// <summary>Reads the model files embedded in the assemblies.</summary>
         public void Load(IEnumerable<Assembly> assemblies)
@@ -303,10 +309,18 @@ namespace DevExpress.ExpressApp.Model
                 if (bool.TryParse(A(v, "AllowEdit") ?? "", out b)) node.AllowEdit = b;
                 if (bool.TryParse(A(v, "AllowNew") ?? "", out b)) node.AllowNew = b;
                 if (bool.TryParse(A(v, "AllowDelete") ?? "", out b)) node.AllowDelete = b;
+                foreach (var ci in v.Elements("Columns").Elements("ColumnInfo"))
+                {
+                    var name = A(ci, "PropertyName") ?? A(ci, "Id");
+                    node.Columns.Add(name);
+                    if (A(ci, "AllowEdit") == "False") node.ReadOnlyColumns.Add(name);
+                }
                 foreach (var pe in v.Elements("Items").Elements("PropertyEditor"))
                     if (A(pe, "View") != null) node.NestedListViews[A(pe, "PropertyName") ?? A(pe, "Id")] = A(pe, "View");
                 views[node.Id] = node;
             }
+            foreach (var g in root.Elements("Localization").Elements("LocalizationGroup"))
+                foreach (var i in g.Elements("LocalizationItem")) LocalizedTexts[A(g, "Name") + "/" + A(i, "Name")] = A(i, "Value");
             foreach (var g in root.Elements("NavigationItems").Elements("Items").Elements("Item"))
             {
                 var group = new ModelView { Id = A(g, "Id"), Caption = A(g, "Caption") ?? A(g, "Id") };

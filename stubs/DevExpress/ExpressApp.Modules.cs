@@ -61,6 +61,11 @@ namespace DevExpress.ExpressApp.SystemModule
     public partial class SystemModule : ModuleBase { }
     public partial class ListViewProcessCurrentObjectController : ViewController<ListView>
     {
+        /// <summary>The action opens the current object as a double-click does (F6 in 003's lists runs it).</summary>
+        public ListViewProcessCurrentObjectController()
+        {
+            ProcessCurrentObjectAction.Execute += (s, e) => { var app = Application as DevExpress.ExpressApp.Win.WinApplication; if (app != null && View != null) DevExpress.ExpressApp.Win.WinWindow.ProcessCurrentObject(app, Frame, View); };
+        }
         public event EventHandler<CustomProcessListViewSelectedItemEventArgs> CustomProcessSelectedItem;
         public DevExpress.ExpressApp.Actions.SimpleAction ProcessCurrentObjectAction { get; } = new DevExpress.ExpressApp.Actions.SimpleAction(null, "ListViewShowObject", "ListView");
         /// <summary>Opens the current object: the project's handler may take over.</summary>
@@ -114,10 +119,40 @@ namespace DevExpress.ExpressApp.SystemModule
             os.CommitChanges();
         }
     }
+    /// <summary>
+    /// Link and Unlink on a nested list of an association the master does not aggregate: Link
+    /// adds the objects chosen in a popup list (those not in the collection yet), Unlink takes the
+    /// selected ones out of it.
+    /// </summary>
     public partial class LinkUnlinkController : ViewController
     {
+        public LinkUnlinkController()
+        {
+            TargetViewType = ViewType.ListView; TargetViewNesting = Nesting.Nested;
+            LinkAction.Caption = "Link"; UnlinkAction.Caption = "Unlink";
+            UnlinkAction.SelectionDependencyType = DevExpress.ExpressApp.Actions.SelectionDependencyType.RequireMultipleObjects;
+            RegisterActions(LinkAction, UnlinkAction);
+            LinkAction.CustomizePopupWindowParams += (s, e) =>
+            {
+                var type = Source.ObjectTypeInfoType;
+                var os = Application.CreateObjectSpace();
+                var cs = Application.CreateCollectionSource(os, type, Application.FindLookupListViewId(type));
+                var keys = Source.List.Cast<object>().Select(o => ObjectSpace.GetKeyValue(o)).Where(k => k != null).ToList();
+                if (keys.Count > 0) cs.Criteria["Linked"] = new NotOperator(new InOperator("Oid", keys));
+                e.View = Application.CreateListView(Application.FindLookupListViewId(type), cs, false);
+            };
+            LinkAction.Execute += (s, e) => { foreach (var o in e.PopupWindowViewSelectedObjects.Cast<object>().ToList()) Source.AddToMaster(ObjectSpace.GetObject(o)); ObjectSpace.SetModified(Source.MasterObject); };
+            UnlinkAction.Execute += (s, e) => { foreach (var o in e.SelectedObjects.Cast<object>().ToList()) Source.RemoveFromMaster(o); ObjectSpace.SetModified(Source.MasterObject); };
+        }
         public DevExpress.ExpressApp.Actions.PopupWindowShowAction LinkAction { get; } = new DevExpress.ExpressApp.Actions.PopupWindowShowAction(null, "Link", "Link");
         public DevExpress.ExpressApp.Actions.SimpleAction UnlinkAction { get; } = new DevExpress.ExpressApp.Actions.SimpleAction(null, "Unlink", "Link");
+        DevExpress.ExpressApp.Win.MemberCollectionSource Source { get { var lv = View as ListView; return lv == null ? null : lv.CollectionSource as DevExpress.ExpressApp.Win.MemberCollectionSource; } }
+        protected override bool FitsView(View view)
+        {
+            var lv = view as ListView;
+            var source = lv == null ? null : lv.CollectionSource as DevExpress.ExpressApp.Win.MemberCollectionSource;
+            return base.FitsView(view) && source != null && source.MemberInfo.FindAttribute<AssociationAttribute>() != null && source.MemberInfo.FindAttribute<AggregatedAttribute>() == null;
+        }
     }
     public partial class ModificationsController : ViewController
     {
@@ -215,16 +250,84 @@ namespace DevExpress.ExpressApp.ConditionalAppearance
         public string TargetItems { get; set; }
         public string Context { get; set; }
         public string Criteria { get; set; }
-        public bool Enabled { get; set; } = true;
+        bool? enabled; DevExpress.ExpressApp.Editors.ViewItemVisibility? visibility;
+        /// <summary>Enables or disables the target items (a rule that does not set it leaves them as they are).</summary>
+        public bool Enabled { get { return enabled ?? true; } set { enabled = value; } }
+        internal bool? EnabledSet { get { return enabled; } }
+        internal DevExpress.ExpressApp.Editors.ViewItemVisibility? VisibilitySet { get { return visibility; } }
         public int Priority { get; set; }
         public string BackColor { get; set; }
         public string FontColor { get; set; }
         public System.Drawing.FontStyle FontStyle { get; set; }
-        public DevExpress.ExpressApp.Editors.ViewItemVisibility Visibility { get; set; }
+        public DevExpress.ExpressApp.Editors.ViewItemVisibility Visibility { get { return visibility ?? DevExpress.ExpressApp.Editors.ViewItemVisibility.Show; } set { visibility = value; } }
         public string Method { get; set; }
     }
 }
 namespace DevExpress.Persistent.ConditionalAppearance { }
+
+namespace DevExpress.ExpressApp.ConditionalAppearance
+{
+    /// <summary>
+    /// The Appearance rules of a class (on the class, or on a property for that property) that
+    /// enable, disable or hide a view's items and actions for an object: of the rules whose context
+    /// and criteria fit, the one of the highest priority that sets the value decides.
+    /// </summary>
+    public static partial class AppearanceRules
+    {
+        static readonly Dictionary<Type, List<KeyValuePair<AppearanceAttribute, string>>> rules = new Dictionary<Type, List<KeyValuePair<AppearanceAttribute, string>>>();
+        static List<KeyValuePair<AppearanceAttribute, string>> Rules(Type t)
+        {
+            List<KeyValuePair<AppearanceAttribute, string>> list;
+            lock (rules) if (!rules.TryGetValue(t, out list)) rules[t] = list = ReadRules(t).ToList();
+            return list;
+        }
+        static IEnumerable<KeyValuePair<AppearanceAttribute, string>> ReadRules(Type t)
+        {
+            foreach (AppearanceAttribute a in t.GetCustomAttributes(typeof(AppearanceAttribute), true)) yield return new KeyValuePair<AppearanceAttribute, string>(a, null);
+            foreach (var p in t.GetProperties(System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.Instance))
+                foreach (AppearanceAttribute a in p.GetCustomAttributes(typeof(AppearanceAttribute), true)) yield return new KeyValuePair<AppearanceAttribute, string>(a, p.Name);
+        }
+        static bool Targets(AppearanceAttribute a, string own, string kind, string item)
+        {
+            if ((a.AppearanceItemType ?? "ViewItem") != kind) return false;
+            var targets = string.IsNullOrEmpty(a.TargetItems) ? own : a.TargetItems;
+            return targets != null && targets.Split(',', ';').Select(x => x.Trim()).Any(x => x == "*" && kind == "ViewItem" || x == item);
+        }
+        static bool InContext(AppearanceAttribute a, View view)
+        {
+            if (string.IsNullOrEmpty(a.Context)) return true;
+            return a.Context.Split(';', ',').Select(x => x.Trim()).Any(x => x == "Any" || x == "DetailView" && view is DetailView || x == "ListView" && view is ListView || x == view.Id);
+        }
+        static bool Fits(AppearanceAttribute a, object obj)
+        {
+            if (string.IsNullOrEmpty(a.Criteria)) return true;
+            try { return DevExpress.Data.Filtering.Helpers.CriteriaEvaluator.Fit(CriteriaOperator.Parse(a.Criteria), obj); } catch { return false; }
+        }
+        static IEnumerable<AppearanceAttribute> Fitting(object obj, View view, string kind, string item)
+        {
+            if (obj == null || view == null) return Enumerable.Empty<AppearanceAttribute>();
+            return Rules(obj.GetType()).Where(r => Targets(r.Key, r.Value, kind, item) && InContext(r.Key, view) && Fits(r.Key, obj)).Select(r => r.Key).OrderByDescending(a => a.Priority).ToList();
+        }
+        /// <summary>False when a rule disables the item (kind "ViewItem" or "Action") for the object, True when one enables it, Nothing when none decides.</summary>
+        public static bool? Enabled(object obj, View view, string kind, string item)
+        {
+            var a = Fitting(obj, view, kind, item).FirstOrDefault(r => r.EnabledSet != null);
+            return a == null ? null : a.EnabledSet;
+        }
+        /// <summary>True when a rule hides the item for the object (Hide, ShowEmptySpace), False when one shows it, Nothing when none decides.</summary>
+        public static bool? Hidden(object obj, View view, string kind, string item)
+        {
+            var a = Fitting(obj, view, kind, item).FirstOrDefault(r => r.VisibilitySet != null);
+            return a == null ? (bool?)null : a.VisibilitySet != DevExpress.ExpressApp.Editors.ViewItemVisibility.Show;
+        }
+        /// <summary>Whether the rules leave the action of the view's current object enabled and shown.</summary>
+        public static bool ActionAllowed(string actionId, View view)
+        {
+            var obj = view == null ? null : view.CurrentObject;
+            return Enabled(obj, view, "Action", actionId) != false && Hidden(obj, view, "Action", actionId) != true;
+        }
+    }
+}
 
 namespace DevExpress.ExpressApp.Xpo
 {
@@ -285,7 +388,8 @@ namespace DevExpress.ExpressApp.Xpo
             if (Committed != null) Committed(this, EventArgs.Empty);
         }
         public void Rollback() { Session.RollbackTransaction(); modified = false; }
-        public bool Refresh() { if (Reloaded != null) Reloaded(this, EventArgs.Empty); return true; }
+        /// <summary>Drops the changes and reads the objects again from the database (an action's SQL may have changed them).</summary>
+        public bool Refresh() { Session.ReloadAll(); modified = false; if (Reloaded != null) Reloaded(this, EventArgs.Empty); return true; }
         public void Delete(object obj) { Session.Delete(obj); modified = true; if (ObjectDeleted != null) ObjectDeleted(this, new ObjectsManipulatingEventArgs(new[] { obj })); }
         public void SetModified(object obj) { modified = true; if (obj != null) Session.Save(obj); }
         public bool IsNewObject(object obj) { return Session.IsNewObject(obj); }
@@ -417,8 +521,12 @@ namespace DevExpress.ExpressApp.Utils
     {
         public static string GetClassCaption(string fullName) { return fullName; }
         public static string GetMemberCaption(Type t, string member) { return member; }
-        /// <summary>The text of a localization item: the item's own name, as no model is loaded.</summary>
-        public static string GetLocalizedText(string group, string itemName) { return itemName; }
+        /// <summary>The text of a localization item the model files give (Localization), else the item's own name.</summary>
+        public static string GetLocalizedText(string group, string itemName)
+        {
+            string text;
+            return DevExpress.ExpressApp.Model.ApplicationModel.LocalizedTexts.TryGetValue(group + "/" + itemName, out text) && text != null ? text : itemName;
+        }
     }
     public partial class SettingsStorage { }
 }

@@ -282,7 +282,8 @@ namespace DevExpress.ExpressApp.Win
                 var editor = lv.Editor as GridListEditor;
                 if (editor == null) { editor = new GridListEditor(lv); lv.Editor = editor; }
                 editor.CreateControls();
-                editor.ProcessSelectedItem += (s, e) => Guard(app, () => ProcessCurrentObject(app, frame, lv));
+                // a double-click: the list view's ProcessSelectedItem (the program's handlers), then the row's detail view (not in a popup, where rows are chosen)
+                editor.ProcessSelectedItem += (s, e) => Guard(app, () => { lv.RaiseProcessSelectedItem(); if (frame.Context != TemplateContext.PopupWindow) ProcessCurrentObject(app, frame, lv); });
                 lv.Control = editor.Control;
             }
             else if (dv != null)
@@ -499,6 +500,12 @@ namespace DevExpress.ExpressApp.Win
             catch { return false; }
         }
 
+        /// <summary>The action can run now: enabled, its selection and criteria met, no appearance rule of the current object against it.</summary>
+        bool Allows(ActionBase a)
+        {
+            return a.Enabled && SelectionAllows(a, View) && CriteriaAllows(a, View) == true && DevExpress.ExpressApp.ConditionalAppearance.AppearanceRules.ActionAllowed(a.Id, View);
+        }
+
         static bool SelectionAllows(ActionBase a, View view)
         {
             int n = view == null ? 0 : view.SelectedObjects.Count;
@@ -538,6 +545,14 @@ namespace DevExpress.ExpressApp.Win
             strip.Items.Clear();
             var view = View;
             if (view != null) { view.SelectionChanged += View_SelectionChanged; view.CurrentObjectChanged += View_SelectionChanged; subscribedView = view; }
+            // a value written may change what the appearance rules allow
+            if (view != null && view.ObjectSpace != null)
+            {
+                var os = view.ObjectSpace;
+                EventHandler<ObjectChangedEventArgs> changed = (s, e) => UpdateState();
+                os.ObjectChanged += changed;
+                unsubscribe.Add(() => os.ObjectChanged -= changed);
+            }
             var ov = view as ObjectView;
             if (ov != null)
             {
@@ -545,19 +560,23 @@ namespace DevExpress.ExpressApp.Win
                 if (nc != null) { Watch(nc.NewObjectAction.Active); Watch(nc.NewObjectAction.Enabled); }
                 Watch(view.AllowNew);
                 if (nc != null && nc.NewObjectAction.Active && view.AllowNew && (view is ListView))
-                    AddSystemButton("New", () => nc.NewObjectAction.Enabled, () => NewObject(nc));
+                    AddSystemButton("New", () => nc.NewObjectAction.Enabled && DevExpress.ExpressApp.ConditionalAppearance.AppearanceRules.ActionAllowed("New", View), () => NewObject(nc));
                 var dc = ActiveController<DeleteObjectsViewController>();
                 if (dc != null) { Watch(dc.DeleteAction.Active); Watch(dc.DeleteAction.Enabled); }
                 Watch(view.AllowDelete);
                 if (dc != null && dc.DeleteAction.Active && view.AllowDelete)
-                    AddSystemButton("Delete", () => dc.DeleteAction.Enabled && View != null && View.SelectedObjects.Count > 0, () => DeleteSelected(dc));
+                    AddSystemButton("Delete", () => dc.DeleteAction.Enabled && View != null && View.SelectedObjects.Count > 0 && DevExpress.ExpressApp.ConditionalAppearance.AppearanceRules.ActionAllowed("Delete", View), () => DeleteSelected(dc));
                 // a root detail view, or a root list edited in its cells, saves its object space
                 var lm = view is ListView ? ((ListView)view).Model : null;
                 if (view.IsRoot && (view is DetailView || lm != null && lm.AllowEdit))
                 {
+                    // Save is the modifications controller's and the detail view controller's (the program hides either)
                     var mc = ActiveController<ModificationsController>();
+                    var dvc = ActiveController<DetailViewController>();
                     if (mc != null) Watch(mc.SaveAction.Active);
-                    if (mc == null || mc.SaveAction.Active) AddSystemButton("Save", () => mc == null || mc.SaveAction.Enabled, () => Save());
+                    if (dvc != null) Watch(dvc.SaveAction.Active);
+                    if ((mc == null || mc.SaveAction.Active) && (dvc == null || dvc.SaveAction.Active))
+                        AddSystemButton("Save", () => (mc == null || mc.SaveAction.Enabled) && (dvc == null || dvc.SaveAction.Enabled), () => Save());
                 }
                 if (strip.Items.Count > 0) strip.Items.Add(new WinForms.ToolStripSeparator());
             }
@@ -568,7 +587,7 @@ namespace DevExpress.ExpressApp.Win
                 var action = a;
                 var items = CreateToolItems(a);
                 if (items == null) continue;
-                foreach (var i in items) { strip.Items.Add(i); states.Add(new KeyValuePair<WinForms.ToolStripItem, Func<bool>>(i, () => action.Enabled && SelectionAllows(action, View) && CriteriaAllows(action, View) == true)); }
+                foreach (var i in items) { strip.Items.Add(i); states.Add(new KeyValuePair<WinForms.ToolStripItem, Func<bool>>(i, () => Allows(action))); }
             }
             if (ShowLogOff)
             {
@@ -649,7 +668,7 @@ namespace DevExpress.ExpressApp.Win
         public void Execute(ActionBase a, Action body)
         {
             WinPropertyEditor.PostAll(app);
-            if (!a.Enabled || !SelectionAllows(a, View) || CriteriaAllows(a, View) != true) return;
+            if (!Allows(a)) return;
             if (!string.IsNullOrEmpty(a.ConfirmationMessage) && !app.IsUnattended &&
                 WinForms.MessageBox.Show(Owner, a.ConfirmationMessage, CaptionOf(a), WinForms.MessageBoxButtons.YesNo, WinForms.MessageBoxIcon.Question) != WinForms.DialogResult.Yes) return;
             try { body(); }
@@ -925,14 +944,15 @@ namespace DevExpress.ExpressApp.Win.Editors
             bool editable = model != null && model.AllowEdit;
             grid.ReadOnly = !editable;
             int index = 0;
-            foreach (var m in VisibleMembers(ti, true))
+            var columns = model != null && model.Columns.Count > 0 && ti != null ? model.Columns.Select(n => ti.FindMember(n)).Where(m => m != null) : VisibleMembers(ti, true);
+            foreach (var m in columns)
             {
                 if (HiddenMembers.Contains(m.Name)) continue;
                 var t = Nullable.GetUnderlyingType(m.MemberType) ?? m.MemberType;
                 WinForms.DataGridViewColumn col = t == typeof(bool) ? (WinForms.DataGridViewColumn)new WinForms.DataGridViewCheckBoxColumn()
-                    : editable && !m.IsReadOnly && typeof(DevExpress.Xpo.PersistentBase).IsAssignableFrom(t) ? LookupColumn(t)
+                    : editable && !m.IsReadOnly && !model.ReadOnlyColumns.Contains(m.Name) && typeof(DevExpress.Xpo.PersistentBase).IsAssignableFrom(t) ? LookupColumn(t)
                     : new WinForms.DataGridViewTextBoxColumn();
-                col.ReadOnly = m.IsReadOnly;
+                col.ReadOnly = m.IsReadOnly || model != null && model.ReadOnlyColumns.Contains(m.Name);
                 col.Name = m.Name;
                 col.HeaderText = m.DisplayName ?? m.Name;
                 col.DataPropertyName = m.Name;
@@ -946,6 +966,12 @@ namespace DevExpress.ExpressApp.Win.Editors
             }
             grid.MainView = GridView;
             grid.DataError += (s, e) => { e.ThrowException = false; };
+            // a cell whose appearance rule disables it for its row is not edited
+            grid.CellBeginEdit += (s, e) =>
+            {
+                var obj = e.RowIndex < 0 ? null : grid.Rows[e.RowIndex].DataBoundItem;
+                if (obj != null && DevExpress.ExpressApp.ConditionalAppearance.AppearanceRules.Enabled(obj, ListView, "ViewItem", grid.Columns[e.ColumnIndex].DataPropertyName) == false) e.Cancel = true;
+            };
             grid.CurrentCellDirtyStateChanged += (s, e) => { if (grid.IsCurrentCellDirty && !(grid.CurrentCell is WinForms.DataGridViewTextBoxCell)) grid.CommitEdit(WinForms.DataGridViewDataErrorContexts.Commit); };
             grid.CellValueChanged += (s, e) =>
             {
@@ -1164,6 +1190,25 @@ namespace DevExpress.ExpressApp.Win.Editors
                 c.EditValue = v;
             }
             finally { reading = false; }
+            ApplyAppearance();
+        }
+
+        bool disabledByRule, hiddenByRule;
+        public override void Refresh() { ReadValue(); }
+        /// <summary>The editor and its input (which then shows it is disabled).</summary>
+        static void SetEnabled(WinForms.Control c, bool value) { c.Enabled = value; foreach (WinForms.Control i in c.Controls) i.Enabled = value; }
+        /// <summary>The class's Appearance rules for the current object disable or hide the editor (and give it back when they no longer do).</summary>
+        void ApplyAppearance()
+        {
+            var c = Editor;
+            var enabled = DevExpress.ExpressApp.ConditionalAppearance.AppearanceRules.Enabled(CurrentObject, View, "ViewItem", PropertyName);
+            // a detail view whose model the program made read-only (View.Model.AllowEdit) edits nothing
+            var model = View is ObjectView ? ((ObjectView)View).Model : null;
+            if (enabled == false || model != null && !model.AllowEdit) { SetEnabled(c, false); disabledByRule = true; }
+            else if (disabledByRule) { SetEnabled(c, AllowEdit); disabledByRule = false; }
+            var hidden = DevExpress.ExpressApp.ConditionalAppearance.AppearanceRules.Hidden(CurrentObject, View, "ViewItem", PropertyName);
+            if (hidden == true) { c.Visible = false; hiddenByRule = true; }
+            else if (hiddenByRule) { c.Visible = true; hiddenByRule = false; }
         }
 
         bool pending;
@@ -1207,6 +1252,7 @@ namespace DevExpress.ExpressApp.Win.Editors
             if (View is DetailView)
             {
                 foreach (var pe in ((DetailView)View).Items.OfType<WinPropertyEditor>()) if (pe != this) pe.ReadValue();
+                ApplyAppearance();
                 // the master's code may have replaced or filtered a collection the view shows
                 foreach (var ne in ((DetailView)View).Items.OfType<NestedListPropertyEditor>()) ne.Refresh();
             }
@@ -1339,6 +1385,9 @@ namespace DevExpress.ExpressApp.Win.Editors
             owner.Controls.Add(input);
             owner.Height = Math.Max(input.PreferredSize.Height, 22);
             owner.GotFocus += (s, e) => input.Focus();
+            // the keys typed in the input are the editor's (the program hangs KeyDown on the editor: F1 help)
+            input.KeyDown += (s, e) => owner.RaiseKeyDown(e);
+            input.KeyUp += (s, e) => owner.RaiseKeyUp(e);
         }
         /// <summary>The input changed: EditValue takes its value.</summary>
         public void InputChanged() { if (busy) return; busy = true; try { owner.EditValue = read(); } finally { busy = false; } }
@@ -1368,21 +1417,8 @@ namespace DevExpress.ExpressApp.Win.Editors
         public WinForms.TextBox InputControl { get { return input; } }
     }
 
-    /// <summary>A number typed as text; EditValue is the number (of ValueType) once it parses.</summary>
-    public partial class NumericEdit : DevExpress.XtraEditors.SpinEdit
-    {
-        readonly WinForms.TextBox input = new WinForms.TextBox { TextAlign = WinForms.HorizontalAlignment.Right };
-        readonly InputLink link;
-        public NumericEdit()
-        {
-            link = new InputLink(this, input, () => EditFormat.Number(input.Text, ValueType), v => input.Text = EditFormat.Text(v));
-            input.TextChanged += (s, e) => link.InputChanged();
-            input.Leave += (s, e) => link.ValueChanged(EditValue);
-        }
-        public Type ValueType { get; set; } = typeof(decimal);
-        protected override void OnEditValueChanged() { base.OnEditValueChanged(); if (link != null) link.ValueChanged(EditValue); }
-        public WinForms.TextBox InputControl { get { return input; } }
-    }
+    /// <summary>A number typed as text (the SpinEdit's box); EditValue is the number (of ValueType) once it parses.</summary>
+    public partial class NumericEdit : DevExpress.XtraEditors.SpinEdit { }
     public partial class IntegerEdit : NumericEdit { }
     public partial class DoubleEdit : NumericEdit { }
     public partial class DecimalEdit : NumericEdit { }

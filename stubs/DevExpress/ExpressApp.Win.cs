@@ -774,6 +774,7 @@ namespace DevExpress.ExpressApp.Win.Layout
             control.Anchor = WinForms.AnchorStyles.Left | WinForms.AnchorStyles.Right | WinForms.AnchorStyles.Top;
             table.Controls.Add(label, 0, row);
             table.Controls.Add(control, 1, row);
+            control.VisibleChanged += (s, e) => { if (table.Visible) label.Visible = control.Visible; };
             Root.AddItem(caption, control);
         }
         /// <summary>Ends the rows: the space left stays below them.</summary>

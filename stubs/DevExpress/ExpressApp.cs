@@ -419,7 +419,8 @@ namespace DevExpress.ExpressApp
         public event EventHandler QueryCanClose;
         public virtual void Refresh() { }
         public void SaveModel() { }
-        public void LoadModel() { }
+        /// <summary>The view applies its model's settings again (AllowEdit...): its items are refreshed.</summary>
+        public void LoadModel() { Refresh(); }
         public void Close() { if (Closing != null) Closing(this, EventArgs.Empty); if (Closed != null) Closed(this, EventArgs.Empty); }
         public virtual void CreateControls()
         {
@@ -440,6 +441,8 @@ namespace DevExpress.ExpressApp
         public List<DevExpress.ExpressApp.Editors.ViewItem> Items { get; } = new List<DevExpress.ExpressApp.Editors.ViewItem>();
         public IList<T> GetItems<T>() { return Items.OfType<T>().ToList(); }
         public DevExpress.ExpressApp.Editors.ViewItem FindItem(string id) { return Items.FirstOrDefault(i => i.Id == id); }
+        /// <summary>The items show the current values again.</summary>
+        public override void Refresh() { foreach (var i in Items.ToList()) i.Refresh(); }
     }
     public partial class ObjectView : CompositeView
     {
@@ -472,6 +475,8 @@ namespace DevExpress.ExpressApp
         public event EventHandler ProcessSelectedItem;
         public void RaiseProcessSelectedItem() { if (ProcessSelectedItem != null) ProcessSelectedItem(this, EventArgs.Empty); }
         public event EventHandler EditorChanged;
+        /// <summary>The list shows its objects again.</summary>
+        public override void Refresh() { if (Editor != null) Editor.Refresh(); }
     }
     public partial class CustomizeViewItemControlEventArgs : EventArgs { }
     public partial class DashboardView : CompositeView { }

@@ -1442,6 +1442,14 @@ namespace DevExpress.Xpo
             AfterRollbackTransaction?.Invoke(this, new SessionManipulationEventArgs(this));
         }
 
+        /// <summary>Drops the changes and reads every loaded object again from the store (the object space's Refresh).</summary>
+        internal void ReloadAll()
+        {
+            RollbackTransaction();
+            var r = Root;
+            foreach (var o in r.identityMap.Values.SelectMany(m => m.Values).ToList()) { r.ReloadObject(o); foreach (var c in o.collections.Values) c.items = null; }
+        }
+
         public void DropIdentityMap()
         {
             var r = Root;

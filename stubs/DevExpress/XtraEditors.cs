@@ -159,6 +159,9 @@ namespace DevExpress.XtraEditors
         protected virtual string GetDisplayTextCore(object value) => Properties.GetDisplayText(value);
 
         public virtual object OldEditValue { get; protected set; }
+        protected override Size DefaultSize => new Size(100, 22);
+        internal void RaiseKeyDown(KeyEventArgs e) => OnKeyDown(e);
+        internal void RaiseKeyUp(KeyEventArgs e) => OnKeyUp(e);
         public bool IsModified { get; set; }
         public string ErrorText { get; set; }
         public ErrorType ErrorIconAlignmentType { get; set; }
@@ -277,8 +280,20 @@ namespace DevExpress.XtraEditors
         public DateTime Time { get => EditValue is DateTime d ? d : DateTime.MinValue; set => EditValue = value; }
     }
 
+    /// <summary>A number typed in its box (also on a plain form); EditValue is the number (of ValueType) once it parses.</summary>
     public partial class SpinEdit : ButtonEdit
     {
+        readonly TextBox input = new TextBox { TextAlign = HorizontalAlignment.Right };
+        readonly DevExpress.ExpressApp.Win.Editors.InputLink link;
+        public SpinEdit()
+        {
+            link = new DevExpress.ExpressApp.Win.Editors.InputLink(this, input, () => DevExpress.ExpressApp.Win.Editors.EditFormat.Number(input.Text, ValueType), v => input.Text = DevExpress.ExpressApp.Win.Editors.EditFormat.Text(v));
+            input.TextChanged += (s, e) => link.InputChanged();
+            input.Leave += (s, e) => link.ValueChanged(EditValue);
+        }
+        public Type ValueType { get; set; } = typeof(decimal);
+        public TextBox InputControl => input;
+        protected override void OnEditValueChanged() { base.OnEditValueChanged(); if (link != null) link.ValueChanged(EditValue); }
         protected override RepositoryItem CreateRepositoryItem() => new RepositoryItemSpinEdit();
         public new RepositoryItemSpinEdit Properties => (RepositoryItemSpinEdit)base.Properties;
         public decimal Value

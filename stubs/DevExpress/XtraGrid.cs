@@ -338,9 +338,27 @@ namespace DevExpress.XtraGrid
             if (mainView is ColumnView view) view.RaiseSelectionChanged();
         }
 
+        /// <summary>Tab and Enter (the grid moves with them before KeyDown) reach ProcessGridKey first, in a cell's editor too.</summary>
+        protected override bool ProcessDialogKey(Keys keyData)
+        {
+            var key = keyData & Keys.KeyCode;
+            if (key == Keys.Tab || key == Keys.Enter)
+            {
+                var e = new KeyEventArgs(keyData);
+                dialogKey = key;
+                ProcessGridKey?.Invoke(this, e);
+                if (e.Handled) return true;
+            }
+            return base.ProcessDialogKey(keyData);
+        }
+        Keys dialogKey;
+
         protected override void OnKeyDown(KeyEventArgs e)
         {
-            ProcessGridKey?.Invoke(this, e);
+            // a key ProcessDialogKey already gave to ProcessGridKey is not given twice
+            bool given = dialogKey == e.KeyCode;
+            dialogKey = Keys.None;
+            if (!given) ProcessGridKey?.Invoke(this, e);
             if (!e.Handled) mainView?.RaiseKeyDown(e);
             if (!e.Handled) base.OnKeyDown(e);
         }
