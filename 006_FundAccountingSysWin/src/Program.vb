@@ -15,6 +15,7 @@ Public Class Program
         AcceptAgreementStatus.Register()
         CanCancelRMISReceiptVoucher.Register()
         UniqueVoucherManualNo.Register()
+        CanEditItemPrice.Register()
         Dim app As FundAccountingSysWindowsFormsApplication = FundAccountingSysWindowsFormsApplication.CreateApplication()
         AddHandler app.LoggedOn, AddressOf ChoosePeriod
         Try
