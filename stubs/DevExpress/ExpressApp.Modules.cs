@@ -139,6 +139,11 @@ namespace DevExpress.ExpressApp.SystemModule
                 var cs = Application.CreateCollectionSource(os, type, Application.FindLookupListViewId(type));
                 var keys = Source.List.Cast<object>().Select(o => ObjectSpace.GetKeyValue(o)).Where(k => k != null).ToList();
                 if (keys.Count > 0) cs.Criteria["Linked"] = new NotOperator(new InOperator("Oid", keys));
+                // the objects the collection's DataSourceProperty offers, where it names one
+                var dsp = Source.MemberInfo.FindAttribute<DevExpress.Persistent.Base.DataSourcePropertyAttribute>();
+                var offered = dsp == null || Source.MasterObject == null ? null : XafTypesInfo.Instance.FindTypeInfo(Source.MasterObject.GetType()).FindMember(dsp.DataSourceProperty);
+                var objects = offered == null ? null : offered.GetValue(Source.MasterObject) as IEnumerable;
+                if (objects != null) cs.Criteria["DataSourceProperty"] = new InOperator("Oid", objects.Cast<object>().Select(o => ObjectSpace.GetKeyValue(o)).ToList());
                 e.View = Application.CreateListView(Application.FindLookupListViewId(type), cs, false);
             };
             LinkAction.Execute += (s, e) => { foreach (var o in e.PopupWindowViewSelectedObjects.Cast<object>().ToList()) Source.AddToMaster(ObjectSpace.GetObject(o)); ObjectSpace.SetModified(Source.MasterObject); };

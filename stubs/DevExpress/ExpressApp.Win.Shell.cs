@@ -211,6 +211,13 @@ namespace DevExpress.ExpressApp.Win
         public void ShowNavigationItem(ChoiceActionItem item)
         {
             if (item == null || item.Data == null) return;
+            // the view left with unsaved changes asks first, as closing its window would
+            var left = View;
+            if (left != null && left.ObjectSpace != null && left.ObjectSpace.IsModified && !App.IsUnattended)
+            {
+                var r = WinForms.MessageBox.Show(Form, "Do you want to save the changes?", Form.Text, WinForms.MessageBoxButtons.YesNoCancel, WinForms.MessageBoxIcon.Question);
+                if (r == WinForms.DialogResult.Cancel || r == WinForms.DialogResult.Yes && !bar.Save()) return;
+            }
             navigation.ShowNavigationItemAction.SelectedItem = item;
             var os = App.CreateObjectSpace();
             var model = item.Model as ModelView;
@@ -224,7 +231,12 @@ namespace DevExpress.ExpressApp.Win
             else view = App.CreateListView(viewId ?? App.FindListViewId(type), App.CreateCollectionSource(os, type, viewId ?? App.FindListViewId(type)), true);
             if (model != null && model.View != null && !string.IsNullOrEmpty(model.View.Caption)) view.Caption = model.View.Caption;
             if (view is DetailView) App.ShowViewStrategy.ShowView(new ShowViewParameters { CreatedView = view, TargetWindow = TargetWindow.Default }, new ShowViewSource(this, null));
-            else ShowView(view, null);
+            else
+            {
+                // each view of the navigation works with controllers of its own, as in a window of its own
+                RenewViewControllers(App.CreateControllers(true));
+                ShowView(view, null);
+            }
         }
 
         // ---- views -----------------------------------------------------------------------------------
@@ -323,6 +335,7 @@ namespace DevExpress.ExpressApp.Win
             try { target = os.GetObject(obj); } catch { }
             if (target == null) { os = lv.ObjectSpace; target = obj; }
             var dv = app.CreateDetailView(os, DetailViewIdOf(app, lv, target.GetType()), true, target);
+            dv.HandsToMaster = !lv.IsRoot && os == lv.ObjectSpace;
             app.ShowViewStrategy.ShowView(new ShowViewParameters { CreatedView = dv, TargetWindow = TargetWindow.Default }, new ShowViewSource(frame, null));
         }
         public void ProcessCurrentObject(ListView lv) { ProcessCurrentObject(App, this, lv); }
@@ -345,6 +358,8 @@ namespace DevExpress.ExpressApp.Win
             {
                 var os = View == null ? null : View.ObjectSpace;
                 if (!(View is DetailView) || os == null || !os.IsModified) return;
+                // an object of a nested list stays with its master (saved by the master's Save); only a new one not handed over yet is asked for
+                if (View.HandsToMaster && View.DropUnsaved == null) return;
                 if (App.IsUnattended && View.DropUnsaved == null) return;
                 var r = App.IsUnattended ? WinForms.DialogResult.No : WinForms.MessageBox.Show(form, "Do you want to save the changes?", form.Text, WinForms.MessageBoxButtons.YesNoCancel, WinForms.MessageBoxIcon.Question);
                 if (r == WinForms.DialogResult.Cancel) e.Cancel = true;
@@ -707,6 +722,7 @@ namespace DevExpress.ExpressApp.Win
                 // linked at once (the lines' code reads its master while it is edited), dropped if its window closes unsaved
                 member.AddToMaster(obj);
                 dv.DropUnsaved = () => { member.RemoveFromMaster(obj); os.Delete(obj); };
+                dv.HandsToMaster = true;
             }
             app.ShowViewStrategy.ShowView(new ShowViewParameters { CreatedView = dv, TargetWindow = TargetWindow.Default }, new ShowViewSource(frame, null));
             WinWindow.RefreshAll(app);
@@ -744,6 +760,14 @@ namespace DevExpress.ExpressApp.Win
             try
             {
                 WinPropertyEditor.PostAll(app);
+                if (View != null && View.HandsToMaster)
+                {
+                    // the object goes to its master: its own rules are checked, the master's Save stores it
+                    if (DevExpress.Persistent.Validation.Validator.ValidateOnCommit) DevExpress.Persistent.Validation.Validator.RuleSet.Validate(View.CurrentObject, DevExpress.Persistent.Validation.DefaultContexts.Save);
+                    View.DropUnsaved = null;
+                    WinWindow.RefreshAll(app);
+                    return true;
+                }
                 if (View != null) View.DropUnsaved = null;
                 if (View != null && View.ObjectSpace != null) View.ObjectSpace.CommitChanges();
                 WinWindow.RefreshAll(app);
@@ -1048,6 +1072,8 @@ namespace DevExpress.ExpressApp.Win.Editors
         public void Reload()
         {
             var os = ListView == null ? null : ListView.ObjectSpace;
+            var cs = ListView == null ? null : ListView.CollectionSource;
+            if (cs != null && !cs.Edited) cs.Reload();
             var grid = Grid;
             if (os != null && !os.IsModified && grid != null && grid.DataSource is IList)
                 foreach (var o in ((IList)grid.DataSource).Cast<object>().ToList())
@@ -1123,6 +1149,7 @@ namespace DevExpress.ExpressApp.Win.Editors
             else if (t == typeof(double) || t == typeof(float)) { c = new DoubleEdit { ValueType = t }; immediate = false; }
             else if (t == typeof(decimal)) { c = new DecimalEdit { ValueType = t }; immediate = false; }
             else if (typeof(DevExpress.Xpo.PersistentBase).IsAssignableFrom(t)) c = new LookupEdit();
+            else if (t == typeof(TimeSpan)) { c = new StringEdit(); immediate = false; }   // a time typed as h:mm[:ss]
             else { c = new StringEdit(); immediate = false; if (t != typeof(string)) AllowEdit = false; }
             c.Name = PropertyName + "(" + c.EditorTypeName + ")";
             c.Enabled = AllowEdit;
@@ -1231,6 +1258,8 @@ namespace DevExpress.ExpressApp.Win.Editors
             if (reading || c == null || CurrentObject == null || !AllowEdit || MemberInfo.IsReadOnly) return;
             object v = c.EditValue;
             var t = ValueType;
+            TimeSpan time;
+            if (v is string && t == typeof(TimeSpan)) { if (!TimeSpan.TryParse((string)v, CultureInfo.InvariantCulture, out time)) { ReadValue(); return; } v = time; }
             if (v is string && t != typeof(string)) return;
             if (v == null && !IsNullable) v = Activator.CreateInstance(t);
             if (v != null && !t.IsInstanceOfType(v))

@@ -158,14 +158,20 @@ namespace DevExpress.ExpressApp
         public virtual object Collection { get { return List; } }
         public event EventHandler CollectionChanged;
         public event EventHandler CriteriaApplied;
-        public void Reload() { }
-        public void ResetCollection() { }
+        /// <summary>The source reads its objects again at the next use.</summary>
+        public void Reload() { ResetList(); }
+        public void ResetCollection() { ResetList(); }
         public void BeginUpdateCriteria() { }
-        public void EndUpdateCriteria() { }
+        public void EndUpdateCriteria() { ResetList(); }
         public bool AllowAdd { get; set; }
         public bool AllowRemove { get; set; }
-        public void Add(object obj) { }
-        public void Remove(object obj) { }
+        /// <summary>Puts the object into the loaded collection (nothing is saved).</summary>
+        public void Add(object obj) { var l = List; if (l != null && !l.Contains(obj)) { l.Add(obj); Edited = true; } }
+        /// <summary>Takes the object out of the loaded collection (nothing is deleted).</summary>
+        public void Remove(object obj) { var l = List; if (l != null && l.Contains(obj)) { l.Remove(obj); Edited = true; } }
+        internal virtual void ResetList() { Edited = false; }
+        /// <summary>The program added or removed objects since the collection was loaded (a view's refresh keeps them).</summary>
+        internal bool Edited { get; set; }
         public List<DevExpress.Xpo.SortProperty> Sorting { get; set; } = new List<DevExpress.Xpo.SortProperty>();
         public string DisplayableProperties { get; set; }
         public int TopReturnedObjects { get; set; }
@@ -261,9 +267,25 @@ namespace DevExpress.ExpressApp
             controllers.Add(controller); controller.SetFrame(this);
         }
         public void RegisterControllers(IEnumerable<Controller> list) { foreach (var c in list) RegisterController(c); }
+        /// <summary>Replaces the view controllers with fresh instances (the window controllers stay).</summary>
+        internal void RenewViewControllers(IEnumerable<Controller> fresh)
+        {
+            var old = controllers.OfType<ViewController>().ToList();
+            foreach (var c in old) Guarded(c.DeactivateInternal);   // all deactivate while the others are still in the frame
+            foreach (var c in old) controllers.Remove(c);
+            RegisterControllers(fresh.OfType<ViewController>());
+        }
         public T GetController<T>() where T : Controller { return controllers.OfType<T>().FirstOrDefault(); }
         public Controller GetController(Type type) { return controllers.FirstOrDefault(c => type.IsInstanceOfType(c)); }
-        public bool SetView(View view) { return SetView(view, null); }
+        public bool SetView(View view) { return ShownInWindow(view, null) || SetView(view, null); }
+        /// <summary>A window already shown shows the new view in it (its controls, nested lists and tool bar).</summary>
+        bool ShownInWindow(View view, Frame sourceFrame)
+        {
+            var w = this as DevExpress.ExpressApp.Win.WinWindow;
+            if (w == null || w.Form == null || w.Form.IsDisposed || view == null) return false;
+            w.ShowView(view, sourceFrame);
+            return true;
+        }
         public bool SetView(View view, Frame sourceFrame)
         {
             if (View != null) foreach (var c in controllers.ToArray()) Guarded(c.DeactivateInternal);
@@ -704,7 +726,7 @@ namespace DevExpress.ExpressApp
         /// <summary>Puts the view in the frame; the controllers are always updated for it here.</summary>
         public bool SetView(View view, bool updateControllers, Frame sourceFrame)
         {
-            return SetView(view, sourceFrame);
+            return ShownInWindow(view, sourceFrame) || SetView(view, sourceFrame);
         }
     }
 }
@@ -719,17 +741,24 @@ namespace DevExpress.ExpressApp
 
     public partial class CollectionSource
     {
-        /// <summary>The objects of the source's type in its object space that meet all its criteria.</summary>
+        IList loaded; string loadedCriteria;
+        /// <summary>The objects of the source's type in its object space that meet all its criteria: loaded at the first use and kept (Add / Remove change it) until Reload or another criteria.</summary>
         public override IList List
         {
             get
             {
                 if (ObjectSpace == null || ObjectTypeInfoType == null) return null;
+                var key = string.Join(";", Criteria.Select(kv => kv.Key + "=" + (ReferenceEquals(kv.Value, null) ? "" : kv.Value.ToString())).ToArray());
+                if (loaded != null && key == loadedCriteria) return loaded;
                 var criteria = Criteria.Values.Where(c => !ReferenceEquals(c, null)).ToArray();
                 CriteriaOperator combined = criteria.Length == 0 ? null : criteria.Length == 1 ? criteria[0] : CriteriaOperator.And(criteria);
-                return ObjectSpace.GetObjects(ObjectTypeInfoType, combined);
+                loaded = new ArrayList(ObjectSpace.GetObjects(ObjectTypeInfoType, combined));
+                loadedCriteria = key;
+                Edited = false;
+                return loaded;
             }
         }
+        internal override void ResetList() { base.ResetList(); loaded = null; }
     }
 
     public partial class View
@@ -738,5 +767,7 @@ namespace DevExpress.ExpressApp
         public object Tag { get; set; }
         /// <summary>A new object's detail view opened from a nested list: takes the object out of its master again when the view is closed unsaved.</summary>
         internal Action DropUnsaved { get; set; }
+        /// <summary>A detail view opened from a nested list works in its master's object space: its Save hands the object to the master (whose Save stores it).</summary>
+        internal bool HandsToMaster { get; set; }
     }
 }

@@ -117,7 +117,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub ANewObjectWorksInItsOwnObjectSpaceAndANestedOneClosedUnsavedLeavesItsMaster()
+    Public Sub ANewObjectWorksInItsOwnObjectSpaceAndANestedOneGoesWithItsMastersSave()
         Dim main As WinWindow = CType(fixture.App.MainWindow, WinWindow)
         Dim window As WinWindow = fixture.NewFromList(GetType(Store.ItemSet))
         Try
@@ -131,14 +131,17 @@ Public Class MainWindowTests
             Dim line As WinWindow = fixture.App.Windows.Last()
             Dim subset As Store.ItemSubSet = CType(line.View.CurrentObject, Store.ItemSubSet)
             subset.NativeName = "Pens"
+            ' its Save hands it to the set: nothing is stored before the set's Save
             Assert.True(line.Save())
             Assert.Same(itemSet, subset.ItemSet)
+            Assert.Null(fixture.App.CreateObjectSpace().FindObject(Of Store.ItemSubSet)(DevExpress.Data.Filtering.CriteriaOperator.Parse("NativeName = 'Pens'")))
             ' a second one, closed unsaved, leaves the set
             strip.Items.Cast(Of System.Windows.Forms.ToolStripItem)().Single(Function(i) i.Text = "New").PerformClick()
             Dim abandoned As WinWindow = fixture.App.Windows.Last()
             Assert.Equal(2, itemSet.ItemSubSets.Count)
             abandoned.Form.Close()
             Assert.Equal(1, itemSet.ItemSubSets.Count)
+            Assert.True(window.Save())
             Dim os As IObjectSpace = fixture.App.CreateObjectSpace()
             Assert.Equal("Stationery", os.FindObject(Of Store.ItemSubSet)(DevExpress.Data.Filtering.CriteriaOperator.Parse("NativeName = 'Pens'")).ItemSet.NativeName)
             line.Form.Close()
