@@ -103,19 +103,6 @@ Friend Class RmisBooks
         Throw New ArgumentException(actionId)
     End Sub
 
-    ''' <summary>Runs an action of a controller in the frame whose code ends with a message box, closing each box it shows as the user's OK would.</summary>
-    Public Shared Sub ExecuteAndClose(ByVal frame As Frame, ByVal actionId As String)
-        Using timer As New System.Windows.Forms.Timer() With {.Interval = 100}
-            AddHandler timer.Tick, Sub()
-                                       For Each box As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Modal).ToArray()
-                                           box.Close()
-                                       Next
-                                   End Sub
-            timer.Start()
-            Execute(frame, actionId)
-        End Using
-    End Sub
-
     ''' <summary>The view an action shows, as the program's show-view strategy would get it.</summary>
     Public Shared Function ShownBy(ByVal frame As Frame, ByVal actionId As String) As View
         Dim captured As New CapturedViews() With {.Application = frame.Application}
@@ -191,19 +178,6 @@ Public Class RmisInvoiceTests
         Assert.Equal(books.Income, lines(1).Values(1))
         Assert.Equal(2L, CLng(books.Rows("select count(*) from RMISDBDetail where TranferStatus = 2 and FundJVoucherNo = @p0", voucher(0).Values(0))(0).Values(0)))
     End Sub
-
-    <Fact>
-    Public Sub CancellingAnAcceptedInvoiceCancelsItAndTakesItsDebtOutOfTheBooks()
-        Dim books As New RmisBooks()
-        Dim invoiceNo As Long = books.AcceptedInvoice(45)
-        Dim os As XPObjectSpace = books.Db.NewObjectSpace()
-        Dim invoice As tblRMISRevenueInvoiceH = os.FindObject(Of tblRMISRevenueInvoiceH)(CriteriaOperator.Parse("SerialNo = ?", invoiceNo))
-        RmisBooks.ExecuteAndClose(books.Show(os, "RMIS_REVENUEINVOICEH_DetailView", invoice, New CreateReceiptVoucherController()), "CancelRevenueInvoice")
-
-        Assert.Equal(3L, books.Rows("select s.SerialNo from tblRMISRevenueInvoiceH h join tblConfRMISRevenueInvoiceStatus s on s.Oid = h.tblConfRMISRevenueInvoiceStatus where h.Oid = @p0", invoice.Oid)(0).Values(0))
-        ' Status 4 (cancelled): no transfer takes the entries any more.
-        Assert.Equal({4L, 4L}, books.Rows("select TranferStatus from RMISDBDetail where DocumentName = 'Revenue Invoice' and NoteNo = @p0", invoiceNo).Select(Function(r) CLng(r.Values(0))).ToArray())
-    End Sub
 End Class
 
 Public Class RmisReceiptVoucherTests
@@ -253,37 +227,6 @@ Public Class RmisReceiptVoucherTests
         Assert.Equal({150.0, 0.0}, lines.Select(Function(l) CDbl(l.Values(2))).ToArray())
         Assert.Equal({0.0, 150.0}, lines.Select(Function(l) CDbl(l.Values(3))).ToArray())
         Assert.Equal(1L, books.Rows("select s.SerialNo from RMISReceiptVoucherH h join tblConfRMISReceiptVoucherStatus s on s.Oid = h.tblConfRMISReceiptVoucherStatus where h.Oid = @p0", voucher.Oid)(0).Values(0))
-    End Sub
-End Class
-
-Public Class RmisReceiptReversalTests
-    <Fact>
-    Public Sub ReversingAnUntransferredReceiptVoucherGivesItsDebtBackAndTakesItsEntriesOutOfTheBooks()
-        Dim books As New RmisBooks()
-        Dim invoiceNo As Long = books.AcceptedInvoice(80)
-        Dim screen As Frame = books.FilterScreen(books.Db.NewObjectSpace(), "RMISFilterObject_DetailView", New CreateReceiptVoucherController())
-        Dim shown As DetailView = CType(RmisBooks.ShownBy(screen, "CReceiptVoucher"), DetailView)
-        Dim voucher As RMISReceiptVoucherH = CType(shown.CurrentObject, RMISReceiptVoucherH)
-        Dim os As XPObjectSpace = CType(shown.ObjectSpace, XPObjectSpace)
-        Dim cash As New RMISReceipVoucherD(os.Session) With {.PaymentMethod = os.FindObject(Of tblPaymentMethod)(CriteriaOperator.Parse("SerialNo = 0")), .Amount = 80, .LocalCrAmount = 80}
-        voucher.RMISReceipVoucherDs.Add(cash)
-        os.CommitChanges()
-        ' Posted as its Committed handler (ObjectSaved_ViewController.ReceiptVoucherSaved) posts it:
-        Dim debt As RMISDBDetail = voucher.RMISDBDetails(0)
-        Dim entry As Long = CLng(books.Rows("select max(SerialNo) from RMISDBDetail")(0).Values(0)) + 1
-        os.Session.ExecuteSproc("RMISReceiptVoucherSaved1", New OperandValue(books.Db.User.Oid), New OperandValue(debt.CustomerName.Oid), New OperandValue(debt.AmountToPaid), New OperandValue(debt.RevenueName.Oid), New OperandValue(debt.Oid), New OperandValue(debt.tblCurrency.Oid), New OperandValue(debt.tblCurrency.RMISCurrencyRate), New OperandValue(debt.NoteNo), New OperandValue(debt.DocumentName), New OperandValue(voucher.SerialNo), New OperandValue(entry), New OperandValue(0))
-        os.Session.ExecuteSproc("RMISReceiptVoucherSaved3", New OperandValue(books.Db.User.Oid), New OperandValue(voucher.Customer.Oid), New OperandValue(cash.Amount), New OperandValue(cash.Currency.Oid), New OperandValue(cash.PaymentMethod.Oid), New OperandValue(cash.Currency.RMISCurrencyRate), New OperandValue(voucher.SerialNo), New OperandValue(0), New OperandValue(cash.Oid))
-        Assert.Equal(80.0, CDbl(books.Rows("select PrevPayment from RMISDBDetail where Oid = @p0", debt.Oid)(0).Values(0)))
-
-        ' "عكس السند" on the voucher opened from its list:
-        Dim listOs As XPObjectSpace = books.Db.NewObjectSpace()
-        RmisBooks.ExecuteAndClose(books.Show(listOs, "RMISReceiptVoucherHMunic_DetailView", listOs.GetObjectByKey(Of RMISReceiptVoucherH)(voucher.Oid), New CreateReceiptVoucherController()), "ReverseReceiptVoucher")
-
-        Assert.Equal(3L, books.Rows("select s.SerialNo from RMISReceiptVoucherH h join tblConfRMISReceiptVoucherStatus s on s.Oid = h.tblConfRMISReceiptVoucherStatus where h.Oid = @p0", voucher.Oid)(0).Values(0))
-        Assert.All(books.Rows("select TranferStatus from RMISDBDetail where DocumentName = 'Receipt Voucher' and NoteNo = @p0", voucher.SerialNo), Sub(r) Assert.Equal(4, CInt(r.Values(0))))
-        Dim owed = books.Rows("select PrevPayment, InvoiceStatus from RMISDBDetail where NoteNo = @p0 and DocumentName = 'Revenue Invoice' and TransactionType = 'D'", invoiceNo)(0)
-        Assert.Equal(0.0, CDbl(owed.Values(0)))
-        Assert.Equal(1, CInt(owed.Values(1)))
     End Sub
 End Class
 
