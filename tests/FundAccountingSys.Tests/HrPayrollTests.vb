@@ -144,6 +144,26 @@ Public Class HrSalaryTests
         Assert.Equal(account.Oid, obligation.tblObligationsDs(0).tblAccount.Oid)
         Assert.True(hr.Db.NewSession().GetObjectByKey(Of EmployeeSalaryH)(run.Oid).ObligationCreated)
     End Sub
+
+    <Fact>
+    Public Sub TheManagedTimeCardsOfTheMonthCountInItsSalary()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim period As New WorkPeriod(uow) With {.Name = "Day", .NumberOfMonthDays = 30, .AvgHoursRequired = 8}
+        uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid).WorkPeriod = period
+        Dim absent As New TimesEmployeeTable(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .DateOfIn = Date.Today, .DayStatus = TimesEmployeeTable.DayStatusList.WorkingDay}
+        Dim overtime As New TimesEmployeeTable(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .DateOfIn = Date.Today, .DayStatus = TimesEmployeeTable.DayStatusList.WorkingDay, .TotalOvertimeMinutes = 120}
+        uow.CommitChanges()
+        HrCatalog.Run(hr.Show(New ManageAbsenceDaysController(), hr.Db.NewObjectSpace(), absent), "DeductFromSalary")
+        HrCatalog.Run(hr.Show(New ManageOvertimeAndLossTime(), hr.Db.NewObjectSpace(), overtime), "AddAsOvertime")
+
+        Dim run As New EmployeeSalaryH(uow)
+        uow.CommitChanges()
+        ' A day is 3000 / 30 = 100 and an hour 100 / 8 = 12.5: one day deducted, two hours added.
+        Assert.Equal(100.0, hr.Line(hr.Ahmad).Deductions)
+        Assert.Equal(25.0, hr.Line(hr.Ahmad).Bonuses)
+        Assert.Equal(2925.0, hr.Line(hr.Ahmad).NetSalary)
+    End Sub
 End Class
 
 Public Class HrBulkTests
