@@ -594,7 +594,7 @@ Partial Class AssetBalance
         '
         'XrTableCell13
         '
-        Me.XrTableCell13.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "SP_AssetsBalance_Report.LocalAmount")})
+        Me.XrTableCell13.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "SP_AssetsBalance_Report.LocalAmountBalance")})
         Me.XrTableCell13.Name = "XrTableCell13"
         Me.XrTableCell13.StylePriority.UseTextAlignment = False
         XrSummary1.FormatString = "{0:n2}"

@@ -128,7 +128,7 @@ Partial Class BankBalanceReportOnPeriod
         Me.XrPivotGrid1.Appearance.FieldHeader.TextVerticalAlignment = DevExpress.Utils.VertAlignment.Center
         Me.XrPivotGrid1.Appearance.FieldHeader.WordWrap = True
         Me.XrPivotGrid1.DataAdapter = Me.SP_BankBalance_Report_OnPeriodTableAdapter1
-        Me.XrPivotGrid1.DataMember = "SP_BankBalance_Report"
+        Me.XrPivotGrid1.DataMember = "SP_BankBalance_Report_OnPeriod"
         Me.XrPivotGrid1.DataSource = Me.DataSet_DBDetail1
         Me.XrPivotGrid1.Fields.AddRange(New DevExpress.XtraReports.UI.PivotGrid.XRPivotGridField() {Me.fieldBank1, Me.fieldCurrencyID1, Me.fieldAmount1, Me.fieldLocalAmount1, Me.fieldBankName1, Me.fieldAccount1, Me.fieldCurrencyName1, Me.fieldCurrencySign1, Me.fieldfund1, Me.fieldNetAmount, Me.fieldPrevAmount, Me.fieldFundName})
         Me.XrPivotGrid1.LocationFloat = New DevExpress.Utils.PointFloat(6.357829E-05!, 0.0!)
@@ -560,7 +560,7 @@ Partial Class BankBalanceReportOnPeriod
         Me.XrPivotGrid2.Appearance.FieldHeader.TextVerticalAlignment = DevExpress.Utils.VertAlignment.Center
         Me.XrPivotGrid2.Appearance.FieldHeader.WordWrap = True
         Me.XrPivotGrid2.DataAdapter = Me.SP_BankBalance_Report_OnPeriodTableAdapter1
-        Me.XrPivotGrid2.DataMember = "SP_BankBalance_Report"
+        Me.XrPivotGrid2.DataMember = "SP_BankBalance_Report_OnPeriod"
         Me.XrPivotGrid2.DataSource = Me.DataSet_DBDetail1
         Me.XrPivotGrid2.Fields.AddRange(New DevExpress.XtraReports.UI.PivotGrid.XRPivotGridField() {Me.XrPivotGridField1, Me.XrPivotGridField2, Me.XrPivotGridField3, Me.XrPivotGridField4, Me.XrPivotGridField5, Me.XrPivotGridField6, Me.XrPivotGridField7, Me.XrPivotGridField8, Me.XrPivotGridField9, Me.XrPivotGridField10, Me.XrPivotGridField11, Me.XrPivotGridField12})
         Me.XrPivotGrid2.LocationFloat = New DevExpress.Utils.PointFloat(0.0!, 0.0!)

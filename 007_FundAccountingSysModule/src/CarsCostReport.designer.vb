@@ -20,7 +20,7 @@ Partial Class CarsCostReport
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim DynamicListLookUpSettings1 As DevExpress.XtraReports.Parameters.DynamicListLookUpSettings = New DevExpress.XtraReports.Parameters.DynamicListLookUpSettings()
-        Me.TblAssetTableAdapter1 = New FundAccountingSys.Module.FuelConsumptionDSTableAdapters.tblAssetTableAdapter()
+        Me.TblAssetTableAdapter1 = New FundAccountingSys.Module.CarsCostDSTableAdapters.tblAssetTableAdapter()
         Me.CarsCostDS1 = New FundAccountingSys.Module.CarsCostDS()
         Me.Detail = New DevExpress.XtraReports.UI.DetailBand()
         Me.XrTable1 = New DevExpress.XtraReports.UI.XRTable()
@@ -407,7 +407,7 @@ Partial Class CarsCostReport
     Friend WithEvents FromDate As DevExpress.XtraReports.Parameters.Parameter
     Friend WithEvents ToDate As DevExpress.XtraReports.Parameters.Parameter
     Friend WithEvents Car As DevExpress.XtraReports.Parameters.Parameter
-    Friend WithEvents TblAssetTableAdapter1 As FundAccountingSys.Module.FuelConsumptionDSTableAdapters.tblAssetTableAdapter
+    Friend WithEvents TblAssetTableAdapter1 As FundAccountingSys.Module.CarsCostDSTableAdapters.tblAssetTableAdapter
     Friend WithEvents line1 As DevExpress.XtraReports.UI.XRLine
     Friend WithEvents pageInfo2 As DevExpress.XtraReports.UI.XRPageInfo
     Friend WithEvents XrLabel4 As DevExpress.XtraReports.UI.XRLabel

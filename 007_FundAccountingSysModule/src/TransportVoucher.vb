@@ -149,7 +149,7 @@ Public Class TransportVoucher
         TrasnportVoucherDataSet2.TransportVoucherDReport.Clear()
         TrasnportVoucherDataSet2.Clear()
         ' Arguments must stay in the order of the adapter's Fill signature.
-        DataAdapter.Fill(TrasnportVoucherDataSet1.TransportVoucherDReport, FromDate, ToDate, Munic, CostCenter, LandFill)
+        DataAdapter.Fill(TrasnportVoucherDataSet2.TransportVoucherDReport, FromDate, ToDate, Munic, CostCenter, LandFill)
     End Sub
 
 End Class

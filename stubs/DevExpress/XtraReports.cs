@@ -2447,7 +2447,22 @@ namespace DevExpress.XtraReports.Native
                                 combo.Items.Add(new Item { Value = RepositoryItemLookUpEditBase.ReadMember(row, props.ValueMember), Text = System.Convert.ToString(RepositoryItemLookUpEditBase.ReadMember(row, string.IsNullOrEmpty(props.DisplayMember) ? props.ValueMember : props.DisplayMember)) });
                         foreach (Item item in combo.Items) if (ReportEngine.Compare(item.Value, p.Value) == 0) { combo.SelectedItem = item; break; }
                         editor = combo;
-                        read = () => { if (combo.SelectedItem is Item it) { lookup.EditValue = it.Value; p.Value = Convert(it.Value, p.Type); } };
+                        read = () => { if (combo.SelectedItem is Item it) { lookup.EditValue = it.Value; p.Value = LookUpValue(it.Value, p.Type); } };
+                    }
+                    else if (info.Editor is DevExpress.XtraEditors.CheckedComboBoxEdit checkedCombo)
+                    {
+                        // the items to tick in a list; the ticked ones go to the editor, its value (the values joined) to the parameter
+                        var list = new CheckedListBox { Name = p.Name, CheckOnClick = true, Height = 80 };
+                        var items = checkedCombo.Properties.Items;
+                        if (p.Value != null) checkedCombo.EditValue = p.Value;
+                        foreach (var item in items) list.Items.Add(item, item.CheckState == CheckState.Checked);
+                        editor = list;
+                        read = () =>
+                        {
+                            for (int i = 0; i < items.Count; i++) items[i].CheckState = list.GetItemChecked(i) ? CheckState.Checked : CheckState.Unchecked;
+                            checkedCombo.RefreshEditValue();
+                            p.Value = Convert(checkedCombo.EditValue ?? "", p.Type);
+                        };
                     }
                     else if (info.Editor is Control supplied)
                     {
@@ -2461,7 +2476,7 @@ namespace DevExpress.XtraReports.Native
                         foreach (var item in LookUpItems(p)) combo.Items.Add(item);
                         foreach (Item item in combo.Items) if (ReportEngine.Compare(item.Value, p.Value) == 0) { combo.SelectedItem = item; break; }
                         editor = combo;
-                        read = () => { if (combo.SelectedItem is Item it) p.Value = Convert(it.Value, p.Type); };
+                        read = () => { if (combo.SelectedItem is Item it) p.Value = LookUpValue(it.Value, p.Type); };
                     }
                     else if (p.Type == typeof(bool))
                     {
@@ -2535,6 +2550,9 @@ namespace DevExpress.XtraReports.Native
             catch (Exception) { }
             return c.Text;
         }
+
+        /// <summary>A lookup's value: a text parameter (the type a parameter has when none is given) keeps the key as the lookup gives it (a Guid Oid).</summary>
+        static object LookUpValue(object value, Type type) => type == typeof(string) && value != null && !(value is string) ? value : Convert(value, type);
 
         static object Convert(object value, Type type)
         {
