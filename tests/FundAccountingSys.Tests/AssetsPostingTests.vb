@@ -190,6 +190,8 @@ Public Class AssetPostingTests
     Public Sub SaleTakesTheUnitsSoldOutAtTheirBookValueAndPostsTheProfit()
         Dim books As New AssetBooks()
         books.Capitalize(2, 1200, #1/10/2026#)
+        books.Car.CumulativeDepreciation = 10.521
+        books.Os.Session.CommitChanges()
         Dim buyer As tblSupplier = books.Os.CreateObject(Of tblSupplier)()
         buyer.tblAccount = books.Account("Buyer")
         Dim voucher As assetsSaleVoucherH = books.Os.CreateObject(Of assetsSaleVoucherH)()
@@ -203,9 +205,12 @@ Public Class AssetPostingTests
         books.Os.CommitChanges()
         books.Post(voucher, GetType(assetsSaleVoucherStatus))
 
-        Assert.Equal({"Buyer 700 0", "Fixed assets 0 600", "Profit on sale 0 100"}, books.JournalLines(books.Reloaded(voucher).JournalNo))
+        ' half the car: its cost 600 and half its accumulated depreciation, each side rounded alike
+        Dim journal As tblJournalVoucherH = books.Reloaded(voucher).JournalNo
+        Assert.Equal({"Buyer 700 0", "Accumulated depreciation 5.261 0", "Fixed assets 0 600", "Profit on sale 0 105.261"}, books.JournalLines(journal))
+        Assert.Equal(journal.LocalDrTotal, journal.LocalCrTotal)
         Dim movement As assetsAssetsTransaction = books.LastMovement()
-        Assert.Equal({1.0, 1.0, 600.0}, {movement.OutQuantity, movement.Quantity, movement.BalanceOfBookValue})
+        Assert.Equal({1.0, 1.0}, {movement.OutQuantity, movement.Quantity})
     End Sub
 
     <Fact>

@@ -40,8 +40,8 @@ BEGIN
             WHERE d.assetsCapitalizationVoucherH = @h AND d.GCRecord IS NULL
         ) x
         WHERE ROUND(x.Dr + x.Cr, 3) <> 0
-        UPDATE tblJournalVoucherH SET LocalDrTotal = (SELECT SUM(LocalDrAmount) FROM tblJournalVoucherD WHERE tblJournalVoucherH = @jv),
-            LocalCrTotal = (SELECT SUM(LocalCrAmount) FROM tblJournalVoucherD WHERE tblJournalVoucherH = @jv)
+        UPDATE tblJournalVoucherH SET LocalDrTotal = (SELECT ROUND(SUM(LocalDrAmount), 3) FROM tblJournalVoucherD WHERE tblJournalVoucherH = @jv),
+            LocalCrTotal = (SELECT ROUND(SUM(LocalCrAmount), 3) FROM tblJournalVoucherD WHERE tblJournalVoucherH = @jv)
         WHERE Oid = @jv
         UPDATE assetsCapitalizationVoucherH SET JournalNo = @jv WHERE Oid = @h
     END

@@ -32,25 +32,25 @@ BEGIN
         SELECT NEWID(), @jv, ROW_NUMBER() OVER (ORDER BY x.n, x.Line), x.Account, CASE WHEN x.Dr > 0 THEN 0 ELSE 1 END, ROUND(x.Dr + x.Cr, 3), 1, ROUND(x.Dr, 3), ROUND(x.Cr, 3),
             (SELECT TOP 1 Oid FROM tblCurrency WHERE isDefault = 1), x.Fund, x.CostCenter, x.Activity, x.Project, x.FundSource, x.Sector, x.Line, GETDATE(), @user, GETDATE(), @user, 0, 0
         FROM (
-            SELECT 1 AS n, (SELECT tblAccount FROM BasicDefinitionObject WHERE Oid = h.Buyer) AS Account, d.AmountEquivalent AS Dr, 0 AS Cr, a.AssetsFund AS Fund, a.AssetsCostCenter AS CostCenter, a.AssetsActivity AS Activity, a.AssetsProject AS Project, a.AssetsFundSource AS FundSource, a.AssetsSector AS Sector, b.NativeName AS Line
+            SELECT 1 AS n, (SELECT tblAccount FROM BasicDefinitionObject WHERE Oid = h.Buyer) AS Account, ROUND(d.AmountEquivalent, 3) AS Dr, 0 AS Cr, a.AssetsFund AS Fund, a.AssetsCostCenter AS CostCenter, a.AssetsActivity AS Activity, a.AssetsProject AS Project, a.AssetsFundSource AS FundSource, a.AssetsSector AS Sector, b.NativeName AS Line
             FROM assetsSaleVoucherD d JOIN assetsSaleVoucherH h ON h.Oid = d.assetsSaleVoucherH JOIN assetsAsset a ON a.Oid = d.Asset JOIN AssetsBasicDeffinition b ON b.Oid = a.Oid
             WHERE d.assetsSaleVoucherH = @h AND d.GCRecord IS NULL
             UNION ALL
-            SELECT 2 AS n, a.AccountAccumulatedDepreciation AS Account, d.CumulativeDepreciation AS Dr, 0 AS Cr, a.AssetsFund AS Fund, a.AssetsCostCenter AS CostCenter, a.AssetsActivity AS Activity, a.AssetsProject AS Project, a.AssetsFundSource AS FundSource, a.AssetsSector AS Sector, b.NativeName AS Line
+            SELECT 2 AS n, a.AccountAccumulatedDepreciation AS Account, ROUND(d.CumulativeDepreciation, 3) AS Dr, 0 AS Cr, a.AssetsFund AS Fund, a.AssetsCostCenter AS CostCenter, a.AssetsActivity AS Activity, a.AssetsProject AS Project, a.AssetsFundSource AS FundSource, a.AssetsSector AS Sector, b.NativeName AS Line
             FROM assetsSaleVoucherD d JOIN assetsSaleVoucherH h ON h.Oid = d.assetsSaleVoucherH JOIN assetsAsset a ON a.Oid = d.Asset JOIN AssetsBasicDeffinition b ON b.Oid = a.Oid
             WHERE d.assetsSaleVoucherH = @h AND d.GCRecord IS NULL
             UNION ALL
-            SELECT 3 AS n, a.AccountFixedAssets AS Account, 0 AS Dr, d.BookValue AS Cr, a.AssetsFund AS Fund, a.AssetsCostCenter AS CostCenter, a.AssetsActivity AS Activity, a.AssetsProject AS Project, a.AssetsFundSource AS FundSource, a.AssetsSector AS Sector, b.NativeName AS Line
+            SELECT 3 AS n, a.AccountFixedAssets AS Account, 0 AS Dr, ROUND(d.BookValue, 3) AS Cr, a.AssetsFund AS Fund, a.AssetsCostCenter AS CostCenter, a.AssetsActivity AS Activity, a.AssetsProject AS Project, a.AssetsFundSource AS FundSource, a.AssetsSector AS Sector, b.NativeName AS Line
             FROM assetsSaleVoucherD d JOIN assetsSaleVoucherH h ON h.Oid = d.assetsSaleVoucherH JOIN assetsAsset a ON a.Oid = d.Asset JOIN AssetsBasicDeffinition b ON b.Oid = a.Oid
             WHERE d.assetsSaleVoucherH = @h AND d.GCRecord IS NULL
             UNION ALL
-            SELECT 4 AS n, CASE WHEN (d.AmountEquivalent + d.CumulativeDepreciation - d.BookValue) > 0 THEN (SELECT TOP 1 AssetsProfitSalesFixedAssetsAccount FROM assetsSettings WHERE GCRecord IS NULL ORDER BY SerialNo) ELSE (SELECT TOP 1 AssetsLoseSalesFixedAssetsAccount FROM assetsSettings WHERE GCRecord IS NULL ORDER BY SerialNo) END AS Account, CASE WHEN (d.AmountEquivalent + d.CumulativeDepreciation - d.BookValue) < 0 THEN -(d.AmountEquivalent + d.CumulativeDepreciation - d.BookValue) ELSE 0 END AS Dr, CASE WHEN (d.AmountEquivalent + d.CumulativeDepreciation - d.BookValue) > 0 THEN (d.AmountEquivalent + d.CumulativeDepreciation - d.BookValue) ELSE 0 END AS Cr, a.AssetsFund AS Fund, a.AssetsCostCenter AS CostCenter, a.AssetsActivity AS Activity, a.AssetsProject AS Project, a.AssetsFundSource AS FundSource, a.AssetsSector AS Sector, b.NativeName AS Line
+            SELECT 4 AS n, CASE WHEN (ROUND(d.AmountEquivalent, 3) + ROUND(d.CumulativeDepreciation, 3) - ROUND(d.BookValue, 3)) > 0 THEN (SELECT TOP 1 AssetsProfitSalesFixedAssetsAccount FROM assetsSettings WHERE GCRecord IS NULL ORDER BY SerialNo) ELSE (SELECT TOP 1 AssetsLoseSalesFixedAssetsAccount FROM assetsSettings WHERE GCRecord IS NULL ORDER BY SerialNo) END AS Account, CASE WHEN (ROUND(d.AmountEquivalent, 3) + ROUND(d.CumulativeDepreciation, 3) - ROUND(d.BookValue, 3)) < 0 THEN -(ROUND(d.AmountEquivalent, 3) + ROUND(d.CumulativeDepreciation, 3) - ROUND(d.BookValue, 3)) ELSE 0 END AS Dr, CASE WHEN (ROUND(d.AmountEquivalent, 3) + ROUND(d.CumulativeDepreciation, 3) - ROUND(d.BookValue, 3)) > 0 THEN (ROUND(d.AmountEquivalent, 3) + ROUND(d.CumulativeDepreciation, 3) - ROUND(d.BookValue, 3)) ELSE 0 END AS Cr, a.AssetsFund AS Fund, a.AssetsCostCenter AS CostCenter, a.AssetsActivity AS Activity, a.AssetsProject AS Project, a.AssetsFundSource AS FundSource, a.AssetsSector AS Sector, b.NativeName AS Line
             FROM assetsSaleVoucherD d JOIN assetsSaleVoucherH h ON h.Oid = d.assetsSaleVoucherH JOIN assetsAsset a ON a.Oid = d.Asset JOIN AssetsBasicDeffinition b ON b.Oid = a.Oid
             WHERE d.assetsSaleVoucherH = @h AND d.GCRecord IS NULL
         ) x
         WHERE ROUND(x.Dr + x.Cr, 3) <> 0
-        UPDATE tblJournalVoucherH SET LocalDrTotal = (SELECT SUM(LocalDrAmount) FROM tblJournalVoucherD WHERE tblJournalVoucherH = @jv),
-            LocalCrTotal = (SELECT SUM(LocalCrAmount) FROM tblJournalVoucherD WHERE tblJournalVoucherH = @jv)
+        UPDATE tblJournalVoucherH SET LocalDrTotal = (SELECT ROUND(SUM(LocalDrAmount), 3) FROM tblJournalVoucherD WHERE tblJournalVoucherH = @jv),
+            LocalCrTotal = (SELECT ROUND(SUM(LocalCrAmount), 3) FROM tblJournalVoucherD WHERE tblJournalVoucherH = @jv)
         WHERE Oid = @jv
         UPDATE assetsSaleVoucherH SET JournalNo = @jv WHERE Oid = @h
     END

@@ -32,25 +32,25 @@ BEGIN
         SELECT NEWID(), @jv, ROW_NUMBER() OVER (ORDER BY x.n, x.Line), x.Account, CASE WHEN x.Dr > 0 THEN 0 ELSE 1 END, ROUND(x.Dr + x.Cr, 3), 1, ROUND(x.Dr, 3), ROUND(x.Cr, 3),
             (SELECT TOP 1 Oid FROM tblCurrency WHERE isDefault = 1), x.Fund, x.CostCenter, x.Activity, x.Project, x.FundSource, x.Sector, x.Line, GETDATE(), @user, GETDATE(), @user, 0, 0
         FROM (
-            SELECT 1 AS n, d.AccountFixedAssets AS Account, d.BookValue AS Dr, 0 AS Cr, d.AssetsFund AS Fund, d.AssetCostCenter AS CostCenter, d.AssetActivity AS Activity, d.AssetProject AS Project, a.AssetsFundSource AS FundSource, d.AssetSector AS Sector, b.NativeName AS Line
+            SELECT 1 AS n, d.AccountFixedAssets AS Account, ROUND(d.BookValue, 3) AS Dr, 0 AS Cr, d.AssetsFund AS Fund, d.AssetCostCenter AS CostCenter, d.AssetActivity AS Activity, d.AssetProject AS Project, a.AssetsFundSource AS FundSource, d.AssetSector AS Sector, b.NativeName AS Line
             FROM assetsTransferVoucherD d JOIN assetsAsset a ON a.Oid = d.Asset JOIN AssetsBasicDeffinition b ON b.Oid = a.Oid
             WHERE d.assetsTransferVoucherH = @h AND d.GCRecord IS NULL AND (d.AssetsFund <> d.OldAssetsFund OR d.AccountFixedAssets <> d.OldAccountFixedAssets)
             UNION ALL
-            SELECT 2 AS n, d.OldAccountFixedAssets AS Account, 0 AS Dr, d.BookValue AS Cr, d.OldAssetsFund AS Fund, d.OldAssetCostCenter AS CostCenter, d.OldAssetActivity AS Activity, d.OldAssetProject AS Project, a.AssetsFundSource AS FundSource, d.OldAssetSector AS Sector, b.NativeName AS Line
+            SELECT 2 AS n, d.OldAccountFixedAssets AS Account, 0 AS Dr, ROUND(d.BookValue, 3) AS Cr, d.OldAssetsFund AS Fund, d.OldAssetCostCenter AS CostCenter, d.OldAssetActivity AS Activity, d.OldAssetProject AS Project, a.AssetsFundSource AS FundSource, d.OldAssetSector AS Sector, b.NativeName AS Line
             FROM assetsTransferVoucherD d JOIN assetsAsset a ON a.Oid = d.Asset JOIN AssetsBasicDeffinition b ON b.Oid = a.Oid
             WHERE d.assetsTransferVoucherH = @h AND d.GCRecord IS NULL AND (d.AssetsFund <> d.OldAssetsFund OR d.AccountFixedAssets <> d.OldAccountFixedAssets)
             UNION ALL
-            SELECT 3 AS n, d.OldAccountAccumulatedDepreciation AS Account, d.CumulativeDepreciation AS Dr, 0 AS Cr, d.OldAssetsFund AS Fund, d.OldAssetCostCenter AS CostCenter, d.OldAssetActivity AS Activity, d.OldAssetProject AS Project, a.AssetsFundSource AS FundSource, d.OldAssetSector AS Sector, b.NativeName AS Line
+            SELECT 3 AS n, d.OldAccountAccumulatedDepreciation AS Account, ROUND(d.CumulativeDepreciation, 3) AS Dr, 0 AS Cr, d.OldAssetsFund AS Fund, d.OldAssetCostCenter AS CostCenter, d.OldAssetActivity AS Activity, d.OldAssetProject AS Project, a.AssetsFundSource AS FundSource, d.OldAssetSector AS Sector, b.NativeName AS Line
             FROM assetsTransferVoucherD d JOIN assetsAsset a ON a.Oid = d.Asset JOIN AssetsBasicDeffinition b ON b.Oid = a.Oid
             WHERE d.assetsTransferVoucherH = @h AND d.GCRecord IS NULL AND (d.AssetsFund <> d.OldAssetsFund OR d.AccountFixedAssets <> d.OldAccountFixedAssets)
             UNION ALL
-            SELECT 4 AS n, d.AccountAccumulatedDepreciation AS Account, 0 AS Dr, d.CumulativeDepreciation AS Cr, d.AssetsFund AS Fund, d.AssetCostCenter AS CostCenter, d.AssetActivity AS Activity, d.AssetProject AS Project, a.AssetsFundSource AS FundSource, d.AssetSector AS Sector, b.NativeName AS Line
+            SELECT 4 AS n, d.AccountAccumulatedDepreciation AS Account, 0 AS Dr, ROUND(d.CumulativeDepreciation, 3) AS Cr, d.AssetsFund AS Fund, d.AssetCostCenter AS CostCenter, d.AssetActivity AS Activity, d.AssetProject AS Project, a.AssetsFundSource AS FundSource, d.AssetSector AS Sector, b.NativeName AS Line
             FROM assetsTransferVoucherD d JOIN assetsAsset a ON a.Oid = d.Asset JOIN AssetsBasicDeffinition b ON b.Oid = a.Oid
             WHERE d.assetsTransferVoucherH = @h AND d.GCRecord IS NULL AND (d.AssetsFund <> d.OldAssetsFund OR d.AccountFixedAssets <> d.OldAccountFixedAssets)
         ) x
         WHERE ROUND(x.Dr + x.Cr, 3) <> 0
-        UPDATE tblJournalVoucherH SET LocalDrTotal = (SELECT SUM(LocalDrAmount) FROM tblJournalVoucherD WHERE tblJournalVoucherH = @jv),
-            LocalCrTotal = (SELECT SUM(LocalCrAmount) FROM tblJournalVoucherD WHERE tblJournalVoucherH = @jv)
+        UPDATE tblJournalVoucherH SET LocalDrTotal = (SELECT ROUND(SUM(LocalDrAmount), 3) FROM tblJournalVoucherD WHERE tblJournalVoucherH = @jv),
+            LocalCrTotal = (SELECT ROUND(SUM(LocalCrAmount), 3) FROM tblJournalVoucherD WHERE tblJournalVoucherH = @jv)
         WHERE Oid = @jv
         UPDATE assetsTransferVoucherH SET JournalNo = @jv, JournalVoucherNo = (SELECT SerialNo FROM tblJournalVoucherH WHERE Oid = @jv) WHERE Oid = @h
     END
