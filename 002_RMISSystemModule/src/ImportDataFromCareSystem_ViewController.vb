@@ -142,12 +142,12 @@ Partial Public Class ImportDataFromCareSystem_ViewController
         Dim countRevenueInvoice As Integer = CInt(CType(View.ObjectSpace, XPObjectSpace).Session.ExecuteQuery("select Count(Oid) from RMISDocHeader where TempSerialNo = 1 ").ResultSet(0).Rows(0).Values(0))
         Dim countRevenueReceiptVoucher As Integer = CInt(CType(View.ObjectSpace, XPObjectSpace).Session.ExecuteQuery("select Count(Oid) from RMISReceiptVoucherH where TempSerialNo = 1 ").ResultSet(0).Rows(0).Values(0))
         If countRevenueInvoice > 0 Or countRevenueReceiptVoucher > 0 Then
+            ' The dialog is closed, not disposed: this handler runs inside its ShowDialog, and a form
+            ' disposed there never returns from ShowDialog once a message box has shown (Mono).
             importForm.Close()
-            importForm.Dispose()
             DevExpress.XtraEditors.XtraMessageBox.Show("يرجى إعتماد البيانات المستوردة قبل الإستيراد")
         Else
             importForm.Close()
-            importForm.Dispose()
             Dim strMessageCancelledInvoices As String = ""
             Dim strMessageImpotredInvoices As String = ""
             Dim ImportedInvoices As String = ""
@@ -683,7 +683,6 @@ Partial Public Class ImportDataFromCareSystem_ViewController
 
 
         importForm.Close()
-        importForm.Dispose()
         Dim ImportedReaminder As String = ""
         'PrePayment Company
         Dim ImportedData As SelectStatementResultRow = CType(View.ObjectSpace, XPObjectSpace).Session.ExecuteQuery("select DateSource ,UserName , Password ,PrePaymentCompany from RMIS_Settings ").ResultSet(0).Rows(0)
