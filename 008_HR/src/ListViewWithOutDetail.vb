@@ -74,4 +74,16 @@ Public Class ListViewWithOutDetail
            ' nothing else runs in its place.
            e.Handled = True
        End Sub
+       ''' <summary>
+       ''' The main window's frame keeps its controllers from one view to the next, so the handler
+       ''' is taken off again when the view goes; otherwise no list shown after these views would
+       ''' open its rows (as ShowDetailViewFromList_ViewController does).
+       ''' </summary>
+       Protected Overrides Sub OnDeactivated()
+           Dim processCurrentObjectController As ListViewProcessCurrentObjectController = Me.Frame.GetController(Of ListViewProcessCurrentObjectController)()
+           If processCurrentObjectController IsNot Nothing Then
+               RemoveHandler processCurrentObjectController.CustomProcessSelectedItem, AddressOf processCurrentObjectController_CustomProcessSelectedItem
+           End If
+           MyBase.OnDeactivated()
+       End Sub
    End Class

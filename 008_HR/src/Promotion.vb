@@ -148,8 +148,10 @@ Partial Public Class Promotion
                     ' rows, not per employee.
                     allowanceDegree.SerialNo = 1 + allowanceDegree.Session.Evaluate(GetType(EmployeeContinuousAllowance), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
 
-                    allowanceDegree.AllowanceD = allowanceDetails
+                    ' The header first: setting it clears the detail (EmployeeContinuousAllowance.OnChanged), so
+                    ' the detail given before it was lost.
                     allowanceDegree.AllowanceH = allowanceHeader
+                    allowanceDegree.AllowanceD = allowanceDetails
                     allowanceDegree.AllowanceRate = allowanceDetails.AllowanceRate
                     allowanceDegree.AllowanceType = CType(allowanceDetails.AllowanceType, EmployeeContinuousAllowance.AllowanceTypeList)
                     ' The value comes from the new ScaleH, while rate, type, currency and tax come

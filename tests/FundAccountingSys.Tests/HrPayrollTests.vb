@@ -237,6 +237,54 @@ Public Class HrBulkTests
     End Sub
 
     <Fact>
+    Public Sub PromotingAnEmployeeFromHisDetailViewMovesHimUpAndPastHisScaleGivesTheCadresDegreeAllowance()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim currency As tblCurrency = uow.FindObject(Of tblCurrency)(Nothing)
+        Dim header As New AllowanceH(uow) With {.NativeName = "Degree", .SerialNo = 1}
+        Dim degree As New AllowanceD(uow) With {.NativeName = "Degree allowance", .SerialNo = 1, .AllowanceH = header, .Currency = currency}
+        Dim cadre As New Cadre(uow) With {.NativeName = "A", .SerialNo = 1}
+        cadre.AllowanceHeader = header
+        cadre.AllowanceDetails = degree
+        Dim grade2 As New ScaleH(uow) With {.NativeName = "Grade 2", .SerialNo = 2, .Cadre = cadre, .AllowanceValue = 50}
+        Dim grade1 As New ScaleH(uow) With {.NativeName = "Grade 1", .SerialNo = 1, .Cadre = cadre, .AllowanceValue = 100}
+        Dim step1 As New ScaleD(uow) With {.NativeName = "2/1", .SerialNo = 1, .ScaleH = grade2}
+        Dim step2 As New ScaleD(uow) With {.NativeName = "2/2", .SerialNo = 2, .ScaleH = grade2}
+        Dim top1 As New ScaleD(uow) With {.NativeName = "1/1", .SerialNo = 1, .ScaleH = grade1}
+        uow.CommitChanges()
+        Dim ahmad As HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid)
+        ahmad.Cadre = cadre
+        ahmad.ScaleH = grade2
+        ahmad.ScaleD = step1
+        uow.CommitChanges()
+
+        ' Within his scale: the next degree and an open promotion.
+        Dim os As IObjectSpace = hr.Db.NewObjectSpace()
+        HrCatalog.Run(hr.Show(New Promotion(), os, hr.Ahmad), "PromotEmployee")
+        Dim check As UnitOfWork = hr.Db.NewSession()
+        Assert.Equal(step2.Oid, check.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid).ScaleD.Oid)
+        Dim first As EmployeePromotion = check.FindObject(Of EmployeePromotion)(Nothing)
+        Assert.Equal(1, first.SerialNo)
+        Assert.False(first.IsStop)
+
+        ' Past the scale's last degree: the first degree of the next scale, the earlier promotion
+        ' stopped and the cadre's degree allowance at the new scale's value.
+        os = hr.Db.NewObjectSpace()
+        HrCatalog.Run(hr.Show(New Promotion(), os, hr.Ahmad), "PromotEmployee")
+        check = hr.Db.NewSession()
+        Dim promoted As HrEmployee = check.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid)
+        Assert.Equal(grade1.Oid, promoted.ScaleH.Oid)
+        Assert.Equal(top1.Oid, promoted.ScaleD.Oid)
+        Dim promotions As New XPCollection(Of EmployeePromotion)(check, Nothing, New SortProperty("SerialNo", DevExpress.Xpo.DB.SortingDirection.Ascending))
+        Assert.Equal(2, promotions.Count)
+        Assert.True(promotions(0).IsStop)
+        Assert.Equal(2, promotions(1).SerialNo)
+        Dim allowance As EmployeeContinuousAllowance = check.FindObject(Of EmployeeContinuousAllowance)(Nothing)
+        Assert.Equal(100.0, allowance.AllowanceValue)
+        Assert.Equal(degree.Oid, allowance.AllowanceD.Oid)
+    End Sub
+
+    <Fact>
     Public Sub ResettingTheCalendarGivesEachDayOfTheYearAndAHolidayForAllMarksItsDays()
         Dim hr As New HrCatalog()
         Dim uow As UnitOfWork = hr.Db.NewSession()
