@@ -976,14 +976,15 @@ namespace DevExpress.ExpressApp.Win.Editors
                 WinForms.DataGridViewColumn col = t == typeof(bool) ? (WinForms.DataGridViewColumn)new WinForms.DataGridViewCheckBoxColumn()
                     : editable && !m.IsReadOnly && !model.ReadOnlyColumns.Contains(m.Name) && typeof(DevExpress.Xpo.PersistentBase).IsAssignableFrom(t) ? LookupColumn(t)
                     : new WinForms.DataGridViewTextBoxColumn();
-                col.ReadOnly = m.IsReadOnly || model != null && model.ReadOnlyColumns.Contains(m.Name);
                 col.Name = m.Name;
                 col.HeaderText = m.DisplayName ?? m.Name;
                 col.DataPropertyName = m.Name;
                 col.ValueType = m.MemberType;
                 if (t == typeof(decimal) || t == typeof(double) || t == typeof(float)) col.DefaultCellStyle.Format = "N2";
                 grid.Columns.Add(col);
+                col.ReadOnly = m.IsReadOnly || model != null && model.ReadOnlyColumns.Contains(m.Name);
                 var gc = new DevExpress.XtraGrid.Columns.GridColumn { FieldName = m.Name, Name = "col" + m.Name, Caption = col.HeaderText, ColumnType = m.MemberType, ColumnEdit = RepositoryItemFor(m.MemberType) };
+                gc.OptionsColumn.ReadOnly = col.ReadOnly;
                 GridView.Columns.Add(gc);
                 gc.Visible = true;
                 gc.VisibleIndex = index++;
