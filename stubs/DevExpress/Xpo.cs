@@ -1796,6 +1796,13 @@ namespace DevExpress.Xpo
             }
             var cache = new Dictionary<string, Dictionary<object, object[]>>(StringComparer.OrdinalIgnoreCase);
             var result = new List<PersistentBase>();
+            HashSet<object> own = null;
+            Func<object, bool> ownKeys = k =>
+            {
+                if (keyIdx < 0 || k == null) return false;
+                if (own == null) own = new HashSet<object>(Store.SelectRows(chain[chain.Count - 1].TableName, new[] { keyName }, null, null).Select(x => NormKey(x[0])));
+                return own.Contains(NormKey(k));
+            };
             foreach (var row in rows)
             {
                 var gc = gcIdx >= 0 ? row[gcIdx] : null;
@@ -1803,7 +1810,8 @@ namespace DevExpress.Xpo
                 var actual = ci;
                 if (otIdx >= 0)
                 {
-                    var byId = row[otIdx] != null ? dl.GetClassById(row[otIdx]) : root;
+                    // a row written without its ObjectType (raw SQL) is of the class queried when that class's own table holds it
+                    var byId = row[otIdx] != null ? dl.GetClassById(row[otIdx]) : ci == root || ownKeys(row[keyIdx]) ? ci : root;
                     if (byId != null) actual = byId;
                 }
                 if (!ci.ClassType.IsAssignableFrom(actual.ClassType)) continue;
