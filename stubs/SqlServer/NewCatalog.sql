@@ -2,8 +2,10 @@
 -- catalog after the program's first logon has built its schema (that logon ends the program). The
 -- SQL Server stand-in runs it on a catalog of its data folder from its command line (README):
 --     dotnet stubs/SqlServer/bin/Debug/SqlServer.dll --run ./data Optimus stubs/SqlServer/NewCatalog.sql
--- It holds the users Admin (an administrative role) and clerk (a role with every flag; ctrDocStatus
--- hides the stage actions from administrative roles), both with the password pw; the general settings
+-- It holds the users Admin (an administrative role), clerk (a role with every flag but IsDirector:
+-- ctrDocStatus hides the stage actions from administrative roles, and IsDirector excludes the stage
+-- flags) and director (a role with IsDirector, whose Update Status the workflows ask for), all with the
+-- password pw; the general settings
 -- row; the current year's period; the default currency; the months; the voucher counters; the header
 -- reports; the payment methods and journal voucher types; clerk's right to move the store documents
 -- (UpdateStatus on their classes); and the status stages of every document
@@ -43,15 +45,18 @@ INSERT INTO Period (Oid, Active, Interval, FirstDay, LastDay, OptimisticLockFiel
 -- Roles and users: SHA-256 of the password in base 64, as the security system stores it ('pw').
 DECLARE @Password nvarchar(100) = N'MMlS+rEiw/l1nwKm2Vw3WLJGtP7iOZV7LU/uRuJhcMQ='
 DECLARE @RoleType int = (SELECT OID FROM XPObjectType WHERE TypeName = N'FundAccountingSys.Module.ExtendedSecurityRole')
-DECLARE @Admins uniqueidentifier = NEWID(), @Clerks uniqueidentifier = NEWID(), @Admin uniqueidentifier = NEWID(), @Clerk uniqueidentifier = NEWID()
+DECLARE @Admins uniqueidentifier = NEWID(), @Clerks uniqueidentifier = NEWID(), @Directors uniqueidentifier = NEWID()
+DECLARE @Admin uniqueidentifier = NEWID(), @Clerk uniqueidentifier = NEWID(), @Director uniqueidentifier = NEWID()
 INSERT INTO SecuritySystemRole (Oid, Name, IsAdministrative, CanEditModel, OptimisticLockField, ObjectType) VALUES
     (@Admins, N'Administrators', 1, 0, 0, @RoleType),
-    (@Clerks, N'Clerks', 0, 0, 0, @RoleType)
+    (@Clerks, N'Clerks', 0, 0, 0, @RoleType),
+    (@Directors, N'Directors', 0, 0, 0, @RoleType)
 INSERT INTO ExtendedSecurityRole (Oid) VALUES (@Admins)
+INSERT INTO ExtendedSecurityRole (Oid, IsDirector) VALUES (@Directors, 1)
 INSERT INTO ExtendedSecurityRole (Oid, IsPurchasesEmp, IsPurchasesManager, IsBudgetOfficial, IsTopManager, IsStoreManager,
     CanStopPurchaseVoucher, CanRejectSuppliesOrder, CanRejectPurchaseVoucher, BSCanAudit, BSCanPostVoucher, BSCanInvertVoucher,
     CanInvertVoucher, IsAuditor, IsTransmitter, IsPaymentAccepter, IsPaymentTransmitter, IsApprover, CanExport, CanPrint,
-    AccessApprovalHistory, IsDirector, IsEmployee, IsSupervisor, PostJournalVoucher, PostObligationVoucher, PostReceiptVoucher,
+    AccessApprovalHistory, IsEmployee, IsSupervisor, PostJournalVoucher, PostObligationVoucher, PostReceiptVoucher,
     PostPaymentVoucher, PostBankVoucher, PostDebitVoucher, PostCreditVoucher, PostSalesInvoiceVoucher, PostLoadingVoucher,
     PostComplexReceiptVoucher, PostComplexPaymentVoucher, PostRMISInvoice, CanPostFuelConsumption, CanPostTransportVoucher,
     AuditJournalVoucher, AuditObligationVoucher, AuditReceiptVoucher, AuditPaymentVoucher, AuditBankVoucher, AuditDebitVoucher,
@@ -62,16 +67,18 @@ INSERT INTO ExtendedSecurityRole (Oid, IsPurchasesEmp, IsPurchasesManager, IsBud
     RevenueInvoiceViewPermission, TransferCancellationNote, AcceptCancellationNote, AcceptAgreementStatusPermission,
     cancelRMISReceiptVoucher, CanCancelApprovedSalary)
     VALUES (@Clerks, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1,
-        1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1)
+        1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1)
 -- clerk is also an employee (the store's observer and requester is the logged-on employee)
 INSERT INTO SecuritySystemUser (Oid, UserName, StoredPassword, IsActive, ChangePasswordOnFirstLogon, OptimisticLockField, ObjectType) VALUES
     (@Admin, N'Admin', @Password, 1, 0, 0, (SELECT OID FROM XPObjectType WHERE TypeName = N'DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser')),
-    (@Clerk, N'clerk', @Password, 1, 0, 0, (SELECT OID FROM XPObjectType WHERE TypeName = N'HR.HrEmployee'))
+    (@Clerk, N'clerk', @Password, 1, 0, 0, (SELECT OID FROM XPObjectType WHERE TypeName = N'HR.HrEmployee')),
+    (@Director, N'director', @Password, 1, 0, 0, (SELECT OID FROM XPObjectType WHERE TypeName = N'DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser'))
 INSERT INTO tblEmployee (Oid, SerialNo, NativeName, ForigenName, CalcBalance) VALUES (@Clerk, 1, N'clerk', N'clerk', 0)
 INSERT INTO HrEmployee (Oid, IsEmployee, Currency) VALUES (@Clerk, 1, @Currency)
 INSERT INTO SecuritySystemUserUsers_SecuritySystemRoleRoles (Oid, Roles, Users, OptimisticLockField) VALUES
     (NEWID(), @Admins, @Admin, 0),
-    (NEWID(), @Clerks, @Clerk, 0)
+    (NEWID(), @Clerks, @Clerk, 0),
+    (NEWID(), @Directors, @Director, 0)
 -- the clerks' type permissions: the store documents' custom operation UpdateStatus (ctrStoreDocStatus asks
 -- for it) and reading the priority transactions (Multi_Tasking_Controller)
 CREATE TABLE #perm (Oid uniqueidentifier, TargetType nvarchar(200), UpdateStatus bit)
@@ -107,10 +114,11 @@ UPDATE GeneralSetting SET ArabicForMonthlyBalance = N'رصيد شهري',
     MinimumYear = 2005
 INSERT INTO RMIS_Settings (Oid, Company_Type, OptimisticLockField) VALUES (NEWID(), 2, 0)
 
--- The report headers every report loads as its header subreport.
+-- The report headers every report loads as its header subreport, where the updaters made none.
 INSERT INTO ReportData (Oid, Name, ReportName, IsInplaceReport, OptimisticLockField, ObjectType)
     SELECT NEWID(), n, n, 0, 0, (SELECT OID FROM XPObjectType WHERE TypeName = N'DevExpress.Persistent.BaseImpl.ReportData')
     FROM (SELECT N'Header' AS n UNION ALL SELECT N'LandscapeHeader' UNION ALL SELECT N'A4Header') h
+    WHERE NOT EXISTS (SELECT 1 FROM ReportData r WHERE r.Name = h.n AND r.GCRecord IS NULL)
 
 -- Payment methods and journal voucher types, by the serial numbers the code reads.
 CREATE TABLE #defs (Oid uniqueidentifier, TypeName nvarchar(200), SerialNo int, NativeName nvarchar(100), ForigenName nvarchar(100))

@@ -38,7 +38,7 @@ Public Class StartTests
     End Function
 
     <Fact>
-    Public Sub FirstStartBuildsTheCatalogTheScriptGivesItsRowsThenAdminAndClerkReachTheMainWindow()
+    Public Sub FirstStartBuildsTheCatalogTheScriptGivesItsRowsThenItsUsersReachTheMainWindow()
         Dim first As FundAccountingSysWindowsFormsApplication = StartAs("Admin", "pw")
         Assert.False(first.IsLoggedOn)
 
@@ -48,7 +48,7 @@ Public Class StartTests
         Assert.False(refused.IsLoggedOn)
         Assert.StartsWith("Login failed for 'clerk'", lastError)
 
-        For Each user As String In {"Admin", "clerk"}
+        For Each user As String In {"Admin", "clerk", "director"}
             Dim app As FundAccountingSysWindowsFormsApplication = StartAs(user, "pw")
             Assert.True(app.IsLoggedOn)
             Assert.NotNull(app.MainForm)
