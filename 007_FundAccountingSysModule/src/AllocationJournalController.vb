@@ -48,6 +48,7 @@ Partial Public Class AllocationJournalController
         Dim MainObj As AllocationJournal = CType(View.CurrentObject, AllocationJournal)
 
         TempSession.ExecuteSproc("DynamicAllocationJournal", New OperandValue(MainObj.Oid), New OperandValue(TryCast(SecuritySystem.CurrentUser, SecuritySystemUser).Oid))
+        View.ObjectSpace.ReloadObject(MainObj)
         MainObj.ObligationCreated = True
         MainObj.Save()
 

@@ -184,9 +184,12 @@ Public Class CoreVoucherTests
         Dim window As WinWindow = Open(GetType(AllocationJournal), journal.Oid)
         Run(window, "CalculateAllocation")
         Run(window, "CreateObligationVoucher")
+        ' the user's Save keeps the link the procedure wrote
+        Assert.True(window.Save())
         window.Form.Close()
 
         Dim check As New UnitOfWork(uow.DataLayer)
+        Assert.True(check.GetObjectByKey(Of AllocationJournal)(journal.Oid).ObligationCreated)
         Dim obligation As tblObligationsH = check.GetObjectByKey(Of AllocationJournal)(journal.Oid).ObligationVOucher
         Assert.True(obligation.SerialNo < 0)
         Assert.Equal(0L, obligation.tblConfObligationStatus.SerialNo)
