@@ -144,6 +144,26 @@ Public Class HrSalaryTests
         Assert.Equal(account.Oid, obligation.tblObligationsDs(0).tblAccount.Oid)
         Assert.True(hr.Db.NewSession().GetObjectByKey(Of EmployeeSalaryH)(run.Oid).ObligationCreated)
     End Sub
+
+    <Fact>
+    Public Sub TheManagedTimeCardsOfTheMonthCountInItsSalary()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim period As New WorkPeriod(uow) With {.Name = "Day", .NumberOfMonthDays = 30, .AvgHoursRequired = 8}
+        uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid).WorkPeriod = period
+        Dim absent As New TimesEmployeeTable(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .DateOfIn = Date.Today, .DayStatus = TimesEmployeeTable.DayStatusList.WorkingDay}
+        Dim overtime As New TimesEmployeeTable(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .DateOfIn = Date.Today, .DayStatus = TimesEmployeeTable.DayStatusList.WorkingDay, .TotalOvertimeMinutes = 120}
+        uow.CommitChanges()
+        HrCatalog.Run(hr.Show(New ManageAbsenceDaysController(), hr.Db.NewObjectSpace(), absent), "DeductFromSalary")
+        HrCatalog.Run(hr.Show(New ManageOvertimeAndLossTime(), hr.Db.NewObjectSpace(), overtime), "AddAsOvertime")
+
+        Dim run As New EmployeeSalaryH(uow)
+        uow.CommitChanges()
+        ' A day is 3000 / 30 = 100 and an hour 100 / 8 = 12.5: one day deducted, two hours added.
+        Assert.Equal(100.0, hr.Line(hr.Ahmad).Deductions)
+        Assert.Equal(25.0, hr.Line(hr.Ahmad).Bonuses)
+        Assert.Equal(2925.0, hr.Line(hr.Ahmad).NetSalary)
+    End Sub
 End Class
 
 Public Class HrBulkTests
@@ -214,6 +234,54 @@ Public Class HrBulkTests
         Assert.Equal(top1.Oid, check.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid).ScaleD.Oid)
         Assert.Equal(2, New XPCollection(Of EmployeePromotion)(check).Count)
         Assert.False(check.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid).Selected)
+    End Sub
+
+    <Fact>
+    Public Sub PromotingAnEmployeeFromHisDetailViewMovesHimUpAndPastHisScaleGivesTheCadresDegreeAllowance()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim currency As tblCurrency = uow.FindObject(Of tblCurrency)(Nothing)
+        Dim header As New AllowanceH(uow) With {.NativeName = "Degree", .SerialNo = 1}
+        Dim degree As New AllowanceD(uow) With {.NativeName = "Degree allowance", .SerialNo = 1, .AllowanceH = header, .Currency = currency}
+        Dim cadre As New Cadre(uow) With {.NativeName = "A", .SerialNo = 1}
+        cadre.AllowanceHeader = header
+        cadre.AllowanceDetails = degree
+        Dim grade2 As New ScaleH(uow) With {.NativeName = "Grade 2", .SerialNo = 2, .Cadre = cadre, .AllowanceValue = 50}
+        Dim grade1 As New ScaleH(uow) With {.NativeName = "Grade 1", .SerialNo = 1, .Cadre = cadre, .AllowanceValue = 100}
+        Dim step1 As New ScaleD(uow) With {.NativeName = "2/1", .SerialNo = 1, .ScaleH = grade2}
+        Dim step2 As New ScaleD(uow) With {.NativeName = "2/2", .SerialNo = 2, .ScaleH = grade2}
+        Dim top1 As New ScaleD(uow) With {.NativeName = "1/1", .SerialNo = 1, .ScaleH = grade1}
+        uow.CommitChanges()
+        Dim ahmad As HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid)
+        ahmad.Cadre = cadre
+        ahmad.ScaleH = grade2
+        ahmad.ScaleD = step1
+        uow.CommitChanges()
+
+        ' Within his scale: the next degree and an open promotion.
+        Dim os As IObjectSpace = hr.Db.NewObjectSpace()
+        HrCatalog.Run(hr.Show(New Promotion(), os, hr.Ahmad), "PromotEmployee")
+        Dim check As UnitOfWork = hr.Db.NewSession()
+        Assert.Equal(step2.Oid, check.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid).ScaleD.Oid)
+        Dim first As EmployeePromotion = check.FindObject(Of EmployeePromotion)(Nothing)
+        Assert.Equal(1, first.SerialNo)
+        Assert.False(first.IsStop)
+
+        ' Past the scale's last degree: the first degree of the next scale, the earlier promotion
+        ' stopped and the cadre's degree allowance at the new scale's value.
+        os = hr.Db.NewObjectSpace()
+        HrCatalog.Run(hr.Show(New Promotion(), os, hr.Ahmad), "PromotEmployee")
+        check = hr.Db.NewSession()
+        Dim promoted As HrEmployee = check.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid)
+        Assert.Equal(grade1.Oid, promoted.ScaleH.Oid)
+        Assert.Equal(top1.Oid, promoted.ScaleD.Oid)
+        Dim promotions As New XPCollection(Of EmployeePromotion)(check, Nothing, New SortProperty("SerialNo", DevExpress.Xpo.DB.SortingDirection.Ascending))
+        Assert.Equal(2, promotions.Count)
+        Assert.True(promotions(0).IsStop)
+        Assert.Equal(2, promotions(1).SerialNo)
+        Dim allowance As EmployeeContinuousAllowance = check.FindObject(Of EmployeeContinuousAllowance)(Nothing)
+        Assert.Equal(100.0, allowance.AllowanceValue)
+        Assert.Equal(degree.Oid, allowance.AllowanceD.Oid)
     End Sub
 
     <Fact>
