@@ -6,7 +6,7 @@ BEGIN
     -- on from the asset's last movement (t), which the voucher lines read as the asset's state.
     INSERT INTO assetsAssetsTransaction (Oid, AssetsAsset, SerialNo, VoucherNo, VoucherType, TransactionDate, Currency, CurrencyRate, UnitPrice, Amount, EQUAmount, InQuantity, OutQuantity, Quantity, ExpectedCost, Debit, Credit, BalanceOfBookValue, OptimisticLockField)
     SELECT NEWID(), d.Asset, (SELECT ISNULL(MAX(SerialNo), 0) FROM assetsAssetsTransaction) + ROW_NUMBER() OVER (ORDER BY d.SerialNo),
-        i.SerialNo, N'سند رسملة', i.FinancialDate,
+        i.SerialNo, N'سند رسملة', ISNULL(i.FinancialDate, GETDATE()),
         d.Currency, CASE WHEN d.Amount = 0 THEN 1 ELSE d.EquivalentAmount / d.Amount END, d.UnitPrice, d.Amount, d.EquivalentAmount,
         d.Quantity, 0, ISNULL(t.Quantity, 0) + d.Quantity,
         CASE WHEN ISNULL(t.Quantity, 0) + d.Quantity = 0 THEN 0 ELSE (ISNULL(t.Quantity, 0) * ISNULL(t.ExpectedCost, 0) + d.EquivalentAmount) / (ISNULL(t.Quantity, 0) + d.Quantity) END,

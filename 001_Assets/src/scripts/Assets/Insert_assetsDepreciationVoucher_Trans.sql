@@ -6,7 +6,7 @@ BEGIN
     -- on from the asset's last movement (t), which the voucher lines read as the asset's state.
     INSERT INTO assetsAssetsTransaction (Oid, AssetsAsset, SerialNo, VoucherNo, VoucherType, TransactionDate, Currency, CurrencyRate, UnitPrice, Amount, EQUAmount, InQuantity, OutQuantity, Quantity, ExpectedCost, Debit, Credit, BalanceOfBookValue, OptimisticLockField)
     SELECT NEWID(), d.Asset, (SELECT ISNULL(MAX(SerialNo), 0) FROM assetsAssetsTransaction) + ROW_NUMBER() OVER (ORDER BY d.SerialNo),
-        i.SerialNo, N'سند استهلاك', i.DateCalculation,
+        i.SerialNo, N'سند استهلاك', ISNULL(i.DateCalculation, GETDATE()),
         (SELECT TOP 1 Oid FROM tblCurrency WHERE isDefault = 1), 1, 0, d.TotalDepreciationOfPeriod, d.TotalDepreciationOfPeriod,
         0, 0, ISNULL(t.Quantity, 0), ISNULL(t.ExpectedCost, 0),
         0, d.TotalDepreciationOfPeriod, ISNULL(t.BalanceOfBookValue, 0) - d.TotalDepreciationOfPeriod, 0

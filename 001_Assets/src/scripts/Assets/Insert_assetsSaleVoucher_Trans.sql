@@ -6,7 +6,7 @@ BEGIN
     -- on from the asset's last movement (t), which the voucher lines read as the asset's state.
     INSERT INTO assetsAssetsTransaction (Oid, AssetsAsset, SerialNo, VoucherNo, VoucherType, TransactionDate, Currency, CurrencyRate, UnitPrice, Amount, EQUAmount, InQuantity, OutQuantity, Quantity, ExpectedCost, Debit, Credit, BalanceOfBookValue, OptimisticLockField)
     SELECT NEWID(), d.Asset, (SELECT ISNULL(MAX(SerialNo), 0) FROM assetsAssetsTransaction) + ROW_NUMBER() OVER (ORDER BY d.SerialNo),
-        i.SerialNo, N'سند بيع', i.FinancialDate,
+        i.SerialNo, N'سند بيع', ISNULL(i.FinancialDate, GETDATE()),
         d.Currency, d.CurrancyRate, d.UnitPrice, d.Amount, d.AmountEquivalent,
         0, d.Quantity, ISNULL(t.Quantity, 0) - d.Quantity, ISNULL(t.ExpectedCost, 0),
         0, d.BookValue - d.CumulativeDepreciation, ISNULL(t.BalanceOfBookValue, 0) - (d.BookValue - d.CumulativeDepreciation), 0

@@ -6,7 +6,7 @@ BEGIN
     -- on from the asset's last movement (t), which the voucher lines read as the asset's state.
     INSERT INTO assetsAssetsTransaction (Oid, AssetsAsset, SerialNo, VoucherNo, VoucherType, TransactionDate, Currency, CurrencyRate, UnitPrice, Amount, EQUAmount, InQuantity, OutQuantity, Quantity, ExpectedCost, Debit, Credit, BalanceOfBookValue, OptimisticLockField)
     SELECT NEWID(), d.Asset, (SELECT ISNULL(MAX(SerialNo), 0) FROM assetsAssetsTransaction) + ROW_NUMBER() OVER (ORDER BY d.SerialNo),
-        i.SerialNo, N'سند نقل وتعديل', i.FinancialDate,
+        i.SerialNo, N'سند نقل وتعديل', ISNULL(i.FinancialDate, GETDATE()),
         (SELECT TOP 1 Oid FROM tblCurrency WHERE isDefault = 1), 1, 0, d.BookValue, d.BookValue,
         0, 0, ISNULL(t.Quantity, 0), ISNULL(t.ExpectedCost, 0),
         0, 0, ISNULL(t.BalanceOfBookValue, 0), 0

@@ -10,7 +10,7 @@ BEGIN
     -- a voucher that takes its positive serial is posted: its journal voucher debits each asset's
     -- depreciation expense account and credits its accumulated depreciation account
     DECLARE @h uniqueidentifier, @no bigint, @user uniqueidentifier, @date datetime, @jv uniqueidentifier
-    SELECT @h = i.Oid, @no = i.SerialNo, @user = i.LUUser, @date = i.DateCalculation
+    SELECT @h = i.Oid, @no = i.SerialNo, @user = i.LUUser, @date = ISNULL(i.DateCalculation, GETDATE())
     FROM inserted i JOIN deleted d ON d.Oid = i.Oid WHERE i.SerialNo > 0 AND d.SerialNo < 0
     IF @h IS NOT NULL
     BEGIN

@@ -11,7 +11,7 @@ BEGIN
     -- the accumulated depreciation of the units excluded and, with their net book value, the
     -- exclusion account of the settings, and credits the fixed assets account with their book value
     DECLARE @h uniqueidentifier, @no bigint, @user uniqueidentifier, @date datetime, @jv uniqueidentifier
-    SELECT @h = i.Oid, @no = i.SerialNo, @user = i.LUUser, @date = i.FinancialDate
+    SELECT @h = i.Oid, @no = i.SerialNo, @user = i.LUUser, @date = ISNULL(i.FinancialDate, GETDATE())
     FROM inserted i JOIN deleted d ON d.Oid = i.Oid WHERE i.SerialNo > 0 AND d.SerialNo < 0
     IF @h IS NOT NULL
     BEGIN

@@ -11,7 +11,7 @@ BEGIN
     -- fund or fixed assets account move its book value and accumulated depreciation there in a
     -- journal voucher, whose number the voucher keeps
     DECLARE @h uniqueidentifier, @no bigint, @user uniqueidentifier, @date datetime, @jv uniqueidentifier
-    SELECT @h = i.Oid, @no = i.SerialNo, @user = i.LUUser, @date = i.FinancialDate
+    SELECT @h = i.Oid, @no = i.SerialNo, @user = i.LUUser, @date = ISNULL(i.FinancialDate, GETDATE())
     FROM inserted i JOIN deleted d ON d.Oid = i.Oid WHERE i.SerialNo > 0 AND d.SerialNo < 0
     IF @h IS NOT NULL AND EXISTS (SELECT * FROM assetsTransferVoucherD d WHERE d.assetsTransferVoucherH = @h AND d.GCRecord IS NULL AND (d.AssetsFund <> d.OldAssetsFund OR d.AccountFixedAssets <> d.OldAccountFixedAssets))
     BEGIN
