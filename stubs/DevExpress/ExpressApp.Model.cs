@@ -240,6 +240,9 @@ namespace DevExpress.ExpressApp.Model
         public Dictionary<string, string> NestedListViews { get; } = new Dictionary<string, string>();
         /// <summary>A list view's columns, in order (any member, one hidden from lists too); none: the class's visible members.</summary>
         public List<string> Columns { get; } = new List<string>();
+        /// <summary>A dashboard's items: a DashboardViewItem (Id, ViewId) shows a view, a StaticText (Id, Text) a text (the view id is Nothing).</summary>
+        public List<KeyValuePair<string, string>> DashboardItems { get; } = new List<KeyValuePair<string, string>>();
+        public Dictionary<string, string> StaticTexts { get; } = new Dictionary<string, string>();
         /// <summary>The columns the model does not let the user edit in the grid.</summary>
         public HashSet<string> ReadOnlyColumns { get; } = new HashSet<string>();
         public ModelView Clone()
@@ -315,6 +318,8 @@ namespace DevExpress.ExpressApp.Model
                     node.Columns.Add(name);
                     if (A(ci, "AllowEdit") == "False") node.ReadOnlyColumns.Add(name);
                 }
+                foreach (var di in v.Elements("Items").Elements("DashboardViewItem")) node.DashboardItems.Add(new KeyValuePair<string, string>(A(di, "Id"), A(di, "ViewId") ?? A(di, "View")));
+                foreach (var st in v.Elements("Items").Elements("StaticText")) { node.DashboardItems.Add(new KeyValuePair<string, string>(A(st, "Id"), null)); node.StaticTexts[A(st, "Id")] = A(st, "Text"); }
                 foreach (var pe in v.Elements("Items").Elements("PropertyEditor"))
                     if (A(pe, "View") != null) node.NestedListViews[A(pe, "PropertyName") ?? A(pe, "Id")] = A(pe, "View");
                 views[node.Id] = node;

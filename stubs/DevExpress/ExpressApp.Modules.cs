@@ -26,6 +26,7 @@ namespace DevExpress.ExpressApp.Editors
         public event EventHandler ControlCreated;
         public virtual void Refresh() { }
         protected void RaiseControlCreated() { if (ControlCreated != null) ControlCreated(this, EventArgs.Empty); }
+        internal void RaiseControlCreatedInternal() { RaiseControlCreated(); }
     }
     public abstract partial class PropertyEditor : ViewItem
     {
@@ -607,6 +608,8 @@ namespace DevExpress.ExpressApp.Editors
     {
         public DashboardViewItem(Type objectType, string id) : base(objectType, id) { }
         public Frame Frame { get; set; }
+        /// <summary>The view the model gives the item.</summary>
+        public string ViewId { get; set; }
         /// <summary>Creates the controls of the frame's view and takes its control as the item's.</summary>
         public void CreateControl()
         {

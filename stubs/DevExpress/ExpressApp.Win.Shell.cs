@@ -319,8 +319,44 @@ namespace DevExpress.ExpressApp.Win
                 }
                 dv.Control = layout.LayoutControls(dv.Items);
             }
+            else if (view is DashboardView && ((DashboardView)view).Items.Count > 0) view.Control = DashboardControls(app, frame, (DashboardView)view);
             else view.Control = new WinForms.Label { Text = view.Caption ?? view.Id, Dock = WinForms.DockStyle.Fill };
             view.CreateControls();
+        }
+
+        /// <summary>A dashboard's items one under the other: each view item's view in a frame of its own (with the controllers), each static text a label.</summary>
+        static WinForms.Control DashboardControls(WinApplication app, Frame frame, DashboardView dashboard)
+        {
+            var table = new WinForms.TableLayoutPanel { ColumnCount = 1, Dock = WinForms.DockStyle.Fill, AutoScroll = true };
+            table.ColumnStyles.Add(new WinForms.ColumnStyle(WinForms.SizeType.Percent, 100));
+            foreach (var item in dashboard.Items)
+            {
+                var host = new WinForms.Panel { Dock = WinForms.DockStyle.Fill, Height = 40 };
+                var di = item as DashboardViewItem;
+                if (di != null && di.Frame == null && di.ViewId != null)
+                {
+                    var type = app.ApplicationModel.FindViewClass(di.ViewId);
+                    var os = app.CreateObjectSpace();
+                    var kind = (app.ApplicationModel.FindView(di.ViewId) ?? new ModelView()).Kind;
+                    View v = kind == "DetailView" ? (View)app.CreateDetailView(os, di.ViewId, true, type == null ? null : os.CreateObject(type)) : app.CreateListView(di.ViewId, app.CreateCollectionSource(os, type, di.ViewId), true);
+                    var f = new DashboardItemFrame { Application = app, Context = TemplateContext.NestedFrame, ViewItemParentFrame = frame, Host = host };
+                    f.RegisterControllers(app.CreateControllers(false).Where(c => !(c is ShowNavigationItemController)));
+                    di.Frame = f;
+                    f.Show(v);
+                    host.Height = v is ListView ? 260 : 160;
+                }
+                var st = item as StaticText;
+                var label = st == null ? null : new WinForms.Label { Text = st.Text, Dock = WinForms.DockStyle.Fill };
+                if (st != null) { host.Controls.Add(label); st.Control = host; }
+                if (di != null) di.Control = di.Frame == null || di.Frame.View == null ? null : di.Frame.View.Control;
+                int row = table.RowCount++;
+                table.RowStyles.Add(new WinForms.RowStyle(WinForms.SizeType.AutoSize));
+                table.Controls.Add(host, 0, row);
+                if (st != null) st.RaiseControlCreatedInternal(); else if (di != null) di.RaiseControlCreatedInternal();
+                // the text the program gives the item (its markup is not shown)
+                if (st != null) label.Text = System.Text.RegularExpressions.Regex.Replace(st.Text ?? "", "<[^>]*>", "").Trim();
+            }
+            return table;
         }
 
         /// <summary>Opens the list view's current object (the project's CustomProcessSelectedItem handler may take over): its detail view in a new window.</summary>
@@ -454,6 +490,23 @@ namespace DevExpress.ExpressApp.Win
         public void Execute(ActionBase a, Action body) { bar.Execute(a, body); }
         public void ShowPopupAction(PopupWindowShowAction a) { bar.ShowPopupAction(a); }
         public bool Save() { return bar.Save(); }
+    }
+
+    /// <summary>The frame of a dashboard's item: the view set in it (by the dashboard, or the program's SetView) shows in the item's place.</summary>
+    public partial class DashboardItemFrame : NestedFrame
+    {
+        internal WinForms.Panel Host { get; set; }
+        internal void Show(View view)
+        {
+            var app = (WinApplication)Application;
+            if (view.Application == null) view.Application = app;
+            WinWindow.SafeSetView(app, this, view, ViewItemParentFrame);
+            WinWindow.ActivateWindowControllers(this, false);
+            WinWindow.Guard(app, () => WinWindow.CreateViewControls(app, this, view));
+            Host.Controls.Clear();
+            var c = view.Control as WinForms.Control;
+            if (c != null) { c.Dock = WinForms.DockStyle.Fill; Host.Controls.Add(c); }
+        }
     }
 
     /// <summary>

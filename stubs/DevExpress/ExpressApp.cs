@@ -281,6 +281,8 @@ namespace DevExpress.ExpressApp
         /// <summary>A window already shown shows the new view in it (its controls, nested lists and tool bar).</summary>
         bool ShownInWindow(View view, Frame sourceFrame)
         {
+            var item = this as DevExpress.ExpressApp.Win.DashboardItemFrame;
+            if (item != null && item.Host != null && view != null) { item.Show(view); return true; }
             var w = this as DevExpress.ExpressApp.Win.WinWindow;
             if (w == null || w.Form == null || w.Form.IsDisposed || view == null) return false;
             w.ShowView(view, sourceFrame);
@@ -630,8 +632,16 @@ namespace DevExpress.ExpressApp
         { return new DetailView(ViewModel(detailViewId, obj == null ? ApplicationModel.FindViewClass(detailViewId) : obj.GetType()), objectSpace, obj, this, isRoot) { Id = detailViewId }; }
         public DetailView CreateDetailView(IObjectSpace objectSpace, string detailViewId, bool isRoot) { return CreateDetailView(objectSpace, detailViewId, isRoot, null); }
         public DetailView CreateDetailView(IObjectSpace objectSpace, object obj, View sourceView) { return CreateDetailView(objectSpace, obj, true); }
+        /// <summary>A dashboard with the items its model gives (each item's view is made when the dashboard's controls are).</summary>
         public DashboardView CreateDashboardView(IObjectSpace objectSpace, string dashboardViewId, bool isRoot)
-        { return new DashboardView { Id = dashboardViewId, ObjectSpace = objectSpace, IsRoot = isRoot, Application = this, Caption = ViewModel(dashboardViewId, null).Caption }; }
+        {
+            var model = ViewModel(dashboardViewId, null);
+            var d = new DashboardView { Id = dashboardViewId, ObjectSpace = objectSpace, IsRoot = isRoot, Application = this, Caption = model.Caption };
+            foreach (var i in model.DashboardItems)
+                d.Items.Add(i.Value == null ? (DevExpress.ExpressApp.Editors.ViewItem)new DevExpress.ExpressApp.Editors.StaticText(null, i.Key) { Text = model.StaticTexts[i.Key], View = d }
+                    : new DevExpress.ExpressApp.Editors.DashboardViewItem(null, i.Key) { ViewId = i.Value, View = d });
+            return d;
+        }
         public virtual void ShowViewStrategy_ShowView(ShowViewParameters p, ShowViewSource s) { ShowViewStrategy?.ShowView(p, s); }
         public virtual void Exit() { }
         public virtual void LogOff() { OnLoggedOff(); }
