@@ -47,6 +47,9 @@ Public NotInheritable Class AssetsModule
     ''' </summary>
     Public Overrides Function GetModuleUpdaters(ByVal objectSpace As IObjectSpace, ByVal versionFromDB As Version) As IEnumerable(Of ModuleUpdater)
         Dim updater As ModuleUpdater = New Updater(objectSpace, versionFromDB)
-        Return New ModuleUpdater() {updater}
+        ' The report class no asset action opens, listed with the framework's predefined reports.
+        Dim reports As New DevExpress.ExpressApp.ReportsV2.PredefinedReportsUpdater(Application, objectSpace, versionFromDB)
+        reports.AddPredefinedReport(Of XtraReport1)("XtraReport1")
+        Return New ModuleUpdater() {updater, reports}
     End Function
 End Class

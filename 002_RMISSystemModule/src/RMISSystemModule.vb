@@ -43,6 +43,10 @@ Public NotInheritable Class RMISSystemModule
     ''' </summary>
     Public Overrides Function GetModuleUpdaters(ByVal objectSpace As IObjectSpace, ByVal versionFromDB As Version) As IEnumerable(Of ModuleUpdater)
         Dim updater As ModuleUpdater = New Updater(objectSpace, versionFromDB)
-        Return New ModuleUpdater() {updater}
+        ' The hospital receipt voucher print, the stored report the receipt voucher's print and save
+        ' actions open by the name HospitalRVoucher (CreateReceiptVoucherController.9.vb:312).
+        Dim reports As New DevExpress.ExpressApp.ReportsV2.PredefinedReportsUpdater(Application, objectSpace, versionFromDB)
+        reports.AddPredefinedReport(Of HospitalRVCredit)("HospitalRVoucher")
+        Return New ModuleUpdater() {updater, reports}
     End Function
 End Class

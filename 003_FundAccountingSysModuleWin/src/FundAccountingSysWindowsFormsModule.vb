@@ -58,4 +58,13 @@ Public NotInheritable Class FundAccountingSysWindowsFormsModule
 	Public Sub New()
 		InitializeComponent()
 	End Sub
+	''' <summary>
+	''' The journal voucher print (over the journal vouchers), listed with the framework's predefined
+	''' reports; nothing else opens it.
+	''' </summary>
+	Public Overrides Function GetModuleUpdaters(ByVal objectSpace As IObjectSpace, ByVal versionFromDB As Version) As IEnumerable(Of DevExpress.ExpressApp.Updating.ModuleUpdater)
+		Dim reports As New DevExpress.ExpressApp.ReportsV2.PredefinedReportsUpdater(Application, objectSpace, versionFromDB)
+		reports.AddPredefinedReport(Of JournalVoucherXtraReport)("سندات القيد", GetType(FundAccountingSys.Module.tblJournalVoucherH))
+		Return New DevExpress.ExpressApp.Updating.ModuleUpdater() {reports}
+	End Function
 End Class

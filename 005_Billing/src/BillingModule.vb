@@ -49,7 +49,10 @@ Public NotInheritable Class BillingModule
     ''' </summary>
     Public Overrides Function GetModuleUpdaters(ByVal objectSpace As IObjectSpace, ByVal versionFromDB As Version) As IEnumerable(Of DevExpress.ExpressApp.Updating.ModuleUpdater)
         Dim updater As DevExpress.ExpressApp.Updating.ModuleUpdater = New Updater(objectSpace, versionFromDB)
-        Return New DevExpress.ExpressApp.Updating.ModuleUpdater() {updater}
+        ' The report class no billing action opens, listed with the framework's predefined reports.
+        Dim reports As New DevExpress.ExpressApp.ReportsV2.PredefinedReportsUpdater(Application, objectSpace, versionFromDB)
+        reports.AddPredefinedReport(Of CustomerData)("CustomerData")
+        Return New DevExpress.ExpressApp.Updating.ModuleUpdater() {updater, reports}
     End Function
 
 End Class

@@ -14,7 +14,12 @@ Partial Public NotInheritable Class HRModule
     ''' </summary>
     Public Overrides Function GetModuleUpdaters(ByVal objectSpace As IObjectSpace, ByVal versionFromDB As Version) As IEnumerable(Of ModuleUpdater)
         Dim updater As ModuleUpdater = New Updater(objectSpace, versionFromDB)
-        Return New ModuleUpdater() {updater}
+        ' The report classes no HR action opens, listed with the framework's predefined reports.
+        Dim reports As New DevExpress.ExpressApp.ReportsV2.PredefinedReportsUpdater(Application, objectSpace, versionFromDB)
+        reports.AddPredefinedReport(Of SalarySlipSPReport)("قسيمة الراتب")
+        reports.AddPredefinedReport(Of TimesEmployeeForSchools)("دوام موظفي المدارس")
+        reports.AddPredefinedReport(Of NotPromotiedEmp)("الموظفون الموقوفة ترقيتهم")
+        Return New ModuleUpdater() {updater, reports}
     End Function
 
     ''' <summary>
