@@ -504,7 +504,14 @@ namespace DevExpress.ExpressApp.ReportsV2
             if (objectSpace == null || string.IsNullOrEmpty(handle)) return null;
             var data = objectSpace.GetObjectByKey<DevExpress.Persistent.BaseImpl.ReportDataV2>(new Guid(handle));
             if (data == null) return null;
-            if (data.PredefinedReportType != null) return (DevExpress.XtraReports.UI.XtraReport)Activator.CreateInstance(data.PredefinedReportType);
+            if (data.PredefinedReportType != null)
+            {
+                var predefined = (DevExpress.XtraReports.UI.XtraReport)Activator.CreateInstance(data.PredefinedReportType);
+                // a predefined report of a data type lists that type's objects (its FilterString narrows them)
+                var dataType = string.IsNullOrEmpty(data.DataTypeName) ? null : XafTypesInfo.Instance.FindTypeInfo(data.DataTypeName)?.Type;
+                if (dataType != null && predefined.DataSource == null && predefined.DataAdapter == null) predefined.DataSource = objectSpace.GetObjects(dataType);
+                return predefined;
+            }
             var r = new DevExpress.XtraReports.UI.XtraReport();
             if (data.Content != null) r.LoadLayout(new System.IO.MemoryStream(data.Content));
             return r;

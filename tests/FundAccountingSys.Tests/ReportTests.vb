@@ -67,8 +67,8 @@ Public Class ReportTests
     ''' <summary>The Reports list of the main window (the predefined reports and the stored V2 reports).</summary>
     Private Function ReportsList() As ListView
         Dim main As WinWindow = CType(fixture.App.MainWindow, WinWindow)
-        Dim os As IObjectSpace = fixture.App.CreateObjectSpace()
-        main.ShowView(fixture.App.CreateListView(os, GetType(ReportDataV2), True), Nothing)
+        Dim nav As DevExpress.ExpressApp.SystemModule.ShowNavigationItemController = main.GetController(Of DevExpress.ExpressApp.SystemModule.ShowNavigationItemController)()
+        main.ShowNavigationItem(nav.ShowNavigationItemAction.Items.Single(Function(g) g.Id = "Reports").Items.Single(Function(i) i.Id = "ReportDataV2_ListView"))
         Return CType(main.View, ListView)
     End Function
 
