@@ -2,9 +2,10 @@
 -- catalog after the program's first logon has built its schema (that logon ends the program). The
 -- SQL Server stand-in runs it on a catalog of its data folder from its command line (README):
 --     dotnet stubs/SqlServer/bin/Debug/SqlServer.dll --run ./data Optimus stubs/SqlServer/NewCatalog.sql
--- It holds the users Admin (an administrative role), clerk (a role with every flag; ctrDocStatus hides
--- the stage actions from administrative roles) and director (a role with IsDirector, whose Update Status
--- the workflows ask for), all with the password pw; the general settings
+-- It holds the users Admin (an administrative role), clerk (a role with every flag but IsDirector:
+-- ctrDocStatus hides the stage actions from administrative roles, and IsDirector excludes the stage
+-- flags) and director (a role with IsDirector, whose Update Status the workflows ask for), all with the
+-- password pw; the general settings
 -- row; the current year's period; the default currency; the months; the voucher counters; the header
 -- reports; the payment methods and journal voucher types; clerk's right to move the store documents
 -- (UpdateStatus on their classes); and the status stages of every document
@@ -55,7 +56,7 @@ INSERT INTO ExtendedSecurityRole (Oid, IsDirector) VALUES (@Directors, 1)
 INSERT INTO ExtendedSecurityRole (Oid, IsPurchasesEmp, IsPurchasesManager, IsBudgetOfficial, IsTopManager, IsStoreManager,
     CanStopPurchaseVoucher, CanRejectSuppliesOrder, CanRejectPurchaseVoucher, BSCanAudit, BSCanPostVoucher, BSCanInvertVoucher,
     CanInvertVoucher, IsAuditor, IsTransmitter, IsPaymentAccepter, IsPaymentTransmitter, IsApprover, CanExport, CanPrint,
-    AccessApprovalHistory, IsDirector, IsEmployee, IsSupervisor, PostJournalVoucher, PostObligationVoucher, PostReceiptVoucher,
+    AccessApprovalHistory, IsEmployee, IsSupervisor, PostJournalVoucher, PostObligationVoucher, PostReceiptVoucher,
     PostPaymentVoucher, PostBankVoucher, PostDebitVoucher, PostCreditVoucher, PostSalesInvoiceVoucher, PostLoadingVoucher,
     PostComplexReceiptVoucher, PostComplexPaymentVoucher, PostRMISInvoice, CanPostFuelConsumption, CanPostTransportVoucher,
     AuditJournalVoucher, AuditObligationVoucher, AuditReceiptVoucher, AuditPaymentVoucher, AuditBankVoucher, AuditDebitVoucher,
@@ -66,7 +67,7 @@ INSERT INTO ExtendedSecurityRole (Oid, IsPurchasesEmp, IsPurchasesManager, IsBud
     RevenueInvoiceViewPermission, TransferCancellationNote, AcceptCancellationNote, AcceptAgreementStatusPermission,
     cancelRMISReceiptVoucher, CanCancelApprovedSalary)
     VALUES (@Clerks, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1,
-        1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1)
+        1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1, 1)
 -- clerk is also an employee (the store's observer and requester is the logged-on employee)
 INSERT INTO SecuritySystemUser (Oid, UserName, StoredPassword, IsActive, ChangePasswordOnFirstLogon, OptimisticLockField, ObjectType) VALUES
     (@Admin, N'Admin', @Password, 1, 0, 0, (SELECT OID FROM XPObjectType WHERE TypeName = N'DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser')),
