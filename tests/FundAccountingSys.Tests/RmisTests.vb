@@ -335,19 +335,32 @@ End Class
 
 Public Class RmisRequestTests
     <Fact>
-    Public Sub ASavedClaimMarksItsDebtsAsClaimedAndTheStatusUpdateIsStored()
+    Public Sub AClaimFromTheRevenueScreenTakesTheTickedDebtsAndItsSaveMarksThemAsClaimed()
         Dim books As New RmisBooks()
         Dim invoiceNo As Long = books.AcceptedInvoice(300)
+        books.AcceptedInvoice(50)
+        Dim uow As UnitOfWork = books.Db.NewSession()
+        uow.GetObjectByKey(Of tblRMISCustomer)(books.Customer).Customer_Type = CustomerTypeEnum.جهة_تأمين
+        uow.CommitChanges()
         Dim os As XPObjectSpace = books.Db.NewObjectSpace()
-        Dim claim As tblRMISRequests = os.CreateObject(Of tblRMISRequests)()
-        claim.Customer = os.GetObjectByKey(Of tblRMISCustomer)(books.Customer)
-        claim.RMISDBDetails.Add(os.FindObject(Of RMISDBDetail)(CriteriaOperator.Parse("NoteNo = ? And TransactionType = 'D'", invoiceNo)))
-        books.Show(os, "tblRMISRequests_DetailView", claim, New ObjectSaved_ViewController())
-        os.CommitChanges()
+        Dim filter As RMISFilterObject = os.CreateObject(Of RMISFilterObject)()
+        filter.Customer = os.GetObjectByKey(Of tblRMISCustomer)(books.Customer)
+        For Each line As RMISDBDetail In filter.CustomerData
+            line.Selected = line.TransactionType = "D"c AndAlso line.NoteNo = invoiceNo
+        Next
+        Dim shown As DetailView = CType(RmisBooks.ShownBy(books.Show(os, "RMISFilterObject_DetailView", filter, New CreateReceiptVoucherController()), "CRequestAction"), DetailView)
+        Assert.Equal("tblRMISRequests_DetailView", shown.Id)
+        Dim claim As tblRMISRequests = CType(shown.CurrentObject, tblRMISRequests)
+        Assert.Equal(invoiceNo, Assert.Single(claim.RMISDBDetails).NoteNo)
+        Assert.Equal(300D, claim.TotalAmount)
+
+        books.Show(shown.ObjectSpace, "tblRMISRequests_DetailView", claim, New ObjectSaved_ViewController())
+        shown.ObjectSpace.CommitChanges()
         Assert.Equal("مطالبة رقم " & claim.SerialNo.ToString(), books.Rows("select Remarks from RMISDBDetail where NoteNo = @p0 and TransactionType = 'D'", invoiceNo)(0).Values(0))
+        Assert.Null(books.Rows("select Remarks from RMISDBDetail where NoteNo <> @p0 and TransactionType = 'D'", invoiceNo)(0).Values(0))
 
         ' UpdateRequestStatus sends the status chosen on the screen:
-        os.Session.ExecuteSproc("RMISUpdateRequestStatus", New OperandValue(books.Db.User.Oid), New OperandValue(claim.SerialNo), New OperandValue(RequestStatus.مرسلة))
+        CType(shown.ObjectSpace, XPObjectSpace).Session.ExecuteSproc("RMISUpdateRequestStatus", New OperandValue(books.Db.User.Oid), New OperandValue(claim.SerialNo), New OperandValue(RequestStatus.مرسلة))
         Assert.Equal(1, CInt(books.Rows("select Request_Status from tblRMISRequests where Oid = @p0", claim.Oid)(0).Values(0)))
     End Sub
 End Class
