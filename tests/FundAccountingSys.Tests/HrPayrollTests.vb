@@ -52,6 +52,26 @@ Friend Class HrCatalog
         CType(controller.Actions(actionId), SimpleAction).DoExecute()
     End Sub
 
+    ''' <summary>
+    ''' Runs an action that ends in a message box (as Stop Loans, Reject Leave and Export XML do) and
+    ''' closes the box, as the user's OK does.
+    ''' </summary>
+    Public Shared Sub RunClosingMessages(ByVal controller As Controller, ByVal actionId As String)
+        Dim timer As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler timer.Tick, Sub()
+                                   For Each box As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Modal).ToList()
+                                       box.Close()
+                                   Next
+                               End Sub
+        timer.Start()
+        Try
+            Run(controller, actionId)
+        Finally
+            timer.Stop()
+            timer.Dispose()
+        End Try
+    End Sub
+
     ''' <summary>The salary line of an employee in a fresh session.</summary>
     Public Function Line(ByVal employee As HrEmployee) As EmployeeSalaryD
         Return Db.NewSession().FindObject(Of EmployeeSalaryD)(CriteriaOperator.Parse("HrEmployee.Oid = ?", employee.Oid))
@@ -153,16 +173,85 @@ Public Class HrSalaryTests
         uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid).WorkPeriod = period
         Dim absent As New TimesEmployeeTable(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .DateOfIn = Date.Today, .DayStatus = TimesEmployeeTable.DayStatusList.WorkingDay}
         Dim overtime As New TimesEmployeeTable(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .DateOfIn = Date.Today, .DayStatus = TimesEmployeeTable.DayStatusList.WorkingDay, .TotalOvertimeMinutes = 120}
+        Dim late As New TimesEmployeeTable(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .DateOfIn = Date.Today, .DayStatus = TimesEmployeeTable.DayStatusList.WorkingDay, .TotalLossTimeMinutes = 60}
         uow.CommitChanges()
         HrCatalog.Run(hr.Show(New ManageAbsenceDaysController(), hr.Db.NewObjectSpace(), absent), "DeductFromSalary")
         HrCatalog.Run(hr.Show(New ManageOvertimeAndLossTime(), hr.Db.NewObjectSpace(), overtime), "AddAsOvertime")
+        HrCatalog.Run(hr.Show(New ManageOvertimeAndLossTime(), hr.Db.NewObjectSpace(), late), "AddAsLossTime")
 
         Dim run As New EmployeeSalaryH(uow)
         uow.CommitChanges()
-        ' A day is 3000 / 30 = 100 and an hour 100 / 8 = 12.5: one day deducted, two hours added.
-        Assert.Equal(100.0, hr.Line(hr.Ahmad).Deductions)
+        ' A day is 3000 / 30 = 100 and an hour 100 / 8 = 12.5: one day and an hour deducted, two
+        ' hours added.
+        Assert.Equal(112.5, hr.Line(hr.Ahmad).Deductions)
         Assert.Equal(25.0, hr.Line(hr.Ahmad).Bonuses)
-        Assert.Equal(2925.0, hr.Line(hr.Ahmad).NetSalary)
+        Assert.Equal(2912.5, hr.Line(hr.Ahmad).NetSalary)
+    End Sub
+
+    <Fact>
+    Public Sub ALoanIsApprovedByTheSupervisorAndItsTypesLoansStopTemporarilySoTheRunTakesNoInstallment()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim kind As New LoanType(uow) With {.NativeName = "Personal"}
+        Dim loan As New EmployeeLoanH(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid), .LoanType = kind, .LoanAmount = 1000, .InstallmentAmount = 300, .LoanInstallmentDate = Date.Today}
+        uow.CommitChanges()
+
+        ' Approved Loan, then the view's Save.
+        Dim os As IObjectSpace = hr.Db.NewObjectSpace()
+        HrCatalog.Run(hr.Show(New TempStopingLoans(), os, loan), "ApprovedLoan")
+        os.CommitChanges()
+        Dim check As UnitOfWork = hr.Db.NewSession()
+        Assert.Equal(EmployeeLoanH.LoanStatusList.Approved, check.GetObjectByKey(Of EmployeeLoanH)(loan.Oid).Status)
+        Assert.True(check.GetObjectByKey(Of EmployeeLoanH)(loan.Oid).Approved)
+
+        HrCatalog.RunClosingMessages(hr.Show(New TempStopingLoans(), hr.Db.NewObjectSpace(), kind), "StopingLoans")
+        Assert.True(hr.Db.NewSession().GetObjectByKey(Of EmployeeLoanH)(loan.Oid).TemporaryStopped)
+        Dim run As New EmployeeSalaryH(uow)
+        uow.CommitChanges()
+        Assert.Equal(0.0, hr.Line(hr.Sara).CurrentLoans)
+        Assert.Equal(2000.0, hr.Line(hr.Sara).NetSalary)
+    End Sub
+
+    <Fact>
+    Public Sub AnApprovedRunIsExportedAsXmlWithItsHeaderAndLines()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim run As New EmployeeSalaryH(uow)
+        uow.CommitChanges()
+        HrCatalog.Run(hr.Show(New ApprovedCalSalary(), hr.Db.NewObjectSpace(), run), "ApproveLastCalculation")
+
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim previous As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = folder
+        Try
+            HrCatalog.RunClosingMessages(hr.Show(New ApprovedCalSalary(), hr.Db.NewObjectSpace(), run), "ExportXML")
+        Finally
+            Environment.CurrentDirectory = previous
+        End Try
+        Dim data As New DataSet()
+        data.ReadXml(IO.Path.Combine(folder, "EmployeeSalaryD_" & run.SalaryMonth & ".xml"))
+        Assert.Equal(1, data.Tables("Header").Rows.Count)
+        Assert.Equal(2, data.Tables("EmployeeSalaryDetails").Rows.Count)
+    End Sub
+End Class
+
+Public Class HrReportMenuTests
+    <Fact>
+    Public Sub TheHrReportsGroupsOpenUnlessTheLicencePlanHidesThem()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim plan As New LicenseProgramType(uow) With {.Name = "Basic"}
+        Dim hidden As New LicenseProgramDescription(uow) With {.LicenseProgramType = plan, .NavigationName = "LoanReports", .Visible = False}
+        Dim shown As New LicenseProgramDescription(uow) With {.LicenseProgramType = plan, .NavigationName = "PayrollReports", .Visible = True}
+        Dim setting As New GeneralSetting(uow) With {.SerialNo = 1, .LicenseSystemType = plan}
+        uow.CommitChanges()
+
+        Dim menu As HrReportsView = hr.Show(New HrReportsView(), hr.Db.NewObjectSpace(), setting)
+        Dim flag As Func(Of String, Boolean) = Function(name) CBool(GetType(HrReportsView).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(menu))
+        Assert.True(flag("canViewHrReports"))
+        Assert.True(flag("canViewTAReports"))
+        Assert.False(flag("canViewLoanReports"))
     End Sub
 End Class
 
@@ -202,6 +291,39 @@ Public Class HrBulkTests
         uow.ExecuteSproc("StopFundForAllEmployee", New OperandValue(fund.Oid), New OperandValue(hr.Db.User.Oid))
         Assert.Equal(0, New XPCollection(Of EmployeeFunds)(hr.Db.NewSession(), CriteriaOperator.Parse("FundStatus = 0")).Count)
         Assert.Equal(2, New XPCollection(Of EmployeeFunds)(hr.Db.NewSession(), CriteriaOperator.Parse("FundStatus = 1")).Count)
+    End Sub
+
+    <Fact>
+    Public Sub AnAllowanceGoesToTheCadresEmployeesPaidByTheCadreAndItsUpdateReachesThem()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim cadre As New Cadre(uow) With {.NativeName = "A", .SerialNo = 1}
+        Dim header As New AllowanceH(uow) With {.NativeName = "Transport", .SerialNo = 1, .Cadre = cadre}
+        Dim detail As New AllowanceD(uow) With {.NativeName = "Transport allowance", .SerialNo = 1, .AllowanceH = header, .AllowanceValue = 200,
+                                                 .AllowanceType = AllowanceD.AllowanceTypeList.BasicPlus, .Currency = uow.FindObject(Of tblCurrency)(Nothing)}
+        uow.CommitChanges()
+        Dim ahmad As HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid)
+        ahmad.Cadre = cadre
+        ahmad.SalaryType = HrEmployee.SalaryTypeList.BasedOnCadre
+        uow.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid).Cadre = cadre
+        uow.CommitChanges()
+
+        ' Add allowance to all, then the view's Save.
+        Dim os As IObjectSpace = hr.Db.NewObjectSpace()
+        HrCatalog.Run(hr.Show(New AddAllowanceForAllEmployees(), os, detail), "AddAllowanceToAll")
+        os.CommitChanges()
+        Dim given As New XPCollection(Of EmployeeContinuousAllowance)(hr.Db.NewSession())
+        Assert.Single(given)
+        Assert.Equal(hr.Ahmad.Oid, given(0).HrEmployee.Oid)
+        Assert.Equal(200.0, given(0).AllowanceValue)
+        Assert.Equal(detail.Oid, given(0).AllowanceD.Oid)
+
+        ' A new value, Update For All Employees, Save.
+        os = hr.Db.NewObjectSpace()
+        os.GetObject(detail).AllowanceValue = 250
+        HrCatalog.Run(hr.Show(New AddAllowanceForAllEmployees(), os, detail), "EditForAllEmployees")
+        os.CommitChanges()
+        Assert.Equal(250.0, hr.Db.NewSession().FindObject(Of EmployeeContinuousAllowance)(Nothing).AllowanceValue)
     End Sub
 
     <Fact>
@@ -386,6 +508,25 @@ Public Class HrTimeAttendanceTests
         Assert.Equal(Vacation.OpinionList.Acceptable, check.GetObjectByKey(Of Vacation)(vacation.Oid).HrOpinion)
         Assert.Equal(TimesEmployeeTable.DayStatusList.Vacation, check.GetObjectByKey(Of TimesEmployeeTable)(card.Oid).DayStatus)
         Assert.Equal(TimesEmployeeTable.VacationStatusList.Vacation, check.GetObjectByKey(Of TimesEmployeeTable)(card.Oid).VacationStatus)
+    End Sub
+
+    <Fact>
+    Public Sub ALeaveAcceptedByTheSupervisorAndHrIsNotedOnTheTimeCardAndHrRejectsAnother()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim card As New TimesEmployeeTable(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .DateOfIn = Monday, .DayStatus = TimesEmployeeTable.DayStatusList.WorkingDay}
+        Dim accepted As New Leave(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .LeaveDate = Monday, .LeaveHour = New TimeSpan(9, 0, 0), .ToHour = New TimeSpan(10, 0, 0)}
+        Dim rejected As New Leave(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid), .LeaveDate = Monday, .LeaveHour = New TimeSpan(9, 0, 0), .ToHour = New TimeSpan(11, 0, 0)}
+        uow.CommitChanges()
+
+        HrCatalog.Run(hr.Show(New SubmitVacation(), hr.Db.NewObjectSpace(), accepted), "BtnSupervisorAcceptLeave")
+        HrCatalog.Run(hr.Show(New SubmitVacation(), hr.Db.NewObjectSpace(), accepted), "BtnHrAcceptLeave")
+        HrCatalog.RunClosingMessages(hr.Show(New SubmitVacation(), hr.Db.NewObjectSpace(), rejected), "BtnHrRejectLeave")
+        Dim check As UnitOfWork = hr.Db.NewSession()
+        Assert.Equal(Leave.OpinionList.Acceptable, check.GetObjectByKey(Of Leave)(accepted.Oid).SupervisorOpinion)
+        Assert.Equal(Leave.OpinionList.Acceptable, check.GetObjectByKey(Of Leave)(accepted.Oid).HrOpinion)
+        Assert.Contains("مغادرة", check.GetObjectByKey(Of TimesEmployeeTable)(card.Oid).Notes)
+        Assert.Equal(Leave.OpinionList.Reject, check.GetObjectByKey(Of Leave)(rejected.Oid).HrOpinion)
     End Sub
 
     <Fact>
