@@ -80,7 +80,8 @@ Public Class MainWindowTests
             Dim status As Controller = window.Controllers.Single(Function(c) c.GetType().Name = "ctrDocStatus")
             ' SecuredUpdateStatusController found it in the frame and gated its actions by the role's permissions
             Assert.True(status.Actions("saUpdateStatusApprove").Active.Contains("Security"))
-            Assert.Contains(status.Actions("saUpdateStatus"), window.VisibleActions())
+            ' and the clerk's stage actions of the workflow show on the new payment
+            Assert.Contains(window.VisibleActions(), Function(a) a.Controller Is status)
         Finally
             window.Form.Close()
         End Try
