@@ -338,7 +338,8 @@ namespace DevExpress.ExpressApp.Win
                     var type = app.ApplicationModel.FindViewClass(di.ViewId);
                     var os = app.CreateObjectSpace();
                     var kind = (app.ApplicationModel.FindView(di.ViewId) ?? new ModelView()).Kind;
-                    View v = kind == "DetailView" ? (View)app.CreateDetailView(os, di.ViewId, true, type == null ? null : os.CreateObject(type)) : app.CreateListView(di.ViewId, app.CreateCollectionSource(os, type, di.ViewId), true);
+                    // an item's view is nested in the dashboard
+                    View v = kind == "DetailView" ? (View)app.CreateDetailView(os, di.ViewId, false, type == null ? null : os.CreateObject(type)) : app.CreateListView(di.ViewId, app.CreateCollectionSource(os, type, di.ViewId), false);
                     var f = new DashboardItemFrame { Application = app, Context = TemplateContext.NestedFrame, ViewItemParentFrame = frame, Host = host };
                     f.RegisterControllers(app.CreateControllers(false).Where(c => !(c is ShowNavigationItemController)));
                     di.Frame = f;
@@ -350,7 +351,9 @@ namespace DevExpress.ExpressApp.Win
                 if (st != null) { host.Controls.Add(label); st.Control = host; }
                 if (di != null) di.Control = di.Frame == null || di.Frame.View == null ? null : di.Frame.View.Control;
                 int row = table.RowCount++;
-                table.RowStyles.Add(new WinForms.RowStyle(WinForms.SizeType.AutoSize));
+                // the lists share the height left by the other items
+                bool list = di != null && di.Frame != null && di.Frame.View is ListView;
+                table.RowStyles.Add(list ? new WinForms.RowStyle(WinForms.SizeType.Percent, 100) : new WinForms.RowStyle(WinForms.SizeType.AutoSize));
                 table.Controls.Add(host, 0, row);
                 if (st != null) st.RaiseControlCreatedInternal(); else if (di != null) di.RaiseControlCreatedInternal();
                 // the text the program gives the item (its markup is not shown)
@@ -371,7 +374,7 @@ namespace DevExpress.ExpressApp.Win
             try { target = os.GetObject(obj); } catch { }
             if (target == null) { os = lv.ObjectSpace; target = obj; }
             var dv = app.CreateDetailView(os, DetailViewIdOf(app, lv, target.GetType()), true, target);
-            dv.HandsToMaster = !lv.IsRoot && os == lv.ObjectSpace;
+            dv.HandsToMaster = lv.CollectionSource is MemberCollectionSource && os == lv.ObjectSpace;
             app.ShowViewStrategy.ShowView(new ShowViewParameters { CreatedView = dv, TargetWindow = TargetWindow.Default }, new ShowViewSource(frame, null));
         }
         public void ProcessCurrentObject(ListView lv) { ProcessCurrentObject(App, this, lv); }
@@ -506,7 +509,14 @@ namespace DevExpress.ExpressApp.Win
             Host.Controls.Clear();
             var c = view.Control as WinForms.Control;
             if (c != null) { c.Dock = WinForms.DockStyle.Fill; Host.Controls.Add(c); }
+            // the item's tool bar: the actions of its frame's controllers for its view
+            var strip = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden, LayoutStyle = WinForms.ToolStripLayoutStyle.Flow };
+            Host.Controls.Add(strip);
+            if (bar != null) bar.Detach();
+            bar = new ActionBar(app, this, strip);
+            bar.Rebuild();
         }
+        ActionBar bar;
     }
 
     /// <summary>
@@ -1262,11 +1272,14 @@ namespace DevExpress.ExpressApp.Win.Editors
                 var lookup = c as LookupEdit;
                 if (lookup != null)
                 {
-                    IEnumerable objects = null;
-                    try { objects = LookupObjects(); } catch { }
-                    var items = objects == null ? new List<object>() : objects.Cast<object>().Where(o => o != null && ValueType.IsInstanceOfType(o)).ToList();
-                    if (v != null && !items.Contains(v)) items.Add(v);
-                    lookup.SetItems(items);
+                    // the objects offered are read when the list is opened, not at each value written
+                    lookup.ItemsSource = () =>
+                    {
+                        IEnumerable objects = null;
+                        try { objects = LookupObjects(); } catch { }
+                        return objects == null ? new List<object>() : objects.Cast<object>().Where(o => o != null && ValueType.IsInstanceOfType(o)).ToList();
+                    };
+                    lookup.ShowValue(v);
                 }
                 c.EditValue = v;
             }
@@ -1302,6 +1315,23 @@ namespace DevExpress.ExpressApp.Win.Editors
             {
                 var dv = w.View as DetailView;
                 if (dv != null) foreach (var pe in dv.Items.OfType<WinPropertyEditor>().ToList()) WinWindow.Guard(app, pe.PostPending);
+                // the grids' open cell editors too (a tick toggled in a cell reaches its object)
+                foreach (var g in Grids(w.Form)) WinWindow.Guard(app, () =>
+                {
+                    var cv = g.MainView as DevExpress.XtraGrid.Views.Base.ColumnView;
+                    if (cv != null) cv.CloseEditor();
+                    if (g.IsCurrentCellInEditMode) g.EndEdit();
+                });
+            }
+        }
+        static IEnumerable<DevExpress.XtraGrid.GridControl> Grids(WinForms.Control c)
+        {
+            if (c == null) yield break;
+            foreach (WinForms.Control child in c.Controls)
+            {
+                var g = child as DevExpress.XtraGrid.GridControl;
+                if (g != null) yield return g;
+                foreach (var inner in Grids(child)) yield return inner;
             }
         }
 
@@ -1564,9 +1594,24 @@ namespace DevExpress.ExpressApp.Win.Editors
         {
             link = new InputLink(this, input, () => input.SelectedItem == Empty ? null : input.SelectedItem, v => input.SelectedItem = v ?? Empty);
             input.SelectedIndexChanged += (s, e) => { if (!filling) link.InputChanged(); };   // a choice made with the keyboard too
+            input.DropDown += (s, e) => LoadItems();
+            input.KeyDown += (s, e) => { if (e.KeyCode == WinForms.Keys.Up || e.KeyCode == WinForms.Keys.Down) LoadItems(); };
             input.FormattingEnabled = true;
             input.Format += (s, e) => { e.Value = e.ListItem == Empty ? "" : DisplayText.Of(e.ListItem); };
         }
+        /// <summary>The objects to offer, read when the list is opened or walked with the arrow keys (as the framework reads a lookup's data source).</summary>
+        public Func<IEnumerable<object>> ItemsSource { get; set; }
+        bool loaded;
+        void LoadItems()
+        {
+            if (loaded || ItemsSource == null) return;
+            var items = ItemsSource().ToList();
+            if (EditValue != null && !items.Contains(EditValue)) items.Add(EditValue);
+            SetItems(items);
+            loaded = true;
+        }
+        /// <summary>Shows the value alone until the list is opened again.</summary>
+        public void ShowValue(object value) { loaded = false; SetItems(value == null ? new object[0] : new[] { value }); }
         /// <summary>The objects offered.</summary>
         bool filling;
         public void SetItems(IEnumerable<object> items)

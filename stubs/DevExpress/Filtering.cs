@@ -763,8 +763,17 @@ namespace DevExpress.Data.Filtering.Helpers
                 path = path.Substring(2);
             }
             if (path == "^") return (c.Parent ?? c).Obj;
-            return EvalHelpers.GetPath(c.Obj, path);
+            var v = EvalHelpers.GetPath(c.Obj, path);
+            if (StoredNulls && v != null && v.GetType().IsValueType)
+            {
+                int dot = path.LastIndexOf('.');
+                var owner = (dot < 0 ? c.Obj : EvalHelpers.GetPath(c.Obj, path.Substring(0, dot))) as DevExpress.Xpo.PersistentBase;
+                if (owner != null && owner.IsStoredNull(path.Substring(dot + 1).Trim())) return null;
+            }
+            return v;
         }
+        /// <summary>Set while the ORM filters a query's objects: a value member the database holds NULL for reads as null.</summary>
+        [ThreadStatic] internal static bool StoredNulls;
 
         static object Aggregate(Aggregate type, CriteriaOperator expr, CriteriaOperator cond, IEnumerable items, Ctx parent)
         {

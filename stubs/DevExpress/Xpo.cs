@@ -237,6 +237,9 @@ namespace DevExpress.Xpo
         internal int? gcRecord;
         internal int? optimisticLockField;
         internal readonly Dictionary<string, object> values = new Dictionary<string, object>(StringComparer.Ordinal);
+        /// <summary>The value members the database holds NULL for (read as their default), until they are set.</summary>
+        internal HashSet<string> storedNull;
+        internal bool IsStoredNull(string member) => storedNull != null && storedNull.Contains(member);
         internal readonly Dictionary<string, XPBaseCollection> collections = new Dictionary<string, XPBaseCollection>(StringComparer.OrdinalIgnoreCase);
         XPClassInfo classInfo;
 
@@ -288,6 +291,7 @@ namespace DevExpress.Xpo
         protected virtual void OnChanged(string propertyName, object oldValue, object newValue)
         {
             if (IsLoading) return;
+            if (propertyName != null) storedNull?.Remove(propertyName);
             session.Root.MarkModified(this);
             TriggerObjectChanged(new ObjectChangeEventArgs(session, this, ObjectChangeReason.PropertyChanged, propertyName, oldValue, newValue));
         }
@@ -1896,6 +1900,8 @@ namespace DevExpress.Xpo
                             case ColumnKind.Lock: obj.optimisticLockField = raw == null ? (int?)null : Convert.ToInt32(raw); break;
                             case ColumnKind.Value:
                                 if (c.Member.CanWrite) c.Member.SetValue(obj, FromStorage(c.Member, raw));
+                                if (raw == null && c.Member.MemberType.IsValueType && Nullable.GetUnderlyingType(c.Member.MemberType) == null) (obj.storedNull ?? (obj.storedNull = new HashSet<string>(StringComparer.OrdinalIgnoreCase))).Add(c.Member.Name);
+                                else obj.storedNull?.Remove(c.Member.Name);
                                 break;
                             case ColumnKind.Reference:
                                 if (!c.Member.CanWrite) break;
@@ -1969,7 +1975,11 @@ namespace DevExpress.Xpo
             if (!selectDeleted) objs = objs.Where(o => !o.isDeleted);
             var list = objs.Distinct().ToList();
             if (ReferenceEquals(criteria, null)) return list.Cast<object>().ToList();
-            return list.Where(o => EvalHelpers.ToBool(EvaluateInMemory(criteria, o))).Cast<object>().ToList();
+            // as the database evaluates it: a value member stored NULL is null, not its default
+            var prevNulls = CriteriaEvaluator.StoredNulls;
+            CriteriaEvaluator.StoredNulls = true;
+            try { return list.Where(o => EvalHelpers.ToBool(EvaluateInMemory(criteria, o))).Cast<object>().ToList(); }
+            finally { CriteriaEvaluator.StoredNulls = prevNulls; }
         }
 
         internal object EvaluateInMemory(CriteriaOperator op, object obj)

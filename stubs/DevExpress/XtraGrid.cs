@@ -1535,15 +1535,20 @@ namespace DevExpress.XtraGrid.Views.Base
             HideEditor();
         }
 
+        bool posting;
+        /// <summary>Writes the in-place editor's value to the cell; the value counts as posted before CellValueChanged is raised (a handler's CloseEditor / PostEditor posts nothing again).</summary>
         public virtual bool PostEditor()
         {
-            if (ActiveEditor == null) return true;
+            if (ActiveEditor == null || posting) return true;
             var value = ActiveEditor.EditValue;
             var args = new BaseContainerValidateEditorEventArgs(value);
             ValidatingEditor?.Invoke(this, args);
             if (!args.Valid) return false;
-            SetRowCellValue(FocusedRowHandle, FocusedColumn, args.Value);
             EditingValueModified = false;
+            ActiveEditor.IsModified = false;
+            posting = true;
+            try { SetRowCellValue(FocusedRowHandle, FocusedColumn, args.Value); }
+            finally { posting = false; }
             return true;
         }
 
