@@ -295,3 +295,268 @@ Public Class ReportTests
         Assert.Equal("[GroupFooter] NetAmount: 55.00", lines(debit + 2))
     End Sub
 End Class
+
+''' <summary>
+''' Billing's report actions (REPORTS_ACTIONS_ViewController) on the layouts Billing's updater stores,
+''' each asked its parameters object as the framework asks it and previewed.
+''' </summary>
+Public Class BillingReportTests
+    Implements IClassFixture(Of BillingFixture)
+    Private ReadOnly fixture As BillingFixture
+    Private ReadOnly os As DevExpress.ExpressApp.Xpo.XPObjectSpace
+
+    Public Sub New(ByVal fixture As BillingFixture)
+        Me.fixture = fixture
+        os = CType(fixture.App.CreateObjectSpace(), DevExpress.ExpressApp.Xpo.XPObjectSpace)
+    End Sub
+
+    ''' <summary>The list of the navigation item in the main window, with the object selected in it.</summary>
+    Private Function Choose(ByVal group As String, ByVal viewId As String, ByVal obj As Object) As WinWindow
+        Dim main As WinWindow = CType(fixture.App.MainWindow, WinWindow)
+        Dim nav As DevExpress.ExpressApp.SystemModule.ShowNavigationItemController = main.GetController(Of DevExpress.ExpressApp.SystemModule.ShowNavigationItemController)()
+        main.ShowNavigationItem(nav.ShowNavigationItemAction.Items.Single(Function(g) g.Id = group).Items.Single(Function(i) i.Id = viewId))
+        Dim list As ListView = CType(main.View, ListView)
+        list.SetSelection(New Object() {list.ObjectSpace.GetObject(obj)})
+        Return main
+    End Function
+
+    ''' <summary>Runs the window's action; the report's parameters object comes up in its popup, is filled as the user fills it and accepted. Returns what the preview listed.</summary>
+    Private Function Run(ByVal window As WinWindow, ByVal actionId As String, ByVal fill As Action(Of Object)) As IList(Of String)
+        Dim action As DevExpress.ExpressApp.Actions.SimpleAction = CType(window.VisibleActions().Single(Function(a) a.Id = actionId), DevExpress.ExpressApp.Actions.SimpleAction)
+        window.Execute(action, AddressOf action.DoExecute)
+        If fill IsNot Nothing Then
+            Dim popup As WinWindow = fixture.App.Windows.Last()
+            fill(popup.View.CurrentObject)
+            popup.Controllers.OfType(Of DialogController)().Single().AcceptAction.DoExecute()
+            popup.Form.Close()
+        End If
+        PreviewWindow.CloseAll()
+        Return PreviewWindow.LastLines
+    End Function
+
+    <Fact>
+    Public Sub TheBillsReportListsTheBillsOfTheChosenCycleWithTheirLines()
+        Dim service As Billing.BIS_SERVICES_TYPES = os.CreateObject(Of Billing.BIS_SERVICES_TYPES)()
+        service.NativeName = "Water" : service.INTERVAL = 1 : service.MuliplicationFactor = 1
+        service.REVENUE = os.CreateObject(Of RMISSystem.Module.tblRMISRevenue)()
+        os.CommitChanges()
+        Dim cycle As Billing.BIS_CYCLES = os.CreateObject(Of Billing.BIS_CYCLES)()
+        cycle.SERVICE_TYPE = service : cycle.CYCLE_NO = "12/2026"
+        Dim other As Billing.BIS_CYCLES = os.CreateObject(Of Billing.BIS_CYCLES)()
+        other.SERVICE_TYPE = service : other.CYCLE_NO = "10/2026"
+        Dim bill As Billing.BIS_BILL_HEADER = os.CreateObject(Of Billing.BIS_BILL_HEADER)()
+        bill.CYCLE_NO = cycle : bill.SERVICE_TYPE = service : bill.BILL_NO = 501 : bill.BENEFICIARY_NAME = "Nadia" : bill.TOTAL_AMOUNT = 42.5D
+        Dim line As Billing.BIS_BILL_DETAIL = os.CreateObject(Of Billing.BIS_BILL_DETAIL)()
+        line.BIS_BILL_HEADER = bill : line.NATIVE_NAME = "Sewage fee" : line.AMOUNT = 5
+        Dim older As Billing.BIS_BILL_HEADER = os.CreateObject(Of Billing.BIS_BILL_HEADER)()
+        older.CYCLE_NO = other : older.SERVICE_TYPE = service : older.BILL_NO = 401 : older.BENEFICIARY_NAME = "Omar" : older.TOTAL_AMOUNT = 10
+        os.CommitChanges()
+        Dim lines = Run(Choose("Billing", "BIS_BILL_HEADER_ListView", bill), "BillsReportsAction",
+                        Sub(p) CType(p, Billing.BILLS_REPORT_PARAMETER).CYCLES = CType(p, Billing.BILLS_REPORT_PARAMETER).ObjectSpace.GetObject(cycle))
+        ' the chosen cycle's bill with its line, not the other cycle's
+        Dim at As Integer = lines.IndexOf(lines.Single(Function(l) l.StartsWith("[Detail]") AndAlso l.Contains("BILL_NO: 501 | BENEFICIARY_NAME: Nadia")))
+        Assert.Contains("NATIVE_NAME: Sewage fee | AMOUNT: 5.00", lines(at + 1))
+        Assert.DoesNotContain(lines, Function(l) l.Contains("BILL_NO: 401"))
+    End Sub
+
+    ''' <summary>The view of that id showing the object: a list in the main window with it selected, or its detail view in a window of its own.</summary>
+    Private Function Show(ByVal viewId As String, ByVal obj As Object) As WinWindow
+        Dim space As IObjectSpace = fixture.App.CreateObjectSpace()
+        If viewId.EndsWith("_DetailView") Then
+            Dim view As DetailView = fixture.App.CreateDetailView(space, viewId, True, space.GetObject(obj))
+            fixture.App.ShowViewStrategy.ShowView(New ShowViewParameters(view) With {.TargetWindow = TargetWindow.NewWindow}, New ShowViewSource(fixture.App.MainWindow, Nothing))
+            Return fixture.App.Windows.Last()
+        End If
+        Dim main As WinWindow = CType(fixture.App.MainWindow, WinWindow)
+        main.ShowView(fixture.App.CreateListView(viewId, fixture.App.CreateCollectionSource(space, obj.GetType(), viewId), True), Nothing)
+        CType(main.View, ListView).SetSelection(New Object() {space.GetObject(obj)})
+        Return main
+    End Function
+
+    ''' <summary>A revenue customer with debts on an agreement of two revenues (water 30, of which 10 paid; waste 12).</summary>
+    Private Function Debtor(ByVal name As String) As RMISSystem.Module.tblRMISCustomer
+        Dim customer As RMISSystem.Module.tblRMISCustomer = os.CreateObject(Of RMISSystem.Module.tblRMISCustomer)()
+        customer.NativeName = name
+        Dim water As RMISSystem.Module.tblRMISRevenue = os.CreateObject(Of RMISSystem.Module.tblRMISRevenue)()
+        water.NativeName = name & " water"
+        Dim waste As RMISSystem.Module.tblRMISRevenue = os.CreateObject(Of RMISSystem.Module.tblRMISRevenue)()
+        waste.NativeName = name & " waste"
+        Dim agreement As RMISSystem.Module.RMIS_AGREEMENTS = os.CreateObject(Of RMISSystem.Module.RMIS_AGREEMENTS)()
+        agreement.AGREEMENT_ID = 7001 : agreement.BENEFICIARY_NAME_A = name
+        For Each debt In {Tuple.Create(water, 30.0, 10.0), Tuple.Create(waste, 12.0, 0.0)}
+            Dim d As RMISSystem.Module.RMISDBDetail = os.CreateObject(Of RMISSystem.Module.RMISDBDetail)()
+            d.CustomerName = customer : d.RevenueName = debt.Item1 : d.AgreementNo = agreement
+            d.TotalAmount = debt.Item2 : d.PrevPayment = debt.Item3 : d.TransactionDate = Date.Today : d.DocumentName = "Invoice"
+        Next
+        os.CommitChanges()
+        Return customer
+    End Function
+
+    ''' <summary>One of the customer reports (the choices of the customers' reports action on the revenue filter form), for the customer chosen in its parameters.</summary>
+    Private Function CustomerReport(ByVal caption As String, ByVal customer As RMISSystem.Module.tblRMISCustomer) As IList(Of String)
+        Dim filter As RMISSystem.Module.RMISFilterObject = os.CreateObject(Of RMISSystem.Module.RMISFilterObject)()
+        Dim window As WinWindow = Show("RMISFilterObject_DetailView", filter)
+        Dim action As DevExpress.ExpressApp.Actions.SingleChoiceAction = CType(window.VisibleActions().Single(Function(a) a.Id = "CustomerReports"), DevExpress.ExpressApp.Actions.SingleChoiceAction)
+        window.Execute(action, Sub() action.DoExecute(action.Items.Single(Function(i) i.Caption = caption)))
+        Dim popup As WinWindow = fixture.App.Windows.Last()
+        Dim parameters As Billing.CustomerAccountsReportParameter = CType(popup.View.CurrentObject, Billing.CustomerAccountsReportParameter)
+        parameters.Customer = parameters.ObjectSpace.GetObject(customer)
+        popup.Controllers.OfType(Of DialogController)().Single().AcceptAction.DoExecute()
+        popup.Form.Close()
+        window.Form.Close()
+        PreviewWindow.CloseAll()
+        Return PreviewWindow.LastLines
+    End Function
+
+    <Fact>
+    Public Sub TheCustomerAgreementsReportListsTheChosenCustomersDebtsByAgreement()
+        Dim lines = CustomerReport("كشف إشتراكات المكلف", Debtor("Hala"))
+        ' the agreement, then its debts
+        Assert.Equal("[GroupHeader1] AgreementLabel: الاشتراك | AGREEMENT_ID: 7001 | BENEFICIARY_NAME_A: Hala", lines(2))
+        Assert.Contains("NativeName: Hala water | TotalAmount: 30.00 | PrevPayment: 10.00", lines(3))
+        Assert.Equal("[ReportFooter] TotalLabel: المجموع | TotalAmount: 42.00", lines.Last())
+    End Sub
+
+    <Fact>
+    Public Sub TheCustomerDebtsReportListsTheChosenCustomersDebtsAndPayments()
+        Dim lines = CustomerReport("كشف ديون المكلف", Debtor("Karim"))
+        ' only the chosen customer's debts, with the totals owed and paid
+        Assert.Equal(2, lines.Where(Function(l) l.StartsWith("[Detail]")).Count())
+        Assert.All(lines.Where(Function(l) l.StartsWith("[Detail]")), Sub(l) Assert.Contains("NativeName_2: Karim", l))
+        Assert.Equal("[ReportFooter] TotalLabel: المجموع | TotalAmount: 42.00 | PrevPayment: 10.00", lines.Last())
+    End Sub
+
+    <Fact>
+    Public Sub TheDetailedCustomerAccountReportListsEveryLineOfTheChosenCustomer()
+        Dim lines = CustomerReport("كشف حساب مكلف - مفصل", Debtor("Lina"))
+        Assert.Equal("[GroupHeader1] CustomerLabel: المكلف | NativeName: Lina", lines(2))
+        Assert.Contains(lines, Function(l) l.StartsWith("[Detail]") AndAlso l.Contains("NativeName: Lina waste | TotalAmount: 12.00 | PrevPayment: 0.00 | TransactionType: D"))
+    End Sub
+
+    <Fact>
+    Public Sub TheCustomersBalancesByRevenueReportTotalsEachRevenue()
+        Dim lines = CustomerReport("أرصدة المكلفين حسب الإيراد", Debtor("Majd"))
+        ' a group per revenue with its total
+        Assert.Contains("[GroupHeader1] RevenueLabel: الإيراد | NativeName: Majd water | TotalAmount: 30.00", lines)
+        Assert.Contains("[GroupHeader1] RevenueLabel: الإيراد | NativeName: Majd waste | TotalAmount: 12.00", lines)
+    End Sub
+
+    <Fact>
+    Public Sub TheReadingsReportListsTheReadingsOfTheChosenCycle()
+        Dim service As Billing.BIS_SERVICES_TYPES = os.CreateObject(Of Billing.BIS_SERVICES_TYPES)()
+        service.NativeName = "Gas" : service.INTERVAL = 1 : service.MuliplicationFactor = 1
+        service.REVENUE = os.CreateObject(Of RMISSystem.Module.tblRMISRevenue)()
+        os.CommitChanges()
+        Dim cycle As Billing.BIS_CYCLES = os.CreateObject(Of Billing.BIS_CYCLES)()
+        cycle.SERVICE_TYPE = service : cycle.CYCLE_NO = "12/2026"
+        Dim reading As Billing.BIS_READINGS = os.CreateObject(Of Billing.BIS_READINGS)()
+        reading.SERVICE_TYPE = service : reading.CYCLE_NOP = "12/2026" : reading.AreaName = "East"
+        reading.PREVIOUS_READING = 100 : reading.CURRENT_READING = 135 : reading.CONSUMPTION_AMOUNT = 35
+        os.CommitChanges()
+        Dim lines = Run(Show("BIS_CYCLES_ListView", cycle), "READINGS_REPORT",
+                        Sub(p) CType(p, Billing.READINGS_REPORT_PARAMETER).CYCLES = CType(p, Billing.READINGS_REPORT_PARAMETER).ObjectSpace.GetObject(cycle))
+        Assert.Contains(lines, Function(l) l.StartsWith("[Detail] AreaName: East | CYCLE_NOP: 12/2026 | PREVIOUS_READING: 100 | CURRENT_READING: 135") AndAlso l.EndsWith("CONSUMPTION_AMOUNT: 35"))
+    End Sub
+
+    <Fact>
+    Public Sub TheCreditNoteReportShowsTheNoteOfTheDetailView()
+        Dim note As RMISSystem.Module.tblRMISCreditNoteH = os.CreateObject(Of RMISSystem.Module.tblRMISCreditNoteH)()
+        note.SerialNo = 8801 : note.Remarks = "Overbilled"
+        note.tblRMISCustomer = os.CreateObject(Of RMISSystem.Module.tblRMISCustomer)() : note.tblRMISCustomer.NativeName = "Rami"
+        Dim line As RMISSystem.Module.tblRMISCreditNoteD = os.CreateObject(Of RMISSystem.Module.tblRMISCreditNoteD)()
+        line.tblRMISCreditNoteH = note : line.Description = "Refund" : line.Amount = 14
+        os.CommitChanges()
+        Dim lines = Run(Show("tblRMISCreditNoteH_DetailView", note), "CreditNoteReport", Nothing)
+        ' the note of the view, its total of lines and its line
+        Assert.Contains(lines, Function(l) l.StartsWith("[Detail] SerialNo: 8801") AndAlso l.Contains("NativeName: Rami") AndAlso l.Contains("CDSummation: 14.00"))
+        Assert.Contains(lines, Function(l) l.Trim().StartsWith("[LineDetail] Description: Refund | Amount: 14.00"))
+        Assert.Equal(1, lines.Where(Function(l) l.StartsWith("[Detail]")).Count())
+    End Sub
+
+    <Fact>
+    Public Sub TheDebitNoteReportShowsTheNoteOfTheDetailView()
+        Dim note As RMISSystem.Module.tblRMISDebitNoteH = os.CreateObject(Of RMISSystem.Module.tblRMISDebitNoteH)()
+        note.SerialNo = 8802 : note.Remarks = "Cheque returned"
+        note.tblRMISCustomer = os.CreateObject(Of RMISSystem.Module.tblRMISCustomer)() : note.tblRMISCustomer.NativeName = "Sami"
+        Dim line As RMISSystem.Module.tblRMISDebitNoteD = os.CreateObject(Of RMISSystem.Module.tblRMISDebitNoteD)()
+        line.tblRMISDebitNoteH = note : line.Descripton = "Bank charge" : line.crAmount = 9
+        os.CommitChanges()
+        Dim lines = Run(Show("tblRMISDebitNoteH_DetailView", note), "DebitNoteReport", Nothing)
+        Assert.Contains(lines, Function(l) l.StartsWith("[Detail] SerialNo: 8802") AndAlso l.Contains("NativeName: Sami"))
+        Assert.Contains(lines, Function(l) l.Trim() = "[LineDetail] Descripton: Bank charge | crAmount: 9.00 | LocalcrAmount: 9.00")
+        Assert.Equal(1, lines.Where(Function(l) l.StartsWith("[Detail]")).Count())
+    End Sub
+
+    ''' <summary>A request claiming the debts of a customer.</summary>
+    Private Function Request(ByVal no As Integer, ByVal name As String) As RMISSystem.Module.tblRMISRequests
+        Dim customer As RMISSystem.Module.tblRMISCustomer = Debtor(name)
+        Dim made As RMISSystem.Module.tblRMISRequests = os.CreateObject(Of RMISSystem.Module.tblRMISRequests)()
+        made.RequestNo = no : made.Customer = customer : made.RequestDate = Date.Today
+        For Each d As RMISSystem.Module.RMISDBDetail In os.GetObjects(Of RMISSystem.Module.RMISDBDetail)(CriteriaOperator.Parse("CustomerName = ?", customer.Oid))
+            made.RMISDBDetails.Add(d)
+        Next
+        os.CommitChanges()
+        Return made
+    End Function
+
+    <Fact>
+    Public Sub TheRequestReportShowsTheRequestChosenInTheList()
+        Dim chosen = Request(6601, "Tarek")
+        Request(6602, "Yara")
+        Dim lines = Run(Show("tblRMISRequests_ListView", chosen), "RequestReport", Nothing)
+        ' the chosen request alone, with the debts it claims
+        Assert.Single(lines.Where(Function(l) l.StartsWith("[Detail]")), Function(l) l.Contains("RequestNo: 6601") AndAlso l.Contains("NativeName: Tarek"))
+        Assert.Contains(lines, Function(l) l.Trim().StartsWith("[LineDetail]") AndAlso l.Contains("NativeName: Tarek water | TotalAmount: 30.00"))
+    End Sub
+
+    <Fact>
+    Public Sub TheRequestsReportsListTheRequestsWithTheirDebts()
+        Dim made = Request(6603, "Ziad")
+        Dim window As WinWindow = Show("tblRMISRequests_DetailView", made)
+        Dim action As DevExpress.ExpressApp.Actions.SingleChoiceAction = CType(window.VisibleActions().Single(Function(a) a.Id = "RequestReports"), DevExpress.ExpressApp.Actions.SingleChoiceAction)
+        Dim all As New List(Of String)
+        For Each item In action.Items.ToList()
+            window.Execute(action, Sub() action.DoExecute(item))
+            PreviewWindow.CloseAll()
+            all.Add("##### " & item.Caption)
+            all.AddRange(PreviewWindow.LastLines)
+        Next
+        window.Form.Close()
+        ' each report lists the request with its debts (by invoice, by revenue, by revenue and sub revenue)
+        Assert.Equal(3, all.Where(Function(l) l.StartsWith("[Detail]") AndAlso l.Contains("RequestNo: 6603") AndAlso l.Contains("NativeName: Ziad")).Count())
+        Assert.Equal(2, all.Where(Function(l) l.Trim().StartsWith("[LineDetail] NativeName: Ziad water | TotalAmount: 30.00")).Count())
+    End Sub
+
+    <Fact>
+    Public Sub TheFundTransactionReportListsTheTransfersToTheFund()
+        Dim transfer As RMISSystem.Module.RMISFundTransaction = os.CreateObject(Of RMISSystem.Module.RMISFundTransaction)()
+        transfer.SerialNo = 9901 : transfer.RVAmount = 120 : transfer.RIAmount = 80
+        os.CommitChanges()
+        Dim lines = Run(Show("RMISFundTransaction_ListView", transfer), "FundTransactionAction", Nothing)
+        Assert.Contains(lines, Function(l) l.StartsWith("[Detail]") AndAlso l.Contains("RVAmount: 120.00 | RIAmount: 80.00"))
+    End Sub
+
+    <Fact>
+    Public Sub TheInvoiceReportShowsTheInvoiceChosenInTheList()
+        Dim invoice As RMISSystem.Module.tblRMISRevenueInvoiceH = os.CreateObject(Of RMISSystem.Module.tblRMISRevenueInvoiceH)()
+        invoice.AcceptingNo = 4401 : invoice.InvoiceDate = Date.Today : invoice.Remarks = "Shop licence"
+        invoice.tblRMISCustomer = os.CreateObject(Of RMISSystem.Module.tblRMISCustomer)() : invoice.tblRMISCustomer.NativeName = "Wael"
+        Dim line As RMISSystem.Module.tblRMISRevenueInvoiceD = os.CreateObject(Of RMISSystem.Module.tblRMISRevenueInvoiceD)()
+        line.tblRMISRevenueInvoiceH = invoice : line.RevenueTotalAmount = 75
+        os.CommitChanges()
+        Dim lines = Run(Show("tblRMISRevenueInvoiceH_ListView", invoice), "PrintInvoice", Nothing)
+        Assert.Contains(lines, Function(l) l.StartsWith("[Detail] AcceptingNo: 4401") AndAlso l.Contains("NativeName: Wael | TotalAmount: 75.00"))
+        Assert.Contains(lines, Function(l) l.Trim().StartsWith("[LineDetail] RevenueTotalAmount: 75.00"))
+        Assert.Equal(1, lines.Where(Function(l) l.StartsWith("[Detail]")).Count())
+    End Sub
+
+    <Fact>
+    Public Sub TheBatchReportListsTheChosenUsersReceiptVouchers()
+        Dim voucher As RMISSystem.Module.RMISReceiptVoucherH = os.CreateObject(Of RMISSystem.Module.RMISReceiptVoucherH)()
+        voucher.SerialNo = 3301 : voucher.ReceiptDate = Date.Today : voucher.Remarks = "Morning batch"
+        os.CommitChanges()
+        Dim lines = Run(Show("RMISSystem.Module.RMISReceiptVoucherH_ListView", voucher), "Customer", Sub(p) Return)
+        ' the logged-on user's vouchers (the parameters' default user)
+        Assert.Contains(lines, Function(l) l.StartsWith("[Detail]") AndAlso l.Contains("ReceiptDate: " & Date.Today.ToString("dd/MM/yyyy")))
+    End Sub
+End Class
