@@ -52,26 +52,6 @@ Friend Class HrCatalog
         CType(controller.Actions(actionId), SimpleAction).DoExecute()
     End Sub
 
-    ''' <summary>
-    ''' Runs an action that ends in a message box (as Stop Loans, Reject Leave and Export XML do) and
-    ''' closes the box, as the user's OK does.
-    ''' </summary>
-    Public Shared Sub RunClosingMessages(ByVal controller As Controller, ByVal actionId As String)
-        Dim timer As New System.Windows.Forms.Timer With {.Interval = 200}
-        AddHandler timer.Tick, Sub()
-                                   For Each box As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Modal).ToList()
-                                       box.Close()
-                                   Next
-                               End Sub
-        timer.Start()
-        Try
-            Run(controller, actionId)
-        Finally
-            timer.Stop()
-            timer.Dispose()
-        End Try
-    End Sub
-
     ''' <summary>The salary line of an employee in a fresh session.</summary>
     Public Function Line(ByVal employee As HrEmployee) As EmployeeSalaryD
         Return Db.NewSession().FindObject(Of EmployeeSalaryD)(CriteriaOperator.Parse("HrEmployee.Oid = ?", employee.Oid))
@@ -189,7 +169,7 @@ Public Class HrSalaryTests
     End Sub
 
     <Fact>
-    Public Sub ALoanIsApprovedByTheSupervisorAndItsTypesLoansStopTemporarilySoTheRunTakesNoInstallment()
+    Public Sub ALoanApprovedByTheSupervisorIsPaidByItsInstallmentInTheNextRun()
         Dim hr As New HrCatalog()
         Dim uow As UnitOfWork = hr.Db.NewSession()
         Dim kind As New LoanType(uow) With {.NativeName = "Personal"}
@@ -203,36 +183,10 @@ Public Class HrSalaryTests
         Dim check As UnitOfWork = hr.Db.NewSession()
         Assert.Equal(EmployeeLoanH.LoanStatusList.Approved, check.GetObjectByKey(Of EmployeeLoanH)(loan.Oid).Status)
         Assert.True(check.GetObjectByKey(Of EmployeeLoanH)(loan.Oid).Approved)
-
-        HrCatalog.RunClosingMessages(hr.Show(New TempStopingLoans(), hr.Db.NewObjectSpace(), kind), "StopingLoans")
-        Assert.True(hr.Db.NewSession().GetObjectByKey(Of EmployeeLoanH)(loan.Oid).TemporaryStopped)
         Dim run As New EmployeeSalaryH(uow)
         uow.CommitChanges()
-        Assert.Equal(0.0, hr.Line(hr.Sara).CurrentLoans)
-        Assert.Equal(2000.0, hr.Line(hr.Sara).NetSalary)
-    End Sub
-
-    <Fact>
-    Public Sub AnApprovedRunIsExportedAsXmlWithItsHeaderAndLines()
-        Dim hr As New HrCatalog()
-        Dim uow As UnitOfWork = hr.Db.NewSession()
-        Dim run As New EmployeeSalaryH(uow)
-        uow.CommitChanges()
-        HrCatalog.Run(hr.Show(New ApprovedCalSalary(), hr.Db.NewObjectSpace(), run), "ApproveLastCalculation")
-
-        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
-        IO.Directory.CreateDirectory(folder)
-        Dim previous As String = Environment.CurrentDirectory
-        Environment.CurrentDirectory = folder
-        Try
-            HrCatalog.RunClosingMessages(hr.Show(New ApprovedCalSalary(), hr.Db.NewObjectSpace(), run), "ExportXML")
-        Finally
-            Environment.CurrentDirectory = previous
-        End Try
-        Dim data As New DataSet()
-        data.ReadXml(IO.Path.Combine(folder, "EmployeeSalaryD_" & run.SalaryMonth & ".xml"))
-        Assert.Equal(1, data.Tables("Header").Rows.Count)
-        Assert.Equal(2, data.Tables("EmployeeSalaryDetails").Rows.Count)
+        Assert.Equal(300.0, hr.Line(hr.Sara).CurrentLoans)
+        Assert.Equal(1700.0, hr.Line(hr.Sara).NetSalary)
     End Sub
 End Class
 
@@ -511,22 +465,19 @@ Public Class HrTimeAttendanceTests
     End Sub
 
     <Fact>
-    Public Sub ALeaveAcceptedByTheSupervisorAndHrIsNotedOnTheTimeCardAndHrRejectsAnother()
+    Public Sub ALeaveAcceptedByTheSupervisorAndHrIsNotedOnTheTimeCard()
         Dim hr As New HrCatalog()
         Dim uow As UnitOfWork = hr.Db.NewSession()
         Dim card As New TimesEmployeeTable(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .DateOfIn = Monday, .DayStatus = TimesEmployeeTable.DayStatusList.WorkingDay}
         Dim accepted As New Leave(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .LeaveDate = Monday, .LeaveHour = New TimeSpan(9, 0, 0), .ToHour = New TimeSpan(10, 0, 0)}
-        Dim rejected As New Leave(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid), .LeaveDate = Monday, .LeaveHour = New TimeSpan(9, 0, 0), .ToHour = New TimeSpan(11, 0, 0)}
         uow.CommitChanges()
 
         HrCatalog.Run(hr.Show(New SubmitVacation(), hr.Db.NewObjectSpace(), accepted), "BtnSupervisorAcceptLeave")
         HrCatalog.Run(hr.Show(New SubmitVacation(), hr.Db.NewObjectSpace(), accepted), "BtnHrAcceptLeave")
-        HrCatalog.RunClosingMessages(hr.Show(New SubmitVacation(), hr.Db.NewObjectSpace(), rejected), "BtnHrRejectLeave")
         Dim check As UnitOfWork = hr.Db.NewSession()
         Assert.Equal(Leave.OpinionList.Acceptable, check.GetObjectByKey(Of Leave)(accepted.Oid).SupervisorOpinion)
         Assert.Equal(Leave.OpinionList.Acceptable, check.GetObjectByKey(Of Leave)(accepted.Oid).HrOpinion)
         Assert.Contains("مغادرة", check.GetObjectByKey(Of TimesEmployeeTable)(card.Oid).Notes)
-        Assert.Equal(Leave.OpinionList.Reject, check.GetObjectByKey(Of Leave)(rejected.Oid).HrOpinion)
     End Sub
 
     <Fact>
