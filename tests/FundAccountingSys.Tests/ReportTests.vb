@@ -296,6 +296,80 @@ Public Class ReportTests
     End Sub
 End Class
 
+''' <summary>The stored reports of the parts' report lists, opened with Show Report.</summary>
+Public Class StoredReportTests
+    Implements IClassFixture(Of MainWindowFixture)
+    Private ReadOnly fixture As MainWindowFixture
+    Private ReadOnly uow As UnitOfWork
+
+    Public Sub New(ByVal fixture As MainWindowFixture)
+        Me.fixture = fixture
+        uow = New UnitOfWork(XpoDefault.GetDataLayer(UpdaterConnectionString.ConnectionStr, AutoCreateOption.None))
+    End Sub
+
+    ''' <summary>Show Report on the stored report of that name in the report list of the navigation item; returns what the preview listed.</summary>
+    Private Function ShowStored(ByVal itemId As String, ByVal name As String) As IList(Of String)
+        Dim main As WinWindow = CType(fixture.App.MainWindow, WinWindow)
+        Dim nav As DevExpress.ExpressApp.SystemModule.ShowNavigationItemController = main.GetController(Of DevExpress.ExpressApp.SystemModule.ShowNavigationItemController)()
+        main.ShowNavigationItem(nav.ShowNavigationItemAction.Items.SelectMany(Function(g) g.Items).First(Function(i) i.Id = itemId))
+        Dim list As ListView = CType(main.View, ListView)
+        list.SetSelection(New Object() {list.ObjectSpace.FindObject(Of ReportData)(CriteriaOperator.Parse("Name = ?", name))})
+        Dim action As DevExpress.ExpressApp.Actions.SimpleAction = CType(main.VisibleActions().Single(Function(a) a.Id = "ShowReport"), DevExpress.ExpressApp.Actions.SimpleAction)
+        main.Execute(action, AddressOf action.DoExecute)
+        PreviewWindow.CloseAll()
+        Return PreviewWindow.LastLines
+    End Function
+
+    <Fact>
+    Public Sub TheCapitalizationArchiveListsTheVouchersWithTheirAssets()
+        ' the capitalized line comes from a journal voucher's line
+        Dim source As New tblJournalVoucherH(uow)
+        Dim sourceLine As New tblJournalVoucherD(uow) With {.tblJournalVoucherH = source}
+        uow.CommitChanges()
+        source.SerialNo = 2417 : sourceLine.SerialNo = 1
+        uow.CommitChanges()
+        Dim asset As New Assets.assetsAsset(uow) With {.NativeName = "Photocopier"}
+        Dim voucher As New Assets.assetsCapitalizationVoucherH(uow) With {.Description = "New office equipment", .ManualRef = "CAP-17"}
+        Dim line As New Assets.assetsCapitalizationVoucherD(uow) With {.assetsCapitalizationVoucherH = voucher, .Asset = asset, .VoucherType = "JournalVoucherType", .VoucherNo = 2417, .DetailsVoucherNo = 1, .Quantity = 2, .UnitPrice = 450, .Amount = 900}
+        uow.CommitChanges()
+        Dim lines = ShowStored("AssetsReports_ListView", "CapitalizationReport")
+        Dim at As Integer = lines.IndexOf(lines.Single(Function(l) l.StartsWith("[Detail]") AndAlso l.Contains("ManualRef: CAP-17 | Description: New office equipment")))
+        Assert.Equal("    [LineDetail] NativeName: Photocopier | Quantity: 2.00 | UnitPrice: 450.00 | Amount: 900.00 | EquivalentAmount: 0.00", lines(at + 1))
+    End Sub
+
+    <Fact>
+    Public Sub TheArchivesListTheirVouchersWithTheirAssets()
+        Dim employee As New HR.HrEmployee(uow) With {.NativeName = "Adel", .UserName = "adel" & Guid.NewGuid().ToString("N")}
+        Dim desk As New Assets.assetsAsset(uow) With {.NativeName = "Desk", .AssetsFund = New tblFund(uow) With {.NativeName = "Furniture fund"}}
+        Dim custody As New Assets.assetsCustodyVoucherH(uow) With {.Employee = employee, .ManualRef = "CUS-3"}
+        Dim c As New Assets.assetsCustodyVoucherD(uow) With {.assetsCustodyVoucherH = custody, .Asset = desk, .Quantity = 1, .Notes = "Room 4"}
+        Dim giveBack As New Assets.assetsReturnsCustodyVoucherH(uow) With {.Employee = employee, .ManualRef = "RET-3"}
+        Dim move As New Assets.assetsTransferVoucherH(uow) With {.Description = "To the annex", .ManualRef = "TRF-3"}
+        Dim t As New Assets.assetsTransferVoucherD(uow) With {.assetsTransferVoucherH = move, .Asset = desk, .Quantity = 1, .Room = "Annex 2", .AssetsFund = New tblFund(uow) With {.NativeName = "Annex fund"}}
+        Dim sale As New Assets.assetsSaleVoucherH(uow) With {.Description = "Old furniture", .ManualRef = "SAL-3"}
+        Dim shekel As tblCurrency = uow.FindObject(Of tblCurrency)(CriteriaOperator.Parse("isDefault = True"))
+        Dim s1 As New Assets.assetsSaleVoucherD(uow) With {.assetsSaleVoucherH = sale, .Currency = shekel, .Asset = desk, .Quantity = 1, .UnitPrice = 60}
+        Dim exclusion As New Assets.assetsExclusionVoucherH(uow) With {.Description = "Broken", .ManualRef = "EXC-3"}
+        Dim x As New Assets.assetsExclusionVoucherD(uow) With {.assetsExclusionVoucherH = exclusion, .Currency = shekel, .Asset = desk, .Quantity = 1}
+        Dim depreciation As New Assets.assetsDepreciationVoucherH(uow) With {.Notes = "Year end", .ManualRef = "DEP-3"}
+        Dim d As New Assets.assetsDepreciationVoucherD(uow) With {.assetsDepreciationVoucherH = depreciation, .Asset = desk, .TotalDepreciationOfPeriod = 12}
+        uow.CommitChanges()
+        Dim all As New List(Of String)
+        For Each name In {"CustodyReport", "ReturnsCustodyReport", "TransferReport", "SaleReport", "ExcludeReport", "DepreciationReport"}
+            all.Add("##### " & name)
+            all.AddRange(ShowStored("AssetsReports_ListView", name))
+        Next
+        ' each archive: its voucher (with its employee where it has one) and the asset's line as the voucher's code computed it
+        For Each expected In {"ManualRef: CUS-3 | NativeName: Adel", "ManualRef: RET-3 | NativeName: Adel", "ManualRef: TRF-3", "ManualRef: SAL-3", "ManualRef: EXC-3", "ManualRef: DEP-3"}
+            Assert.Contains(all, Function(l) l.StartsWith("[Detail]") AndAlso l.Contains(expected))
+        Next
+        Assert.Contains("    [LineDetail] NativeName: Desk | CustodyDate: " & Date.Today.ToString("dd/MM/yyyy") & " | Quantity: 1.00 | Notes: Room 4", all)
+        Assert.Contains("    [LineDetail] NativeName: Desk | Quantity: 1.00 | NativeName_3: Annex fund | Room: Annex 2", all)
+        Assert.Contains("    [LineDetail] NativeName: Desk | Quantity: 1.00 | UnitPrice: 60.00 | Amount: 60.00 | BookValue: 0.00 | NetSales: 60.00", all)
+        Assert.Contains(all, Function(l) l.StartsWith("    [LineDetail] NativeName: Desk") AndAlso l.Contains("TotalDepreciationOfPeriod: 12.00"))
+    End Sub
+End Class
+
 ''' <summary>
 ''' Billing's report actions (REPORTS_ACTIONS_ViewController) on the layouts Billing's updater stores,
 ''' each asked its parameters object as the framework asks it and previewed.
