@@ -148,7 +148,14 @@ namespace DevExpress.ExpressApp.SystemModule
                 e.View = Application.CreateListView(Application.FindLookupListViewId(type), cs, false);
             };
             LinkAction.Execute += (s, e) => { foreach (var o in e.PopupWindowViewSelectedObjects.Cast<object>().ToList()) Source.AddToMaster(ObjectSpace.GetObject(o)); ObjectSpace.SetModified(Source.MasterObject); };
-            UnlinkAction.Execute += (s, e) => { foreach (var o in e.SelectedObjects.Cast<object>().ToList()) Source.RemoveFromMaster(o); ObjectSpace.SetModified(Source.MasterObject); };
+            UnlinkAction.Execute += (s, e) =>
+            {
+                foreach (var o in e.SelectedObjects.Cast<object>().ToList()) Source.RemoveFromMaster(o);
+                ObjectSpace.SetModified(Source.MasterObject);
+                // the list drops the rows at once: its current and selected objects move to the remaining ones
+                var lv = View as ListView;
+                if (lv != null && lv.Editor != null) lv.Editor.Refresh();
+            };
         }
         public DevExpress.ExpressApp.Actions.PopupWindowShowAction LinkAction { get; } = new DevExpress.ExpressApp.Actions.PopupWindowShowAction(null, "Link", "Link");
         public DevExpress.ExpressApp.Actions.SimpleAction UnlinkAction { get; } = new DevExpress.ExpressApp.Actions.SimpleAction(null, "Unlink", "Link");
