@@ -368,6 +368,32 @@ Public Class StoredReportTests
         Assert.Contains("    [LineDetail] NativeName: Desk | Quantity: 1.00 | UnitPrice: 60.00 | Amount: 60.00 | BookValue: 0.00 | NetSales: 60.00", all)
         Assert.Contains(all, Function(l) l.StartsWith("    [LineDetail] NativeName: Desk") AndAlso l.Contains("TotalDepreciationOfPeriod: 12.00"))
     End Sub
+
+    ''' <summary>A choice of an HR report menu on the view of that id showing the object; returns what the preview listed.</summary>
+    Private Function HrMenu(ByVal viewId As String, ByVal obj As Object, ByVal actionId As String, ByVal data As String) As IList(Of String)
+        Dim space As IObjectSpace = fixture.App.CreateObjectSpace()
+        Dim main As WinWindow = CType(fixture.App.MainWindow, WinWindow)
+        main.ShowView(fixture.App.CreateListView(viewId, fixture.App.CreateCollectionSource(space, obj.GetType(), viewId), True), Nothing)
+        CType(main.View, ListView).SetSelection(New Object() {space.GetObject(obj)})
+        Dim action As DevExpress.ExpressApp.Actions.SingleChoiceAction = CType(main.VisibleActions().Single(Function(a) a.Id = actionId), DevExpress.ExpressApp.Actions.SingleChoiceAction)
+        Dim item = action.Items.SelectMany(Function(i) If(i.Items.Count > 0, i.Items.Cast(Of DevExpress.ExpressApp.Actions.ChoiceActionItem)(), {i})).First(Function(i) CStr(i.Data) = data)
+        main.Execute(action, Sub() action.DoExecute(item))
+        PreviewWindow.CloseAll()
+        Return PreviewWindow.LastLines
+    End Function
+
+    <Fact>
+    Public Sub TheEmployeeTimeAttendanceReportListsEachEmployeesDays()
+        Dim employee As New HR.HrEmployee(uow) With {.CardNo = "301", .NativeName = "Basel"}
+        Dim period As New HR.TimesEmployeeTableView(uow) With {.StartDate = Date.Today.AddDays(-1), .EndDate = Date.Today}
+        Dim day As New HR.TimesEmployeeTable(uow) With {.HrEmployee = employee, .DateOfIn = Date.Today, .DayName = "Tuesday", .ActionInText = "08:00", .ActionOutText = "15:30", .TotalWorkingHours = 7.5}
+        uow.CommitChanges()
+        Dim lines = HrMenu("TimesEmployeeTableView_ListView", period, "TimesEmployeeAttendanceReports", "83")
+        Dim at As Integer = lines.IndexOf("[EmployeeHeader] EmployeeLabel: الموظف | NativeName: Basel")
+        Assert.True(at > 0)
+        Assert.Equal("[Detail] DateOfIn: " & Date.Today.ToString("dd/MM/yyyy") & " | DayName: Tuesday | ActionInText: 08:00 | ActionOutText: 15:30", lines(at + 1))
+        Assert.Equal("[EmployeeFooter] TotalLabel: مجموع ساعات العمل | TotalWorkingHours: 7.50", lines(at + 2))
+    End Sub
 End Class
 
 ''' <summary>
