@@ -319,8 +319,47 @@ namespace DevExpress.ExpressApp.Win
                 }
                 dv.Control = layout.LayoutControls(dv.Items);
             }
+            else if (view is DashboardView && ((DashboardView)view).Items.Count > 0) view.Control = DashboardControls(app, frame, (DashboardView)view);
             else view.Control = new WinForms.Label { Text = view.Caption ?? view.Id, Dock = WinForms.DockStyle.Fill };
             view.CreateControls();
+        }
+
+        /// <summary>A dashboard's items one under the other: each view item's view in a frame of its own (with the controllers), each static text a label.</summary>
+        static WinForms.Control DashboardControls(WinApplication app, Frame frame, DashboardView dashboard)
+        {
+            var table = new WinForms.TableLayoutPanel { ColumnCount = 1, Dock = WinForms.DockStyle.Fill, AutoScroll = true };
+            table.ColumnStyles.Add(new WinForms.ColumnStyle(WinForms.SizeType.Percent, 100));
+            foreach (var item in dashboard.Items)
+            {
+                var host = new WinForms.Panel { Dock = WinForms.DockStyle.Fill, Height = 40 };
+                var di = item as DashboardViewItem;
+                if (di != null && di.Frame == null && di.ViewId != null)
+                {
+                    var type = app.ApplicationModel.FindViewClass(di.ViewId);
+                    var os = app.CreateObjectSpace();
+                    var kind = (app.ApplicationModel.FindView(di.ViewId) ?? new ModelView()).Kind;
+                    // an item's view is nested in the dashboard
+                    View v = kind == "DetailView" ? (View)app.CreateDetailView(os, di.ViewId, false, type == null ? null : os.CreateObject(type)) : app.CreateListView(di.ViewId, app.CreateCollectionSource(os, type, di.ViewId), false);
+                    var f = new DashboardItemFrame { Application = app, Context = TemplateContext.NestedFrame, ViewItemParentFrame = frame, Host = host };
+                    f.RegisterControllers(app.CreateControllers(false).Where(c => !(c is ShowNavigationItemController)));
+                    di.Frame = f;
+                    f.Show(v);
+                    host.Height = v is ListView ? 260 : 160;
+                }
+                var st = item as StaticText;
+                var label = st == null ? null : new WinForms.Label { Text = st.Text, Dock = WinForms.DockStyle.Fill };
+                if (st != null) { host.Controls.Add(label); st.Control = host; }
+                if (di != null) di.Control = di.Frame == null || di.Frame.View == null ? null : di.Frame.View.Control;
+                int row = table.RowCount++;
+                // the lists share the height left by the other items
+                bool list = di != null && di.Frame != null && di.Frame.View is ListView;
+                table.RowStyles.Add(list ? new WinForms.RowStyle(WinForms.SizeType.Percent, 100) : new WinForms.RowStyle(WinForms.SizeType.AutoSize));
+                table.Controls.Add(host, 0, row);
+                if (st != null) st.RaiseControlCreatedInternal(); else if (di != null) di.RaiseControlCreatedInternal();
+                // the text the program gives the item (its markup is not shown)
+                if (st != null) label.Text = System.Text.RegularExpressions.Regex.Replace(st.Text ?? "", "<[^>]*>", "").Trim();
+            }
+            return table;
         }
 
         /// <summary>Opens the list view's current object (the project's CustomProcessSelectedItem handler may take over): its detail view in a new window.</summary>
@@ -335,7 +374,7 @@ namespace DevExpress.ExpressApp.Win
             try { target = os.GetObject(obj); } catch { }
             if (target == null) { os = lv.ObjectSpace; target = obj; }
             var dv = app.CreateDetailView(os, DetailViewIdOf(app, lv, target.GetType()), true, target);
-            dv.HandsToMaster = !lv.IsRoot && os == lv.ObjectSpace;
+            dv.HandsToMaster = lv.CollectionSource is MemberCollectionSource && os == lv.ObjectSpace;
             app.ShowViewStrategy.ShowView(new ShowViewParameters { CreatedView = dv, TargetWindow = TargetWindow.Default }, new ShowViewSource(frame, null));
         }
         public void ProcessCurrentObject(ListView lv) { ProcessCurrentObject(App, this, lv); }
@@ -454,6 +493,30 @@ namespace DevExpress.ExpressApp.Win
         public void Execute(ActionBase a, Action body) { bar.Execute(a, body); }
         public void ShowPopupAction(PopupWindowShowAction a) { bar.ShowPopupAction(a); }
         public bool Save() { return bar.Save(); }
+    }
+
+    /// <summary>The frame of a dashboard's item: the view set in it (by the dashboard, or the program's SetView) shows in the item's place.</summary>
+    public partial class DashboardItemFrame : NestedFrame
+    {
+        internal WinForms.Panel Host { get; set; }
+        internal void Show(View view)
+        {
+            var app = (WinApplication)Application;
+            if (view.Application == null) view.Application = app;
+            WinWindow.SafeSetView(app, this, view, ViewItemParentFrame);
+            WinWindow.ActivateWindowControllers(this, false);
+            WinWindow.Guard(app, () => WinWindow.CreateViewControls(app, this, view));
+            Host.Controls.Clear();
+            var c = view.Control as WinForms.Control;
+            if (c != null) { c.Dock = WinForms.DockStyle.Fill; Host.Controls.Add(c); }
+            // the item's tool bar: the actions of its frame's controllers for its view
+            var strip = new WinForms.ToolStrip { Dock = WinForms.DockStyle.Top, GripStyle = WinForms.ToolStripGripStyle.Hidden, LayoutStyle = WinForms.ToolStripLayoutStyle.Flow };
+            Host.Controls.Add(strip);
+            if (bar != null) bar.Detach();
+            bar = new ActionBar(app, this, strip);
+            bar.Rebuild();
+        }
+        ActionBar bar;
     }
 
     /// <summary>
@@ -976,14 +1039,15 @@ namespace DevExpress.ExpressApp.Win.Editors
                 WinForms.DataGridViewColumn col = t == typeof(bool) ? (WinForms.DataGridViewColumn)new WinForms.DataGridViewCheckBoxColumn()
                     : editable && !m.IsReadOnly && !model.ReadOnlyColumns.Contains(m.Name) && typeof(DevExpress.Xpo.PersistentBase).IsAssignableFrom(t) ? LookupColumn(t)
                     : new WinForms.DataGridViewTextBoxColumn();
-                col.ReadOnly = m.IsReadOnly || model != null && model.ReadOnlyColumns.Contains(m.Name);
                 col.Name = m.Name;
                 col.HeaderText = m.DisplayName ?? m.Name;
                 col.DataPropertyName = m.Name;
                 col.ValueType = m.MemberType;
                 if (t == typeof(decimal) || t == typeof(double) || t == typeof(float)) col.DefaultCellStyle.Format = "N2";
                 grid.Columns.Add(col);
+                col.ReadOnly = m.IsReadOnly || model != null && model.ReadOnlyColumns.Contains(m.Name);
                 var gc = new DevExpress.XtraGrid.Columns.GridColumn { FieldName = m.Name, Name = "col" + m.Name, Caption = col.HeaderText, ColumnType = m.MemberType, ColumnEdit = RepositoryItemFor(m.MemberType) };
+                gc.OptionsColumn.ReadOnly = col.ReadOnly;
                 GridView.Columns.Add(gc);
                 gc.Visible = true;
                 gc.VisibleIndex = index++;
@@ -1208,11 +1272,14 @@ namespace DevExpress.ExpressApp.Win.Editors
                 var lookup = c as LookupEdit;
                 if (lookup != null)
                 {
-                    IEnumerable objects = null;
-                    try { objects = LookupObjects(); } catch { }
-                    var items = objects == null ? new List<object>() : objects.Cast<object>().Where(o => o != null && ValueType.IsInstanceOfType(o)).ToList();
-                    if (v != null && !items.Contains(v)) items.Add(v);
-                    lookup.SetItems(items);
+                    // the objects offered are read when the list is opened, not at each value written
+                    lookup.ItemsSource = () =>
+                    {
+                        IEnumerable objects = null;
+                        try { objects = LookupObjects(); } catch { }
+                        return objects == null ? new List<object>() : objects.Cast<object>().Where(o => o != null && ValueType.IsInstanceOfType(o)).ToList();
+                    };
+                    lookup.ShowValue(v);
                 }
                 c.EditValue = v;
             }
@@ -1248,6 +1315,23 @@ namespace DevExpress.ExpressApp.Win.Editors
             {
                 var dv = w.View as DetailView;
                 if (dv != null) foreach (var pe in dv.Items.OfType<WinPropertyEditor>().ToList()) WinWindow.Guard(app, pe.PostPending);
+                // the grids' open cell editors too (a tick toggled in a cell reaches its object)
+                foreach (var g in Grids(w.Form)) WinWindow.Guard(app, () =>
+                {
+                    var cv = g.MainView as DevExpress.XtraGrid.Views.Base.ColumnView;
+                    if (cv != null) cv.CloseEditor();
+                    if (g.IsCurrentCellInEditMode) g.EndEdit();
+                });
+            }
+        }
+        static IEnumerable<DevExpress.XtraGrid.GridControl> Grids(WinForms.Control c)
+        {
+            if (c == null) yield break;
+            foreach (WinForms.Control child in c.Controls)
+            {
+                var g = child as DevExpress.XtraGrid.GridControl;
+                if (g != null) yield return g;
+                foreach (var inner in Grids(child)) yield return inner;
             }
         }
 
@@ -1510,9 +1594,24 @@ namespace DevExpress.ExpressApp.Win.Editors
         {
             link = new InputLink(this, input, () => input.SelectedItem == Empty ? null : input.SelectedItem, v => input.SelectedItem = v ?? Empty);
             input.SelectedIndexChanged += (s, e) => { if (!filling) link.InputChanged(); };   // a choice made with the keyboard too
+            input.DropDown += (s, e) => LoadItems();
+            input.KeyDown += (s, e) => { if (e.KeyCode == WinForms.Keys.Up || e.KeyCode == WinForms.Keys.Down) LoadItems(); };
             input.FormattingEnabled = true;
             input.Format += (s, e) => { e.Value = e.ListItem == Empty ? "" : DisplayText.Of(e.ListItem); };
         }
+        /// <summary>The objects to offer, read when the list is opened or walked with the arrow keys (as the framework reads a lookup's data source).</summary>
+        public Func<IEnumerable<object>> ItemsSource { get; set; }
+        bool loaded;
+        void LoadItems()
+        {
+            if (loaded || ItemsSource == null) return;
+            var items = ItemsSource().ToList();
+            if (EditValue != null && !items.Contains(EditValue)) items.Add(EditValue);
+            SetItems(items);
+            loaded = true;
+        }
+        /// <summary>Shows the value alone until the list is opened again.</summary>
+        public void ShowValue(object value) { loaded = false; SetItems(value == null ? new object[0] : new[] { value }); }
         /// <summary>The objects offered.</summary>
         bool filling;
         public void SetItems(IEnumerable<object> items)
