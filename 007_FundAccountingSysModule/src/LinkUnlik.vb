@@ -36,7 +36,7 @@ Partial Public Class LinkUnlik
     End Sub
     Private Sub UnLinkAction_Customize(ByVal sender As Object, ByVal e As ActionBaseEventArgs)
         ' Only in the payment's database-details list, each unlinked row is marked not Applied.
-        If View.Id = "tblPaymentH_tblDataBaseDetails_ListView" Then
+        If View.Id = "FundAccountingSys.Module.tblPaymentH_tblDataBaseDetails_ListView" Then
             Dim TempSession As DevExpress.Xpo.Session = CType(ObjectSpace, XPObjectSpace).Session
             For Each obj As Object In CType(e, SimpleActionExecuteEventArgs).SelectedObjects
                 CType(obj, tblDataBaseDetail).Applied = False

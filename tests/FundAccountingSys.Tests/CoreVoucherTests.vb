@@ -138,10 +138,11 @@ Public Class CoreVoucherTests
         Dim credit As New tblCreditNoteH(uow) With {.tblSupplier = supplier, .tblAccount = payables, .tblFund = fund}
         Dim cn As New tblCreditNoteD(uow) With {.tblCreditNoteH = credit, .tblAccount = expenses, .tblFund = fund, .DrAmount = 8, .LocalDrAmount = 8}
         vouchers.Add(Tuple.Create(Of DevExpress.Persistent.BaseImpl.BaseObject, String, String, Double)(credit, "CreditNote", "Credit", 8))
-        ' a bank voucher's lines take the side opposite to its transaction type (a credit to the bank here)
+        ' a bank voucher's lines take the side opposite to its transaction type (a credit to the bank here), and
+        ' its header's rate (the line computes its local amounts with it and keeps no rate of its own)
         Dim bank As New tblBankVoucherH(uow) With {.tblAccount = cash, .tblFund = fund, .tblCurrency = currency, .CurrencyRate = 1,
             .TransactionType = New TransactionType(uow) With {.NativeName = "Bank payment", .transactionType = TransactionType.TransType.Credit}}
-        Dim b As New tblBankVoucherD(uow) With {.tblBankVoucherH = bank, .tblAccount = expenses, .tblFund = fund, .tblCurrency = currency, .CurrencyRate = 1, .Amount = 9}
+        Dim b As New tblBankVoucherD(uow) With {.tblBankVoucherH = bank, .tblAccount = expenses, .tblFund = fund, .tblCurrency = currency, .Amount = 9}
         vouchers.Add(Tuple.Create(Of DevExpress.Persistent.BaseImpl.BaseObject, String, String, Double)(bank, "BankVoucher", "Bank Voucher", 9))
         Dim complexReceipt As New tblComplexReceiptH(uow)
         Dim cr1 As New tblComplexReceiptD(uow) With {.Debit_tblComplexReceiptH = complexReceipt, .tblAccount = cash, .tblFund = fund, .tblCurrency = currency, .CurrencyRate = 1, .Amount = 11, .LocalAmount = 11}
@@ -166,6 +167,7 @@ Public Class CoreVoucherTests
             Dim rows As List(Of tblDataBaseDetail) = Ledger(v.Item3, serial)
             Assert.Equal({"C"c, "D"c}, rows.Select(Function(x) x.TransactionType).ToArray())
             Assert.All(rows, Sub(x) Assert.Equal(v.Item4, x.localAmount))
+            Assert.All(rows, Sub(x) Assert.Equal(1.0, x.CurrencyRate))
         Next
         ' numbers follow on within a kind: the payment test's obligation or this journal voucher came first
         Dim second As New tblJournalVoucherH(uow) With {.Description = "Second"}
