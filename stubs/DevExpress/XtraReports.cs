@@ -1207,7 +1207,7 @@ namespace DevExpress.XtraReports.Native
 
         // ------------------------------------------------------------ parameters
 
-        static string TitleOf(XtraReport report) => report.DisplayName ?? report.Name ?? report.GetType().Name;
+        static string TitleOf(XtraReport report) => report.DisplayName ?? (report as DevExpress.ExpressApp.Reports.XafReport)?.ReportName ?? report.Name ?? report.GetType().Name;
 
         static ParametersRequestEventArgs BeforeShow(XtraReport report, ReportDocument doc)
         {
@@ -2768,6 +2768,43 @@ namespace DevExpress.ExpressApp.Reports
             };
         }
         public SimpleAction ShowReportAction { get; private set; }
+    }
+
+    /// <summary>
+    /// The in-place reports of a view's class (EnableInplaceReports): the stored reports marked
+    /// IsInplaceReport whose data type is the view's class, offered on its views; a choice previews
+    /// the report over the selected objects through the window's report service (its CustomShowPreview).
+    /// </summary>
+    public partial class InplaceReportsController : ViewController
+    {
+        public InplaceReportsController()
+        {
+            ShowInReportAction = new SingleChoiceAction(this, "ShowInReport", "Reports") { Caption = "Show in Report", ItemType = SingleChoiceActionItemType.ItemIsOperation };
+            ShowInReportAction.Execute += (s, e) =>
+            {
+                var data = e.SelectedChoiceActionItem == null ? null : e.SelectedChoiceActionItem.Data as DevExpress.Persistent.BaseImpl.ReportData;
+                var ov = View as ObjectView;
+                if (data == null || ov == null) return;
+                var keys = (View.SelectedObjects.Count > 0 ? View.SelectedObjects.Cast<object>() : new[] { View.CurrentObject }).Where(o => o != null).Select(o => ObjectSpace.GetKeyValue(o)).ToArray();
+                var criteria = new DevExpress.Data.Filtering.InOperator(ov.ObjectTypeInfo.KeyMember == null ? "Oid" : ov.ObjectTypeInfo.KeyMember.Name, keys);
+                var service = (ReportServiceController)Frame.GetController<DevExpress.ExpressApp.Reports.Win.WinReportServiceController>() ?? Frame.GetController<ReportServiceController>();
+                service.ShowPreview((DevExpress.Persistent.BaseImpl.ReportData)ObjectSpace.GetObject(data), criteria);
+            };
+        }
+        public SingleChoiceAction ShowInReportAction { get; private set; }
+
+        protected override void OnActivated()
+        {
+            base.OnActivated();
+            ShowInReportAction.Items.Clear();
+            var ov = View as ObjectView;
+            var module = Application == null ? null : Application.Modules.OfType<ReportsModule>().FirstOrDefault();
+            if (ov != null && ov.ObjectTypeInfo != null && module != null && module.EnableInplaceReports && ObjectSpace != null)
+                foreach (DevExpress.Persistent.BaseImpl.ReportData data in ObjectSpace.GetObjects(module.ReportDataType ?? typeof(DevExpress.Persistent.BaseImpl.ReportData),
+                    DevExpress.Data.Filtering.CriteriaOperator.Parse("IsInplaceReport = True And DataTypeName = ?", ov.ObjectTypeInfo.Type.FullName)))
+                    ShowInReportAction.Items.Add(new ChoiceActionItem(data.Name, data));
+            ShowInReportAction.Active.SetItemValue("InplaceReports", ShowInReportAction.Items.Count > 0);
+        }
     }
 }
 

@@ -394,6 +394,29 @@ Public Class StoredReportTests
         Assert.Equal("[Detail] DateOfIn: " & Date.Today.ToString("dd/MM/yyyy") & " | DayName: Tuesday | ActionInText: 08:00 | ActionOutText: 15:30", lines(at + 1))
         Assert.Equal("[EmployeeFooter] TotalLabel: مجموع ساعات العمل | TotalWorkingHours: 7.50", lines(at + 2))
     End Sub
+
+    <Fact>
+    Public Sub AnInplaceReportOfTheVouchersClassPrintsTheVoucherOfItsView()
+        ' a voucher print the user stored (ReportAll) over the payments, in place, with its layout
+        Dim print As New ReportAll(uow) With {.DocReportType = ReportAll.ReportTypes.Payment, .IsDefault = True, .IsInplaceReport = True}
+        Dim layout As New DevExpress.ExpressApp.Reports.XafReport With {.ReportName = "Payment print"}
+        layout.LoadLayout(New IO.MemoryStream(Text.Encoding.UTF8.GetBytes("<XtraReportsLayoutSerializer ControlType=""DevExpress.ExpressApp.Reports.XafReport"" DataType=""FundAccountingSys.Module.tblPaymentH""><Bands><Item1 ControlType=""DetailBand"" Name=""Detail""><Controls><Item1 ControlType=""XRLabel"" Name=""Description""><DataBindings><Item1 PropertyName=""Text"" DataMember=""Description"" /></DataBindings></Item1></Controls></Item1></Bands></XtraReportsLayoutSerializer>")))
+        print.SaveReport(layout)
+        Dim payment As New tblPaymentH(uow) With {.Description = "Stationery for the council"}
+        Dim other As New tblPaymentH(uow) With {.Description = "Fuel for the trucks"}
+        uow.CommitChanges()
+        Dim space As IObjectSpace = fixture.App.CreateObjectSpace()
+        Dim view As DetailView = fixture.App.CreateDetailView(space, "FundAccountingSys.Module.tblPaymentH_DetailView", True, space.GetObject(payment))
+        fixture.App.ShowViewStrategy.ShowView(New ShowViewParameters(view) With {.TargetWindow = TargetWindow.NewWindow}, New ShowViewSource(fixture.App.MainWindow, Nothing))
+        Dim window As WinWindow = fixture.App.Windows.Last()
+        Dim action As DevExpress.ExpressApp.Actions.SingleChoiceAction = CType(window.VisibleActions().Single(Function(a) a.Id = "ShowInReport"), DevExpress.ExpressApp.Actions.SingleChoiceAction)
+        window.Execute(action, Sub() action.DoExecute(action.Items.Single(Function(i) i.Caption = "Payment print")))
+        PreviewWindow.CloseAll()
+        window.Form.Close()
+        Dim lines As IList(Of String) = PreviewWindow.LastLines
+        Assert.Equal("Report: Payment print", lines(0))
+        Assert.Equal({"[Detail] Description: Stationery for the council"}, lines.Where(Function(l) l.StartsWith("[Detail]")).ToArray())
+    End Sub
 End Class
 
 ''' <summary>
