@@ -26,6 +26,7 @@ namespace DevExpress.ExpressApp.Editors
         public event EventHandler ControlCreated;
         public virtual void Refresh() { }
         protected void RaiseControlCreated() { if (ControlCreated != null) ControlCreated(this, EventArgs.Empty); }
+        internal void RaiseControlCreatedInternal() { RaiseControlCreated(); }
     }
     public abstract partial class PropertyEditor : ViewItem
     {
@@ -503,7 +504,14 @@ namespace DevExpress.ExpressApp.ReportsV2
             if (objectSpace == null || string.IsNullOrEmpty(handle)) return null;
             var data = objectSpace.GetObjectByKey<DevExpress.Persistent.BaseImpl.ReportDataV2>(new Guid(handle));
             if (data == null) return null;
-            if (data.PredefinedReportType != null) return (DevExpress.XtraReports.UI.XtraReport)Activator.CreateInstance(data.PredefinedReportType);
+            if (data.PredefinedReportType != null)
+            {
+                var predefined = (DevExpress.XtraReports.UI.XtraReport)Activator.CreateInstance(data.PredefinedReportType);
+                // a predefined report of a data type lists that type's objects (its FilterString narrows them)
+                var dataType = string.IsNullOrEmpty(data.DataTypeName) ? null : XafTypesInfo.Instance.FindTypeInfo(data.DataTypeName)?.Type;
+                if (dataType != null && predefined.DataSource == null && predefined.DataAdapter == null) predefined.DataSource = objectSpace.GetObjects(dataType);
+                return predefined;
+            }
             var r = new DevExpress.XtraReports.UI.XtraReport();
             if (data.Content != null) r.LoadLayout(new System.IO.MemoryStream(data.Content));
             return r;
@@ -607,6 +615,8 @@ namespace DevExpress.ExpressApp.Editors
     {
         public DashboardViewItem(Type objectType, string id) : base(objectType, id) { }
         public Frame Frame { get; set; }
+        /// <summary>The view the model gives the item.</summary>
+        public string ViewId { get; set; }
         /// <summary>Creates the controls of the frame's view and takes its control as the item's.</summary>
         public void CreateControl()
         {

@@ -10,7 +10,7 @@ BEGIN
     -- a voucher that takes its positive serial is posted: its journal voucher debits each asset's
     -- fixed assets account and credits the assets clearing account of the settings
     DECLARE @h uniqueidentifier, @no bigint, @user uniqueidentifier, @date datetime, @jv uniqueidentifier
-    SELECT @h = i.Oid, @no = i.SerialNo, @user = i.LUUser, @date = i.FinancialDate
+    SELECT @h = i.Oid, @no = i.SerialNo, @user = i.LUUser, @date = ISNULL(i.FinancialDate, GETDATE())
     FROM inserted i JOIN deleted d ON d.Oid = i.Oid WHERE i.SerialNo > 0 AND d.SerialNo < 0
     IF @h IS NOT NULL
     BEGIN
@@ -40,8 +40,8 @@ BEGIN
             WHERE d.assetsCapitalizationVoucherH = @h AND d.GCRecord IS NULL
         ) x
         WHERE ROUND(x.Dr + x.Cr, 3) <> 0
-        UPDATE tblJournalVoucherH SET LocalDrTotal = (SELECT SUM(LocalDrAmount) FROM tblJournalVoucherD WHERE tblJournalVoucherH = @jv),
-            LocalCrTotal = (SELECT SUM(LocalCrAmount) FROM tblJournalVoucherD WHERE tblJournalVoucherH = @jv)
+        UPDATE tblJournalVoucherH SET LocalDrTotal = (SELECT ROUND(SUM(LocalDrAmount), 3) FROM tblJournalVoucherD WHERE tblJournalVoucherH = @jv),
+            LocalCrTotal = (SELECT ROUND(SUM(LocalCrAmount), 3) FROM tblJournalVoucherD WHERE tblJournalVoucherH = @jv)
         WHERE Oid = @jv
         UPDATE assetsCapitalizationVoucherH SET JournalNo = @jv WHERE Oid = @h
     END
