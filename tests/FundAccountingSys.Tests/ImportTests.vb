@@ -87,28 +87,31 @@ Public Class ImportFixture
         Dim main As WinWindow = CType(App.MainWindow, WinWindow)
         Dim action As SimpleAction = main.Controllers.Select(Function(c) c.Actions(actionId)).OfType(Of SimpleAction)().First()
         Dim dialog As Form = Nothing
-        Using timer As New Timer() With {.Interval = 100}
-            AddHandler timer.Tick, Sub()
-                                       For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.Visible).ToArray()
-                                           Dim pickers As DateTimePicker() = box.Controls.OfType(Of DateTimePicker)().OrderBy(Function(p) p.Top).ToArray()
-                                           If pickers.Length = 2 Then
-                                               If dialog IsNot Nothing Then Continue For
-                                               dialog = box
-                                               pickers(0).Value = fromDate
-                                               pickers(1).Value = toDate
-                                               ' clicked from the dialog's own loop: the import runs there, and this timer
-                                               ' goes on closing the message boxes it shows
-                                               box.BeginInvoke(New MethodInvoker(AddressOf box.Controls.OfType(Of Button)().First(Function(b) b.Text = "موافق").PerformClick))
-                                           Else
-                                               box.Close()
-                                           End If
+        ' one timer answers the date dialog (the import then runs in its tick), the other closes
+        ' the message boxes meanwhile: a timer does not tick again inside its own tick
+        Using answer As New Timer() With {.Interval = 100}, close As New Timer() With {.Interval = 100}
+            AddHandler answer.Tick, Sub()
+                                        Dim box As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso f.Controls.OfType(Of DateTimePicker)().Count() = 2)
+                                        If box Is Nothing OrElse dialog IsNot Nothing Then Return
+                                        dialog = box
+                                        Dim pickers As DateTimePicker() = box.Controls.OfType(Of DateTimePicker)().OrderBy(Function(p) p.Top).ToArray()
+                                        pickers(0).Value = fromDate
+                                        pickers(1).Value = toDate
+                                        box.Controls.OfType(Of Button)().First(Function(b) b.Text = "موافق").PerformClick()
+                                    End Sub
+            AddHandler close.Tick, Sub()
+                                       For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal AndAlso f.Visible AndAlso Not f.Controls.OfType(Of DateTimePicker)().Any()).ToArray()
+                                           box.Close()
                                        Next
                                    End Sub
-            timer.Start()
-            ' the window messages still pending (those of the windows the fixture's first start
-            ' closed) are handled first, or the dialog's loop would take them for its own end
-            Application.DoEvents()
-            action.DoExecute()
+            answer.Start()
+            close.Start()
+            ' a quit message left by the applications of earlier tests ends the next dialog's
+            ' loop before it is answered: the user opens it again
+            For tries As Integer = 1 To 5
+                action.DoExecute()
+                If dialog IsNot Nothing OrElse fromDate = Nothing Then Exit For
+            Next
             ' the dialog the program closed, disposed as the framework's forms are
             If dialog IsNot Nothing Then dialog.Dispose()
         End Using
