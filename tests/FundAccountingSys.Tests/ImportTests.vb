@@ -106,9 +106,9 @@ Public Class ImportFixture
                                    End Sub
             answer.Start()
             close.Start()
-            ' a quit message left by the applications of earlier tests ends the next dialog's
+            ' each quit message left by the applications of earlier tests ends the next dialog's
             ' loop before it is answered: the user opens it again
-            For tries As Integer = 1 To 5
+            For tries As Integer = 1 To 100
                 action.DoExecute()
                 If dialog IsNot Nothing OrElse fromDate = Nothing Then Exit For
             Next
