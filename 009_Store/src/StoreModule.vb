@@ -47,12 +47,4 @@ Public NotInheritable Class StoreModule
         Dim updater As ModuleUpdater = New Updater(objectSpace, versionFromDB)
         Return New ModuleUpdater(){updater}
     End Function
-    ''' <summary>
-    ''' Registers the criteria function the Item Price Change action targets (ItemController),
-    ''' before any view evaluates it.
-    ''' </summary>
-    Public Overrides Sub Setup(ByVal application As XafApplication)
-        MyBase.Setup(application)
-        CanEditItemPrice.Register()
-    End Sub
 End Class
