@@ -763,6 +763,7 @@ namespace DevExpress.ExpressApp.Win.Layout
             table.ColumnStyles.Add(new WinForms.ColumnStyle(WinForms.SizeType.AutoSize));
             table.ColumnStyles.Add(new WinForms.ColumnStyle(WinForms.SizeType.Percent, 100));
             Dock = WinForms.DockStyle.Fill;
+            AutoScroll = false;   // the rows' table scrolls
             Controls.Add(table);
         }
         /// <summary>Adds a row: the caption and the editor's control (a layout item names it).</summary>
