@@ -417,6 +417,30 @@ Public Class StoredReportTests
         Assert.Equal("Report: Payment print", lines(0))
         Assert.Equal({"[Detail] Description: Stationery for the council"}, lines.Where(Function(l) l.StartsWith("[Detail]")).ToArray())
     End Sub
+
+    <Fact>
+    Public Sub TheAssetsFundReportShowsTheChosenAssetsCostAndValue()
+        Dim asset As New Assets.assetsAsset(uow) With {.NativeName = "Generator", .SerialNo = 8801}
+        Dim moved As New Assets.assetsAssetsTransaction(uow) With {.AssetsAsset = asset, .SerialNo = 1, .TransactionDate = Date.Today, .Quantity = 1, .ExpectedCost = 5000, .InQuantity = 1, .EQUAmount = 5000, .BalanceOfBookValue = 4800}
+        uow.CommitChanges()
+        Dim space As IObjectSpace = fixture.App.CreateObjectSpace()
+        Dim main As WinWindow = CType(fixture.App.MainWindow, WinWindow)
+        main.ShowView(fixture.App.CreateListView(space, GetType(Assets.assetsAsset), True), Nothing)
+        CType(main.View, ListView).SetSelection(New Object() {space.GetObject(asset)})
+        Dim action As DevExpress.ExpressApp.Actions.SingleChoiceAction = CType(main.VisibleActions().Single(Function(a) a.Id = "AssetsFundReport"), DevExpress.ExpressApp.Actions.SingleChoiceAction)
+        main.Execute(action, Sub() action.DoExecute(action.Items.Single(Function(i) CStr(i.Data) = "1")))
+        Dim form As System.Windows.Forms.Form = ParametersForm.Current
+        For Each given In New Dictionary(Of String, String) From {{"Asset1", "Generator"}, {"Asset2", "Generator"}, {"level", " الاصل"}}
+            Dim combo As System.Windows.Forms.ComboBox = CType(form.Controls.Find(given.Key, True).Single(), System.Windows.Forms.ComboBox)
+            combo.SelectedItem = combo.Items.Cast(Of Object)().Single(Function(i) i.ToString() = given.Value)
+        Next
+        CType(form.Controls.Find("OkButton", True).Single(), System.Windows.Forms.Button).PerformClick()
+        PreviewWindow.CloseAll()
+        ' the asset's cost added in the period, its depreciation so far and its net value, and the report's totals
+        Dim lines As IList(Of String) = PreviewWindow.LastLines
+        Assert.Contains(lines, Function(l) l.StartsWith("[GroupHeader1] NetValue: 4800.00 | NewAccumulatedDepreciation: 200.00") AndAlso l.Contains("Debit: 5000.00") AndAlso l.EndsWith("Assets: Generator"))
+        Assert.Contains(lines, Function(l) l.StartsWith("[ReportFooter] NetValue: 4800.00"))
+    End Sub
 End Class
 
 ''' <summary>
