@@ -293,4 +293,48 @@ Public Class StoreJobsTests
         Assert.True(stopped.EntryVoucherStatus.Stopped)
         Assert.Equal(0.0, stopped.EntryVoucherDs.Single().Quantity)
     End Sub
+    <Fact>
+    Public Sub APurchaseVoucherDecidedByTheBudgetIsTransmittedAndItsObserverCannotTakeItFurther()
+        Dim voucher As PurchaseVoucherH = os.CreateObject(Of PurchaseVoucherH)()
+        voucher.ObserverEmployee = os.GetObjectByKey(Of HR.HrEmployee)(SecuritySystem.CurrentUserId)
+        Dim line As PurchaseVoucherD = os.CreateObject(Of PurchaseVoucherD)()
+        line.PurchaseVoucherH = voucher : line.Quantity = 2 : line.UnitPrice = 5
+        line.BudgetDecistion = PurchaseVoucherD.BudgetDecistionTypes.Accepted
+        os.CommitChanges()
+        Dim window As WinWindow = Show(voucher)
+        Try
+            Offered(window, "PurchaseVoucherAction").DoExecute()
+            ' the observer (the clerk) gathers the offers; another user takes it to purchased
+            Assert.DoesNotContain("PurchaseVoucherAction", window.VisibleActions().Select(Function(a) a.Id))
+        Finally
+            window.Form.Close()
+        End Try
+        Assert.True(Reloaded(voucher).PurchaseVoucherStatus.TransmitToPurchases)
+    End Sub
+
+    <Fact>
+    Public Sub TheOtherDocumentsApprovalsGiveThemTheirFinalNumbers()
+        Dim invoice As PurchaseInvoiceH = os.CreateObject(Of PurchaseInvoiceH)()
+        invoice.SupplierInvoiceNo = "INV-7" : invoice.SupplierInvoiceDate = Date.Today
+        Dim order As ProcurementOrderH = os.CreateObject(Of ProcurementOrderH)()
+        Dim direct As DirectEntryVoucherH = os.CreateObject(Of DirectEntryVoucherH)()
+        Dim returned As ReturnItemsVoucherH = os.CreateObject(Of ReturnItemsVoucherH)()
+        os.CommitChanges()
+        Dim posted As Long = CLng(os.Evaluate(GetType(DirectEntryVoucherH), CriteriaOperator.Parse("Max(SerialNo)"), Nothing))
+        For Each pair In {New With {.Doc = CObj(invoice), .Id = "PurchaseInvoiceAction", .Steps = 1}, New With {.Doc = CObj(order), .Id = "ProcurementOrderAction", .Steps = 1},
+                          New With {.Doc = CObj(direct), .Id = "DirectEntryVoucherAction", .Steps = 2}, New With {.Doc = CObj(returned), .Id = "ReturnItemAction", .Steps = 1}}
+            Dim window As WinWindow = Show(pair.Doc)
+            Try
+                For i As Integer = 1 To pair.Steps
+                    Offered(window, pair.Id).DoExecute()
+                Next
+            Finally
+                window.Form.Close()
+            End Try
+        Next
+        Assert.Equal({True, True}, {Reloaded(invoice).PurchaseInvoiceStatus.MakePositive, Reloaded(order).ProcurementOrderStatus.MakePositive})
+        Dim final As DirectEntryVoucherH = Reloaded(direct)
+        Assert.Equal({"Confirmed", CStr(Math.Max(posted, 0) + 1), CStr(direct.SerialNo)}, {final.DirectEntryVoucherStatus.StatusForigenName, CStr(final.SerialNo), CStr(final.PreviousSerialNo)})
+        Assert.True(Reloaded(returned).SerialNo > 0 AndAlso Reloaded(returned).ReturnItemsVoucherStatus.MakePositive)
+    End Sub
 End Class
