@@ -116,6 +116,98 @@ Public Class CoreVoucherTests
         Assert.All(rows, Sub(r) Assert.Equal(40.0, r.localAmount))
     End Sub
 
+    ''' <summary>New on a nested list of the window, as its tool bar button does: the new line's window.</summary>
+    Private Function NewLine(ByVal window As WinWindow, ByVal member As String) As WinWindow
+        Dim lines = CType(window.View, DetailView).Items.OfType(Of DevExpress.ExpressApp.Editors.ListPropertyEditor)().Single(Function(p) p.PropertyName = member)
+        Dim strip = CType(lines.Control, System.Windows.Forms.Control).Controls.OfType(Of System.Windows.Forms.ToolStrip)().Single()
+        strip.Items.Cast(Of System.Windows.Forms.ToolStripItem)().Single(Function(i) i.Text = "New").PerformClick()
+        Return fixture.App.Windows.Last()
+    End Function
+
+    <Fact>
+    Public Sub AJournalVoucherWhoseLinesAreMadeInTheirWindowsIsAuditedAndTransmittedToItsLedgerRows()
+        Dim activity As New tblActivity(uow) With {.NativeName = "Activity"}
+        Dim project As New tblProject(uow) With {.NativeName = "Project"}
+        Dim source As New tblFundSource(uow) With {.NativeName = "Source"}
+        Dim center As New tblCostCenter(uow) With {.CostCenterNativeName = "Center"}
+        Dim sector As New tblSector(uow) With {.NativeName = "Office", .tblAccount = expenses}
+        uow.CommitChanges()
+
+        Dim window As WinWindow = fixture.NewFromList(GetType(tblJournalVoucherH))
+        Dim os As IObjectSpace = window.View.ObjectSpace
+        Dim jv As tblJournalVoucherH = CType(window.View.CurrentObject, tblJournalVoucherH)
+        jv.Description = "Rent"
+        ' each line's Save hands it to the voucher; the voucher's balance rule holds at the voucher's Save
+        For Each side In {tblJournalVoucherD.TransType.Debit, tblJournalVoucherD.TransType.Credit}
+            Dim lineWindow As WinWindow = NewLine(window, "tblJournalVoucherDs")
+            Dim line As tblJournalVoucherD = CType(lineWindow.View.CurrentObject, tblJournalVoucherD)
+            line.tblAccount = os.GetObject(If(side = tblJournalVoucherD.TransType.Debit, expenses, payables))
+            line.tblCurrency = os.FindObject(Of tblCurrency)(CriteriaOperator.Parse("isDefault = True"))
+            line.tblFund = os.GetObject(fund) : line.tblActivity = os.GetObject(activity) : line.tblProject = os.GetObject(project)
+            line.tblFundSource = os.GetObject(source) : line.tblCostCenter = os.GetObject(center)
+            line.tblAccountRef = os.GetObject(If(side = tblJournalVoucherD.TransType.Debit, CType(sector, BasicDefinitionObject), supplier))
+            line.transactionType = side
+            line.Amount = 70
+            Assert.True(lineWindow.Save())
+            lineWindow.Form.Close()
+        Next
+        Assert.True(window.Save())
+        Dim key As Guid = jv.Oid
+        window.Form.Close()
+
+        For Each stage As String In {"saUpdateStatusAudit", "saUpdateStatusTransmit"}
+            For Each role As ExtendedSecurityRole In CType(SecuritySystem.CurrentUser, DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser).Roles
+                role.IsAuditor = True : role.IsTransmitter = True
+            Next
+            window = Open(GetType(tblJournalVoucherH), key)
+            Run(window, stage)
+            window.Form.Close()
+        Next
+        Dim posted As tblJournalVoucherH = New UnitOfWork(uow.DataLayer).GetObjectByKey(Of tblJournalVoucherH)(key)
+        Assert.Equal(2L, posted.tblConfJournalVoucherStatus.SerialNo)
+        Assert.True(posted.SerialNo > 0)
+        Dim rows As List(Of tblDataBaseDetail) = Ledger("Journal Voucher", posted.SerialNo)
+        Assert.Equal({"C"c, "D"c}, rows.Select(Function(r) r.TransactionType).ToArray())
+        Assert.Equal({payables.Oid, expenses.Oid}, rows.Select(Function(r) r.AccountID.Oid).ToArray())
+        Assert.All(rows, Sub(r) Assert.Equal(70.0, r.localAmount))
+    End Sub
+
+    <Fact>
+    Public Sub SelectChequesAddsTheChequesChosenInItsListAsTheBankVouchersLines()
+        ' cheques kept on an account whose group serves the voucher's transaction type
+        Dim type As New TransactionType(uow) With {.NativeName = "Cheques deposit", .transactionType = TransactionType.TransType.Debit}
+        Dim group As New tblAccountGroup(uow) With {.NativeName = "Cheques"}
+        group.TransactionTypes.Add(type)
+        Dim box As tblAccount = Account(1003)
+        box.tblAccountGroup = group
+        Dim currency As tblCurrency = uow.FindObject(Of tblCurrency)(CriteriaOperator.Parse("isDefault = True"))
+        Dim cheques As New List(Of tblCheques)
+        For Each amount In {15.0, 20.0}
+            cheques.Add(New tblCheques(uow) With {.ChequeAmount = amount, .tblAccount = box, .tblCurrency = currency, .tblFund = fund, .ChequePayeeName = "Customer"})
+        Next
+        uow.CommitChanges()
+
+        Dim window As WinWindow = fixture.NewFromList(GetType(tblBankVoucherH))
+        Try
+            Dim voucher As tblBankVoucherH = CType(window.View.CurrentObject, tblBankVoucherH)
+            voucher.TransactionType = window.View.ObjectSpace.GetObject(type)
+            Run(window, "ChequesListAction")
+            ' the list offers the voucher's cheques; OK adds the one chosen
+            Dim popup As WinWindow = fixture.App.Windows.Last()
+            Dim list As ListView = CType(popup.View, ListView)
+            Assert.Equal("tblCheques_LookupListView_ChequeListController", list.Id)
+            list.SetSelection(New ArrayList From {list.ObjectSpace.GetObjectByKey(GetType(tblCheques), cheques(1).Oid)})
+            popup.Controllers.OfType(Of DialogController)().Single().AcceptAction.DoExecute()
+            popup.Form.Close()
+            Dim line As tblBankVoucherD = voucher.tblBankVoucherDs.Cast(Of tblBankVoucherD)().Single()
+            Assert.Equal(20.0, line.Amount)
+            Assert.Equal(cheques(1).Oid, line.tblCheques.Oid)
+            Assert.Equal(box.Oid, line.tblAccount.Oid)
+        Finally
+            window.Form.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub EveryKindOfVoucherIsNumberedAtItsPostingStageAndPostedBalancedUnderItsName()
         Dim currency As tblCurrency = uow.FindObject(Of tblCurrency)(CriteriaOperator.Parse("isDefault = True"))
