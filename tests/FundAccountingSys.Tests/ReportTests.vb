@@ -368,6 +368,55 @@ Public Class StoredReportTests
         Assert.Contains("    [LineDetail] NativeName: Desk | Quantity: 1.00 | UnitPrice: 60.00 | Amount: 60.00 | BookValue: 0.00 | NetSales: 60.00", all)
         Assert.Contains(all, Function(l) l.StartsWith("    [LineDetail] NativeName: Desk") AndAlso l.Contains("TotalDepreciationOfPeriod: 12.00"))
     End Sub
+
+    ''' <summary>A choice of an HR report menu on the view of that id showing the object; returns what the preview listed.</summary>
+    Private Function HrMenu(ByVal viewId As String, ByVal obj As Object, ByVal actionId As String, ByVal data As String) As IList(Of String)
+        Dim space As IObjectSpace = fixture.App.CreateObjectSpace()
+        Dim main As WinWindow = CType(fixture.App.MainWindow, WinWindow)
+        main.ShowView(fixture.App.CreateListView(viewId, fixture.App.CreateCollectionSource(space, obj.GetType(), viewId), True), Nothing)
+        CType(main.View, ListView).SetSelection(New Object() {space.GetObject(obj)})
+        Dim action As DevExpress.ExpressApp.Actions.SingleChoiceAction = CType(main.VisibleActions().Single(Function(a) a.Id = actionId), DevExpress.ExpressApp.Actions.SingleChoiceAction)
+        Dim item = action.Items.SelectMany(Function(i) If(i.Items.Count > 0, i.Items.Cast(Of DevExpress.ExpressApp.Actions.ChoiceActionItem)(), {i})).First(Function(i) CStr(i.Data) = data)
+        main.Execute(action, Sub() action.DoExecute(item))
+        PreviewWindow.CloseAll()
+        Return PreviewWindow.LastLines
+    End Function
+
+    <Fact>
+    Public Sub TheEmployeeTimeAttendanceReportListsEachEmployeesDays()
+        Dim employee As New HR.HrEmployee(uow) With {.CardNo = "301", .NativeName = "Basel"}
+        Dim period As New HR.TimesEmployeeTableView(uow) With {.StartDate = Date.Today.AddDays(-1), .EndDate = Date.Today}
+        Dim day As New HR.TimesEmployeeTable(uow) With {.HrEmployee = employee, .DateOfIn = Date.Today, .DayName = "Tuesday", .ActionInText = "08:00", .ActionOutText = "15:30", .TotalWorkingHours = 7.5}
+        uow.CommitChanges()
+        Dim lines = HrMenu("TimesEmployeeTableView_ListView", period, "TimesEmployeeAttendanceReports", "83")
+        Dim at As Integer = lines.IndexOf("[EmployeeHeader] EmployeeLabel: الموظف | NativeName: Basel")
+        Assert.True(at > 0)
+        Assert.Equal("[Detail] DateOfIn: " & Date.Today.ToString("dd/MM/yyyy") & " | DayName: Tuesday | ActionInText: 08:00 | ActionOutText: 15:30", lines(at + 1))
+        Assert.Equal("[EmployeeFooter] TotalLabel: مجموع ساعات العمل | TotalWorkingHours: 7.50", lines(at + 2))
+    End Sub
+
+    <Fact>
+    Public Sub AnInplaceReportOfTheVouchersClassPrintsTheVoucherOfItsView()
+        ' a voucher print the user stored (ReportAll) over the payments, in place, with its layout
+        Dim print As New ReportAll(uow) With {.DocReportType = ReportAll.ReportTypes.Payment, .IsDefault = True, .IsInplaceReport = True}
+        Dim layout As New DevExpress.ExpressApp.Reports.XafReport With {.ReportName = "Payment print"}
+        layout.LoadLayout(New IO.MemoryStream(Text.Encoding.UTF8.GetBytes("<XtraReportsLayoutSerializer ControlType=""DevExpress.ExpressApp.Reports.XafReport"" DataType=""FundAccountingSys.Module.tblPaymentH""><Bands><Item1 ControlType=""DetailBand"" Name=""Detail""><Controls><Item1 ControlType=""XRLabel"" Name=""Description""><DataBindings><Item1 PropertyName=""Text"" DataMember=""Description"" /></DataBindings></Item1></Controls></Item1></Bands></XtraReportsLayoutSerializer>")))
+        print.SaveReport(layout)
+        Dim payment As New tblPaymentH(uow) With {.Description = "Stationery for the council"}
+        Dim other As New tblPaymentH(uow) With {.Description = "Fuel for the trucks"}
+        uow.CommitChanges()
+        Dim space As IObjectSpace = fixture.App.CreateObjectSpace()
+        Dim view As DetailView = fixture.App.CreateDetailView(space, "FundAccountingSys.Module.tblPaymentH_DetailView", True, space.GetObject(payment))
+        fixture.App.ShowViewStrategy.ShowView(New ShowViewParameters(view) With {.TargetWindow = TargetWindow.NewWindow}, New ShowViewSource(fixture.App.MainWindow, Nothing))
+        Dim window As WinWindow = fixture.App.Windows.Last()
+        Dim action As DevExpress.ExpressApp.Actions.SingleChoiceAction = CType(window.VisibleActions().Single(Function(a) a.Id = "ShowInReport"), DevExpress.ExpressApp.Actions.SingleChoiceAction)
+        window.Execute(action, Sub() action.DoExecute(action.Items.Single(Function(i) i.Caption = "Payment print")))
+        PreviewWindow.CloseAll()
+        window.Form.Close()
+        Dim lines As IList(Of String) = PreviewWindow.LastLines
+        Assert.Equal("Report: Payment print", lines(0))
+        Assert.Equal({"[Detail] Description: Stationery for the council"}, lines.Where(Function(l) l.StartsWith("[Detail]")).ToArray())
+    End Sub
 End Class
 
 ''' <summary>
