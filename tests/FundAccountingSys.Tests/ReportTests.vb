@@ -420,6 +420,8 @@ Public Class StoredReportTests
 
     <Fact>
     Public Sub TheAssetsFundReportShowsTheChosenAssetsCostAndValue()
+        ' Assets' updater runs its scripts once and deletes them (an earlier program start in the tests' folder may have): the report's procedure from this checkout
+        uow.ExecuteNonQuery(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "001_Assets", "src", "scripts", "Assets", "AssetsDetailFund.sql")))
         Dim asset As New Assets.assetsAsset(uow) With {.NativeName = "Generator", .SerialNo = 8801}
         Dim moved As New Assets.assetsAssetsTransaction(uow) With {.AssetsAsset = asset, .SerialNo = 1, .TransactionDate = Date.Today, .Quantity = 1, .ExpectedCost = 5000, .InQuantity = 1, .EQUAmount = 5000, .BalanceOfBookValue = 4800}
         uow.CommitChanges()
