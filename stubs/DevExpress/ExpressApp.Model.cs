@@ -238,6 +238,8 @@ namespace DevExpress.ExpressApp.Model
         public string Criteria { get; set; }
         /// <summary>A detail view's nested list views, by the collection member they show.</summary>
         public Dictionary<string, string> NestedListViews { get; } = new Dictionary<string, string>();
+        /// <summary>A detail view's editors of members the class hides from detail views (VisibleInDetailView(False)).</summary>
+        public List<string> DetailItems { get; } = new List<string>();
         /// <summary>A list view's columns, in order (any member, one hidden from lists too); none: the class's visible members.</summary>
         public List<string> Columns { get; } = new List<string>();
         /// <summary>A dashboard's items: a DashboardViewItem (Id, ViewId) shows a view, a StaticText (Id, Text) a text (the view id is Nothing).</summary>
@@ -322,6 +324,7 @@ namespace DevExpress.ExpressApp.Model
                 foreach (var st in v.Elements("Items").Elements("StaticText")) { node.DashboardItems.Add(new KeyValuePair<string, string>(A(st, "Id"), null)); node.StaticTexts[A(st, "Id")] = A(st, "Text"); }
                 foreach (var pe in v.Elements("Items").Elements("PropertyEditor"))
                     if (A(pe, "View") != null) node.NestedListViews[A(pe, "PropertyName") ?? A(pe, "Id")] = A(pe, "View");
+                    else node.DetailItems.Add(A(pe, "PropertyName") ?? A(pe, "Id"));
                 views[node.Id] = node;
             }
             foreach (var g in root.Elements("Localization").Elements("LocalizationGroup"))

@@ -305,7 +305,10 @@ namespace DevExpress.ExpressApp.Win
                 if (dv.CurrentObject != null)
                 {
                     var ti = dv.ObjectTypeInfo ?? XafTypesInfo.Instance.FindTypeInfo(dv.CurrentObject.GetType());
-                    foreach (var m in GridListEditor.VisibleMembers(ti, false))
+                    // the class's visible members, and those the view's model names
+                    var model = dv.Model as ModelView;
+                    var named = model == null ? Enumerable.Empty<IMemberInfo>() : model.DetailItems.Select(n => ti.FindMember(n)).Where(m => m != null && !m.IsList);
+                    foreach (var m in GridListEditor.VisibleMembers(ti, false).Concat(named))
                         if (!dv.Items.OfType<PropertyEditor>().Any(p => p.PropertyName == m.Name)) dv.Items.Add(new WinPropertyEditor(ti.Type, m) { View = dv });
                     foreach (var m in NestedListPropertyEditor.ListMembers(ti))
                         if (!dv.Items.OfType<PropertyEditor>().Any(p => p.PropertyName == m.Name)) dv.Items.Add(new NestedListPropertyEditor(ti.Type, m) { View = dv });
