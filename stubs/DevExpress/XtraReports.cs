@@ -1035,11 +1035,12 @@ namespace DevExpress.XtraReports.UI
         public void ShowRibbonPreviewDialog() => ShowPreviewDialog();
         public void ShowRibbonPreviewDialog(object lookAndFeel) => ShowPreviewDialog();
 
-        /// <summary>Builds the document if needed; no printer is driven.</summary>
+        /// <summary>Builds the document if needed; no printer is driven: the printed output is shown in the preview's plain window.</summary>
         public void Print()
         {
-            EnsureDocument();
+            var doc = EnsureDocument();
             PrintingSystem.ExecCommand(PrintingSystemCommand.Print);
+            DevExpress.XtraPrinting.Native.PreviewWindow.Show(doc.Title, doc.Lines, doc.Rows, false);
         }
         public void Print(string printerName) => Print();
         public bool? PrintDialog() { Print(); return true; }

@@ -90,14 +90,16 @@ Public Class ReportTests
     ''' <summary>Runs the step (which shows a report), answers the report's parameter window and returns what the preview listed.</summary>
     Private Shared Function Answering(ByVal answers As Dictionary(Of String, Object), ByVal [step] As Action) As IList(Of String)
         [step]()
-        Dim form As System.Windows.Forms.Form = ParametersForm.Current
-        Assert.NotNull(form)
-        For Each given In answers
-            Dim editors = form.Controls.Find(given.Key, True)
-            Assert.True(editors.Length = 1, "no editor " & given.Key & " in " & form.Text)
-            Answer(editors(0), given.Value)
-        Next
-        CType(form.Controls.Find("OkButton", True).Single(), System.Windows.Forms.Button).PerformClick()
+        If answers IsNot Nothing Then
+            Dim form As System.Windows.Forms.Form = ParametersForm.Current
+            Assert.NotNull(form)
+            For Each given In answers
+                Dim editors = form.Controls.Find(given.Key, True)
+                Assert.True(editors.Length = 1, "no editor " & given.Key & " in " & form.Text)
+                Answer(editors(0), given.Value)
+            Next
+            CType(form.Controls.Find("OkButton", True).Single(), System.Windows.Forms.Button).PerformClick()
+        End If
         PreviewWindow.CloseAll()
         Return PreviewWindow.LastLines
     End Function
@@ -183,6 +185,17 @@ Public Class ReportTests
         Dim lines = ShowReport("أرصدة الحسابات", New Dictionary(Of String, Object) From {{"ToDate", Date.Today.AddDays(1)}})
         Assert.Contains(lines, Function(l) l.Contains("| Account 5201 | 45.00 | 45.00"))
         Assert.Contains(lines, Function(l) l.Contains("| Account 1201 | -45.00 | -45.00"))
+    End Sub
+
+    <Fact>
+    Public Sub TheJournalVouchersPrintListsAPostedVoucherWithItsTotals()
+        ' the Win module's journal voucher print (no parameters): each journal voucher with its number, status and totals
+        Dim jv As tblJournalVoucherH = PostJournal(64, Account(5701), Nothing, Account(1701), Nothing)
+        jv.Description = "Printed journal" : uow.CommitChanges()
+        Dim lines = ShowReport("سندات القيد", Nothing)
+        Dim at As Integer = lines.IndexOf(lines.Single(Function(l) l.Contains("Description: Printed journal")))
+        Assert.Contains("SerialNo: " & jv.SerialNo, String.Join(" | ", lines.Skip(at - 3).Take(6)))
+        Assert.Contains(lines.Skip(at), Function(l) l.Contains("LocalDrTotal: 64.00") OrElse l.Contains("LocalCrTotal: 64.00"))
     End Sub
 
     ''' <summary>A supplier of its own with a posted payable of this amount.</summary>
