@@ -141,6 +141,9 @@ namespace SqlServerStandIn
             _varTypes.Clear();
             _noCount = false;
             _prepared.Clear();
+            // as sp_reset_connection: the session's #temp tables go
+            if (_conn != null && !InTransaction)
+                foreach (var name in TempTables()) if (name.StartsWith("#") && !name.StartsWith("##")) { try { ExecDdl("DROP TABLE temp." + Q(name)); } catch (Exception) { } }
             if (!InTransaction && !string.Equals(_db, _loginDb, StringComparison.OrdinalIgnoreCase)) { try { UseDatabase(_loginDb); } catch { } }
         }
 

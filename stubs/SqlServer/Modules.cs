@@ -396,7 +396,8 @@ namespace SqlServerStandIn
             var rs = QuerySql("SELECT name, type FROM pragma_table_info(" + Lit(table) + ") ORDER BY cid", new Ctx { Params = new Dictionary<string, object>() }, out _);
             var cols = rs.Rows.Select(r => ((string)r[0], (string)r[1] ?? "")).ToList();
             string sig = string.Join(",", cols.Select(c => c.Item1 + " " + c.Item2));
-            if (_captures.TryGetValue(table, out var old) && old == sig) return cols;
+            // a rolled-back transaction takes the noting triggers it created with it
+            if (_captures.TryGetValue(table, out var old) && old == sig && QuerySql("SELECT 1 FROM temp.sqlite_master WHERE type = 'trigger' AND name = " + Lit("__cap_d_" + table), new Ctx { Params = new Dictionary<string, object>() }, out _).Rows.Count > 0) return cols;
             string ins = Q("__cap_ins_" + table), del = Q("__cap_del_" + table), tb = "main." + Q(table);
             string olds = string.Join(", ", cols.Select(c => "OLD." + Q(c.Item1)));
             ExecDdl("DROP TABLE IF EXISTS temp." + ins + "; DROP TABLE IF EXISTS temp." + del + "; DROP TRIGGER IF EXISTS temp." + Q("__cap_i_" + table) + "; DROP TRIGGER IF EXISTS temp." + Q("__cap_u_" + table) + "; DROP TRIGGER IF EXISTS temp." + Q("__cap_d_" + table));
