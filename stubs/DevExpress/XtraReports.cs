@@ -1569,6 +1569,8 @@ namespace DevExpress.XtraReports.Native
                 PrintBand(bands.OfType<ReportHeaderBand>().FirstOrDefault(), first);
                 PrintBand(bands.OfType<PageHeaderBand>().FirstOrDefault(), first);
 
+                // a stored report without a layout yet (no band) lists its objects by their display text
+                if (bands.Count == 0) foreach (var r in rows) Line("[" + r.GetType().Name + "] " + DevExpress.ExpressApp.Win.Editors.DisplayText.Of(r));
                 int number = 0;
                 for (int i = 0; i < rows.Count; i++)
                 {

@@ -409,6 +409,18 @@ Public Class StoredReportTests
     End Sub
 
     <Fact>
+    Public Sub TheStoppedSalariesReportListsTheEmployeesNotAtWork()
+        Dim stopped As New HR.HrEmployee(uow) With {.NativeName = "Samir", .JobStatus = HR.HrEmployee.JobStatusList.NotWork, .SalaryAmount = 2400}
+        Dim working As New HR.HrEmployee(uow) With {.NativeName = "Hani", .JobStatus = HR.HrEmployee.JobStatusList.AtWork, .SalaryAmount = 2600}
+        Dim header As New HR.EmployeeSalaryH(uow)
+        uow.CommitChanges()
+        ' the salary menu of the monthly salary list, on its header
+        Dim lines = HrMenu("CalculateSalary_EmployeeSalaryHeader_ListView", header, "SalaryReports", "61")
+        Assert.Contains(lines, Function(l) l.StartsWith("[Detail]") AndAlso l.Contains("NativeName: Samir | SalaryAmount: 2,400.00"))
+        Assert.DoesNotContain(lines, Function(l) l.Contains("NativeName: Hani"))
+    End Sub
+
+    <Fact>
     Public Sub AnInplaceReportOfTheVouchersClassPrintsTheVoucherOfItsView()
         ' a voucher print the user stored (ReportAll) over the payments, in place, with its layout
         Dim print As New ReportAll(uow) With {.DocReportType = ReportAll.ReportTypes.Payment, .IsDefault = True, .IsInplaceReport = True}
