@@ -421,6 +421,24 @@ Public Class StoredReportTests
     End Sub
 
     <Fact>
+    Public Sub TheTotalSalaryReportPivotsTheMonthsSalaryItemsByEmployee()
+        Dim employee As New HR.HrEmployee(uow) With {.CardNo = "311", .NativeName = "Rami", .JobStatus = HR.HrEmployee.JobStatusList.AtWork, .SalaryType = HR.HrEmployee.SalaryTypeList.FixedSalary, .SalaryAmount = 3100}
+        uow.CommitChanges()
+        Dim header As New HR.EmployeeSalaryH(uow)
+        uow.CommitChanges()
+        Dim space As IObjectSpace = fixture.App.CreateObjectSpace()
+        Dim main As WinWindow = CType(fixture.App.MainWindow, WinWindow)
+        main.ShowView(fixture.App.CreateListView("CalculateSalary_EmployeeSalaryHeader_ListView", fixture.App.CreateCollectionSource(space, GetType(HR.EmployeeSalaryH), "CalculateSalary_EmployeeSalaryHeader_ListView"), True), Nothing)
+        CType(main.View, ListView).SetSelection(New Object() {space.GetObject(header)})
+        Dim action As DevExpress.ExpressApp.Actions.SimpleAction = CType(main.VisibleActions().Single(Function(a) a.Id = "ReportOfTotalSalary"), DevExpress.ExpressApp.Actions.SimpleAction)
+        main.Execute(action, AddressOf action.DoExecute)
+        PreviewWindow.CloseAll()
+        ' the month's salary items (TestSP) pivoted by sub-department and employee: his basic salary
+        Dim lines As IList(Of String) = PreviewWindow.LastLines
+        Assert.Contains(lines, Function(l) l.Trim() = "| Rami | 3100")
+    End Sub
+
+    <Fact>
     Public Sub AnInplaceReportOfTheVouchersClassPrintsTheVoucherOfItsView()
         ' a voucher print the user stored (ReportAll) over the payments, in place, with its layout
         Dim print As New ReportAll(uow) With {.DocReportType = ReportAll.ReportTypes.Payment, .IsDefault = True, .IsInplaceReport = True}
