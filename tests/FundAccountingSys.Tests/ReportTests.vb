@@ -422,6 +422,10 @@ Public Class StoredReportTests
 
     <Fact>
     Public Sub TheTotalSalaryReportPivotsTheMonthsSalaryItemsByEmployee()
+        ' HR's updater runs its scripts once and deletes them (an earlier program start in the tests' folder may have): the salary trigger and the report's procedure from this checkout
+        For Each script In {"CalculateSalary.sql", "testSP.sql"}
+            uow.ExecuteNonQuery(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "008_HR", "src", "scripts", "Schema", script)))
+        Next
         Dim employee As New HR.HrEmployee(uow) With {.CardNo = "311", .NativeName = "Rami", .JobStatus = HR.HrEmployee.JobStatusList.AtWork, .SalaryType = HR.HrEmployee.SalaryTypeList.FixedSalary, .SalaryAmount = 3100}
         uow.CommitChanges()
         Dim header As New HR.EmployeeSalaryH(uow)
