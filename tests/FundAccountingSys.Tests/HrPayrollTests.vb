@@ -4,6 +4,7 @@ Imports DevExpress.ExpressApp.Actions
 Imports DevExpress.ExpressApp.Win
 Imports DevExpress.ExpressApp.Xpo
 Imports DevExpress.Xpo
+Imports DevExpress.XtraPrinting.Native
 Imports HR
 Imports Xunit
 
@@ -84,6 +85,25 @@ Public Class HrSalaryTests
         Assert.True(check.GetObjectByKey(Of EmployeeSalaryH)(run.Oid).AllowCNew)
         Assert.Equal(300.0, check.GetObjectByKey(Of EmployeeLoanH)(loan.Oid).TotalLoansPayments)
         Assert.Equal(run.SalaryMonth, CLng(check.GetObjectByKey(Of EmployeeBonusesAndDeductions)(bonus.Oid).SalaryMonth))
+    End Sub
+
+    <Fact>
+    Public Sub TheTotalSalaryReportListsEachEmployeesItemsUnderTheirNames()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim kind As New BonusesAndDeductionsKind(uow) With {.NativeName = "Bonus", .AllowanceType = BonusesAndDeductionsKind.AllowanceTypeList.TotalPlus}
+        uow.CommitChanges()
+        Dim bonus As New EmployeeBonusesAndDeductions(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .BonusesAndDeductionsKind = kind, .DueDate = Date.Today, .Amount = 250}
+        uow.CommitChanges()
+        Dim run As New EmployeeSalaryH(uow)
+        uow.CommitChanges()
+
+        HrCatalog.Run(hr.Show(New ApprovedCalSalary(), hr.Db.NewObjectSpace(), run), "ReportOfTotalSalary")
+        PreviewWindow.CloseAll()
+        Dim lines As IList(Of String) = PreviewWindow.LastLines
+        Assert.Contains(lines, Function(l) l.Contains("الراتب الأساسي") AndAlso l.Contains("Bonus"))
+        Assert.Contains(lines, Function(l) l.Contains("Ahmad") AndAlso l.Contains("3000") AndAlso l.Contains("| 250 ") AndAlso l.Contains("3250"))
+        Assert.Contains(lines, Function(l) l.Contains("Sara") AndAlso l.Contains("| 2000 |"))
     End Sub
 
     <Fact>

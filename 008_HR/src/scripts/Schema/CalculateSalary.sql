@@ -233,6 +233,9 @@ BEGIN
         WHERE (e.SavingFundsTypes = 1 AND ISNULL(e.SavingEmployeeSharePercent, 0) <> 0)
               OR (ISNULL(e.SavingFundsTypes, 0) = 0 AND ISNULL(e.SavingEmployeeShareValue, 0) <> 0)
 
+    -- Each item is reported under its note (the total salary report's columns): its name where it has none.
+    UPDATE EmployeeSalaryItem SET Note = NativeName WHERE Note IS NULL AND EmployeeSalaryD IN (SELECT D FROM #S)
+
     -- The line's totals from its items.
     UPDATE EmployeeSalaryD SET
         Bonuses = (SELECT ISNULL(SUM(Amount), 0) FROM EmployeeSalaryItem i WHERE i.EmployeeSalaryD = EmployeeSalaryD.Oid AND i.TransType > 0 AND i.ItemType <> 0),
