@@ -1063,6 +1063,14 @@ namespace DevExpress.ExpressApp.Win.Editors
                 var obj = e.RowIndex < 0 ? null : grid.Rows[e.RowIndex].DataBoundItem;
                 if (obj != null && DevExpress.ExpressApp.ConditionalAppearance.AppearanceRules.Enabled(obj, ListView, "ViewItem", grid.Columns[e.ColumnIndex].DataPropertyName) == false) e.Cancel = true;
             };
+            // a reference cell's box opens on the cell's object (Mono's would start at the first one and post it)
+            grid.EditingControlShowing += (s, e) =>
+            {
+                var cb = e.Control as WinForms.ComboBox;
+                if (cb == null || !(grid.CurrentCell is LookupCell)) return;
+                var value = grid.CurrentCell.Value;
+                cb.SelectedIndex = cb.Items.Cast<object>().ToList().FindIndex(i => i is KeyValuePair<object, string> && Equals(((KeyValuePair<object, string>)i).Key, value));
+            };
             grid.CurrentCellDirtyStateChanged += (s, e) => { if (grid.IsCurrentCellDirty && !(grid.CurrentCell is WinForms.DataGridViewTextBoxCell)) grid.CommitEdit(WinForms.DataGridViewDataErrorContexts.Commit); };
             grid.CellValueChanged += (s, e) =>
             {
@@ -1075,7 +1083,7 @@ namespace DevExpress.ExpressApp.Win.Editors
             };
             grid.CellFormatting += (s, e) =>
             {
-                if (e.ColumnIndex >= 0 && grid.Columns[e.ColumnIndex] is WinForms.DataGridViewComboBoxColumn) return;
+                if (e.ColumnIndex >= 0 && grid.Columns[e.ColumnIndex] is WinForms.DataGridViewComboBoxColumn && (e.Value == null || e.Value is string)) return;
                 // an enum value that is not a member is shown as its number
                 if (e.Value is Enum && !Enum.IsDefined(e.Value.GetType(), e.Value)) { e.Value = Convert.ToInt64(e.Value).ToString(CultureInfo.CurrentCulture); e.FormattingApplied = true; return; }
                 if (e.Value == null || e.Value is string || e.Value.GetType().IsValueType) return;
@@ -1094,7 +1102,7 @@ namespace DevExpress.ExpressApp.Win.Editors
         /// <summary>An editable reference column: the objects of the class (and no object) to choose from.</summary>
         WinForms.DataGridViewComboBoxColumn LookupColumn(Type t)
         {
-            var col = new WinForms.DataGridViewComboBoxColumn { ValueMember = "Key", DisplayMember = "Value", DisplayStyle = WinForms.DataGridViewComboBoxDisplayStyle.ComboBox, FlatStyle = WinForms.FlatStyle.Flat };
+            var col = new WinForms.DataGridViewComboBoxColumn { CellTemplate = new LookupCell(), ValueMember = "Key", DisplayMember = "Value", DisplayStyle = WinForms.DataGridViewComboBoxDisplayStyle.ComboBox, FlatStyle = WinForms.FlatStyle.Flat };
             var items = new List<KeyValuePair<object, string>>();
             try
             {
@@ -1104,6 +1112,19 @@ namespace DevExpress.ExpressApp.Win.Editors
             catch { }
             col.DataSource = items;
             return col;
+        }
+
+        /// <summary>A reference cell posts the chosen object (Mono's combo cell would post its text).</summary>
+        class LookupCell : WinForms.DataGridViewComboBoxCell
+        {
+            public override object ParseFormattedValue(object formattedValue, WinForms.DataGridViewCellStyle cellStyle, TypeConverter formattedValueTypeConverter, TypeConverter valueTypeConverter)
+            {
+                var cb = DataGridView == null ? null : DataGridView.EditingControl as WinForms.ComboBox;
+                if (cb != null && cb.SelectedItem is KeyValuePair<object, string>) return ((KeyValuePair<object, string>)cb.SelectedItem).Key;
+                var items = DataSource as IEnumerable<KeyValuePair<object, string>>;
+                if (items != null) foreach (var i in items) if (i.Value == formattedValue as string) return i.Key;
+                return null;
+            }
         }
 
         static readonly System.Runtime.CompilerServices.ConditionalWeakTable<object, object> begun = new System.Runtime.CompilerServices.ConditionalWeakTable<object, object>();
