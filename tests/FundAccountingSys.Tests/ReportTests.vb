@@ -198,6 +198,38 @@ Public Class ReportTests
         Assert.Contains(lines.Skip(at), Function(l) l.Contains("LocalDrTotal: 64.00") OrElse l.Contains("LocalCrTotal: 64.00"))
     End Sub
 
+    <Fact>
+    Public Sub TheSalarySlipListsTheChosenEmployeesSalaryItemsOfTheMonth()
+        ' HR's updater runs its scripts once and deletes them (an earlier program start in the tests' folder may have): the salary trigger and the slip's procedure from this checkout
+        For Each script In {"CalculateSalary.sql", "SalarySlipSP.sql"}
+            uow.ExecuteNonQuery(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "008_HR", "src", "scripts", "Schema", script)))
+        Next
+        Dim employee As New HR.HrEmployee(uow) With {.CardNo = "321", .NativeName = "Nader", .JobStatus = HR.HrEmployee.JobStatusList.AtWork, .SalaryType = HR.HrEmployee.SalaryTypeList.FixedSalary, .SalaryAmount = 2800}
+        uow.CommitChanges()
+        Dim header As New HR.EmployeeSalaryH(uow)
+        uow.CommitChanges()
+        Dim lines = ShowReport("قسيمة الراتب", New Dictionary(Of String, Object) From {{"EmployeeNameParam", "Nader"}, {"SalaryMonthParam", header.SalaryMonth}})
+        ' the employee's slip: his total, and the basic salary item the trigger calculated
+        Assert.Contains(lines, Function(l) l.StartsWith("[GroupHeader1]") AndAlso l.Contains("TotalSalary: 2800") AndAlso l.Contains("EmployeeName: Nader"))
+        Assert.Contains("[detailBand1] TransAmount: 2800 | Amount: 2800 | Note: الراتب الأساسي | tableCell42: 0", lines)
+    End Sub
+
+    <Fact>
+    Public Sub TheSchoolsAttendanceSheetMarksTheChosenEmployeesDaysOfTheMonth()
+        uow.ExecuteNonQuery(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "008_HR", "src", "scripts", "Schema", "SP_SchoolsReport.sql")))
+        Dim employee As New HR.HrEmployee(uow) With {.CardNo = "331", .NativeName = "Huda"}
+        Dim worked As New HR.TimesEmployeeTable(uow) With {.HrEmployee = employee, .DateOfIn = New Date(Date.Today.Year, Date.Today.Month, 2), .DayStatus = HR.TimesEmployeeTable.DayStatusList.WorkingDay, .ActionInText = "07:30", .ActionOutText = "13:30", .TotalWorkingHours = 6}
+        Dim holiday As New HR.TimesEmployeeTable(uow) With {.HrEmployee = employee, .DateOfIn = New Date(Date.Today.Year, Date.Today.Month, 3), .DayStatus = HR.TimesEmployeeTable.DayStatusList.Holiday}
+        uow.CommitChanges()
+        ' the month the report's prompt starts with (this month), the employee chosen by name
+        Dim lines = ShowReport("دوام موظفي المدارس", New Dictionary(Of String, Object) From {{"Employee", "Huda"}})
+        Dim sheet As String = lines.Single(Function(l) l.StartsWith("[Detail]") AndAlso l.Contains("EmployeeName: Huda"))
+        ' a mark for each day (present, holiday) and the counts of each kind
+        Assert.Contains("| 3: ع | 2: ح |", sheet)
+        Assert.Contains("| Holiday: 1 |", sheet)
+        Assert.Contains("| WorkDay: 1 |", sheet)
+    End Sub
+
     ''' <summary>A supplier of its own with a posted payable of this amount.</summary>
     Private Function Supplier(ByVal name As String, ByVal amount As Double) As tblSupplier
         Dim payables As tblAccount = Account(2301)
