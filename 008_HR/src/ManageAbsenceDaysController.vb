@@ -126,6 +126,7 @@ Public Class ManageAbsenceDaysController
         Me.CancelManegedDay.Shortcut = Nothing
         Me.CancelManegedDay.Tag = Nothing
         Me.CancelManegedDay.TargetObjectsCriteria = Nothing
+        Me.CancelManegedDay.TargetObjectType = GetType(TimesEmployeeTable)
         Me.CancelManegedDay.TargetViewId = Nothing
         Me.CancelManegedDay.ToolTip = Nothing
         Me.CancelManegedDay.TypeOfView = Nothing
