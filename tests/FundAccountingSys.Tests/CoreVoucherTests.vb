@@ -116,6 +116,53 @@ Public Class CoreVoucherTests
         Assert.All(rows, Sub(r) Assert.Equal(40.0, r.localAmount))
     End Sub
 
+    <Fact>
+    Public Sub UnlinkTakesAnAppliedLedgerRowOutOfAPaymentAndMarksItNotApplied()
+        Dim currency As tblCurrency = uow.FindObject(Of tblCurrency)(CriteriaOperator.Parse("isDefault = True"))
+        Dim rows As New List(Of tblDataBaseDetail)
+        For Each name In {"Credit", "Receipt"}
+            rows.Add(New tblDataBaseDetail(uow) With {.VoucherName = name, .SerialNo = 7, .TransactionType = "C"c, .SupplierID = supplier, .AccountID = payables, .CurrencyID = currency, .Amount = 10, .localAmount = 10})
+        Next
+        uow.CommitChanges()
+        ' a payment of both rows: its save marks them applied
+        Dim window As WinWindow = fixture.NewFromList(GetType(tblPaymentH))
+        Dim os As IObjectSpace = window.View.ObjectSpace
+        Dim payment As tblPaymentH = CType(window.View.CurrentObject, tblPaymentH)
+        payment.tblSupplier = os.GetObject(supplier)
+        payment.tblAccount = os.GetObject(payables)
+        payment.tblFund = os.GetObject(fund)
+        For Each row In rows
+            payment.tblDataBaseDetails.Add(os.GetObject(row))
+        Next
+        Assert.Equal(2, payment.tblDataBaseDetails.Count)
+        Dim paid As tblPaymentD = os.CreateObject(Of tblPaymentD)()
+        paid.tblPaymentH = payment
+        paid.tblPaymentMethod = os.FindObject(Of tblPaymentMethod)(CriteriaOperator.Parse("SerialNo = 0"))
+        paid.tblAccount = os.GetObject(cash)
+        paid.tblAccountRef = os.GetObject(CType(fund, BasicDefinitionObject))
+        paid.tblFund = os.GetObject(fund)
+        paid.CrAmount = 20
+        Assert.True(window.Save())
+        Dim key As Guid = payment.Oid
+        window.Form.Close()
+
+        ' opened again: Unlink on its list of ledger rows with the credit row selected, the line paid down
+        window = Open(GetType(tblPaymentH), key)
+        os = window.View.ObjectSpace
+        Dim linked = CType(window.View, DetailView).Items.OfType(Of DevExpress.ExpressApp.Editors.ListPropertyEditor)().Single(Function(p) p.PropertyName = "tblDataBaseDetails")
+        linked.ListView.SetSelection(New ArrayList From {os.GetObject(rows(0))})
+        Dim strip = CType(linked.Control, System.Windows.Forms.Control).Controls.OfType(Of System.Windows.Forms.ToolStrip)().Single()
+        strip.Items.Cast(Of System.Windows.Forms.ToolStripItem)().Single(Function(i) i.Text = "Unlink").PerformClick()
+        CType(window.View.CurrentObject, tblPaymentH).tblPaymentDs.Cast(Of tblPaymentD)().Single().CrAmount = 10
+        Assert.True(window.Save())
+        window.Form.Close()
+
+        Dim check As New UnitOfWork(uow.DataLayer)
+        Assert.Equal(rows(1).Oid, check.GetObjectByKey(Of tblPaymentH)(key).tblDataBaseDetails.Cast(Of tblDataBaseDetail)().Single().Oid)
+        Assert.False(check.GetObjectByKey(Of tblDataBaseDetail)(rows(0).Oid).Applied)
+        Assert.True(check.GetObjectByKey(Of tblDataBaseDetail)(rows(1).Oid).Applied)
+    End Sub
+
     ''' <summary>New on a nested list of the window, as its tool bar button does: the new line's window.</summary>
     Private Function NewLine(ByVal window As WinWindow, ByVal member As String) As WinWindow
         Dim lines = CType(window.View, DetailView).Items.OfType(Of DevExpress.ExpressApp.Editors.ListPropertyEditor)().Single(Function(p) p.PropertyName = member)
