@@ -230,6 +230,16 @@ Public Class ReportTests
         Assert.Contains("| WorkDay: 1 |", sheet)
     End Sub
 
+    <Fact>
+    Public Sub TheStoppedPromotionsReportListsTheEmployeesWhosePromotionIsStopped()
+        Dim stopped As New HR.HrEmployee(uow) With {.CardNo = "341", .NativeName = "Walid", .StopPromotion = HR.HrEmployee.StopPromotionList.StopPromoteYears}
+        Dim promoted As New HR.HrEmployee(uow) With {.CardNo = "342", .NativeName = "Yasser", .StopPromotion = HR.HrEmployee.StopPromotionList.NotStopped}
+        uow.CommitChanges()
+        Dim lines = ShowReport("الموظفون الموقوفة ترقيتهم", Nothing)
+        Assert.Contains(lines, Function(l) l.StartsWith("[Detail]") AndAlso l.Contains("NativeName: Walid | StopPromotion: StopPromoteYears"))
+        Assert.DoesNotContain(lines, Function(l) l.Contains("NativeName: Yasser"))
+    End Sub
+
     ''' <summary>A supplier of its own with a posted payable of this amount.</summary>
     Private Function Supplier(ByVal name As String, ByVal amount As Double) As tblSupplier
         Dim payables As tblAccount = Account(2301)
