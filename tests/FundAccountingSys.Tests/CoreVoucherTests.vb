@@ -219,6 +219,31 @@ Public Class CoreVoucherTests
         Assert.All(rows, Sub(r) Assert.Equal(70.0, r.localAmount))
     End Sub
 
+    ''' <summary>Audit has no complex voucher branch: the director's Update Status moves a complex receipt from its first status, the Transmit stage posts it.</summary>
+    <Fact>
+    Public Sub AComplexReceiptIsMovedOnByTheDirectorAndPostedByItsTransmitStage()
+        Dim currency As tblCurrency = uow.FindObject(Of tblCurrency)(CriteriaOperator.Parse("isDefault = True"))
+        Dim receipt As New tblComplexReceiptH(uow) With {.Description = "Fees"}
+        Dim paidIn As New tblComplexReceiptD(uow) With {.Debit_tblComplexReceiptH = receipt, .tblAccount = cash, .tblFund = fund, .tblCurrency = currency, .CurrencyRate = 1, .Amount = 13, .LocalAmount = 13}
+        Dim earned As New tblComplexReceiptD(uow) With {.Credit_tblComplexReceiptH = receipt, .tblAccount = revenue, .tblFund = fund, .tblCurrency = currency, .CurrencyRate = 1, .Amount = 13, .LocalAmount = 13}
+        uow.CommitChanges()
+
+        For Each stage As String In {"saUpdateStatus", "saUpdateStatusTransmit"}
+            For Each role As ExtendedSecurityRole In CType(SecuritySystem.CurrentUser, DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser).Roles
+                If stage = "saUpdateStatus" Then role.IsDirector = True Else role.IsTransmitter = True
+            Next
+            Dim window As WinWindow = Open(GetType(tblComplexReceiptH), receipt.Oid)
+            Run(window, stage)
+            window.Form.Close()
+        Next
+        Dim posted As tblComplexReceiptH = New UnitOfWork(uow.DataLayer).GetObjectByKey(Of tblComplexReceiptH)(receipt.Oid)
+        Assert.Equal(2L, posted.tblConfComplexReceiptStatus.SerialNo)
+        Assert.Equal(2, posted.tblComplexReceiptDocStatuses.Count)
+        Dim rows As List(Of tblDataBaseDetail) = Ledger("ComplexReceipt", posted.SerialNo)
+        Assert.Equal({revenue.Oid, cash.Oid}, rows.Select(Function(r) r.AccountID.Oid).ToArray())
+        Assert.All(rows, Sub(r) Assert.Equal(13.0, r.localAmount))
+    End Sub
+
     <Fact>
     Public Sub SelectChequesAddsTheChequesChosenInItsListAsTheBankVouchersLines()
         ' cheques kept on an account whose group serves the voucher's transaction type
