@@ -77,7 +77,7 @@ Public Class AssetBooks
 
     ''' <summary>A detail view of the voucher in a frame with the workflow controller, as the program shows it.</summary>
     Public Function Open(ByVal controller As ViewController, ByVal voucher As Object) As DetailView
-        Dim app As New WinApplication() With {.Security = Db.Security}
+        Dim app As New WinApplication() With {.Security = Db.Security, .ObjectSpaceProvider = New XPObjectSpaceProvider(Db.ConnectionString)}
         Dim frame As New Frame(app, TemplateContext.View, controller)
         Dim view As DetailView = app.CreateDetailView(Os, voucher)
         frame.SetView(view)
@@ -161,6 +161,12 @@ Public Class AssetPostingTests
         Assert.Equal({2.0, 600.0, 1200.0}, {movement.Quantity, movement.ExpectedCost, movement.BalanceOfBookValue})
         Assert.Equal({"مدخل", "مرحل"}, posted.assetsCapitalizationVoucherDocStatuses.OrderBy(Function(s) s.NewStatus.SerialNo).Select(Function(s) s.NewStatus.StatusNativeName).ToArray())
         Assert.Equal(2, books.Reloaded(voucher).assetsCapitalizationVoucherDocStatuses.Count)
+        ' the new voucher marked its source line, and its approval history lists its statuses
+        Assert.True(New XPCollection(Of tblJournalVoucherD)(books.Db.NewSession(), CriteriaOperator.Parse("tblJournalVoucherH.SerialNo = 1001")).Single().SelectedAssets)
+        Dim history As New ApprovedHistory()
+        books.Open(history, posted)
+        Dim popup As ListView = CType(history.Actions("ApprovedCapHistory"), PopupWindowShowAction).ShowPopup().View
+        Assert.Equal(2, popup.CollectionSource.List.Count)
     End Sub
 
     <Fact>

@@ -53,7 +53,7 @@ Public Class BudgetWorkflowTests
         Dim posted As New BSConfExpensesVocuher(uow) With {.SerialNo = 2, .StatusNativeName = "مرحل", .MakePositive = True}
         uow.CommitChanges()
 
-        Dim app As New WinApplication() With {.Security = db.Security}
+        Dim app As New WinApplication() With {.Security = db.Security, .ObjectSpaceProvider = New DevExpress.ExpressApp.Xpo.XPObjectSpaceProvider(db.ConnectionString)}
         Dim os As IObjectSpace = db.NewObjectSpace()
         Dim voucher As BSExpensesVocuherH = os.CreateObject(Of BSExpensesVocuherH)()
         os.CommitChanges()
@@ -78,5 +78,10 @@ Public Class BudgetWorkflowTests
         Assert.Equal({"مدخل", "مدقق", "مرحل"}, history.ToArray())
         Assert.Equal(Today, saved.PostingDate.Date)
         Assert.Equal(db.User.UserName, saved.PosterName)
+        Dim approvals As New BSApprovalHistory()
+        Dim historyFrame As New Frame(app, TemplateContext.View, approvals)
+        historyFrame.SetView(app.CreateDetailView(os, "BudgetingSystem.BSExpensesVocuherH_DetailView", True, voucher))
+        Dim popup As ListView = CType(approvals.Actions("ExpensesApprovalHistory"), PopupWindowShowAction).ShowPopup().View
+        Assert.Equal(3, popup.CollectionSource.List.Count)
     End Sub
 End Class
