@@ -40,9 +40,12 @@ Public Class AssetBooks
             Environment.CurrentDirectory = current
             IO.Directory.Delete(folder, True)
         End Try
+        ' the core's posting of journal vouchers, which its module's updater installs
+        Db.NewSession().ExecuteNonQuery(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "scripts", "FundAccountingSys", "PostGLDocs.sql")))
 
         Os = Db.NewObjectSpace()
         Os.CreateObject(Of tblCurrency)().isDefault = True
+        Os.CreateObject(Of tblConfJournalVoucherStatus)().SerialNo = 1
         Dim posted As tblConfJournalVoucherStatus = Os.CreateObject(Of tblConfJournalVoucherStatus)()
         posted.SerialNo = 2
         posted.MakePositive = True
@@ -157,6 +160,7 @@ Public Class AssetPostingTests
         Assert.Equal({"Fixed assets 1200 0", "Assets clearing 0 1200"}, books.JournalLines(posted.JournalNo))
         Assert.True(posted.JournalNo.Automatic)
         Assert.True(posted.JournalNo.SerialNo > 0)
+        Assert.Equal(2, New XPCollection(Of tblDataBaseDetail)(books.Db.NewSession(), CriteriaOperator.Parse("SerialNo = ?", posted.JournalNo.SerialNo)).Count)
         Dim movement As assetsAssetsTransaction = books.LastMovement()
         Assert.Equal({2.0, 600.0, 1200.0}, {movement.Quantity, movement.ExpectedCost, movement.BalanceOfBookValue})
         Assert.Equal({"مدخل", "مرحل"}, posted.assetsCapitalizationVoucherDocStatuses.OrderBy(Function(s) s.NewStatus.SerialNo).Select(Function(s) s.NewStatus.StatusNativeName).ToArray())

@@ -19,14 +19,15 @@ BEGIN
             INSERT INTO XPObjectType (TypeName, AssemblyName) VALUES ('FundAccountingSys.Module.tblJournalVoucherH', 'FundAccountingSys.Module')
         INSERT INTO tblNoteHeader (Oid, OptimisticLockField, ObjectType)
         SELECT @jv, 0, OID FROM XPObjectType WHERE TypeName = 'FundAccountingSys.Module.tblJournalVoucherH'
-        -- the journal voucher is made posted (the next journal serial, the status that makes it
-        -- positive) and automatic, so it cannot be edited in the journal vouchers
+        -- the journal voucher is automatic, so it cannot be edited in the journal vouchers; it is
+        -- entered audited with a draft number and PostGLDocs posts it (its number, its posted status
+        -- and history, its lines in the ledger)
         INSERT INTO tblJournalVoucherH (Oid, SerialNo, PreviousSerialNo, Description, FinancialOperationDate, JournalVoucheDate, LocalDrTotal, LocalCrTotal, CRDate, CRUser, LUDate, LUUser, tblJVoucherType, tblConfJournalVoucherStatus, Automatic, FirstSaveFlag, IsPrinted, UnderInvert, WaitingInvert)
-        SELECT @jv, (SELECT ISNULL(MAX(SerialNo), 0) + 1 FROM tblJournalVoucherH),
+        SELECT @jv, (SELECT ISNULL(MIN(PreviousSerialNo), 0) - 1 FROM tblJournalVoucherH WHERE PreviousSerialNo < 0),
             (SELECT ISNULL(MIN(PreviousSerialNo), 0) - 1 FROM tblJournalVoucherH WHERE PreviousSerialNo < 0),
             N'سند رسملة رقم ' + CAST(@no AS nvarchar(20)), @date, @date, 0, 0, GETDATE(), @user, GETDATE(), @user,
             (SELECT TOP 1 t.Oid FROM tblJVoucherType t JOIN BasicDefinitionObject b ON b.Oid = t.Oid WHERE b.SerialNo = 1),
-            (SELECT TOP 1 Oid FROM tblConfJournalVoucherStatus WHERE MakePositive = 1 ORDER BY SerialNo DESC), 1, 1, 0, 0, 0
+            (SELECT TOP 1 Oid FROM tblConfJournalVoucherStatus WHERE SerialNo = 1 AND GCRecord IS NULL), 1, 1, 0, 0, 0
         INSERT INTO tblJournalVoucherD (Oid, tblJournalVoucherH, SerialNo, tblAccount, transactionType, Amount, CurrencyRate, LocalDrAmount, LocalCrAmount, tblCurrency, tblFund, tblCostCenter, tblActivity, tblProject, tblFundSource, tblSector, LineDescription, CRDate, CRUser, LUDate, LUUser, SelectedAssets, OptimisticLockField)
         SELECT NEWID(), @jv, ROW_NUMBER() OVER (ORDER BY x.n, x.Line), x.Account, CASE WHEN x.Dr > 0 THEN 0 ELSE 1 END, ROUND(x.Dr + x.Cr, 3), 1, ROUND(x.Dr, 3), ROUND(x.Cr, 3),
             (SELECT TOP 1 Oid FROM tblCurrency WHERE isDefault = 1), x.Fund, x.CostCenter, x.Activity, x.Project, x.FundSource, x.Sector, x.Line, GETDATE(), @user, GETDATE(), @user, 0, 0
@@ -43,6 +44,7 @@ BEGIN
         UPDATE tblJournalVoucherH SET LocalDrTotal = (SELECT ROUND(SUM(LocalDrAmount), 3) FROM tblJournalVoucherD WHERE tblJournalVoucherH = @jv),
             LocalCrTotal = (SELECT ROUND(SUM(LocalCrAmount), 3) FROM tblJournalVoucherD WHERE tblJournalVoucherH = @jv)
         WHERE Oid = @jv
+        EXEC PostGLDocs @jv, N'Journal'
         UPDATE assetsCapitalizationVoucherH SET JournalNo = @jv WHERE Oid = @h
     END
 END
