@@ -306,7 +306,7 @@ Public Class CoreVoucherTests
         ' its header's rate (the line computes its local amounts with it and keeps no rate of its own)
         Dim bank As New tblBankVoucherH(uow) With {.tblAccount = cash, .tblFund = fund, .tblCurrency = currency, .CurrencyRate = 1,
             .TransactionType = New TransactionType(uow) With {.NativeName = "Bank payment", .transactionType = TransactionType.TransType.Credit}}
-        Dim b As New tblBankVoucherD(uow) With {.tblBankVoucherH = bank, .tblAccount = expenses, .tblFund = fund, .tblCurrency = currency, .Amount = 9}
+        Dim b As New tblBankVoucherD(uow) With {.tblBankVoucherH = bank, .tblAccount = expenses, .tblFund = fund, .tblCurrency = currency, .Amount = 9, .tblCheques = New tblCheques(uow) With {.ChequeAmount = 9}}
         vouchers.Add(Tuple.Create(Of DevExpress.Persistent.BaseImpl.BaseObject, String, String, Double)(bank, "BankVoucher", "Bank Voucher", 9))
         Dim complexReceipt As New tblComplexReceiptH(uow)
         Dim cr1 As New tblComplexReceiptD(uow) With {.Debit_tblComplexReceiptH = complexReceipt, .tblAccount = cash, .tblFund = fund, .tblCurrency = currency, .CurrencyRate = 1, .Amount = 11, .LocalAmount = 11}
@@ -333,6 +333,9 @@ Public Class CoreVoucherTests
             Assert.All(rows, Sub(x) Assert.Equal(v.Item4, x.localAmount))
             Assert.All(rows, Sub(x) Assert.Equal(1.0, x.CurrencyRate))
         Next
+        ' the cheque the bank voucher deposits is no longer offered for selection
+        uow.Reload(b.tblCheques)
+        Assert.True(b.tblCheques.IsSelected)
         ' numbers follow on within a kind: the payment test's obligation or this journal voucher came first
         Dim second As New tblJournalVoucherH(uow) With {.Description = "Second"}
         Post(second, "Journal") : Post(second, "Journal")

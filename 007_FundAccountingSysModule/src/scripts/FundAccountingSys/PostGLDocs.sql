@@ -225,6 +225,8 @@ BEGIN
             SELECT NEWID(), @NewSerial, @Voucher, CASE WHEN ISNULL(d.LocalDrAmount, 0) <> 0 THEN 'C' ELSE 'D' END, h.tblAccount, h.tblBankSubAccount, ISNULL(h.tblFund, d.tblFund), ISNULL(d.tblCurrency, h.tblCurrency), ISNULL(NULLIF(d.CurrencyRate, 0), h.CurrencyRate), d.Amount, ISNULL(d.LocalDrAmount, 0) + ISNULL(d.LocalCrAmount, 0), h.FinancialOperationDate, h.BankVoucherDate, h.Description, h.ShortDescription, h.ManualRef, d.LineDescription, h.tblBVoucherType, h.tblBank, 1, 0
             FROM tblBankVoucherD d JOIN tblBankVoucherH h ON h.Oid = d.tblBankVoucherH
             WHERE d.tblBankVoucherH = @DocOid AND d.GCRecord IS NULL
+            -- the cheques the voucher deposits are no longer offered by Select Cheques (ChequesList: IsSelected = False)
+            UPDATE tblCheques SET IsSelected = 1 WHERE Oid IN (SELECT tblCheques FROM tblBankVoucherD WHERE tblBankVoucherH = @DocOid AND GCRecord IS NULL)
         END
     END
 
