@@ -337,7 +337,7 @@ Partial Public Class Updater
 
         End Try
         ' The objects the jobs call that no block above installs, the same way.
-        For Each name As String In New String() {"ApprovedBankVoucher", "CancelBankVoucherSP", "CreateAutoSalaryObligation", "SalarySlipSP", "SP_SchoolsReport"}
+        For Each name As String In New String() {"ApprovedBankVoucher", "CancelBankVoucherSP", "CreateAutoSalaryObligation", "SalarySlipSP", "SP_SchoolsReport", "SalaryItemsView"}
             Try
                 sql = My.Computer.FileSystem.ReadAllText("scripts\Schema\" & name & ".sql")
                 ExecuteNonQueryCommand(sql, True)
