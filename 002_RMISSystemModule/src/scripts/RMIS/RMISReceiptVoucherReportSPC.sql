@@ -18,12 +18,13 @@ BEGIN
         (SELECT TOP 1 p.CheckDate FROM RMISReceipVoucherD p
             WHERE p.RMISReceiptVoucherH = h.Oid AND p.GCRecord IS NULL ORDER BY p.SerialNo) AS chequeDate,
         d.AmountToPaid * d.CurrencyRate AS localTotalAmount, d.TransactionType,
-        d.CAREBILLNO AS CareBillNo, d.PATIENT_NAME AS PatientName
+        d.CAREBILLNO AS CareBillNo, pt.NativeName AS PatientName
     FROM RMISReceiptVoucherH h
     INNER JOIN RMISReceiptVoucherHRMISReceiptVoucherHs_RMISDBDetailRMISDBDetails l ON l.RMISReceiptVoucherHs = h.Oid AND l.GCRecord IS NULL
     INNER JOIN RMISDBDetail d ON d.Oid = l.RMISDBDetails AND d.GCRecord IS NULL
     LEFT JOIN tblRMISRevenue r ON r.Oid = d.RevenueName
     LEFT JOIN tblRMISCustomer c ON c.Oid = d.CustomerName
+    LEFT JOIN tblRMISCustomer pt ON pt.Oid = d.PATIENT_NAME
     LEFT JOIN RMIS_AGREEMENTS a ON a.Oid = d.AgreementNo
     LEFT JOIN SecuritySystemUser u ON u.Oid = h.CRUser
     LEFT JOIN BasicDefinitionObject cn ON cn.Oid = d.tblCurrency
