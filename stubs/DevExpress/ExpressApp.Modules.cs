@@ -629,6 +629,8 @@ namespace DevExpress.ExpressApp.Editors
         {
             if (Frame != null && Frame.View != null)
             {
+                var shown = Frame as DevExpress.ExpressApp.Win.DashboardItemFrame;
+                if (!Frame.View.IsControlCreated && shown != null && shown.Host != null) shown.ShowControls();
                 if (!Frame.View.IsControlCreated) Frame.View.CreateControls();
                 Control = Frame.View.Control;
             }

@@ -325,6 +325,9 @@ namespace DevExpress.ExpressApp.Win
             else if (view is DashboardView && ((DashboardView)view).Items.Count > 0) view.Control = DashboardControls(app, frame, (DashboardView)view);
             else view.Control = new WinForms.Label { Text = view.Caption ?? view.Id, Dock = WinForms.DockStyle.Fill };
             view.CreateControls();
+            // a dashboard's item views make their controls after the dashboard's (handlers hung on them in its ControlsCreated run)
+            var dash = view as DashboardView;
+            if (dash != null) foreach (var di in dash.Items.OfType<DashboardViewItem>().Where(i => i.Frame != null && i.Frame.View != null && !i.Frame.View.IsControlCreated).ToList()) Guard(app, di.CreateControl);
         }
 
         /// <summary>A dashboard's items one under the other: each view item's view in a frame of its own (with the controllers), each static text a label.</summary>
@@ -346,7 +349,7 @@ namespace DevExpress.ExpressApp.Win
                     var f = new DashboardItemFrame { Application = app, Context = TemplateContext.NestedFrame, ViewItemParentFrame = frame, Host = host };
                     f.RegisterControllers(app.CreateControllers(false).Where(c => !(c is ShowNavigationItemController)));
                     di.Frame = f;
-                    f.Show(v);
+                    f.Attach(v);
                     host.Height = v is ListView ? 260 : 160;
                 }
                 var st = item as StaticText;
@@ -358,7 +361,7 @@ namespace DevExpress.ExpressApp.Win
                 bool list = di != null && di.Frame != null && di.Frame.View is ListView;
                 table.RowStyles.Add(list ? new WinForms.RowStyle(WinForms.SizeType.Percent, 100) : new WinForms.RowStyle(WinForms.SizeType.AutoSize));
                 table.Controls.Add(host, 0, row);
-                if (st != null) st.RaiseControlCreatedInternal(); else if (di != null) di.RaiseControlCreatedInternal();
+                if (st != null) st.RaiseControlCreatedInternal();
                 // the text the program gives the item (its markup is not shown)
                 if (st != null) label.Text = System.Text.RegularExpressions.Regex.Replace(st.Text ?? "", "<[^>]*>", "").Trim();
             }
@@ -502,12 +505,19 @@ namespace DevExpress.ExpressApp.Win
     public partial class DashboardItemFrame : NestedFrame
     {
         internal WinForms.Panel Host { get; set; }
-        internal void Show(View view)
+        internal void Show(View view) { Attach(view); ShowControls(); }
+        /// <summary>The view in the item's frame, its controllers active (its controls are made later, when the item's are).</summary>
+        internal void Attach(View view)
         {
             var app = (WinApplication)Application;
             if (view.Application == null) view.Application = app;
             WinWindow.SafeSetView(app, this, view, ViewItemParentFrame);
             WinWindow.ActivateWindowControllers(this, false);
+        }
+        internal void ShowControls()
+        {
+            var app = (WinApplication)Application;
+            var view = View;
             WinWindow.Guard(app, () => WinWindow.CreateViewControls(app, this, view));
             Host.Controls.Clear();
             var c = view.Control as WinForms.Control;
