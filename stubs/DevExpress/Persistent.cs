@@ -82,6 +82,15 @@ namespace DevExpress.Persistent.BaseImpl
         [Persistent("Oid"), Key(true), Browsable(false)]
         public Guid Oid { get { return oid; } set { oid = value; } }
         public override void AfterConstruction() { base.AfterConstruction(); if (oid == Guid.Empty) oid = Guid.NewGuid(); }
+        /// <summary>The value of the class's default property (DefaultProperty / XafDefaultProperty), else the class and key.</summary>
+        public override string ToString()
+        {
+            var dp = (DefaultPropertyAttribute)Attribute.GetCustomAttribute(GetType(), typeof(DefaultPropertyAttribute), true);
+            var xdp = (DevExpress.ExpressApp.DC.XafDefaultPropertyAttribute)Attribute.GetCustomAttribute(GetType(), typeof(DevExpress.ExpressApp.DC.XafDefaultPropertyAttribute), true);
+            var member = ClassInfo.FindMember(xdp != null ? xdp.Name : dp != null ? dp.Name : "");
+            var value = member == null ? null : member.GetValue(this);
+            return value != null ? value.ToString() : base.ToString();
+        }
     }
 
     public partial class FileData : BaseObject, IFileData
