@@ -512,4 +512,17 @@ Public Class RmisHospitalTests
         Assert.Equal({40.0, 40.0}, entries.Select(Function(r) CDbl(r.Values(2))).ToArray())
         Assert.Equal({5, 5}, entries.Select(Function(r) CInt(r.Values(3))).ToArray())
     End Sub
+
+    <Fact>
+    Public Sub AReceiptVoucherFromTheHospitalScreenOpensInTheHospitalFormForThePatientsTickedDebt()
+        Dim books As New RmisBooks()
+        books.AcceptedInvoice(90)
+        Dim screen As Frame = books.FilterScreen(books.Db.NewObjectSpace(), "RMISHospitalFilterObject_DetailView", New CreateReceiptVoucherController())
+        Dim shown As DetailView = CType(RmisBooks.ShownBy(screen, "CReceiptVoucher"), DetailView)
+        Assert.Equal("HospitalReceiptVoucherDetail_DetialView", shown.Id)
+        Dim voucher As RMISReceiptVoucherH = CType(shown.CurrentObject, RMISReceiptVoucherH)
+        Assert.Equal(voucher.Customer.SerialNo, voucher.PatientNo)
+        Assert.Equal(90.0, voucher.RMISDBSuammation)
+        Assert.Equal(90.0, voucher.RMISDBDetails.Single().AmountToPaid)
+    End Sub
 End Class
