@@ -52,11 +52,22 @@ Public Class CoreVoucherTests
         Return fixture.App.Windows.Last()
     End Function
 
-    ''' <summary>Runs a tool bar action of the window as its button does, once the action is offered there.</summary>
+    ''' <summary>
+    ''' Runs a tool bar action of the window as its button does, once the action is offered there; a
+    ''' message box it shows (the print prompt after posting) is closed unanswered, as the user's Esc.
+    ''' </summary>
     Private Shared Sub Run(ByVal window As WinWindow, ByVal id As String)
         Dim action As SimpleAction = CType(window.VisibleActions().Single(Function(a) a.Id = id), SimpleAction)
         Assert.True(action.Available, id & " is not offered")
-        window.Execute(action, AddressOf action.DoExecute)
+        Using close As New System.Windows.Forms.Timer() With {.Interval = 100}
+            AddHandler close.Tick, Sub()
+                                       For Each box As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Visible AndAlso f.GetType().DeclaringType Is GetType(System.Windows.Forms.MessageBox)).ToArray()
+                                           box.Close()
+                                       Next
+                                   End Sub
+            close.Start()
+            window.Execute(action, AddressOf action.DoExecute)
+        End Using
     End Sub
 
     <Fact>
