@@ -1909,7 +1909,7 @@ namespace DevExpress.Xpo
                                 break;
                             case ColumnKind.StructField:
                                 if (!structs.TryGetValue(c.Member, out var sv)) structs[c.Member] = sv = Activator.CreateInstance(c.Member.MemberType);
-                                c.Field.SetValue(sv, XPMemberInfo.ConvertTo(raw, c.Field.FieldType));
+                                c.Field.SetValue(sv, typeof(PersistentBase).IsAssignableFrom(c.Field.FieldType) ? (raw == null ? null : GetObjectByKeyCore(GetClassInfo(c.Field.FieldType), raw, true)) : XPMemberInfo.ConvertTo(raw, c.Field.FieldType));
                                 break;
                         }
                     }

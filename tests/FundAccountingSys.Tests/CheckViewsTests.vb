@@ -20,10 +20,11 @@ Public Class CheckViewsTests
         Dim salaries As New tblAccount(uow) With {.NativeName = "Salaries", .tblAccountType = needsActivity}
         Dim cash As New tblAccount(uow) With {.NativeName = "Cash"}
         Dim activity As New tblActivity(uow)
+        Dim kind As New tblJVoucherType(uow) With {.NativeName = "Accrual"}
         ' voucher 1 balanced, with its activity; voucher 2 debits 100 without one and credits 60
         For Each line In {(1L, "D"c, 100.0, activity), (1L, "C"c, 100.0, Nothing), (2L, "D"c, 100.0, Nothing), (2L, "C"c, 60.0, Nothing)}
             Dim posted As New tblDataBaseDetail(uow) With {.SerialNo = line.Item1, .VoucherName = "Journal Voucher", .TransactionType = line.Item2,
-                .Amount = line.Item3, .localAmount = line.Item3, .AccountID = If(line.Item2 = "D"c, salaries, cash), .ActivityID = line.Item4}
+                .Amount = line.Item3, .localAmount = line.Item3, .AccountID = If(line.Item2 = "D"c, salaries, cash), .ActivityID = line.Item4, .JVoucherType = kind}
         Next
         Dim truck As New tblAsset(uow) With {.SerialNo = 501, .AssetNativeName = "Truck"}
         Dim fuel As New FuelConsumption(uow) With {.Car = truck}
@@ -32,11 +33,11 @@ Public Class CheckViewsTests
         Next
         uow.CommitChanges()
 
-        Dim unbalanced = uow.ExecuteQuery("SELECT SerialNo, LocalAmount FROM UnBalanceTest").ResultSet(0).Rows
-        Assert.Equal(2L, Convert.ToInt64(Assert.Single(unbalanced).Values(0)))
-        Assert.Equal(40.0, Convert.ToDouble(unbalanced(0).Values(1)))
-        Dim noActivity = uow.ExecuteQuery("SELECT SerialNo FROM ActivityIsRequieredTest").ResultSet(0).Rows
-        Assert.Equal(2L, Convert.ToInt64(Assert.Single(noActivity).Values(0)))
+        Dim unbalanced As UnBalanceTest = Assert.Single(New XPCollection(Of UnBalanceTest)(db.NewSession()).Cast(Of UnBalanceTest)())
+        Assert.Equal(2L, unbalanced.Key.SerialNo)
+        Assert.Equal(40.0, unbalanced.Key.LocalAmount)
+        Assert.Equal("Accrual", unbalanced.Key.JVoucherType.NativeName)
+        Assert.Equal(2L, Assert.Single(New XPCollection(Of ActivityIsRequieredTest)(db.NewSession()).Cast(Of ActivityIsRequieredTest)()).Key.SerialNo)
         ' the second fill ran 400 km on 40 litres
         Dim rates = New XPCollection(Of FuelConsumptioRate)(db.NewSession()).Cast(Of FuelConsumptioRate)().OrderBy(Function(r) r.Key.endKm).ToList()
         Assert.Equal(2, rates.Count)
