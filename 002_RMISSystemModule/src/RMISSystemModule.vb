@@ -43,10 +43,15 @@ Public NotInheritable Class RMISSystemModule
     ''' </summary>
     Public Overrides Function GetModuleUpdaters(ByVal objectSpace As IObjectSpace, ByVal versionFromDB As Version) As IEnumerable(Of ModuleUpdater)
         Dim updater As ModuleUpdater = New Updater(objectSpace, versionFromDB)
-        ' The hospital receipt voucher print, the stored report the receipt voucher's print and save
-        ' actions open by the name HospitalRVoucher (CreateReceiptVoucherController.9.vb:312).
+        ' The stored reports the receipt voucher's print and save actions open by name: the hospital
+        ' receipt voucher print HospitalRVoucher (CreateReceiptVoucherController.9.vb:312) and the
+        ' receipt voucher print RVReport; the customer's account statements HospitalCustomer and
+        ' WebCustomerData (CreateReceiptVoucherController.10.vb).
         Dim reports As New DevExpress.ExpressApp.ReportsV2.PredefinedReportsUpdater(Application, objectSpace, versionFromDB)
         reports.AddPredefinedReport(Of HospitalRVCredit)("HospitalRVoucher")
+        reports.AddPredefinedReport(Of RVReport)("RVReport")
+        reports.AddPredefinedReport(Of HospitalCustomerReport)("HospitalCustomer")
+        reports.AddPredefinedReport(Of WebCustomerReport)("WebCustomerData")
         Return New ModuleUpdater() {updater, reports}
     End Function
 End Class

@@ -1,5 +1,7 @@
 Imports DevExpress.ExpressApp
 Imports DevExpress.ExpressApp.Updating
+Imports DevExpress.ExpressApp.Reports
+Imports DevExpress.Data.Filtering
 
 ''' <summary>
 ''' Module updater for the revenue module: each time the database is updated it runs the
@@ -20,5 +22,20 @@ Public Class Updater
         For Each script As String In System.IO.Directory.GetFiles(System.IO.Path.Combine("scripts", "RMIS"), "*.sql")
             ExecuteNonQueryCommand(My.Computer.FileSystem.ReadAllText(script), True)
         Next
+        CreateReport("RV238")
+    End Sub
+    ''' <summary>
+    ''' Stores the layout of the embedded resource "RMISSystem.Module.&lt;reportName&gt;.repx" under that
+    ''' name, when no report of that name is stored yet (RV238: the receipt voucher print after an
+    ''' out-patient invoice is saved, ObjectSaved_ViewController.5.vb).
+    ''' </summary>
+    Private Sub CreateReport(ByVal reportName As String)
+        If ObjectSpace.FindObject(Of RMISReports)(New BinaryOperator("Name", reportName)) IsNot Nothing Then Return
+        Dim report As RMISReports = ObjectSpace.CreateObject(Of RMISReports)()
+        Dim xafReport As New XafReport With {.ObjectSpace = ObjectSpace}
+        xafReport.LoadLayout(Me.GetType().Assembly.GetManifestResourceStream("RMISSystem.Module." & reportName & ".repx"))
+        xafReport.ReportName = reportName
+        report.SaveReport(xafReport)
+        report.Save()
     End Sub
 End Class

@@ -526,3 +526,104 @@ Public Class RmisHospitalTests
         Assert.Equal(90.0, voucher.RMISDBDetails.Single().AmountToPaid)
     End Sub
 End Class
+
+''' <summary>The revenue part's stored reports, opened by its actions and previewed.</summary>
+Public Class RmisReportTests
+    ''' <summary>Runs the action in the frame and returns what the report's preview listed.</summary>
+    Private Shared Function Previewed(ByVal frame As Frame, ByVal actionId As String) As IList(Of String)
+        ' the stored reports are read through the application's object spaces, as the reports module sets up
+        DevExpress.ExpressApp.ReportsV2.ReportDataProvider.ReportObjectSpaceProvider = New DevExpress.ExpressApp.ReportsV2.ApplicationReportObjectSpaceProvider(frame.Application)
+        RmisBooks.Execute(frame, actionId)
+        DevExpress.XtraPrinting.Native.PreviewWindow.CloseAll()
+        Return DevExpress.XtraPrinting.Native.PreviewWindow.LastLines
+    End Function
+
+    <Fact>
+    Public Sub TheVoucherPrintListsTheNotesTheVoucherPaysAndTheirTotal()
+        Dim books As New RmisBooks()
+        Dim uow As UnitOfWork = books.Db.NewSession()
+        Dim voucher As New RMISReceiptVoucherH(uow) With {.Customer = uow.GetObjectByKey(Of tblRMISCustomer)(books.Customer)}
+        Dim dollar As New tblCurrency(uow) With {.NativeName = "USD", .RMISCurrencyRate = 2}
+        For Each amount In {30.0, 45.5}
+            voucher.RMISDBDetails.Add(New RMISDBDetail(uow) With {.CustomerName = voucher.Customer, .RevenueName = uow.GetObjectByKey(Of tblRMISRevenue)(books.Revenue),
+                .tblCurrency = dollar, .CurrencyRate = 2, .TotalAmount = 100, .AmountToPaid = amount, .TransactionType = "D"c, .NoteNo = 7, .DocumentName = "Revenue Invoice"})
+        Next
+        uow.CommitChanges()
+
+        Dim os As XPObjectSpace = books.Db.NewObjectSpace()
+        Dim lines As IList(Of String) = Previewed(books.Show(os, "RMISReceiptVoucherH_DetailView", os.GetObjectByKey(Of RMISReceiptVoucherH)(voucher.Oid),
+            New CreateReceiptVoucherController(), New DevExpress.ExpressApp.ReportsV2.ReportServiceController()), "ReceiptVoucherReport")
+        Assert.Contains(lines, Function(l) l.StartsWith("[ReportHeader]") AndAlso l.Contains("ReceiptNo: " & voucher.SerialNo) AndAlso l.Contains("Customer One"))
+        Assert.Equal(2, lines.Where(Function(l) l.StartsWith("[Detail]") AndAlso l.Contains("Revenue Invoice 7") AndAlso l.Contains("Water")).Count())
+        Assert.Contains(lines, Function(l) l.StartsWith("[ReportFooter]") AndAlso l.Contains((151.0).ToString("n2")))
+    End Sub
+
+    <Fact>
+    Public Sub TheOutPatientInvoicesPreviewedReceiptListsItsCashPaymentOfTheTotal()
+        Dim books As New RmisBooks()
+        Dim os As XPObjectSpace = books.Db.NewObjectSpace()
+        Dim invoice As tblRMISRevenueInvoiceH = os.CreateObject(Of tblRMISRevenueInvoiceH)()
+        invoice.tblRMISCustomer = os.GetObjectByKey(Of tblRMISCustomer)(books.Customer)
+        Dim line As tblRMISRevenueInvoiceD = os.CreateObject(Of tblRMISRevenueInvoiceD)()
+        line.tblRMISRevenueInvoiceH = invoice
+        line.RevenueName = os.GetObjectByKey(Of tblRMISRevenue)(books.Revenue)
+        line.AGREEMENTNO = os.GetObjectByKey(Of RMIS_AGREEMENTS)(books.Agreement)
+        line.RevenueTotalAmount = 65
+        invoice.RInvoiceType = InvoiceType.Out_Patient
+        books.Show(os, "OutPatientInvoices_DetailView", invoice, New ObjectSaved_ViewController())
+        ' the print prompt after the save (OutPatientInvoiceSaved) is answered with its preview button (Retry)
+        Using answer As New System.Windows.Forms.Timer() With {.Interval = 100}
+            AddHandler answer.Tick, Sub()
+                                        For Each box As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Visible AndAlso f.GetType().DeclaringType Is GetType(System.Windows.Forms.MessageBox)).ToArray()
+                                            box.Controls.OfType(Of System.Windows.Forms.Button)().First(Function(b) b.Text.Replace("&", "") = "Retry").PerformClick()
+                                        Next
+                                    End Sub
+            answer.Start()
+            os.CommitChanges()
+        End Using
+        DevExpress.XtraPrinting.Native.PreviewWindow.CloseAll()
+        Dim lines As IList(Of String) = DevExpress.XtraPrinting.Native.PreviewWindow.LastLines
+        Assert.Equal("Report: RV238", lines(0))
+        Assert.Contains(lines, Function(l) l.StartsWith("[Detail]") AndAlso l.Contains("NativeName: Customer One") AndAlso l.Contains("LocalTotalDetail: " & (65.0).ToString("n2")))
+        Assert.Contains(lines, Function(l) l.Contains("[PaymentDetail]") AndAlso l.Contains("Amount: " & (65.0).ToString("n2")))
+    End Sub
+
+    <Fact>
+    Public Sub TheHospitalCustomersStatementListsItsDebtAndPaymentToItsBalance()
+        Dim books As New RmisBooks()
+        books.AcceptedInvoice(120)
+        Dim uow As UnitOfWork = books.Db.NewSession()
+        Dim debt As RMISDBDetail = uow.FindObject(Of RMISDBDetail)(CriteriaOperator.Parse("TransactionType = 'D'"))
+        uow.ExecuteSproc("RMISReceiptVoucherSaved1", New OperandValue(books.Db.User.Oid), New OperandValue(books.Customer), New OperandValue(50.0), New OperandValue(books.Revenue),
+            New OperandValue(debt.Oid), New OperandValue(uow.FindObject(Of tblCurrency)(CriteriaOperator.Parse("RMISDefaultCurrency = True")).Oid), New OperandValue(1.0), New OperandValue(debt.NoteNo), New OperandValue(debt.DocumentName), New OperandValue(1), New OperandValue(99), New OperandValue(6))
+
+        Dim os As XPObjectSpace = books.Db.NewObjectSpace()
+        Dim lines As IList(Of String) = Previewed(books.Show(os, "tblRMISCustomer_DetailView", os.GetObjectByKey(Of tblRMISCustomer)(books.Customer),
+            New CreateReceiptVoucherController(), New DevExpress.ExpressApp.ReportsV2.ReportServiceController()), "HospitalCustomerAccount")
+        Dim entries = lines.Where(Function(l) l.StartsWith("[Detail]")).ToList()
+        Assert.Equal(2, entries.Count)
+        Assert.Contains("ToUserLocalAmount: " & (120.0).ToString("n2"), entries(0))
+        Assert.Contains("FromUserLocalAmount: " & (50.0).ToString("n2"), entries(1))
+        Assert.Contains(lines, Function(l) l.StartsWith("[ReportFooter]") AndAlso l.Contains("Balance: " & (70.0).ToString("n2")))
+    End Sub
+
+    <Fact>
+    Public Sub TheWebCustomersStatementListsTheDebtsOfTheCustomerThatIsTheLoggedOnUser()
+        Dim books As New RmisBooks()
+        books.AcceptedInvoice(80)
+        Dim uow As UnitOfWork = books.Db.NewSession()
+        uow.ExecuteQuery("insert into tblRMISCustomer (Oid, SerialNo, NativeName, OptimisticLockField) values (@p0, 9, N'Web customer', 0)", {"@p0"}, {books.Db.User.Oid})
+        Dim web As tblRMISCustomer = uow.GetObjectByKey(Of tblRMISCustomer)(books.Db.User.Oid)
+        Dim debt As New RMISDBDetail(uow) With {.CustomerName = web, .RevenueName = uow.GetObjectByKey(Of tblRMISRevenue)(books.Revenue), .TransactionType = "D"c,
+            .InvoiceStatus = InvoiceStatus.غير_مسدد, .TotalAmount = 35, .LocalTotalAmount = 35, .NoteNo = 12, .NoteDate = Date.Today, .DocumentName = "Revenue Invoice"}
+        uow.CommitChanges()
+
+        Dim os As XPObjectSpace = books.Db.NewObjectSpace()
+        Dim lines As IList(Of String) = Previewed(books.Show(os, "tblRMISCustomer_DetailView", os.GetObjectByKey(Of tblRMISCustomer)(books.Customer),
+            New CreateReceiptVoucherController(), New DevExpress.ExpressApp.ReportsV2.ReportServiceController()), "WebCustomerData")
+        Assert.Contains(lines, Function(l) l.StartsWith("[ReportHeader]") AndAlso l.Contains("Web customer"))
+        Dim entry As String = Assert.Single(lines.Where(Function(l) l.StartsWith("[Detail]")))
+        Assert.Contains("NoteNo: 12", entry)
+        Assert.Contains(lines, Function(l) l.StartsWith("[ReportFooter]") AndAlso l.Contains("Balance: " & (35.0).ToString("n2")))
+    End Sub
+End Class
