@@ -228,7 +228,7 @@ Partial Public Class HrReportsView
             Dim reportService = Frame.GetController(Of ReportServiceController)()
             reportService.ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 41 And canViewOtherReports Then
-            Dim report = ObjectSpace.FindObject(Of ReportData)(New DevExpress.Data.Filtering.BinaryOperator("Name", "ReportForEmployeesStoppedSalary"))
+            Dim report = ObjectSpace.FindObject(Of ReportData)(New DevExpress.Data.Filtering.BinaryOperator("Name", "StopSalaryForEmployeesReport"))
             Dim reportService = Frame.GetController(Of ReportServiceController)()
             reportService.ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 42 And canViewOtherReports Then
