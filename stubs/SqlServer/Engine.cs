@@ -960,6 +960,7 @@ namespace SqlServerStandIn
             var parts = new List<string>();
             while (p < t.Count && (t[p].IsName || t[p].Kind == TK.Dot))
             {
+                if (t[p].IsName && parts.Count > 0 && t[p - 1].IsName) break; // EXEC p NULL, ...: the first argument
                 if (t[p].IsName) parts.Add(t[p].Text); else if (p + 1 < t.Count && t[p + 1].Kind == TK.Dot) parts.Add("");
                 p++;
             }
