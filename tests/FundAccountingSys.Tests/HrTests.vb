@@ -78,6 +78,7 @@ Public Class HrStoredReportsTests
         Dim controller As New ApprovedCalSalary()
         Dim lines As IList(Of String) = Preview(controller, "ShowReport", hr.Ahmad, CType(controller.Actions("ShowReport"), SingleChoiceAction).Items.Cast(Of ChoiceActionItem)().Single(Function(i) CStr(i.Data) = "1"))
         Assert.Contains(lines, Function(l) l.Contains("Ahmad") AndAlso l.Contains(CStr(run.SalaryMonth)))
+        Assert.Contains(lines, Function(l) l.Contains("الراتب الأساسي") AndAlso l.Contains("Amount: 3,000.00"))
         Assert.Contains(lines, Function(l) l.Contains("TotalSalary: 3,000.00") AndAlso l.Contains("NetSalary: 3,000.00"))
     End Sub
 End Class
