@@ -203,19 +203,23 @@ Public Class StoreJobsTests
     End Sub
 
     <Fact>
-    Public Sub TheObserverGeneratesQuotationAndBidRequestsAndAQuotationIsPricedInTheStoreCurrency()
+    Public Sub TheVouchersTotalsAskForQuotationsOrBidsAndAConfirmedQuotationGivesTheSupplier()
+        Dim setting As PurchasePriceSetting = os.CreateObject(Of PurchasePriceSetting)()
+        setting.LowerPrice = 100 : setting.MiddlePrice1 = 100 : setting.MiddlePrice2 = 1000 : setting.HigherPrice = 1000
+        setting.QuotationRequestNo1 = 2 : setting.QuotationRequsetNo2 = 1
+        Dim supplier As FundAccountingSys.Module.tblSupplier = os.CreateObject(Of FundAccountingSys.Module.tblSupplier)()
         Dim pen As ItemH = NewItem("Marker", 1, NewRoom("Purchasing room"), 0)
         Dim quotations As PurchaseVoucherH = os.CreateObject(Of PurchaseVoucherH)()
         Dim bids As PurchaseVoucherH = os.CreateObject(Of PurchaseVoucherH)()
-        For Each voucher As PurchaseVoucherH In {quotations, bids}
-            voucher.ObserverEmployee = os.GetObjectByKey(Of HR.HrEmployee)(SecuritySystem.CurrentUserId)
+        For Each pair In {New With {.Voucher = quotations, .Quantity = 20}, New With {.Voucher = bids, .Quantity = 150}}
+            pair.Voucher.ObserverEmployee = os.GetObjectByKey(Of HR.HrEmployee)(SecuritySystem.CurrentUserId)
             Dim line As PurchaseVoucherD = os.CreateObject(Of PurchaseVoucherD)()
-            line.PurchaseVoucherH = voucher : line.Item = pen : line.Quantity = 10
+            line.PurchaseVoucherH = pair.Voucher : line.Item = pen : line.Quantity = pair.Quantity : line.UnitPrice = 10
         Next
-        ' the kinds a voucher's purchasing takes: 1 by quotations, 2 by bids
-        quotations.PurchaseVoucherType = 1 : quotations.QuatationRequestNumber = 2
-        bids.PurchaseVoucherType = 2 : bids.BidsRequestNumber = 1
+        quotations.QuatationRequestNumber = 2 : bids.BidsRequestNumber = 1
         os.CommitChanges()
+        ' 200 falls in the quotations' band (at least 2), 1500 above it in the bids' (at least 1)
+        Assert.Equal({1, 2, 2, 1}, {Reloaded(quotations).PurchaseVoucherType, Reloaded(bids).PurchaseVoucherType, Reloaded(quotations).MinQuotation, Reloaded(bids).MinQuotation})
         For Each pair In {New With {.Voucher = quotations, .Id = "GenerateQuatationRequests"}, New With {.Voucher = bids, .Id = "GenrateBidsRequests"}}
             Dim window As WinWindow = Show(pair.Voucher)
             Try
@@ -224,14 +228,20 @@ Public Class StoreJobsTests
                 window.Form.Close()
             End Try
         Next
-        Assert.Equal(10.0, Reloaded(bids).BidRequestHs.Single().BidRequestDs.Single(Function(d) d.Item.Oid = pen.Oid).Quantity)
-        Dim requests As IList(Of QuotationRequestH) = Reloaded(quotations).QuotationRequestHs.OrderBy(Function(q) q.SerialNo).ToList()
-        Assert.Equal(2, requests.Count)
-        Assert.Equal(requests(0).SerialNo + 1, requests(1).SerialNo)
-        ' the supplier's price entered on a line of the first request
-        Dim request As QuotationRequestH = requests(0)
-        request.QuotationRequestDs.Single().SupplierPrice = 1.5
-        Assert.Equal(15.0 * request.Currency.StoreCurrencyRate, request.TotalPrice)
+        Assert.Equal(150.0, Reloaded(bids).BidRequestHs.Single().BidRequestDs.Single(Function(d) d.Item.Oid = pen.Oid).Quantity)
+        Assert.False(Reloaded(quotations).CanTransmit)
+        ' the observer enters the first request's supplier and price and confirms its line
+        Dim space As XPObjectSpace = NewSpace()
+        Dim request As QuotationRequestH = space.GetObject(Reloaded(quotations).QuotationRequestHs.OrderBy(Function(q) q.SerialNo).First())
+        request.Supplier = space.GetObject(supplier) : space.SetModified(request)
+        request.QuotationRequestDs.Single().SupplierPrice = 9
+        request.QuotationRequestDs.Single().Confirmed = True
+        Assert.Equal(180.0 * request.Currency.StoreCurrencyRate, request.TotalPrice)
+        space.CommitChanges()
+        Dim decided As PurchaseVoucherH = Reloaded(quotations)
+        Assert.Equal({2, 1}, {decided.QuotationRequestHs.Count, decided.QuotationRequestHs.Where(Function(q) q.QuotationRequestDs.Any(Function(d) d.Confirmed)).Count()})
+        Assert.Equal(supplier.Oid, decided.PurchaseVoucherDs.Single().Supplier.Oid)
+        Assert.True(decided.CanTransmit)
     End Sub
 
     <Fact>

@@ -49,4 +49,6 @@ BEGIN
         END
         SET @Number = @Number + 1
     END
+    -- The voucher's requests now count towards its minimum (Update_PurchaseVoucherH).
+    UPDATE PurchaseVoucherH SET LUDate = LUDate WHERE Oid = @PurchaseVoucherH
 END
