@@ -571,11 +571,12 @@ Public Class RmisReportTests
         line.RevenueTotalAmount = 65
         invoice.RInvoiceType = InvoiceType.Out_Patient
         books.Show(os, "OutPatientInvoices_DetailView", invoice, New ObjectSaved_ViewController())
-        ' the print prompt after the save (OutPatientInvoiceSaved) is answered with its preview button (Retry)
+        ' the print prompt after the save (OutPatientInvoiceSaved) is answered with its preview button (Retry), else closed
         Using answer As New System.Windows.Forms.Timer() With {.Interval = 100}
             AddHandler answer.Tick, Sub()
                                         For Each box As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Visible AndAlso f.GetType().DeclaringType Is GetType(System.Windows.Forms.MessageBox)).ToArray()
-                                            box.Controls.OfType(Of System.Windows.Forms.Button)().First(Function(b) b.Text.Replace("&", "") = "Retry").PerformClick()
+                                            Dim preview As System.Windows.Forms.Button = box.Controls.OfType(Of System.Windows.Forms.Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Retry")
+                                            If preview Is Nothing Then box.Close() Else preview.PerformClick()
                                         Next
                                     End Sub
             answer.Start()
