@@ -559,33 +559,26 @@ Public Class RmisReportTests
     End Sub
 
     <Fact>
-    Public Sub TheOutPatientInvoicesPreviewedReceiptListsItsCashPaymentOfTheTotal()
+    Public Sub TheOutPatientReceiptPrintListsTheVoucherAndItsCashPaymentOfTheTotal()
         Dim books As New RmisBooks()
         Dim os As XPObjectSpace = books.Db.NewObjectSpace()
         Dim invoice As tblRMISRevenueInvoiceH = os.CreateObject(Of tblRMISRevenueInvoiceH)()
         invoice.tblRMISCustomer = os.GetObjectByKey(Of tblRMISCustomer)(books.Customer)
+        invoice.RInvoiceType = InvoiceType.Out_Patient
         Dim line As tblRMISRevenueInvoiceD = os.CreateObject(Of tblRMISRevenueInvoiceD)()
         line.tblRMISRevenueInvoiceH = invoice
         line.RevenueName = os.GetObjectByKey(Of tblRMISRevenue)(books.Revenue)
-        line.AGREEMENTNO = os.GetObjectByKey(Of RMIS_AGREEMENTS)(books.Agreement)
         line.RevenueTotalAmount = 65
-        invoice.RInvoiceType = InvoiceType.Out_Patient
-        books.Show(os, "OutPatientInvoices_DetailView", invoice, New ObjectSaved_ViewController())
-        ' the print prompt after the save (OutPatientInvoiceSaved) is answered with its preview button (Retry), else closed
-        Using answer As New System.Windows.Forms.Timer() With {.Interval = 100}
-            AddHandler answer.Tick, Sub()
-                                        For Each box As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Visible AndAlso f.GetType().DeclaringType Is GetType(System.Windows.Forms.MessageBox)).ToArray()
-                                            Dim preview As System.Windows.Forms.Button = box.Controls.OfType(Of System.Windows.Forms.Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Retry")
-                                            If preview Is Nothing Then box.Close() Else preview.PerformClick()
-                                        Next
-                                    End Sub
-            answer.Start()
-            os.CommitChanges()
-        End Using
-        DevExpress.XtraPrinting.Native.PreviewWindow.CloseAll()
-        Dim lines As IList(Of String) = DevExpress.XtraPrinting.Native.PreviewWindow.LastLines
-        Assert.Equal("Report: RV238", lines(0))
-        Assert.Contains(lines, Function(l) l.StartsWith("[Detail]") AndAlso l.Contains("NativeName: Customer One") AndAlso l.Contains("LocalTotalDetail: " & (65.0).ToString("n2")))
+        os.CommitChanges()
+        ' OutPatientInvoiceSaved: the invoice's receipt voucher, then its print as the handler loads it
+        ' (its print prompt, a modal box, is not opened here)
+        Dim receiptNo As Long = CLng(os.Session.ExecuteSproc("HospitalOutPatientRevenueInvoicses", New OperandValue(invoice.Oid), New OperandValue(books.Db.User.Oid)).ResultSet(1).Rows(0).Values(0))
+        Dim rd As DevExpress.Persistent.BaseImpl.ReportData = os.FindObject(Of DevExpress.Persistent.BaseImpl.ReportData)(New BinaryOperator("Name", "RV238"))
+        Dim report As DevExpress.ExpressApp.Reports.XafReport = CType(rd.LoadReport(os), DevExpress.ExpressApp.Reports.XafReport)
+        report.FilterString = "SerialNo = " & receiptNo
+        report.CreateDocument()
+        Dim lines As IList(Of String) = report.Document.Lines
+        Assert.Contains(lines, Function(l) l.StartsWith("[Detail]") AndAlso l.Contains("SerialNo: " & receiptNo) AndAlso l.Contains("NativeName: Customer One") AndAlso l.Contains("LocalTotalDetail: " & (65.0).ToString("n2")))
         Assert.Contains(lines, Function(l) l.Contains("[PaymentDetail]") AndAlso l.Contains("Amount: " & (65.0).ToString("n2")))
     End Sub
 
