@@ -217,10 +217,21 @@ namespace SqlServerStandIn
             _p++;
             var toks = new List<Token> { first };
             toks.AddRange(ReadUntilStatementStart(false, first));
+            // (SELECT ...) as a whole statement is the query inside its parentheses
+            while (toks.Count > 2 && toks[0].Kind == TK.LParen && toks[1].Is("SELECT") && CloseOf(toks) == toks.Count - 1) toks = toks.GetRange(1, toks.Count - 2);
             return new SimpleStmt { Tokens = toks };
         }
 
         Token Peek(int k) => _p + k < _t.Count ? _t[_p + k] : null;
+
+        static int CloseOf(List<Token> t)
+        {
+            int depth = 0;
+            for (int i = 0; i < t.Count; i++)
+                if (t[i].Kind == TK.LParen) depth++;
+                else if (t[i].Kind == TK.RParen && --depth == 0) return i;
+            return -1;
+        }
 
         /// <summary>Reads tokens of the current statement until a token at depth 0 starts a new one.</summary>
         List<Token> ReadUntilStatementStart(bool isCondition, Token first = null)
