@@ -110,7 +110,7 @@ Partial Public Class HrReportsView
         If e.SelectedChoiceActionItem.Data = 57 Then
             Dim CurrentOid As String = currentVoucher.Bank.Oid.ToString()
             ' ⁄ÿÌ… ›Ê—„«  € ÌÌ— «·—Ê« »
-            Dim rd As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "Bank Voucher Excel"))
+            Dim rd As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "BankVoucherExcel"))
             ' Only this choice limits rows to the voucher's bank. The criteria walk from each row
             ' through its Voucher to that Bank.
             Frame.GetController(Of ReportServiceController)().ShowPreview(rd, CriteriaOperator.Parse("Voucher.Bank = '" + CurrentOid + "'"))

@@ -798,3 +798,76 @@ Public Class BillingReportTests
         Assert.Contains(lines, Function(l) l.StartsWith("[Detail]") AndAlso l.Contains("ReceiptDate: " & Date.Today.ToString("dd/MM/yyyy")))
     End Sub
 End Class
+
+''' <summary>
+''' HR's stored reports (the layouts its updater stores), opened from HR's report menus on the
+''' views they serve, with a row of the view selected, over rows the program made.
+''' </summary>
+Public Class HrStoredReportsTests
+    Implements IClassFixture(Of MainWindowFixture)
+    Private ReadOnly fixture As MainWindowFixture
+    Private ReadOnly uow As UnitOfWork
+
+    Public Sub New(ByVal fixture As MainWindowFixture)
+        Me.fixture = fixture
+        uow = New UnitOfWork(XpoDefault.GetDataLayer(UpdaterConnectionString.ConnectionStr, AutoCreateOption.None))
+    End Sub
+
+    ''' <summary>The choice (by its Data) of the menu on the main window's view of that id showing the object (selected in a list): what the report listed.</summary>
+    Private Function Choose(ByVal viewId As String, ByVal selected As Object, ByVal actionId As String, ByVal data As Integer) As IList(Of String)
+        Dim main As WinWindow = CType(fixture.App.MainWindow, WinWindow)
+        Dim space As IObjectSpace = fixture.App.CreateObjectSpace()
+        If viewId.EndsWith("ListView") Then
+            main.ShowView(fixture.App.CreateListView(viewId, fixture.App.CreateCollectionSource(space, selected.GetType(), viewId), True), Nothing)
+            CType(main.View, ListView).SetSelection(New Object() {space.GetObject(selected)})
+        Else
+            main.ShowView(fixture.App.CreateDetailView(space, viewId, True, space.GetObject(selected)), Nothing)
+        End If
+        Dim action As SingleChoiceAction = CType(main.VisibleActions().Single(Function(a) a.Id = actionId), SingleChoiceAction)
+        main.Execute(action, Sub() action.DoExecute(action.Items.Single(Function(i) CInt(i.Data) = data)))
+        PreviewWindow.CloseAll()
+        Return PreviewWindow.LastLines
+    End Function
+
+    <Fact>
+    Public Sub TheHrReportMenusOpenTheirStoredReportsOverTheProgramsRows()
+        ' the salary run's trigger and the salary voucher's lines (HR's updater runs its scripts once and deletes them)
+        For Each script In {"CalculateSalary.sql", "CreateVoucherDetail.sql"}
+            uow.ExecuteNonQuery(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "008_HR", "src", "scripts", "Schema", script)))
+        Next
+        Dim bank As New tblBank(uow) With {.BankNativeName = "Cairo Bank"}
+        Dim rami As New HR.HrEmployee(uow) With {.CardNo = "351", .NativeName = "Rami", .SalaryType = HR.HrEmployee.SalaryTypeList.FixedSalary, .SalaryAmount = 3000, .Bank = bank, .BankAccount = "CB-351"}
+        Dim salma As New HR.HrEmployee(uow) With {.CardNo = "352", .NativeName = "Salma", .SalaryType = HR.HrEmployee.SalaryTypeList.FixedSalary, .SalaryAmount = 2000}
+        Dim kind As New HR.BonusesAndDeductionsKind(uow) With {.NativeName = "Bonus", .AllowanceType = HR.BonusesAndDeductionsKind.AllowanceTypeList.TotalPlus}
+        Dim annual As New HR.VacationType(uow) With {.NativeName = "Annual"}
+        uow.CommitChanges()
+        Dim bonus As New HR.EmployeeBonusesAndDeductions(uow) With {.HrEmployee = rami, .BonusesAndDeductionsKind = kind, .DueDate = Date.Today, .Amount = 250}
+        Dim loan As New HR.EmployeeLoanH(uow) With {.HrEmployee = salma, .LoanAmount = 1000, .InstallmentAmount = 300, .LoanInstallmentDate = Date.Today, .Status = HR.EmployeeLoanH.LoanStatusList.Approved}
+        Dim father As New HR.EmployeeChildren(uow) With {.HrEmployee = rami, .NativeName = "Omar", .Relation = HR.EmployeeChildren.RelationList.Parent}
+        Dim retirement As New HR.RetirementFund(uow) With {.HrEmployee = salma, .SalaryMonth = 202612, .RetirementEmployeeShareValue = 70, .RetirementCompanyShareValue = 90}
+        Dim saving As New HR.SavingFund(uow) With {.HrEmployee = rami, .SalaryMonth = 202612, .SavingFundEmployeeShareValue = 40, .SavingFundCompanyShareValue = 60, .Amount = 100}
+        Dim balance As New HR.EmployeeVacationBalance(uow) With {.HrEmployee = rami, .EmployeeVacationType = annual, .VacationType = HR.EmployeeVacationBalance.VacationTypeList.AddedBalance, .DaysNo = 14}
+        Dim allowance As New HR.EmployeeContinuousAllowance(uow) With {.HrEmployee = salma, .AllowanceValue = 45, .StartingDate = Date.Today}
+        Dim plan As New HR.TempCreateEmployeePlan(uow) With {.StartDate = Date.Today, .EndDate = Date.Today}
+        Dim day As New HR.EmployeePlan(uow) With {.Employee = salma, .WorkDate = Date.Today, .WorkingTable = New HR.WorkingTable(uow) With {.NativeName = "Morning"}}
+        uow.CommitChanges()
+        Dim run As New HR.EmployeeSalaryH(uow)
+        uow.CommitChanges()
+        Dim voucher As New HR.Voucher(uow) With {.EmployeeSalaryH = run, .Bank = bank, .SalaryCurrency = run.Currency, .VoucherRecipient = HR.Voucher.VoucherRecipientList.Bank}
+        uow.CommitChanges()
+
+        ' the run's items by item (criteria: its month), the bonuses by kind, the loans' installments the run paid
+        Assert.Contains("[GroupFooter] TotalLabel: المجموع | TransAmount: 5,000.00", Choose("CalculateSalary_EmployeeSalaryHeader_ListView", run, "SalaryReports", 37))
+        Assert.Contains("[Detail] NativeName: Rami | SalaryMonth: " & run.SalaryMonth & " | Amount: 250.00", Choose("HrEmployee_ListView_ForEmpBonusDeduct", rami, "BonusesAndDeductionReports", 16))
+        Assert.Contains(Choose("HrEmployee_ListView_ForEmpLoansForSupervisor", rami, "LoansReports", 29), Function(l) l.StartsWith("[Detail] NativeName: Salma") AndAlso l.EndsWith("PayAmount: 300.00"))
+        ' the selected employee's family, vacation balance by type and retirement fund; all the allowances and the plan
+        Assert.Equal({"[GroupHeader] EmployeeLabel: الموظف | NativeName: Rami", "[Detail] NativeName: Omar | Relation: Parent | BirthDate: 01/01/0001"}, Choose("HrEmployee_ListView_1", rami, "EmployeesReports", 71).Skip(2).Take(2))
+        Assert.Contains("[GroupFooter] TotalLabel: الرصيد | DaysNo: 14.00", Choose("EmployeeVacationBalance_HrEmployee_ListView", rami, "VacationReports", 86))
+        Assert.Contains("[ReportFooter] TotalLabel: المجموع | TotalAmount: 160.00", Choose("HrEmployee_ListView_ForRetirementFund", salma, "RetirementReports", 50))
+        Assert.Contains("[ReportFooter] TotalLabel: المجموع | Amount: 100.00", Choose("HrEmployee_ListView_ForSavingFund", rami, "SavingFundReports", 78))
+        Assert.Contains("[GroupFooter] TotalLabel: المجموع | AllowanceValue: 45.00", Choose("HrEmployee_ListView_ForAllowance", rami, "AllowanceReports", 76))
+        Assert.Contains(Choose("CreateEmployeesPlan", plan, "Employee Plan Reports", 11), Function(l) l.StartsWith("[Detail]") AndAlso l.Contains("NativeName: Morning"))
+        ' the bank voucher's lines by bank
+        Assert.Contains("[Detail] EmployeeId: 351 | EmployeeName: Rami | BankAccountNumber: CB-351 | PaidEmployeeSalary: 3,250.00", Choose("Voucher_ListView", voucher, "SalaryTransferReports", 1))
+    End Sub
+End Class
