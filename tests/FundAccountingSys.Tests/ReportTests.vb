@@ -803,7 +803,7 @@ End Class
 ''' HR's stored reports (the layouts its updater stores), opened from HR's report menus on the
 ''' views they serve, with a row of the view selected, over rows the program made.
 ''' </summary>
-Public Class HrStoredReportsTests
+Public Class HrReportMenusTests
     Implements IClassFixture(Of MainWindowFixture)
     Private ReadOnly fixture As MainWindowFixture
     Private ReadOnly uow As UnitOfWork
