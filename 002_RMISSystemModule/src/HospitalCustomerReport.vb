@@ -8,13 +8,24 @@ Imports DevExpress.XtraReports.UI
 Public Class HospitalCustomerReport
     Inherits XtraReport
 
+    Private ReadOnly Table As String
+
     Public Sub New()
+        Me.New("RMISHospitalCustomerAccountsReportSP", "Remarks")
+    End Sub
+
+    ''' <summary>
+    ''' The statement's layout over the data set table of that name; its last column differs
+    ''' between the statements.
+    ''' </summary>
+    Protected Sub New(ByVal table As String, ByVal lastColumn As String)
+        Me.Table = table
         Dim header As New ReportHeaderBand With {.Name = "ReportHeader"}
         header.Controls.Add(New XRLabel With {.Name = "Title", .Text = "كشف حساب"})
         header.Controls.AddRange({Bound("CustomerNo", ""), Bound("CustomerName", ""), Bound("AddressName", "")})
         Dim detail As New DetailBand With {.Name = "Detail"}
         detail.Controls.AddRange({Bound("NoteDate", "{0:dd/MM/yyyy}"), Bound("Note", ""), Bound("NoteNo", ""), Bound("RevenueName", ""), Bound("CurrencyName", ""),
-                                  Bound("TotalAmount", "{0:n2}"), Bound("ToUserLocalAmount", "{0:n2}"), Bound("FromUserLocalAmount", "{0:n2}"), Bound("Remarks", "")})
+                                  Bound("TotalAmount", "{0:n2}"), Bound("ToUserLocalAmount", "{0:n2}"), Bound("FromUserLocalAmount", "{0:n2}"), Bound(lastColumn, "")})
         Dim footer As New ReportFooterBand With {.Name = "ReportFooter"}
         Dim balance As XRLabel = Bound("Balance", "{0:n2}")
         balance.Summary = New XRSummary(SummaryRunning.Report, SummaryFunc.Sum, "{0:n2}")
@@ -22,20 +33,27 @@ Public Class HospitalCustomerReport
         Bands.AddRange(New Band() {header, detail, footer})
     End Sub
 
-    Private Shared Function Bound(ByVal column As String, ByVal format As String) As XRLabel
+    Private Function Bound(ByVal column As String, ByVal format As String) As XRLabel
         Dim label As New XRLabel With {.Name = column}
-        label.DataBindings.Add("Text", Nothing, "RMISHospitalCustomerAccountsReportSP." & column, format)
+        label.DataBindings.Add("Text", Nothing, Table & "." & column, format)
         Return label
+    End Function
+
+    ''' <summary>
+    ''' The customer's entries, filled for CreateReceiptVoucherController.CurrentUser.
+    ''' </summary>
+    Protected Overridable Function Statement() As System.Data.DataSet
+        Dim dataSet As New HospitalCustomerData()
+        Dim adapter As New HospitalCustomerDataTableAdapters.RMISHospitalCustomerAccountsReportSPTableAdapter()
+        adapter.Fill(dataSet.RMISHospitalCustomerAccountsReportSP, CreateReceiptVoucherController.CurrentUser.Oid)
+        Return dataSet
     End Function
 
     ''' <summary>
     ''' Runs on every data request, so CreateReceiptVoucherController.CurrentUser must be set first.
     ''' </summary>
     Private Sub HospitalCustomerReport_DataSourceDemanded(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataSourceDemanded
-        Dim dataSet As New HospitalCustomerData()
-        Dim adapter As New HospitalCustomerDataTableAdapters.RMISHospitalCustomerAccountsReportSPTableAdapter()
-        adapter.Fill(dataSet.RMISHospitalCustomerAccountsReportSP, CreateReceiptVoucherController.CurrentUser.Oid)
-        DataSource = dataSet
-        DataMember = "RMISHospitalCustomerAccountsReportSP"
+        DataSource = Statement()
+        DataMember = Table
     End Sub
 End Class

@@ -1,41 +1,19 @@
-Imports DevExpress.XtraReports.UI
-
 ''' <summary>
 ''' The web customer's account statement, registered as the predefined report WebCustomerData
 ''' that "كشف حساب" on the web customer's dashboard opens: the entries of the customer
 ''' CreateReceiptVoucherController.CurrentUser (procedure RMISWebCustomerAccountsReportSP).
 ''' </summary>
 Public Class WebCustomerReport
-    Inherits XtraReport
+    Inherits HospitalCustomerReport
 
     Public Sub New()
-        Dim header As New ReportHeaderBand With {.Name = "ReportHeader"}
-        header.Controls.Add(New XRLabel With {.Name = "Title", .Text = "كشف حساب"})
-        header.Controls.AddRange({Bound("CustomerNo", ""), Bound("CustomerName", ""), Bound("AddressName", "")})
-        Dim detail As New DetailBand With {.Name = "Detail"}
-        detail.Controls.AddRange({Bound("NoteDate", "{0:dd/MM/yyyy}"), Bound("Note", ""), Bound("NoteNo", ""), Bound("RevenueName", ""), Bound("CurrencyName", ""),
-                                  Bound("TotalAmount", "{0:n2}"), Bound("ToUserLocalAmount", "{0:n2}"), Bound("FromUserLocalAmount", "{0:n2}"), Bound("AgreementNo", "")})
-        Dim footer As New ReportFooterBand With {.Name = "ReportFooter"}
-        Dim balance As XRLabel = Bound("Balance", "{0:n2}")
-        balance.Summary = New XRSummary(SummaryRunning.Report, SummaryFunc.Sum, "{0:n2}")
-        footer.Controls.AddRange({New XRLabel With {.Name = "BalanceLabel", .Text = "الرصيد"}, balance})
-        Bands.AddRange(New Band() {header, detail, footer})
+        MyBase.New("RMISWebCustomerAccountsReportSP", "AgreementNo")
     End Sub
 
-    Private Shared Function Bound(ByVal column As String, ByVal format As String) As XRLabel
-        Dim label As New XRLabel With {.Name = column}
-        label.DataBindings.Add("Text", Nothing, "RMISWebCustomerAccountsReportSP." & column, format)
-        Return label
-    End Function
-
-    ''' <summary>
-    ''' Runs on every data request, so CreateReceiptVoucherController.CurrentUser must be set first.
-    ''' </summary>
-    Private Sub WebCustomerReport_DataSourceDemanded(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataSourceDemanded
+    Protected Overrides Function Statement() As System.Data.DataSet
         Dim dataSet As New WebCustomerDataSet()
         Dim adapter As New WebCustomerDataSetTableAdapters.RMISWebCustomerAccountsReportSPTableAdapter()
         adapter.Fill(dataSet.RMISWebCustomerAccountsReportSP, CreateReceiptVoucherController.CurrentUser.Oid)
-        DataSource = dataSet
-        DataMember = "RMISWebCustomerAccountsReportSP"
-    End Sub
+        Return dataSet
+    End Function
 End Class
