@@ -40,20 +40,24 @@ Public Class HospitalCustomerReport
     End Function
 
     ''' <summary>
-    ''' The customer's entries, filled for CreateReceiptVoucherController.CurrentUser.
+    ''' The data set whose table of the statement's name the statement's procedure fills.
     ''' </summary>
-    Protected Overridable Function Statement() As System.Data.DataSet
-        Dim dataSet As New HospitalCustomerData()
-        Dim adapter As New HospitalCustomerDataTableAdapters.RMISHospitalCustomerAccountsReportSPTableAdapter()
-        adapter.Fill(dataSet.RMISHospitalCustomerAccountsReportSP, CreateReceiptVoucherController.CurrentUser.Oid)
-        Return dataSet
+    Protected Overridable Function NewDataSet() As System.Data.DataSet
+        Return New HospitalCustomerData()
     End Function
 
     ''' <summary>
     ''' Runs on every data request, so CreateReceiptVoucherController.CurrentUser must be set first.
+    ''' The procedure has the name of the table it fills.
     ''' </summary>
     Private Sub HospitalCustomerReport_DataSourceDemanded(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataSourceDemanded
-        DataSource = Statement()
+        Dim dataSet As System.Data.DataSet = NewDataSet()
+        Using adapter As New System.Data.SqlClient.SqlDataAdapter("dbo." & Table, FundAccountingSys.Module.UpdaterConnectionString.ConnectionStr)
+            adapter.SelectCommand.CommandType = System.Data.CommandType.StoredProcedure
+            adapter.SelectCommand.Parameters.AddWithValue("@Customer", CreateReceiptVoucherController.CurrentUser.Oid)
+            adapter.Fill(dataSet.Tables(Table))
+        End Using
+        DataSource = dataSet
         DataMember = Table
     End Sub
 End Class

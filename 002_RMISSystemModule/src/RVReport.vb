@@ -33,8 +33,11 @@ Public Class RVReport
     ''' </summary>
     Private Sub RVReport_DataSourceDemanded(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.DataSourceDemanded
         Dim dataSet As New RVDDataSet()
-        Dim adapter As New RVDDataSetTableAdapters.RMISReceiptVoucherReportSPDTableAdapter()
-        adapter.Fill(dataSet.RMISReceiptVoucherReportSPD, CInt(CreateReceiptVoucherController.ReceiptV.SerialNo))
+        Using adapter As New System.Data.SqlClient.SqlDataAdapter("dbo.RMISReceiptVoucherReportSPD", FundAccountingSys.Module.UpdaterConnectionString.ConnectionStr)
+            adapter.SelectCommand.CommandType = System.Data.CommandType.StoredProcedure
+            adapter.SelectCommand.Parameters.AddWithValue("@SerialNo", CInt(CreateReceiptVoucherController.ReceiptV.SerialNo))
+            adapter.Fill(dataSet.RMISReceiptVoucherReportSPD)
+        End Using
         DataSource = dataSet
         DataMember = "RMISReceiptVoucherReportSPD"
     End Sub

@@ -10,10 +10,7 @@ Public Class WebCustomerReport
         MyBase.New("RMISWebCustomerAccountsReportSP", "AgreementNo")
     End Sub
 
-    Protected Overrides Function Statement() As System.Data.DataSet
-        Dim dataSet As New WebCustomerDataSet()
-        Dim adapter As New WebCustomerDataSetTableAdapters.RMISWebCustomerAccountsReportSPTableAdapter()
-        adapter.Fill(dataSet.RMISWebCustomerAccountsReportSP, CreateReceiptVoucherController.CurrentUser.Oid)
-        Return dataSet
+    Protected Overrides Function NewDataSet() As System.Data.DataSet
+        Return New WebCustomerDataSet()
     End Function
 End Class
