@@ -1493,7 +1493,8 @@ namespace DevExpress.Xpo
                 if (m.IsAggregated) { foreach (var child in items) Delete(child); continue; }
                 if (m.IsManyToMany) { foreach (var child in items) r.AssociationRemove(o, m, child); continue; }
                 var back = m.GetAssociatedMember();
-                if (back == null) continue;
+                // deferred deletion keeps the row, so the objects referring to it keep their reference
+                if (back == null || ci.IsGCRecordObject) continue;
                 foreach (var child in items)
                     if (ReferenceEquals(back.GetValue(child), o)) { back.SetValue(child, null); touched.Add(child); }
             }
