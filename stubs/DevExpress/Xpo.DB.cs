@@ -108,6 +108,8 @@ namespace DevExpress.Xpo.DB
         public List<KeyValuePair<string, object>> Where = new List<KeyValuePair<string, object>>();
         public string IdentityColumn;
         public object IdentityResult;
+        /// <summary>Rows the update or delete wrote.</summary>
+        public int RecordsAffected;
         /// <summary>Called before the statement runs (lets an insert pick up an identity assigned earlier in the batch).</summary>
         public Action<ModificationStatement> Prepare;
         /// <summary>Called after the statement ran.</summary>
@@ -325,7 +327,7 @@ namespace DevExpress.Xpo.DB
                             var id = cmd.ExecuteScalar();
                             st.IdentityResult = id is DBNull ? null : id;
                         }
-                        else cmd.ExecuteNonQuery();
+                        else st.RecordsAffected = cmd.ExecuteNonQuery();
                     }
                     st.Done?.Invoke(st);
                 }
@@ -339,6 +341,7 @@ namespace DevExpress.Xpo.DB
             var parts = new List<string>();
             foreach (var w in st.Where)
             {
+                if (w.Value == null) { parts.Add(Q(w.Key) + " IS NULL"); continue; }
                 parts.Add(Q(w.Key) + " = @p" + args.Count.ToString(CultureInfo.InvariantCulture));
                 args.Add(w.Value);
             }
@@ -508,10 +511,13 @@ namespace DevExpress.Xpo.DB
                             }
                         case ModificationKind.Update:
                             foreach (var row in t.Rows.Where(r => Matches(r, st)))
+                            {
+                                st.RecordsAffected++;
                                 for (int i = 0; i < st.Columns.Count; i++) row[st.Columns[i]] = Copy(st.Values[i] is Enum ? Convert.ToInt32(st.Values[i]) : st.Values[i]);
+                            }
                             break;
                         case ModificationKind.Delete:
-                            t.Rows.RemoveAll(r => Matches(r, st));
+                            st.RecordsAffected = t.Rows.RemoveAll(r => Matches(r, st));
                             break;
                     }
                     st.Done?.Invoke(st);

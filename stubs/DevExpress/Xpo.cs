@@ -1619,11 +1619,7 @@ namespace DevExpress.Xpo
                 FillColumns(st, o, cols, isNew, identityInsert);
                 if (!isNew) st.Where.Add(new KeyValuePair<string, object>(keyName, GetKeyValue(o)));
                 st.Prepare = ResolveDeferred;
-                if (tc == chain[0] && cols.Any(c => c.Kind == ColumnKind.Lock))
-                {
-                    var prev = st.Done;
-                    st.Done = s => { prev?.Invoke(s); o.optimisticLockField = isNew ? 0 : (o.optimisticLockField ?? 0) + 1; };
-                }
+                if (!isNew && tc == chain[0] && cols.Any(c => c.Kind == ColumnKind.Lock)) LockCheck(st, o);
                 yield return st;
             }
         }
@@ -1641,8 +1637,8 @@ namespace DevExpress.Xpo
             {
                 var st = new ModificationStatement { Kind = ModificationKind.Update, Table = root.TableName };
                 st.Columns.Add("GCRecord"); st.Values.Add(o.gcRecord);
-                if (root.OptimisticLocking) { st.Columns.Add("OptimisticLockField"); st.Values.Add((o.optimisticLockField ?? 0) + 1); }
                 st.Where.Add(new KeyValuePair<string, object>(keyName, key));
+                if (root.OptimisticLocking) { st.Columns.Add("OptimisticLockField"); st.Values.Add((o.optimisticLockField ?? 0) + 1); LockCheck(st, o); }
                 yield return st;
                 yield break;
             }
@@ -1652,6 +1648,13 @@ namespace DevExpress.Xpo
                 st.Where.Add(new KeyValuePair<string, object>(keyName, key));
                 yield return st;
             }
+        }
+
+        // the row is written only while it holds the lock value the object was read with; else another session changed it
+        static void LockCheck(ModificationStatement st, PersistentBase o)
+        {
+            st.Where.Add(new KeyValuePair<string, object>("OptimisticLockField", o.optimisticLockField));
+            st.Done = s => { if (s.RecordsAffected == 0) throw new DevExpress.Xpo.DB.Exceptions.LockingException(); };
         }
 
         List<PersistentBase> ReferenceOrder(List<PersistentBase> toSave)
@@ -1720,9 +1723,11 @@ namespace DevExpress.Xpo
                 foreach (var l in savedLinks) links.Remove(l);
                 foreach (var o in toSave)
                 {
-                    if (newSet.Remove(o)) newObjects.Remove(o);
+                    bool wasNew = newSet.Remove(o);
+                    if (wasNew) newObjects.Remove(o);
                     if (modifiedSet.Remove(o)) modified.Remove(o);
                     RegisterInMap(o);
+                    if (o.ClassInfo.TableChain[0].OptimisticLocking) o.optimisticLockField = wasNew ? 0 : (o.optimisticLockField ?? 0) + 1;
                 }
                 foreach (var o in toDelete) deleted.Remove(o);
                 foreach (var o in processed) o.isSaving = false;

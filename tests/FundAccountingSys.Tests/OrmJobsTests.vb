@@ -1,5 +1,7 @@
 Imports DevExpress.ExpressApp.Xpo
 Imports DevExpress.Xpo
+Imports DevExpress.Xpo.DB.Exceptions
+Imports RMISSystem.Module
 Imports Xunit
 
 ''' <summary>The ORM's deletion and optimistic locking, under the parts' business objects.</summary>
@@ -20,5 +22,27 @@ Public Class OrmJobsTests
         os.CommitChanges()
 
         Assert.Null(db.NewSession().GetObjectByKey(Of tblJournalVoucherH)(jv.Oid))
+    End Sub
+
+    <Fact>
+    Public Sub AStaleDebtIsNotWrittenOverItsPaymentFromAnotherSession()
+        Dim db As New TestDatabase(onServer:=True)
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim debt As New RMISDBDetail(uow) With {.TotalAmount = 200, .InvoiceStatus = InvoiceStatus.غير_مسدد}
+        uow.CommitChanges()
+        Dim screen As UnitOfWork = db.NewSession()
+        Dim stale As RMISDBDetail = screen.GetObjectByKey(Of RMISDBDetail)(debt.Oid)
+
+        Dim voucher As UnitOfWork = db.NewSession()
+        Dim paid As RMISDBDetail = voucher.GetObjectByKey(Of RMISDBDetail)(debt.Oid)
+        paid.InvoiceStatus = InvoiceStatus.مسدد
+        paid.PrevPayment = 200
+        voucher.CommitChanges()
+        stale.Selected = True
+        Assert.Throws(Of LockingException)(Sub() screen.CommitChanges())
+
+        Dim stored As RMISDBDetail = db.NewSession().GetObjectByKey(Of RMISDBDetail)(debt.Oid)
+        Assert.Equal(InvoiceStatus.مسدد, stored.InvoiceStatus)
+        Assert.Equal(200.0, stored.PrevPayment)
     End Sub
 End Class
