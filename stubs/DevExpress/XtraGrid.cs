@@ -398,7 +398,9 @@ namespace DevExpress.XtraGrid
             if (mainView is ColumnView view && e.RowIndex >= 0 && e.ColumnIndex >= 0)
             {
                 var col = ViewColumnOf(base.Columns[e.ColumnIndex]);
-                if (col != null) view.RaiseCellValueChanged(e.RowIndex, col, view.GetRowCellValue(e.RowIndex, col));
+                // an exception of the program's handler is an unhandled one of the application (the grid below would swallow it)
+                try { if (col != null) view.RaiseCellValueChanged(e.RowIndex, col, view.GetRowCellValue(e.RowIndex, col)); }
+                catch (Exception ex) { System.Windows.Forms.Application.OnThreadException(ex); }
             }
         }
 
