@@ -17,6 +17,6 @@ BEGIN
     DELETE FROM EmployeeLoanD WHERE ExecuteMonth = @Month AND Type = 2 AND ISNULL(Calculated, 0) = 0
     DELETE FROM EmployeeFundD WHERE salaryMonth = @Month AND Automatic = 1
     DELETE FROM MonthlyVariables WHERE SalaryMonth = CONVERT(nvarchar(10), @Month)
-    UPDATE EmployeeSalaryH SET GCRecord = 1 WHERE Oid = @SalaryH
+    DELETE FROM EmployeeSalaryH WHERE Oid = @SalaryH
     EXEC AllowOrNotOfCreateNewObject
 END
