@@ -1,5 +1,5 @@
 CREATE OR ALTER PROCEDURE SP_AccountBalance_Report
-    @To DATETIME, @Account INT,
+    @To DATE, @Account INT,
     @AccountTypeFrom INT, @AccountTypeTo INT, @AccountclassificationFrom INT, @AccountclassificationTo INT,
     @AccountGroupFrom INT, @AccountGroupTo INT, @FundFrom INT, @FundTo INT, @ActivityFrom INT, @ActivityTo INT,
     @CostCenterFrom INT, @CostCenterTo INT, @ProjectFrom INT, @ProjectTo INT, @SectorFrom INT, @SectorTo INT,
@@ -31,7 +31,7 @@ BEGIN
     LEFT JOIN BasicDefinitionObject prj ON prj.Oid = d.ProjectID
     LEFT JOIN BasicDefinitionObject sec ON sec.Oid = d.SectorID
     LEFT JOIN BasicDefinitionObject fs ON fs.Oid = d.FundSourceID
-    WHERE d.GCRecord IS NULL AND d.PostingDate <= @To
+    WHERE d.GCRecord IS NULL AND d.PostingDate < DATEADD(DAY, 1, @To)
         AND (@ShowAllAccounts = 1 OR @Account = 0 OR a.SerialNo = @Account)
         AND (@AccountTypeFrom = 0 OR t.SerialNo BETWEEN @AccountTypeFrom AND CASE WHEN @AccountTypeTo = 0 THEN @AccountTypeFrom ELSE @AccountTypeTo END)
         AND (@AccountclassificationFrom = 0 OR k.SerialNo BETWEEN @AccountclassificationFrom AND CASE WHEN @AccountclassificationTo = 0 THEN @AccountclassificationFrom ELSE @AccountclassificationTo END)

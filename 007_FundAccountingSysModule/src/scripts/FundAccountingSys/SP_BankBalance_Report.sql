@@ -1,5 +1,5 @@
 CREATE OR ALTER PROCEDURE SP_BankBalance_Report
-    @ToDate DATETIME, @BankAccount INT, @Fund INT, @ShowAllAccounts BIT, @ShowAllFunds BIT, @ShowZeroBalance BIT, @ShowLocalAmounts BIT
+    @ToDate DATE, @BankAccount INT, @Fund INT, @ShowAllAccounts BIT, @ShowAllFunds BIT, @ShowZeroBalance BIT, @ShowLocalAmounts BIT
 AS
 BEGIN
     -- Bank balances (BankBalanceReport): the posted ledger rows up to @ToDate referring to a sub
@@ -19,7 +19,7 @@ BEGIN
     LEFT JOIN BasicDefinitionObject f ON f.Oid = d.FundID
     LEFT JOIN BasicDefinitionObject c ON c.Oid = d.CurrencyID
     LEFT JOIN tblCurrency cc ON cc.Oid = d.CurrencyID
-    WHERE d.GCRecord IS NULL AND d.PostingDate <= @ToDate
+    WHERE d.GCRecord IS NULL AND d.PostingDate < DATEADD(DAY, 1, @ToDate)
         AND (@ShowAllAccounts = 1 OR @BankAccount = 0 OR b.SerialNo = @BankAccount)
         AND (@ShowAllFunds = 1 OR @Fund = 0 OR f.SerialNo = @Fund)
     GROUP BY ba.Oid, d.CurrencyID, b.NativeName, d.FundID, a.NativeName, c.NativeName, cc.CurrencySign

@@ -1,5 +1,5 @@
 CREATE OR ALTER PROCEDURE SP_BankBalance_Report_OnPeriod
-    @FromDate DATETIME, @ToDate DATETIME, @BankAccount NVARCHAR(50), @Fund INT, @ShowAllAccounts BIT, @ShowAllFunds BIT, @ShowZeroBalance BIT, @ShowLocalAmounts BIT, @CurrentPeriod BIGINT
+    @FromDate DATETIME, @ToDate DATE, @BankAccount NVARCHAR(50), @Fund INT, @ShowAllAccounts BIT, @ShowAllFunds BIT, @ShowZeroBalance BIT, @ShowLocalAmounts BIT, @CurrentPeriod BIGINT
 AS
 BEGIN
     -- Bank balances for a period (BankBalanceReportOnPeriod): as SP_BankBalance_Report, with the
@@ -21,7 +21,7 @@ BEGIN
     LEFT JOIN BasicDefinitionObject f ON f.Oid = d.FundID
     LEFT JOIN BasicDefinitionObject c ON c.Oid = d.CurrencyID
     LEFT JOIN tblCurrency cc ON cc.Oid = d.CurrencyID
-    WHERE d.GCRecord IS NULL AND d.PostingDate <= @ToDate
+    WHERE d.GCRecord IS NULL AND d.PostingDate < DATEADD(DAY, 1, @ToDate)
         AND (@ShowAllAccounts = 1 OR ISNULL(@BankAccount, '') IN ('', '0') OR CAST(b.SerialNo AS NVARCHAR(50)) = @BankAccount)
         AND (@ShowAllFunds = 1 OR @Fund = 0 OR f.SerialNo = @Fund)
     GROUP BY ba.Oid, d.CurrencyID, b.NativeName, d.FundID, f.NativeName, a.NativeName, c.NativeName, cc.CurrencySign

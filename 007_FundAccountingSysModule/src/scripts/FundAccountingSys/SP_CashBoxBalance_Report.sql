@@ -1,5 +1,5 @@
 CREATE OR ALTER PROCEDURE SP_CashBoxBalance_Report
-    @ToDate DATETIME, @CashBoxAccount INT, @FromFund INT, @ToFund INT, @ShowAllAccounts BIT, @ShowAllFunds BIT, @ShowZeroBalance BIT, @ShowLocalAmounts BIT
+    @ToDate DATE, @CashBoxAccount INT, @FromFund INT, @ToFund INT, @ShowAllAccounts BIT, @ShowAllFunds BIT, @ShowZeroBalance BIT, @ShowLocalAmounts BIT
 AS
 BEGIN
     -- Cash box balances (CashBoxBalance): the posted ledger rows up to @ToDate referring to a cash
@@ -18,7 +18,7 @@ BEGIN
     LEFT JOIN BasicDefinitionObject f ON f.Oid = d.FundID
     LEFT JOIN BasicDefinitionObject c ON c.Oid = d.CurrencyID
     LEFT JOIN tblCurrency cc ON cc.Oid = d.CurrencyID
-    WHERE d.GCRecord IS NULL AND d.PostingDate <= @ToDate
+    WHERE d.GCRecord IS NULL AND d.PostingDate < DATEADD(DAY, 1, @ToDate)
         AND (@ShowAllAccounts = 1 OR @CashBoxAccount = 0 OR b.SerialNo = @CashBoxAccount)
         AND (@ShowAllFunds = 1 OR @FromFund = 0 OR f.SerialNo BETWEEN @FromFund AND CASE WHEN @ToFund = 0 THEN @FromFund ELSE @ToFund END)
     GROUP BY x.Oid, d.CurrencyID, b.NativeName, d.FundID, a.NativeName, c.NativeName, cc.CurrencySign

@@ -1,5 +1,5 @@
 CREATE OR ALTER PROCEDURE SP_CashBoxBalance_Report_OnPeriod
-    @FromDate DATETIME, @ToDate DATETIME, @CashBoxAccount NVARCHAR(50), @FromFund INT, @ToFund INT, @ShowAllAccounts BIT, @ShowAllFunds BIT, @ShowZeroBalance BIT, @ShowLocalAmounts BIT, @CurrentPeriod BIGINT
+    @FromDate DATETIME, @ToDate DATE, @CashBoxAccount NVARCHAR(50), @FromFund INT, @ToFund INT, @ShowAllAccounts BIT, @ShowAllFunds BIT, @ShowZeroBalance BIT, @ShowLocalAmounts BIT, @CurrentPeriod BIGINT
 AS
 BEGIN
     -- Cash box balances for a period (CashBoxBalanceOnPeriod): as SP_CashBoxBalance_Report, with
@@ -20,7 +20,7 @@ BEGIN
     LEFT JOIN BasicDefinitionObject f ON f.Oid = d.FundID
     LEFT JOIN BasicDefinitionObject c ON c.Oid = d.CurrencyID
     LEFT JOIN tblCurrency cc ON cc.Oid = d.CurrencyID
-    WHERE d.GCRecord IS NULL AND d.PostingDate <= @ToDate
+    WHERE d.GCRecord IS NULL AND d.PostingDate < DATEADD(DAY, 1, @ToDate)
         AND (@ShowAllAccounts = 1 OR ISNULL(@CashBoxAccount, '') IN ('', '0') OR CAST(b.SerialNo AS NVARCHAR(50)) = @CashBoxAccount)
         AND (@ShowAllFunds = 1 OR @FromFund = 0 OR f.SerialNo BETWEEN @FromFund AND CASE WHEN @ToFund = 0 THEN @FromFund ELSE @ToFund END)
     GROUP BY x.Oid, d.CurrencyID, b.NativeName, d.FundID, f.NativeName, a.NativeName, c.NativeName, cc.CurrencySign

@@ -1,5 +1,5 @@
 CREATE OR ALTER PROCEDURE SP_OtherSubAccountBalance_Report
-    @ToDate DATETIME, @OtherSubAccount NVARCHAR(50), @Fund INT, @ShowAllAccounts BIT, @ShowAllFunds BIT, @ShowZeroBalance BIT, @ShowLocalAmounts BIT
+    @ToDate DATE, @OtherSubAccount NVARCHAR(50), @Fund INT, @ShowAllAccounts BIT, @ShowAllFunds BIT, @ShowZeroBalance BIT, @ShowLocalAmounts BIT
 AS
 BEGIN
     -- Other sub-account balances (OtherSubAccountBalanceReport): the posted ledger rows up to
@@ -18,7 +18,7 @@ BEGIN
     LEFT JOIN BasicDefinitionObject f ON f.Oid = d.FundID
     LEFT JOIN BasicDefinitionObject c ON c.Oid = d.CurrencyID
     LEFT JOIN tblCurrency cc ON cc.Oid = d.CurrencyID
-    WHERE d.GCRecord IS NULL AND d.PostingDate <= @ToDate
+    WHERE d.GCRecord IS NULL AND d.PostingDate < DATEADD(DAY, 1, @ToDate)
         AND (@ShowAllAccounts = 1 OR ISNULL(@OtherSubAccount, '') IN ('', '0') OR CAST(b.SerialNo AS NVARCHAR(50)) = @OtherSubAccount)
         AND (@ShowAllFunds = 1 OR @Fund = 0 OR f.SerialNo = @Fund)
     GROUP BY x.Oid, d.CurrencyID, b.NativeName, d.FundID, a.NativeName, c.NativeName, cc.CurrencySign, f.NativeName

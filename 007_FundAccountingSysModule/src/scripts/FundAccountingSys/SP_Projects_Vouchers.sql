@@ -1,5 +1,5 @@
 CREATE OR ALTER PROCEDURE SP_Projects_Vouchers
-    @fromdate DATETIME, @todate DATETIME, @fromfund INT, @tofund INT, @fromProject INT, @toProject INT,
+    @fromdate DATETIME, @todate DATE, @fromfund INT, @tofund INT, @fromProject INT, @toProject INT,
     @fromaccount INT, @toaccount INT, @fromcurrency INT, @tocurrency INT
 AS
 BEGIN
@@ -25,7 +25,7 @@ BEGIN
     LEFT JOIN BasicDefinitionObject f ON f.Oid = d.FundID
     LEFT JOIN BasicDefinitionObject c ON c.Oid = d.CurrencyID
     LEFT JOIN tblCurrency cc ON cc.Oid = d.CurrencyID
-    WHERE d.GCRecord IS NULL AND d.PostingDate >= @fromdate AND d.PostingDate <= @todate
+    WHERE d.GCRecord IS NULL AND d.PostingDate >= @fromdate AND d.PostingDate < DATEADD(DAY, 1, @todate)
         AND (@fromfund = 0 OR f.SerialNo BETWEEN @fromfund AND CASE WHEN @tofund = 0 THEN @fromfund ELSE @tofund END)
         AND (@fromProject = 0 OR p.SerialNo BETWEEN @fromProject AND CASE WHEN @toProject = 0 THEN @fromProject ELSE @toProject END)
         AND (@fromaccount = 0 OR a.SerialNo BETWEEN @fromaccount AND CASE WHEN @toaccount = 0 THEN @fromaccount ELSE @toaccount END)

@@ -1,5 +1,5 @@
 CREATE OR ALTER PROCEDURE SP_SupplierBalance_Report_OnPeriod
-    @From DATETIME, @To DATETIME, @BalanceType INT, @Account INT, @FromFund INT, @ToFund INT, @SupplierCategory INT, @SupplierType INT,
+    @From DATETIME, @To DATE, @BalanceType INT, @Account INT, @FromFund INT, @ToFund INT, @SupplierCategory INT, @SupplierType INT,
     @ShowAllAccounts BIT, @ShowAllFunds BIT, @ShowZeroBalance BIT, @ShowLocalAmounts BIT, @currency INT, @SupplierNo INT, @CurrentPeriod BIGINT
 AS
 BEGIN
@@ -26,7 +26,7 @@ BEGIN
     LEFT JOIN tblCurrency cc ON cc.Oid = d.CurrencyID
     LEFT JOIN BasicDefinitionObject sc ON sc.Oid = s.tblSupplierCategory
     LEFT JOIN BasicDefinitionObject ct ON ct.Oid = s.tblCompanyType
-    WHERE d.GCRecord IS NULL AND d.PostingDate <= @To
+    WHERE d.GCRecord IS NULL AND d.PostingDate < DATEADD(DAY, 1, @To)
         AND (@ShowAllAccounts = 1 OR @Account = 0 OR a.SerialNo = @Account)
         AND (@ShowAllFunds = 1 OR @FromFund = 0 OR f.SerialNo BETWEEN @FromFund AND CASE WHEN @ToFund = 0 THEN @FromFund ELSE @ToFund END)
         AND (@SupplierCategory = 0 OR sc.SerialNo = @SupplierCategory)

@@ -1,5 +1,5 @@
 CREATE OR ALTER PROCEDURE SP_TransportVoucher_CarStatement_Report
-    @FromDate DATETIME, @ToDate DATETIME, @Car INT, @LandFill NVARCHAR(50), @Municipality INT
+    @FromDate DATETIME, @ToDate DATE, @Car INT, @LandFill NVARCHAR(50), @Municipality INT
 AS
 BEGIN
     -- Car statement at the landfills (LandsFillReport): the lines of the live, not cancelled

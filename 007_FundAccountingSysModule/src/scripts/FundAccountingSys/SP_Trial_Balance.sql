@@ -1,5 +1,5 @@
 CREATE OR ALTER PROCEDURE SP_Trial_Balance
-    @fromdate DATETIME, @todate DATETIME, @fromfund INT, @tofund INT, @currency INT,
+    @fromdate DATETIME, @todate DATE, @fromfund INT, @tofund INT, @currency INT,
     @autocons INT, @revcons INT, @showfund BIT
 AS
 BEGIN
@@ -20,7 +20,7 @@ BEGIN
         SUM(CASE WHEN d.PostingDate >= @fromdate THEN (CASE WHEN d.TransactionType = 'D' THEN 1 ELSE -1 END) * (CASE WHEN @currency = 0 THEN d.localAmount ELSE d.Amount END) ELSE 0 END) AS Amount,
         SUM((CASE WHEN d.TransactionType = 'D' THEN 1 ELSE -1 END) * (CASE WHEN @currency = 0 THEN d.localAmount ELSE d.Amount END)) AS NetAmount,
         d.AccountRef AS rAccountRef,
-        (SELECT COUNT(DISTINCT x.AccountRef) FROM tblDataBaseDetail x WHERE x.AccountID = d.AccountID AND x.GCRecord IS NULL AND x.PostingDate <= @todate) AS NumberOfAccountRef
+        (SELECT COUNT(DISTINCT x.AccountRef) FROM tblDataBaseDetail x WHERE x.AccountID = d.AccountID AND x.GCRecord IS NULL AND x.PostingDate < DATEADD(DAY, 1, @todate)) AS NumberOfAccountRef
     FROM tblDataBaseDetail d
     JOIN BasicDefinitionObject a ON a.Oid = d.AccountID
     JOIN tblAccount ta ON ta.Oid = d.AccountID
@@ -30,7 +30,7 @@ BEGIN
     LEFT JOIN BasicDefinitionObject r ON r.Oid = d.AccountRef
     LEFT JOIN BasicDefinitionObject f ON f.Oid = d.FundID
     LEFT JOIN BasicDefinitionObject c ON c.Oid = d.CurrencyID
-    WHERE d.GCRecord IS NULL AND d.PostingDate <= @todate
+    WHERE d.GCRecord IS NULL AND d.PostingDate < DATEADD(DAY, 1, @todate)
         AND (@fromfund = 0 OR f.SerialNo BETWEEN @fromfund AND CASE WHEN @tofund = 0 THEN @fromfund ELSE @tofund END)
         AND (@currency = 0 OR c.SerialNo = @currency)
     GROUP BY d.AccountID, a.SerialNo, a.NativeName, CASE WHEN @showfund = 1 THEN d.FundID END, CASE WHEN @showfund = 1 THEN f.SerialNo END, CASE WHEN @showfund = 1 THEN f.NativeName END,
