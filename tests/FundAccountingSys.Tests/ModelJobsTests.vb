@@ -1,0 +1,53 @@
+Imports System.Windows.Forms
+Imports DevExpress.Data.Filtering
+Imports DevExpress.ExpressApp
+Imports DevExpress.ExpressApp.Editors
+Imports DevExpress.ExpressApp.Win
+Imports RMISSystem.Module
+Imports Xunit
+
+''' <summary>The settings row the imports read, set in the cells of its list (the model's RMIS_Settings_ListView).</summary>
+Public Class SettingsListTests
+    Implements IClassFixture(Of ImportFixture)
+    Private ReadOnly fixture As ImportFixture
+
+    Public Sub New(ByVal fixture As ImportFixture)
+        Me.fixture = fixture
+    End Sub
+
+    ''' <summary>Types a cell of the row as the user does (F2, the text, Enter).</summary>
+    Private Shared Sub TypeCell(ByVal grid As DataGridView, ByVal column As String, ByVal text As String)
+        grid.CurrentCell = grid.Rows(0).Cells(column)
+        Assert.True(grid.BeginEdit(True), column & " is not edited in its cell")
+        grid.EditingControl.Text = text
+        grid.EndEdit()
+    End Sub
+
+    <Fact>
+    Public Sub TheCareSystemImportReadsTheDataSourceTypedInTheSettingsList()
+        Dim care As String = ImportFixture.OutsideSystem(
+            "create table TS_BILL_HEADER (BILL_NO NUMBER, BILL_DATE NUMBER, BILL_STATUS NUMBER, PATIENT_NO NUMBER, PAITENT_NAME VARCHAR2(100), PAYOR_NO NUMBER, PAYOR_NAME VARCHAR2(100), EVENT_NO NUMBER, BILL_TOTAL_VALUE NUMBER, PATIENT_TOTAL_VALUE NUMBER, PATIENT_TOTAL_DISCOUNT NUMBER, PAYOR_TOTAL_VALUE NUMBER, PAYOR_TOTAL_DISCOUNT NUMBER, ADMISSION_DATE NUMBER, DISCHARGE_DATE NUMBER, LAST_UPDATE_USER VARCHAR2(30), IMPORTED_FLAG NUMBER, IMPORTED_DATE NUMBER)",
+            "create table TS_BILL_DETAILS (BILL_NO NUMBER, SERIAL_NO NUMBER, DEPT_NO NUMBER, SUB_DEPT_NO NUMBER, SUB_DEPT_NAME VARCHAR2(100), SERVICE_TOTAL_AMT NUMBER, SERVICE_PATIENT_AMT NUMBER, SERVICE_PATIENT_DISCOUNT NUMBER, SERVICE_PAYOR_AMT NUMBER, SERVICE_PAYOR_DISCOUNT NUMBER)",
+            "insert into TS_BILL_HEADER values (2001, 20261202, 1, 601, 'Patient One', 1, null, 9101, 40, 40, 0, 0, 0, null, null, 'CARE1', null, null)",
+            "insert into TS_BILL_DETAILS values (2001, 1, 10, 1, 'Room', 40, 40, 0, 0, 0)")
+        Dim os As IObjectSpace = fixture.App.CreateObjectSpace()
+        Dim room As RMISRevenueSub = os.CreateObject(Of RMISRevenueSub)()
+        room.tblRMISRevenue = ImportFixture.Revenue(os, 10, "Inpatient") : room.SerialNo = 1
+        os.CreateObject(Of tblRMISDocumentsTypes)().SerialNo = 1
+        ImportFixture.Cashier(os, "CARE1")
+        os.CommitChanges()
+
+        ' the row the new catalog installs, its data source, user and password typed in the list and saved
+        Dim list As DevExpress.ExpressApp.ListView = fixture.ShowList(GetType(RMIS_Settings))
+        Dim grid As DataGridView = CType(list.Editor.Control, DataGridView)
+        TypeCell(grid, "DateSource", care)
+        TypeCell(grid, "UserName", "imports")
+        TypeCell(grid, "Password", "pw")
+        Dim main As WinWindow = CType(fixture.App.MainWindow, WinWindow)
+        main.ActionBar.ToolStrip.Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "Save").PerformClick()
+
+        fixture.Navigate("RMISSystem", "OutPatientDashboard")
+        fixture.Run("ImportReceiptVouchers", #12/1/2026#, #12/15/2026#)
+        Assert.Equal({"2001|Patient One|40"}, fixture.Rows("select h.CareBillNo, c.NativeName, cast(h.CustomerTotalAmount as float) from tblRMISRevenueInvoiceH h join tblRMISCustomer c on c.Oid = h.tblRMISCustomer"))
+    End Sub
+End Class
