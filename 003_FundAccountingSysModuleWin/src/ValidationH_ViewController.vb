@@ -86,7 +86,7 @@ Partial Public Class ValidationH_ViewController
         ' Any failure here, such as a missing item or a control that is not a TextEdit, is
         ' swallowed by the empty Catch, and that view simply gets no date check.
         Try
-            Select Case View.Id
+            Select Case View.Id.Replace("FundAccountingSys.Module.", "") ' the core's vouchers open as FundAccountingSys.Module.<Class>_DetailView
                 Case "tblObligationsH_DetailView"
                     DocDATE_PROPERTY_EDITOR = TryCast(CType(View, CompositeView).FindItem("DocDate"), PropertyEditor)
                     ' The date editor's control must derive from TextEdit (DateEdit does). The
@@ -144,7 +144,7 @@ Partial Public Class ValidationH_ViewController
             Dim IsCurrentMonthOpened As Boolean
 
 
-            Select Case View.Id
+            Select Case View.Id.Replace("FundAccountingSys.Module.", "")
                 Case "tblObligationsH_DetailView"
                     ' GetEditors is Nothing only when the view is gone.
                     If Not IsNothing(GetEditors()) Then

@@ -51,3 +51,46 @@ Public Class SettingsListTests
         Assert.Equal({"2001|Patient One|40"}, fixture.Rows("select h.CareBillNo, c.NativeName, cast(h.CustomerTotalAmount as float) from tblRMISRevenueInvoiceH h join tblRMISCustomer c on c.Oid = h.tblRMISCustomer"))
     End Sub
 End Class
+
+''' <summary>003's document date check on the vouchers' detail views as the program opens them.</summary>
+Public Class VoucherDateTests
+    Implements IClassFixture(Of MainWindowFixture)
+    Private ReadOnly fixture As MainWindowFixture
+
+    Public Sub New(ByVal fixture As MainWindowFixture)
+        Me.fixture = fixture
+    End Sub
+
+    <Fact>
+    Public Sub AJournalVouchersDateInAMonthClosedToJournalVouchersIsRefused()
+        Dim os As IObjectSpace = fixture.App.CreateObjectSpace()
+        os.FindObject(Of OpenedClosedMonths)(CriteriaOperator.Parse("MonthOrder = 11")).JournalVoucher = False
+        os.CommitChanges()
+
+        Dim window As WinWindow = fixture.NewFromList(GetType(tblJournalVoucherH))
+        Dim shown As Integer = 0
+        Try
+            Dim dateEditor As DevExpress.XtraEditors.TextEdit = CType(CType(CType(window.View, DetailView).FindItem("JournalVoucheDate"), PropertyEditor).Control, DevExpress.XtraEditors.TextEdit)
+            ' the message box the check shows is closed as the user's OK
+            Using close As New Timer() With {.Interval = 100}
+                AddHandler close.Tick, Sub()
+                                           For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible AndAlso f.GetType().DeclaringType Is GetType(MessageBox)).ToArray()
+                                               shown += 1
+                                               box.Close()
+                                           Next
+                                       End Sub
+                close.Start()
+                ' a quit message left by the program's first start ends the first box's loop before it
+                ' shows: the user enters the date again
+                For day As Integer = 1 To 10
+                    dateEditor.EditValue = New Date(Date.Today.Year, 11, day)
+                    If shown > 0 Then Exit For
+                Next
+            End Using
+            Assert.Equal(1, shown)
+            Assert.Equal(Drawing.Color.Pink, dateEditor.BackColor)
+        Finally
+            window.Form.Close()
+        End Try
+    End Sub
+End Class
