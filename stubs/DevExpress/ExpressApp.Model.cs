@@ -269,6 +269,15 @@ namespace DevExpress.ExpressApp.Model
         public List<KeyValuePair<ModelView, List<ModelView>>> NavigationGroups { get; } = new List<KeyValuePair<ModelView, List<ModelView>>>();
         /// <summary>The texts of the model files' Localization groups ("Messages", "Texts"), by "group/item".</summary>
         public static Dictionary<string, string> LocalizedTexts { get; } = new Dictionary<string, string>();
+        /// <summary>The BOModel class nodes' DefaultProperty (the member an object is shown and picked by), by class name.</summary>
+        static readonly Dictionary<string, string> defaultProperties = new Dictionary<string, string>();
+        /// <summary>The default property the model gives the class or the nearest of its bases, or Nothing.</summary>
+        public static string DefaultProperty(Type t)
+        {
+            string name;
+            for (; t != null; t = t.BaseType) if (defaultProperties.TryGetValue(t.FullName, out name)) return name;
+            return null;
+        }
 
         /// <summary>Reads the model files embedded in the assemblies.</summary>
         public void Load(IEnumerable<Assembly> assemblies)
@@ -304,6 +313,7 @@ namespace DevExpress.ExpressApp.Model
                 var name = A(c, "Name");
                 if (A(c, "DefaultListView") != null) defaultListViews[name] = A(c, "DefaultListView");
                 if (A(c, "DefaultDetailView") != null) defaultDetailViews[name] = A(c, "DefaultDetailView");
+                if (A(c, "DefaultProperty") != null) defaultProperties[name] = A(c, "DefaultProperty");
             }
             foreach (var v in root.Elements("Views").Elements())
             {

@@ -1478,8 +1478,9 @@ namespace DevExpress.ExpressApp.Win.Editors
         {
             if (o == null) return "";
             var t = o.GetType();
-            string prop = null;
-            foreach (Attribute a in t.GetCustomAttributes(true))
+            // the application model's default property of the class first (a BOModel class node's DefaultProperty), then its attributes
+            string prop = DevExpress.ExpressApp.Model.ApplicationModel.DefaultProperty(t);
+            foreach (Attribute a in prop != null ? new object[0] : t.GetCustomAttributes(true))
             {
                 var dp = a as DefaultPropertyAttribute;
                 if (dp != null) { prop = dp.Name; break; }
