@@ -2408,7 +2408,7 @@ namespace DevExpress.XtraReports.Native
             }
         }
 
-        /// <summary>The same window, not modal: Submit writes the values back, closes it and calls submitted.</summary>
+        /// <summary>The same window, not modal: Submit writes the values back, closes it and calls submitted; Cancel closes it.</summary>
         public static void Show(string title, ParameterInfo[] infos, Action submitted)
         {
             List<Action> readers;
@@ -2420,6 +2420,7 @@ namespace DevExpress.XtraReports.Native
                 form.Hide();
                 try { submitted(); } finally { form.Close(); }
             };
+            ((Button)form.CancelButton).Click += (s, e) => form.Close(); // Cancel closes the window; the report is not run
             form.FormClosed += (s, e) => { if (Current == form) Current = null; };
             Current = form;
             if (!Application.MessageLoop) form.Show(); else form.Show(Application.OpenForms.Cast<Form>().FirstOrDefault(f => f.Visible && f != form));
