@@ -185,9 +185,10 @@ namespace DevExpress.ExpressApp.Win
             return App.FindListViewId(t);
         }
 
+        /// <summary>The class's own display name (a base class's names the base: EstablishmentInfo is not a second "Supplier"), else its name.</summary>
         internal static string ClassCaption(Type t)
         {
-            var dn = (DisplayNameAttribute)Attribute.GetCustomAttribute(t, typeof(DisplayNameAttribute), true);
+            var dn = (DisplayNameAttribute)Attribute.GetCustomAttribute(t, typeof(DisplayNameAttribute), false);
             return dn != null && !string.IsNullOrEmpty(dn.DisplayName) ? dn.DisplayName : t.Name;
         }
 
