@@ -837,6 +837,9 @@ namespace DevExpress.ExpressApp.Win
             try
             {
                 WinPropertyEditor.PostAll(app);
+                // the row being edited in the list's grid is ended first: a row its ValidateRow refuses is not saved
+                var grid = View is ListView ? ((ListView)View).Editor as GridListEditor : null;
+                if (grid != null && grid.GridView != null && !grid.GridView.UpdateCurrentRow()) return false;
                 if (View != null && View.HandsToMaster)
                 {
                     // the object goes to its master: its own rules are checked, the master's Save stores it

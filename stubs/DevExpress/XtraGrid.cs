@@ -277,6 +277,18 @@ namespace DevExpress.XtraGrid
             catch (Exception) { }
         }
 
+        /// <summary>The cell of an open check editor shows the editor's state (the value is posted when the editor closes).</summary>
+        protected override void OnCellPainting(DataGridViewCellPaintingEventArgs e)
+        {
+            base.OnCellPainting(e);
+            if (e.Handled || e.RowIndex < 0 || e.ColumnIndex < 0 || !(mainView is ColumnView view) || !(view.ActiveEditor is CheckEdit open)) return;
+            if (e.RowIndex != view.FocusedRowHandle || !ReferenceEquals(ViewColumnOf(base.Columns[e.ColumnIndex]), view.FocusedColumn)) return;
+            e.PaintBackground(e.ClipBounds, true);
+            var b = e.CellBounds;
+            ControlPaint.DrawCheckBox(e.Graphics, new Rectangle(b.X + (b.Width - 13) / 2, b.Y + (b.Height - 13) / 2, 13, 13), (open.Checked ? ButtonState.Checked : ButtonState.Normal) | ButtonState.Flat);
+            e.Handled = true;
+        }
+
         protected override void OnCellClick(DataGridViewCellEventArgs e)
         {
             base.OnCellClick(e);
@@ -363,15 +375,28 @@ namespace DevExpress.XtraGrid
             if (!e.Handled) base.OnKeyDown(e);
         }
 
-        protected override void OnMouseDown(MouseEventArgs e) { mainView?.RaiseMouseDown(e); base.OnMouseDown(e); }
-        protected override void OnMouseUp(MouseEventArgs e) { mainView?.RaiseMouseUp(e); base.OnMouseUp(e); }
+        /// <summary>A press the view's MouseDown marks handled (DXMouseEventArgs) is not processed by the grid, up to its click.</summary>
+        protected override void OnMouseDown(MouseEventArgs e)
+        {
+            var dx = DXMouseEventArgs.GetMouseArgs(e);
+            mainView?.RaiseMouseDown(dx);
+            pressHandled = dx.Handled;
+            if (!pressHandled) base.OnMouseDown(e);
+        }
+        bool pressHandled;
+        protected override void OnMouseUp(MouseEventArgs e) { mainView?.RaiseMouseUp(e); if (!pressHandled) base.OnMouseUp(e); }
+        protected override void OnMouseClick(MouseEventArgs e) { if (!pressHandled) base.OnMouseClick(e); }
         protected override void OnClick(EventArgs e) { mainView?.RaiseClick(e); base.OnClick(e); }
         protected override void OnDoubleClick(EventArgs e) { mainView?.RaiseDoubleClick(e); base.OnDoubleClick(e); }
 
         protected override void OnCellBeginEdit(DataGridViewCellCancelEventArgs e)
         {
             base.OnCellBeginEdit(e);
-            if (!e.Cancel && mainView is ColumnView view) e.Cancel = !view.RaiseShowingEditor();
+            if (!e.Cancel && mainView is ColumnView view)
+            {
+                e.Cancel = !view.RaiseShowingEditor();
+                if (!e.Cancel && e.ColumnIndex >= 0) view.NoteEdit(e.RowIndex, ViewColumnOf(base.Columns[e.ColumnIndex]));
+            }
         }
 
         protected override void OnCellValidating(DataGridViewCellValidatingEventArgs e)
@@ -382,11 +407,20 @@ namespace DevExpress.XtraGrid
             if (!args.Valid) { e.Cancel = true; try { Rows[e.RowIndex].ErrorText = args.ErrorText ?? ""; } catch (Exception) { } }
         }
 
-        protected override void OnRowValidating(DataGridViewCellCancelEventArgs e)
+        /// <summary>Leaving a row the view is editing ends its edit first (the cell's, then the row's ValidateRow): a refused row keeps the focus.</summary>
+        protected override bool SetCurrentCellAddressCore(int columnIndex, int rowIndex, bool setAnchorCellAddress, bool validateCurrentCell, bool throughMouseClick)
         {
-            base.OnRowValidating(e);
-            if (e.Cancel || !(mainView is ColumnView view) || e.RowIndex < 0) return;
-            if (!view.RaiseValidateRow(e.RowIndex)) e.Cancel = true;
+            int current = CurrentCellAddress.Y;
+            if (rowIndex >= 0 && current >= 0 && current < RowCount && rowIndex != current && mainView is ColumnView view)
+            {
+                if (IsCurrentCellInEditMode && !EndEdit()) return false;
+                if (!view.EndRowEdit(current))
+                {
+                    BeginInvoke((Action)(() => { try { ClearSelection(); Rows[current].Selected = true; } catch (Exception) { } }));
+                    return false;
+                }
+            }
+            return base.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick);
         }
 
         bool fillingUnbound;
@@ -402,11 +436,24 @@ namespace DevExpress.XtraGrid
             }
         }
 
-        internal void SetControlFocus(int rowHandle, GridColumn column)
+        /// <summary>A column error marks the row's cell (the row with no column) with the grid's error sign.</summary>
+        internal void ShowError(int rowHandle, GridColumn column, string errorText)
         {
             try
             {
                 if (rowHandle < 0 || rowHandle >= RowCount) return;
+                var shown = column == null ? null : FindShownColumn(column);
+                if (shown != null) Rows[rowHandle].Cells[shown.Index].ErrorText = errorText ?? "";
+                else if (column == null) Rows[rowHandle].ErrorText = errorText ?? "";
+            }
+            catch (Exception) { }
+        }
+
+        internal void SetControlFocus(int rowHandle, GridColumn column, bool scroll = true)
+        {
+            try
+            {
+                if (rowHandle < 0 || rowHandle >= RowCount || !scroll && !Rows[rowHandle].Displayed) return;
                 DataGridViewColumn target = column == null ? null : FindShownColumn(column);
                 if (target != null && !target.Visible) target = null;
                 if (target == null)
@@ -1342,16 +1389,97 @@ namespace DevExpress.XtraGrid.Views.Base
                 perRow[column] = value;
                 CustomUnboundColumnData?.Invoke(this, new CustomColumnDataEventArgs(column, rowHandle, value, false) { Row = row });
             }
-            else if (!WriteField(row, column.FieldName, value)) return;
+            else
+            {
+                NoteEdit(rowHandle, column);
+                if (!WriteField(row, column.FieldName, value)) return;
+            }
             RaiseCellValueChanged(rowHandle, column, value);
             GridControl?.InvalidateRowSafe(rowHandle);
+        }
+
+        // ---- the row being edited: its values before the edit, until the row is validated or its edit cancelled ----
+        int editedRow = GridControl.InvalidRowHandle, originalsRow = GridControl.InvalidRowHandle;
+        readonly Dictionary<GridColumn, object> originalValues = new Dictionary<GridColumn, object>();
+        readonly List<KeyValuePair<PropertyDescriptor, object>> rowSnapshot = new List<KeyValuePair<PropertyDescriptor, object>>();
+
+        /// <summary>Before a cell of the row is edited: the row keeps the cell's value, and its other values, before the edit (a changed cell makes the row edited).</summary>
+        internal void NoteEdit(int rowHandle, GridColumn column)
+        {
+            if (column == null || column.IsUnbound) return;
+            if (originalsRow != rowHandle)
+            {
+                originalValues.Clear(); rowSnapshot.Clear(); originalsRow = rowHandle;
+                var row = GetRow(rowHandle);
+                if (row != null && !(row is DataRowView))
+                    foreach (PropertyDescriptor pd in TypeDescriptor.GetProperties(row))
+                        if (!pd.IsReadOnly) try { rowSnapshot.Add(new KeyValuePair<PropertyDescriptor, object>(pd, pd.GetValue(row))); } catch (Exception) { }
+            }
+            if (!originalValues.ContainsKey(column)) originalValues[column] = GetRowCellValue(rowHandle, column);
+        }
+
+        /// <summary>
+        /// Ends the edit of a row: ValidateRow, and when it refuses the row, InvalidRowException, whose
+        /// default shows the error and asks whether to correct it (Yes keeps the row, No cancels its edit).
+        /// False keeps the row from being left and its changes from being posted.
+        /// </summary>
+        internal bool EndRowEdit(int rowHandle)
+        {
+            if (editedRow != rowHandle || !IsValidRowHandle(rowHandle)) return true;
+            var args = new ValidateRowEventArgs(rowHandle, GetRow(rowHandle));
+            ValidateRow?.Invoke(this, args);
+            if (!args.Valid)
+            {
+                var ex = new InvalidRowExceptionEventArgs(args.ErrorText, new Exception(args.ErrorText), rowHandle, args.Row);
+                if (string.IsNullOrEmpty(ex.ErrorText)) ex.ErrorText = "Invalid row value";
+                InvalidRowException?.Invoke(this, ex);
+                switch (ex.ExceptionMode)
+                {
+                    case ExceptionMode.ThrowException: throw ex.Exception;
+                    case ExceptionMode.NoAction: return false;
+                    case ExceptionMode.DisplayError:
+                        var answer = MessageBox.Show(GridControl?.FindForm(), ex.ErrorText + "\r\n\r\nDo you want to correct the value?", string.IsNullOrEmpty(ex.WindowCaption) ? "Error" : ex.WindowCaption, MessageBoxButtons.YesNo, MessageBoxIcon.Error);
+                        if (answer != DialogResult.No) return false;
+                        CancelRowEdit();
+                        return true;
+                }
+            }
+            editedRow = originalsRow = GridControl.InvalidRowHandle;
+            originalValues.Clear(); rowSnapshot.Clear();
+            if (args.Valid) RowUpdated?.Invoke(this, new RowObjectEventArgs(args.RowHandle, args.Row));
+            return true;
+        }
+
+        /// <summary>New data: no row is being edited.</summary>
+        internal void ForgetRowEdit() { editedRow = originalsRow = GridControl.InvalidRowHandle; originalValues.Clear(); rowSnapshot.Clear(); }
+
+        /// <summary>The edited row gets its values before the edit back; its errors are cleared.</summary>
+        void CancelRowEdit()
+        {
+            var row = editedRow;
+            var obj = GetRow(row);
+            if (originalsRow == row)
+            {
+                foreach (var original in originalValues) WriteField(obj, original.Key.FieldName, original.Value);
+                // what the edited cells' setters changed besides them goes back too
+                foreach (var before in rowSnapshot)
+                    try { if (!Equals(before.Key.GetValue(obj), before.Value)) before.Key.SetValue(obj, before.Value); } catch (Exception) { }
+            }
+            editedRow = originalsRow = GridControl.InvalidRowHandle;
+            originalValues.Clear(); rowSnapshot.Clear();
+            ClearColumnErrors();
+            GridControl?.InvalidateRowSafe(row);
         }
 
         public void SetFocusedRowCellValue(string fieldName, object value) => SetRowCellValue(FocusedRowHandle, fieldName, value);
         public void SetFocusedRowCellValue(GridColumn column, object value) => SetRowCellValue(FocusedRowHandle, column, value);
         public void SetFocusedValue(object value) { if (FocusedColumn != null) SetRowCellValue(FocusedRowHandle, FocusedColumn, value); }
 
-        internal void RaiseCellValueChanged(int rowHandle, GridColumn column, object value) => CellValueChanged?.Invoke(this, new CellValueChangedEventArgs(rowHandle, column, value));
+        internal void RaiseCellValueChanged(int rowHandle, GridColumn column, object value)
+        {
+            if (!column.IsUnbound) editedRow = rowHandle;
+            CellValueChanged?.Invoke(this, new CellValueChangedEventArgs(rowHandle, column, value));
+        }
         internal void RaiseSelectionChanged() => SelectionChanged?.Invoke(this, new DevExpress.Data.SelectionChangedEventArgs(CollectionChangeAction.Refresh, GridControl.InvalidRowHandle));
 
         // ---- columns ----
@@ -1393,6 +1521,7 @@ namespace DevExpress.XtraGrid.Views.Base
         internal override void OnDataSourceChanged(bool resetColumns)
         {
             unboundValues.Clear();
+            ForgetRowEdit();
             if (Columns.Count == 0) PopulateColumns();
             else foreach (var c in Columns) if (c.ColumnType == typeof(object)) c.ColumnType = GetFieldType(c);
             selectedRows.RemoveWhere(h => !IsValidRowHandle(h));
@@ -1422,6 +1551,8 @@ namespace DevExpress.XtraGrid.Views.Base
                     BeforeLeaveRow(this, allow);
                     if (!allow.Allow) return;
                 }
+                CloseEditor();
+                if (prev >= 0 && !EndRowEdit(prev)) return;
                 focusedRowHandle = value;
                 if (!syncing) { syncing = true; try { GridControl?.SetControlFocus(value, focusedColumn); } finally { syncing = false; } }
                 FocusedRowChanged?.Invoke(this, new FocusedRowChangedEventArgs(prev, value));
@@ -1436,8 +1567,10 @@ namespace DevExpress.XtraGrid.Views.Base
             {
                 var prev = focusedColumn;
                 if (ReferenceEquals(prev, value)) return;
+                CloseEditor();
                 focusedColumn = value;
-                if (!syncing) { syncing = true; try { GridControl?.SetControlFocus(FocusedRowHandle, value); } finally { syncing = false; } }
+                // the focused row is not scrolled back into view for a column
+                if (!syncing) { syncing = true; try { GridControl?.SetControlFocus(FocusedRowHandle, value, false); } finally { syncing = false; } }
                 FocusedColumnChanged?.Invoke(this, new FocusedColumnChangedEventArgs(prev, value));
             }
         }
@@ -1501,25 +1634,17 @@ namespace DevExpress.XtraGrid.Views.Base
             return args;
         }
 
-        internal bool RaiseValidateRow(int rowHandle)
-        {
-            var args = new ValidateRowEventArgs(rowHandle, GetRow(rowHandle));
-            ValidateRow?.Invoke(this, args);
-            if (args.Valid) return true;
-            var ex = new InvalidRowExceptionEventArgs(args.ErrorText, new Exception(args.ErrorText), rowHandle, args.Row);
-            InvalidRowException?.Invoke(this, ex);
-            return ex.ExceptionMode == ExceptionMode.Ignore;
-        }
-
         // ---- editing ----
         public virtual void ShowEditor()
         {
+            CloseEditor();
             if (!RaiseShowingEditor() || FocusedColumn == null || !IsValidRowHandle(FocusedRowHandle)) return;
             var item = FocusedColumn.ColumnEdit ?? new RepositoryItemTextEdit();
             var editor = item.CreateEditor();
             editor.EditValue = GetRowCellValue(FocusedRowHandle, FocusedColumn);
             editor.IsModified = false;
-            editor.EditValueChanged += (s, e) => EditingValueModified = true;
+            int row = FocusedRowHandle;
+            editor.EditValueChanged += (s, e) => { EditingValueModified = true; GridControl?.InvalidateRowSafe(row); };
             ActiveEditor = editor;
             EditingValueModified = false;
             ShownEditor?.Invoke(this, EventArgs.Empty);
@@ -1561,23 +1686,13 @@ namespace DevExpress.XtraGrid.Views.Base
             HiddenEditor?.Invoke(this, EventArgs.Empty);
         }
 
-        public virtual void CancelUpdateCurrentRow() => HideEditor();
+        public virtual void CancelUpdateCurrentRow() { HideEditor(); if (editedRow == FocusedRowHandle) CancelRowEdit(); }
 
+        /// <summary>Posts the editor and ends the focused row's edit (see EndRowEdit); an unedited row is left as it is.</summary>
         public virtual bool UpdateCurrentRow()
         {
             CloseEditor();
-            if (!IsValidRowHandle(FocusedRowHandle)) return true;
-            var args = new ValidateRowEventArgs(FocusedRowHandle, GetRow(FocusedRowHandle));
-            ValidateRow?.Invoke(this, args);
-            if (!args.Valid)
-            {
-                var ex = new InvalidRowExceptionEventArgs(args.ErrorText, new Exception(args.ErrorText), FocusedRowHandle, args.Row);
-                InvalidRowException?.Invoke(this, ex);
-                if (ex.ExceptionMode == ExceptionMode.ThrowException) throw ex.Exception;
-                return false;
-            }
-            RowUpdated?.Invoke(this, new RowObjectEventArgs(args.RowHandle, args.Row));
-            return true;
+            return EndRowEdit(FocusedRowHandle);
         }
 
         public virtual bool ValidateEditor() => PostEditor();
@@ -1623,12 +1738,13 @@ namespace DevExpress.XtraGrid.Views.Base
             var key = column ?? NullColumn;
             if (string.IsNullOrEmpty(errorText)) columnErrors.Remove(key);
             else columnErrors[key] = new KeyValuePair<string, ErrorType>(errorText, errorType);
+            GridControl?.ShowError(FocusedRowHandle, column, errorText);
         }
         static readonly GridColumn NullColumn = new GridColumn();
         public string GetColumnError(GridColumn column) => columnErrors.TryGetValue(column ?? NullColumn, out var v) ? v.Key : "";
         public ErrorType GetColumnErrorType(GridColumn column) => columnErrors.TryGetValue(column ?? NullColumn, out var v) ? v.Value : ErrorType.None;
         public bool HasColumnErrors => columnErrors.Count > 0;
-        public void ClearColumnErrors() => columnErrors.Clear();
+        public void ClearColumnErrors() { foreach (var c in columnErrors.Keys.ToList()) SetColumnError(c == NullColumn ? null : c, null); }
 
         // ---- filter / sort ----
         public void ClearColumnsFilter() { ActiveFilterCriteria = null; ActiveFilterString = ""; foreach (var c in Columns) c.FilterInfo = null; ColumnFilterChanged?.Invoke(this, EventArgs.Empty); }
