@@ -185,9 +185,10 @@ namespace DevExpress.ExpressApp.Win
             return App.FindListViewId(t);
         }
 
+        /// <summary>The class's own display name (a base class's names the base: EstablishmentInfo is not a second "Supplier"), else its name.</summary>
         internal static string ClassCaption(Type t)
         {
-            var dn = (DisplayNameAttribute)Attribute.GetCustomAttribute(t, typeof(DisplayNameAttribute), true);
+            var dn = (DisplayNameAttribute)Attribute.GetCustomAttribute(t, typeof(DisplayNameAttribute), false);
             return dn != null && !string.IsNullOrEmpty(dn.DisplayName) ? dn.DisplayName : t.Name;
         }
 
@@ -836,6 +837,9 @@ namespace DevExpress.ExpressApp.Win
             try
             {
                 WinPropertyEditor.PostAll(app);
+                // the row being edited in the list's grid is ended first: a row its ValidateRow refuses is not saved
+                var grid = View is ListView ? ((ListView)View).Editor as GridListEditor : null;
+                if (grid != null && grid.GridView != null && !grid.GridView.UpdateCurrentRow()) return false;
                 if (View != null && View.HandsToMaster)
                 {
                     // the object goes to its master: its own rules are checked, the master's Save stores it
