@@ -1,6 +1,5 @@
 Imports DevExpress.ExpressApp
 Imports DevExpress.ExpressApp.Actions
-Imports DevExpress.ExpressApp.Updating
 Imports DevExpress.ExpressApp.Win
 Imports DevExpress.Xpo
 Imports BudgetingSystem
@@ -10,15 +9,7 @@ Public Class BudgetLedgerTests
     <Fact>
     Public Sub APostedExpensesVoucherGivesItsAccountAnExpectedBalanceAndAFreeBalance()
         Dim db As New TestDatabase(installed:=True)
-        Dim folder As String = Environment.CurrentDirectory
-        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
-        Try
-            For Each updater As ModuleUpdater In New BudgetingSystemModule().GetModuleUpdaters(db.NewObjectSpace(), New Version(1, 0))
-                updater.UpdateDatabaseAfterUpdateSchema()
-            Next
-        Finally
-            Environment.CurrentDirectory = folder
-        End Try
+        BudgetWorkflowTests.RunUpdater(db)
         Dim os As IObjectSpace = db.NewObjectSpace()
         Dim fund As tblFund = os.CreateObject(Of tblFund)()
         Dim account As tblAccount = os.CreateObject(Of tblAccount)()

@@ -30,6 +30,12 @@ Public Class BudgetWorkflowTests
     Private Shared Function NewBudgetCatalog() As TestDatabase
         Dim db As New TestDatabase(onServer:=True)
         db.NewSession().UpdateSchema(GetType(BSExpensesVocuherH).Assembly)
+        RunUpdater(db)
+        Return db
+    End Function
+
+    ''' <summary>Budgeting's module updater, run from the program's folder as the program runs it.</summary>
+    Friend Shared Sub RunUpdater(ByVal db As TestDatabase)
         Dim folder As String = Environment.CurrentDirectory
         Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
         Try
@@ -39,8 +45,7 @@ Public Class BudgetWorkflowTests
         Finally
             Environment.CurrentDirectory = folder
         End Try
-        Return db
-    End Function
+    End Sub
 
     <Fact>
     Public Sub AuditAndTransmitMoveAnExpensesVoucherUpItsStagesNumberItFromItsCounterAndKeepItsHistory()
