@@ -400,26 +400,29 @@ namespace DevExpress.ExpressApp.Win
             BuildViewArea(form, false);
             ActivateWindowControllers(this, false);
             AttachForm(form);
-            form.FormClosing += (s, e) =>
-            {
-                var os = View == null ? null : View.ObjectSpace;
-                if (!(View is DetailView) || os == null || !os.IsModified) return;
-                // an object of a nested list stays with its master (saved by the master's Save); only a new one not handed over yet is asked for
-                if (View.HandsToMaster && View.DropUnsaved == null) return;
-                if (App.IsUnattended && View.DropUnsaved == null) return;
-                var r = App.IsUnattended ? WinForms.DialogResult.No : WinForms.MessageBox.Show(form, "Do you want to save the changes?", form.Text, WinForms.MessageBoxButtons.YesNoCancel, WinForms.MessageBoxIcon.Question);
-                if (r == WinForms.DialogResult.Cancel) e.Cancel = true;
-                else if (r == WinForms.DialogResult.Yes && !bar.Save()) e.Cancel = true;
-                // a nested list's new object is dropped, the master's changes stay
-                else if (r == WinForms.DialogResult.No && View.DropUnsaved != null) { var drop = View.DropUnsaved; View.DropUnsaved = null; Guard(drop); }
-                else if (r == WinForms.DialogResult.No) Guard(os.Rollback);
-            };
+            form.FormClosing += (s, e) => AskToSave(form, e);
             ShowView(view, sourceFrame);
             var owner = FormOf(sourceFrame) ?? App.MainForm;
             if (owner != null && !owner.IsDisposed) form.Show(owner); else form.Show();
         }
 
-        /// <summary>Shows the view in a modal dialog with OK and Cancel (accept/cancel, or the window's DialogController).</summary>
+        /// <summary>A modified detail view's window asks whether to save its changes before it closes.</summary>
+        void AskToSave(WinForms.Form form, WinForms.FormClosingEventArgs e)
+        {
+            var os = View == null ? null : View.ObjectSpace;
+            if (!(View is DetailView) || os == null || !os.IsModified) return;
+            // an object of a nested list stays with its master (saved by the master's Save); only a new one not handed over yet is asked for
+            if (View.HandsToMaster && View.DropUnsaved == null) return;
+            if (App.IsUnattended && View.DropUnsaved == null) return;
+            var r = App.IsUnattended ? WinForms.DialogResult.No : WinForms.MessageBox.Show(form, "Do you want to save the changes?", form.Text, WinForms.MessageBoxButtons.YesNoCancel, WinForms.MessageBoxIcon.Question);
+            if (r == WinForms.DialogResult.Cancel) e.Cancel = true;
+            else if (r == WinForms.DialogResult.Yes && !bar.Save()) e.Cancel = true;
+            // a nested list's new object is dropped, the master's changes stay
+            else if (r == WinForms.DialogResult.No && View.DropUnsaved != null) { var drop = View.DropUnsaved; View.DropUnsaved = null; Guard(drop); }
+            else if (r == WinForms.DialogResult.No) Guard(os.Rollback);
+        }
+
+        /// <summary>Shows the view in a modal dialog with OK and Cancel (accept/cancel, or the window's DialogController); with neither, it closes as the other detail windows do.</summary>
         internal bool ShowModal(View view, Frame sourceFrame, Action accept = null, Action cancel = null)
         {
             var form = new WinForms.Form
@@ -433,8 +436,8 @@ namespace DevExpress.ExpressApp.Win
             var cancelButton = new WinForms.Button { Text = dc != null && dc.CancelAction.Caption != null ? dc.CancelAction.Caption : "Cancel", Width = 90, DialogResult = WinForms.DialogResult.Cancel };
             buttons.Controls.Add(cancelButton);
             buttons.Controls.Add(ok);
-            form.CancelButton = cancelButton;
-            form.Controls.Add(buttons);
+            if (dc == null && accept == null && cancel == null) form.FormClosing += (s, e) => AskToSave(form, e);
+            else { form.CancelButton = cancelButton; form.Controls.Add(buttons); }
             var area = new WinForms.Panel { Dock = WinForms.DockStyle.Fill };
             form.Controls.Add(area);
             area.BringToFront();

@@ -423,7 +423,15 @@ namespace DevExpress.XtraGrid
             return base.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick);
         }
 
-        bool fillingUnbound;
+        bool fillingUnbound, closingCell;
+
+        /// <summary>Ends the edit of the current cell: the typed value is validated and posted to the row (CellValueChanged), and the cell editor closed.</summary>
+        internal void CloseCellEditor()
+        {
+            if (closingCell || !IsCurrentCellInEditMode) return;
+            closingCell = true;
+            try { EndEdit(); } finally { closingCell = false; }
+        }
 
         protected override void OnCellValueChanged(DataGridViewCellEventArgs e)
         {
@@ -1587,6 +1595,9 @@ namespace DevExpress.XtraGrid.Views.Base
                 FocusedRowHandle = rowIndex;
             }
             finally { syncing = false; }
+            // a FocusedColumnChanged handler that sent the focus back takes the grid's current cell with it
+            if (col != null && !ReferenceEquals(focusedColumn, col) && GridControl != null && GridControl.IsHandleCreated)
+                GridControl.BeginInvoke((Action)(() => GridControl?.SetControlFocus(FocusedRowHandle, focusedColumn)));
         }
 
         public void MoveFirst() => FocusedRowHandle = DataRowCount > 0 ? 0 : GridControl.InvalidRowHandle;
@@ -1655,9 +1666,10 @@ namespace DevExpress.XtraGrid.Views.Base
         public virtual void ShowEditorByMouse() => ShowEditor();
         public virtual void ShowEditorByKey(KeyEventArgs e) => ShowEditor();
 
+        /// <summary>Posts the value being edited in the focused cell, whichever editor holds it (the view's or the grid's own cell editor), then hides the editor.</summary>
         public virtual void CloseEditor()
         {
-            if (ActiveEditor == null) return;
+            if (ActiveEditor == null) { GridControl?.CloseCellEditor(); return; }
             if (EditingValueModified || ActiveEditor.IsModified) PostEditor();
             HideEditor();
         }
