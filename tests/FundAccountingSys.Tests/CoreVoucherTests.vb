@@ -59,15 +59,7 @@ Public Class CoreVoucherTests
     Private Shared Sub Run(ByVal window As WinWindow, ByVal id As String)
         Dim action As SimpleAction = CType(window.VisibleActions().Single(Function(a) a.Id = id), SimpleAction)
         Assert.True(action.Available, id & " is not offered")
-        Using close As New System.Windows.Forms.Timer() With {.Interval = 100}
-            AddHandler close.Tick, Sub()
-                                       For Each box As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Visible AndAlso f.GetType().DeclaringType Is GetType(System.Windows.Forms.MessageBox)).ToArray()
-                                           box.Close()
-                                       Next
-                                   End Sub
-            close.Start()
-            window.Execute(action, AddressOf action.DoExecute)
-        End Using
+        TestDatabase.ClosingMessageBoxes(Sub() window.Execute(action, AddressOf action.DoExecute))
     End Sub
 
     <Fact>

@@ -38,16 +38,12 @@ Public Class GridJobsTests
 
     ''' <summary>Save of the main window, the grid's error box closed without No (the user corrects the value).</summary>
     Private Function SaveClosingErrorBoxes(ByVal typing As Action) As Boolean
-        Using close As New System.Windows.Forms.Timer() With {.Interval = 100}
-            AddHandler close.Tick, Sub()
-                                       For Each box As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Visible AndAlso f.GetType().DeclaringType Is GetType(System.Windows.Forms.MessageBox)).ToArray()
-                                           box.Close()
-                                       Next
-                                   End Sub
-            close.Start()
-            typing()
-            Return CType(fixture.App.MainWindow, WinWindow).Save()
-        End Using
+        Dim saved As Boolean
+        TestDatabase.ClosingMessageBoxes(Sub()
+                                             typing()
+                                             saved = CType(fixture.App.MainWindow, WinWindow).Save()
+                                         End Sub)
+        Return saved
     End Function
 
     <Fact>

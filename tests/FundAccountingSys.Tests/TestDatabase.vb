@@ -59,6 +59,19 @@ Public Class TestDatabase
         Return "127.0.0.1," & If(String.IsNullOrEmpty(port), "14330", port)
     End Function
 
+    ''' <summary>Runs the body while every message box it shows is closed unanswered, as the user's Esc.</summary>
+    Public Shared Sub ClosingMessageBoxes(ByVal body As Action)
+        Using close As New System.Windows.Forms.Timer() With {.Interval = 100}
+            AddHandler close.Tick, Sub()
+                                       For Each box As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Visible AndAlso f.GetType().DeclaringType Is GetType(System.Windows.Forms.MessageBox)).ToArray()
+                                           box.Close()
+                                       Next
+                                   End Sub
+            close.Start()
+            body()
+        End Using
+    End Sub
+
     Public Function NewSession() As UnitOfWork
         Return New UnitOfWork(DataLayer)
     End Function
