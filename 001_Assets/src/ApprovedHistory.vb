@@ -45,7 +45,7 @@ Partial Public Class ApprovedHistory
         Dim os As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace
         Dim cs As New DevExpress.ExpressApp.CollectionSource(os, GetType(assetsCapitalizationVoucherDocStatus))
         ' The designer sets TargetObjectType to this voucher type, so the implicit cast holds.
-        ' If no object is current, obj is Nothing and reading Oid throws.
+        ' If no object is current, obj is Nothing and the list is left empty.
         Dim obj As assetsCapitalizationVoucherH = Me.View.CurrentObject
         ' Wrapping the change in Begin/EndUpdateCriteria makes the collection reload once,
         ' after the filter is complete.
@@ -53,11 +53,11 @@ Partial Public Class ApprovedHistory
         ' The filter keeps only status rows whose voucher reference equals this voucher's Oid,
         ' which is passed as text. The key and the property name must match the status class,
         ' or the list comes up unfiltered or fails.
-        cs.Criteria.Add("assetsCapitalizationVoucherH", New BinaryOperator("assetsCapitalizationVoucherH", obj.Oid.ToString()))
+        cs.Criteria.Add("assetsCapitalizationVoucherH", If(obj Is Nothing, CriteriaOperator.Parse("1 = 0"), New BinaryOperator("assetsCapitalizationVoucherH", obj.Oid.ToString())))
         cs.EndUpdateCriteria()
-        ' This list view ID must exist in the application model. False means the popup is not
-        ' a root view.
-        e.View = Application.CreateListView("assetsCapitalizationVoucherDocStatus_ListView", cs, False)
+        ' This list view ID must exist in the application model. True makes the popup a root
+        ' view, so it owns and disposes its object space.
+        e.View = Application.CreateListView("assetsCapitalizationVoucherDocStatus_ListView", cs, True)
     End Sub
     ''' <summary>
     ''' This is the same pattern for cancel-depreciation vouchers.
@@ -67,9 +67,9 @@ Partial Public Class ApprovedHistory
         Dim cs As New DevExpress.ExpressApp.CollectionSource(os, GetType(assetsCancelDepreciationVoucherDocStatus))
         Dim obj As assetsCancelDepreciationVoucherH = Me.View.CurrentObject
         cs.BeginUpdateCriteria()
-        cs.Criteria.Add("assetsCancelDepreciationVoucherH", New BinaryOperator("assetsCancelDepreciationVoucherH", obj.Oid.ToString()))
+        cs.Criteria.Add("assetsCancelDepreciationVoucherH", If(obj Is Nothing, CriteriaOperator.Parse("1 = 0"), New BinaryOperator("assetsCancelDepreciationVoucherH", obj.Oid.ToString())))
         cs.EndUpdateCriteria()
-        e.View = Application.CreateListView("assetsCancelDepreciationVoucherDocStatus_ListView", cs, False)
+        e.View = Application.CreateListView("assetsCancelDepreciationVoucherDocStatus_ListView", cs, True)
     End Sub
     ''' <summary>
     ''' This is the same pattern for transfer vouchers.
@@ -79,9 +79,9 @@ Partial Public Class ApprovedHistory
         Dim cs As New DevExpress.ExpressApp.CollectionSource(os, GetType(assetsTransferVoucherDocStatus))
         Dim obj As assetsTransferVoucherH = Me.View.CurrentObject
         cs.BeginUpdateCriteria()
-        cs.Criteria.Add("assetsTransferVoucherH", New BinaryOperator("assetsTransferVoucherH", obj.Oid.ToString()))
+        cs.Criteria.Add("assetsTransferVoucherH", If(obj Is Nothing, CriteriaOperator.Parse("1 = 0"), New BinaryOperator("assetsTransferVoucherH", obj.Oid.ToString())))
         cs.EndUpdateCriteria()
-        e.View = Application.CreateListView("assetsTransferVoucherDocStatus_ListView", cs, False)
+        e.View = Application.CreateListView("assetsTransferVoucherDocStatus_ListView", cs, True)
     End Sub
     ''' <summary>
     ''' This is the same pattern for sale vouchers.
@@ -91,9 +91,9 @@ Partial Public Class ApprovedHistory
         Dim cs As New DevExpress.ExpressApp.CollectionSource(os, GetType(assetsSaleVoucherDocStatus))
         Dim obj As assetsSaleVoucherH = Me.View.CurrentObject
         cs.BeginUpdateCriteria()
-        cs.Criteria.Add("assetsSaleVoucherH", New BinaryOperator("assetsSaleVoucherH", obj.Oid.ToString()))
+        cs.Criteria.Add("assetsSaleVoucherH", If(obj Is Nothing, CriteriaOperator.Parse("1 = 0"), New BinaryOperator("assetsSaleVoucherH", obj.Oid.ToString())))
         cs.EndUpdateCriteria()
-        e.View = Application.CreateListView("assetsSaleVoucherDocStatus_ListView", cs, False)
+        e.View = Application.CreateListView("assetsSaleVoucherDocStatus_ListView", cs, True)
     End Sub
     ''' <summary>
     ''' This is the same pattern for custody return vouchers.
@@ -103,9 +103,9 @@ Partial Public Class ApprovedHistory
         Dim cs As New DevExpress.ExpressApp.CollectionSource(os, GetType(assetsReturnsCustodyVoucherDocStatus))
         Dim obj As assetsReturnsCustodyVoucherH = Me.View.CurrentObject
         cs.BeginUpdateCriteria()
-        cs.Criteria.Add("assetsReturnsCustodyVoucherH", New BinaryOperator("assetsReturnsCustodyVoucherH", obj.Oid.ToString()))
+        cs.Criteria.Add("assetsReturnsCustodyVoucherH", If(obj Is Nothing, CriteriaOperator.Parse("1 = 0"), New BinaryOperator("assetsReturnsCustodyVoucherH", obj.Oid.ToString())))
         cs.EndUpdateCriteria()
-        e.View = Application.CreateListView("assetsReturnsCustodyVoucherDocStatus_ListView", cs, False)
+        e.View = Application.CreateListView("assetsReturnsCustodyVoucherDocStatus_ListView", cs, True)
     End Sub
     ''' <summary>
     ''' This is the same pattern for exclusion vouchers.
@@ -115,9 +115,9 @@ Partial Public Class ApprovedHistory
         Dim cs As New DevExpress.ExpressApp.CollectionSource(os, GetType(assetsExclusionVoucherDocStatus))
         Dim obj As assetsExclusionVoucherH = Me.View.CurrentObject
         cs.BeginUpdateCriteria()
-        cs.Criteria.Add("assetsExclusionVoucherH", New BinaryOperator("assetsExclusionVoucherH", obj.Oid.ToString()))
+        cs.Criteria.Add("assetsExclusionVoucherH", If(obj Is Nothing, CriteriaOperator.Parse("1 = 0"), New BinaryOperator("assetsExclusionVoucherH", obj.Oid.ToString())))
         cs.EndUpdateCriteria()
-        e.View = Application.CreateListView("assetsExclusionVoucherDocStatus_ListView", cs, False)
+        e.View = Application.CreateListView("assetsExclusionVoucherDocStatus_ListView", cs, True)
     End Sub
     ''' <summary>
     ''' This is the same pattern for depreciation vouchers.
@@ -127,9 +127,9 @@ Partial Public Class ApprovedHistory
         Dim cs As New DevExpress.ExpressApp.CollectionSource(os, GetType(assetsDepreciationVoucherDocStatus))
         Dim obj As assetsDepreciationVoucherH = Me.View.CurrentObject
         cs.BeginUpdateCriteria()
-        cs.Criteria.Add("assetsDepreciationVoucherH", New BinaryOperator("assetsDepreciationVoucherH", obj.Oid.ToString()))
+        cs.Criteria.Add("assetsDepreciationVoucherH", If(obj Is Nothing, CriteriaOperator.Parse("1 = 0"), New BinaryOperator("assetsDepreciationVoucherH", obj.Oid.ToString())))
         cs.EndUpdateCriteria()
-        e.View = Application.CreateListView("assetsDepreciationVoucherDocStatus_ListView", cs, False)
+        e.View = Application.CreateListView("assetsDepreciationVoucherDocStatus_ListView", cs, True)
     End Sub
     ''' <summary>
     ''' This is the same pattern for custody vouchers.
@@ -139,8 +139,8 @@ Partial Public Class ApprovedHistory
         Dim cs As New DevExpress.ExpressApp.CollectionSource(os, GetType(assetsCustodyVoucherDocStatus))
         Dim obj As assetsCustodyVoucherH = Me.View.CurrentObject
         cs.BeginUpdateCriteria()
-        cs.Criteria.Add("assetsCustodyVoucherH", New BinaryOperator("assetsCustodyVoucherH", obj.Oid.ToString()))
+        cs.Criteria.Add("assetsCustodyVoucherH", If(obj Is Nothing, CriteriaOperator.Parse("1 = 0"), New BinaryOperator("assetsCustodyVoucherH", obj.Oid.ToString())))
         cs.EndUpdateCriteria()
-        e.View = Application.CreateListView("assetsCustodyVoucherDocStatus_ListView", cs, False)
+        e.View = Application.CreateListView("assetsCustodyVoucherDocStatus_ListView", cs, True)
     End Sub
 End Class
