@@ -18,7 +18,7 @@ Imports FundAccountingSys.Module
 ''' Every item turns read-only once SerialNo is above zero. The negative numbers given at
 ''' construction and on first save keep a fresh voucher editable.
 ''' </summary>
-<Appearance("DisableassetsExclusionVoucherH", AppearanceItemType:="ViewItem", TargetItems:="*", Criteria:="SerialNo > 0", Context:="Any", Visibility:=ViewItemVisibility.ShowEmptySpace, Enabled:=False, Priority:=0)> _
+<Appearance("DisableassetsExclusionVoucherH", AppearanceItemType:="ViewItem", TargetItems:="*", Criteria:="SerialNo > 0", Context:="Any", Visibility:=ViewItemVisibility.Show, Enabled:=False, Priority:=0)> _
 <DefaultClassOptions()> _
 Public Class assetsExclusionVoucherH
 	Inherits tblNoteHeader
@@ -142,7 +142,7 @@ Public Class assetsExclusionVoucherH
 		Return _assetsStatus
         End Get
         Set(ByVal value As assetsExclusionVoucherStatus)
-        SetPropertyValue("Status", _assetsStatus, value)
+        SetPropertyValue("assetsStatus", _assetsStatus, value)
         End Set
     End Property
 
@@ -221,9 +221,9 @@ Public Class assetsExclusionVoucherH
 	Private _AuditorName As String
 	Public ReadOnly Property AuditDate() As Date
 		Get
-			' Setting Filter narrows the shared collection. The filter stays until another of
-			' these getters replaces it, so other readers of assetsExclusionVoucherDocStatuses see
-			' only the matched rows.
+			' Setting Filter narrows the shared collection while the match is read. The Finally
+			' block clears it again, so other readers of assetsExclusionVoucherDocStatuses see
+			' every row.
 			assetsExclusionVoucherDocStatuses.Filter = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق'")
 			' With no matching status, First throws. The exception is swallowed, the getter
 			' returns the default Date, and AuditorName keeps its previous value.
@@ -233,6 +233,8 @@ Public Class assetsExclusionVoucherH
 
 				Return dtDocStatus
 			Catch ex As Exception
+			Finally
+				assetsExclusionVoucherDocStatuses.Filter = Nothing
 			End Try
 		End Get
 	End Property
@@ -256,6 +258,8 @@ Public Class assetsExclusionVoucherH
 
 				Return dtDocStatus
 			Catch ex As Exception
+			Finally
+				assetsExclusionVoucherDocStatuses.Filter = Nothing
 			End Try
 		End Get
 	End Property
@@ -279,6 +283,8 @@ Public Class assetsExclusionVoucherH
 
 				Return dtDocStatus
 			Catch ex As Exception
+			Finally
+				assetsExclusionVoucherDocStatuses.Filter = Nothing
 			End Try
 		End Get
 	End Property
