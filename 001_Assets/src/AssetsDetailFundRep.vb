@@ -388,14 +388,14 @@ Partial Public Class AssetsDetailFundRep
         Me.StartDate.Description = "تاريخ البداية"
         Me.StartDate.Name = "StartDate"
         Me.StartDate.Type = GetType(Date)
-        Me.StartDate.ValueInfo = "2015-01-15"
+        Me.StartDate.ValueInfo = "2015-01-01"
         '
         'EndDate
         '
         Me.EndDate.Description = " تاريخ النهاية"
         Me.EndDate.Name = "EndDate"
         Me.EndDate.Type = GetType(Date)
-        Me.EndDate.ValueInfo = "2015-01-01"
+        Me.EndDate.ValueInfo = "2015-01-15"
         '
         'Fund1
         '
@@ -1634,7 +1634,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell87.Name = "XrTableCell87"
         XrSummary49.FormatString = "{0:#0.00}"
         XrSummary49.IgnoreNullValues = True
-        XrSummary49.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary49.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell87.Summary = XrSummary49
         Me.XrTableCell87.Weight = 0.89717140615970832R
         '
@@ -1644,7 +1644,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell88.Name = "XrTableCell88"
         XrSummary50.FormatString = "{0:#0.00}"
         XrSummary50.IgnoreNullValues = True
-        XrSummary50.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary50.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell88.Summary = XrSummary50
         Me.XrTableCell88.Weight = 0.73747327096021154R
         '
@@ -1654,7 +1654,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell89.Name = "XrTableCell89"
         XrSummary51.FormatString = "{0:#0.00}"
         XrSummary51.IgnoreNullValues = True
-        XrSummary51.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary51.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell89.Summary = XrSummary51
         Me.XrTableCell89.Weight = 0.69868823534473221R
         '
@@ -1664,7 +1664,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell90.Name = "XrTableCell90"
         XrSummary52.FormatString = "{0:#0.00}"
         XrSummary52.IgnoreNullValues = True
-        XrSummary52.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary52.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell90.Summary = XrSummary52
         Me.XrTableCell90.Weight = 0.81854494796408203R
         '
@@ -1673,7 +1673,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell91.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "AssetsDetailFund.diff")})
         Me.XrTableCell91.Name = "XrTableCell91"
         XrSummary53.FormatString = "{0:#0.00}"
-        XrSummary53.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary53.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell91.Summary = XrSummary53
         Me.XrTableCell91.Weight = 0.73353816301662279R
         '
@@ -1683,7 +1683,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell92.Name = "XrTableCell92"
         XrSummary54.FormatString = "{0:#0.00}"
         XrSummary54.IgnoreNullValues = True
-        XrSummary54.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary54.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell92.Summary = XrSummary54
         Me.XrTableCell92.Weight = 0.88809114731209639R
         '
@@ -1693,7 +1693,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell93.Name = "XrTableCell93"
         XrSummary55.FormatString = "{0:#0.00}"
         XrSummary55.IgnoreNullValues = True
-        XrSummary55.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary55.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell93.Summary = XrSummary55
         Me.XrTableCell93.Weight = 0.73784152273830116R
         '
@@ -1703,7 +1703,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell94.Name = "XrTableCell94"
         XrSummary56.FormatString = "{0:#0.00}"
         XrSummary56.IgnoreNullValues = True
-        XrSummary56.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary56.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell94.Summary = XrSummary56
         Me.XrTableCell94.Weight = 0.75708132868653143R
         '
