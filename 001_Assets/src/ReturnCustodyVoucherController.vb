@@ -31,6 +31,7 @@ Partial Public Class ReturnCustodyVoucherController
     End Sub
     Protected Overrides Sub OnDeactivated()
         ' Unsubscribe from previously subscribed events and release other references and resources.
+        RemoveHandler View.ControlsCreated, AddressOf View_ControlsCreated
         MyBase.OnDeactivated()
 
     End Sub
@@ -54,6 +55,7 @@ Partial Public Class ReturnCustodyVoucherController
             newdetail.CustodyNo = fsc.SerialNo
             fsc.Save()
         Next
+        os.Dispose()
     End Sub
     Private Sub View_ControlsCreated(ByVal sender As Object, ByVal e As EventArgs)
         If Not IsNothing(TryCast(Me.View, ListView)) Then
