@@ -252,15 +252,18 @@ Public Class Updater
             ' Try catches the exception, but this new object has already been created in the
             ' object space.
             report = ObjectSpace.CreateObject(Of AssetsReports)()
-            Dim xafreport As New DevExpress.ExpressApp.Reports.XafReport
-            xafreport.ObjectSpace = ObjectSpace
-            ' The stream comes from this updater's own assembly, so the .repx files must be
-            ' embedded in the same assembly as this class.
-            xafreport.LoadLayout(Me.GetType.Assembly.GetManifestResourceStream("Assets." + reportName + ".repx"))
-            ' Sets the name the lookup above searches on. Changing it without changing the
-            ' reportName argument makes every run create a new record.
-            xafreport.ReportName = reportName
-            report.SaveReport(xafreport)
+            Using xafreport As New DevExpress.ExpressApp.Reports.XafReport
+                xafreport.ObjectSpace = ObjectSpace
+                ' The stream comes from this updater's own assembly, so the .repx files must be
+                ' embedded in the same assembly as this class.
+                Using layoutStream As System.IO.Stream = Me.GetType.Assembly.GetManifestResourceStream("Assets." + reportName + ".repx")
+                    xafreport.LoadLayout(layoutStream)
+                End Using
+                ' Sets the name the lookup above searches on. Changing it without changing the
+                ' reportName argument makes every run create a new record.
+                xafreport.ReportName = reportName
+                report.SaveReport(xafreport)
+            End Using
             ' The Arabic display name and report type are reapplied on each run, so changing the
             ' argument in UpdateAssetsReports renames an existing record on the next update.
             report.ArabicReportName = arabicReportName
@@ -268,11 +271,14 @@ Public Class Updater
 
         Else
 
-            Dim xafreport As New DevExpress.ExpressApp.Reports.XafReport
-            xafreport.ObjectSpace = ObjectSpace
-            xafreport.LoadLayout(Me.GetType.Assembly.GetManifestResourceStream("Assets." + reportName + ".repx"))
-            xafreport.ReportName = reportName
-            report.SaveReport(xafreport)
+            Using xafreport As New DevExpress.ExpressApp.Reports.XafReport
+                xafreport.ObjectSpace = ObjectSpace
+                Using layoutStream As System.IO.Stream = Me.GetType.Assembly.GetManifestResourceStream("Assets." + reportName + ".repx")
+                    xafreport.LoadLayout(layoutStream)
+                End Using
+                xafreport.ReportName = reportName
+                report.SaveReport(xafreport)
+            End Using
             report.ArabicReportName = arabicReportName
             report.ReportType = AssetsReports.ReportTypeList.Assets
 
