@@ -133,11 +133,13 @@ Public Class assetsCapitalizationVoucherDocStatus
         End Get
         Set(ByVal value As SecuritySystemUser)
 
-            ' The incoming value is never stored. Outside loading, the current user is stored
-            ' instead; while loading, nothing is set.
+            ' Outside loading, the current user is stored instead of the incoming value;
+            ' while loading, the incoming stored value is assigned.
             If Not IsLoading Then
                  SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
 
+            Else
+                SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
             End If
         End Set
     End Property
