@@ -58,6 +58,9 @@ Public Class assetsCustody
     ''' </summary>
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
+        If IsLoading Then
+            Return
+        End If
         Select Case propertyName
             Case "Department"
                 ' A new department makes the old sub-department invalid, so it is cleared
@@ -65,6 +68,8 @@ Public Class assetsCustody
                 SubDepartment = Nothing
                 RefreshAvailableSubDepartments()
             Case "SubDepartment"
+                ' The employee belonged to the old sub-department, so it is cleared.
+                EmployeeCustody = Nothing
                 ' A sub-department cannot be kept without a department, so it is reverted to
                 ' Nothing.
                 If Department Is Nothing Then
