@@ -55,6 +55,7 @@ Public Class assetsCustodyVoucherD
         Select Case propertyName
 
             Case "Asset"
+                If IsLoading Then Exit Select
 
                 If IsNothing(Asset) Then
                     AvailableQuantity = 0
@@ -97,6 +98,7 @@ Public Class assetsCustodyVoucherD
     End Sub
     Protected Overrides Sub OnDeleting()
         MyBase.OnDeleting()
+        If IsNothing(assetsCustodyVoucherH) Then Return
 
         ' Deleting the last-numbered line needs no shifting.
         If Not Me.SerialNo = assetsCustodyVoucherH.DMaxNumber Then
