@@ -137,10 +137,12 @@ Public Class assetsCustodyVoucherDocStatus
             Return Me._lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            ' The value passed in is ignored. Outside loading, the current user is stored instead.
+            ' Outside loading, the value passed in is ignored and the current user is stored instead.
             If Not Me.IsLoading Then
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", Me._lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
 
+            Else
+                SetPropertyValue(Of SecuritySystemUser)("LUUser", Me._lUUser, value)
             End If
         End Set
     End Property
