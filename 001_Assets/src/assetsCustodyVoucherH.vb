@@ -253,6 +253,7 @@ Public Property DMaxNumber() As Long
             Catch ex As Exception
 
             End Try
+            Cols.Filter = Nothing
 
         End Get
     End Property
@@ -281,6 +282,7 @@ Public Property DMaxNumber() As Long
             Catch ex As Exception
 
             End Try
+            Cols.Filter = Nothing
 
         End Get
     End Property
@@ -308,6 +310,7 @@ Public Property DMaxNumber() As Long
             Catch ex As Exception
 
             End Try
+            Cols.Filter = Nothing
 
         End Get
     End Property
