@@ -167,7 +167,7 @@ Public Class assetsDepreciationVoucherH
             Return _assetsStatus
         End Get
         Set(ByVal value As assetsDepreciationVoucherStatus)
-            SetPropertyValue("Status", _assetsStatus, value)
+            SetPropertyValue("assetsStatus", _assetsStatus, value)
         End Set
     End Property
 
@@ -272,6 +272,7 @@ Public Class assetsDepreciationVoucherH
                     _AuditorName = .First.User.UserName
                 Catch ex As Exception
                 End Try
+                .Filter = Nothing
             End With
         End Get
     End Property
@@ -294,6 +295,7 @@ Public Class assetsDepreciationVoucherH
                     _PosterName = .First.User.UserName
                 Catch ex As Exception
                 End Try
+                .Filter = Nothing
 
             End With
         End Get
@@ -317,6 +319,7 @@ Public Class assetsDepreciationVoucherH
                     _CreatorName = .First.User.UserName
                 Catch ex As Exception
                 End Try
+                .Filter = Nothing
 
             End With
         End Get
