@@ -136,6 +136,7 @@ Public Class assetsExclusionVoucherD
             ' Setting CurrencyRate re-enters this handler and recomputes once. The call below then
             ' recomputes again with the same values.
             Case "Currency"
+                If IsLoading Then Exit Select
 
                 If Not IsNothing(Currency) Then
                     Me.CurrencyRate = Me.Currency.CurrencyRate
