@@ -118,10 +118,12 @@ Public Class assetsExclusionVoucherDocStatus
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            ' The assigned value is ignored. Outside loading, the setter always stores the current
-            ' user.
+            ' While loading, the stored value is kept. Outside loading, the assigned value is ignored
+            ' and the setter always stores the current user.
             If Not Me.IsLoading Then
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
             End If
         End Set
     End Property
