@@ -172,6 +172,7 @@ Public Class assetsJournalVoucherList
         Application.ShowViewStrategy.ShowView(svp, showViewSource)
 
         currentSpace.CommitChanges()
+        currentSpace.Dispose()
     End Sub
 
     Private Sub View_ControlsCreated(ByVal sender As Object, ByVal e As EventArgs)
@@ -210,5 +211,6 @@ Public Class assetsJournalVoucherList
         currentview.assetsCapitalizationVoucherDs.Add(VoucherD)
 
         obj.Save()
+        currentSpace.Dispose()
     End Sub
 End Class
