@@ -165,6 +165,7 @@ Public Class assetsLoadingVoucherList
         Application.ShowViewStrategy.ShowView(svp, showViewSource)
 
         currentSpace.CommitChanges()
+        currentSpace.Dispose()
     End Sub
 
     Private Sub View_ControlsCreated(ByVal sender As Object, ByVal e As EventArgs)
@@ -206,5 +207,6 @@ Public Class assetsLoadingVoucherList
         currentview.assetsCapitalizationVoucherDs.Add(VoucherD)
 
         obj.Save()
+        currentSpace.Dispose()
     End Sub
 End Class
