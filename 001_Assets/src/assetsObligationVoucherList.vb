@@ -35,6 +35,10 @@ Public Class assetsObligationVoucherList
 
         AddHandler View.ControlsCreated, AddressOf View_ControlsCreated
     End Sub
+    Protected Overrides Sub OnDeactivated()
+        RemoveHandler View.ControlsCreated, AddressOf View_ControlsCreated
+        MyBase.OnDeactivated()
+    End Sub
     Private Sub ShowVouchers_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs)
         Dim hdrv As assetsCapitalizationVoucherH = CType(View.CurrentObject, assetsCapitalizationVoucherH)
         For Each obj As Object In e.SelectedObjects
@@ -123,5 +127,6 @@ Public Class assetsObligationVoucherList
         dtv.VoucherOid = det.Oid
         hdrv.assetsCapitalizationVoucherDs.Add(dtv)
         det.Save()
+        objSpace.Dispose()
     End Sub
 End Class
