@@ -137,8 +137,8 @@ Public Class assetsSaleVoucherD
                     ' and stock and cost are cleared.
                     If Not IsNothing(assetsSaleVoucherH) Then
                         For Each item As assetsSaleVoucherD In assetsSaleVoucherH.assetsSaleVoucherDs
-                            If Not IsNothing(Asset) Then
-                                If Not Asset.AssetsFund.Equals(item.Asset.AssetsFund) Then
+                            If Not IsNothing(Asset) AndAlso Not IsNothing(item.Asset) Then
+                                If Not Object.Equals(Asset.AssetsFund, item.Asset.AssetsFund) Then
                                     XtraMessageBox.Show(" يجب أن تكون الأصول متطابقة في الموازنة")
                                     Asset = oldValue
                                     AverageUnitCost = Nothing
@@ -368,6 +368,12 @@ Public Class assetsSaleVoucherD
         If Not IsNothing(Asset) Then
             AvailableQuantity = Session.ExecuteScalar(" select ISNULL(Quantity,0) from assetsAssetsTransaction where serialno = (select Max(isnull(SerialNo,0)) from assetsAssetsTransaction where AssetsAsset = '" & Asset.Oid.ToString & "')  and AssetsAsset = '" & Asset.Oid.ToString & "' ")
             AverageUnitCost = Session.ExecuteScalar(" select ISNULL(ExpectedCost,0) from assetsAssetsTransaction where serialno = (select Max(isnull(SerialNo,0)) from assetsAssetsTransaction where AssetsAsset = '" & Asset.Oid.ToString & "')  and AssetsAsset = '" & Asset.Oid.ToString & "' ")
+            BookValue = Quantity * AverageUnitCost
+            If AvailableQuantity > 0.0 Then
+                CumulativeDepreciation = Asset.CumulativeDepreciation / AvailableQuantity * Quantity
+            Else
+                CumulativeDepreciation = 0.0
+            End If
             If Not IsNothing(UnitPrice) And Not IsNothing(Quantity) Then
                 Amount = Quantity * UnitPrice
                 ' Without a currency, AmountEquivalent is 0 and NetSales keeps its previous value.
@@ -376,19 +382,13 @@ Public Class assetsSaleVoucherD
                     ' This is the sale value at the rate minus the net cost of the units sold.
                     ' Example: price 500, quantity 2 and rate 1.5 give 1500; cost 400 x 2 = 800
                     ' less depreciation 300 gives 500; NetSales is 1000. It uses
-                    ' CumulativeDepreciation as held on entry, and that value is recomputed below.
+                    ' CumulativeDepreciation as recomputed above for the current quantity.
                     NetSales = (UnitPrice * Quantity * CurrancyRate) - ((AverageUnitCost * Quantity) - CumulativeDepreciation)
                 Else
                     AmountEquivalent = 0.0
                 End If
             Else
                 Amount = 0.0
-            End If
-            BookValue = Quantity * AverageUnitCost
-            If AvailableQuantity > 0.0 Then
-                CumulativeDepreciation = Asset.CumulativeDepreciation / AvailableQuantity * Quantity
-            Else
-                CumulativeDepreciation = 0.0
             End If
             ' Example: a book value of 800 less depreciation of 300 gives 500.
             NetBookValue = BookValue - CumulativeDepreciation
