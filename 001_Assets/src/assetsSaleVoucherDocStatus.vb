@@ -127,9 +127,11 @@ Public Class assetsSaleVoucherDocStatus
         End Get
         Set(ByVal Value As SecuritySystemUser)
             ' Outside loading, the value passed in is ignored and the current user is stored
-            ' instead. While loading, the setter does nothing.
+            ' instead. While loading, the stored value is kept as given.
             If Not IsLoading Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, Value)
             End If
         End Set
     End Property
