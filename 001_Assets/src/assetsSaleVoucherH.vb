@@ -157,7 +157,7 @@ Public Class assetsSaleVoucherH
             Return _assetsStatus
         End Get
         Set(ByVal Value As assetsSaleVoucherStatus)
-            SetPropertyValue("Status", _assetsStatus, Value)
+            SetPropertyValue("assetsStatus", _assetsStatus, Value)
         End Set
     End Property
     Private _assetsStatus As assetsSaleVoucherStatus
@@ -258,14 +258,14 @@ Public Class assetsSaleVoucherH
     ''' Returns the date of the first history entry whose new status has the native name in the
     ''' filter. The auditor's name is filled as a side effect, so AuditorName is only set after this
     ''' property is read. With no such entry, the exception from First is swallowed and the default
-    ''' date is returned. The filter is set on the history collection itself and stays on it until
-    ''' another of these getters replaces it.
+    ''' date is returned. The filter is set on a copy of the history collection, so the collection
+    ''' itself stays unfiltered.
     ''' </summary>
     Public ReadOnly Property AuditDate() As DateTime
         Get
             Dim NewAuditDate As Date
             Dim hilit As XPCollection(Of assetsSaleVoucherDocStatus)
-            hilit = assetsSaleVoucherDocStatuses
+            hilit = New XPCollection(Of assetsSaleVoucherDocStatus)(Session, assetsSaleVoucherDocStatuses)
             hilit.Filter = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق'")
             Try
                 NewAuditDate = DirectCast(Enumerable.First(hilit), assetsSaleVoucherDocStatus).DateTransaction
@@ -290,7 +290,7 @@ Public Class assetsSaleVoucherH
         Get
             Dim AuditingDate As Date
             Dim hilit As XPCollection(Of assetsSaleVoucherDocStatus)
-            hilit = assetsSaleVoucherDocStatuses
+            hilit = New XPCollection(Of assetsSaleVoucherDocStatus)(Session, assetsSaleVoucherDocStatuses)
             hilit.Filter = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مرحل'")
             Try
                 AuditingDate = DirectCast(Enumerable.First(hilit), assetsSaleVoucherDocStatus).DateTransaction
@@ -314,7 +314,7 @@ Public Class assetsSaleVoucherH
         Get
             Dim NewCreatingDate As Date
             Dim hilit As XPCollection(Of assetsSaleVoucherDocStatus)
-            hilit = assetsSaleVoucherDocStatuses
+            hilit = New XPCollection(Of assetsSaleVoucherDocStatus)(Session, assetsSaleVoucherDocStatuses)
             hilit.Filter = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدخل' ")
             Try
                 NewCreatingDate = DirectCast(Enumerable.First(hilit), assetsSaleVoucherDocStatus).DateTransaction
