@@ -145,6 +145,7 @@ Public Class assetsTransferVoucherD
         End Set
     End Property
     Private _subDepartment As SubDepartment
+    <DataSourceProperty("AvailableEmployees")>
     Public Property Employee As HrEmployee
         Get
             Return _employee
@@ -726,6 +727,7 @@ Public Class assetsTransferVoucherD
     ''' </summary>
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
+        If IsLoading Then Return
         Select Case propertyName
             Case "Asset"
                 ChangeAsset()
