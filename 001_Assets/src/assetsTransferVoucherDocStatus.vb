@@ -137,7 +137,7 @@ Public Class assetsTransferVoucherDocStatus
             Return _lUUser
         End Get
         Set(value As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
-            If IsLoading Then Return
+            If IsLoading Then _lUUser = value : Return
             ' Outside loading, any assigned value is replaced by the current user.
             SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId))
         End Set
