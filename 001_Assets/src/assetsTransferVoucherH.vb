@@ -75,8 +75,8 @@ Public Class assetsTransferVoucherH
         Dim PO72ms
         Dim PO73ms
 
-        ' Every flag is reset at the start of each line, so after the loop the flags describe only
-        ' the last line in assetsTransferVoucherDs. Earlier lines do not affect the check.
+        ' Every flag is reset at the start of each line. The loop stops at the first line with a real
+        ' change, so after the loop the flags describe that line, or the last line when none has one.
         For Each item As assetsTransferVoucherD In Me.assetsTransferVoucherDs
             PO58ms = False
             PO50ms = False
@@ -182,8 +182,14 @@ Public Class assetsTransferVoucherH
             ElseIf item.OldUnitNo.Equals(item.UnitNo) Then
                 PO73ms = True
             End If
+            If Not (PO58ms And PO50ms And PO51ms And PO52ms And PO53ms _
+                And PO54ms And PO55ms And PO57ms And PO48ms And PO49ms _
+                And PO70ms And PO69ms And PO62ms And PO63ms And PO71ms _
+                And PO72ms And PO73ms) Then
+                Exit For
+            End If
         Next
-        ' The voucher is rejected only when all seventeen fields of the last line count as
+        ' The voucher is rejected only when all seventeen fields of every line count as
         ' unchanged. With no lines, no flag is ever set to True, so nothing is thrown. Throwing
         ' stops the save before MyBase.OnSaving, numbering and stamping run.
         If PO58ms And PO50ms And PO51ms And PO52ms And PO53ms _
@@ -303,7 +309,7 @@ Public Class assetsTransferVoucherH
             Return Me._assetsStatus
         End Get
         Set(ByVal value As assetsTransferVoucherStatus)
-            SetPropertyValue(Of assetsTransferVoucherStatus)("Status", Me._assetsStatus, value)
+            SetPropertyValue(Of assetsTransferVoucherStatus)("assetsStatus", Me._assetsStatus, value)
 
         End Set
     End Property
@@ -401,8 +407,8 @@ Public Class assetsTransferVoucherH
     ''' </summary>
     Public ReadOnly Property AuditDate() As DateTime
         Get
-            ' The filter stays on assetsTransferVoucherDocStatuses after this getter returns.
-            ' PostingDate and CreatingDate replace it with their own.
+            ' The filter is cleared from assetsTransferVoucherDocStatuses before this getter returns.
+            ' PostingDate and CreatingDate do the same with their own.
             With Me.assetsTransferVoucherDocStatuses
                 .Filter = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق'")
                 ' With no matching record, .First throws and the error is swallowed. The date then
@@ -413,6 +419,7 @@ Public Class assetsTransferVoucherH
                     _AuditorName = .First.User.UserName
                 Catch ex As System.Exception
                 End Try
+                .Filter = Nothing
             End With
         End Get
     End Property
@@ -437,6 +444,7 @@ Public Class assetsTransferVoucherH
                     _PosterName = .First.User.UserName
                 Catch ex As System.Exception
                 End Try
+                .Filter = Nothing
             End With
         End Get
     End Property
@@ -460,6 +468,7 @@ Public Class assetsTransferVoucherH
                     _CreatorName = .First.User.UserName
                 Catch ex As System.Exception
                 End Try
+                .Filter = Nothing
             End With
         End Get
     End Property
