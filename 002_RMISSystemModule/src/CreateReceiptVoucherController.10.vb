@@ -151,6 +151,7 @@ Partial Public Class CreateReceiptVoucherController
         Dim IO = ReportDataProvider.ReportObjectSpaceProvider.CreateObjectSpace(GetType(DevExpress.Persistent.BaseImpl.ReportDataV2))
         Dim rd As IReportDataV2 = IO.FindObject(Of ReportDataV2)(CriteriaOperator.Parse("DisplayName =?", "WebCustomerData"))
         Dim wcontroller As String = DevExpress.ExpressApp.ReportsV2.ReportDataProvider.ReportsStorage.GetReportContainerHandle(rd)
+        IO.Dispose()
         Dim reportcontroller As DevExpress.ExpressApp.ReportsV2.ReportServiceController = Frame.GetController(Of DevExpress.ExpressApp.ReportsV2.ReportServiceController)()
         reportcontroller.ShowPreview(wcontroller)
     End Sub
@@ -163,6 +164,7 @@ Partial Public Class CreateReceiptVoucherController
         Dim IO = ReportDataProvider.ReportObjectSpaceProvider.CreateObjectSpace(GetType(DevExpress.Persistent.BaseImpl.ReportDataV2))
         Dim rd As IReportDataV2 = IO.FindObject(Of ReportDataV2)(CriteriaOperator.Parse("DisplayName =?", "HospitalCustomer"))
         Dim wcontroller As String = DevExpress.ExpressApp.ReportsV2.ReportDataProvider.ReportsStorage.GetReportContainerHandle(rd)
+        IO.Dispose()
         Dim reportcontroller As DevExpress.ExpressApp.ReportsV2.ReportServiceController = Frame.GetController(Of DevExpress.ExpressApp.ReportsV2.ReportServiceController)()
         reportcontroller.ShowPreview(wcontroller)
     End Sub
