@@ -230,6 +230,7 @@ Partial Public Class CreateReceiptVoucherController
                         ' including the header, and the parser reads one record on each pass.
                         For op As Integer = 0 To HeaderList.GetUpperBound(0)
                             fields = MyReader.ReadFields()
+                            If IsNothing(fields) Then Exit For
                             Dim SQLInsertAccountH As String
                             Dim SQLInsertAccountD As String
 
@@ -254,7 +255,7 @@ Partial Public Class CreateReceiptVoucherController
             End If
 
         Catch ex As Exception 'Db Exception
-            Throw New Exception
+            Throw
         End Try
 
 
@@ -270,7 +271,7 @@ Partial Public Class CreateReceiptVoucherController
             ' the standard refresh controller.
             Frame.GetController(Of DevExpress.ExpressApp.SystemModule.RefreshController).RefreshAction.DoExecute()
         Catch ex As Exception 'Db Exception
-            Throw New Exception
+            Throw
         End Try
     End Sub
 
