@@ -13,8 +13,6 @@ Partial Public Class CreateReceiptVoucherController
 
   Private Sub CreateDebitNoteAction_Execute(ByVal sender As Object, ByVal e As SimpleActionExecuteEventArgs) Handles CreateDebitNoteAction.Execute
     Dim obj As RMISFilterObject = TryCast(View.CurrentObject, RMISFilterObject)
-    CReceiptVoucher.Enabled.SetItemValue("RV", False)
-    CCreditNote.Enabled.SetItemValue("RV", False)
     ' This is a separate object space, so the draft debit note is committed only from the new
     ' detail view, not with this view.
     Dim nos As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
@@ -32,13 +30,18 @@ Partial Public Class CreateReceiptVoucherController
     Dim count3 As Integer = collRUDB.Count
     If count3 = 0 Then
       XtraMessageBox.Show("يجب إختيار إيراد للتسديد أولاً")
+      nos.Dispose()
       Return
     End If
     If IsNothing(obj.Customer) OrElse obj.Customer.SerialNo = 0 Then
       XtraMessageBox.Show("يجب تحديد إسم المكلف أولاً")
+      nos.Dispose()
       Return
     End If
+    CReceiptVoucher.Enabled.SetItemValue("RV", False)
+    CCreditNote.Enabled.SetItemValue("RV", False)
     Dim collcus As tblRMISCustomer = obj.Customer
+    Dim doneNotes As New System.Collections.Generic.HashSet(Of String)
     Dim debit As tblRMISDebitNoteH = nos.CreateObject(Of tblRMISDebitNoteH)()
     For Each det In collRUDB
       ' Only posted entries (InvoiceStatus2.مرحل) from a receipt voucher or a credit note are
@@ -46,7 +49,7 @@ Partial Public Class CreateReceiptVoucherController
       ' evaluate every operand.
       If det.Selected And det.TranferStatus = InvoiceStatus2.مرحل And (det.DocumentName = "Receipt Voucher" Or det.DocumentName = "Credit Note") Then
         ' Entries of other customers are skipped, so the note can open with no detail lines.
-        If det.customerNo = obj.Customer.SerialNo Then
+        If det.customerNo = obj.Customer.SerialNo AndAlso doneNotes.Add(det.NoteNo.ToString & "|" & det.DocumentName.ToString) Then
           Dim Rudb1 As New CollectionSource(ObjectSpace, GetType(RMISDBDetail))
           Rudb1.BeginUpdateCriteria()
           ' For each selected entry, this loads every credit ('C') row with the same note number,
@@ -157,6 +160,7 @@ Partial Public Class CreateReceiptVoucherController
     form.Controls.Add(cancelButton)
     form.Controls.Add(text)
     form.ShowDialog()
+    form.Dispose()
 
 
   End Sub
@@ -188,7 +192,6 @@ Partial Public Class CreateReceiptVoucherController
                                                                                                            New OperandValue(det.DocumentName))
 
         Next
-        ObjectSpace.Refresh()
         ' The status is set through a subquery on SerialNo 2, and Remarks is replaced by the
         ' cancellation reason.
         TryCast(ObjectSpace, DevExpress.ExpressApp.Xpo.XPObjectSpace).Session.ExecuteQuery("Update tblRMISCreditNoteH set tblConfRMISCreditNoteStatus " _
@@ -202,6 +205,7 @@ Partial Public Class CreateReceiptVoucherController
         TryCast(ObjectSpace, DevExpress.ExpressApp.Xpo.XPObjectSpace).Session.ExecuteQuery("update RMISDBDetail set TranferStatus = 4 where NoteNo = @p0 and DocumentName = 'Credit Note'",
                                  New QueryParameterCollection(New OperandValue(currentcreditNote.SerialNo.ToString)),
                                  New String() {"@p0"})
+        ObjectSpace.Refresh()
         XtraMessageBox.Show("تم إلغاء الإشعار الدائن بنجاح")
 
         ' The dialog closes only after a completed cancellation.
@@ -218,9 +222,6 @@ Partial Public Class CreateReceiptVoucherController
     Dim nos1 As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
     Dim noteCustomer As tblRMISCustomer = Nothing
     Dim CreditDetail As tblRMISCreditNoteD = nos1.CreateObject(Of tblRMISCreditNoteD)()
-
-    CReceiptVoucher.Enabled.SetItemValue("RV", False)
-    CreateDebitNoteAction.Enabled.SetItemValue("RV", False)
 
     Dim obj As RMISFilterObject = TryCast(View.CurrentObject, RMISFilterObject)
 
@@ -239,13 +240,17 @@ Partial Public Class CreateReceiptVoucherController
     Dim count3 As Integer = collRUDB.Count
     If count3 = 0 Then
       XtraMessageBox.Show("يجب إختيار إيراد للتسديد أولاً", "تنبيه", MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Exclamation)
+      nos1.Dispose()
       Return
     End If
     ' Only a missing customer is refused here. The debit-note action also refuses SerialNo 0.
     If IsNothing(obj.Customer) Then
       XtraMessageBox.Show("يجب تحديد إسم المكلف أولاً", "تنبيه", MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Exclamation)
+      nos1.Dispose()
       Return
     End If
+    CReceiptVoucher.Enabled.SetItemValue("RV", False)
+    CreateDebitNoteAction.Enabled.SetItemValue("RV", False)
 
     Dim myCreditNoteH As tblRMISCreditNoteH = nos1.CreateObject(Of tblRMISCreditNoteH)()
     myCreditNoteH.tblRMISCreditNoteDs.Add(CreditDetail)
