@@ -66,6 +66,11 @@ Partial Public Class CreateReceiptVoucherController
 
         ElseIf View.Id.Equals("RMISStudentsReceiptVoucher_ListView") Then
             Dim HOrderCount As Integer = CType((CType(ObjectSpace, XPObjectSpace)).Session.ExecuteQuery("SELECT COUNT(Oid) from RMISDBDetail where DocumentName = 'Receipt Voucher' and tranferStatus = 1 and CRUser ='" & CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).Oid.ToString() & "' and (VoucherType = 7)").ResultSet(0).Rows(0).Values(0), Integer)
+            If HOrderCount = 0 Then
+                XtraMessageBox.Show(CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).UserName.ToString() + " لا يوجد سندات  قبض غير مرحلة للمستخدم  ")
+                Exit Sub
+
+            End If
             ' Students use the outpatient procedure with voucher type 7. The current user's Oid is
             ' passed again as a fourth argument.
             Dim ReceiptVoucher As SelectedData = CType(ObjectSpace, XPObjectSpace).Session.ExecuteSproc("RMISTransferHospitalReceiptVouchers", New OperandValue(CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).Oid), New OperandValue(" RMIS سندات قبض"), New OperandValue(7), New OperandValue(CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).Oid))
@@ -74,6 +79,11 @@ Partial Public Class CreateReceiptVoucherController
 
         ElseIf View.Id.Equals("RMISMembersReceiptVoucher_ListView") Then
             Dim HOrderCount As Integer = CType((CType(ObjectSpace, XPObjectSpace)).Session.ExecuteQuery("SELECT COUNT(Oid) from RMISDBDetail where DocumentName = 'Receipt Voucher' and tranferStatus = 1 and CRUser ='" & CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).Oid.ToString() & "' and (VoucherType = 6)").ResultSet(0).Rows(0).Values(0), Integer)
+            If HOrderCount = 0 Then
+                XtraMessageBox.Show(CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).UserName.ToString() + " لا يوجد سندات  قبض غير مرحلة للمستخدم  ")
+                Exit Sub
+
+            End If
             ' Members use the outpatient procedure with voucher type 6. The current user's Oid is
             ' passed again as a fourth argument.
             Dim ReceiptVoucher As SelectedData = CType(ObjectSpace, XPObjectSpace).Session.ExecuteSproc("RMISTransferHospitalReceiptVouchers", New OperandValue(CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).Oid), New OperandValue(" RMIS سندات قبض"), New OperandValue(6), New OperandValue(CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).Oid))
