@@ -157,11 +157,11 @@ Partial Public Class CreateReceiptVoucherController
                                             ' For example, 1000 at a Value of 5 gives 50.00.
                                             PrePayment.DiscountValue = Format((SDe.TotalAmount * (Dis.Value / 100)), "0.00")
                                         ElseIf objCustomer.DiscountType.DiscountType = DiscountTypes.مبلغ Then
-                                            PrePayment.DiscountValue = Format(SDe.TotalAmount - Dis.Value, "0.00")
+                                            PrePayment.DiscountValue = Format(Dis.Value, "0.00")
                                         End If
                                         Exit For
                                     ElseIf i = count Then
-                                        SDe.DiscountValue = SDe.LocalTotalAmount
+                                        PrePayment.DiscountValue = PrePayment.LocalTotalAmount
                                     End If
                                 Next
                             ElseIf objCustomer.DiscountType.DiscountType2 = DiscountTypes2.خصم_مبالغ Then
@@ -319,6 +319,7 @@ Partial Public Class CreateReceiptVoucherController
                     CustomerTransactionDetails.Criteria.Add("criteria1", CriteriaOperator.Parse("NoteNo = ? and DocumentName = ? and TransactionType = 'D'", SDe.NoteNo.ToString, SDe.DocumentName.ToString))
                     CustomerTransactionDetails.EndUpdateCriteria()
                     For Each ObjCustomerTransactionDetails As RMISDBDetail In CustomerTransactionDetails.Collection
+                        If objRequest.RMISDBDetails.Contains(ObjCustomerTransactionDetails) Then Continue For
                         objRequest.RMISDBDetails.Add(ObjCustomerTransactionDetails)
                         ' The claim total is the sum of LocalTotalAmount. For example, lines of
                         ' 120.50 and 79.50 give 200.00.
