@@ -84,10 +84,10 @@ Partial Public Class CreateReceiptVoucherController
         bounds.Inflate(-1, -1)
         e.Graphics.FillRectangle(br, bounds)
         bounds.Inflate(-2, 0)
+        ' The bold font is taken from the paint cache and assigned before the text is
+        ' drawn.
+        e.Appearance.Font = e.Cache.GetFont(e.Appearance.Font, FontStyle.Bold)
         e.Appearance.DrawString(e.Cache, e.Info.DisplayText, bounds)
-        ' The bold font is assigned after the text has already been drawn with the previous
-        ' font.
-        e.Appearance.Font = New System.Drawing.Font(e.Appearance.Font.FontFamily, e.Appearance.Font.Size, FontStyle.Bold, e.Appearance.Font.Unit, e.Appearance.Font.GdiCharSet, e.Appearance.Font.GdiVerticalFont)
         ' Setting Handled stops the default footer painting, so only what is drawn above
         ' appears.
         e.Handled = True
@@ -207,7 +207,7 @@ Partial Public Class CreateReceiptVoucherController
                 Dim objReader As String()
                 Dim strDelimiter As String = ";"
                 ' The whole file is read once only to learn how many physical lines there are.
-                ' The parser then reads the fields, one record for each of those lines.
+                ' The parser then reads the fields, at most one record for each of those lines.
                 Dim lines As String() = System.IO.File.ReadAllLines(PathName)
                 Dim NoOfLines As Integer = lines.Count()
                 Dim parser As New Microsoft.VisualBasic.FileIO.TextFieldParser(PathName)
@@ -217,6 +217,7 @@ Partial Public Class CreateReceiptVoucherController
                     ' matches no customer SerialNo is skipped without notice.
                     For i = 0 To lines.GetUpperBound(0)
                         objReader = parser.ReadFields
+                        If IsNothing(objReader) Then Exit For
                         If Not IsNothing((TryCast(Me.ObjectSpace, DevExpress.ExpressApp.Xpo.XPObjectSpace)).Session.FindObject(Of tblRMISCustomer)(DevExpress.Data.Filtering.CriteriaOperator.Parse("SerialNo = ?", objReader(0).ToString))) Then
                             Dim Bil As DomainObj = New DomainObj((TryCast(Me.ObjectSpace, DevExpress.ExpressApp.Xpo.XPObjectSpace)).Session)
                             Dim Cust As tblRMISCustomer = (TryCast(Me.ObjectSpace, DevExpress.ExpressApp.Xpo.XPObjectSpace)).Session.FindObject(Of tblRMISCustomer)(DevExpress.Data.Filtering.CriteriaOperator.Parse("SerialNo = ?", objReader(0).ToString))
