@@ -50,6 +50,12 @@ Partial Public Class CreateReceiptVoucherController
         Dim RevenueInv As tblConfRMISRevenueInvoiceStatus
 
         For Each obj As tblRMISRevenueInvoiceD In ReceiptInvoice.tblRMISRevenueInvoiceDs
+            If IsNothing(obj.SubRevenue) = False And IsNothing(obj.SubSubRevenue) = False And IsNothing(obj.AGREEMENTNO) Then
+                Throw New UserFriendlyException("يجب تحديد رقم الاتفاقية")
+            End If
+        Next
+
+        For Each obj As tblRMISRevenueInvoiceD In ReceiptInvoice.tblRMISRevenueInvoiceDs
             ' Branch order matters: a line with both SubRevenue and SubSubRevenue goes to
             ' RMISAcceptBill1 even when it also has an agreement. RMISAcceptBill1 also reads
             ' AGREEMENTNO.Oid, so such a line needs an agreement set or the call throws before
@@ -142,8 +148,8 @@ Partial Public Class CreateReceiptVoucherController
         r.Inflate(-1, -1)
         e.Graphics.FillRectangle(b, r)
         r.Inflate(-2, 0)
+        e.Appearance.Font = e.Cache.GetFont(e.Appearance.Font, FontStyle.Bold)
         e.Appearance.DrawString(e.Cache, e.Info.DisplayText, r)
-        e.Appearance.Font = New Drawing.Font(e.Appearance.Font.FontFamily, e.Appearance.Font.Size, FontStyle.Bold, e.Appearance.Font.Unit, e.Appearance.Font.GdiCharSet, e.Appearance.Font.GdiVerticalFont)
         e.Handled = True
     End Sub
     Private Function StrPtr(obj As Object) As Integer
