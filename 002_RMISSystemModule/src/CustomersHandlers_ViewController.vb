@@ -110,7 +110,7 @@ Public Class CustomersHandlers_ViewController
             CType(e.CreatedObject, tblRMISCustomer).Customer_Type = CustomerTypeEnum.جهة_تأمين
         ElseIf View.Id.Equals("HospitalDonorsCustomers_ListView") Then
             CType(e.CreatedObject, tblRMISCustomer).CTSerialNo = CLng(CType(ObjectSpace, XPObjectSpace).Session.ExecuteQuery("Select MAX(CTSerialNo) from tblRMISCustomer where Customer_Type= 5").ResultSet(0).Rows(0).Values(0) + 1)
-            CType(e.CreatedObject, tblRMISCustomer).PayorNo = CLng(CType(ObjectSpace, XPObjectSpace).Session.Evaluate(GetType(tblRMISCustomer), CriteriaOperator.Parse("MAX(DonorsNo)"), CriteriaOperator.And()) + 1)
+            CType(e.CreatedObject, tblRMISCustomer).DonorsNo = CLng(CType(ObjectSpace, XPObjectSpace).Session.Evaluate(GetType(tblRMISCustomer), CriteriaOperator.Parse("MAX(DonorsNo)"), CriteriaOperator.And()) + 1)
             CType(e.CreatedObject, tblRMISCustomer).Customer_Type = CustomerTypeEnum.مانحين_متبرعين
         End If
     End Sub
