@@ -79,15 +79,14 @@ Public Class DashboardViewController
     Private listView As ListView
     Private listView2 As ListView
     ''' <summary>
-    ''' Shared across all controller instances; the last filter change sets it. 0 means no customer
+    ''' Shared across all controller instances; the last filter change or action run sets it. 0 means no customer
     ''' is selected, and the actions refuse to run with it.
     ''' </summary>
     Public Shared CustNo As Long
     Public Shared CustType As CustomerTypeEnum
     Private obj As FILTER_OBJECT
     ''' <summary>
-    ''' Shared; set from whichever dashboard view last created its controls, and RV_Execute branches
-    ''' on it.
+    ''' Shared; set from whichever dashboard view last created its controls.
     ''' </summary>
     Public Shared Viewid As String
     Private gridControl As GridControl
@@ -99,6 +98,14 @@ Public Class DashboardViewController
         InitializeComponent()
         ' Must follow InitializeComponent, which creates the three actions being registered.
         RegisterActions(components)
+    End Sub
+
+    Private Sub RefreshCustNo()
+        If filterObject IsNot Nothing AndAlso filterObject.Customer IsNot Nothing Then
+            CustNo = filterObject.Customer.SerialNo
+        Else
+            CustNo = 0
+        End If
     End Sub
 
     Protected Overrides Sub OnActivated()
@@ -267,9 +274,10 @@ Public Class DashboardViewController
 
             CType(gridViewCore2, GridView).ActiveFilterCriteria = Nothing
         End If
-        ' The key must match the one RV_Execute uses to disable the action, or both values stay in
-        ' the Enabled list and the action remains disabled.
+        ' The key must match the one RV_Execute uses to disable the actions, or both values stay in
+        ' the Enabled list and the actions remain disabled.
         CreditNoteAction.Enabled.SetItemValue("MyReson", True)
+        RequestAction.Enabled.SetItemValue("MyReson", True)
 
         Dim OperatorCollection As New CriteriaOperatorCollection
         If (Not IsNothing(filterObject.Customer)) Then
@@ -290,11 +298,12 @@ Public Class DashboardViewController
     End Sub
     ''' <summary>
     ''' Builds a receipt voucher from the ticked invoices. It disables CreditNoteAction and
-    ''' RequestAction under the same "MyReson" key; only CreditNoteAction is enabled again, by the
-    ''' next filter change.
+    ''' RequestAction under the same "MyReson" key; both are enabled again by the next filter
+    ''' change.
     ''' </summary>
     Private Sub RV_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles RV.Execute
         ' get dataFrom chechBoxed 
+        RefreshCustNo()
         CreditNoteAction.Enabled.SetItemValue("MyReson", False)
         RequestAction.Enabled.SetItemValue("MyReson", False)
         Dim objSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace
@@ -330,8 +339,8 @@ Public Class DashboardViewController
             XtraMessageBox.Show("يجب تحديد إسم المكلف أولاً", "تحذير", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Exclamation)
             Return
         Else
-            ' The branch depends on the shared Viewid, not on this controller's own View.
-            If (Viewid.Equals("Munic_DashBoard")) Then
+            ' The branch depends on this controller's own View.
+            If (View.Id.Equals("Munic_DashBoard")) Then
                 Dim cust = filterObject.Customer
                 ' The voucher and the invoice amounts changed below exist only in objSpace;
                 ' nothing is stored unless the opened detail view commits that object space.
@@ -388,12 +397,13 @@ Public Class DashboardViewController
                 Me.Application.ShowViewStrategy.ShowView( _
                         showViewParameters, _
                         showViewSource)
-            ElseIf (Viewid.Equals("HospitalDashboared")) Then
+            ElseIf (View.Id.Equals("HospitalDashboared")) Then
                 Dim cust = filterObject.Customer
                 Dim RV = objSpace.CreateObject(Of RMISReceiptVoucherH)()
                 ' In the hospital branch PatientNo comes from the filter customer; the municipal
                 ' branch takes it from each invoice's CustomerName.
                 RV.PatientNo = filterObject.Customer.SerialNo
+                Dim SummedNotes As New HashSet(Of Tuple(Of String, String))
                 For Each item As RMISDBDetail In SelectedStaffCollection2.Collection
 
                     If (item.InvoiceStatus = InvoiceStatus.غير_مسدد Or item.InvoiceStatus = InvoiceStatus.مسدد_جزئي) Then
@@ -442,11 +452,13 @@ Public Class DashboardViewController
                                 End If
 
                             Next
-                            ' The LocaAmount of every row collected for this note is added, so the
-                            ' total grows once for each ticked invoice.
-                            For Each SummedItem As RMISDBDetail In SelectedStaffCollection.Collection
-                                RV.RMISDBSuammation = RV.RMISDBSuammation + SummedItem.LocaAmount
-                            Next
+                            ' The LocaAmount of every row collected for this note is added once,
+                            ' however many of its invoices are ticked.
+                            If SummedNotes.Add(Tuple.Create(item.NoteNo.ToString(), item.DocumentName.ToString())) Then
+                                For Each SummedItem As RMISDBDetail In SelectedStaffCollection.Collection
+                                    RV.RMISDBSuammation = RV.RMISDBSuammation + SummedItem.LocaAmount
+                                Next
+                            End If
                             RV.tblConfRMISReceiptVoucherStatus = TryCast(objSpace, XPObjectSpace).Session.FindObject(Of tblConfRMISReceiptVoucherStatus)(New BinaryOperator("SerialNo", "0"))
 
                         Else
@@ -474,6 +486,7 @@ Public Class DashboardViewController
     ''' Builds an insurance claim from the ticked invoices of the filtered customer.
     ''' </summary>
     Private Sub RequestAction_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles RequestAction.Execute
+        RefreshCustNo()
         Dim currentobj As RMISDBDetail = TryCast(Me.View.CurrentObject, RMISDBDetail)
         Dim objSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace
         Dim Summaytion As Integer = 0
@@ -501,7 +514,7 @@ Public Class DashboardViewController
         Next
         Dim itemNo2 As Integer = SelectedStaffCollection2.Collection.Count
 
-        CustType = filterObject.Customer.Customer_Type
+        If Not IsNothing(filterObject.Customer) Then CustType = filterObject.Customer.Customer_Type
         ' The checks run in a fixed order: an empty selection is reported first, then a missing
         ' customer, then the customer type, then Remarks.
         If itemNo2 = 0 Then
@@ -525,12 +538,13 @@ Public Class DashboardViewController
             ' objSpace.
             request.Customer = TryCast(objSpace, XPObjectSpace).Session.FindObject(Of tblRMISCustomer)(CriteriaOperator.Parse("Oid='" & filterObject.Customer.Oid.ToString & "'"))
             Dim RequestSum As Decimal = 0
+            Dim RequestNotes As New HashSet(Of Tuple(Of String, String))
 
             For Each item As RMISDBDetail In SelectedStaffCollection2.Collection
 
                 If (item.InvoiceStatus = InvoiceStatus.غير_مسدد Or item.InvoiceStatus = InvoiceStatus.مسدد_جزئي) Then
 
-                    If (item.customerNo = CustNo) Then
+                    If (item.customerNo = CustNo) AndAlso RequestNotes.Add(Tuple.Create(item.NoteNo.ToString(), item.DocumentName.ToString())) Then
                         Dim SelectedStaffCollection As New CollectionSource(objSpace, GetType(RMISDBDetail))
                         SelectedStaffCollection.BeginUpdateCriteria()
                         SelectedStaffCollection.Criteria.Add("criteria1", CriteriaOperator.Parse("NoteNo = ? and DocumentName = ? and TransactionType = 'D'", item.NoteNo.ToString(), item.DocumentName.ToString()))
@@ -540,7 +554,6 @@ Public Class DashboardViewController
                             ' The claim total uses LocalTotalAmount as a Decimal, while the
                             ' voucher totals use other amount fields.
                             RequestSum = RequestSum + Revenue.LocalTotalAmount
-                            request.RMISDBDetails.Add(Revenue)
 
                         Next
                     End If
@@ -564,6 +577,7 @@ Public Class DashboardViewController
     ''' Builds a credit note header with one detail line for the ticked invoices.
     ''' </summary>
     Private Sub CreditNoteAction_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles CreditNoteAction.Execute
+        RefreshCustNo()
         Dim objSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace
 
 
