@@ -64,6 +64,11 @@ Public Class F9_KeyPress_Item_ViewController
 
     End Sub
 
+    Protected Overrides Sub OnDeactivated()
+        RemoveHandler View.ControlsCreated, AddressOf View_ControlesCreated
+        MyBase.OnDeactivated()
+    End Sub
+
     Private Sub View_ControlesCreated(sender As Object, e As EventArgs)
 
         If View.Id.Equals("OutPatientInvoices_DetailView") _
@@ -74,6 +79,7 @@ Public Class F9_KeyPress_Item_ViewController
                 ' others are skipped.
                 Dim container As Control = TryCast(propertyEditor.Control, DevExpress.XtraEditors.TextEdit)
                 If Not IsNothing(container) Then
+                    RemoveHandler container.KeyDown, AddressOf keyPressed
                     AddHandler container.KeyDown, AddressOf keyPressed
                 End If
             Next
@@ -93,10 +99,9 @@ Public Class F9_KeyPress_Item_ViewController
         sharedCustomer = TryCast(View.CurrentObject, tblRMISCustomer)
         If e.KeyCode = Keys.F9 Or e.KeyCode = Keys.Space Then
 
-            If datalayout.ActiveControl.Parent.Name.Equals("") = False Then
+            If datalayout.ActiveControl.Parent.Name.Contains("(") Then
                 ' The layout item name is cut at its first "(", e.g. "CustomerName(5)" gives
-                ' "CustomerName". A name without "(" makes IndexOf return -1, and Substring then
-                ' throws.
+                ' "CustomerName". A name without "(" is skipped.
                 focusedItem = datalayout.ActiveControl.Parent.Name.Substring(0, datalayout.ActiveControl.Parent.Name.IndexOf("(")).ToString
                 ' Read-only editors never open the pick list.
                 If (TryCast(sender, DevExpress.XtraEditors.BaseEdit)).Properties.ReadOnly = False Then
@@ -146,7 +151,7 @@ Public Class F9_KeyPress_Item_ViewController
 
                         Dim invoiceLines As ShowViewParameters = New ShowViewParameters()
 
-                        invoiceLines.CreatedView = Application.CreateListView("tblRMISCustomer_LookupListView", CustomerCollectionSource, True)
+                        invoiceLines.CreatedView = Application.CreateListView("RMISDBCancellationNote_listView", CustomerCollectionSource, True)
 
                         invoiceLines.TargetWindow = TargetWindow.Current
                         invoiceLines.Context = TemplateContext.PopupWindow
