@@ -166,6 +166,7 @@ Partial Public Class ImportDataFromCareSystem_ViewController
             Dim connString As String = "Data Source= '" + ImportedData.Values(0).ToString + "'; " + "User Id='" + ImportedData.Values(1).ToString + "';" + "Password='" + ImportedData.Values(2).ToString + "';"
             Dim myConnection As New OracleConnection(connString)
             myConnection.Open()
+            Try
             Dim ImportedReaminder As String = ""
             Dim ImportedDateFrom As Decimal = DateToDecimal(dateTime1.Value)
             Dim ImportedDateTo As Decimal = DateToDecimal(dateTime2.Value)
@@ -177,7 +178,7 @@ Partial Public Class ImportDataFromCareSystem_ViewController
             OTHcmd.CommandType = CommandType.Text
             Dim OTHreader As OracleDataReader = OTHcmd.ExecuteReader
             ' This uses the same filter as the reader above and only sizes the progress bar.
-            Dim TotalInvoicesCount As Integer = CInt((New OracleCommand("select count(bill_no) from TS_BILL_HEADER where BILL_STATUS = 1 and TRUNC(bill_date) >= '" + ImportedDateFrom.ToString + "' And TRUNC(bill_date) <= '" + ImportedDateTo.ToString + "' And IMPORTED_DATE is null and IMPORTED_FLAG is null order by bill_no ", myConnection).ExecuteScalar()))
+            Dim TotalInvoicesCount As Integer = CInt((New OracleCommand("select count(bill_no) from TS_BILL_HEADER where BILL_STATUS = 1 and TRUNC(bill_date) >= '" + ImportedDateFrom.ToString + "' And TRUNC(bill_date) <= '" + ImportedDateTo.ToString + "' And IMPORTED_DATE is null and IMPORTED_FLAG is null ", myConnection).ExecuteScalar()))
             If TotalInvoicesCount > 0 Then
                 Dim NewForm As Form = New Form()
                 NewForm.Size = New System.Drawing.Size(300, 25)
@@ -590,6 +591,9 @@ Partial Public Class ImportDataFromCareSystem_ViewController
                 End If
 
             End If
+            Finally
+                myConnection.Close()
+            End Try
 
             ' Reloads the object space and the view so the new documents appear.
             View.ObjectSpace.Refresh()
@@ -695,6 +699,7 @@ Partial Public Class ImportDataFromCareSystem_ViewController
             Dim myConnection As New OracleConnection(connString)
 
             myConnection.Open()
+            Try
 
 
             Dim CountCustomersImported As Integer = CInt((New OracleCommand("select count(ABONE_ID) from ABN_ABONE  where ABONE_DURUM = 'A'", myConnection).ExecuteScalar()))
@@ -715,7 +720,7 @@ Partial Public Class ImportDataFromCareSystem_ViewController
                 Dim cmd1 As OracleCommand = New OracleCommand(str1, myConnection)
                 cmd1.CommandType = CommandType.Text
                 Dim reader1 As OracleDataReader = cmd1.ExecuteReader
-                Dim TotalInvoicesCount As Integer = CInt((New OracleCommand("select count(FATURA_ID) from ABN_FATURA where TRUNC(KAYIT_TARIH) >='" + dateTime1.Value.ToString("dd/MM/yyyy") + "' and TRUNC(KAYIT_TARIH) <='" + dateTime2.Value.ToString("dd/MM/yyyy") + "' AND FATURA_DURUM = 'E' order by KAYIT_TARIH", myConnection).ExecuteScalar()))
+                Dim TotalInvoicesCount As Integer = CInt((New OracleCommand("select count(FATURA_ID) from ABN_FATURA where TRUNC(KAYIT_TARIH) >='" + dateTime1.Value.ToString("dd/MM/yyyy") + "' and TRUNC(KAYIT_TARIH) <='" + dateTime2.Value.ToString("dd/MM/yyyy") + "' AND FATURA_DURUM = 'E'", myConnection).ExecuteScalar()))
                 Dim NewForm As Form = New Form()
                 NewForm.Size = New System.Drawing.Size(300, 25)
                 NewForm.FormBorderStyle = FormBorderStyle.None
@@ -904,6 +909,9 @@ Partial Public Class ImportDataFromCareSystem_ViewController
                 End If
 
             End If
+            Finally
+                myConnection.Close()
+            End Try
         End If
     End Sub
 
@@ -922,8 +930,7 @@ Partial Public Class ImportDataFromCareSystem_ViewController
                 ' deleted below. Removing those rows lets the same FATURA_IDs be imported again.
                 CType(View.ObjectSpace, XPObjectSpace).Session.ExecuteQuery("Delete IMPORTED_DATA where VoucherType = 1 and  VoucherNo In (Select CareBillNo from tblRMISRevenueInvoiceH where tblConfRMISRevenueInvoiceStatus = (Select Oid from tblConfRMISRevenueInvoiceStatus where SerialNo = 0) and RInvoiceType = 5 )")
                 CType(View.ObjectSpace, XPObjectSpace).Session.ExecuteQuery("Delete tblRMISRevenueInvoiceD where tblRMISRevenueInvoiceH In (Select Oid from tblRMISRevenueInvoiceH where tblConfRMISRevenueInvoiceStatus = (Select Oid from tblConfRMISRevenueInvoiceStatus where SerialNo = 0) and RInvoiceType = 5 )")
-                CType(View.ObjectSpace, XPObjectSpace).Session.ExecuteQuery("Delete tblRMISRevenueInvoiceH where Oid In (Select Oid from tblRMISRevenueInvoiceH where tblConfRMISRevenueInvoiceStatus = (Select Oid from tblConfRMISRevenueInvoiceStatus where SerialNo = 0) and RInvoiceType = 5 )")
-                CType(View.ObjectSpace, XPObjectSpace).Session.ExecuteQuery("Delete RMISDocHeader where Oid In (Select Oid from tblRMISRevenueInvoiceH where tblConfRMISRevenueInvoiceStatus = (Select Oid from tblConfRMISRevenueInvoiceStatus where SerialNo = 0) and RInvoiceType = 5 )")
+                CType(View.ObjectSpace, XPObjectSpace).Session.ExecuteQuery("Select Oid Into #CancelledInvoices from tblRMISRevenueInvoiceH where tblConfRMISRevenueInvoiceStatus = (Select Oid from tblConfRMISRevenueInvoiceStatus where SerialNo = 0) and RInvoiceType = 5; Delete tblRMISRevenueInvoiceH where Oid In (Select Oid from #CancelledInvoices); Delete RMISDocHeader where Oid In (Select Oid from #CancelledInvoices); Drop Table #CancelledInvoices")
             End If
             If CountReceiptVoucher > 0 Then
                 ' The IMPORTED_DATA rows for receipts are removed through ReceiptNo while the

@@ -40,6 +40,8 @@ namespace System.Data.OracleClient
             Sqlite.ConnectionString = "Data Source=" + Path.GetFullPath(file) + ";Version=3";
             Sqlite.Open();
         }
+
+        public void Close() => Sqlite?.Close();
     }
 
     public sealed class OracleCommand
