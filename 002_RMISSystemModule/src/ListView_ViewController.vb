@@ -128,6 +128,7 @@ Partial Public Class ListView_ViewController
 
                         Dim lvParams As ShowViewParameters = New ShowViewParameters()
                         lvParams.CreatedView = Application.CreateListView("tblRMISRevenue_LookupListView", cs, True)
+                        AddHandler lvParams.CreatedView.Closed, Sub(s, a) objectSpace.Dispose()
                         lvParams.TargetWindow = TargetWindow.NewModalWindow
                         lvParams.Context = TemplateContext.PopupWindow
 
@@ -174,6 +175,7 @@ Partial Public Class ListView_ViewController
 
                         Dim lvParams As ShowViewParameters = New ShowViewParameters()
                         lvParams.CreatedView = Application.CreateListView("RMISRevenueSub_LookupListView", cs, True)
+                        AddHandler lvParams.CreatedView.Closed, Sub(s, a) objectSpace.Dispose()
                         lvParams.TargetWindow = TargetWindow.NewModalWindow
                         lvParams.Context = TemplateContext.PopupWindow
 
@@ -212,6 +214,7 @@ Partial Public Class ListView_ViewController
 
                         Dim lvParams As ShowViewParameters = New ShowViewParameters()
                         lvParams.CreatedView = Application.CreateListView("RMISRevenueSubSub_LookupListView", cs, True)
+                        AddHandler lvParams.CreatedView.Closed, Sub(s, a) objectSpace.Dispose()
                         lvParams.TargetWindow = TargetWindow.NewModalWindow
                         lvParams.Context = TemplateContext.PopupWindow
 
@@ -245,6 +248,7 @@ Partial Public Class ListView_ViewController
                             cs.EndUpdateCriteria()
                             Dim lvParams As ShowViewParameters = New ShowViewParameters()
                             lvParams.CreatedView = Application.CreateListView("RMISDBCancellationNote_listView", cs, True)
+                            AddHandler lvParams.CreatedView.Closed, Sub(s, a) objectSpace.Dispose()
                             lvParams.TargetWindow = TargetWindow.NewModalWindow
                             lvParams.Context = TemplateContext.PopupWindow
 
@@ -276,13 +280,13 @@ Partial Public Class ListView_ViewController
 
     Private Sub ShowAccounts_Execute(ByVal sender As Object, ByVal e As SimpleActionExecuteEventArgs)
 
-        ' Only when focus is on the new-item row and that row has no object yet, a row is added
-        ' and RevenueObj is taken from the current object. RevenueObj is assigned nowhere else, so
-        ' the revenue and sub-revenue branches below use whatever this step last stored.
+        ' Only when focus is on the new-item row and that row has no object yet, a row is added.
+        ' RevenueObj is then taken from the current object, so the revenue and sub-revenue
+        ' branches below write into the focused row.
         If gridViewCore.IsNewItemRow(gridViewCore.FocusedRowHandle) And gridViewCore.GetRow(gridViewCore.FocusedRowHandle) Is Nothing Then
             gridViewCore.AddNewRow()
-            RevenueObj = TryCast(View.CurrentObject, tblRMISRevenueInvoiceD)
         End If
+        RevenueObj = TryCast(View.CurrentObject, tblRMISRevenueInvoiceD)
 
         If gridViewCore.FocusedColumn.FieldName.ToString().Equals("RevenueStr") Then
             Dim CurrentObjects As tblRMISRevenue = TryCast(e.CurrentObject, tblRMISRevenue)
@@ -344,6 +348,20 @@ Partial Public Class ListView_ViewController
             If Not IsNothing(CurrentObjects) Then
                 gv1.SetFocusedRowCellValue("RevenueStr", CurrentObjects.NativeName)
                 gv1.SetFocusedRowCellValue("RevenueName", TryCast(ObjectSpace, XPObjectSpace).Session.FindObject(Of tblRMISRevenue)(CriteriaOperator.Parse("SerialNo =?", CurrentObjects.SerialNo.ToString)))
+                Revenue = TryCast(ObjectSpace, XPObjectSpace).Session.FindObject(Of tblRMISRevenue)(CriteriaOperator.Parse("SerialNo =?", CurrentObjects.SerialNo.ToString))
+            End If
+        ElseIf gv1.FocusedColumn.FieldName.Equals("SubRevenueStr") Then
+            Dim CurrentObjects As RMISRevenueSub = TryCast(CType(sender, DevExpress.ExpressApp.View).CurrentObject, RMISRevenueSub)
+            If Not IsNothing(CurrentObjects) Then
+                gv1.SetFocusedRowCellValue("SubRevenueStr", CurrentObjects.NativeName)
+                SubRevenue = TryCast(ObjectSpace, XPObjectSpace).Session.FindObject(Of RMISRevenueSub)(CriteriaOperator.Parse("SerialNo =?", CurrentObjects.SerialNo.ToString))
+                gv1.SetFocusedRowCellValue("SubRevenue", SubRevenue)
+            End If
+        ElseIf gv1.FocusedColumn.FieldName.Equals("SubSubRevenueStr") Then
+            Dim CurrentObjects As RMISRevenueSubSub = TryCast(CType(sender, DevExpress.ExpressApp.View).CurrentObject, RMISRevenueSubSub)
+            If Not IsNothing(CurrentObjects) Then
+                gv1.SetFocusedRowCellValue("SubSubRevenueStr", CurrentObjects.NativeName)
+                gv1.SetFocusedRowCellValue("SubSubRevenue", TryCast(ObjectSpace, XPObjectSpace).Session.FindObject(Of RMISRevenueSubSub)(CriteriaOperator.Parse("SerialNo =?", CurrentObjects.SerialNo.ToString)))
             End If
         ElseIf gv1.FocusedColumn.FieldName.Equals("NoteNo") Then
 
@@ -356,8 +374,8 @@ Partial Public Class ListView_ViewController
                 gv1.SetFocusedRowCellValue("NoteDate", CurrentObjects.NoteDate)
                 gv1.SetFocusedRowCellValue("DocumentName", CurrentObjects.DocumentName2)
 
-                gv1.SetFocusedRowCellValue("CustomerName", CurrentObjects.CustomerName.Oid)
-                gv1.SetFocusedRowCellValue("RevenueName.Oid", CurrentObjects.RevenueName.Oid)
+                gv1.SetFocusedRowCellValue("CustomerName", ObjectSpace.GetObject(CurrentObjects.CustomerName))
+                gv1.SetFocusedRowCellValue("RevenueName", ObjectSpace.GetObject(CurrentObjects.RevenueName))
                 gv1.SetFocusedRowCellValue("PrevPayment", CurrentObjects.PrevPayment)
                 gv1.SetFocusedRowCellValue("InvoiceStatus", CurrentObjects.InvoiceStatus)
                 gridViewCore.SetFocusedRowCellValue("tblCurrency", CurrentObjects.tblCurrency)
