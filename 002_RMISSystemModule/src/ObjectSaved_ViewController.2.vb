@@ -338,9 +338,9 @@ Partial Public Class ObjectSaved_ViewController
 			CreateReceiptVoucherController.ReceiptV = ReceiptV
 			If answer = System.Windows.Forms.DialogResult.Abort Then
 				'Print
-				Dim reportData As ReportDataV2 = ObjectSpace.FindObject(Of ReportDataV2)(New BinaryOperator("DisplayName", "RVReport"))
+				Dim reportData As ReportDataV2 = ObjectSpace.FindObject(Of ReportDataV2)(New BinaryOperator("DisplayName", "HospitalRVoucher"))
 				Dim reportHandle As String = ReportDataProvider.ReportsStorage.GetReportContainerHandle(reportData)
-				' Printing in this branch loads the report named RVReport.
+				' Printing in this branch loads the report named HospitalRVoucher.
 				Dim report As XtraReport = ReportDataProvider.ReportsStorage.LoadReport(reportData)
 				Dim reportsModule = ReportsModuleV2.FindReportsModule(Application.Modules)
 				If reportsModule IsNot Nothing AndAlso reportsModule.ReportsDataSourceHelper IsNot Nothing Then
