@@ -290,6 +290,8 @@ Partial Public Class ObjectSaved_ViewController
                 ' The one-area procedures receive the area's AreaName text, while the
                 ' all-areas procedures receive the ALL_AREA flag.
                 _numAffected = TryCast(Me.ObjectSpace, XPObjectSpace).Session.ExecuteSproc("CREATE_BILLS_ONE_AREAS", New OperandValue(BILLS.REVENUE.Oid), New OperandValue(BILLS.AreaName.AreaName), New OperandValue(TryCast(Me.ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).Oid))
+            Else
+                Return
             End If
             XtraMessageBox.Show("تم إنشاء الفواتير بنجاح")
         Else
@@ -298,6 +300,8 @@ Partial Public Class ObjectSaved_ViewController
                 _numAffectedPX = TryCast(Me.ObjectSpace, XPObjectSpace).Session.ExecuteSproc("CREATE_BILLS_ALL_AREAS2", New OperandValue(BILLS.REVENUE.Oid), New OperandValue(BILLS.ALL_AREA), New OperandValue(TryCast(Me.ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).Oid))
             ElseIf Not IsNothing(BILLS.AreaName) Then
                 _numAffectedPX = TryCast(Me.ObjectSpace, XPObjectSpace).Session.ExecuteSproc("CREATE_BILLS_ONE_AREAS2", New OperandValue(BILLS.REVENUE.Oid), New OperandValue(BILLS.AreaName.AreaName), New OperandValue(TryCast(Me.ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).Oid))
+            Else
+                Return
             End If
             XtraMessageBox.Show("تم إنشاء الفواتير بنجاح")
         End If
