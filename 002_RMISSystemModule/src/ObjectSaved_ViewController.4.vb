@@ -28,10 +28,12 @@ Partial Public Class ObjectSaved_ViewController
         ' line throws.
         Dim DT As RMIS_CREATE_BILLS = TryCast(Me.View.CurrentObject, RMIS_CREATE_BILLS)
         If Not IsNothing(DT.REVENUE) Then
+            Dim BillsCreated As Boolean = False
 
             If Not IsNothing(DT.DomainObjss) Then
                 For Each dm As DomainObj In DT.DomainObjss
                     If dm.Selected = True Then
+                        If dm.Customer.StudentNo <> 0 And dm.Customer.MemberNo <> 0 Then Continue For
 
                         ' The SQL Server NEWID() value is the shared key for RMISDocHeader, the
                         ' invoice header, the periodic header procedure and the detail lines'
@@ -54,9 +56,8 @@ Partial Public Class ObjectSaved_ViewController
                         TryCast(ObjectSpace, XPObjectSpace).Session.ExecuteQuery("insert into RMISDocHeader (OID,SerialNo) values ('" + OIDD.ToString + "','" + Sr_No.ToString + "')")
 
                         ' A payer with StudentNo 0 gets RInvoiceType 3, even if MemberNo is also
-                        ' 0. Otherwise a payer with MemberNo 0 gets type 4. If both numbers are
-                        ' non-zero, no tblRMISRevenueInvoiceH row is written for OIDD, but the
-                        ' detail lines below are still written against it.
+                        ' 0. Otherwise a payer with MemberNo 0 gets type 4. A payer with both
+                        ' numbers non-zero was skipped above.
                         If dm.Customer.StudentNo = 0 Then
                             TryCast(ObjectSpace, XPObjectSpace).Session.ExecuteQuery("insert into tblRMISRevenueInvoiceH (oid,InvoiceDate " + _
                                                                                    " ,EnumProperty " + _
@@ -136,6 +137,7 @@ Partial Public Class ObjectSaved_ViewController
                                                                               ")values (NEWID(),'" + _
                                                                               dm.Amount.ToString + "' ,'" + DT.REVENUE.Oid.ToString + "','" + CU.Oid.ToString + "','" + OIDD.ToString + "' ,'" + dm.Customer.Oid.ToString + "',1,GETDATE() ,'" + REVINVCOUNT.ToString + "', GETDATE(),GETDATE(),'" + CrUser.Oid.ToString + "','" + CrUser.Oid.ToString + "','" + CU.CurrencyRate.ToString + "' ,'" + (dm.Amount * CU.CurrencyRate).ToString + "')")
                         End If
+                        BillsCreated = True
 
                     End If
                 Next
@@ -145,9 +147,12 @@ Partial Public Class ObjectSaved_ViewController
                 XtraMessageBox.Show("الرجاء اختيار مكلف واحد على الأقل")
             End If
 
-            ' This runs whenever a revenue is chosen. That includes after the message above and
-            ' when no payer was selected.
-            XtraMessageBox.Show("تم إنشاء الفواتير")
+            ' The success message runs only when at least one payer's bills were written.
+            If BillsCreated Then
+                XtraMessageBox.Show("تم إنشاء الفواتير")
+            ElseIf Not IsNothing(DT.DomainObjss) Then
+                XtraMessageBox.Show("الرجاء اختيار مكلف واحد على الأقل")
+            End If
 
         Else
             XtraMessageBox.Show("الرجاء اختيار الإيراد اولاً")
@@ -156,8 +161,12 @@ Partial Public Class ObjectSaved_ViewController
     Private Sub Munic_Invoices(ByVal sender As Object, ByVal e As EventArgs)
         Dim INV As RMIS_CREATE_BILLS = TryCast(Me.View.CurrentObject, RMIS_CREATE_BILLS)
         Dim CRUR_YEAR As Integer = Today.Year
+        If IsNothing(INV.REVENUE) Then
+            XtraMessageBox.Show("الرجاء اختيار الإيراد اولاً")
+            Exit Sub
+        End If
 
-        ' INV.REVENUE must be set before this runs, since its Oid is read here without a check.
+        ' INV.REVENUE is checked above before its Oid is read here.
         Dim YEARS As SelectStatementResult = TryCast(ObjectSpace, XPObjectSpace).Session.ExecuteQuery("Select CRDate from tblRMISRevenueInvoiceD where RevenueName ='" + INV.REVENUE.Oid.ToString + "'").ResultSet(0)
         ' A VB array bound is the highest index, so this holds Rows.Length + 1 dates. For 3 rows
         ' that is indices 0 to 3. The extra last slot keeps the default Date in year 1, so it
@@ -191,9 +200,10 @@ Partial Public Class ObjectSaved_ViewController
                 ' This procedure takes the user before the sub-revenue count, the reverse of the
                 ' all-areas call. It receives the area's AreaName value, not the area object.
                 Dim DDD As SelectedData = TryCast(ObjectSpace, XPObjectSpace).Session.ExecuteSproc("RMISCreatePeriodicBillsOneAreas", New OperandValue() {New OperandValue(INV.REVENUE.Oid), New OperandValue(INV.AreaName.AreaName), New OperandValue(INV.Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).Oid), New OperandValue(Count_SubREV)})
+            Else
+                Exit Sub
             End If
-            ' This message also appears when ALL_AREA is off and no area is chosen, in which case
-            ' no procedure ran.
+            ' This message appears only after one of the procedures ran.
             XtraMessageBox.Show("تم إنشاء الفواتير بنجاح")
             ' This only sets the flag on the object. Nothing here commits the object space.
             INV.SAVE_VAL = True
