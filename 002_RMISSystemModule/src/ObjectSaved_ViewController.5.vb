@@ -48,6 +48,7 @@ Partial Public Class ObjectSaved_ViewController
         ' rejects objects from another session in an association. That is why a separate object
         ' space is used.
         Dim osp As DevExpress.ExpressApp.IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
+        Try
         Dim collection As New DevExpress.ExpressApp.CollectionSource(osp, GetType(RMISDBDetail))
         ' Picks details of document 'Revenue Invoice' with TransactionType 'D' whose NoteNo equals
         ' this invoice's SerialNo as text.
@@ -159,6 +160,9 @@ Partial Public Class ObjectSaved_ViewController
             report.CreateDocument()
             report.ShowPreview()
         End If
+        Finally
+            osp.Dispose()
+        End Try
 
     End Sub
     Private Sub HospitalRevenueControlsCreated(ByVal sender As System.Object, ByVal e As System.EventArgs)
