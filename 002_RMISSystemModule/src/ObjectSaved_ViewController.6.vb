@@ -144,6 +144,7 @@ Partial Public Class ObjectSaved_ViewController
         Dim IDD1 As Integer = CType(CType(ObjectSpace, XPObjectSpace).Session.ExecuteQuery("select MAX (SerialNo ) from RMISDBDetail").ResultSet(0).Rows(0).Values(0), Integer)
         IDD1 = IDD1 + 1
         For Each item As RMISDBDetail In creditnoteObj.RMISDBDetails
+            CType(ObjectSpace, XPObjectSpace).Session.Reload(item)
 
             ' The two procedures take the same arguments, except that only the first receives
             ' AGREEMENT_ID.
