@@ -41,7 +41,9 @@ Public Class RMISAgreementCancellationNote
     End Sub
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
-        SerialNo = CLng(Session.Evaluate(GetType(RMISAgreementCancellationNote), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()) + 1)
+        If Session.IsNewObject(Me) Then
+            SerialNo = CLng(Session.Evaluate(GetType(RMISAgreementCancellationNote), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()) + 1)
+        End If
         SaveVal = 1
     End Sub
     <ImmediatePostData()> _
@@ -117,12 +119,12 @@ Public Class RMISAgreementCancellationNote
             Return
         End If
         ' Only active agreements (AGREEMENT_STATUS = 1) of the chosen customer and revenue. If
-        ' either is missing, the collection is dropped, so AvailableAgreements returns Nothing
-        ' until both are chosen.
+        ' either is missing, the collection is filtered to match nothing, so the lookup stays
+        ' empty until both are chosen.
         If Not IsNothing(Customer) And Not IsNothing(Revenue) Then
             fAvailableAgreements.CriteriaString = ("RMIS_CUSTOMER = '" & Me.Customer.Oid.ToString() & "'" & " AND AGREEMENT_STATUS = 1" & " and REVENUE =" & "'" & Me.Revenue.Oid.ToString() & "'")
         Else
-            fAvailableAgreements = Nothing
+            fAvailableAgreements.CriteriaString = "1 = 0"
         End If
 
     End Sub
