@@ -52,6 +52,11 @@ Public Class RMISCancellationNoteD
         _lUDate = System.DateTime.Now
 
     End Sub
+    Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
+        LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
+        LUDate = System.DateTime.Now
+    End Sub
     ''' <summary>
     ''' ImmediatePostData on each property sends editor changes to the object at once, so the
     ''' view refreshes without waiting for focus to leave.
