@@ -70,13 +70,14 @@ Public Class RMISCancellationNoteH
             Return _customer
         End Get
         Set(ByVal value As tblRMISCustomer)
+            Dim oldCustomer As tblRMISCustomer = _customer
             SetPropertyValue("Customer", _customer, value)
             ' Skipped while XPO loads or saves, so only user edits clear the picks.
             If Not IsSaving And Not IsLoading Then
 
-                ' Clearing the customer drops every picked entry, since those entries were
-                ' chosen for that customer.
-                If IsNothing(Customer) Then
+                ' Changing or clearing the customer drops every picked entry, since those
+                ' entries were chosen for the previous customer.
+                If Not Object.Equals(oldCustomer, Customer) Then
                     ' The count is read once when the loop starts. Index 0 is removed on each
                     ' pass because the list shrinks. With 3 entries, there are three passes
                     ' and each removes the current first entry.
@@ -215,8 +216,8 @@ Public Class RMISCancellationNoteH
         If Customer IsNot Nothing Then
             fAvailableDetails.Criteria = CriteriaOperator.Parse("[customerNo] = ? And InvoiceStatus = 1 And TransactionType = 'D' and TranferStatus = 2 and (DocumentName = 'Openning voucher' or DocumentName = 'Revenue Invoice') ", Customer.SerialNo.ToString)
         Else
-            ' With no customer the filter is removed, so every RMISDBDetail is offered.
-            fAvailableDetails.Criteria = Nothing
+            ' With no customer no RMISDBDetail is offered.
+            fAvailableDetails.Criteria = CriteriaOperator.Parse("1 = 0")
         End If
 
     End Sub
