@@ -163,10 +163,12 @@ Public Class RMISCustomerBalanceDistributionD
             Exit Sub
         End If
 
-        ' Once Customer is set, the header and its Revenue must both be set too, because both
-        ' are read here. Matching uses Oid values as text.
-        If Customer IsNot Nothing Then
+        ' Once Customer is set, the header's Revenue also narrows the list when the header and
+        ' its Revenue are both set; otherwise only the customer does. Matching uses Oid values as text.
+        If Customer IsNot Nothing AndAlso Me.RMISCustomerBalanceDistributionH IsNot Nothing AndAlso Me.RMISCustomerBalanceDistributionH.Revenue IsNot Nothing Then
             fAvailableAgreements.Criteria = CriteriaOperator.Parse("[RMIS_CUSTOMER] = ? And REVENUE = ? ", Customer.Oid.ToString, Me.RMISCustomerBalanceDistributionH.Revenue.Oid.ToString)
+        ElseIf Customer IsNot Nothing Then
+            fAvailableAgreements.Criteria = CriteriaOperator.Parse("[RMIS_CUSTOMER] = ? ", Customer.Oid.ToString)
         Else
             ' With no customer the filter is removed, and every agreement is offered.
             fAvailableAgreements.Criteria = Nothing
