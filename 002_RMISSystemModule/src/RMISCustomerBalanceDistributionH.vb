@@ -209,14 +209,14 @@ Public Class RMISCustomerBalanceDistributionH
             Return _Revenue
         End Get
         Set(ByVal value As tblRMISRevenue)
+            Dim oldRevenue As tblRMISRevenue = _Revenue
             SetPropertyValue("Revenue", _Revenue, value)
             ' Only user edits act here, not XPO loading or saving.
             If Not IsSaving And Not IsLoading Then
 
-                ' Picks are cleared on a revenue change only when no customer is set. When a
-                ' customer is set, entries chosen under the previous revenue stay in
-                ' RMISDBDetails.
-                If IsNothing(Customer) Then
+                ' Picks are cleared on every revenue change, whether or not a customer is set,
+                ' so no entry chosen under the previous revenue stays in RMISDBDetails.
+                If Not Object.Equals(oldRevenue, Revenue) Then
                     For i As Integer = 0 To RMISDBDetails.Count - 1
                         RMISDBDetails.Remove(RMISDBDetails(0))
                     Next
