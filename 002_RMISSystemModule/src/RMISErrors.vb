@@ -48,10 +48,11 @@ Public Class RMISErrors
     End Property
     Private _cRUser As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser
     ''' <summary>
-    ''' Holds the exception text as a string, not the exception object. With no Size attribute, XPO
-    ''' gives it the default string column size of 100 characters.
+    ''' Holds the exception text as a string, not the exception object. Its column size is
+    ''' unlimited, so long exception text with stack trace fits.
     ''' </summary>
     <ImmediatePostData()> _
+    <Size(SizeAttribute.Unlimited)> _
     Public Property Exception As String
         Get
             Return _Exception
