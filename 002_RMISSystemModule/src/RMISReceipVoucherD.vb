@@ -119,7 +119,7 @@ Public Class RMISReceipVoucherD
                 ' Any method other than serial 1 clears the cheque and bank detail fields.
                 ' Assigning Nothing to CheckDate stores the DateTime default value.
                 ' BankAccount is left as it is.
-                If PaymentMethod.SerialNo <> 1 Then
+                If Not IsNothing(PaymentMethod) AndAlso PaymentMethod.SerialNo <> 1 Then
                     CheckNo = Nothing
                     CheckDate = Nothing
                     BankName = Nothing
@@ -146,15 +146,15 @@ Public Class RMISReceipVoucherD
                     If Not IsNothing(Currency) Then LocalCrAmount = Amount * Currency.RMISCurrencyRate
                 End If
                 ' The totals are recalculated first and CurrencyRate is copied afterwards.
-                ' Both happen only when the line already belongs to a voucher, so a detached
-                ' line keeps its earlier CurrencyRate.
+                ' The totals are recalculated only when the line already belongs to a voucher;
+                ' CurrencyRate is copied in either case.
                 If Not IsNothing(RMISReceiptVoucherH) Then
                     RMISReceiptVoucherH.UpdateAmountToPaid(True)
                     RMISReceiptVoucherH.UpdateCashTotal(True)
                     RMISReceiptVoucherH.UpdateChequesTotal(True)
                     RMISReceiptVoucherH.UpdateTransferTotal(True)
-                    OnCurrencyChanged()
                 End If
+                OnCurrencyChanged()
             End If
         End Set
     End Property
@@ -327,15 +327,21 @@ Public Class RMISReceipVoucherD
                 End If
             End If
             If Not IsLoading AndAlso Not IsSaving Then
-                ' When a line moves between vouchers, only the previous owner is recalculated
-                ' here. On first attachment there is no previous owner, so the new voucher is
-                ' recalculated instead. Detaching recalculates the voucher that lost the line.
+                ' When a line moves between vouchers, both the previous and the new owner are
+                ' recalculated. On first attachment there is no previous owner, so only the new
+                ' voucher is recalculated. Detaching recalculates the voucher that lost the line.
                 If oldPro IsNot _rMISReceiptVoucherH Then
                     Dim oldOwner As RMISReceiptVoucherH = If(oldPro, _rMISReceiptVoucherH)
                     oldOwner.UpdateAmountToPaid(True)
                     oldOwner.UpdateCashTotal(True)
                     oldOwner.UpdateChequesTotal(True)
                     oldOwner.UpdateTransferTotal(True)
+                    If oldPro IsNot Nothing AndAlso _rMISReceiptVoucherH IsNot Nothing Then
+                        _rMISReceiptVoucherH.UpdateAmountToPaid(True)
+                        _rMISReceiptVoucherH.UpdateCashTotal(True)
+                        _rMISReceiptVoucherH.UpdateChequesTotal(True)
+                        _rMISReceiptVoucherH.UpdateTransferTotal(True)
+                    End If
                 End If
             End If
         End Set
@@ -387,9 +393,12 @@ Public Class RMISReceipVoucherD
         If fAvailableBankSubAccount Is Nothing Then Return
         If Not IsNothing(PaymentMethod) Then
             Dim objAccountGroup As tblAccountGroup
-            ' After the loop, objAccountGroup holds the payment method's last account group,
-            ' or Nothing if it has none. Only that group drives the filter.
+            Dim groupCriteria As String = ""
+            ' The filter accepts accounts of any of the payment method's account groups.
+            ' With no groups, no filter is set.
             For Each objAccountGroup In PaymentMethod.tblAccountGroups
+                If groupCriteria <> "" Then groupCriteria &= " Or "
+                groupCriteria &= "tblAccount.tblAccountGroup  =  '" & objAccountGroup.Oid.ToString & "'"
 
 
             Next
@@ -397,7 +406,7 @@ Public Class RMISReceipVoucherD
             ' required.
             If PaymentMethod.SerialNo = 2 Then
 
-                If Not IsNothing(objAccountGroup) Then fAvailableBankSubAccount.CriteriaString = "tblAccount.tblAccountGroup  =  '" & objAccountGroup.Oid.ToString & "'"
+                If groupCriteria <> "" Then fAvailableBankSubAccount.CriteriaString = groupCriteria
 
             End If
         Else
