@@ -287,7 +287,7 @@ Public ReadOnly Property AvailableSubSubREVENUES() As XPCollection(Of RMISRevenu
 
         End Get
         Set(ByVal value As RMISAREANAME)
-            SetPropertyValue(Of RMISAREANAME)("AREA_NAME", fAREA, value)
+            SetPropertyValue(Of RMISAREANAME)("AREA", fAREA, value)
             ' Copies the chosen area's name into AREA_NAM, or clears it when the area is removed,
             ' so the stored name follows the selection.
             If Not IsNothing(fAREA) Then
