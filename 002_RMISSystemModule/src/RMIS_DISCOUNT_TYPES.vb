@@ -25,14 +25,23 @@ Public Class RMIS_DISCOUNT_TYPES
         MyBase.New(session)
     End Sub
     ''' <summary>
-    ''' This runs for new objects only. The serial is one above the highest stored SerialNo, so
-    ''' highest 9 gives 10.
+    ''' This runs for new objects only. The serial is one above the highest SerialNo, stored or
+    ''' pending in this session, so highest 9 gives 10.
     ''' </summary>
     Public Overrides Sub AfterConstruction()
         MyBase.AfterConstruction()
         ' Place here your initialization code.
-        SerialNo = Session.Evaluate(GetType(RMIS_DISCOUNT_TYPES), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()) + 1
+        SerialNo = NextSerialNo()
     End Sub
+    Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
+        If Session.IsNewObject(Me) AndAlso Session.FindObject(Of RMIS_DISCOUNT_TYPES)(PersistentCriteriaEvaluationBehavior.InTransaction, CriteriaOperator.Parse("SerialNo = ? And Oid <> ?", SerialNo, Oid)) IsNot Nothing Then
+            SerialNo = NextSerialNo()
+        End If
+    End Sub
+    Private Function NextSerialNo() As Long
+        Return Session.Evaluate(Session.GetClassInfo(GetType(RMIS_DISCOUNT_TYPES)), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And(), PersistentCriteriaEvaluationBehavior.InTransaction) + 1
+    End Function
     Private _SerialNo As Long
     <ImmediatePostData()> _
     Public Property SerialNo() As Long
