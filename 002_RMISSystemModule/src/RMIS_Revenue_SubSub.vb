@@ -254,8 +254,11 @@ Public Class RMISRevenueSubSub
         If fAvailableSubACCOUNTS Is Nothing Then
             Return
         End If
-        ' This reads DebitAccount.Oid, so DebitAccount has to be assigned before the sub-account
-        ' list is requested.
+        ' With no DebitAccount the list matches no account, so it stays empty.
+        If IsNothing(DebitAccount) Then
+            fAvailableSubACCOUNTS.CriteriaString = "tblAccount ='" & Guid.Empty.ToString & "'"
+            Return
+        End If
         fAvailableSubACCOUNTS.CriteriaString = "tblAccount ='" & DebitAccount.Oid.ToString & "'"
     End Sub
 
@@ -318,13 +321,11 @@ Public Class RMISRevenueSubSub
 
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
-        ' New records take their serial again at save time, because other records may have been
-        ' saved since construction. It is recomputed only when at least one tblAccount exists.
-        ' Otherwise the value from AfterConstruction stays.
+        ' New records take their serial again at save time, one above the highest of the stored
+        ' ones and of the others saved with it, because other records may have been saved since
+        ' construction or created in the same session.
         If Session.IsNewObject(Me) Then
-            If Session.Evaluate(GetType(tblAccount), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
-                Me.SerialNo = 1 + Session.Evaluate(GetType(RMISRevenueSubSub), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
-            End If
+            Me.SerialNo = 1 + Session.Evaluate(Session.GetClassInfo(GetType(RMISRevenueSubSub)), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.Parse("Oid <> ?", Oid), PersistentCriteriaEvaluationBehavior.InTransaction)
         End If
         ' The last-update stamp is written on every save, for new and existing records alike.
         Me.LUDate = Date.Now
@@ -603,10 +604,12 @@ Public Class RMISTransferOwnerShip
             Return
         End If
         ' With no OLD_CUSTOMER the collection is set to Nothing, so AvailableAgreements returns
-        ' Nothing. When SaveVal is 0 this branch also reads Revenue.Oid, so Revenue has to be
-        ' assigned before the lookup is read.
+        ' Nothing. When SaveVal is 0 and no Revenue is chosen, the list matches no revenue and
+        ' stays empty.
         If Not IsNothing(OLD_CUSTOMER) Then
-            If SaveVal = 0 Then
+            If SaveVal = 0 And IsNothing(Revenue) Then
+                fAvailableAgreements.CriteriaString = "REVENUE ='" & Guid.Empty.ToString & "'"
+            ElseIf SaveVal = 0 Then
                 fAvailableAgreements.CriteriaString = "RMIS_CUSTOMER = '" & Me.OLD_CUSTOMER.Oid.ToString & "' AND AGREEMENT_STATUS = 1 and REVENUE ='" & Revenue.Oid.ToString & "'"
             Else
                 fAvailableAgreements.CriteriaString = "TranferOwnerShip ='" & Oid.ToString & "'  And TransactionType = 'D'"
