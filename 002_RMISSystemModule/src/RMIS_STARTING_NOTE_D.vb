@@ -67,7 +67,7 @@ Public Class RMIS_STARTING_NOTE_D
             Return fAgreement_No
         End Get
         Set(ByVal value As RMIS_AGREEMENTS)
-            SetPropertyValue("AgreementNo", fAgreement_No, value)
+            SetPropertyValue("Agreement_No", fAgreement_No, value)
         End Set
     End Property
     Dim fAgreement_No As RMIS_AGREEMENTS
@@ -79,10 +79,10 @@ Public Class RMIS_STARTING_NOTE_D
         End Get
         Set(ByVal value As Double)
             SetPropertyValue("STARTING_BALANCE", fSTARTING_BALANCE, value)
-            ' Outside load and save, a header must already be set. Each edit copies this balance
+            ' Outside load and save, and when a header is set, each edit copies this balance
             ' onto the header, so the header shows the value last entered on any of its lines, not
             ' a sum. Lines of 100 then 250 leave the header at 250.
-            If Not IsLoading And Not IsSaving Then Me.RMIS_STARTING_NOTE_H.STARTING_BALANCE = Me.STARTING_BALANCE
+            If Not IsLoading And Not IsSaving AndAlso Me.RMIS_STARTING_NOTE_H IsNot Nothing Then Me.RMIS_STARTING_NOTE_H.STARTING_BALANCE = Me.STARTING_BALANCE
         End Set
     End Property
     Dim fSTARTING_BALANCE As Double
@@ -105,9 +105,9 @@ Public Class RMIS_STARTING_NOTE_D
         End Get
         Set(ByVal value As tblRMISCustomer)
             SetPropertyValue("CUSTOMER", fCUSTOMER, value)
-            ' A customer change also pushes this line's balance to the header, and it needs a
-            ' header in the same way.
-            If Not IsLoading And Not IsSaving Then Me.RMIS_STARTING_NOTE_H.STARTING_BALANCE = Me.STARTING_BALANCE
+            ' A customer change also pushes this line's balance to the header, when a header is
+            ' set, in the same way.
+            If Not IsLoading And Not IsSaving AndAlso Me.RMIS_STARTING_NOTE_H IsNot Nothing Then Me.RMIS_STARTING_NOTE_H.STARTING_BALANCE = Me.STARTING_BALANCE
         End Set
     End Property
     Dim fCUSTOMER As tblRMISCustomer
