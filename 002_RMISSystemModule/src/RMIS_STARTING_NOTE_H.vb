@@ -225,7 +225,7 @@ Public Class RMIS_STARTING_NOTE_H
             Return fAgreement_No
         End Get
         Set(ByVal value As RMIS_AGREEMENTS)
-            SetPropertyValue("AgreementNo", fAgreement_No, value)
+            SetPropertyValue("Agreement_No", fAgreement_No, value)
         End Set
     End Property
 
