@@ -34,7 +34,7 @@ Public Class RMIS_Settings
             Return fCompanyName
         End Get
         Set(ByVal value As String)
-            SetPropertyValue("CompanyName ", fCompanyName, value)
+            SetPropertyValue("CompanyName", fCompanyName, value)
         End Set
     End Property
     Dim fCompanyName As String
@@ -56,7 +56,7 @@ Public Class RMIS_Settings
             Return fUserName
         End Get
         Set(ByVal value As String)
-            SetPropertyValue("UserName ", fUserName, value)
+            SetPropertyValue("UserName", fUserName, value)
         End Set
     End Property
     Dim fUserName As String
@@ -67,7 +67,7 @@ Public Class RMIS_Settings
             Return fPassword
         End Get
         Set(ByVal value As String)
-            SetPropertyValue("Password ", fPassword, value)
+            SetPropertyValue("Password", fPassword, value)
         End Set
     End Property
     Dim fPassword As String
@@ -78,7 +78,7 @@ Public Class RMIS_Settings
             Return fCompany_Type
         End Get
         Set(ByVal value As CompanyType)
-            SetPropertyValue("Company_Type ", fCompany_Type, value)
+            SetPropertyValue("Company_Type", fCompany_Type, value)
         End Set
     End Property
     ''' <summary>
@@ -92,7 +92,7 @@ Public Class RMIS_Settings
             Return fPrePaymentCompany
         End Get
         Set(ByVal value As PrePayment)
-            SetPropertyValue("PrePaymentCompany ", fPrePaymentCompany, value)
+            SetPropertyValue("PrePaymentCompany", fPrePaymentCompany, value)
         End Set
     End Property
     Dim fPrePaymentCompany As PrePayment
@@ -103,7 +103,7 @@ Public Class RMIS_Settings
             Return fElectricityRevenue
         End Get
         Set(ByVal value As tblRMISRevenue)
-            SetPropertyValue("ElectricityRevenue ", fElectricityRevenue, value)
+            SetPropertyValue("ElectricityRevenue", fElectricityRevenue, value)
         End Set
     End Property
     Dim fElectricityRevenue As tblRMISRevenue
@@ -114,7 +114,7 @@ Public Class RMIS_Settings
             Return fWaterRevenue
         End Get
         Set(ByVal value As tblRMISRevenue)
-            SetPropertyValue("WaterRevenue ", fWaterRevenue, value)
+            SetPropertyValue("WaterRevenue", fWaterRevenue, value)
         End Set
     End Property
     Dim fWaterRevenue As tblRMISRevenue
