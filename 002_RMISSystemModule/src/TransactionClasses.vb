@@ -56,8 +56,8 @@ Public Class RMISFilterObject
                 Else
                     ' The criterion 1 = 0 matches no row, so clearing the customer empties both
                     ' lists.
-                    fCustomerNotes.CriteriaString = "1 = 0"
-                    fCustomerData.CriteriaString = "1 = 0"
+                    CustomerNotes.CriteriaString = "1 = 0"
+                    CustomerData.CriteriaString = "1 = 0"
 
                     fCustomerNotes.Reload()
                     fCustomerData.Reload()
@@ -135,13 +135,15 @@ Public Class RMISFundTransaction
         MyBase.OnSaving()
         ' Saved records carry SaveVal 1, and unsaved new objects keep the default 0.
         Me.SaveVal = 1
-        ' SerialNo is taken again from MAX(SerialNo) on every save. The number shown after
+        ' SerialNo is taken again from MAX(SerialNo) on the first save. The number shown after
         ' construction can differ from the stored one if another transaction was saved in between.
-        Me.SerialNo = 1 + Session.Evaluate(GetType(RMISFundTransaction), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
-        ' Creation and last-update stamps are both rewritten on every save, so CRUser and CRDate
-        ' end up holding the latest saver and time.
-        Me.CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
-        Me.CRDate = DateTime.Now
+        ' Creation stamps are written only on the first save, and last-update stamps on every
+        ' save.
+        If Session.IsNewObject(Me) Then
+            Me.SerialNo = 1 + Session.Evaluate(GetType(RMISFundTransaction), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+            Me.CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
+            Me.CRDate = DateTime.Now
+        End If
         Me.LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
         Me.LUDate = DateTime.Now
     End Sub
@@ -172,12 +174,12 @@ Public Class RMISFundTransaction
                     ' one gives 0 when no row matches. For amounts 100, NULL and 50 the result is
                     ' 150.
                     Me.RVAmount = CDec(Session.ExecuteQuery("select ISNULL(Sum(ISNULL(LocalTotalAmount,0)),0) from RMISDBDetail Where DocumentName ='Receipt Voucher' and TransactionType = 'D' and TranferStatus = 1 and CRUser = '" + SubAccount.UserName.Oid.ToString + "'").ResultSet(0).Rows(0).Values(0))
-                    Me.RIAmount = CDec(Session.ExecuteQuery("select ISNULL(Sum(ISNULL(LocalTotalAmount,0)),0) from RMISDBDetail Where DocumentName ='Revenue Invoice' and TransactionType = 'D' and TranferStatus = 1 and CRUser = '" + SubAccount.UserName.Oid.ToString + "'").ResultSet(0).Rows(0).Values(0))
+                    Me.RIAmount = CDec(Session.ExecuteQuery("select ISNULL(Sum(ISNULL(LocalTotalAmount,0)),0) from RMISDBDetail Where DocumentName ='Revenue Invoice' and TransactionType = 'C' and TranferStatus = 1 and CRUser = '" + SubAccount.UserName.Oid.ToString + "'").ResultSet(0).Rows(0).Values(0))
 
                     ' The ...1 amounts start equal to RVAmount and RIAmount. Later code may change
                     ' either pair independently.
                     Me.RVAmount1 = CDec(Session.ExecuteQuery("select ISNULL(Sum(ISNULL(LocalTotalAmount,0)),0) from RMISDBDetail Where DocumentName ='Receipt Voucher' and TransactionType = 'D' and TranferStatus = 1 and CRUser = '" + SubAccount.UserName.Oid.ToString + "'").ResultSet(0).Rows(0).Values(0))
-                    Me.RIAmount1 = CDec(Session.ExecuteQuery("select ISNULL(Sum(ISNULL(LocalTotalAmount,0)),0) from RMISDBDetail Where DocumentName ='Revenue Invoice' and TransactionType = 'D' and TranferStatus = 1 and CRUser = '" + SubAccount.UserName.Oid.ToString + "'").ResultSet(0).Rows(0).Values(0))
+                    Me.RIAmount1 = CDec(Session.ExecuteQuery("select ISNULL(Sum(ISNULL(LocalTotalAmount,0)),0) from RMISDBDetail Where DocumentName ='Revenue Invoice' and TransactionType = 'C' and TranferStatus = 1 and CRUser = '" + SubAccount.UserName.Oid.ToString + "'").ResultSet(0).Rows(0).Values(0))
 
                     If IsNothing(fCustomerNotes) Then
                         fCustomerNotes = New XPCollection(Of RMISDBDetail)(Session)
@@ -200,8 +202,8 @@ Public Class RMISFundTransaction
                     Me.RIAmount1 = 0
                     ' -1 filters the lists down to nothing, as long as no detail row has
                     ' customerNo -1.
-                    fCustomerData.CriteriaString = "customerNo =-1"
-                    fCustomerNotes.CriteriaString = "customerNo =-1"
+                    CustomerInvoices.CriteriaString = "customerNo =-1"
+                    CustomerVouchers.CriteriaString = "customerNo =-1"
                 End If
             End If
         End Set
