@@ -208,8 +208,14 @@ Public Class UserAccount
             SetPropertyValue("RMIS_Settings", _rMIS_Settings, value)
             If IsLoading Or IsSaving Then Exit Property
             ' Picking a settings record replaces the number set in AfterConstruction with the
-            ' record's UserAccounts count plus one; a count of 3 gives 4.
-            If Not IsNothing(Me.RMIS_Settings) Then SerialNo = Me.RMIS_Settings.UserAccounts.Count + 1
+            ' highest SerialNo among the record's other UserAccounts plus one; a highest of 3 gives 4.
+            If Not IsNothing(Me.RMIS_Settings) Then
+                Dim maxNo As Long = 0
+                For Each ua As UserAccount In Me.RMIS_Settings.UserAccounts
+                    If ua IsNot Me AndAlso ua.SerialNo > maxNo Then maxNo = ua.SerialNo
+                Next
+                SerialNo = maxNo + 1
+            End If
         End Set
     End Property
 
