@@ -31,10 +31,12 @@ Public Class tblConfRMISReceiptVoucherStatus
     End Sub
     Public Overrides Sub AfterConstruction()
         MyBase.AfterConstruction()
-        ' The next serial is the highest stored receipt-voucher status number plus one, so 5
-        ' gives 6. _SerialNo names the _serialNo field because Visual Basic identifiers are
-        ' case-insensitive.
+        ' The next serial is the highest stored or not yet committed receipt-voucher status
+        ' number plus one, so 5 gives 6. _SerialNo names the _serialNo field because Visual
+        ' Basic identifiers are case-insensitive.
         _SerialNo = 1 + Session.Evaluate(GetType(tblConfRMISReceiptVoucherStatus), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+        Dim pendingMax As Long = MaxPendingSerialNo()
+        If pendingMax >= _SerialNo Then _SerialNo = pendingMax + 1
         ' The creator and the last editor start equal. Only the last-update pair changes on
         ' later saves.
         Me._CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
@@ -42,6 +44,14 @@ Public Class tblConfRMISReceiptVoucherStatus
         Me._LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
         Me._LUDate = DateTime.Now
     End Sub
+    Private Function MaxPendingSerialNo() As Long
+        Dim result As Long = 0
+        For Each obj As Object In Session.GetObjectsToSave()
+            Dim row As tblConfRMISReceiptVoucherStatus = TryCast(obj, tblConfRMISReceiptVoucherStatus)
+            If row IsNot Nothing AndAlso row IsNot Me AndAlso row.SerialNo > result Then result = row.SerialNo
+        Next
+        Return result
+    End Function
     Private _statusNativeName As String
     Private _serialNo As Long
     <ImmediatePostData()> _
