@@ -31,10 +31,17 @@ Public Class tblConfRMISRevenueInvoiceStatus
     End Sub
     Public Overrides Sub AfterConstruction()
         MyBase.AfterConstruction()
-        ' The next serial is one above the highest stored revenue-invoice status number. If
+        ' The next serial is one above the highest revenue-invoice status number, stored or
+        ' still unsaved in this session. If
         ' the highest is 2, the new row gets 3. _SerialNo resolves to _serialNo because Visual
         ' Basic names ignore case.
-        _SerialNo = 1 + Session.Evaluate(GetType(tblConfRMISRevenueInvoiceStatus), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+        Dim storedMax As Object = Session.Evaluate(GetType(tblConfRMISRevenueInvoiceStatus), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+        Dim highest As Long = If(storedMax Is Nothing, 0L, Convert.ToInt64(storedMax))
+        For Each pending As Object In Session.GetObjectsToSave()
+            Dim status As tblConfRMISRevenueInvoiceStatus = TryCast(pending, tblConfRMISRevenueInvoiceStatus)
+            If status IsNot Nothing AndAlso status IsNot Me AndAlso status.SerialNo > highest Then highest = status.SerialNo
+        Next
+        _SerialNo = 1 + highest
         ' Creation and last-update stamps start identical. OnSaving refreshes only the
         ' last-update pair afterwards.
         Me._CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
