@@ -60,6 +60,13 @@ Public Class tblRMISCreditNoteH
         ' SaveVal gates the invoice processing, so it runs only on the first save. Later saves
         ' leave the invoice lines alone.
         If SaveVal = 0 Then
+            ' AmountToPaid keeps this note's payment for the Committed handler. A failed
+            ' procedure call puts back the earlier payments, so saving again counts each once.
+            Dim paidBefore As New Dictionary(Of RMISDBDetail, Double)
+            For Each objRMIS As RMISDBDetail In RMISDBDetails
+                paidBefore(objRMIS) = objRMIS.PrevPayment
+            Next
+            Try
             For Each objRMIS As RMISDBDetail In RMISDBDetails
                 ' A line with nothing paid, before or now, is only deselected.
                 If objRMIS.AmountToPaid + objRMIS.PrevPayment = 0 Then
@@ -82,6 +89,12 @@ Public Class tblRMISCreditNoteH
                     objRMIS.Selected = False
                 End If
               Next
+            Catch
+                For Each paid As KeyValuePair(Of RMISDBDetail, Double) In paidBefore
+                    paid.Key.PrevPayment = paid.Value
+                Next
+                Throw
+            End Try
 
             ' This is set inside OnSaving, so it is stored with this same save. If any procedure
             ' call throws, SaveVal stays 0.
