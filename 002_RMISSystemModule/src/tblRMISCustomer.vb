@@ -528,7 +528,7 @@ Public Class tblRMISCustomer
             Return _Customer_Type
         End Get
         Set(value As CustomerTypeEnum)
-            SetPropertyValue("CustomerType", _Customer_Type, value)
+            SetPropertyValue("Customer_Type", _Customer_Type, value)
         End Set
     End Property
 
