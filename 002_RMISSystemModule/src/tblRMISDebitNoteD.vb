@@ -61,7 +61,7 @@ Public Class tblRMISDebitNoteD
 
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso tblRMISDebitNoteH IsNot Nothing Then
             _serialNo = tblRMISDebitNoteH.DMaxNumber
             _serialNo += 1
             tblRMISDebitNoteH.DMaxNumber = _serialNo
@@ -72,7 +72,7 @@ Public Class tblRMISDebitNoteD
 
 
         MyBase.OnLoaded()
-        If tblRMISDebitNoteH.DMaxNumber < _serialNo Then
+        If tblRMISDebitNoteH IsNot Nothing AndAlso tblRMISDebitNoteH.DMaxNumber < _serialNo Then
             tblRMISDebitNoteH.DMaxNumber = _serialNo
         End If
     End Sub
@@ -242,7 +242,7 @@ Public Class tblRMISDebitNoteD
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            SetPropertyValue("LUUser", _lUUser, value)
         End Set
     End Property
 
