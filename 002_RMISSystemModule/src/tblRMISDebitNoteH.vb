@@ -146,7 +146,7 @@ Public Class tblRMISDebitNoteH
             Return _docDate
         End Get
         Set(ByVal value As Date)
-            SetPropertyValue("Date", _docDate, value)
+            SetPropertyValue("DocDate", _docDate, value)
         End Set
     End Property
     Private fIsPrinted As Boolean = False
