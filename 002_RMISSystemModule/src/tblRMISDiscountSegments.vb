@@ -147,7 +147,7 @@ Public Class tblRMISDiscountSegments
                     ' The number now follows the size of the chosen type's segment collection, so
                     ' it counts within that type, not across the table. Choosing another type
                     ' renumbers the segment again.
-                    Me.SerialNo = RMIS_DISCOUNT_TYPES.tblRMISDiscountSegmentses.Count + 1
+                    Me.SerialNo = RMIS_DISCOUNT_TYPES.tblRMISDiscountSegmentses.Count + If(RMIS_DISCOUNT_TYPES.tblRMISDiscountSegmentses.Contains(Me), 0, 1)
                 End If
             End If
         End Set
