@@ -46,7 +46,8 @@ Public Class tblRMISRequests
     ''' </summary>
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
-
+        LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
+        LUDate = Date.Now
     End Sub
     Private fSerialNo As Int64
     <ImmediatePostData()> Public Property SerialNo As Int64
