@@ -119,7 +119,7 @@ Public Class tblRMISRevenueInvoiceD
                 ' For example, 100 at rate 3.75 gives 375. The LocalCrAmount setter also asks
                 ' the header to update its total.
                 LocalCrAmount = RevenueTotalAmount * CurrencyRate
-                tblRMISRevenueInvoiceH.UpdateTotalAmount(True)
+                If Not IsNothing(tblRMISRevenueInvoiceH) Then tblRMISRevenueInvoiceH.UpdateTotalAmount(True)
             End If
 
         End Set
@@ -175,7 +175,7 @@ Public Class tblRMISRevenueInvoiceD
             SetPropertyValue("LocalCrAmount", _localCrAmount, value)
             ' Any change outside loading or saving asks the header to recalculate its total,
             ' so the header follows every edited line.
-            If IsLoading = False And IsSaving = False Then
+            If IsLoading = False And IsSaving = False AndAlso Not IsNothing(tblRMISRevenueInvoiceH) Then
                 tblRMISRevenueInvoiceH.UpdateTotalAmount(True)
             End If
         End Set
@@ -223,6 +223,10 @@ Public Class tblRMISRevenueInvoiceD
                     If Not (IsNothing(Me.RevenueName.CurrencyName)) Then Me.Currency = RevenueName.CurrencyName
                     Me.Revenue_Status = Me.RevenueName.Revenue_Status
                 End If
+
+                ' Sub-revenues belong to a revenue, so earlier choices are cleared.
+                SubSubRevenue = Nothing
+                SubRevenue = Nothing
 
                 ' Agreements are filtered by revenue, so any earlier choice is cleared
                 ' whenever the revenue changes.
@@ -327,12 +331,12 @@ Public Class tblRMISRevenueInvoiceD
             ' When the line is attached to a header, it is numbered from the header's current
             ' line count plus one.
             If Not IsLoading And Not IsSaving Then
-                SerialNo = tblRMISRevenueInvoiceH.tblRMISRevenueInvoiceDs.Count + 1
+                If Not IsNothing(tblRMISRevenueInvoiceH) Then SerialNo = tblRMISRevenueInvoiceH.tblRMISRevenueInvoiceDs.Count + 1
 
 
                 ' Agreements depend on the header's customer, so any earlier choice is cleared
                 ' whenever the header changes.
-                If Not (IsNothing(Me.tblRMISRevenueInvoiceH.tblRMISCustomer)) Then
+                If Not IsNothing(Me.tblRMISRevenueInvoiceH) AndAlso Not (IsNothing(Me.tblRMISRevenueInvoiceH.tblRMISCustomer)) Then
                     AGREEMENTNO = Nothing
                     RefreshAvailableAgreements()
                 Else
