@@ -31,7 +31,7 @@ Public Class tblRMISRevenueInvoiceH
     End Sub
 
     ''' <summary>
-    ''' The numbers are reassigned on every save, not only the first, so the numbers shown on a
+    ''' The numbers are assigned on the first save only, so the numbers shown on a
     ''' new invoice are provisional. Each save stamps the last-update user and time here and
     ''' leaves the creator fields alone.
     ''' </summary>
@@ -43,6 +43,7 @@ Public Class tblRMISRevenueInvoiceH
         TriggerProperty = True
 
         Try
+            If Session.IsNewObject(Me) Then
             ' This takes the next number over all invoices. Example: if the highest stored
             ' SerialNo is 41, this invoice gets 42.
             Me.SerialNo = Session.Evaluate(GetType(tblRMISRevenueInvoiceH), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()) + 1
@@ -51,6 +52,7 @@ Public Class tblRMISRevenueInvoiceH
             If Not (Me.SerialNo > 0) Then
                 Me.SerialNo = Session.Evaluate(GetType(tblRMISRevenueInvoiceH), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()) + 1
                 If Me.SerialNo = 0 Then Me.SerialNo = 1
+            End If
             End If
             ' Any exception in this block is ignored, and the save goes on with whatever was
             ' set before it failed.
@@ -61,6 +63,8 @@ Public Class tblRMISRevenueInvoiceH
 
         End Try
 
+        Dim oldInvoiceType As InvoiceType = RInvoiceType
+        Dim oldRTSerialNo As Long = RTSerialNo
         ' A customer is required. With no customer, this line raises outside the Try and the
         ' save fails. Customer types other than these three keep the type and RTSerialNo set
         ' at construction.
@@ -86,14 +90,15 @@ Public Class tblRMISRevenueInvoiceH
             RTSerialNo = Me.Session.Evaluate(GetType(tblRMISRevenueInvoiceH), CriteriaOperator.Parse("MAX(RTSerialNo)"), CriteriaOperator.Parse("RInvoiceType = 6"))
             RTSerialNo = RTSerialNo + 1
         End If
+        If Not Session.IsNewObject(Me) AndAlso RInvoiceType = oldInvoiceType Then RTSerialNo = oldRTSerialNo
 
         '' Ver 4-4-5 '
-        Me._tblConfRMISRevenueInvoiceStatus = Me.Session.FindObject(Of tblConfRMISRevenueInvoiceStatus)(New BinaryOperator("SerialNo", "0"))
+        If Me._tblConfRMISRevenueInvoiceStatus Is Nothing Then Me._tblConfRMISRevenueInvoiceStatus = Me.Session.FindObject(Of tblConfRMISRevenueInvoiceStatus)(New BinaryOperator("SerialNo", "0"))
 
         ' The serial number is computed once more after the type-specific numbering, and this
         ' is the value that gets stored. This line is outside the Try, so an error here aborts
         ' the save.
-        Me.SerialNo = Session.Evaluate(GetType(tblRMISRevenueInvoiceH), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()) + 1
+        If Session.IsNewObject(Me) Then Me.SerialNo = Session.Evaluate(GetType(tblRMISRevenueInvoiceH), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()) + 1
 
     End Sub
 
