@@ -57,15 +57,23 @@ Partial Public Class DeleteAction
                     Else
                         ' A single linked obligation whose status SerialNo is not 4 keeps the fuel
                         ' record unchanged and triggers the warning below.
+                        Dim blockedFuel As Boolean = False
                         For Each Oblidet As tblObligationsH In CType(args.SelectedObjects(i), FuelConsumption).Obligations
                             If Oblidet.tblConfObligationStatus.SerialNo <> 4 Then
                                 isokCSheck = True
+                                blockedFuel = True
                                 args.SelectedObjects.Remove(args.SelectedObjects(i))
                                 i = 0
                                 Exit For
                             End If
 
                         Next
+                        If Not blockedFuel Then
+                            CType(args.SelectedObjects(i), FuelConsumption).FuelConsumptionConfStatus = ObjectSpace.FindObject(Of FuelConsumptionConfStatus) _
+                                (New BinaryOperator("SerialNo", 2))
+                            args.SelectedObjects.Remove(args.SelectedObjects(i))
+                            i = 0
+                        End If
                     End If
                 Else
                     i = i + 1
@@ -238,9 +246,9 @@ Partial Public Class DeleteAction
             ' Claims are edited in a separate object space and committed there. The base Delete is
             ' never called, so claims are only marked with status SerialNo 2.
             Dim obj As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
-            Dim alltr As List(Of TransportVoucherH) = obj.GetObjects(Of TransportVoucherH)()
-            Dim allData As List(Of Claim) = obj.GetObjects(Of Claim)()
-            Dim allConfObligationStatus As List(Of ClaimConfStatus) = obj.GetObjects(Of ClaimConfStatus)()
+            Dim alltr As IList(Of TransportVoucherH) = obj.GetObjects(Of TransportVoucherH)()
+            Dim allData As IList(Of Claim) = obj.GetObjects(Of Claim)()
+            Dim allConfObligationStatus As IList(Of ClaimConfStatus) = obj.GetObjects(Of ClaimConfStatus)()
             Dim Session As DevExpress.Xpo.Session = CType(obj, DevExpress.ExpressApp.Xpo.XPObjectSpace).Session
             For Each BosNo In args.SelectedObjects
                 ' The selected claim is loaded into the new object space, so that
@@ -261,6 +269,7 @@ Partial Public Class DeleteAction
                 Next
             Next
             obj.CommitChanges()
+            obj.Dispose()
             ' The view's own object space is refreshed so it shows the changes committed through
             ' obj.
             ObjectSpace.Refresh()
@@ -268,10 +277,9 @@ Partial Public Class DeleteAction
             ' Source lines are released in a separate object space. That space is committed before
             ' the base Delete removes the capitalization detail.
             Dim objSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
-            ' Source lines are released only for a single selected row. With several rows
-            ' selected, the base Delete still runs but no source line is cleared.
-            If args.SelectedObjects.Count = 1 Then
-                Dim cunitem As Assets.assetsCapitalizationVoucherD = CType(args.SelectedObjects(0), Assets.assetsCapitalizationVoucherD)
+            ' Source lines are released for every selected row before the base Delete runs.
+            For selIndex As Integer = 0 To args.SelectedObjects.Count - 1
+                Dim cunitem As Assets.assetsCapitalizationVoucherD = CType(args.SelectedObjects(selIndex), Assets.assetsCapitalizationVoucherD)
                 If Not IsNothing(cunitem) Then
                     ' VoucherType is compared with localized captions, so a stored value must
                     ' match the current localization to select the loading or obligations branch.
@@ -300,15 +308,16 @@ Partial Public Class DeleteAction
                     End If
 
                 End If
-            End If
+            Next
             objSpace.CommitChanges()
+            objSpace.Dispose()
             MyBase.Delete(args)
         ElseIf View.Id = "assetsCapitalizationVoucherH_ListView" Then
 
             Dim objSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
-            If args.SelectedObjects.Count = 1 Then
+            For selIndex As Integer = 0 To args.SelectedObjects.Count - 1
 
-                Dim SalesInvcItem As Assets.assetsCapitalizationVoucherH = CType(args.SelectedObjects(0), Assets.assetsCapitalizationVoucherH)
+                Dim SalesInvcItem As Assets.assetsCapitalizationVoucherH = CType(args.SelectedObjects(selIndex), Assets.assetsCapitalizationVoucherH)
                 ' Every detail of the header releases its own source line before the header is
                 ' deleted.
                 For Each cunitem As Assets.assetsCapitalizationVoucherD In SalesInvcItem.assetsCapitalizationVoucherDs
@@ -335,17 +344,17 @@ Partial Public Class DeleteAction
                 Next
 
 
-            End If
+            Next
             objSpace.CommitChanges()
+            objSpace.Dispose()
             MyBase.Delete(args)
 
         ElseIf View.Id = "assetsCapitalizationVoucherH_DetailView" Then
             Dim objSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
-            ' As in the list view, source lines are released only when exactly one header is
-            ' selected.
-            If args.SelectedObjects.Count = 1 Then
+            ' As in the list view, source lines are released for every selected header.
+            For selIndex As Integer = 0 To args.SelectedObjects.Count - 1
 
-                Dim SalesInvcItem As Assets.assetsCapitalizationVoucherH = CType(args.SelectedObjects(0), Assets.assetsCapitalizationVoucherH)
+                Dim SalesInvcItem As Assets.assetsCapitalizationVoucherH = CType(args.SelectedObjects(selIndex), Assets.assetsCapitalizationVoucherH)
                 For Each cunitem As Assets.assetsCapitalizationVoucherD In SalesInvcItem.assetsCapitalizationVoucherDs
                     If Not IsNothing(cunitem) Then
 
@@ -370,8 +379,9 @@ Partial Public Class DeleteAction
                 Next
 
 
-            End If
+            Next
             objSpace.CommitChanges()
+            objSpace.Dispose()
             MyBase.Delete(args)
 
 
