@@ -231,7 +231,7 @@ Public Class JournalVoucherXtraReport
         Me.tableCell16.StylePriority.UseFont = False
         Me.tableCell16.StylePriority.UseTextAlignment = False
         xrSummary1.FormatString = "{0:n}"
-        xrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        xrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.tableCell16.Summary = xrSummary1
         Me.tableCell16.Text = "tableCell16"
         Me.tableCell16.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
@@ -581,7 +581,7 @@ Public Class JournalVoucherXtraReport
         Me.tableCell13.StylePriority.UseFont = False
         Me.tableCell13.StylePriority.UseTextAlignment = False
         xrSummary2.FormatString = "{0:n}"
-        xrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        xrSummary2.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.tableCell13.Summary = xrSummary2
         Me.tableCell13.Text = "tableCell13"
         Me.tableCell13.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleRight
@@ -805,8 +805,8 @@ Public Class JournalVoucherXtraReport
     Friend WithEvents PageFooter As DevExpress.XtraReports.UI.PageFooterBand
     Friend WithEvents tableRow3 As DevExpress.XtraReports.UI.XRTableRow
     ''' <summary>
-    ''' Both total cells use summaries that run over the whole report, so they are not reset for
-    ''' each Oid group.
+    ''' Both total cells use summaries that run over each Oid group, so they are reset for
+    ''' each voucher.
     ''' </summary>
     Friend WithEvents tableCell13 As DevExpress.XtraReports.UI.XRTableCell
     ''' <summary>
