@@ -24,6 +24,7 @@ Partial Public Class ListViewSettings
         MyBase.OnViewControlsCreated()
     End Sub
     Protected Overrides Sub OnDeactivated()
+        RemoveHandler View.ControlsCreated, AddressOf View_ControlsCreated
         MyBase.OnDeactivated()
     End Sub
     Private Sub View_ControlsCreated(ByVal sender As [Object], ByVal e As EventArgs)
