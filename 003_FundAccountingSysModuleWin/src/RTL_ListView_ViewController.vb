@@ -121,13 +121,14 @@ Public Class RTL_ListView_ViewController
                 And Me.View.Id <> "DevExpress.ExpressApp.Security.Strategy.SecuritySystemRole_ChildRoles_ListView" And Me.View.Id <> "DevExpress.ExpressApp.Security.Strategy.SecuritySystemRole_ParentRoles_ListView" And Me.View.Id <> "HR.WorkPeriod_WorkingTables_ListView" _
                 And Me.View.Id <> "HR.WorkingTable_ListView" And Me.View.Id <> "HR.WorkingTable_WorkPeriods_ListView" And Me.View.Id <> "HR.WorkPeriod_HrEmployees_ListView" And Me.View.Id <> "HR.WorkPeriod_WorkingTables_ListView" And Me.View.Id <> "DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser_Roles_ListView" _
                 And Me.View.Id <> "FundAccountingSys.Module.tblAccountGroup_TransactionTypes_ListView" Then
-                ' If the frame has no LinkUnlinkController, the next line throws and the Catch
-                ' skips the rest of the setup.
+                ' If the frame has no LinkUnlinkController, there is nothing to hide.
                 Dim gg As LinkUnlinkController = Me.Frame.GetController(Of LinkUnlinkController)()
                 ' An action stays hidden while any Active item is False, so only the same
                 ' "ObjectType" key can re-enable it.
-                gg.LinkAction.Active.SetItemValue("ObjectType", False)
-                gg.UnlinkAction.Active.SetItemValue("ObjectType", False)
+                If gg IsNot Nothing Then
+                    gg.LinkAction.Active.SetItemValue("ObjectType", False)
+                    gg.UnlinkAction.Active.SetItemValue("ObjectType", False)
+                End If
             End If
 
             Select Case View.Id
@@ -167,19 +168,18 @@ Public Class RTL_ListView_ViewController
                 ' VB Or/And evaluate both sides. Read-only editors lose focus and Tab stop
                 ' everywhere; non-editable ones only in nested views. The key handler checks
                 ' TabStop.
-                If col.ColumnEdit.ReadOnly Or (Not col.ColumnEdit.Editable And Me.View.IsRoot = False) Then
+                If col.ColumnEdit IsNot Nothing AndAlso (col.ColumnEdit.ReadOnly Or (Not col.ColumnEdit.Editable And Me.View.IsRoot = False)) Then
                     col.OptionsColumn.AllowFocus = False
                     col.OptionsColumn.TabStop = False
                 End If
-                ' TryCast yields Nothing for editors that are not RepositoryItemTextEdit, and the
-                ' Catch then ends setup for all remaining columns.
-                If col.ColumnType Is GetType(Decimal?) Or col.ColumnType Is GetType(Decimal) Then
+                ' Columns whose editor is not a RepositoryItemTextEdit keep their own formats.
+                If TypeOf col.ColumnEdit Is RepositoryItemTextEdit AndAlso (col.ColumnType Is GetType(Decimal?) Or col.ColumnType Is GetType(Decimal)) Then
                     TryCast(col.ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemTextEdit).DisplayFormat.FormatType = FormatType.Custom
                     TryCast(col.ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemTextEdit).Mask.UseMaskAsDisplayFormat = True
                     TryCast(col.ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemTextEdit).Mask.EditMask = "n2"
 
 
-                ElseIf col.ColumnType Is GetType(Long) Or col.ColumnType Is GetType(Integer) Then
+                ElseIf TypeOf col.ColumnEdit Is RepositoryItemTextEdit AndAlso (col.ColumnType Is GetType(Long) Or col.ColumnType Is GetType(Integer)) Then
                     ' "d" shows whole numbers with no group separators or decimals.
                     TryCast(col.ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemTextEdit).DisplayFormat.FormatType = FormatType.Custom
                     TryCast(col.ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemTextEdit).Mask.UseMaskAsDisplayFormat = True
@@ -342,16 +342,18 @@ Public Class RTL_ListView_ViewController
                         ' The criterion string must match the HelpClass property name exactly as
                         ' spelled.
                         xreturnValue = Me.ObjectSpace.FindObject(Of HelpClass)(New DevExpress.Data.Filtering.BinaryOperator("ReferrerncelID", Key))
-                        ' Cancelling the input box still saves a new record, because InputBox
+                        ' Cancelling the input box saves no new record, because InputBox
                         ' returns an empty string on Cancel.
                         If IsNothing(xreturnValue) Then
-                            xreturnValue = Me.ObjectSpace.CreateObject(Of HelpClass)
                             newvalue = InputBox(Key, column)
-                            xreturnValue.CRDate = Date.Now
-                            xreturnValue.NativeName = column
-                            xreturnValue.ReferrerncelID = Key
-                            xreturnValue.NativeText = newvalue
-                            Me.ObjectSpace.CommitChanges()
+                            If newvalue <> "" Then
+                                xreturnValue = Me.ObjectSpace.CreateObject(Of HelpClass)
+                                xreturnValue.CRDate = Date.Now
+                                xreturnValue.NativeName = column
+                                xreturnValue.ReferrerncelID = Key
+                                xreturnValue.NativeText = newvalue
+                                Me.ObjectSpace.CommitChanges()
+                            End If
                         Else
                             newvalue = InputBox(Key, column, xreturnValue.NativeText)
                             ' Empty input, including Cancel, leaves the existing text unchanged,
