@@ -66,6 +66,7 @@ Public Class ReportViewController
 
         Dim obspace As IObjectSpace = Application.CreateObjectSpace()
         Dim Sess As DevExpress.Xpo.Session = CType(obspace, DevExpress.ExpressApp.Xpo.XPObjectSpace).Session
+        obspace.Dispose()
         ' Detail and list views are both matched, and most document types also accept the
         ' short view id as well as the namespace-qualified one.
         If View.Id.Equals("FundAccountingSys.Module.tblComplexReceiptH_DetailView") Or View.Id.Equals("FundAccountingSys.Module.tblComplexReceiptH_ListView") Then
@@ -83,15 +84,17 @@ Public Class ReportViewController
                     ' prints the report.
                     Dim result As Integer = XtraMessageBox.Show("هل تريد طباعةالتقرير؟", "طباعة التقرير", MessageBoxButtons.AbortRetryIgnore, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
                     If result = System.Windows.Forms.DialogResult.Abort Then
-                        ' Set before printing, so the standard preview stays closed whatever
-                        ' Print does.
+                        ' Set before printing; reset below if Print fails, so the standard
+                        ' preview opens instead.
                         e.Handled = True
                         e.Report.Tag = "PRINT"
                         Try
-                            ' A failure from Print is swallowed here, so the document is still
-                            ' marked printed below.
+                            ' A failure from Print opens the standard preview, and the document
+                            ' is not marked printed.
                             e.Report.Print()
                         Catch ex As Exception
+                            e.Handled = False
+                            Exit Sub
                         End Try
                         ' Commits only on the first print; a reprint leaves the object space
                         ' untouched. The commit saves every pending change in the view's
@@ -110,7 +113,7 @@ Public Class ReportViewController
                     End If
                 End If
             Catch ex As Exception
-
+                If e.Handled Then XtraMessageBox.Show(ex.Message, "طباعة التقرير", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         ElseIf View.Id.Equals("FundAccountingSys.Module.tblComplexPaymentH_DetailView") Or View.Id.Equals("FundAccountingSys.Module.tblComplexPaymentH_ListView") Then
 
