@@ -216,9 +216,9 @@ Partial Public Class ValidationH_ViewController
                             End If
 
                             ' Journal vouchers whose type has SerialNo 0 pass in any month.
-                            ' And evaluates both sides, so the voucher type is read even when
-                            ' the month is open.
-                            If IsCurrentMonthOpened = False And Not JournalVoucher_objMain.tblJVoucherType.SerialNo = 0 Then
+                            ' The voucher type is read only when the month is closed, and a
+                            ' voucher without a type is checked like any other.
+                            If IsCurrentMonthOpened = False AndAlso (IsNothing(JournalVoucher_objMain.tblJVoucherType) OrElse Not JournalVoucher_objMain.tblJVoucherType.SerialNo = 0) Then
                                 XtraMessageBox.Show(" تاريخ السند لا ينتمي إلى فترة مفتوحة!")
                                 dateControl.BackColor = Color.Pink
                                 DeactivateTabStop(editorName)
