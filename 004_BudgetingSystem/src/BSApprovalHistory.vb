@@ -45,7 +45,7 @@ Public Class BSApprovalHistory
         maincol.Criteria.Add("BSBudgetAmendmentExpensesVoucherH", New DevExpress.Data.Filtering.BinaryOperator("BSBudgetAmendmentExpensesVoucherH", h.Oid))
         maincol.EndUpdateCriteria()
 
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(BSBudgetAmendmentExpensesVoucherDocStatus)), maincol, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(BSBudgetAmendmentExpensesVoucherDocStatus)), maincol, True)
     End Sub
 #End Region
 
@@ -64,7 +64,7 @@ Public Class BSApprovalHistory
         maincol.Criteria.Add("BSBudgetAmendmentRevenueVoucherH", New DevExpress.Data.Filtering.BinaryOperator("BSBudgetAmendmentRevenueVoucherH", h.Oid))
         maincol.EndUpdateCriteria()
 
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(BSBudgetAmendmentRevenueVoucherDocStatus)), maincol, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(BSBudgetAmendmentRevenueVoucherDocStatus)), maincol, True)
     End Sub
 #End Region
 
@@ -80,7 +80,7 @@ Public Class BSApprovalHistory
         maincol.Criteria.Add("BSCollectionsVoucherH", New DevExpress.Data.Filtering.BinaryOperator("BSCollectionsVoucherH", h.Oid))
         maincol.EndUpdateCriteria()
 
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(BSCollectionsVoucherDocStatus)), maincol, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(BSCollectionsVoucherDocStatus)), maincol, True)
     End Sub
 #End Region
 
@@ -96,7 +96,7 @@ Public Class BSApprovalHistory
         maincol.Criteria.Add("BSExpensesVocuherH", New DevExpress.Data.Filtering.BinaryOperator("BSExpensesVocuherH", h.Oid))
         maincol.EndUpdateCriteria()
 
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(BSExpensesVocuherDocStatus)), maincol, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(BSExpensesVocuherDocStatus)), maincol, True)
     End Sub
 #End Region
 
@@ -116,7 +116,7 @@ Public Class BSApprovalHistory
         maincol.Criteria.Add("BSJournalVocuherDocH", New DevExpress.Data.Filtering.BinaryOperator("BSJournalVocuherDocH", h.Oid))
         maincol.EndUpdateCriteria()
 
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(BSJournalVocuherDocDocStatus)), maincol, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(BSJournalVocuherDocDocStatus)), maincol, True)
     End Sub
 #End Region
 
@@ -132,7 +132,7 @@ Public Class BSApprovalHistory
         maincol.Criteria.Add("BSRepaymentsVocuherH", New DevExpress.Data.Filtering.BinaryOperator("BSRepaymentsVocuherH", h.Oid))
         maincol.EndUpdateCriteria()
 
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(BSRepaymentsVocuherDocStatus)), maincol, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(BSRepaymentsVocuherDocStatus)), maincol, True)
     End Sub
 #End Region
 
@@ -148,7 +148,7 @@ Public Class BSApprovalHistory
         maincol.Criteria.Add("BSRevenuesVoucherH", New DevExpress.Data.Filtering.BinaryOperator("BSRevenuesVoucherH", h.Oid))
         maincol.EndUpdateCriteria()
 
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(BSRevenuesVoucherDocStatus)), maincol, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(BSRevenuesVoucherDocStatus)), maincol, True)
     End Sub
 
     Private Sub RepaymentsApprovalHistory_Execute(sender As Object, e As PopupWindowShowActionExecuteEventArgs) Handles RepaymentsApprovalHistory.Execute
