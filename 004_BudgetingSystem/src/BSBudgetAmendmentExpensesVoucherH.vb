@@ -72,7 +72,7 @@ Public Class BSBudgetAmendmentExpensesVoucherH
             Return _InvertedObjectNumber
         End Get
         Set(ByVal value As Int64)
-            SetPropertyValue("InvertedObjectNumber", _InvertedObjectNumber, value)
+            SetPropertyValue("InvertedObjectNo", _InvertedObjectNumber, value)
         End Set
     End Property
     Public Property InvertedObjectType() As String
@@ -326,10 +326,11 @@ Public Class BSBudgetAmendmentExpensesVoucherH
 
             ' Only for unsaved headers, and only when the table already has rows. The serial is
             ' recomputed from the stored minimum so that numbers taken by headers saved after this
-            ' one was constructed are not reused. PreviousSerialNo keeps the value set at
-            ' construction.
+            ' one was constructed are not reused. PreviousSerialNo follows the recomputed
+            ' serial.
             If Session.Evaluate(GetType(BSBudgetAmendmentExpensesVoucherH), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
                 Me.SerialNo = Session.Evaluate(GetType(BSBudgetAmendmentExpensesVoucherH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1
+                Me.PreviousSerialNo = Me.SerialNo
             End If
         End If
         Try
@@ -344,7 +345,7 @@ Public Class BSBudgetAmendmentExpensesVoucherH
 
             MyBase.OnSaving()
         Catch ex As Exception
-
+            Throw
         End Try
 
 
@@ -389,9 +390,8 @@ Public Class BSBudgetAmendmentExpensesVoucherH
     Public ReadOnly Property AuditDate() As DateTime
         Get
             With Me.BSBudgetAmendmentExpensesVoucherDocStatuses
-                ' This filter stays on the status collection after the getter returns, so later
-                ' reads of BSBudgetAmendmentExpensesVoucherDocStatuses see only the rows it
-                ' matches.
+                ' This filter is cleared from the status collection before the getter returns, so
+                ' later reads of BSBudgetAmendmentExpensesVoucherDocStatuses see all rows.
                 .Criteria = DevExpress.Data.Filtering.CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق' AND [BSBudgetAmendmentExpensesVoucherH] = '" & Me.Oid.ToString() & "'")
                 Try
                     ' First throws when no status row matches. The exception is caught and the
@@ -401,6 +401,8 @@ Public Class BSBudgetAmendmentExpensesVoucherH
                     Return DDate
                 Catch ex As Exception
 
+                Finally
+                    .Criteria = Nothing
                 End Try
             End With
         End Get
@@ -428,6 +430,8 @@ Public Class BSBudgetAmendmentExpensesVoucherH
                     Return PDate
                 Catch ex As Exception
 
+                Finally
+                    .Criteria = Nothing
                 End Try
             End With
         End Get
@@ -450,6 +454,8 @@ Public Class BSBudgetAmendmentExpensesVoucherH
                     Return CreatedDate
                 Catch ex As Exception
 
+                Finally
+                    .Criteria = Nothing
                 End Try
             End With
         End Get
