@@ -76,7 +76,7 @@ Public Class BSBudgetAmendmentRevenueVoucherH
             Return _InvertedObjectNumber
         End Get
         Set(ByVal value As Long)
-            SetPropertyValue("InvertedObjectNumber", _InvertedObjectNumber, value)
+            SetPropertyValue("InvertedObjectNo", _InvertedObjectNumber, value)
         End Set
     End Property
 
@@ -402,7 +402,7 @@ Public Class BSBudgetAmendmentRevenueVoucherH
         Get
             Dim _AuditDate As DateTime
             Dim BSDocsStatuses = Me.BSBudgetAmendmentRevenueVoucherDocStatuses
-            ' The criteria are set on the association collection itself and remain in place after
+            ' The criteria are set on the association collection itself and are cleared before
             ' this getter returns.
             BSDocsStatuses.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق' AND [BSBudgetAmendmentRevenueVoucherH] = '" & Me.Oid.ToString & "'")
             Try
@@ -411,6 +411,8 @@ Public Class BSBudgetAmendmentRevenueVoucherH
                 ' Nothing, or keeps an earlier value, until that read finds a row.
                 _AuditorName = CType(BSDocsStatuses.First.User, DevExpress.ExpressApp.Security.Strategy.SecuritySystemUserBase).UserName
             Catch ex As Exception
+            Finally
+                BSDocsStatuses.Criteria = Nothing
             End Try
             Return _AuditDate
         End Get
@@ -435,6 +437,8 @@ Public Class BSBudgetAmendmentRevenueVoucherH
                 _PostingDate = BSDocsStatuses.First.DateTransaction
                 _PosterName = CType(BSDocsStatuses.First.User, DevExpress.ExpressApp.Security.Strategy.SecuritySystemUserBase).UserName
             Catch ex As Exception
+            Finally
+                BSDocsStatuses.Criteria = Nothing
             End Try
             Return _PostingDate
         End Get
@@ -458,6 +462,8 @@ Public Class BSBudgetAmendmentRevenueVoucherH
                 _CreatingDate = BSDocsStatuses.First.DateTransaction
                 _CreatorName = CType(BSDocsStatuses.First.User, DevExpress.ExpressApp.Security.Strategy.SecuritySystemUserBase).UserName
             Catch ex As Exception
+            Finally
+                BSDocsStatuses.Criteria = Nothing
             End Try
             Return _CreatingDate
         End Get
