@@ -55,6 +55,7 @@ Public Class BSCollectionsVoucherD
     End Sub
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
+        If IsLoading Then Return
         Select Case propertyName
             ' AccountRef's list is filtered by tblAccount, so a selection from the old account is
             ' cleared, and the fund always follows the chosen account.
@@ -160,9 +161,12 @@ Public Class BSCollectionsVoucherD
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            ' Skipped while loading so the stored user is kept. Otherwise the value passed in is
+            ' While loading, the stored user is taken as it is. Otherwise the value passed in is
             ' ignored and the current user is stored.
-            If IsLoading Then Return
+            If IsLoading Then
+                _lUUser = value
+                Return
+            End If
             SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
         End Set
     End Property
