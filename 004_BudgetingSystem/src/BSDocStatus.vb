@@ -141,7 +141,7 @@ Public Class BSDocStatus
                 End If
             End If
 
-            If pBSRepaymentsVocuherH.SerialNo > 0 Then
+            If Not pBSRepaymentsVocuherH Is Nothing AndAlso pBSRepaymentsVocuherH.SerialNo > 0 Then
                 View.Model.AllowEdit = False
             Else
                 View.Model.AllowEdit = True
@@ -884,6 +884,8 @@ Public Class BSDocStatus
         Me.View.ObjectSpace.CommitChanges()
         Me.View.SaveModel()
         ObjectSpace.Refresh()
+        DeactiveActions()
+        CheckPermissionForActions()
     End Sub
     ''' <summary>
     ''' Same steps as saUpdateStatus_Execute, and enabled only at stage SerialNo 1, so it normally
