@@ -68,6 +68,7 @@ Public Class BSExpensesVocuherD
 
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
+        If IsLoading Then Return
         Select Case propertyName
             ' Choosing an account overwrites fund, activity, project and sector with the
             ' account's own values. Clearing the account clears all four. tblCostCenter is
@@ -214,6 +215,8 @@ Public Class BSExpensesVocuherD
         Set(ByVal value As SecuritySystemUser)
             If Not IsLoading Then
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
             End If
         End Set
 
