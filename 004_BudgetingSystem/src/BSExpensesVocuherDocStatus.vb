@@ -121,9 +121,9 @@ Public Class BSExpensesVocuherDocStatus
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            ' The assigned value is not used. Outside loading, the current security user is stored
-            ' instead; during loading the setter does nothing.
-            If Not IsLoading Then SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            ' Outside loading, the assigned value is not used and the current security user is stored
+            ' instead; during loading the assigned value is stored.
+            If Not IsLoading Then SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)) Else SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
         End Set
     End Property
     ''' <summary>
