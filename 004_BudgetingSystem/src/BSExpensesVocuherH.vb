@@ -77,7 +77,7 @@ Public Class BSExpensesVocuherH
             Return _InvertedObjectNumber
         End Get
         Set(ByVal value As Long)
-            SetPropertyValue(Of Long)("InvertedObjectNumber", _InvertedObjectNumber, value)
+            SetPropertyValue(Of Long)("InvertedObjectNo", _InvertedObjectNumber, value)
         End Set
     End Property
 
@@ -326,6 +326,8 @@ Public Class BSExpensesVocuherH
 
             If (Session.Evaluate(GetType(BSExpensesVocuherH), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0) Then
                 Me.SerialNo = CInt(Session.Evaluate(GetType(BSExpensesVocuherH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1)
+                If Me.SerialNo = 0 Then Me.SerialNo = -1
+                Me.PreviousSerialNo = Me.SerialNo
             End If
         End If
 
@@ -391,7 +393,7 @@ Public Class BSExpensesVocuherH
 
         Get
 
-            Dim auditedList As XPCollection(Of BSExpensesVocuherDocStatus) = Me.BSExpensesVocuherDocStatuses
+            Dim auditedList As XPCollection(Of BSExpensesVocuherDocStatus) = New XPCollection(Of BSExpensesVocuherDocStatus)(Session)
             auditedList.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق' AND [BSExpensesVocuherH] = '" + Me.Oid.ToString + "'")
             Try
                 Dim x As Date = auditedList.First.DateTransaction
@@ -418,7 +420,7 @@ Public Class BSExpensesVocuherH
     ''' </summary>
     Public ReadOnly Property PostingDate() As Date
         Get
-            Dim postedList As XPCollection(Of BSExpensesVocuherDocStatus) = Me.BSExpensesVocuherDocStatuses
+            Dim postedList As XPCollection(Of BSExpensesVocuherDocStatus) = New XPCollection(Of BSExpensesVocuherDocStatus)(Session)
             postedList.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مرحل' AND [BSExpensesVocuherH]  = '" + Me.Oid.ToString + "'")
             Try
                 Dim x As Date = postedList.First.DateTransaction
@@ -444,7 +446,7 @@ Public Class BSExpensesVocuherH
     ''' </summary>
     Public ReadOnly Property CreatingDate() As Date
         Get
-            Dim creatingList As XPCollection(Of BSExpensesVocuherDocStatus) = Me.BSExpensesVocuherDocStatuses
+            Dim creatingList As XPCollection(Of BSExpensesVocuherDocStatus) = New XPCollection(Of BSExpensesVocuherDocStatus)(Session)
             creatingList.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدخل' AND [BSExpensesVocuherH]  = '" + Me.Oid.ToString + "'")
 
             Try
