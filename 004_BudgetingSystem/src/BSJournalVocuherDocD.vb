@@ -56,6 +56,7 @@ Public Class BSJournalVocuherDocD
 
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
+        If IsLoading Then Return
         Select Case propertyName
             ' A new account resets AccountRef and copies six dimensions from the account, or
             ' clears all six when the account is cleared.
