@@ -82,7 +82,7 @@ Public Class BSJournalVocuherDocH
             Return _InvertedObjectNumber
         End Get
         Set(ByVal value As Long)
-            SetPropertyValue("InvertedObjectNumber", _InvertedObjectNumber, value)
+            SetPropertyValue("InvertedObjectNo", _InvertedObjectNumber, value)
         End Set
     End Property
 
@@ -265,9 +265,7 @@ Public Class BSJournalVocuherDocH
             Return _lUUser
         End Get
         Set(ByVal value As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
-            If (Not IsLoading) Then
-                SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
-            End If
+            SetPropertyValue("LUUser", _lUUser, value)
         End Set
     End Property
 
@@ -374,9 +372,8 @@ Public Class BSJournalVocuherDocH
         Get
             Dim _Return As DateTime
             With BSJournalVocuherDocDocStatuses
-                ' Setting Criteria filters the association collection itself. Later reads of
-                ' BSJournalVocuherDocDocStatuses on this object see only the matching rows until
-                ' Criteria changes again. Matching is by the exact status text.
+                ' Setting Criteria filters the association collection itself, so the filter is
+                ' cleared again after the lookup. Matching is by the exact status text.
                 .Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق' AND [BSJournalVocuherDocH] = '" & Me.Oid.ToString & "'")
                 ' If no row matches, the exception is caught. The date stays Date.MinValue, and
                 ' the name keeps whatever it held before, Nothing if it was never set.
@@ -385,6 +382,7 @@ Public Class BSJournalVocuherDocH
                     _AuditorName = CType(.First(), BSJournalVocuherDocDocStatus).User.UserName
                 Catch ex As Exception
                 End Try
+                .Criteria = Nothing
             End With
 
             Return _Return
@@ -402,8 +400,8 @@ Public Class BSJournalVocuherDocH
         Get
             Dim _Return As DateTime
             With BSJournalVocuherDocDocStatuses
-                ' Same lookup as AuditDate, for the posted status text. It leaves the shared
-                ' collection filtered the same way.
+                ' Same lookup as AuditDate, for the posted status text. It clears the filter on
+                ' the shared collection the same way.
                 .Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مرحل' AND [BSJournalVocuherDocH]  = '" & Me.Oid.ToString & "'")
                 Try
                     _Return = CType(.First(), BSJournalVocuherDocDocStatus).DateTransaction()
@@ -411,6 +409,7 @@ Public Class BSJournalVocuherDocH
 
                 Catch ex As Exception
                 End Try
+                .Criteria = Nothing
             End With
 
             Return _Return
@@ -437,6 +436,7 @@ Public Class BSJournalVocuherDocH
 
                 Catch ex As Exception
                 End Try
+                .Criteria = Nothing
             End With
 
             Return _Return
