@@ -51,6 +51,7 @@ Public Class BSRepaymentsVocuherD
     End Sub
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
+        If IsLoading Then Return
         Select Case propertyName
             ' AccountRef is limited to the current account, so it is cleared on every account
             ' change. The fund follows the account's own fund, or is cleared when there is no
