@@ -81,7 +81,7 @@ Public Class BSRepaymentsVocuherH
             Return _InvertedObjectNumber
         End Get
         Set(ByVal value As Long)
-            SetPropertyValue("InvertedObjectNumber", _InvertedObjectNumber, value)
+            SetPropertyValue("InvertedObjectNo", _InvertedObjectNumber, value)
         End Set
     End Property
     Public Property InvertedObjectType() As String
@@ -413,7 +413,7 @@ Public Class BSRepaymentsVocuherH
             Dim xpdocStatuses As XPCollection(Of BSRepaymentsVocuherDocStatus)
             xpdocStatuses = BSRepaymentsVocuherDocStatuses
             ' Narrows the status history to the record whose NewStatus native name equals this
-            ' literal. The Criteria stays set on the association collection after this getter
+            ' literal. The Criteria is cleared on the association collection before this getter
             ' returns.
             xpdocStatuses.Criteria = DevExpress.Data.Filtering.CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق' AND [BSRepaymentsVocuherH] = '" & Me.Oid.ToString & "'")
             ' First throws when nothing matches. The exception is discarded, so the date stays at
@@ -424,6 +424,7 @@ Public Class BSRepaymentsVocuherH
             Catch ex As Exception
 
             End Try
+            xpdocStatuses.Criteria = Nothing
 
             Return AuditDate_
 
@@ -459,6 +460,7 @@ Public Class BSRepaymentsVocuherH
             Catch ex As Exception
 
             End Try
+            xpdocStatuses.Criteria = Nothing
             Return PostDate_
 
         End Get
@@ -491,6 +493,7 @@ Public Class BSRepaymentsVocuherH
             Catch ex As Exception
 
             End Try
+            xpdocStatuses.Criteria = Nothing
             Return CreateDate_
 
         End Get
