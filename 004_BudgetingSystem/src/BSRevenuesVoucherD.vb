@@ -34,7 +34,7 @@ Public Class BSRevenuesVoucherD
         ' A number is given only while SerialNo is still 0, so editing a line again keeps its
         ' number. With DMaxNumber 4 the line gets 5. The field is written directly, so no change
         ' notification is raised.
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso Me.BSRevenuesVoucherH IsNot Nothing Then
             _serialNo = Me.BSRevenuesVoucherH.DMaxNumber
             _serialNo += 1
             Me.BSRevenuesVoucherH.DMaxNumber = _serialNo
@@ -66,6 +66,7 @@ Public Class BSRevenuesVoucherD
 
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
+        If IsLoading Then Return
 
         ' All five classifications come from the account, or are all cleared when the account is
         ' cleared.
@@ -87,7 +88,9 @@ Public Class BSRevenuesVoucherD
             ' Each change of CrAmount recalculates the header's totals, so the line needs its
             ' header set first.
             Case ("CrAmount")
-                Me.BSRevenuesVoucherH.UpdateTotalAmountsFromDetails()
+                If Me.BSRevenuesVoucherH IsNot Nothing Then
+                    Me.BSRevenuesVoucherH.UpdateTotalAmountsFromDetails()
+                End If
         End Select
     End Sub
     Public Sub New(ByVal session As Session)
@@ -203,10 +206,12 @@ Public Class BSRevenuesVoucherD
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            ' The assigned value is ignored and the current user is stored instead. This is
-            ' skipped during loading.
+            ' The assigned value is ignored and the current user is stored instead. During
+            ' loading the stored value is kept.
             If IsLoading = False Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property
