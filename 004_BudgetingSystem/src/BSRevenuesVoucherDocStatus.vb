@@ -122,10 +122,12 @@ Public Class BSRevenuesVoucherDocStatus
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            ' The assigned value is ignored and the current user is stored instead. This is
-            ' skipped while loading, so the stored value is kept.
+            ' The assigned value is ignored and the current user is stored instead. While
+            ' loading, the stored value is assigned as given.
             If IsLoading = False Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property
