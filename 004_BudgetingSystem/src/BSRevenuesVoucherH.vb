@@ -79,7 +79,7 @@ Public Class BSRevenuesVoucherH
             Return _InvertedObjectNumber
         End Get
         Set(ByVal value As Long)
-            SetPropertyValue("InvertedObjectNumber", _InvertedObjectNumber, value)
+            SetPropertyValue("InvertedObjectNo", _InvertedObjectNumber, value)
         End Set
     End Property
 
@@ -356,6 +356,7 @@ Public Class BSRevenuesVoucherH
         If Session.IsNewObject(Me) Then
             If (Session.Evaluate(GetType(BSRevenuesVoucherH), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And())) > 0 Then
                 SerialNo = Session.Evaluate(GetType(BSRevenuesVoucherH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1
+                PreviousSerialNo = SerialNo
             End If
         End If
         Try
@@ -414,9 +415,9 @@ Public Class BSRevenuesVoucherH
     Public ReadOnly Property AuditDate() As DateTime
         Get
             Dim BSRevenuesVoucherDocStatuses1 As XPCollection(Of BSRevenuesVoucherDocStatus)
-            BSRevenuesVoucherDocStatuses1 = BSRevenuesVoucherDocStatuses
             ' The status literal must match the stored StatusNativeName exactly for the row to be
             ' found.
+            BSRevenuesVoucherDocStatuses1 = New XPCollection(Of BSRevenuesVoucherDocStatus)(Session)
             BSRevenuesVoucherDocStatuses1.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق' AND [BSRevenuesVoucherH] = '" & Oid.ToString & "'")
             Try
                 AuditDate = BSRevenuesVoucherDocStatuses1.First.DateTransaction
@@ -442,7 +443,7 @@ Public Class BSRevenuesVoucherH
     Public ReadOnly Property PostingDate() As DateTime
         Get
             Dim BSRevenuesVoucherDocStatuses1 As XPCollection(Of BSRevenuesVoucherDocStatus)
-            BSRevenuesVoucherDocStatuses1 = BSRevenuesVoucherDocStatuses
+            BSRevenuesVoucherDocStatuses1 = New XPCollection(Of BSRevenuesVoucherDocStatus)(Session)
             BSRevenuesVoucherDocStatuses1.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مرحل' AND [BSRevenuesVoucherH]  = '" & Oid.ToString & "'")
             Try
                 PostingDate = BSRevenuesVoucherDocStatuses1.First.DateTransaction
@@ -466,7 +467,7 @@ Public Class BSRevenuesVoucherH
     Public ReadOnly Property CreatingDate() As DateTime
         Get
             Dim BSRevenuesVoucherDocStatuses1 As XPCollection(Of BSRevenuesVoucherDocStatus)
-            BSRevenuesVoucherDocStatuses1 = BSRevenuesVoucherDocStatuses
+            BSRevenuesVoucherDocStatuses1 = New XPCollection(Of BSRevenuesVoucherDocStatus)(Session)
             BSRevenuesVoucherDocStatuses1.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدخل' AND [BSRevenuesVoucherH]  = '" & Oid.ToString & "'")
             Try
                 CreatingDate = BSRevenuesVoucherDocStatuses1.First.DateTransaction
