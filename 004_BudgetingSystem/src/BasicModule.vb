@@ -171,7 +171,7 @@ Public Class BSCollectionsVoucherH
             Return _InvertedObjectNumber
         End Get
         Set(ByVal value As Int64)
-            SetPropertyValue("InvertedObjectNumber", _InvertedObjectNumber, value)
+            SetPropertyValue("InvertedObjectNo", _InvertedObjectNumber, value)
         End Set
     End Property
     Private _InvertedObjectType As String
@@ -458,15 +458,16 @@ Public Class BSCollectionsVoucherH
         If Session.IsNewObject(Me) Then
             ' The serial is read again at save time, but only when at least one voucher is stored.
             ' This takes in vouchers saved after this one was constructed. With none stored, the
-            ' value from AfterConstruction stands. PreviousSerialNo is not touched here and keeps
-            ' its construction value.
+            ' value from AfterConstruction stands. PreviousSerialNo is set to the same
+            ' value as SerialNo.
             If Session.Evaluate(GetType(BSCollectionsVoucherH), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
                 SerialNo = Session.Evaluate(GetType(BSCollectionsVoucherH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1
+                PreviousSerialNo = SerialNo
             End If
 
         End If
-        ' An exception from the stamping or from the base OnSaving is caught and discarded here,
-        ' so the save goes on.
+        ' An exception from the stamping or from the base OnSaving is passed on to the caller,
+        ' so the save does not go on.
         Try
             ' FirstSaveFlag goes to 1 on the first OnSaving of this instance and stays there.
             If FirstSaveFlag = 0 Then
@@ -477,7 +478,7 @@ Public Class BSCollectionsVoucherH
             _lUDate = Date.Now
             MyBase.OnSaving()
         Catch exc As Exception
-
+            Throw
         End Try
     End Sub
     Public Overrides Sub AfterConstruction()
@@ -524,7 +525,7 @@ Public Class BSCollectionsVoucherH
     Public ReadOnly Property AuditDate() As DateTime
         Get
             Dim result As DateTime
-            Dim _docStateLog As XPCollection(Of BSCollectionsVoucherDocStatus) = Me.BSCollectionsVoucherDocStatuses
+            Dim _docStateLog As XPCollection(Of BSCollectionsVoucherDocStatus) = New XPCollection(Of BSCollectionsVoucherDocStatus)(Session)
             ' The match is on the literal StatusNativeName text of the new status. Renaming that
             ' status record makes this lookup find nothing.
             _docStateLog.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق' AND [BSCollectionsVoucherH] = '" + Me.Oid.ToString + "'")
@@ -552,7 +553,7 @@ Public Class BSCollectionsVoucherH
     Public ReadOnly Property PostingDate() As DateTime
         Get
             Dim result As DateTime
-            Dim _docStateLog As XPCollection(Of BSCollectionsVoucherDocStatus) = Me.BSCollectionsVoucherDocStatuses
+            Dim _docStateLog As XPCollection(Of BSCollectionsVoucherDocStatus) = New XPCollection(Of BSCollectionsVoucherDocStatus)(Session)
             ' Same literal match as AuditDate, on the posting status text.
             _docStateLog.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مرحل' AND [BSCollectionsVoucherH]  = '" + Me.Oid.ToString + "'")
             Try
@@ -575,7 +576,7 @@ Public Class BSCollectionsVoucherH
     Public ReadOnly Property CreatingDate() As DateTime
         Get
             Dim result As DateTime
-            Dim _docStateLog As XPCollection(Of BSCollectionsVoucherDocStatus) = Me.BSCollectionsVoucherDocStatuses
+            Dim _docStateLog As XPCollection(Of BSCollectionsVoucherDocStatus) = New XPCollection(Of BSCollectionsVoucherDocStatus)(Session)
             ' Same literal match as AuditDate, on the creation status text.
             _docStateLog.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدخل' AND [BSCollectionsVoucherH]  = '" + Me.Oid.ToString + "'")
             Try
