@@ -40,6 +40,12 @@ Public Class BILLS_REPORT_PARAMETER
     ''' or less, adds no condition.
     ''' </summary>
     Public Overrides Function GetCriteria() As DevExpress.Data.Filtering.CriteriaOperator
+        CRITERIA1 = Nothing
+        CRITERIA2 = Nothing
+        CRITERIA3 = Nothing
+        CRITERIA4 = Nothing
+        CRITERIA5 = Nothing
+        CRITERIA6 = Nothing
 
         If Not IsNothing(SERVICES_TYPES) Then
             CRITERIA2 = _
@@ -172,6 +178,8 @@ Public Class BILLS_REPORT_PARAMETER
         End If
         If Not IsNothing(SERVICES_TYPES) Then
             fAvailableCycles.CriteriaString = "SERVICE_TYPE = '" + SERVICES_TYPES.Oid.ToString + "'"
+        Else
+            fAvailableCycles.Criteria = Nothing
 
         End If
 
@@ -193,6 +201,10 @@ Public Class BILLS_REPORT_PARAMETER
                 RefreshfAvailableAgreements()
 
 
+            Else
+                RefreshAvailableCycles()
+                RefreshAvailableACCOUNTS()
+                RefreshfAvailableAgreements()
             End If
 
         End Set
@@ -279,6 +291,8 @@ Public Class BILLS_REPORT_PARAMETER
             ' Consumption types name their service property ServicesType, unlike SERVICE_TYPE on
             ' cycles and agreements.
             fAvailableACCOUNTS.CriteriaString = "ServicesType = '" + SERVICES_TYPES.Oid.ToString + "'"
+        Else
+            fAvailableACCOUNTS.Criteria = Nothing
 
         End If
 
@@ -300,6 +314,8 @@ Public Class BILLS_REPORT_PARAMETER
         End If
         If Not IsNothing(SERVICES_TYPES) Then
             fAvailableAgreements.CriteriaString = "SERVICE_TYPE = '" + SERVICES_TYPES.Oid.ToString + "'"
+        Else
+            fAvailableAgreements.Criteria = Nothing
 
         End If
     End Sub
