@@ -140,7 +140,7 @@ Public Class BIS_AGREEMENTS
             Return fINSURANCE_AMT
         End Get
         Set(value As Double)
-            SetPropertyValue(Of Double)("CURRENCY", fINSURANCE_AMT, value)
+            SetPropertyValue(Of Double)("INSURANCE_AMT", fINSURANCE_AMT, value)
         End Set
     End Property
 
@@ -220,9 +220,9 @@ Public Class BIS_AGREEMENTS
         Set(value As AREANAME)
             SetPropertyValue(Of AREANAME)("AREA_NAME", fAREA_NAME, value)
             ' Keeps the stored text and the base AREA_NAM in step with the chosen area; a null
-            ' value throws when AreaName is read.
-            AREA_NAMEP = fAREA_NAME.AreaName
-            MyBase.AREA_NAM = fAREA_NAME.AreaName
+            ' value clears both.
+            AREA_NAMEP = If(fAREA_NAME Is Nothing, Nothing, fAREA_NAME.AreaName)
+            MyBase.AREA_NAM = If(fAREA_NAME Is Nothing, Nothing, fAREA_NAME.AreaName)
         End Set
     End Property
 
@@ -288,7 +288,7 @@ Public Class BIS_AGREEMENTS
             Return fSTREET_SIDE
         End Get
         Set(value As STR_SIDE)
-            SetPropertyValue(Of STR_SIDE)("STREET_SIDE ", fSTREET_SIDE, value)
+            SetPropertyValue(Of STR_SIDE)("STREET_SIDE", fSTREET_SIDE, value)
         End Set
     End Property
 
@@ -299,7 +299,7 @@ Public Class BIS_AGREEMENTS
             Return fBUILDING_NO
         End Get
         Set(value As Integer)
-            SetPropertyValue("BUILDING_NO ", fBUILDING_NO, value)
+            SetPropertyValue("BUILDING_NO", fBUILDING_NO, value)
         End Set
     End Property
 
@@ -310,7 +310,7 @@ Public Class BIS_AGREEMENTS
             Return fHOME_NO
         End Get
         Set(value As Integer)
-            SetPropertyValue("HOME_NO ", fHOME_NO, value)
+            SetPropertyValue("HOME_NO", fHOME_NO, value)
         End Set
     End Property
 
@@ -321,7 +321,7 @@ Public Class BIS_AGREEMENTS
             Return fBUILDING_TYPE
         End Get
         Set(value As BIS_BUILDING_TYPE)
-            SetPropertyValue(Of BIS_BUILDING_TYPE)("BUILDING_TYPE ", fBUILDING_TYPE, value)
+            SetPropertyValue(Of BIS_BUILDING_TYPE)("BUILDING_TYPE", fBUILDING_TYPE, value)
         End Set
     End Property
 
@@ -332,7 +332,7 @@ Public Class BIS_AGREEMENTS
             Return fBUILDING_USE
         End Get
         Set(value As BIS_BUILDING_USAGE)
-            SetPropertyValue(Of BIS_BUILDING_USAGE)("BUILDING_USE ", fBUILDING_USE, value)
+            SetPropertyValue(Of BIS_BUILDING_USAGE)("BUILDING_USE", fBUILDING_USE, value)
         End Set
     End Property
 
