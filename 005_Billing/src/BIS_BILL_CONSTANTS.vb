@@ -53,7 +53,7 @@ Imports FundAccountingSys.Module
             SetPropertyValue("SERVICE_ACCOUNT", _fSERVICE_ACCOUNT, value)
             ' The copy runs only for a non-null account with a non-empty NativeName. Clearing the
             ' account, or picking one without a name, leaves the values copied earlier in place.
-            If Not IsNothing(SERVICE_ACCOUNT) Then
+            If Not IsLoading AndAlso Not IsNothing(SERVICE_ACCOUNT) Then
                 If Not String.IsNullOrEmpty(SERVICE_ACCOUNT.NativeName) Then
                     Me.NativeName = SERVICE_ACCOUNT.NativeName
                     Me.Constant = SERVICE_ACCOUNT.Constant
@@ -108,11 +108,11 @@ Imports FundAccountingSys.Module
         End Get
     End Property
     ''' <summary>
-    ''' Does nothing until AvailableACCOUNTS has been read once. Needs CONSUMPTION_TYPES and its
-    ''' ServicesType to be set; if either is missing, this throws.
+    ''' Does nothing until AvailableACCOUNTS has been read once, or while CONSUMPTION_TYPES or its
+    ''' ServicesType is not set.
     ''' </summary>
     Public Sub RefreshAvailableACCOUNTS()
-        If fAvailableACCOUNTS Is Nothing Then
+        If fAvailableACCOUNTS Is Nothing OrElse Me.CONSUMPTION_TYPES Is Nothing OrElse Me.CONSUMPTION_TYPES.ServicesType Is Nothing Then
             Return
         End If
         ' Filters by serial number, not by reference. A ServicesType with SerialNo 3 gives
@@ -263,10 +263,12 @@ Imports FundAccountingSys.Module
     End Sub
     Protected Overrides Sub OnSaving()
 
-        ' Runs on every save, so the creation fields are rewritten along with the last-update
-        ' fields each time. Both pairs hold the same user and nearly the same local time.
-        Me.CRUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)
-        Me.CRDate = DateTime.Now
+        ' Runs on every save; the creation fields are written only for a new object, the
+        ' last-update fields each time.
+        If Session.IsNewObject(Me) Then
+            Me.CRUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)
+            Me.CRDate = DateTime.Now
+        End If
         Me.LUUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)
         Me.LUDate = DateTime.Now
 
