@@ -73,7 +73,7 @@ Imports FundAccountingSys.Module
             Return _fVALUE
         End Get
         Set(ByVal value As Double)
-            SetPropertyValue("VALUE ", _fVALUE, value)
+            SetPropertyValue("VALUE", _fVALUE, value)
         End Set
     End Property
     Private _fCALCULATE_IN_BILL As Boolean
@@ -83,7 +83,7 @@ Imports FundAccountingSys.Module
             Return _fCALCULATE_IN_BILL
         End Get
         Set(ByVal value As Boolean)
-            SetPropertyValue("CALCULATE_IN_BILL ", _fCALCULATE_IN_BILL, value)
+            SetPropertyValue("CALCULATE_IN_BILL", _fCALCULATE_IN_BILL, value)
         End Set
     End Property
     Dim _tblAccount As tblAccount
