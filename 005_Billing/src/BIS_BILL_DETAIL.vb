@@ -72,10 +72,13 @@ Imports FundAccountingSys.Module
     End Property
     ''' <summary>
     ''' Does nothing until AvailableACCOUNTS has been read once. Needs BIS_BILL_HEADER, its
-    ''' CONSUMPTION_TYPE and its SERVICE_TYPE to be set; if any is missing, this throws.
+    ''' CONSUMPTION_TYPE and its SERVICE_TYPE to be set; if any is missing, the criteria are left as they are.
     ''' </summary>
     Public Sub RefreshAvailableACCOUNTS()
         If fAvailableACCOUNTS Is Nothing Then
+            Return
+        End If
+        If IsNothing(Me.BIS_BILL_HEADER) OrElse IsNothing(Me.BIS_BILL_HEADER.CONSUMPTION_TYPE) OrElse IsNothing(Me.BIS_BILL_HEADER.SERVICE_TYPE) Then
             Return
         End If
         ' Compares references by their Oid written as quoted strings. Both the constant's
@@ -161,8 +164,8 @@ Imports FundAccountingSys.Module
         Get
             ' While a header is linked, the value comes from the header's service type and the
             ' stored field is ignored. A value set here is returned only while no header is
-            ' linked. A header without a SERVICE_TYPE makes this throw.
-            If Not IsNothing(Me.BIS_BILL_HEADER) Then
+            ' linked. A header without a SERVICE_TYPE is treated as no header.
+            If Not IsNothing(Me.BIS_BILL_HEADER) AndAlso Not IsNothing(Me.BIS_BILL_HEADER.SERVICE_TYPE) Then
                 Return Me.BIS_BILL_HEADER.SERVICE_TYPE.CURRENCYP
             Else
                 Return Me.fCURRENCY
@@ -261,7 +264,7 @@ Imports FundAccountingSys.Module
     End Property
 #End Region
     Dim _fCYCLENO As BIS_CYCLES
-    <ImmediatePostData(), DataSourceProperty("AvailableACCOUNTS")> _
+    <ImmediatePostData()> _
     Public Property CYCLENO() As BIS_CYCLES
         Get
             Return _fCYCLENO
@@ -293,12 +296,15 @@ Imports FundAccountingSys.Module
 
     End Sub
     Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
 
 
-        ' Runs on every save, so the creator and creation date are rewritten each time along with
-        ' the last-update fields.
-        Me.CRUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)
-        Me.CRDate = DateTime.Now
+        ' Runs on every save; the creator and creation date are set on the first save only, the
+        ' last-update fields each time.
+        If Session.IsNewObject(Me) Then
+            Me.CRUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)
+            Me.CRDate = DateTime.Now
+        End If
         Me.LUUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)
         Me.LUDate = DateTime.Now
     End Sub
