@@ -174,7 +174,7 @@ Public Class BIS_CHANGE_READING_NOTE
                     Me.ConsumptionType = Me.Bill.CONSUMPTION_TYPE
                     ' Unit price is the bill's charge divided by its consumption, e.g. 50 / 20 =
                     ' 2.5 per unit. It must be set before TotalAmount below.
-                    Me.ConsumptionPrice = Me.Bill.CONSUMPTION_PRICE / Me.Bill.CONSUMPTION_AMOUNT
+                    Me.ConsumptionPrice = If(Me.Bill.CONSUMPTION_AMOUNT = 0, 0.0, Me.Bill.CONSUMPTION_PRICE / Me.Bill.CONSUMPTION_AMOUNT)
                     ' New readings entered before the bill was chosen are kept, so the difference
                     ' and total come out the same in either order. Example: new consumption 26
                     ' against old 20 gives 6, and 6 × 2.5 = 15. A lower new consumption gives a
