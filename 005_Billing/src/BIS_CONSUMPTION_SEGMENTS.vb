@@ -22,13 +22,14 @@ Public Class BIS_CONSUMPTION_SEGMENTS
     End Sub
 
     ''' <summary>
-    ''' Both the creation and the last-update fields are set on every save, so CRUser and CRDate end
-    ''' up equal to LUUser and LUDate.
+    ''' The creation fields are set on the first save only; the last-update fields are set on every save.
     ''' </summary>
     Protected Overrides Sub OnSaving()
 
-        Me.CRUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
-        Me.CRDate = DateTime.Now
+        If Session.IsNewObject(Me) Then
+            Me.CRUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
+            Me.CRDate = DateTime.Now
+        End If
 
 
         Me.LUUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
