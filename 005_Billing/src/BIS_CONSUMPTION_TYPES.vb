@@ -32,8 +32,8 @@ Public Class BIS_CONSUMPTION_TYPES
         SerialNo = 1 + Session.Evaluate(GetType(BIS_CONSUMPTION_TYPES), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
         ' Place here your initialization code.
         CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
-        ' This class sets the last-update user and time only here, so they keep their creation
-        ' values after later edits.
+        ' The last-update user and time start with the creation values here and are refreshed
+        ' in OnSaving on each later save.
         CRDate = System.DateTime.Now()
 
         LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
@@ -44,6 +44,11 @@ Public Class BIS_CONSUMPTION_TYPES
         MyBase.OnChanged(propertyName, oldValue, newValue)
         ' Place here your code to process the property value change.
 
+    End Sub
+    Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
+        LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
+        LUDate = System.DateTime.Now()
     End Sub
 
     ''' <summary>
@@ -57,10 +62,10 @@ Public Class BIS_CONSUMPTION_TYPES
         ' as text.
         Dim constantsResult As SelectStatementResult = Session.ExecuteQuery("Select * from BIS_BILL_CONSTANTS where CONSUMPTION_TYPES ='" + Oid.ToString + "'").ResultSet(0)
 
-        If constantsResult.Rows.Count = 0 Then
+        If constantsResult.Rows.Count = 0 AndAlso Not IsNothing(ServicesType) Then
             ' The stored procedure takes the service type Oid, this Oid and the current user's
-            ' Oid, in that order. ServicesType must be set here because its Oid is read without a
-            ' check.
+            ' Oid, in that order. It runs only once ServicesType is set, on a later save if
+            ' needed.
             Dim addResult As DevExpress.Xpo.DB.SelectedData = Session.ExecuteSproc("BillingAddingNewConsumptionType", New OperandValue(ServicesType.Oid), New OperandValue(Oid), New OperandValue(CType(Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId), DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser).Oid))
         End If
 
