@@ -95,9 +95,9 @@ Public Class BIS_COUNTERS
         Set(value As BIS_COUNTERS_TYPES)
             SetPropertyValue("COUNTER_TYPE", fCOUNTER_TYPE, value)
             If Not IsNothing(COUNTER_TYPE) Then
-                ' Defaults are filled only on an interactive change. The agreement and its service
-                ' type must already be set, since both are read below without checks.
-                If Not IsLoading And Not IsSaving Then
+                ' Defaults are filled only on an interactive change, and only once the agreement
+                ' and its service type are set.
+                If Not IsLoading And Not IsSaving AndAlso Not IsNothing(BIS_AGREEMENTSS) AndAlso Not IsNothing(BIS_AGREEMENTSS.SERVICE_TYPE) Then
                     Dim c As Integer
                     ' COUNTER_NO is the number of meters already linked to the agreement. For
                     ' example, 2 linked meters give 2.
@@ -107,9 +107,9 @@ Public Class BIS_COUNTERS
                     ' START_DATE and the status are reset every time the meter type is changed
                     ' interactively.
                     START_DATE = System.DateTime.Now
-                    ' The default status is the one with SerialNo 1. If none exists, FindObject
-                    ' returns Nothing and the status is left empty.
-                    COUNTER_STATUS = Session.FindObject(Of BIS_COUNTERS_STATUS)(CriteriaOperator.Parse("SerialNo = 1"))
+                    ' The default status is the one with COUNTER_NO 1 within the agreement's service
+                    ' type. If none exists, FindObject returns Nothing and the status is left empty.
+                    COUNTER_STATUS = Session.FindObject(Of BIS_COUNTERS_STATUS)(CriteriaOperator.Parse("COUNTER_NO = 1 And ServicesType = ?", BIS_AGREEMENTSS.SERVICE_TYPE))
                 End If
             End If
         End Set

@@ -7,7 +7,7 @@ Imports DevExpress.ExpressApp.Security.Strategy
 Imports DevExpress.ExpressApp
 ''' <summary>
 ''' A meter status under one service type. SerialNo numbers it across all statuses, and COUNTER_NO
-''' numbers it within its service type. The status with SerialNo 1 is the default for new meters.
+''' numbers it within its service type. The status with COUNTER_NO 1 is the default for new meters.
 ''' </summary>
 <DefaultClassOptions> _
 Public Class BIS_COUNTERS_STATUS
