@@ -83,12 +83,12 @@ Public Class BIS_COUNTERS_STATUS
                     Dim c As Integer = Session.ExecuteQuery("select max(COUNTER_NO) from BIS_COUNTERS_STATUS where ServicesType = '" + ServicesType.Oid.ToString + "'").ResultSet(0).Rows(0).Values(0)
                     ' With a stored maximum of 0, COUNTER_NO counts up from its current value: a
                     ' new status gets 1, and each further change of service type adds 1. Otherwise
-                    ' it takes the size of the service type's status collection, so 4 statuses
-                    ' give 4.
+                    ' it takes one more than the stored maximum, or the size of the service type's
+                    ' status collection when that is larger, so a stored maximum of 5 gives 6.
                     If c = 0 Then
                         COUNTER_NO = COUNTER_NO + 1
                     Else
-                        COUNTER_NO = ServicesType.COUNTERS_STATUSS.Count
+                        COUNTER_NO = Math.Max(c + 1, ServicesType.COUNTERS_STATUSS.Count)
                     End If
                 End If
             End If
