@@ -89,12 +89,12 @@ Public Class BIS_COUNTERS_TYPES
                     Dim c As Integer = Session.ExecuteQuery("select max(COUNTER_NO) from BIS_COUNTERS_TYPES where ServicesType = '" + ServicesType.Oid.ToString + "'").ResultSet(0).Rows(0).Values(0)
                     ' With a stored maximum of 0, COUNTER_NO counts up from its current value,
                     ' giving 1 for a new type and rising with each further change of service type.
-                    ' Otherwise it takes the size of the service type's meter type collection, so
-                    ' 3 types give 3.
+                    ' Otherwise it takes one more than the stored maximum, or the size of the service
+                    ' type's meter type collection when that is larger, so a maximum of 3 gives 4.
                     If c = 0 Then
                         COUNTER_NO = COUNTER_NO + 1
                     Else
-                        COUNTER_NO = ServicesType.COUNTERS_TYPESS.Count
+                        COUNTER_NO = Math.Max(c + 1, ServicesType.COUNTERS_TYPESS.Count)
                     End If
                 End If
             End If
