@@ -27,8 +27,10 @@ Public Class BIS_CREATE_READINGS
   End Sub
   Protected Overrides Sub OnSaving()
     MyBase.OnSaving()
-    Me.CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
-    Me.CRDate = Date.Now
+    If Session.IsNewObject(Me) Then
+      Me.CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
+      Me.CRDate = Date.Now
+    End If
     Me.LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
     Me.LUDate = Date.Now
     Me.PSTATUS = "n"c
@@ -76,8 +78,11 @@ Public Class BIS_CREATE_READINGS
             If IsNothing(TmpCycle) Then
               XtraMessageBox.Show("كافة الدورات مغلقة ، قم بفتح دورة جديدة")
             Else
-              Me.PARTICIPATION_NO = Session.ExecuteQuery("select MAX(PARTICIPATION_NO) from BIS_CREATE_READINGS where SERVICE_TYPE ='" & Me.SERVICE_TYPE.Oid.ToString & "' And CYCLES ='" & TmpCycle.ToString & "'").ResultSet(0).Rows(0).Values(0) + 1
+              Dim MaxNo As Object = Session.ExecuteQuery("select MAX(PARTICIPATION_NO) from BIS_CREATE_READINGS where SERVICE_TYPE ='" & Me.SERVICE_TYPE.Oid.ToString & "' And CYCLES ='" & TmpCycle.ToString & "'").ResultSet(0).Rows(0).Values(0)
+              Me.PARTICIPATION_NO = If(IsNothing(MaxNo) OrElse IsDBNull(MaxNo), 0, Convert.ToInt32(MaxNo)) + 1
             End If
+          Else
+            XtraMessageBox.Show("كافة الدورات مغلقة ، قم بفتح دورة جديدة")
           End If
         End If
 
