@@ -206,10 +206,10 @@ Public Class BIS_CYCLES
         End Get
         Set(ByVal value As String)
             SetPropertyValue("CYCLE_NO", fCYCLE_NO, value)
-            ' Notes are rebuilt only on user edits, not while loading or saving. SERVICE_TYPE must
-            ' already be set because its NativeName is read.
+            ' Notes are rebuilt only on user edits, not while loading or saving. They are rebuilt
+            ' only once SERVICE_TYPE is set, because its NativeName is read.
             If Not Me.IsSaving And Not Me.IsLoading Then
-                If Not String.IsNullOrEmpty(CYCLE_NO) Then
+                If Not String.IsNullOrEmpty(CYCLE_NO) AndAlso Not IsNothing(SERVICE_TYPE) Then
                     NOTES = " دورة" & SERVICE_TYPE.NativeName.ToString & " لشهر " & CYCLE_NO
                 End If
             End If
@@ -251,10 +251,10 @@ Public Class BIS_CYCLES
                         TodayDate = Date.Today.Date
                         ' The first cycle is named after the previous month; a date in March gives
                         ' "02/" followed by the current year.
-                        If TodayDate.Month < 10 Then
-                            CYCLE_NO = "0" & (TodayDate.Month - 1).ToString & "/" & TodayDate.Year.ToString
+                        If TodayDate.AddMonths(-1).Month < 10 Then
+                            CYCLE_NO = "0" & TodayDate.AddMonths(-1).Month.ToString & "/" & TodayDate.AddMonths(-1).Year.ToString
                         Else
-                            CYCLE_NO = (TodayDate.Month - 1).ToString & "/" & TodayDate.Year.ToString
+                            CYCLE_NO = TodayDate.AddMonths(-1).Month.ToString & "/" & TodayDate.AddMonths(-1).Year.ToString
                         End If
                         ' Example: the previous month is February and INTERVAL is 2. The period
                         ' runs from the first of February to the last day of March.
@@ -274,34 +274,41 @@ Public Class BIS_CYCLES
                         CycleNo = Convert.ToInt32(y)
                         Dim TodayDate As Date
                         TodayDate = Date.Today.Date
-                        ' After month 12 the numbering wraps to 01 with the current year. The
-                        ' period runs from one month before today up to yesterday.
+                        Dim CycleYear As Integer = TodayDate.Year
+                        ' After month 12 the numbering wraps by INTERVAL into the year after the
+                        ' previous cycle's. The period runs from one month before today up to
+                        ' yesterday.
                         If CycleNo = 12 Then
-                            CycleNo = 1
-                            If TodayDate.Month - 1 < 10 Then
-                                CYCLE_NO = "0" & CycleNo.ToString & "/" & TodayDate.Year.ToString
+                            CycleNo = ((CycleNo + Interval - 1) Mod 12) + 1
+                            CycleYear = Convert.ToInt32(CycleNoStr.Substring(3)) + 1
+                            If CycleNo < 10 Then
+                                CYCLE_NO = "0" & CycleNo.ToString & "/" & CycleYear.ToString
                             Else
-                                CYCLE_NO = CycleNo.ToString & "/" & TodayDate.Year.ToString
+                                CYCLE_NO = CycleNo.ToString & "/" & CycleYear.ToString
                             End If
                             FROM_DATE = TodayDate.AddMonths(-1)
                             TO_DATE = TodayDate.AddDays(-1)
                         Else
                             ' The next number is the previous month plus INTERVAL; "03/..." with
-                            ' INTERVAL 2 gives 05.
+                            ' INTERVAL 2 gives 05, and "11/2026" with INTERVAL 2 gives "01/2027".
                             CycleNo = Convert.ToInt32(y) + Interval
+                            If CycleNo > 12 Then
+                                CycleNo = ((CycleNo - 1) Mod 12) + 1
+                                CycleYear = Convert.ToInt32(CycleNoStr.Substring(3)) + 1
+                            End If
                             If CycleNo < 10 Then
-                                CYCLE_NO = "0" & CycleNo.ToString & "/" & TodayDate.Year.ToString
+                                CYCLE_NO = "0" & CycleNo.ToString & "/" & CycleYear.ToString
                                 ' Below 10, the period is whole calendar months. From 10 up, it
                                 ' runs from one month before today to yesterday.
                                 FROM_DATE = GetFirstDayOfMonth(TodayDate.AddMonths(-1))
                                 TO_DATE = GetLastDayOfMonth(TodayDate.AddMonths(-1), Interval)
                             Else
                                 If CycleNo = 12 Then
-                                    CYCLE_NO = CycleNo.ToString & "/" & TodayDate.Year.ToString
+                                    CYCLE_NO = CycleNo.ToString & "/" & CycleYear.ToString
                                     FROM_DATE = TodayDate.AddMonths(-1)
                                     TO_DATE = TodayDate.AddDays(-1)
                                 Else
-                                    CYCLE_NO = CycleNo.ToString & "/" & TodayDate.Year.ToString
+                                    CYCLE_NO = CycleNo.ToString & "/" & CycleYear.ToString
                                     FROM_DATE = TodayDate.AddMonths(-1)
                                     TO_DATE = TodayDate.AddDays(-1)
                                 End If
