@@ -33,10 +33,13 @@ Public Class BIS_DEVICES
         End Set
     End Property
     Protected Overrides Sub OnSaving()
-        ' Creation and last-update fields both take the current user and time on every save. The
-        ' creation values therefore always match the latest save.
-        CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
-        CRDate = System.DateTime.Now
+        MyBase.OnSaving()
+        ' Creation fields take the current user and time on the first save only; last-update
+        ' fields take them on every save.
+        If Session.IsNewObject(Me) Then
+            CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
+            CRDate = System.DateTime.Now
+        End If
         LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
         LUDate = System.DateTime.Now
     End Sub
