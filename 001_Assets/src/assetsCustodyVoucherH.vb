@@ -16,7 +16,7 @@ Imports DevExpress.ExpressApp.ConditionalAppearance
 ''' Once SerialNo is positive, every view item is disabled. New vouchers get negative serials, so
 ''' they stay editable until given a positive number.
 ''' </summary>
-<DefaultClassOptions(), Appearance("DisableassetsCustodyVoucherH", AppearanceItemType:="ViewItem", TargetItems:="*", Criteria:="SerialNo > 0", Context:="Any", Visibility:=ViewItemVisibility.ShowEmptySpace, Enabled:=False, Priority:=0)> _
+<DefaultClassOptions(), Appearance("DisableassetsCustodyVoucherH", AppearanceItemType:="ViewItem", TargetItems:="*", Criteria:="SerialNo > 0", Context:="Any", Visibility:=ViewItemVisibility.Show, Enabled:=False, Priority:=0)> _
 Public Class assetsCustodyVoucherH
     Inherits BaseObject
 

@@ -13,7 +13,7 @@ Imports System.ComponentModel
 ''' </summary>
 <DefaultClassOptions()> _
 <Appearance("DisableDepreciationVoucherH", AppearanceItemType:="ViewItem", TargetItems:="*", _
-Enabled:=False, Context:="Any", Criteria:="SerialNo > 0", Priority:=0, Visibility:=DevExpress.ExpressApp.Editors.ViewItemVisibility.ShowEmptySpace)> _
+Enabled:=False, Context:="Any", Criteria:="SerialNo > 0", Priority:=0, Visibility:=DevExpress.ExpressApp.Editors.ViewItemVisibility.Show)> _
 Public Class assetsDepreciationVoucherH
     Inherits BaseObject
     Public Sub New(ByVal session As Session)

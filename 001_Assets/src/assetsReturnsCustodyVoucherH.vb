@@ -23,7 +23,7 @@ Imports FundAccountingSys.Module
 ''' AfterConstruction and OnSaving, so they stay editable until a positive number is assigned.
 ''' </summary>
 <DefaultClassOptions>
-<Appearance("DisableassetsReturnsCustodyVoucherH", AppearanceItemType:="ViewItem", TargetItems:="*", Criteria:="SerialNo > 0", Context:="Any", Visibility:=ViewItemVisibility.ShowEmptySpace, Enabled:=False, Priority:=0)>
+<Appearance("DisableassetsReturnsCustodyVoucherH", AppearanceItemType:="ViewItem", TargetItems:="*", Criteria:="SerialNo > 0", Context:="Any", Visibility:=ViewItemVisibility.Show, Enabled:=False, Priority:=0)>
 Public Class assetsReturnsCustodyVoucherH
     Inherits BaseObject ' Add IXafEntityObject, if you want to handle object events in a platform-agnostic way. 
 

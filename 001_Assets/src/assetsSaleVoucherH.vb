@@ -23,7 +23,7 @@ Imports DevExpress.ExpressApp.ConditionalAppearance
 ''' a number of 0 or below stay editable.
 ''' </summary>
 <DefaultClassOptions()> _
-<Appearance("DisableassetsSaleVoucherH", AppearanceItemType:="ViewItem", TargetItems:="*", Criteria:="SerialNo > 0", Context:="Any", Visibility:=ViewItemVisibility.ShowEmptySpace, Priority:=0,
+<Appearance("DisableassetsSaleVoucherH", AppearanceItemType:="ViewItem", TargetItems:="*", Criteria:="SerialNo > 0", Context:="Any", Visibility:=ViewItemVisibility.Show, Priority:=0,
               Enabled:=False)> _
 Public Class assetsSaleVoucherH
     Inherits FundAccountingSys.Module.tblNoteHeader

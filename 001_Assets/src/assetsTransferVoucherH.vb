@@ -19,7 +19,7 @@ Imports FundAccountingSys.Module
 ''' less than the lowest PreviousSerialNo, so a voucher stays editable while its number is zero or
 ''' below.
 ''' </summary>
-<Appearance("DisableassetsTransferVoucherH", AppearanceItemType:="ViewItem", TargetItems:="*", Criteria:="SerialNo > 0", Context:="Any", Priority:=0, Visibility:=DevExpress.ExpressApp.Editors.ViewItemVisibility.ShowEmptySpace, Enabled:=False)> _
+<Appearance("DisableassetsTransferVoucherH", AppearanceItemType:="ViewItem", TargetItems:="*", Criteria:="SerialNo > 0", Context:="Any", Priority:=0, Visibility:=DevExpress.ExpressApp.Editors.ViewItemVisibility.Show, Enabled:=False)> _
 <DefaultClassOptions()> _
 Public Class assetsTransferVoucherH
     Inherits tblNoteHeader
