@@ -227,7 +227,7 @@ Public Class assetsCapitalizationVoucherH
         End Get
 
         Set(ByVal Value As assetsCapitalizationVoucherStatus)
-            SetPropertyValue(Of assetsCapitalizationVoucherStatus)("Status", _assetsStatus, Value)
+            SetPropertyValue(Of assetsCapitalizationVoucherStatus)("assetsStatus", _assetsStatus, Value)
         End Set
     End Property
 
@@ -298,9 +298,9 @@ Public Class assetsCapitalizationVoucherH
 
 
             ' Reads the date of the first history entry whose new status has the native name given
-            ' in the filter, and fills AuditorName as a side effect. The filter stays on the
+            ' in the filter, and fills AuditorName as a side effect. The filter is cleared from the
             ' collection afterwards, so later reads of assetsCapitalizationVoucherDocStatuses see
-            ' only matching entries until another filter is set. If no entry matches, the date
+            ' every entry. If no entry matches, the date
             ' stays at Date's default. If the entry has no User, the date is still returned, but
             ' the name keeps its earlier value.
             With assetsCapitalizationVoucherDocStatuses
@@ -311,6 +311,7 @@ Public Class assetsCapitalizationVoucherH
                     _AuditorName = CType(.First(), assetsCapitalizationVoucherDocStatus).User.UserName
                 Catch ex As Exception
                 End Try
+                .Filter = Nothing
             End With
 
         End Get
@@ -337,6 +338,7 @@ Public Class assetsCapitalizationVoucherH
                     _PosterName = CType(.First(), assetsCapitalizationVoucherDocStatus).User.UserName
                 Catch ex As Exception
                 End Try
+                .Filter = Nothing
             End With
 
         End Get
@@ -363,6 +365,7 @@ Public Class assetsCapitalizationVoucherH
                     _CreatorName = CType(.First(), assetsCapitalizationVoucherDocStatus).User.UserName
                 Catch ex As Exception
                 End Try
+                .Filter = Nothing
             End With
         End Get
     End Property

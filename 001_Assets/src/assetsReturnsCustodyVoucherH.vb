@@ -248,8 +248,8 @@ Public Class assetsReturnsCustodyVoucherH
     End Property
     ''' <summary>
     ''' Reads the status-history row whose NewStatus native name equals this literal exactly, so
-    ''' renaming that status row leaves the date empty. The filter stays on the shared collection
-    ''' after returning, and each of the three date getters replaces it.
+    ''' renaming that status row leaves the date empty. The filter is cleared from the shared
+    ''' collection before returning, in each of the three date getters.
     ''' </summary>
     Public ReadOnly Property AuditDate As DateTime
         Get
@@ -263,6 +263,7 @@ Public Class assetsReturnsCustodyVoucherH
                     _AuditorName = CType(.First.User, SecuritySystemUser).UserName
                 Catch ex As Exception
                 End Try
+                .Filter = Nothing
 
             End With
             Return s
@@ -293,6 +294,7 @@ Public Class assetsReturnsCustodyVoucherH
                     _PosterName = CType(.First.User, SecuritySystemUser).UserName
                 Catch ex As Exception
                 End Try
+                .Filter = Nothing
 
             End With
             Return s
@@ -322,6 +324,7 @@ Public Class assetsReturnsCustodyVoucherH
                     _CreatorName = CType(.First.User, SecuritySystemUser).UserName
                 Catch ex As Exception
                 End Try
+                .Filter = Nothing
 
             End With
             Return s
