@@ -84,6 +84,10 @@ Public Class assetsLoadingVoucherList
         ' Perform various tasks depending on the target View.
         AddHandler Me.View.ControlsCreated, AddressOf View_ControlsCreated
     End Sub
+    Protected Overrides Sub OnDeactivated()
+        RemoveHandler Me.View.ControlsCreated, AddressOf View_ControlsCreated
+        MyBase.OnDeactivated()
+    End Sub
     ''' <summary>
     ''' Handles the popup's OK. Details are created in the voucher view's object space so they
     ''' are saved with the voucher.
