@@ -67,6 +67,7 @@ Partial Public Class AutoSaveListView
     Protected Overrides Sub OnDeactivated()
         ' Unsubscribe from previously subscribed events and release other references and resources.
         RemoveHandler ObjectSpace.ObjectChanged, AddressOf ObjectSpace_ObjectChanged
+        RemoveHandler View.ControlsCreated, AddressOf ControlsCreated
         worker = Nothing
         MyBase.OnDeactivated()
     End Sub
