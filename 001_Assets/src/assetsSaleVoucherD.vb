@@ -162,6 +162,7 @@ Public Class assetsSaleVoucherD
             ' Setting CurrancyRate here already triggers a recompute through its own case. The
             ' call below runs the recompute again with the same values.
             Case "Currency"
+                If IsLoading Then Exit Select
                 If Not IsNothing(Currency) Then
                     CurrancyRate = Currency.CurrencyRate
                 End If
