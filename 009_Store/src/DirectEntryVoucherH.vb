@@ -158,6 +158,7 @@ Public Class DirectEntryVoucherH
         MyBase.OnChanged(propertyName, oldValue, newValue)
         Select Case propertyName
             Case "Currency"
+                If IsLoading Then Exit Select
                 ' With a currency set, each line's UnitPrice becomes Amount times
                 ' StoreCurrencyRate. For example, an Amount of 10 at a rate of 3.5 gives 35.
                 If Not IsNothing(Me.Currency) Then

@@ -57,6 +57,7 @@ Public Class QuotationRequestH
 
         Select Case propertyName
             Case "Currency"
+                If IsLoading Then Exit Select
                 For Each item As QuotationRequestD In QuotationRequestDs
                     item.LocalPrice = 0
                     If Not IsNothing(Me.Currency) Then

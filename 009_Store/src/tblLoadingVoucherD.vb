@@ -163,6 +163,7 @@ Public Class tblLoadingVoucherD
             ' The rate must be refreshed before re-totalling, because the totals are computed from
             ' CurrencyRate.
             Case "tblCurrency"
+                If IsLoading Then Exit Select
                 OnCurrencyChanged()
                 UpdateLoadingHeader()
             ' A change of Amount only re-totals the header. The stored local amount fields are
