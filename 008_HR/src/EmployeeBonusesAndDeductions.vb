@@ -67,6 +67,7 @@ Public Class EmployeeBonusesAndDeductions
         Try
             Select Case propertyName
                 Case "Currency"
+                    If IsLoading Then Exit Select
                     OnCurrencyChanged()
                 Case "BonusesAndDeductionsKind"
                     ' AllowanceType is copied first. The amount is then recalculated, because the

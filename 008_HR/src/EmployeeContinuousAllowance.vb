@@ -91,6 +91,7 @@ Public Class EmployeeContinuousAllowance
         Try
             Select Case propertyName
                 Case "Currency"
+                    If IsLoading Then Exit Select
                     OnCurrencyChanged()
                 Case "AllowanceD"
                     OnAllowanceDChange()

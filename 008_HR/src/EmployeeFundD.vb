@@ -29,6 +29,7 @@ Public Class EmployeeFundD
 
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
+        If IsLoading Then Return
         Select Case propertyName
             Case "Currency"
                 CalculateTheTotal()

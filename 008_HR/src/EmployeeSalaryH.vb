@@ -160,6 +160,7 @@ Public Class EmployeeSalaryH
             Select Case propertyName
 
                 Case "Currency"
+                    If IsLoading Then Exit Select
                     ChangeCurrency()
 
                 Case "SecondCurrency"
