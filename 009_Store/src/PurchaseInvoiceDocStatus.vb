@@ -130,10 +130,12 @@ Public Class PurchaseInvoiceDocStatus
             Return _lUUser
         End Get
         Set(value As SecuritySystemUser)
-            ' The assigned value is ignored: outside loading the current user is stored
-            ' instead, and while loading the setter leaves the field as it is.
+            ' Outside loading the assigned value is ignored and the current user is stored
+            ' instead; while loading the stored value is kept.
             If Not IsLoading Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

@@ -108,10 +108,12 @@ Public Class ShippedVoucherDocStatus
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            ' The assigned value is ignored. Outside loading the current user is stored, and
-            ' while loading nothing is set.
+            ' Outside loading the assigned value is ignored and the current user is stored;
+            ' while loading the stored value is kept.
             If Not IsLoading Then
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property
