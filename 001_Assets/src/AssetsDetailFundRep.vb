@@ -737,7 +737,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell41.Name = "XrTableCell41"
         XrSummary9.FormatString = "{0:#0.00}"
         XrSummary9.IgnoreNullValues = True
-        XrSummary9.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary9.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell41.Summary = XrSummary9
         Me.XrTableCell41.Weight = 0.73307219957695541R
         '
@@ -747,7 +747,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell61.Name = "XrTableCell61"
         XrSummary10.FormatString = "{0:#0.00}"
         XrSummary10.IgnoreNullValues = True
-        XrSummary10.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary10.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell61.Summary = XrSummary10
         Me.XrTableCell61.Weight = 0.6025834789756214R
         '
@@ -757,7 +757,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell74.Name = "XrTableCell74"
         XrSummary11.FormatString = "{0:#0.00}"
         XrSummary11.IgnoreNullValues = True
-        XrSummary11.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary11.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell74.Summary = XrSummary11
         Me.XrTableCell74.Weight = 0.57089117247949471R
         '
@@ -767,7 +767,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell75.Name = "XrTableCell75"
         XrSummary12.FormatString = "{0:#0.00}"
         XrSummary12.IgnoreNullValues = True
-        XrSummary12.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary12.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell75.Summary = XrSummary12
         Me.XrTableCell75.Weight = 0.66882682268065887R
         '
@@ -777,7 +777,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell76.Name = "XrTableCell76"
         XrSummary13.FormatString = "{0:#0.00}"
         XrSummary13.IgnoreNullValues = True
-        XrSummary13.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary13.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell76.Summary = XrSummary13
         Me.XrTableCell76.Weight = 0.59936972341195361R
         '
@@ -787,7 +787,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell77.Name = "XrTableCell77"
         XrSummary14.FormatString = "{0:#0.00}"
         XrSummary14.IgnoreNullValues = True
-        XrSummary14.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary14.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell77.Summary = XrSummary14
         Me.XrTableCell77.Weight = 0.7256498682400762R
         '
@@ -797,7 +797,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell78.Name = "XrTableCell78"
         XrSummary15.FormatString = "{0:#0.00}"
         XrSummary15.IgnoreNullValues = True
-        XrSummary15.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary15.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell78.Summary = XrSummary15
         Me.XrTableCell78.Weight = 0.60288359968364469R
         '
@@ -807,7 +807,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell79.Name = "XrTableCell79"
         XrSummary16.FormatString = "{0:#0.00}"
         XrSummary16.IgnoreNullValues = True
-        XrSummary16.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary16.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell79.Summary = XrSummary16
         Me.XrTableCell79.Weight = 0.61860580779235287R
         '
@@ -867,7 +867,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell62.Name = "XrTableCell62"
         XrSummary17.FormatString = "{0:#0.00}"
         XrSummary17.IgnoreNullValues = True
-        XrSummary17.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary17.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell62.Summary = XrSummary17
         Me.XrTableCell62.Weight = 0.7330720112359417R
         '
@@ -877,7 +877,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell63.Name = "XrTableCell63"
         XrSummary18.FormatString = "{0:#0.00}"
         XrSummary18.IgnoreNullValues = True
-        XrSummary18.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary18.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell63.Summary = XrSummary18
         Me.XrTableCell63.Weight = 0.60258357248434066R
         '
@@ -887,7 +887,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell64.Name = "XrTableCell64"
         XrSummary19.FormatString = "{0:#0.00}"
         XrSummary19.IgnoreNullValues = True
-        XrSummary19.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary19.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell64.Summary = XrSummary19
         Me.XrTableCell64.Weight = 0.57089157768394524R
         '
@@ -897,7 +897,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell65.Name = "XrTableCell65"
         XrSummary20.FormatString = "{0:#0.00}"
         XrSummary20.IgnoreNullValues = True
-        XrSummary20.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary20.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell65.Summary = XrSummary20
         Me.XrTableCell65.Weight = 0.6688261992891966R
         '
@@ -907,7 +907,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell66.Name = "XrTableCell66"
         XrSummary21.FormatString = "{0:#0.00}"
         XrSummary21.IgnoreNullValues = True
-        XrSummary21.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary21.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell66.Summary = XrSummary21
         Me.XrTableCell66.Weight = 0.59936866364646789R
         '
@@ -917,7 +917,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell67.Name = "XrTableCell67"
         XrSummary22.FormatString = "{0:#0.00}"
         XrSummary22.IgnoreNullValues = True
-        XrSummary22.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary22.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell67.Summary = XrSummary22
         Me.XrTableCell67.Weight = 0.72564893315288281R
         '
@@ -927,7 +927,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell68.Name = "XrTableCell68"
         XrSummary23.FormatString = "{0:#0.00}"
         XrSummary23.IgnoreNullValues = True
-        XrSummary23.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary23.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell68.Summary = XrSummary23
         Me.XrTableCell68.Weight = 0.60288609324949353R
         '
@@ -937,7 +937,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell69.Name = "XrTableCell69"
         XrSummary24.FormatString = "{0:#0.00}"
         XrSummary24.IgnoreNullValues = True
-        XrSummary24.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary24.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell69.Summary = XrSummary24
         Me.XrTableCell69.Weight = 0.61860580888139987R
         '
@@ -1004,7 +1004,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell5.Name = "XrTableCell5"
         XrSummary25.FormatString = "{0:#0.00}"
         XrSummary25.IgnoreNullValues = True
-        XrSummary25.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary25.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell5.Summary = XrSummary25
         Me.XrTableCell5.Weight = 0.7330720112359417R
         '
@@ -1014,7 +1014,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell6.Name = "XrTableCell6"
         XrSummary26.FormatString = "{0:#0.00}"
         XrSummary26.IgnoreNullValues = True
-        XrSummary26.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary26.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell6.Summary = XrSummary26
         Me.XrTableCell6.Weight = 0.60258357248434066R
         '
@@ -1024,7 +1024,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell51.Name = "XrTableCell51"
         XrSummary27.FormatString = "{0:#0.00}"
         XrSummary27.IgnoreNullValues = True
-        XrSummary27.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary27.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell51.Summary = XrSummary27
         Me.XrTableCell51.Weight = 0.57089157768394524R
         '
@@ -1034,7 +1034,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell52.Name = "XrTableCell52"
         XrSummary28.FormatString = "{0:#0.00}"
         XrSummary28.IgnoreNullValues = True
-        XrSummary28.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary28.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell52.Summary = XrSummary28
         Me.XrTableCell52.Weight = 0.6688261992891966R
         '
@@ -1044,7 +1044,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell53.Name = "XrTableCell53"
         XrSummary29.FormatString = "{0:#0.00}"
         XrSummary29.IgnoreNullValues = True
-        XrSummary29.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary29.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell53.Summary = XrSummary29
         Me.XrTableCell53.Weight = 0.59936866364646789R
         '
@@ -1054,7 +1054,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell54.Name = "XrTableCell54"
         XrSummary30.FormatString = "{0:#0.00}"
         XrSummary30.IgnoreNullValues = True
-        XrSummary30.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary30.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell54.Summary = XrSummary30
         Me.XrTableCell54.Weight = 0.72564893315288281R
         '
@@ -1064,7 +1064,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell55.Name = "XrTableCell55"
         XrSummary31.FormatString = "{0:#0.00}"
         XrSummary31.IgnoreNullValues = True
-        XrSummary31.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary31.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell55.Summary = XrSummary31
         Me.XrTableCell55.Weight = 0.60288609324949353R
         '
@@ -1074,7 +1074,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell56.Name = "XrTableCell56"
         XrSummary32.FormatString = "{0:#0.00}"
         XrSummary32.IgnoreNullValues = True
-        XrSummary32.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary32.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell56.Summary = XrSummary32
         Me.XrTableCell56.Weight = 0.61860580888139987R
         '
@@ -1135,7 +1135,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell40.Name = "XrTableCell40"
         XrSummary33.FormatString = "{0:#0.00}"
         XrSummary33.IgnoreNullValues = True
-        XrSummary33.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary33.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell40.Summary = XrSummary33
         Me.XrTableCell40.Weight = 0.7330720112359417R
         '
@@ -1145,7 +1145,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell42.Name = "XrTableCell42"
         XrSummary34.FormatString = "{0:#0.00}"
         XrSummary34.IgnoreNullValues = True
-        XrSummary34.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary34.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell42.Summary = XrSummary34
         Me.XrTableCell42.Weight = 0.60258357248434066R
         '
@@ -1155,7 +1155,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell43.Name = "XrTableCell43"
         XrSummary35.FormatString = "{0:#0.00}"
         XrSummary35.IgnoreNullValues = True
-        XrSummary35.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary35.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell43.Summary = XrSummary35
         Me.XrTableCell43.Weight = 0.57089157768394524R
         '
@@ -1165,7 +1165,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell44.Name = "XrTableCell44"
         XrSummary36.FormatString = "{0:#0.00}"
         XrSummary36.IgnoreNullValues = True
-        XrSummary36.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary36.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell44.Summary = XrSummary36
         Me.XrTableCell44.Weight = 0.6688261992891966R
         '
@@ -1175,7 +1175,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell45.Name = "XrTableCell45"
         XrSummary37.FormatString = "{0:#0.00}"
         XrSummary37.IgnoreNullValues = True
-        XrSummary37.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary37.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell45.Summary = XrSummary37
         Me.XrTableCell45.Weight = 0.59936866364646789R
         '
@@ -1185,7 +1185,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell46.Name = "XrTableCell46"
         XrSummary38.FormatString = "{0:#0.00}"
         XrSummary38.IgnoreNullValues = True
-        XrSummary38.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary38.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell46.Summary = XrSummary38
         Me.XrTableCell46.Weight = 0.72564893315288281R
         '
@@ -1195,7 +1195,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell47.Name = "XrTableCell47"
         XrSummary39.FormatString = "{0:#0.00}"
         XrSummary39.IgnoreNullValues = True
-        XrSummary39.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary39.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell47.Summary = XrSummary39
         Me.XrTableCell47.Weight = 0.60288609324949353R
         '
@@ -1205,7 +1205,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell48.Name = "XrTableCell48"
         XrSummary40.FormatString = "{0:#0.00}"
         XrSummary40.IgnoreNullValues = True
-        XrSummary40.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary40.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell48.Summary = XrSummary40
         Me.XrTableCell48.Weight = 0.61860580888139987R
         '
@@ -1252,7 +1252,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell32.Name = "XrTableCell32"
         XrSummary41.FormatString = "{0:#0.00}"
         XrSummary41.IgnoreNullValues = True
-        XrSummary41.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary41.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell32.Summary = XrSummary41
         Me.XrTableCell32.Weight = 0.7330720112359417R
         '
@@ -1262,7 +1262,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell33.Name = "XrTableCell33"
         XrSummary42.FormatString = "{0:#0.00}"
         XrSummary42.IgnoreNullValues = True
-        XrSummary42.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary42.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell33.Summary = XrSummary42
         Me.XrTableCell33.Weight = 0.60258357248434066R
         '
@@ -1272,7 +1272,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell34.Name = "XrTableCell34"
         XrSummary43.FormatString = "{0:#0.00}"
         XrSummary43.IgnoreNullValues = True
-        XrSummary43.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary43.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell34.Summary = XrSummary43
         Me.XrTableCell34.Weight = 0.57089157768394524R
         '
@@ -1282,7 +1282,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell35.Name = "XrTableCell35"
         XrSummary44.FormatString = "{0:#0.00}"
         XrSummary44.IgnoreNullValues = True
-        XrSummary44.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary44.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell35.Summary = XrSummary44
         Me.XrTableCell35.Weight = 0.6688261992891966R
         '
@@ -1292,7 +1292,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell36.Name = "XrTableCell36"
         XrSummary45.FormatString = "{0:#0.00}"
         XrSummary45.IgnoreNullValues = True
-        XrSummary45.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary45.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell36.Summary = XrSummary45
         Me.XrTableCell36.Weight = 0.59936866364646789R
         '
@@ -1302,7 +1302,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell37.Name = "XrTableCell37"
         XrSummary46.FormatString = "{0:#0.00}"
         XrSummary46.IgnoreNullValues = True
-        XrSummary46.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary46.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell37.Summary = XrSummary46
         Me.XrTableCell37.Weight = 0.72564893315288281R
         '
@@ -1312,7 +1312,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell38.Name = "XrTableCell38"
         XrSummary47.FormatString = "{0:#0.00}"
         XrSummary47.IgnoreNullValues = True
-        XrSummary47.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary47.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell38.Summary = XrSummary47
         Me.XrTableCell38.Weight = 0.60288609324949353R
         '
@@ -1322,7 +1322,7 @@ Partial Public Class AssetsDetailFundRep
         Me.XrTableCell39.Name = "XrTableCell39"
         XrSummary48.FormatString = "{0:#0.00}"
         XrSummary48.IgnoreNullValues = True
-        XrSummary48.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
+        XrSummary48.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.XrTableCell39.Summary = XrSummary48
         Me.XrTableCell39.Weight = 0.61860580888139987R
         '
