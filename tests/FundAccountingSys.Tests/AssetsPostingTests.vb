@@ -320,6 +320,75 @@ Public Class AssetPostingTests
         Assert.Equal(3, books.Reloaded(voucher).assetsReturnsCustodyVoucherDocStatuses.Count)
     End Sub
 
+    <Fact>
+    Public Sub ATransferIsSavedWhenOnlyItsFirstLineMovesTheAsset()
+        Dim books As New AssetBooks()
+        Dim voucher As assetsTransferVoucherH = books.Os.CreateObject(Of assetsTransferVoucherH)()
+        Dim moved As assetsTransferVoucherD = books.Os.CreateObject(Of assetsTransferVoucherD)()
+        moved.assetsTransferVoucherH = voucher
+        moved.Asset = books.Car
+        moved.AssetsFund = books.Os.CreateObject(Of tblFund)()
+        Dim unchanged As assetsTransferVoucherD = books.Os.CreateObject(Of assetsTransferVoucherD)()
+        unchanged.assetsTransferVoucherH = voucher
+        unchanged.Asset = books.Car
+        books.Os.CommitChanges()
+
+        Assert.Equal(2, books.Reloaded(voucher).assetsTransferVoucherDs.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AVouchersStatusHistoryKeepsEveryRowAfterItsAuditDateIsRead()
+        Dim books As New AssetBooks()
+        Dim voucher As assetsExclusionVoucherH = books.Os.CreateObject(Of assetsExclusionVoucherH)()
+        books.Os.CommitChanges()
+        voucher.assetsStatus = books.Os.FindObject(Of assetsExclusionVoucherStatus)(CriteriaOperator.Parse("SerialNo = 2"))
+        books.Os.CommitChanges()
+
+        Dim audited As assetsExclusionVoucherH = books.Reloaded(voucher)
+        Assert.NotEqual(Date.MinValue, audited.AuditDate)
+        Assert.Equal(2, audited.assetsExclusionVoucherDocStatuses.Count)
+    End Sub
+
+    <Fact>
+    Public Sub TheApprovalHistoryOfAVoucherListWithNoVoucherOpensEmpty()
+        Dim books As New AssetBooks()
+        Dim history As New ApprovedHistory()
+        Dim app As New WinApplication() With {.Security = books.Db.Security, .ObjectSpaceProvider = New XPObjectSpaceProvider(books.Db.ConnectionString)}
+        Dim frame As New Frame(app, TemplateContext.View, history)
+        frame.SetView(app.CreateListView(books.Os, GetType(assetsSaleVoucherH), True))
+
+        Dim popup As ListView = CType(history.Actions("ApprovedSaleHistory"), PopupWindowShowAction).ShowPopup().View
+        Assert.Equal(0, popup.CollectionSource.List.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AnAssetIsPickedOnASaleLineWhileAnotherLineHasNoAssetYet()
+        Dim books As New AssetBooks()
+        Dim voucher As assetsSaleVoucherH = books.Os.CreateObject(Of assetsSaleVoucherH)()
+        books.Os.CreateObject(Of assetsSaleVoucherD)().assetsSaleVoucherH = voucher
+        Dim line As assetsSaleVoucherD = books.Os.CreateObject(Of assetsSaleVoucherD)()
+        line.assetsSaleVoucherH = voucher
+        line.Asset = books.Car
+
+        Assert.Same(books.Car, line.Asset)
+    End Sub
+
+    <Fact>
+    Public Sub ASaleLinesNetSalesFollowsAQuantityEnteredAfterItsPrice()
+        Dim books As New AssetBooks()
+        books.Capitalize(2, 1200, #1/10/2026#)
+        books.Car.CumulativeDepreciation = 10.521
+        books.Os.Session.CommitChanges()
+        Dim line As assetsSaleVoucherD = books.Os.CreateObject(Of assetsSaleVoucherD)()
+        line.Currency = books.Os.FindObject(Of tblCurrency)(CriteriaOperator.Parse("isDefault = True"))
+        line.Asset = books.Car
+        line.UnitPrice = 700
+        line.Quantity = 1
+
+        ' 700 for one car of cost 600 that carries half the accumulated depreciation
+        Assert.Equal(105.2605, Math.Round(line.NetSales, 4))
+    End Sub
+
     Private Shared Function CustodyVoucher(ByVal books As AssetBooks, ByVal employee As HR.HrEmployee) As assetsCustodyVoucherH
         Dim voucher As assetsCustodyVoucherH = books.Os.CreateObject(Of assetsCustodyVoucherH)()
         voucher.Employee = employee

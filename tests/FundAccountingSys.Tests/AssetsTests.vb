@@ -18,4 +18,16 @@ Public Class AssetTests
         Assert.Equal(5, CInt(car.LifeSpan))
         Assert.Equal(2000.0, car.AnnualDepreciation)
     End Sub
+
+    <Fact>
+    Public Sub APostedVoucherShowsItsFieldsReadOnly()
+        Dim db As New TestDatabase()
+        Dim os As DevExpress.ExpressApp.Xpo.XPObjectSpace = db.NewObjectSpace()
+        Dim voucher As assetsExclusionVoucherH = os.CreateObject(Of assetsExclusionVoucherH)()
+        voucher.SerialNo = 1
+        Dim view As DevExpress.ExpressApp.DetailView = New DevExpress.ExpressApp.Win.WinApplication().CreateDetailView(os, voucher)
+
+        Assert.Equal(False, DevExpress.ExpressApp.ConditionalAppearance.AppearanceRules.Enabled(voucher, view, "ViewItem", "Description"))
+        Assert.NotEqual(True, DevExpress.ExpressApp.ConditionalAppearance.AppearanceRules.Hidden(voucher, view, "ViewItem", "Description"))
+    End Sub
 End Class
