@@ -21,7 +21,7 @@ Imports DevExpress.ExpressApp.Security.Strategy
 Imports DevExpress.ExpressApp.ConditionalAppearance
 
 <DefaultClassOptions(), _
-AppearanceAttribute("DisableCapitalizationVoucherH", AppearanceItemType:="ViewItem", TargetItems:="*", Criteria:="SerialNo > 0", Context:="Any", Visibility:=ViewItemVisibility.Hide, Enabled:=False, Priority:=0)> _
+AppearanceAttribute("DisableCapitalizationVoucherH", AppearanceItemType:="ViewItem", TargetItems:="*", Criteria:="SerialNo > 0", Context:="Any", Visibility:=ViewItemVisibility.Show, Enabled:=False, Priority:=0)> _
 Public Class assetsCapitalizationVoucherH
     Inherits tblNoteHeader
 
