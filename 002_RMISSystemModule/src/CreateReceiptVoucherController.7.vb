@@ -13,11 +13,6 @@ Partial Public Class CreateReceiptVoucherController
     Private Sub CReceiptVoucher_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles CReceiptVoucher.Execute
         If View.Id.Equals("RMISFilterObject_DetailView") Then
             Dim FilterObject As RMISFilterObject = TryCast(View.CurrentObject, RMISFilterObject)
-            ' Enabled is a list of keyed flags. The action stays disabled until the same key
-            ' ("MyReson" or "RV") is set back to True.
-            CCreditNote.Enabled.SetItemValue("MyReson", False)
-            CreateDebitNoteAction.Enabled.SetItemValue("RV", False)
-            Dim newObjectSpace As DevExpress.ExpressApp.IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
             Dim TotalAmountForSellectedDetails As Integer = 0
             ' The criteria "1 = 0" keeps the collection from loading RMISDBDetail rows from the
             ' database, so it holds only the rows added below.
@@ -38,6 +33,11 @@ Partial Public Class CreateReceiptVoucherController
                 DevExpress.XtraEditors.XtraMessageBox.Show("يجب تحديد إسم المكلف أولاً", "تحذير", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Warning)
                 Exit Sub
             End If
+            ' Enabled is a list of keyed flags. The action stays disabled until the same key
+            ' ("MyReson" or "RV") is set back to True.
+            CCreditNote.Enabled.SetItemValue("MyReson", False)
+            CreateDebitNoteAction.Enabled.SetItemValue("RV", False)
+            Dim newObjectSpace As DevExpress.ExpressApp.IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
             Dim objCustomer As tblRMISCustomer = FilterObject.Customer
             Dim P As RMISReceiptVoucherH = newObjectSpace.CreateObject(Of RMISReceiptVoucherH)()
             ' Rows whose InvoiceStatus is neither غير_مسدد nor مسدد_جزئي are skipped silently. A
@@ -83,9 +83,6 @@ Partial Public Class CreateReceiptVoucherController
             FilterObject.CustomerData.Reload()
         ElseIf View.Id.Equals("RMISHospitalFilterObject_DetailView") Then
             Dim FilterObject As RMISFilterObject = TryCast(View.CurrentObject, RMISFilterObject)
-            CCreditNote.Enabled.SetItemValue("MyReson", False)
-            CreateDebitNoteAction.Enabled.SetItemValue("RV", False)
-            Dim newObjectSpace As DevExpress.ExpressApp.IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
             Dim SellectedDetails As DevExpress.Xpo.XPCollection(Of RMISDBDetail) = New XPCollection(Of RMISDBDetail)(CType(Me.ObjectSpace, DevExpress.ExpressApp.Xpo.XPObjectSpace).Session, CriteriaOperator.Parse("1 = 0"))
             For Each DBDetail In FilterObject.CustomerData
                 If DBDetail.Selected Then
@@ -101,6 +98,9 @@ Partial Public Class CreateReceiptVoucherController
                 DevExpress.XtraEditors.XtraMessageBox.Show("يجب تحديد إسم المكلف أولاً", "تحذير", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Warning)
                 Exit Sub
             End If
+            CCreditNote.Enabled.SetItemValue("MyReson", False)
+            CreateDebitNoteAction.Enabled.SetItemValue("RV", False)
+            Dim newObjectSpace As DevExpress.ExpressApp.IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
             Dim objCustomer As tblRMISCustomer = FilterObject.Customer
             Dim P As RMISReceiptVoucherH = newObjectSpace.CreateObject(Of RMISReceiptVoucherH)()
 
@@ -199,9 +199,6 @@ Partial Public Class CreateReceiptVoucherController
             FilterObject.CustomerData.Reload()
         ElseIf View.Id.Equals("MembersFilterObject_DetailView") Or View.Id.Equals("StudentsFilterObject_DetailView") Or View.Id.Equals("DonorsFilterObject_DetailView") Then
             Dim FilterObject As RMISFilterObject = TryCast(View.CurrentObject, RMISFilterObject)
-            CCreditNote.Enabled.SetItemValue("MyReson", False)
-            CreateDebitNoteAction.Enabled.SetItemValue("RV", False)
-            Dim newObjectSpace As DevExpress.ExpressApp.IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
             Dim SellectedDetails As DevExpress.Xpo.XPCollection(Of RMISDBDetail) = New XPCollection(Of RMISDBDetail)(CType(Me.ObjectSpace, DevExpress.ExpressApp.Xpo.XPObjectSpace).Session, CriteriaOperator.Parse("1 = 0"))
             For Each DBDetail In FilterObject.CustomerData
                 If DBDetail.Selected Then
@@ -217,6 +214,9 @@ Partial Public Class CreateReceiptVoucherController
                 DevExpress.XtraEditors.XtraMessageBox.Show("يجب تحديد إسم المكلف أولاً", "تحذير", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Warning)
                 Exit Sub
             End If
+            CCreditNote.Enabled.SetItemValue("MyReson", False)
+            CreateDebitNoteAction.Enabled.SetItemValue("RV", False)
+            Dim newObjectSpace As DevExpress.ExpressApp.IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
             Dim objCustomer As tblRMISCustomer = FilterObject.Customer
             Dim P As RMISReceiptVoucherH = newObjectSpace.CreateObject(Of RMISReceiptVoucherH)()
 
@@ -264,7 +264,6 @@ Partial Public Class CreateReceiptVoucherController
     Private Sub CRequestAction_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles CRequestAction.Execute
         Dim FilterObject As RMISFilterObject = TryCast(View.CurrentObject, RMISFilterObject)
         Dim CurrentDetail As RMISDBDetail = TryCast(View.CurrentObject, RMISDBDetail)
-        Dim newObjectSpace As DevExpress.ExpressApp.IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
         Dim TotalAmountForSellectedDetails As Integer = 0
         Dim SellectedDetails As New DevExpress.ExpressApp.CollectionSource(Me.ObjectSpace, GetType(RMISDBDetail))
         ' The bound is evaluated once, and the first item is removed each time because the
@@ -304,6 +303,7 @@ Partial Public Class CreateReceiptVoucherController
             Exit Sub
         End If
 
+        Dim newObjectSpace As DevExpress.ExpressApp.IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
         Dim objRequest As tblRMISRequests = newObjectSpace.CreateObject(Of tblRMISRequests)()
         objRequest.Customer = CType(newObjectSpace, DevExpress.ExpressApp.Xpo.XPObjectSpace).Session.FindObject(Of tblRMISCustomer)(CriteriaOperator.Parse("Oid='" & FilterObject.Customer.Oid.ToString & "'"))
         ' Nothing assigned to a Decimal gives 0, so the running total starts at zero.

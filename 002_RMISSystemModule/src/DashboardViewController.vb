@@ -304,9 +304,6 @@ Public Class DashboardViewController
     Private Sub RV_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles RV.Execute
         ' get dataFrom chechBoxed 
         RefreshCustNo()
-        CreditNoteAction.Enabled.SetItemValue("MyReson", False)
-        RequestAction.Enabled.SetItemValue("MyReson", False)
-        Dim objSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace
         Dim Summaytion As Integer = 0
         Dim SelectedStaffCollection2 As New CollectionSource(Me.ObjectSpace, GetType(RMISDBDetail))
         For i As Integer = 0 To (SelectedStaffCollection2.Collection.Count - 1)
@@ -339,6 +336,9 @@ Public Class DashboardViewController
             XtraMessageBox.Show("يجب تحديد إسم المكلف أولاً", "تحذير", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Exclamation)
             Return
         Else
+            CreditNoteAction.Enabled.SetItemValue("MyReson", False)
+            RequestAction.Enabled.SetItemValue("MyReson", False)
+            Dim objSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace
             ' The branch depends on this controller's own View.
             If (View.Id.Equals("Munic_DashBoard")) Then
                 Dim cust = filterObject.Customer
@@ -488,7 +488,6 @@ Public Class DashboardViewController
     Private Sub RequestAction_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles RequestAction.Execute
         RefreshCustNo()
         Dim currentobj As RMISDBDetail = TryCast(Me.View.CurrentObject, RMISDBDetail)
-        Dim objSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace
         Dim Summaytion As Integer = 0
 
         Dim SelectedStaffCollection2 As New CollectionSource(Me.ObjectSpace, GetType(RMISDBDetail))
@@ -531,6 +530,7 @@ Public Class DashboardViewController
             XtraMessageBox.Show("بعض الفواتير المختارة تم اضافتها الى مطالبة سابقاً", "تحذير", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Exclamation)
             Return
         Else
+            Dim objSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace
             Dim cust = filterObject.Customer
             Dim request = objSpace.CreateObject(Of tblRMISRequests)()
 
@@ -578,11 +578,9 @@ Public Class DashboardViewController
     ''' </summary>
     Private Sub CreditNoteAction_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles CreditNoteAction.Execute
         RefreshCustNo()
-        Dim objSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace
 
 
         Dim cust As tblRMISCustomer
-        Dim creditnote = objSpace.CreateObject(Of tblRMISCreditNoteD)()
         Dim currentobj As RMISDBDetail = TryCast(Me.View.CurrentObject, RMISDBDetail)
         Dim Summaytion As Integer = 0
 
@@ -609,6 +607,8 @@ Public Class DashboardViewController
             XtraMessageBox.Show("يجب تحديد إسم المكلف أولاً", "تنبيه", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Exclamation)
             Return
         Else
+            Dim objSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace
+            Dim creditnote = objSpace.CreateObject(Of tblRMISCreditNoteD)()
             Dim ReceiptVoucher = objSpace.CreateObject(Of tblRMISCreditNoteH)()
 
             ReceiptVoucher.tblRMISCreditNoteDs.Add(creditnote)
