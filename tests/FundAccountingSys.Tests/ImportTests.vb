@@ -301,6 +301,7 @@ Public Class PrepaidPaymentsImportTests
 
         fixture.Run("CancelImport")
         Assert.Empty(fixture.Rows(pendingInvoices))
+        Assert.Empty(fixture.Rows("select Oid from RMISDocHeader where Oid not in (select Oid from tblRMISRevenueInvoiceH)"))
         Assert.Empty(fixture.Rows(pendingReceipts))
         Assert.Empty(fixture.Rows(importLog))
 

@@ -363,6 +363,23 @@ Public Class RmisRequestTests
         CType(shown.ObjectSpace, XPObjectSpace).Session.ExecuteSproc("RMISUpdateRequestStatus", New OperandValue(books.Db.User.Oid), New OperandValue(claim.SerialNo), New OperandValue(RequestStatus.مرسلة))
         Assert.Equal(1, CInt(books.Rows("select Request_Status from tblRMISRequests where Oid = @p0", claim.Oid)(0).Values(0)))
     End Sub
+
+    <Fact>
+    Public Sub AClaimCountsTheDebtsOfAnInvoiceOnceWhenSeveralOfItsLinesAreTicked()
+        Dim books As New RmisBooks()
+        Dim os As XPObjectSpace = books.Db.NewObjectSpace()
+        Dim invoice As tblRMISRevenueInvoiceH = os.GetObjectByKey(Of tblRMISRevenueInvoiceH)(books.SaveInvoice(100))
+        Dim second As tblRMISRevenueInvoiceD = os.CreateObject(Of tblRMISRevenueInvoiceD)()
+        second.tblRMISRevenueInvoiceH = invoice : second.RevenueName = os.GetObjectByKey(Of tblRMISRevenue)(books.Revenue)
+        second.AGREEMENTNO = os.GetObjectByKey(Of RMIS_AGREEMENTS)(books.Agreement) : second.RevenueTotalAmount = 50
+        invoice.tblRMISCustomer.Customer_Type = CustomerTypeEnum.جهة_تأمين
+        os.CommitChanges()
+        RmisBooks.Execute(books.Show(os, "RMIS_REVENUEINVOICEH_DetailView", invoice, New CreateReceiptVoucherController()), "AcceptBill")
+        Dim screen As Frame = books.FilterScreen(books.Db.NewObjectSpace(), "RMISFilterObject_DetailView", New CreateReceiptVoucherController())
+        Dim claim As tblRMISRequests = CType(RmisBooks.ShownBy(screen, "CRequestAction").CurrentObject, tblRMISRequests)
+        Assert.Equal(150D, claim.TotalAmount)
+        Assert.Equal(2, claim.RMISDBDetails.Count)
+    End Sub
 End Class
 
 Public Class RmisOpeningNoteTests
@@ -524,6 +541,21 @@ Public Class RmisHospitalTests
         Assert.Equal(voucher.Customer.SerialNo, voucher.PatientNo)
         Assert.Equal(90.0, voucher.RMISDBSuammation)
         Assert.Equal(90.0, voucher.RMISDBDetails.Single().AmountToPaid)
+    End Sub
+
+    <Fact>
+    Public Sub AnAmountDiscountOfTheDebtsAgeBandIsTakenOffTheDebtOnTheHospitalVoucher()
+        Dim books As New RmisBooks()
+        books.AcceptedInvoice(90)
+        Dim uow As UnitOfWork = books.Db.NewSession()
+        Dim discount As New RMIS_DISCOUNT_TYPES(uow) With {.DiscountType = DiscountTypes.مبلغ, .DiscountType2 = DiscountTypes2.خصم_فترة_تسديد}
+        Dim band As New tblRMISDiscountSegments(uow) With {.RMIS_DISCOUNT_TYPES = discount, .FromValue = 0, .ToValue = 30, .Value = 10}
+        uow.GetObjectByKey(Of tblRMISCustomer)(books.Customer).DiscountType = discount
+        uow.CommitChanges()
+        Dim screen As Frame = books.FilterScreen(books.Db.NewObjectSpace(), "RMISHospitalFilterObject_DetailView", New CreateReceiptVoucherController())
+        Dim voucher As RMISReceiptVoucherH = CType(RmisBooks.ShownBy(screen, "CReceiptVoucher").CurrentObject, RMISReceiptVoucherH)
+        Assert.Equal(10.0, voucher.RMISDBDetails.Single().DiscountValue)
+        Assert.Equal(80.0, voucher.RMISDBSuammation)
     End Sub
 End Class
 
