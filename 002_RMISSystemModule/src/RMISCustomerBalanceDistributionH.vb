@@ -65,12 +65,13 @@ Public Class RMISCustomerBalanceDistributionH
             Return _customer
         End Get
         Set(ByVal value As tblRMISCustomer)
+            Dim oldCustomer As tblRMISCustomer = _customer
             SetPropertyValue("Customer", _customer, value)
             ' Only user edits act here, not XPO loading or saving.
             If Not IsSaving And Not IsLoading Then
 
-                ' Clearing the customer removes all picked entries.
-                If IsNothing(Customer) Then
+                ' Changing or clearing the customer removes all picked entries.
+                If Not Object.Equals(oldCustomer, Customer) Then
                     ' The count is read once at loop start. Removing index 0 on each pass
                     ' empties the list even as it shrinks.
                     For i As Integer = 0 To RMISDBDetails.Count - 1
