@@ -94,7 +94,7 @@ Public Class tblRMISDebitNoteD
         MyBase.OnDeleting()
         Dim user As XPBaseObject = CType(SecuritySystem.CurrentUser, XPBaseObject)
 
-        If _serialNo = tblRMISDebitNoteH.DMaxNumber Then
+        If tblRMISDebitNoteH IsNot Nothing AndAlso _serialNo = tblRMISDebitNoteH.DMaxNumber Then
             _serialNo -= 1
             tblRMISDebitNoteH.DMaxNumber = _serialNo
         End If
