@@ -37,13 +37,15 @@ Public Class RMISReceiptVoucherH
     ''' </summary>
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
-        ' The number is the highest stored SerialNo plus one and is computed again on every save,
-        ' so SerialNo is not fixed by AfterConstruction.
+        ' The number is the highest stored SerialNo plus one and is computed again on the first
+        ' save, so SerialNo is not fixed by AfterConstruction.
+        If Session.IsNewObject(Me) Then
         Me.SerialNo = Me.Session.Evaluate(GetType(RMISReceiptVoucherH), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()) + 1
         If Me.SerialNo = 0 Then
             Me.SerialNo = 1
         Else
             Me.SerialNo = Me.Session.Evaluate(GetType(RMISReceiptVoucherH), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()) + 1
+        End If
         End If
         ' SaveVal is 0 until the linked invoices have been updated and is set to 1 afterwards, so
         ' invoice status and payments change only on the first save of a voucher.
