@@ -50,6 +50,13 @@ Public Class RMISReceiptVoucherH
         ' SaveVal is 0 until the linked invoices have been updated and is set to 1 afterwards, so
         ' invoice status and payments change only on the first save of a voucher.
         If Me.SaveVal = 0 Then
+            ' A failed procedure call puts back the earlier payments, so saving again counts each
+            ' once.
+            Dim paidBefore As New Dictionary(Of RMISDBDetail, Double)
+            For Each FirstCrJourDetail As RMISDBDetail In Me.RMISDBDetails
+                paidBefore(FirstCrJourDetail) = FirstCrJourDetail.PrevPayment
+            Next
+            Try
             For Each FirstCrJourDetail As RMISDBDetail In Me.RMISDBDetails
                 ' Nothing paid now and nothing paid before, so the invoice is dropped from the
                 ' selection and no procedure runs.
@@ -85,6 +92,12 @@ Public Class RMISReceiptVoucherH
                     FirstCrJourDetail.Selected = False
                 End If
             Next
+            Catch
+                For Each paid As KeyValuePair(Of RMISDBDetail, Double) In paidBefore
+                    paid.Key.PrevPayment = paid.Value
+                Next
+                Throw
+            End Try
             Me.SaveVal = 1
         End If
     End Sub
