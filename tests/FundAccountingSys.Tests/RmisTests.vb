@@ -178,6 +178,18 @@ Public Class RmisInvoiceTests
         Assert.Equal(books.Income, lines(1).Values(1))
         Assert.Equal(2L, CLng(books.Rows("select count(*) from RMISDBDetail where TranferStatus = 2 and FundJVoucherNo = @p0", voucher(0).Values(0))(0).Values(0)))
     End Sub
+
+    <Fact>
+    Public Sub AnAcceptedInvoiceSavedAgainKeepsItsNumberAndItsStatus()
+        Dim books As New RmisBooks()
+        Dim invoiceNo As Long = books.AcceptedInvoice(40)
+        Dim uow As UnitOfWork = books.Db.NewSession()
+        Dim invoice As tblRMISRevenueInvoiceH = uow.FindObject(Of tblRMISRevenueInvoiceH)(CriteriaOperator.Parse("SerialNo = ?", invoiceNo))
+        invoice.Remarks = "read again"
+        uow.CommitChanges()
+        Dim stored = books.Rows("select d.SerialNo, s.SerialNo from tblRMISRevenueInvoiceH h join RMISDocHeader d on d.Oid = h.Oid join tblConfRMISRevenueInvoiceStatus s on s.Oid = h.tblConfRMISRevenueInvoiceStatus where h.Oid = @p0", invoice.Oid)(0)
+        Assert.Equal({invoiceNo, 4L}, stored.Values.Select(Function(v) CLng(v)).ToArray())
+    End Sub
 End Class
 
 Public Class RmisReceiptVoucherTests
@@ -330,6 +342,19 @@ Public Class RmisCancellationTests
         Dim reversal = books.Rows("select d.tblAccount, d.LocalDrAmount, d.LocalCrAmount from tblJournalVoucherD d join tblJournalVoucherH h on h.Oid = d.tblJournalVoucherH where h.Description = @p0 order by d.SerialNo", "إشعار إلغاء")
         Assert.Equal({books.Income, books.Receivable}, reversal.Select(Function(l) CType(l.Values(0), Guid)).ToArray())
         Assert.Equal({45.0, 0.0}, reversal.Select(Function(l) CDbl(l.Values(1))).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub ACancellationNoteWhoseCustomerIsChangedKeepsNoEntryOfThePreviousCustomer()
+        Dim books As New RmisBooks()
+        books.AcceptedInvoice(45)
+        Dim uow As UnitOfWork = books.Db.NewSession()
+        uow.ExecuteSproc("RMISTransferRevenueInvoices", New OperandValue(books.Db.User.Oid), New OperandValue(" RMIS فواتير دورية"), New OperandValue(0))
+        Dim note As New RMISCancellationNoteH(uow) With {.Customer = uow.GetObjectByKey(Of tblRMISCustomer)(books.Customer), .CancelationReason = "wrong customer"}
+        note.RMISDBDetails.Add(Assert.Single(note.AvailableDetails.Cast(Of RMISDBDetail)()))
+        note.Customer = New tblRMISCustomer(uow) With {.NativeName = "Customer Two"}
+        uow.CommitChanges()
+        Assert.Empty(books.Rows("select Oid from RMISDBDetail where RMISCancellationNoteH = @p0", note.Oid))
     End Sub
 End Class
 
