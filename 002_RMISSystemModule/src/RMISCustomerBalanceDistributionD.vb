@@ -120,7 +120,7 @@ Public Class RMISCustomerBalanceDistributionD
                     ' The line number is the header's current line count plus one; a count of
                     ' 3 gives 4. Moving a line to another header renumbers it against that
                     ' header.
-                    SerialNo = Me.RMISCustomerBalanceDistributionH.RMISCustomerBalanceDistributionDs.Count + 1
+                    SerialNo = Me.RMISCustomerBalanceDistributionH.RMISCustomerBalanceDistributionDs.Count + If(Me.RMISCustomerBalanceDistributionH.RMISCustomerBalanceDistributionDs.Contains(Me), 0, 1)
                 End If
 
             End If

@@ -323,7 +323,7 @@ Public Class RMISReceipVoucherD
             ' the association is set.
             If Not IsLoading And Not IsSaving Then
                 If Not IsNothing(RMISReceiptVoucherH) Then
-                    SerialNo = RMISReceiptVoucherH.RMISReceipVoucherDs.Count + 1
+                    SerialNo = RMISReceiptVoucherH.RMISReceipVoucherDs.Count + If(RMISReceiptVoucherH.RMISReceipVoucherDs.Contains(Me), 0, 1)
                 End If
             End If
             If Not IsLoading AndAlso Not IsSaving Then

@@ -319,7 +319,7 @@ Public Class tblRMISCreditNoteD
             If Not IsLoading And Not IsSaving Then
                 ' The line is numbered one past the header's current line count. Nothing renumbers
                 ' the remaining lines when one is removed.
-                SerialNo = Me.tblRMISCreditNoteH.tblRMISCreditNoteDs.Count + 1
+                SerialNo = Me.tblRMISCreditNoteH.tblRMISCreditNoteDs.Count + If(Me.tblRMISCreditNoteH.tblRMISCreditNoteDs.Contains(Me), 0, 1)
             End If
 
 

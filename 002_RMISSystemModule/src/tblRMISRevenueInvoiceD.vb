@@ -331,7 +331,7 @@ Public Class tblRMISRevenueInvoiceD
             ' When the line is attached to a header, it is numbered from the header's current
             ' line count plus one.
             If Not IsLoading And Not IsSaving Then
-                If Not IsNothing(tblRMISRevenueInvoiceH) Then SerialNo = tblRMISRevenueInvoiceH.tblRMISRevenueInvoiceDs.Count + 1
+                If Not IsNothing(tblRMISRevenueInvoiceH) Then SerialNo = tblRMISRevenueInvoiceH.tblRMISRevenueInvoiceDs.Count + If(tblRMISRevenueInvoiceH.tblRMISRevenueInvoiceDs.Contains(Me), 0, 1)
 
 
                 ' Agreements depend on the header's customer, so any earlier choice is cleared
