@@ -94,6 +94,9 @@ Public Class CustomerAccountsReportParameter
         ' 23:59:59 of the same day.
         FROM_DATE = New DateTime(FROM_DATE.Year, FROM_DATE.Month, FROM_DATE.Day, 0, 0, 0)
         TO_DATE = New DateTime(TO_DATE.Year, TO_DATE.Month, TO_DATE.Day, 23, 59, 59)
+        CRITERIA1 = Nothing
+        CRITERIA2 = Nothing
+        CRITERIA3 = Nothing
         If Not IsNothing(Customer) Then
             ' Matches the reference by its Oid, written as a string literal.
             CRITERIA1 = CriteriaOperator.Parse("CustomerName = '" + Customer.Oid.ToString + "'")
@@ -195,6 +198,8 @@ Public Class CustomerAccountsReportParameter
         End If
         If Not IsNothing(Revenue) Then
             fAvailableAgreements.CriteriaString = "REVENUE = '" + Revenue.Oid.ToString + "' and RMIS_CUSTOMER ='" + Customer.Oid.ToString + "'"
+        Else
+            fAvailableAgreements.Criteria = Nothing
         End If
     End Sub
 End Class

@@ -34,6 +34,9 @@ Public Class READINGS_REPORT_PARAMETER
     ''' applied.
     ''' </summary>
     Public Overrides Function GetCriteria() As DevExpress.Data.Filtering.CriteriaOperator
+        CRITERIA1 = Nothing
+        CRITERIA2 = Nothing
+        CRITERIA3 = Nothing
         If Not IsNothing(CYCLES) Then
             Dim Cyc As BIS_CYCLES = TryCast(ObjectSpace, DevExpress.ExpressApp.Xpo.XPObjectSpace).Session.FindObject(Of BIS_CYCLES)(CriteriaOperator.Parse("Oid ='" & CYCLES.Oid.ToString & "'"))
 
@@ -144,7 +147,8 @@ Public Class READINGS_REPORT_PARAMETER
         End If
         If Not IsNothing(CYCLES) Then
             fAvailableACCOUNTS.CriteriaString = "CYCLES = '" + CYCLES.Oid.ToString + "'"
-
+        Else
+            fAvailableACCOUNTS.Criteria = Nothing
         End If
 
     End Sub
