@@ -76,7 +76,7 @@ Public Class BIS_CONSUMPTION_SEGMENTS_HISTORY
             Return fFROM
         End Get
         Set(ByVal value As Int64)
-            SetPropertyValue("FROM", fFROM, value)
+            SetPropertyValue("FROM_VALUE", fFROM, value)
         End Set
     End Property
 

@@ -82,7 +82,7 @@ Public Class BIS_PREPAYMENT_AGREEMENTS
             Return _AgreementNo
         End Get
         Set(ByVal Value As RMISSystem.Module.RMIS_AGREEMENTS)
-            SetPropertyValue(Of RMISSystem.Module.RMIS_AGREEMENTS)("_AgreementNo", _AgreementNo, Value)
+            SetPropertyValue(Of RMISSystem.Module.RMIS_AGREEMENTS)("AgreementNo", _AgreementNo, Value)
             ' Skipped during load and save so a stored Customer is not replaced.
             If Not IsLoading And Not IsSaving Then
                 If Not IsNothing(AgreementNo) Then
