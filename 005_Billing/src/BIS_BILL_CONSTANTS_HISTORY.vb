@@ -207,10 +207,12 @@ Imports FundAccountingSys.Module
     End Sub
     Protected Overrides Sub OnSaving()
 
-        ' Runs on every save, so the creator and creation date are rewritten each time together
-        ' with the last-update fields.
-        Me.CRUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)
-        Me.CRDate = DateTime.Now
+        ' Runs on every save; the creator and creation date are written only for a new object,
+        ' the last-update fields each time.
+        If Session.IsNewObject(Me) Then
+            Me.CRUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)
+            Me.CRDate = DateTime.Now
+        End If
         Me.LUUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)
         Me.LUDate = DateTime.Now
     End Sub

@@ -387,12 +387,14 @@ Public Class BIS_BILL_HEADER
         End Set
     End Property
     ''' <summary>
-    ''' Every save stamps both the creation pair and the last-update pair with the current user and
-    ''' time, so CRDate and CRUser end up reflecting the latest save.
+    ''' The creation pair is stamped with the current user and time on the first save only, the
+    ''' last-update pair on every save.
     ''' </summary>
     Protected Overrides Sub OnSaving()
-        CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
-        CRDate = DateTime.Now
+        If Session.IsNewObject(Me) Then
+            CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
+            CRDate = DateTime.Now
+        End If
         LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
         LUDate = DateTime.Now
 

@@ -24,13 +24,14 @@ Public Class BIS_CONSUMPTION_SEGMENTS_HISTORY
     End Sub
 
     ''' <summary>
-    ''' Creation and last-update fields are both set on every save, so the creation pair is
-    ''' overwritten each time and always matches the last-update pair.
+    ''' The creation fields are set on the first save only; the last-update fields are set on every save.
     ''' </summary>
     Protected Overrides Sub OnSaving()
 
-        Me.CRUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
-        Me.CRDate = DateTime.Now
+        If Session.IsNewObject(Me) Then
+            Me.CRUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
+            Me.CRDate = DateTime.Now
+        End If
 
 
         Me.LUUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)

@@ -44,13 +44,16 @@ Public Class BIS_CYCLES
         End Set
     End Property
     ''' <summary>
-    ''' Both the creation and the last-update user and time are written on every save, before the
-    ''' cycle checks run. A rejected save therefore still leaves them changed in memory.
+    ''' The creation user and time are written on the first save, the last-update ones on every
+    ''' save, before the cycle checks run. A rejected save therefore still leaves them changed in
+    ''' memory.
     ''' </summary>
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
-        CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
-        CRDate = System.DateTime.Now
+        If Session.IsNewObject(Me) Then
+            CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
+            CRDate = System.DateTime.Now
+        End If
         LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
         LUDate = System.DateTime.Now
         ' The rules below open a new cycle; a stored cycle (the open one among them) saves its

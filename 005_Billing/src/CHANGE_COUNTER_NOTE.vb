@@ -25,12 +25,14 @@ Public Class CHANGE_COUNTER_NOTE
     End Sub
 
     ''' <summary>
-    ''' Fills both creation and last-update stamps with the current user and time whenever the
-    ''' note is saved.
+    ''' Fills the creation stamps with the current user and time when the note is first saved,
+    ''' and the last-update stamps whenever it is saved.
     ''' </summary>
     Protected Overrides Sub OnSaving()
-        Me.CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
-        Me.CRDate = Date.Now
+        If Session.IsNewObject(Me) Then
+            Me.CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
+            Me.CRDate = Date.Now
+        End If
         Me.LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
         Me.LUDate = Date.Now
     End Sub

@@ -33,12 +33,14 @@ Public Class IMPORT_NOTE
 
     End Sub
     ''' <summary>
-    ''' Both creation and last-update stamps get the current user and time on every save. The
-    ''' creation stamp is therefore replaced each time the note is saved again.
+    ''' The creation stamp gets the current user and time on the first save only, the last-update
+    ''' stamp on every save.
     ''' </summary>
     Protected Overrides Sub OnSaving()
-        Me.CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
-        Me.CRDate = Date.Now
+        If Session.IsNewObject(Me) Then
+            Me.CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
+            Me.CRDate = Date.Now
+        End If
         Me.LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
         Me.LUDate = Date.Now
     End Sub
