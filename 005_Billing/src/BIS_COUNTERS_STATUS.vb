@@ -33,6 +33,11 @@ Public Class BIS_COUNTERS_STATUS
         LUDate = System.DateTime.Now()
 
     End Sub
+    Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
+        LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
+        LUDate = System.DateTime.Now()
+    End Sub
 
     Private _serialNo As Long
     <ImmediatePostData()> _

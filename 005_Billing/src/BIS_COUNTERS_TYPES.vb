@@ -34,6 +34,11 @@ Public Class BIS_COUNTERS_TYPES
         LUDate = System.DateTime.Now()
 
     End Sub
+    Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
+        LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
+        LUDate = System.DateTime.Now()
+    End Sub
     Protected Overloads Overrides Sub BeginEdit()
         MyBase.BeginEdit()
     End Sub

@@ -32,6 +32,11 @@ Public Class BIS_READERS
         LUDate = System.DateTime.Now
 
     End Sub
+    Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
+        LUUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
+        LUDate = System.DateTime.Now
+    End Sub
 
 #Region "Fields"
 

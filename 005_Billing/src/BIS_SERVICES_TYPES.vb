@@ -22,8 +22,8 @@ Public Class BIS_SERVICES_TYPES
         MyBase.New(session)
     End Sub
     ''' <summary>
-    ''' Runs only for new objects. This class has no OnSaving, so LUUser and LUDate are set here
-    ''' at creation and nothing in this class updates them on later saves.
+    ''' Runs only for new objects. LUUser and LUDate are set here at creation and refreshed by
+    ''' OnSaving on every save.
     ''' </summary>
     Public Overrides Sub AfterConstruction()
         MyBase.AfterConstruction()
@@ -39,6 +39,11 @@ Public Class BIS_SERVICES_TYPES
         LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
         LUDate = DateTime.Now
 
+    End Sub
+    Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
+        LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
+        LUDate = DateTime.Now
     End Sub
 
     Dim _serialNo As Long

@@ -20,8 +20,8 @@ Public Class BIS_STP_SERVICE_ACCOUNTS
         MyBase.New(session)
     End Sub
     ''' <summary>
-    ''' Creation and last-update stamps are both set here. This class has no OnSaving, so later
-    ''' saves leave LUUser and LUDate at their creation values.
+    ''' Creation and last-update stamps are both set here; OnSaving refreshes LUUser and LUDate on
+    ''' every save.
     ''' </summary>
     Public Overrides Sub AfterConstruction()
         MyBase.AfterConstruction()
@@ -31,6 +31,11 @@ Public Class BIS_STP_SERVICE_ACCOUNTS
         CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
         CRDate = DateTime.Now
 
+        LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
+        LUDate = DateTime.Now
+    End Sub
+    Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
         LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
         LUDate = DateTime.Now
     End Sub

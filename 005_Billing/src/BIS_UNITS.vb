@@ -32,6 +32,11 @@ Public Class BIS_UNITS
         Me.LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
         Me.LUDate = Date.Now
     End Sub
+    Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
+        Me.LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
+        Me.LUDate = Date.Now
+    End Sub
     Private fUNIT_DESC As String
     ''' <summary>
     ''' ImmediatePostData makes the editor post each change as soon as it is made, not when the
