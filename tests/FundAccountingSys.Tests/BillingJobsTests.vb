@@ -150,6 +150,24 @@ Public Class BillingJobsTests
     End Sub
 
     <Fact>
+    Public Sub ANewCounterTakesTheFirstStatusOfItsAgreementsServiceType()
+        Dim service As BIS_SERVICES_TYPES = NewService().SERVICE_TYPE
+        Dim water As BIS_SERVICES_TYPES = os.CreateObject(Of BIS_SERVICES_TYPES)()
+        os.CreateObject(Of BIS_COUNTERS_STATUS)().ServicesType = water ' another service type's first status, saved first
+        os.CommitChanges()
+        Dim active As BIS_COUNTERS_STATUS = os.CreateObject(Of BIS_COUNTERS_STATUS)()
+        active.ServicesType = service
+        Dim meter As BIS_COUNTERS_TYPES = os.CreateObject(Of BIS_COUNTERS_TYPES)()
+        meter.ServicesType = service
+        os.CommitChanges()
+        Dim counter As BIS_COUNTERS = os.CreateObject(Of BIS_COUNTERS)()
+        counter.COUNTER_TYPE = meter ' picked before its agreement
+        counter.BIS_AGREEMENTSS = os.FindObject(Of BIS_AGREEMENTS)(CriteriaOperator.Parse("SERVICE_TYPE = ?", service.Oid))
+        counter.COUNTER_TYPE = meter
+        Assert.Same(active, counter.COUNTER_STATUS)
+    End Sub
+
+    <Fact>
     Public Sub AgreementsTakeTheAreasOfTheCustomersAndAreNumberedPerServiceType()
         Dim cycle As BIS_CYCLES = NewService()
         Dim agreements As IList(Of BIS_AGREEMENTS) = NewSpace().GetObjects(Of BIS_AGREEMENTS)(CriteriaOperator.Parse("SERVICE_TYPE = ?", cycle.SERVICE_TYPE.Oid)).OrderBy(Function(a) a.AGREEMENT_ID).ToList()
@@ -256,5 +274,17 @@ Public Class BillingJobsTests
         ' 30 more units at the bill's 20 / 150 a unit
         Dim debitNote As tblRMISDebitNoteH = NewSpace().FindObject(Of tblRMISDebitNoteH)(CriteriaOperator.Parse("tblRMISCustomer = ?", bill.CUSTOMERS.Oid))
         Assert.Equal(4.0, debitNote.TotalAmount, 6)
+    End Sub
+
+    <Fact>
+    Public Sub AChangeReadingNoteOfABillWithoutConsumptionHasNoPrice()
+        Dim list As BIS_CREATE_READINGS = NewList(NewService(), Nothing)
+        os.Session.ExecuteSproc("BillingCombineReadings", New OperandValue(list.Oid), New OperandValue(user))
+        os.Session.ExecuteSproc("BillingCreateEWBills", New OperandValue(list.SERVICE_TYPE.Oid), New OperandValue(list.Oid), New OperandValue(list.CYCLES.Oid), New OperandValue(user))
+        Dim space As XPObjectSpace = NewSpace()
+        Dim note As BIS_CHANGE_READING_NOTE = space.CreateObject(Of BIS_CHANGE_READING_NOTE)()
+        note.NewCurrentReading = 30
+        note.Bill = Bills(space, list.CYCLES)(0)
+        Assert.Equal({0.0, 0.0}, {note.ConsumptionPrice, note.TotalAmount})
     End Sub
 End Class
