@@ -168,6 +168,16 @@ Public Class BillingJobsTests
     End Sub
 
     <Fact>
+    Public Sub ABillConstantKeepsTheNameGivenAfterItsServiceAccountWhenLoaded()
+        Dim account As BIS_STP_SERVICE_ACCOUNTS = os.CreateObject(Of BIS_STP_SERVICE_ACCOUNTS)()
+        account.NativeName = "Meter fee"
+        Dim fee As BIS_BILL_CONSTANTS = os.CreateObject(Of BIS_BILL_CONSTANTS)()
+        fee.SERVICE_ACCOUNT = account : fee.NativeName = "Meter fee B"
+        os.CommitChanges()
+        Assert.Equal("Meter fee B", NewSpace().GetObject(fee).NativeName)
+    End Sub
+
+    <Fact>
     Public Sub AgreementsTakeTheAreasOfTheCustomersAndAreNumberedPerServiceType()
         Dim cycle As BIS_CYCLES = NewService()
         Dim agreements As IList(Of BIS_AGREEMENTS) = NewSpace().GetObjects(Of BIS_AGREEMENTS)(CriteriaOperator.Parse("SERVICE_TYPE = ?", cycle.SERVICE_TYPE.Oid)).OrderBy(Function(a) a.AGREEMENT_ID).ToList()
