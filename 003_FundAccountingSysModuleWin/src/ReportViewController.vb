@@ -58,9 +58,9 @@ Public Class ReportViewController
     ''' <summary>
     ''' If e.Handled stays False, the standard preview opens; setting it to True suppresses the
     ''' preview. The dialog buttons stand in for other choices: Abort prints, Retry opens the
-    ''' preview and Ignore cancels. Any exception inside a branch is swallowed and leaves
-    ''' Handled False, so the preview still opens. Views not listed here always get the standard
-    ''' preview.
+    ''' preview and Ignore cancels. An exception before the choice is swallowed and leaves
+    ''' Handled False, so the preview still opens; one after printing is shown. Views not listed
+    ''' here always get the standard preview.
     ''' </summary>
     Private Sub WinReportsController_CustomShowPreview(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Reports.Win.CustomShowPreviewEventArgs)
 
@@ -129,6 +129,8 @@ Public Class ReportViewController
                         Try
                             e.Report.Print()
                         Catch ex As Exception
+                            e.Handled = False
+                            Exit Sub
                         End Try
                         If Mainsupp.IsPrinted = False Then
                             Mainsupp.IsPrinted = True
@@ -141,7 +143,7 @@ Public Class ReportViewController
                     End If
                 End If
             Catch ex As Exception
-
+                If e.Handled Then XtraMessageBox.Show(ex.Message, "طباعة التقرير", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
         ElseIf View.Id = "FundAccountingSys.Module.tblObligationsH_DetailView" Or View.Id.Equals("tblObligationsH_DetailView") Or View.Id.Equals("FundAccountingSys.Module.tblObligationsH_ListView") Then
@@ -161,6 +163,8 @@ Public Class ReportViewController
                         Try
                             e.Report.Print()
                         Catch ex As Exception
+                            e.Handled = False
+                            Exit Sub
                         End Try
                         If Mainsupp.IsPrinted = False Then
                             Mainsupp.IsPrinted = True
@@ -173,7 +177,7 @@ Public Class ReportViewController
                     End If
                 End If
             Catch ex As Exception
-
+                If e.Handled Then XtraMessageBox.Show(ex.Message, "طباعة التقرير", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         ElseIf View.Id = "FundAccountingSys.Module.tblSalesInvoiceH_DetailView" Or View.Id.Equals("tblSalesInvoiceH_DetailView") Or View.Id.Equals("FundAccountingSys.Module.tblSalesInvoiceH_ListView") Then
             Try
@@ -188,6 +192,8 @@ Public Class ReportViewController
                         Try
                             e.Report.Print()
                         Catch ex As Exception
+                            e.Handled = False
+                            Exit Sub
                         End Try
                         If Mainsupp.IsPrinted = False Then
                             Mainsupp.IsPrinted = True
@@ -200,7 +206,7 @@ Public Class ReportViewController
                     End If
                 End If
             Catch ex As Exception
-
+                If e.Handled Then XtraMessageBox.Show(ex.Message, "طباعة التقرير", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         ElseIf View.Id = "FundAccountingSys.Module.tblReceiptH_DetailView" Or View.Id.Equals("tblReceiptH_DetailView") Or View.Id.Equals("FundAccountingSys.Module.tblReceiptH_ListView") Then
             Try
@@ -218,6 +224,8 @@ Public Class ReportViewController
                         Try
                             e.Report.Print()
                         Catch ex As Exception
+                            e.Handled = False
+                            Exit Sub
                         End Try
                         If Mainsupp.IsPrinted = False Then
                             Mainsupp.IsPrinted = True
@@ -230,7 +238,7 @@ Public Class ReportViewController
                     End If
                 End If
             Catch ex As Exception
-
+                If e.Handled Then XtraMessageBox.Show(ex.Message, "طباعة التقرير", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         ElseIf View.Id = "FundAccountingSys.Module.tblPaymentH_DetailView" Or View.Id.Equals("tblPaymentH_DetailView") Or View.Id.Equals("FundAccountingSys.Module.tblPaymentH_ListView") Then
             Try
@@ -245,6 +253,8 @@ Public Class ReportViewController
                         Try
                             e.Report.Print()
                         Catch ex As Exception
+                            e.Handled = False
+                            Exit Sub
                         End Try
                         If Mainsupp.IsPrinted = False Then
                             Mainsupp.IsPrinted = True
@@ -257,7 +267,7 @@ Public Class ReportViewController
                     End If
                 End If
             Catch ex As Exception
-
+                If e.Handled Then XtraMessageBox.Show(ex.Message, "طباعة التقرير", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         ElseIf View.Id = "FundAccountingSys.Module.tblJournalVoucherH_DetailView" Or View.Id.Equals("tblJournalVoucherH_DetailView") Or View.Id.Equals("FundAccountingSys.Module.tblJournalVoucherH_ListView") Then
             Try
@@ -272,6 +282,8 @@ Public Class ReportViewController
                         Try
                             e.Report.Print()
                         Catch ex As Exception
+                            e.Handled = False
+                            Exit Sub
                         End Try
                         If Mainsupp.IsPrinted = False Then
                             Mainsupp.IsPrinted = True
@@ -284,7 +296,7 @@ Public Class ReportViewController
                     End If
                 End If
             Catch ex As Exception
-
+                If e.Handled Then XtraMessageBox.Show(ex.Message, "طباعة التقرير", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         ElseIf View.Id = "tblDebtNoteH_DetailView" Or View.Id.Equals("FundAccountingSys.Module.tblDebtNoteH_DetailView") Or View.Id.Equals("FundAccountingSys.Module.tblDebtNoteH_ListView") Then
             Try
@@ -300,6 +312,8 @@ Public Class ReportViewController
                         Try
                             e.Report.Print()
                         Catch ex As Exception
+                            e.Handled = False
+                            Exit Sub
                         End Try
                         If Mainsupp.IsPrinted = False Then
                             Mainsupp.IsPrinted = True
@@ -312,7 +326,7 @@ Public Class ReportViewController
                     End If
                 End If
             Catch ex As Exception
-
+                If e.Handled Then XtraMessageBox.Show(ex.Message, "طباعة التقرير", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         ElseIf View.Id = "FundAccountingSys.Module.tblCreditNoteH_DetailView" Or View.Id.Equals("tblCreditNoteH_DetailView") Or View.Id.Equals("FundAccountingSys.Module.tblCreditNoteH_ListView") Then
             Try
@@ -327,6 +341,8 @@ Public Class ReportViewController
                         Try
                             e.Report.Print()
                         Catch ex As Exception
+                            e.Handled = False
+                            Exit Sub
                         End Try
                         If Mainsupp.IsPrinted = False Then
                             Mainsupp.IsPrinted = True
@@ -339,7 +355,7 @@ Public Class ReportViewController
                     End If
                 End If
             Catch ex As Exception
-
+                If e.Handled Then XtraMessageBox.Show(ex.Message, "طباعة التقرير", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         ElseIf View.Id = "FundAccountingSys.Module.tblBankVoucherH_DetailView" Or View.Id.Equals("tblBankVoucherH_DetailView") Or View.Id.Equals("FundAccountingSys.Module.tblBankVoucherH_ListView") Then
             ' Bank vouchers commit pending edits before the check and the prompt, so the save
@@ -358,6 +374,8 @@ Public Class ReportViewController
                         Try
                             e.Report.Print()
                         Catch ex As Exception
+                            e.Handled = False
+                            Exit Sub
                         End Try
                         If Mainsupp.IsPrinted = False Then
                             Mainsupp.IsPrinted = True
@@ -370,7 +388,7 @@ Public Class ReportViewController
                     End If
                 End If
             Catch ex As Exception
-
+                If e.Handled Then XtraMessageBox.Show(ex.Message, "طباعة التقرير", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
     End Sub
