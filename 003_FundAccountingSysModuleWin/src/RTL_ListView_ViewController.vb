@@ -74,6 +74,7 @@ Public Class RTL_ListView_ViewController
     Private Sub processCurrentObjectController_CustomProcessSelectedItem(ByVal sender As Object, ByVal e As CustomProcessListViewSelectedItemEventArgs)
     End Sub
     Protected Overrides Sub OnDeactivated()
+        RemoveHandler View.ControlsCreated, AddressOf View_ControlsCreated
         MyBase.OnDeactivated()
     End Sub
 

@@ -54,6 +54,10 @@ Public Class ReportViewController
         reportServiceController = Frame.GetController(Of DevExpress.ExpressApp.Reports.Win.WinReportServiceController)()
         AddHandler reportServiceController.CustomShowPreview, AddressOf WinReportsController_CustomShowPreview
     End Sub
+    Protected Overrides Sub OnDeactivated()
+        If reportServiceController IsNot Nothing Then RemoveHandler reportServiceController.CustomShowPreview, AddressOf WinReportsController_CustomShowPreview
+        MyBase.OnDeactivated()
+    End Sub
 
     ''' <summary>
     ''' If e.Handled stays False, the standard preview opens; setting it to True suppresses the
