@@ -37,8 +37,8 @@ Partial Public Class ListViewSettings
                     gridViewCore = CType(grid.FocusedView, GridView)
                     For Each column As DevExpress.XtraGrid.Columns.GridColumn In gridViewCore.Columns
                         ' Only nullable Decimal and Double columns match; plain Decimal columns
-                        ' are not reformatted.
-                        If column.ColumnType Is GetType(Decimal?) Or column.ColumnType Is GetType(Double) Then
+                        ' are not reformatted, nor columns whose editor is not a text editor.
+                        If TypeOf column.ColumnEdit Is DevExpress.XtraEditors.Repository.RepositoryItemTextEdit AndAlso (column.ColumnType Is GetType(Decimal?) Or column.ColumnType Is GetType(Double)) Then
                             TryCast(column.ColumnEdit, DevExpress.XtraEditors.Repository.RepositoryItemTextEdit).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Custom
                             ' UseMaskAsDisplayFormat applies the N2 mask to display as well as
                             ' editing, so 1234.5 shows as 1,234.50 under the current culture.
