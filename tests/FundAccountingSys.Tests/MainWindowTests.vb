@@ -150,4 +150,65 @@ Public Class MainWindowTests
             window.Form.Close()
         End Try
     End Sub
+
+    ''' <summary>Delete on the main window's list of the class, with these objects selected in it; False when it did not end within a minute.</summary>
+    Private Function DeleteFromList(ByVal type As Type, ByVal ParamArray keys As Guid()) As Boolean
+        Dim list As ListView = fixture.ShowList(type)
+        list.SetSelection(New ArrayList(keys.Select(Function(k) list.ObjectSpace.GetObjectByKey(type, k)).ToList()))
+        Dim main As WinWindow = CType(fixture.App.MainWindow, WinWindow)
+        Dim failure As Exception = Nothing
+        Dim deleting As New Threading.Thread(Sub()
+                                                 Try
+                                                     main.ActionBar.DeleteSelected(main.GetController(Of DeleteObjectsViewController)())
+                                                 Catch e As Exception
+                                                     failure = e
+                                                 End Try
+                                             End Sub) With {.IsBackground = True}
+        deleting.Start()
+        Dim ended As Boolean = deleting.Join(60000)
+        If failure IsNot Nothing Then Throw New Exception("Delete failed", failure)
+        Return ended
+    End Function
+
+    <Fact>
+    Public Sub DeletingANumberedFuelRecordWhoseObligationsAreAllReversedMarksItDeleted()
+        Dim os As DevExpress.ExpressApp.Xpo.XPObjectSpace = CType(fixture.App.CreateObjectSpace(), DevExpress.ExpressApp.Xpo.XPObjectSpace)
+        Dim fuel As FuelConsumption = os.CreateObject(Of FuelConsumption)()
+        fuel.Car = os.CreateObject(Of tblAsset)()
+        Dim obligation As tblObligationsH = os.CreateObject(Of tblObligationsH)()
+        obligation.FuelConsumption = fuel
+        CType(os.Session, UnitOfWork).CommitChanges()
+        ' posted (numbered), and its obligation reversed
+        fuel.SerialNo = 9101
+        obligation.tblConfObligationStatus = os.FindObject(Of tblConfObligationStatus)(DevExpress.Data.Filtering.CriteriaOperator.Parse("SerialNo = 4"))
+        CType(os.Session, UnitOfWork).CommitChanges()
+        Assert.True(DeleteFromList(GetType(FuelConsumption), fuel.Oid), "the deletion did not end")
+        Assert.Equal(2L, fixture.App.CreateObjectSpace().GetObjectByKey(Of FuelConsumption)(fuel.Oid).FuelConsumptionConfStatus.SerialNo)
+    End Sub
+
+    <Fact>
+    Public Sub DeletingTwoCapitalizationsReleasesTheSourceLinesOfBoth()
+        Dim os As DevExpress.ExpressApp.Xpo.XPObjectSpace = CType(fixture.App.CreateObjectSpace(), DevExpress.ExpressApp.Xpo.XPObjectSpace)
+        Dim uow As UnitOfWork = CType(os.Session, UnitOfWork)
+        Dim sources As New List(Of FundAccountingSys.Module.tblJournalVoucherD)
+        Dim vouchers As New List(Of Assets.assetsCapitalizationVoucherH)
+        For n As Integer = 1 To 2
+            ' a journal voucher line, capitalized by a voucher of its own (its save marks the line)
+            Dim source As New FundAccountingSys.Module.tblJournalVoucherH(uow)
+            Dim sourceLine As New FundAccountingSys.Module.tblJournalVoucherD(uow) With {.tblJournalVoucherH = source, .tblAccount = New tblAccount(uow)}
+            sourceLine.tblCurrency = uow.FindObject(Of tblCurrency)(Nothing) : sourceLine.tblFund = New tblFund(uow) : sourceLine.tblActivity = New tblActivity(uow) : sourceLine.tblProject = New tblProject(uow)
+            sourceLine.tblFundSource = New tblFundSource(uow) : sourceLine.tblCostCenter = New tblCostCenter(uow) : sourceLine.tblAccountRef = New tblCashBox(uow)
+            uow.CommitChanges()
+            source.SerialNo = 9200 + n : sourceLine.SerialNo = 1
+            uow.CommitChanges()
+            Dim voucher As New Assets.assetsCapitalizationVoucherH(uow)
+            Dim line As New Assets.assetsCapitalizationVoucherD(uow) With {.assetsCapitalizationVoucherH = voucher, .VoucherType = "JournalVoucherType", .VoucherNo = source.SerialNo, .DetailsVoucherNo = 1, .Quantity = 1, .Amount = 100}
+            uow.CommitChanges()
+            Assert.True(sourceLine.SelectedAssets)
+            sources.Add(sourceLine) : vouchers.Add(voucher)
+        Next
+        Assert.True(DeleteFromList(GetType(Assets.assetsCapitalizationVoucherH), vouchers.Select(Function(v) v.Oid).ToArray()), "the deletion did not end")
+        Dim check As IObjectSpace = fixture.App.CreateObjectSpace()
+        Assert.All(sources, Sub(s) Assert.False(check.GetObjectByKey(Of FundAccountingSys.Module.tblJournalVoucherD)(s.Oid).SelectedAssets))
+    End Sub
 End Class

@@ -63,6 +63,16 @@ Public Class VoucherDateTests
 
     <Fact>
     Public Sub AJournalVouchersDateInAMonthClosedToJournalVouchersIsRefused()
+        Assert.Equal(Drawing.Color.Pink, DateInClosedMonth(Sub(voucher) Return))
+    End Sub
+
+    <Fact>
+    Public Sub AJournalVouchersDateInAClosedMonthIsRefusedWhileItsTypeIsNotSet()
+        Assert.Equal(Drawing.Color.Pink, DateInClosedMonth(Sub(voucher) voucher.tblJVoucherType = Nothing))
+    End Sub
+
+    ''' <summary>A new journal voucher, filled first, takes a date in November, a month closed to journal vouchers: the colour its date editor is left in after the check's one message box.</summary>
+    Private Function DateInClosedMonth(ByVal fill As Action(Of tblJournalVoucherH)) As Drawing.Color
         Dim os As IObjectSpace = fixture.App.CreateObjectSpace()
         os.FindObject(Of OpenedClosedMonths)(CriteriaOperator.Parse("MonthOrder = 11")).JournalVoucher = False
         os.CommitChanges()
@@ -70,6 +80,7 @@ Public Class VoucherDateTests
         Dim window As WinWindow = fixture.NewFromList(GetType(tblJournalVoucherH))
         Dim shown As Integer = 0
         Try
+            fill(CType(window.View.CurrentObject, tblJournalVoucherH))
             Dim dateEditor As DevExpress.XtraEditors.TextEdit = CType(CType(CType(window.View, DetailView).FindItem("JournalVoucheDate"), PropertyEditor).Control, DevExpress.XtraEditors.TextEdit)
             ' the message box the check shows is closed as the user's OK
             Using close As New Timer() With {.Interval = 100}
@@ -88,9 +99,9 @@ Public Class VoucherDateTests
                 Next
             End Using
             Assert.Equal(1, shown)
-            Assert.Equal(Drawing.Color.Pink, dateEditor.BackColor)
+            Return dateEditor.BackColor
         Finally
             window.Form.Close()
         End Try
-    End Sub
+    End Function
 End Class

@@ -199,6 +199,22 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub EachJournalVoucherOfThePrintTotalsOnlyItsOwnLines()
+        ' two vouchers printed together: each one's footer shows its own debit and credit totals, not the others' too
+        For Each voucher In {Tuple.Create(31, "Printed journal A"), Tuple.Create(47, "Printed journal B")}
+            Dim jv As tblJournalVoucherH = PostJournal(voucher.Item1, Account(5702), Nothing, Account(1702), Nothing)
+            jv.Description = voucher.Item2 : uow.CommitChanges()
+        Next
+        Dim lines = ShowReport("سندات القيد", Nothing)
+        For Each voucher In {Tuple.Create(31, "Printed journal A"), Tuple.Create(47, "Printed journal B")}
+            Dim at As Integer = lines.IndexOf(lines.Single(Function(l) l.Contains("Description: " & voucher.Item2)))
+            Dim footer As String = lines.Skip(at).First(Function(l) l.StartsWith("[GroupFooter1]"))
+            Assert.Contains("LocalDrTotal: " & voucher.Item1 & ".00", footer)
+            Assert.Contains("LocalCrTotal: " & voucher.Item1 & ".00", footer)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub TheSalarySlipListsTheChosenEmployeesSalaryItemsOfTheMonth()
         ' HR's updater runs its scripts once and deletes them (an earlier program start in the tests' folder may have): the salary trigger and the slip's procedure from this checkout
         For Each script In {"CalculateSalary.sql", "SalarySlipSP.sql"}
