@@ -69,6 +69,7 @@ Public Class BSBudgetAmendmentExpensesVoucherD
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
 
         MyBase.OnChanged(propertyName, oldValue, newValue)
+        If IsLoading Then Return
 
         Select Case propertyName
             Case "tblAccount"
@@ -282,6 +283,8 @@ Public Class BSBudgetAmendmentExpensesVoucherD
         Set(value As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
             If Not IsLoading Then
                 Me.SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                Me.SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

@@ -108,6 +108,7 @@ Public Class BSBudgetAmendmentExpensesVoucherH
     End Property
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
+        If IsLoading Then Return
 
         Select Case propertyName
             Case "tblAccount"
@@ -315,6 +316,8 @@ Public Class BSBudgetAmendmentExpensesVoucherH
             ' stored instead.
             If Not IsLoading Then
                 Me.SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                Me.SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
 

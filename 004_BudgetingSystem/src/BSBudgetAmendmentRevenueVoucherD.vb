@@ -282,6 +282,8 @@ Public Class BSBudgetAmendmentRevenueVoucherD
         Set(value As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
             If Not IsLoading Then
                 Me.SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                Me.SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

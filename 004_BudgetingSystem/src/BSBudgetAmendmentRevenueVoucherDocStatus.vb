@@ -126,7 +126,10 @@ Public Class BSBudgetAmendmentRevenueVoucherDocStatus
         End Get
         Set(ByVal value As SecuritySystemUser)
             ' Skipped while loading so the stored user is kept.
-            If IsLoading Then Return
+            If IsLoading Then
+                _lUUser = value
+                Return
+            End If
             ' The value passed in is ignored: the current security user is stored instead.
             SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
         End Set

@@ -114,6 +114,7 @@ Public Class BSBudgetAmendmentRevenueVoucherH
 
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
+        If IsLoading Then Return
 
         Select Case propertyName
             ' AccountRef's list is filtered by tblAccount, so a selection from the old account is
@@ -331,17 +332,21 @@ Public Class BSBudgetAmendmentRevenueVoucherH
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            If IsLoading Then Return
+            If IsLoading Then
+                _lUUser = value
+                Return
+            End If
             SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
         End Set
     End Property
     Protected Overrides Sub OnSaving()
         ' For a new voucher the number picked at construction is recomputed at save time as
         ' MIN(PreviousSerialNo) - 1, but only when at least one voucher already exists.
-        ' PreviousSerialNo keeps the value set at construction.
+        ' PreviousSerialNo follows the recomputed serial.
         If Session.IsNewObject(Me) Then
             If Session.Evaluate(GetType(BSBudgetAmendmentRevenueVoucherH), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
                 SerialNo = Session.Evaluate(GetType(BSBudgetAmendmentRevenueVoucherH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1
+                PreviousSerialNo = SerialNo
             End If
         End If
         Try
@@ -353,7 +358,7 @@ Public Class BSBudgetAmendmentRevenueVoucherH
             _lUDate = Date.Now
             MyBase.OnSaving()
         Catch ex As Exception
-            Exit Sub
+            Throw
         End Try
     End Sub
 

@@ -573,6 +573,8 @@ Public Class BSDocStatus
         Me.View.ObjectSpace.CommitChanges()
         Me.View.SaveModel()
         ObjectSpace.Refresh()
+        DeactiveActions()
+        CheckPermissionForActions()
     End Sub
     ''' <summary>
     ''' Same steps as saUpdateStatus_Execute. It advances the voucher one stage from wherever it
@@ -1199,6 +1201,8 @@ Public Class BSDocStatus
         Me.View.ObjectSpace.CommitChanges()
         Me.View.SaveModel()
         ObjectSpace.Refresh()
+        DeactiveActions()
+        CheckPermissionForActions()
     End Sub
 
 

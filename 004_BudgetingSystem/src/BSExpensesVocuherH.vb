@@ -115,6 +115,7 @@ Public Class BSExpensesVocuherH
     ' propagate changes from the tblAccount to the tblFund property
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
+        If IsLoading Then Return
         Select Case propertyName
             Case "tblAccount"
                 Me.AccountRef = Nothing
@@ -308,14 +309,14 @@ Public Class BSExpensesVocuherH
     End Property
     ''' <summary>
     ''' The assigned value is not used. Outside loading, the current security user is stored
-    ''' instead; during loading the setter does nothing.
+    ''' instead; during loading the stored value is kept.
     ''' </summary>
     Public Property LUUser() As SecuritySystemUser
         Get
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            If Not IsLoading Then SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            If Not IsLoading Then SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)) Else SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
         End Set
     End Property
     Protected Overrides Sub OnSaving()
@@ -343,7 +344,7 @@ Public Class BSExpensesVocuherH
 
             MyBase.OnSaving()
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub

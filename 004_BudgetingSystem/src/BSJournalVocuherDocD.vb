@@ -304,8 +304,8 @@ Public Class BSJournalVocuherDocD
         End Get
         Set(ByVal value As SecuritySystemUser)
             ' The assigned value is not used. Outside loading, the current security user is stored
-            ' instead; during loading the setter does nothing.
-            If Not IsLoading Then SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            ' instead; during loading the stored value is kept.
+            If Not IsLoading Then SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)) Else SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
         End Set
     End Property
 

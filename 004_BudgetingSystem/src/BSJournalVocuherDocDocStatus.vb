@@ -120,9 +120,11 @@ Public Class BSJournalVocuherDocDocStatus
         End Get
         Set(ByVal value As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
             ' The value passed in is not used. Outside loading, the current security user is
-            ' stored; while loading, nothing is stored.
+            ' stored; while loading, the stored value is kept.
             If (Not IsLoading) Then
                 SetPropertyValue("LUUser", _LUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _LUUser, value)
             End If
 
         End Set

@@ -275,6 +275,7 @@ Public Class BSJournalVocuherDocH
         ' gets -6. When the table is empty, the value from AfterConstruction stays.
         If Session.IsNewObject(Me) AndAlso Session.Evaluate(GetType(BSJournalVocuherDocH), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
             Me.SerialNo = CType(Session.Evaluate(GetType(BSJournalVocuherDocH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1, Integer)
+            Me.PreviousSerialNo = Me.SerialNo
         End If
 
         Try
@@ -291,7 +292,7 @@ Public Class BSJournalVocuherDocH
 
             MyBase.OnSaving()
         Catch ex As Exception
-
+            Throw
         End Try
 
 

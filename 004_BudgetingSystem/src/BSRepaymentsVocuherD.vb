@@ -169,6 +169,8 @@ Public Class BSRepaymentsVocuherD
         Set(ByVal value As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
             If (Not IsLoading) Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
 
         End Set

@@ -116,6 +116,7 @@ Public Class BSRepaymentsVocuherH
 
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
+        If IsLoading Then Return
 
         ' AccountRef is cleared on every account change because its choices are filtered by
         ' tblAccount. tblFund always follows the account and is cleared with it.
@@ -339,6 +340,8 @@ Public Class BSRepaymentsVocuherH
             ' skipped while loading, so the stored user is kept when the record is read back.
             If IsLoading = False Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property
@@ -354,10 +357,11 @@ Public Class BSRepaymentsVocuherH
 
             If test > 0 Then
                 SerialNo = (Session.Evaluate(GetType(BSRepaymentsVocuherH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And())) - 1
+                PreviousSerialNo = SerialNo
             End If
         End If
-        ' Any exception in this block is discarded, including one from MyBase.OnSaving, and the
-        ' last-update stamp is then not set.
+        ' Any exception in this block, including one from MyBase.OnSaving, is passed on to the
+        ' caller, so the save does not go on.
         Try
             ' The flag goes from 0 to 1 on the first save and stays 1 afterwards.
             If FirstSaveFlag = 0 Then
@@ -367,7 +371,7 @@ Public Class BSRepaymentsVocuherH
             _lUDate = DateTime.Now
             MyBase.OnSaving()
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 

@@ -123,6 +123,7 @@ Public Class BSRevenuesVoucherH
     ByVal oldValue As Object,
     ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
+        If IsLoading Then Return
         Select Case propertyName
             Case "tblAccount"
                 ' AccountRef is limited to the current account by its DataSourceCriteria, so a new
@@ -345,6 +346,8 @@ Public Class BSRevenuesVoucherH
             ' While the object loads, the stored value is kept.
             If Not IsLoading Then
                 SetPropertyValue("LUUser", _LUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _LUUser, value)
             End If
         End Set
     End Property
@@ -370,7 +373,7 @@ Public Class BSRevenuesVoucherH
 
             MyBase.OnSaving()
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 

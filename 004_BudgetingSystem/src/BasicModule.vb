@@ -115,6 +115,8 @@ Public Class BSCollectionsVoucherDocStatus
                 ' stored instead.
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
 
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property
@@ -209,6 +211,7 @@ Public Class BSCollectionsVoucherH
     End Property
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
+        If IsLoading Then Return
         Select Case propertyName
             ' AccountRef choices are filtered by tblAccount, so a new account clears any earlier
             ' AccountRef. tblFund always follows the account's fund and is cleared along with the
@@ -450,6 +453,8 @@ Public Class BSCollectionsVoucherH
                 ' Same rule: the value passed in is ignored, and the current user is stored.
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
 
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property
@@ -652,6 +657,8 @@ Public Class BSConfBudgetAmendmentExpensesVoucher
                 ' Same rule: the value passed in is ignored, and the current user is stored.
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
 
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property
@@ -771,6 +778,8 @@ Public Class BSConfBudgetAmendmentRevenueVoucher
                 ' Same rule: the value passed in is ignored, and the current user is stored.
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
 
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property
@@ -895,6 +904,8 @@ Public Class BSConfCollectionsVoucher
                 ' Same rule: the value passed in is ignored, and the current user is stored.
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
 
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property
