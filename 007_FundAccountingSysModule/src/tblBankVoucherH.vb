@@ -949,7 +949,7 @@ Public Class tblBankVoucherH
     ''' </summary>
     Public ReadOnly Property AuditDate As Date
         Get
-            Dim coll = tblBankVoucherDocStatuses
+            Dim coll = New XPCollection(Of tblBankVoucherDocStatus)(Session)
             coll.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق' AND [tblBankVoucherH] = ?", Me.Oid)
             Try
                 ' When no record matches, First throws and the Catch swallows it. The property
@@ -974,7 +974,7 @@ Public Class tblBankVoucherH
     ''' </summary>
     Public ReadOnly Property PostingDate As Date
         Get
-            Dim coll = tblBankVoucherDocStatuses
+            Dim coll = New XPCollection(Of tblBankVoucherDocStatus)(Session)
             coll.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مرحل' AND [tblBankVoucherH]  = ?", Me.Oid)
             Try
                 PostingDate = coll.First().DateTransaction
@@ -997,7 +997,7 @@ Public Class tblBankVoucherH
     ''' </summary>
     Public ReadOnly Property CreatingDate As Date
         Get
-            Dim coll = tblBankVoucherDocStatuses
+            Dim coll = New XPCollection(Of tblBankVoucherDocStatus)(Session)
             coll.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدخل' AND [tblBankVoucherH]  = ?", Me.Oid)
             Try
                 CreatingDate = coll.First().DateTransaction

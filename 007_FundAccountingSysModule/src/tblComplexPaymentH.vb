@@ -338,10 +338,9 @@ Public Class tblComplexPaymentH
     ReadOnly Property CreatingDate As Date
         Get
             Dim CRDate As Date
-            With tblComplexPaymentDocStatuses
-                ' Setting Criteria filters the association collection itself. Later readers of
-                ' tblComplexPaymentDocStatuses see only these entries until another getter
-                ' replaces the filter. The first match gives both the date and the creator, and
+            With New XPCollection(Of tblComplexPaymentDocStatus)(Session)
+                ' The criteria filter a collection of the getter's own, so tblComplexPaymentDocStatuses
+                ' keeps all its entries. The first match gives both the date and the creator, and
                 ' CreatorName stays empty until this property has been read. If nothing matches,
                 ' First throws, the exception is swallowed, Date's default value is returned and
                 ' the name keeps its earlier value.
@@ -360,7 +359,7 @@ Public Class tblComplexPaymentH
     ReadOnly Property AuditDate As Date
         Get
             Dim _Datetime As Date
-            With tblComplexPaymentDocStatuses
+            With New XPCollection(Of tblComplexPaymentDocStatus)(Session)
                 ' Same pattern as CreatingDate. Reading this property is what fills AuditorName.
                 .Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق' AND [tblComplexPaymentH] = '" + Oid.ToString + "'")
                 Try
@@ -391,7 +390,7 @@ Public Class tblComplexPaymentH
     ReadOnly Property PostingDate As Date
         Get
             Dim _Datetime As Date
-            With tblComplexPaymentDocStatuses
+            With New XPCollection(Of tblComplexPaymentDocStatus)(Session)
                 ' Same pattern as CreatingDate. Reading this property is what fills PosterName.
                 .Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مرحل' AND [tblComplexPaymentH]  = '" + Oid.ToString + "'")
                 Try
@@ -418,7 +417,7 @@ Public Class tblComplexPaymentH
     ReadOnly Property FinaMngrApproveDate As Date
         Get
             Dim _Datetime As Date
-            With tblComplexPaymentDocStatuses
+            With New XPCollection(Of tblComplexPaymentDocStatus)(Session)
                 ' Same pattern as CreatingDate. Reading this property is what fills
                 ' FinanceMangerName.
                 .Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'معتمد من المحاسب' AND [tblComplexPaymentH]  = '" + Oid.ToString + "'")
@@ -773,7 +772,7 @@ Public Class tblComplexPaymentH
     ReadOnly Property ApprovingDate As Date
         Get
             Dim _Datetime As Date
-            With tblComplexPaymentDocStatuses
+            With New XPCollection(Of tblComplexPaymentDocStatus)(Session)
                 ' Same pattern as CreatingDate. Reading this property is what fills ApprovalName.
                 .Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'معتمد من الرئيس' AND [tblComplexPaymentH]  = '" + Oid.ToString + "'")
                 Try

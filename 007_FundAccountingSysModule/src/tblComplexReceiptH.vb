@@ -493,10 +493,9 @@ Public Class tblComplexReceiptH
     Public ReadOnly Property CreatingDate() As DateTime
         Get
             Dim transDate As DateTime
-            Dim xpcDocumentBaseDeliveryStatuses As XPCollection(Of tblComplexReceiptDocStatus) = tblComplexReceiptDocStatuses
+            Dim xpcDocumentBaseDeliveryStatuses As XPCollection(Of tblComplexReceiptDocStatus) = New XPCollection(Of tblComplexReceiptDocStatus)(Session)
             ' Only the first history row with this status name is used. The criteria are set on
-            ' the shared association collection itself, so its filter stays at whatever the most
-            ' recently read date property set.
+            ' a collection of the getter's own, so tblComplexReceiptDocStatuses stays unfiltered.
             xpcDocumentBaseDeliveryStatuses.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدخل' AND [tblComplexReceiptH]  = '" + Oid.ToString + "'")
             Try
                 ' When no row has this status, First throws, and the exception is swallowed. The
@@ -516,7 +515,7 @@ Public Class tblComplexReceiptH
     Public ReadOnly Property AuditDate() As DateTime
         Get
             Dim transDate As DateTime
-            Dim xpcDocumentBaseDeliveryStatuses As XPCollection(Of tblComplexReceiptDocStatus) = tblComplexReceiptDocStatuses
+            Dim xpcDocumentBaseDeliveryStatuses As XPCollection(Of tblComplexReceiptDocStatus) = New XPCollection(Of tblComplexReceiptDocStatus)(Session)
             xpcDocumentBaseDeliveryStatuses.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق' AND [tblComplexReceiptH] = '" + Oid.ToString + "'")
             Try
                 transDate = xpcDocumentBaseDeliveryStatuses.First().DateTransaction
@@ -532,7 +531,7 @@ Public Class tblComplexReceiptH
     Public ReadOnly Property PostingDate() As DateTime
         Get
             Dim transDate As DateTime
-            Dim xpcDocumentBaseDeliveryStatuses As XPCollection(Of tblComplexReceiptDocStatus) = tblComplexReceiptDocStatuses
+            Dim xpcDocumentBaseDeliveryStatuses As XPCollection(Of tblComplexReceiptDocStatus) = New XPCollection(Of tblComplexReceiptDocStatus)(Session)
             xpcDocumentBaseDeliveryStatuses.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مرحل' AND [tblComplexReceiptH]  = '" + Oid.ToString + "'")
             Try
                 transDate = xpcDocumentBaseDeliveryStatuses.First().DateTransaction
@@ -548,7 +547,7 @@ Public Class tblComplexReceiptH
     Public ReadOnly Property FinaMngrApproveDate() As DateTime
         Get
             Dim transDate As DateTime
-            Dim xpcDocumentBaseDeliveryStatuses As XPCollection(Of tblComplexReceiptDocStatus) = tblComplexReceiptDocStatuses
+            Dim xpcDocumentBaseDeliveryStatuses As XPCollection(Of tblComplexReceiptDocStatus) = New XPCollection(Of tblComplexReceiptDocStatus)(Session)
             xpcDocumentBaseDeliveryStatuses.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'معتمد من المحاسب' AND [tblComplexReceiptH]  = '" + Oid.ToString + "'")
             Try
                 transDate = xpcDocumentBaseDeliveryStatuses.First().DateTransaction
@@ -581,7 +580,7 @@ Public Class tblComplexReceiptH
     Public ReadOnly Property ApprovingDate() As DateTime
         Get
             Dim transDate As DateTime
-            Dim xpcDocumentBaseDeliveryStatuses As XPCollection(Of tblComplexReceiptDocStatus) = tblComplexReceiptDocStatuses
+            Dim xpcDocumentBaseDeliveryStatuses As XPCollection(Of tblComplexReceiptDocStatus) = New XPCollection(Of tblComplexReceiptDocStatus)(Session)
             xpcDocumentBaseDeliveryStatuses.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'معتمد من الرئيس' AND [tblComplexReceiptH]  = '" + Oid.ToString + "'")
             Try
                 transDate = xpcDocumentBaseDeliveryStatuses.First().DateTransaction

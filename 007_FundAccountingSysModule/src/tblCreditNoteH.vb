@@ -603,9 +603,9 @@ Public Property tblEmployee() As tblEmployee
     Public ReadOnly Property AuditDate() As Date
         Get
             Dim result As New Date
-            Dim statusCollection As XPCollection(Of tblCreditNoteDocStatus) = tblCreditNoteDocStatuses
-            ' The filter is set on the association collection itself, so it stays applied to
-            ' tblCreditNoteDocStatuses after this getter runs.
+            Dim statusCollection As XPCollection(Of tblCreditNoteDocStatus) = New XPCollection(Of tblCreditNoteDocStatus)(Session)
+            ' The filter is set on a collection of the getter's own, so tblCreditNoteDocStatuses
+            ' stays unfiltered.
             statusCollection.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق' AND [tblCreditNoteH] = '" + Me.Oid.ToString + "'")
             Try
                 ' If no status row matches, First throws. The exception is swallowed, the default
@@ -632,9 +632,8 @@ Public Property tblEmployee() As tblEmployee
     Public ReadOnly Property PostingDate() As Date
         Get
             Dim result As New Date
-            Dim statusCollection As XPCollection(Of tblCreditNoteDocStatus) = tblCreditNoteDocStatuses
-            ' This filter also stays applied to the association collection. If nothing matches,
-            ' the default Date is returned.
+            Dim statusCollection As XPCollection(Of tblCreditNoteDocStatus) = New XPCollection(Of tblCreditNoteDocStatus)(Session)
+            ' Same lookup as AuditDate. If nothing matches, the default Date is returned.
             statusCollection.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مرحل' AND [tblCreditNoteH]  = '" + Me.Oid.ToString + "'")
             Try
                 result = statusCollection.First.DateTransaction()
@@ -658,9 +657,8 @@ Public Property tblEmployee() As tblEmployee
     Public ReadOnly Property CreatingDate() As Date
         Get
             Dim result As New Date
-            Dim statusCollection As XPCollection(Of tblCreditNoteDocStatus) = tblCreditNoteDocStatuses
-            ' This filter also stays applied to the association collection. If nothing matches,
-            ' the default Date is returned.
+            Dim statusCollection As XPCollection(Of tblCreditNoteDocStatus) = New XPCollection(Of tblCreditNoteDocStatus)(Session)
+            ' Same lookup as AuditDate. If nothing matches, the default Date is returned.
             statusCollection.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدخل' AND [tblCreditNoteH]  = '" + Me.Oid.ToString + "'")
             Try
                 result = statusCollection.First.DateTransaction()

@@ -650,10 +650,9 @@ Public Class tblDebtNoteH
     End Property
     Public ReadOnly Property AuditDate() As DateTime
         Get
-            Dim deditNoteDocStatuses As XPCollection(Of tblDeditNoteDocStatus) = tblDeditNoteDocStatuses
-            ' Setting Criteria filters the association collection itself.
-            ' tblDeditNoteDocStatuses stays filtered to this status until another of these
-            ' getters changes it.
+            Dim deditNoteDocStatuses As XPCollection(Of tblDeditNoteDocStatus) = New XPCollection(Of tblDeditNoteDocStatus)(Session)
+            ' The criteria filter a collection of the getter's own, so tblDeditNoteDocStatuses
+            ' stays unfiltered.
             deditNoteDocStatuses.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق' AND [tblDebtNoteH] = '" + Me.Oid.ToString() + "'")
             Try
                 ' If no status row matches, First throws, and the getter returns the default
@@ -676,7 +675,7 @@ Public Class tblDebtNoteH
 
     Public ReadOnly Property PostingDate() As DateTime
         Get
-            Dim deditNoteDocStatuses As XPCollection(Of tblDeditNoteDocStatus) = tblDeditNoteDocStatuses
+            Dim deditNoteDocStatuses As XPCollection(Of tblDeditNoteDocStatus) = New XPCollection(Of tblDeditNoteDocStatus)(Session)
             deditNoteDocStatuses.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مرحل' AND [tblDebtNoteH]  = '" + Me.Oid.ToString() + "'")
             Try
                 PostingDate = deditNoteDocStatuses.First.DateTransaction
@@ -697,7 +696,7 @@ Public Class tblDebtNoteH
 
     Public ReadOnly Property CreatingDate() As DateTime
         Get
-            Dim deditNoteDocStatuses As XPCollection(Of tblDeditNoteDocStatus) = tblDeditNoteDocStatuses
+            Dim deditNoteDocStatuses As XPCollection(Of tblDeditNoteDocStatus) = New XPCollection(Of tblDeditNoteDocStatus)(Session)
             deditNoteDocStatuses.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدخل' AND [tblDebtNoteH]  = '" + Me.Oid.ToString() + "'")
             Try
                 CreatingDate = deditNoteDocStatuses.First.DateTransaction

@@ -498,7 +498,7 @@ Public Class tblJournalVoucherH
             Return _InvertedObjectNumber
         End Get
         Set(value As Long)
-            SetPropertyValue("InvertedObjectNumber", _InvertedObjectNumber, value)
+            SetPropertyValue("InvertedObjectNo", _InvertedObjectNumber, value)
         End Set
     End Property
     Dim _InvertedObjectType As String
@@ -526,7 +526,7 @@ Public Class tblJournalVoucherH
             ' name in the criteria. With no match the exception is swallowed and Date's default,
             ' 0001-01-01, is returned. No sort is set, so with several matches the row returned
             ' follows collection order.
-            Dim q = Me.tblJournalVoucherDocStatuses
+            Dim q = New XPCollection(Of tblJournalVoucherDocStatus)(Session)
             q.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق' AND [tblJournalVoucherH] = '" + Me.Oid.ToString + "'")
             Dim AuditDate1 As Date
             Try
@@ -548,7 +548,7 @@ Public Class tblJournalVoucherH
     Public ReadOnly Property PostingDate As Date
         Get
             ' Same lookup as AuditDate. PosterName is filled only by reading PostingDate.
-            Dim q = Me.tblJournalVoucherDocStatuses
+            Dim q = New XPCollection(Of tblJournalVoucherDocStatus)(Session)
             q.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مرحل' AND [tblJournalVoucherH]  = '" + Me.Oid.ToString + "'")
             Dim PostingDate1 As Date
             Try
@@ -568,7 +568,7 @@ Public Class tblJournalVoucherH
     Public ReadOnly Property CreatingDate As Date
         Get
             ' Same lookup as AuditDate. CreatorName is filled only by reading CreatingDate.
-            Dim q = Me.tblJournalVoucherDocStatuses
+            Dim q = New XPCollection(Of tblJournalVoucherDocStatus)(Session)
             q.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدخل' AND [tblJournalVoucherH]  = '" + Me.Oid.ToString + "'")
             Dim CreatingDate1 As Date
             Try

@@ -925,10 +925,10 @@ Public Class tblObligationsH
     '_S169
     Public ReadOnly Property AuditDate As Date
         Get
-            ' The criteria is set on the association collection itself, not on a copy. When no
+            ' The criteria is set on a collection of the getter's own, not on the association. When no
             ' status matches, First throws, the exception is swallowed and the default Date is
             ' returned.
-            Dim obligationStatuses As XPCollection(Of tblObligationDocStatus) = Me.tblObligationDocStatuses
+            Dim obligationStatuses As XPCollection(Of tblObligationDocStatus) = New XPCollection(Of tblObligationDocStatus)(Session)
             obligationStatuses.Criteria = CriteriaOperator.Parse _
             ("[NewStatus.StatusNativeName] = 'مدقق' AND [tblObligationsH] = '" + Me.Oid.ToString + "'")
             Dim pre As Date
@@ -957,7 +957,7 @@ Public Class tblObligationsH
     Public ReadOnly Property PostingDate As Date
         Get
             ' Works like AuditDate, with the posting status.
-            Dim obligationStatuses As XPCollection(Of tblObligationDocStatus) = Me.tblObligationDocStatuses
+            Dim obligationStatuses As XPCollection(Of tblObligationDocStatus) = New XPCollection(Of tblObligationDocStatus)(Session)
             obligationStatuses.Criteria = CriteriaOperator.Parse _
             ("[NewStatus.StatusNativeName] = 'مرحل' AND [tblObligationsH]  = '" + Me.Oid.ToString + "'")
             Dim pre As Date
@@ -984,7 +984,7 @@ Public Class tblObligationsH
     Public ReadOnly Property CreatingDate As Date
         Get
             ' Works like AuditDate, with the entry status.
-            Dim obligationStatuses As XPCollection(Of tblObligationDocStatus) = Me.tblObligationDocStatuses
+            Dim obligationStatuses As XPCollection(Of tblObligationDocStatus) = New XPCollection(Of tblObligationDocStatus)(Session)
             obligationStatuses.Criteria = CriteriaOperator.Parse _
             ("[NewStatus.StatusNativeName] = 'مدخل' AND [tblObligationsH]  = '" + Me.Oid.ToString + "'")
             Dim pre As Date

@@ -818,9 +818,9 @@ Public Class tblPaymentH
     Public ReadOnly Property AuditDate As DateTime
         Get
             Dim D As DateTime
-            Dim E As XPCollection(Of tblPaymentDocStatus) = tblPaymentDocStatuses
-            ' The filter is set on the association collection itself, so it stays on
-            ' tblPaymentDocStatuses until another of these getters replaces it.
+            Dim E As XPCollection(Of tblPaymentDocStatus) = New XPCollection(Of tblPaymentDocStatus)(Session)
+            ' The filter is set on a collection of the getter's own, so tblPaymentDocStatuses
+            ' stays unfiltered.
             E.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق' AND [tblPaymentH] = '" + Oid.ToString + "'")
             Try
                 ' First throws when no status row matches. The date then stays DateTime.MinValue
@@ -846,7 +846,7 @@ Public Class tblPaymentH
     Public ReadOnly Property PostingDate As DateTime
         Get
             Dim D As DateTime
-            Dim E As XPCollection(Of tblPaymentDocStatus) = tblPaymentDocStatuses
+            Dim E As XPCollection(Of tblPaymentDocStatus) = New XPCollection(Of tblPaymentDocStatus)(Session)
             E.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مرحل' AND [tblPaymentH]  = '" + Oid.ToString + "'")
             Try
                 D = (E.First().DateTransaction)
@@ -871,7 +871,7 @@ Public Class tblPaymentH
     Public ReadOnly Property CreatingDate As DateTime
         Get
             Dim D As DateTime
-            Dim E As XPCollection(Of tblPaymentDocStatus) = tblPaymentDocStatuses
+            Dim E As XPCollection(Of tblPaymentDocStatus) = New XPCollection(Of tblPaymentDocStatus)(Session)
             E.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدخل' AND [tblPaymentH]  = '" + Oid.ToString + "'")
             Try
                 D = (E.First().DateTransaction)
@@ -895,7 +895,7 @@ Public Class tblPaymentH
     Public ReadOnly Property FinaMngrApproveDate As DateTime
         Get
             Dim D As DateTime
-            Dim E As XPCollection(Of tblPaymentDocStatus) = tblPaymentDocStatuses
+            Dim E As XPCollection(Of tblPaymentDocStatus) = New XPCollection(Of tblPaymentDocStatus)(Session)
             E.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'معتمد من المحاسب' AND [tblPaymentH]  = '" + Oid.ToString + "'")
             Try
                 D = (E.First().DateTransaction)
@@ -919,7 +919,7 @@ Public Class tblPaymentH
     Public ReadOnly Property ApprovingDate As DateTime
         Get
             Dim D As DateTime
-            Dim E As XPCollection(Of tblPaymentDocStatus) = tblPaymentDocStatuses
+            Dim E As XPCollection(Of tblPaymentDocStatus) = New XPCollection(Of tblPaymentDocStatus)(Session)
             E.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'معتمد من الرئيس' AND [tblPaymentH]  = '" + Oid.ToString + "'")
             Try
                 D = (E.First().DateTransaction)

@@ -805,7 +805,7 @@ Public Class tblReceiptH
     Public ReadOnly Property AuditDate() As Date
 
         Get
-            Dim auditor As XPCollection(Of tblReceiptDocStatus) = Me.tblReceiptDocStatuses
+            Dim auditor As XPCollection(Of tblReceiptDocStatus) = New XPCollection(Of tblReceiptDocStatus)(Session)
             ' The status is matched by its exact StatusNativeName text, so a differently named
             ' status in the data is never found.
             auditor.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق' AND [tblReceiptH] = '" & Me.Oid.ToString & "'")
@@ -836,7 +836,7 @@ Public Class tblReceiptH
     Public ReadOnly Property PostingDate() As Date
 
         Get
-            Dim poster As XPCollection(Of tblReceiptDocStatus) = Me.tblReceiptDocStatuses
+            Dim poster As XPCollection(Of tblReceiptDocStatus) = New XPCollection(Of tblReceiptDocStatus)(Session)
             poster.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مرحل' AND [tblReceiptH]  = '" & Me.Oid.ToString & "'")
             Try
                 PostingDate = poster.First().DateTransaction
@@ -861,7 +861,7 @@ Public Class tblReceiptH
     Public ReadOnly Property CreatingDate() As Date
 
         Get
-            Dim creator As XPCollection(Of tblReceiptDocStatus) = Me.tblReceiptDocStatuses
+            Dim creator As XPCollection(Of tblReceiptDocStatus) = New XPCollection(Of tblReceiptDocStatus)(Session)
             creator.Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدخل' AND [tblReceiptH]  = '" & Me.Oid.ToString & "'")
             Try
                 CreatingDate = creator.First().DateTransaction

@@ -649,10 +649,9 @@ Public Class tblSalesInvoiceH
         Get
 
             Dim result As Date
-            With tblSalesInvoiceDocStatuses
-                ' Sets the filter on the shared association collection, and the filter remains
-                ' after the getter returns. Other readers of tblSalesInvoiceDocStatuses see
-                ' only these rows until another getter replaces it. The getter takes the first
+            With New XPCollection(Of tblSalesInvoiceDocStatus)(Session)
+                ' Sets the filter on a collection of the getter's own, so tblSalesInvoiceDocStatuses
+                ' stays unfiltered. The getter takes the first
                 ' status row whose new status name matches this literal text.
                 .Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق' AND [tblSalesInvoiceH] = '" & Oid.ToString & "'")
                 Try
@@ -681,7 +680,7 @@ Public Class tblSalesInvoiceH
         Get
 
             Dim result As Date
-            With tblSalesInvoiceDocStatuses
+            With New XPCollection(Of tblSalesInvoiceDocStatus)(Session)
                 .Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مرحل' AND [tblSalesInvoiceH]  = '" & Oid.ToString & "'")
                 Try
                     result = .First.DateTransaction
@@ -704,7 +703,7 @@ Public Class tblSalesInvoiceH
         Get
 
             Dim result As Date
-            With tblSalesInvoiceDocStatuses
+            With New XPCollection(Of tblSalesInvoiceDocStatus)(Session)
                 .Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدخل' AND [tblSalesInvoiceH]  = '" & Oid.ToString & "'")
                 Try
                     result = .First.DateTransaction
