@@ -23,6 +23,20 @@ Public Class BudgetAmendmentTests
         Assert.Equal(-2, v.SerialNo)
         Assert.Equal(200.5, v.CrTotal)
     End Sub
+
+    <Fact>
+    Public Sub AmendmentsOpenedSideBySideKeepTheirDraftSerialsApartFromTheNextOne()
+        Dim db As New TestDatabase()
+        Dim firstWindow As UnitOfWork = db.NewSession()
+        Dim secondWindow As UnitOfWork = db.NewSession()
+        Dim first As New BSBudgetAmendmentExpensesVoucherH(firstWindow)
+        Dim second As New BSBudgetAmendmentExpensesVoucherH(secondWindow)
+        firstWindow.CommitChanges()
+        secondWindow.CommitChanges()
+        Dim third As New BSBudgetAmendmentExpensesVoucherH(db.NewSession())
+
+        Assert.Equal({-1, -2, -3}, {first.SerialNo, second.SerialNo, third.SerialNo})
+    End Sub
 End Class
 
 Public Class BudgetWorkflowTests
@@ -88,5 +102,45 @@ Public Class BudgetWorkflowTests
         historyFrame.SetView(app.CreateDetailView(os, "BudgetingSystem.BSExpensesVocuherH_DetailView", True, voucher))
         Dim popup As ListView = CType(approvals.Actions("ExpensesApprovalHistory"), PopupWindowShowAction).ShowPopup().View
         Assert.Equal(3, popup.CollectionSource.List.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AfterAuditTheVoucherOffersTransmitAndNoSecondAudit()
+        Dim db As New TestDatabase()
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim month As New OpenedClosedMonths(uow) With {.MonthOrder = Now.Month, .PaymentVoucher = True}
+        Dim entered As New BSConfExpensesVocuher(uow) With {.SerialNo = 0, .StatusNativeName = "مدخل"}
+        Dim audited As New BSConfExpensesVocuher(uow) With {.SerialNo = 1, .StatusNativeName = "مدقق"}
+        Dim posted As New BSConfExpensesVocuher(uow) With {.SerialNo = 2, .StatusNativeName = "مرحل", .MakePositive = True}
+        uow.CommitChanges()
+        Dim app As New WinApplication() With {.Security = db.Security, .ObjectSpaceProvider = New DevExpress.ExpressApp.Xpo.XPObjectSpaceProvider(db.ConnectionString)}
+        Dim os As IObjectSpace = db.NewObjectSpace()
+        Dim voucher As BSExpensesVocuherH = os.CreateObject(Of BSExpensesVocuherH)()
+        os.CommitChanges()
+        Dim controller As New BSDocStatus()
+        Dim frame As New Frame(app, TemplateContext.View, controller)
+        frame.SetView(app.CreateDetailView(os, "BudgetingSystem.BSExpensesVocuherH_DetailView", True, voucher))
+
+        CType(controller.Actions("BSAudit"), SimpleAction).DoExecute()
+
+        Assert.Equal(1L, voucher.BSConfExpensesVocuher.SerialNo)
+        Assert.False(controller.Actions("BSAudit").Enabled)
+        Assert.True(controller.Actions("BSTransmit").Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub ReadingAVouchersStageDatesLeavesItsWholeHistory()
+        Dim db As New TestDatabase()
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim voucher As New BSExpensesVocuherH(uow)
+        Dim clerk = uow.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(db.User.Oid)
+        For Each stage As String In {"مدخل", "مدقق", "مرحل"}
+            Dim row As New BSExpensesVocuherDocStatus(uow) With {.BSExpensesVocuherH = voucher, .DateTransaction = Today, .User = clerk,
+                .NewStatus = New BSConfExpensesVocuher(uow) With {.StatusNativeName = stage}}
+        Next
+        uow.CommitChanges()
+
+        Assert.Equal(Today, voucher.AuditDate.Date)
+        Assert.Equal(3, voucher.BSExpensesVocuherDocStatuses.Count)
     End Sub
 End Class
