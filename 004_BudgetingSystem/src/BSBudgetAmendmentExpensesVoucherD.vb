@@ -48,7 +48,7 @@ Public Class BSBudgetAmendmentExpensesVoucherD
         MyBase.BeginEdit()
         ' Numbers a line only once, when it is first edited, by taking the header's maximum plus
         ' one. The line must already be attached to a header.
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso Me.BSBudgetAmendmentExpensesVoucherH IsNot Nothing Then
             _serialNo = Me.BSBudgetAmendmentExpensesVoucherH.DMaxNumber
             _serialNo += 1
             Me.BSBudgetAmendmentExpensesVoucherH.DMaxNumber = _serialNo
@@ -96,7 +96,7 @@ Public Class BSBudgetAmendmentExpensesVoucherD
                 End If
 
             Case "DrAmount"
-                Me.BSBudgetAmendmentExpensesVoucherH.UpdateTotalAmountsFromDetails()
+                If Me.BSBudgetAmendmentExpensesVoucherH IsNot Nothing Then Me.BSBudgetAmendmentExpensesVoucherH.UpdateTotalAmountsFromDetails()
                 ' Uses ExpectedBalance as it stands, so the result is current only if the account
                 ' was chosen before the amount. For example, an expected balance of 1000 plus a
                 ' DrAmount of 200 gives 1200.

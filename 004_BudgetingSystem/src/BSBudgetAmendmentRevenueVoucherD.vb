@@ -47,7 +47,7 @@ Public Class BSBudgetAmendmentRevenueVoucherD
         MyBase.BeginEdit()
         ' Numbers a line only once, when it is first edited, by taking the header's maximum plus
         ' one. The line must already be attached to a header.
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso Me.BSBudgetAmendmentRevenueVoucherH IsNot Nothing Then
             _serialNo = Me.BSBudgetAmendmentRevenueVoucherH.DMaxNumber
             _serialNo += 1
             Me.BSBudgetAmendmentRevenueVoucherH.DMaxNumber = _serialNo
@@ -95,7 +95,7 @@ Public Class BSBudgetAmendmentRevenueVoucherD
                 End If
 
             Case "CrAmount"
-                Me.BSBudgetAmendmentRevenueVoucherH.UpdateTotalAmountsFromDetails()
+                If Me.BSBudgetAmendmentRevenueVoucherH IsNot Nothing Then Me.BSBudgetAmendmentRevenueVoucherH.UpdateTotalAmountsFromDetails()
                 ' Uses ExpectedBalance as it stands, so the result is current only if the account
                 ' was chosen before the amount. For example, an expected balance of 1000 plus a
                 ' CrAmount of 200 gives 1200.

@@ -39,7 +39,7 @@ Public Class BSCollectionsVoucherD
         MyBase.BeginEdit()
         ' A line without a number takes the next one. With the counter at 3, this line becomes 4
         ' and the counter moves to 4. Lines that already have a number keep it.
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso Me.BSCollectionsVoucherH IsNot Nothing Then
             _serialNo = Me.BSCollectionsVoucherH.DMaxNumber
             _serialNo += 1
             Me.BSCollectionsVoucherH.DMaxNumber = _serialNo
@@ -68,7 +68,7 @@ Public Class BSCollectionsVoucherD
                 End If
             ' Any change to a line's amount recalculates the parent's credit total straight away.
             Case "CrAmount"
-                Me.BSCollectionsVoucherH.UpdateTotalAmountsFromDetails()
+                If Me.BSCollectionsVoucherH IsNot Nothing Then Me.BSCollectionsVoucherH.UpdateTotalAmountsFromDetails()
         End Select
     End Sub
     Sub New(ByVal session As Session)

@@ -44,12 +44,12 @@ Public Class BSExpensesVocuherD
     ''' <summary>
     ''' A line whose number is still 0 takes DMaxNumber plus one and advances the counter. For
     ''' example, with DMaxNumber at 4 the line becomes 5 and DMaxNumber becomes 5.
-    ''' BSExpensesVocuherH must already be set when editing begins. The field is written
+    ''' A line with no BSExpensesVocuherH yet keeps 0 until it is edited again. The field is written
     ''' directly, so no change notification is raised for SerialNo.
     ''' </summary>
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso Me.BSExpensesVocuherH IsNot Nothing Then
             _serialNo = Me.BSExpensesVocuherH.DMaxNumber
             _serialNo += 1
             Me.BSExpensesVocuherH.DMaxNumber = _serialNo
@@ -89,10 +89,10 @@ Public Class BSExpensesVocuherD
                 End If
 
 
-            ' Every DrAmount change makes the header recompute its totals, so
-            ' BSExpensesVocuherH must be set before the amount is.
+            ' Every DrAmount change makes the header, when the line has one, recompute its
+            ' totals.
             Case "DrAmount"
-                Me.BSExpensesVocuherH.UpdateTotalAmountsFromDetails()
+                If Me.BSExpensesVocuherH IsNot Nothing Then Me.BSExpensesVocuherH.UpdateTotalAmountsFromDetails()
 
         End Select
     End Sub

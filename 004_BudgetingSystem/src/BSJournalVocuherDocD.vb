@@ -36,7 +36,7 @@ Public Class BSJournalVocuherDocD
         MyBase.BeginEdit()
         ' Only lines still at SerialNo 0 get a number, so numbered lines keep theirs. For example,
         ' with DMaxNumber 3 the line gets 4 and DMaxNumber becomes 4.
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso Me.BSJournalVocuherDocH IsNot Nothing Then
             Me._serialNo = CInt(BSJournalVocuherDocH.DMaxNumber)
             _serialNo += 1
             BSJournalVocuherDocH.DMaxNumber = _serialNo
@@ -109,7 +109,7 @@ Public Class BSJournalVocuherDocD
             DrLocalAmount = 0
             CrLocalAmount = CurrencyRate * Amount
         End If
-        Me.BSJournalVocuherDocH.UpdateTotalAmountsFromDetails()
+        If Me.BSJournalVocuherDocH IsNot Nothing Then Me.BSJournalVocuherDocH.UpdateTotalAmountsFromDetails()
     End Sub
 
     Public Sub New(ByVal session As Session)

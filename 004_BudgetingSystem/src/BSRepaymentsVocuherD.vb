@@ -33,11 +33,11 @@ Public Class BSRepaymentsVocuherD
     End Sub
     ''' <summary>
     ''' A line with serial 0 takes DMaxNumber + 1 and moves the counter up. Lines that already have
-    ''' a serial are unchanged. BSRepaymentsVocuherH must already be set, or this throws.
+    ''' a serial are unchanged, and so are lines with no BSRepaymentsVocuherH yet.
     ''' </summary>
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
-        If Me._serialNo = 0 Then
+        If Me._serialNo = 0 AndAlso Me.BSRepaymentsVocuherH IsNot Nothing Then
             Me._serialNo = Me.BSRepaymentsVocuherH.DMaxNumber
             Me._serialNo += 1
             Me.BSRepaymentsVocuherH.DMaxNumber = Me._serialNo
@@ -67,7 +67,7 @@ Public Class BSRepaymentsVocuherD
             ' set first.
             Case "DrAmount"
 
-                Me.BSRepaymentsVocuherH.UpdateTotalAmountsFromDetails()
+                If Me.BSRepaymentsVocuherH IsNot Nothing Then Me.BSRepaymentsVocuherH.UpdateTotalAmountsFromDetails()
 
         End Select
     End Sub
