@@ -88,7 +88,10 @@ Public Class AllocationJournal
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            If IsLoading Then Return
+            If IsLoading Then
+                _lUUser = value
+                Return
+            End If
             ' The incoming value is ignored. Outside loading, the current security user is always
             ' stored, so LUUser cannot be set to anyone else.
             SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))

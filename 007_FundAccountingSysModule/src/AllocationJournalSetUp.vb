@@ -182,7 +182,10 @@ Public Class AllocationJournalSetUp
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            If IsLoading Then Return
+            If IsLoading Then
+                _lUUser = value
+                Return
+            End If
             ' The setter ignores value. Outside loading, it always records the current security
             ' user.
             SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))

@@ -209,10 +209,12 @@ Public Class BasicDefinitionObject
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            ' The passed value is ignored and the current user is stored instead; during loading
-            ' nothing is assigned, so the value read from the database stays.
+            ' The assigned value is ignored and the current user is stored instead. While loading,
+            ' the stored user is taken as read.
             If (Not IsLoading) Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

@@ -119,6 +119,8 @@ Public Class ClaimConfStatus
             ' the persisted value is left alone.
             If Not IsLoading Then
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
             End If
         End Set
     End Property

@@ -118,6 +118,8 @@ Public Class ForeignCurrencyValuationJournalStatus
 		Set(ByVal value As SecuritySystemUser)
 			If Not IsLoading Then
 				SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId))
+			Else
+			    SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
 			End If
 		End Set
 	End Property

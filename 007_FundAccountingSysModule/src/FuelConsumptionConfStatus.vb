@@ -126,9 +126,12 @@ Public Class FuelConsumptionConfStatus
             Return _lUUser
         End Get
         Set(ByVal value As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
-            ' Any assigned value is replaced by the current user. While loading, the setter
-            ' returns early so the stored user is kept.
-            If IsLoading Then Return
+            ' The assigned value is ignored and the current user is stored instead. While loading,
+            ' the stored user is taken as read.
+            If IsLoading Then
+                _lUUser = value
+                Return
+            End If
             SetPropertyValue(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId))
         End Set
     End Property

@@ -711,6 +711,8 @@ Public Class tblActivityMain
         Set(ByVal Value As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
             If Not IsLoading Then
                 SetPropertyValue(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)("LUUser", _lUUser, value)
             End If
         End Set
     End Property
@@ -815,6 +817,8 @@ Public Class tblActivitySub
         Set(ByVal Value As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
             If Not IsLoading Then
                 SetPropertyValue(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)("LUUser", _lUUser, value)
             End If
         End Set
     End Property

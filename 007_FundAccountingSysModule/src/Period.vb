@@ -96,6 +96,8 @@ Public Class Period
 		Set(ByVal value As SecuritySystemUser)
 			If Not IsLoading Then
 				SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId))
+			Else
+			    SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
 			End If
 		End Set
 	End Property

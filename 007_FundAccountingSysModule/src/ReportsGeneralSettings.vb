@@ -50,6 +50,8 @@ Public Class ReportsGeneralSettings
 			' current logged-on user.
 			If Not IsLoading Then
 				SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId))
+			Else
+			    SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
 			End If
 		End Set
 	End Property

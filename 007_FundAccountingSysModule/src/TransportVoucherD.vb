@@ -234,9 +234,11 @@ Public Property ManualVoucherDate() As Date
         End Get
         Set(ByVal value As Security.Strategy.SecuritySystemUser)
             If Not IsLoading Then
-                ' The assigned value is ignored and the current user is stored instead. While
-                ' loading, the setter does nothing.
+                ' The assigned value is ignored and the current user is stored instead. While loading,
+                ' the stored user is taken as read.
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

@@ -116,9 +116,12 @@ Public Class tblAgencyType
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            ' Whatever value is passed, the current user is stored instead. Nothing is
-            ' assigned while the object is loading.
-            If IsLoading Then Return
+            ' The assigned value is ignored and the current user is stored instead. While loading,
+            ' the stored user is taken as read.
+            If IsLoading Then
+                _lUUser = value
+                Return
+            End If
             SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
         End Set
     End Property

@@ -112,9 +112,12 @@ Public Class tblAssetGroup
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            ' Any passed value is replaced by the current user. Nothing is assigned during
-            ' loading.
-            If IsLoading Then Return
+            ' The assigned value is ignored and the current user is stored instead. While loading,
+            ' the stored user is taken as read.
+            If IsLoading Then
+                _lUUser = value
+                Return
+            End If
             SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
         End Set
     End Property

@@ -122,9 +122,12 @@ Public Class tblAssetType
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            ' The value passed in is ignored and the current user is stored. No assignment is
-            ' made while loading.
-            If IsLoading Then Return
+            ' The assigned value is ignored and the current user is stored instead. While loading,
+            ' the stored user is taken as read.
+            If IsLoading Then
+                _lUUser = value
+                Return
+            End If
             SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
         End Set
     End Property

@@ -115,10 +115,12 @@ Public Class tblBalanceSheetMain
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            ' The passed value is ignored. Outside loading, the setter stores the current security
-            ' user; while loading, it does nothing.
+            ' The assigned value is ignored and the current user is stored instead. While loading,
+            ' the stored user is taken as read.
             If Not IsLoading Then
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
             End If
         End Set
     End Property

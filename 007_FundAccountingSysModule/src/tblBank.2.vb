@@ -195,12 +195,12 @@ Public Class tblConfBankVoucherStatus
             Return _lUUser
         End Get
         Set(ByVal value As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
-            ' During loading the setter does nothing and leaves the field as it is.
+            ' The assigned value is ignored and the current user is stored instead. While loading,
+            ' the stored user is taken as read.
             If IsLoading Then
+                _lUUser = value
                 Return
             End If
-            ' The assigned value is ignored: outside loading, the setter always stores the user
-            ' who is currently logged on.
             SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
         End Set
     End Property
@@ -363,11 +363,12 @@ Public Class tblConfCreditNoteStatus
             Return _lUUser
         End Get
         Set(ByVal value As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
-            ' During loading the setter leaves the field untouched.
+            ' The assigned value is ignored and the current user is stored instead. While loading,
+            ' the stored user is taken as read.
             If IsLoading Then
+                _lUUser = value
                 Return
             End If
-            ' The assigned value is ignored and the current user is stored.
             SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
         End Set
     End Property
@@ -527,11 +528,12 @@ Public Class tblConfDebitNoteStatus
             Return _lUUser
         End Get
         Set(ByVal value As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
-            ' During loading the setter leaves the field untouched.
+            ' The assigned value is ignored and the current user is stored instead. While loading,
+            ' the stored user is taken as read.
             If IsLoading Then
+                _lUUser = value
                 Return
             End If
-            ' The assigned value is ignored and the current user is stored.
             SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
         End Set
     End Property
@@ -691,11 +693,12 @@ Public Class tblConfFundNoteStatus
             Return _lUUser
         End Get
         Set(ByVal value As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
-            ' During loading the setter leaves the field untouched.
+            ' The assigned value is ignored and the current user is stored instead. While loading,
+            ' the stored user is taken as read.
             If IsLoading Then
+                _lUUser = value
                 Return
             End If
-            ' The assigned value is ignored and the current user is stored.
             SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
         End Set
     End Property

@@ -818,6 +818,8 @@ Public Class tblBankVoucherD
             If Not IsLoading Then
                 Dim CurrentUserId As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser = Me.Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
                 SetPropertyValue("LUUser", _lUUser, CurrentUserId)
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
 
         End Set

@@ -785,9 +785,11 @@ Public Class tblBankVoucherH
             ' making changes when an object is being loaded. To do this, handle the OnLoaded method, 
             ' or check the object's IsLoading property value.
             If Not IsLoading Then
-                ' The incoming value is ignored and the current user is stored. While the object
-                ' is loading, the setter does nothing.
+                ' The assigned value is ignored and the current user is stored instead. While loading,
+                ' the stored user is taken as read.
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

@@ -110,10 +110,12 @@ Public Class tblChangeofNetAssetsGeneralSettings
 			Return _lUUser
 		End Get
 		Set(ByVal value As SecuritySystemUser)
-			' Whatever value is passed in, the stored user is always the current logged-on
-			' user; nothing is stored while the object is loading.
+			' The assigned value is ignored and the current user is stored instead. While loading,
+			' the stored user is taken as read.
 			If Not IsLoading Then
 				SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId))
+			Else
+			    SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
 			End If
 		End Set
 	End Property

@@ -488,10 +488,12 @@ Public Class tblCheques
                Return _lUUser
            End Get
            Set(ByVal value As SecuritySystemUser)
-               ' Outside loading, any assigned value is replaced by the current user, so callers
-               ' cannot record a different user here. While loading, the setter does nothing.
+               ' The assigned value is ignored and the current user is stored instead. While loading,
+               ' the stored user is taken as read.
                If Not IsLoading Then
                    SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+               Else
+                   SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
                End If
            End Set
        End Property

@@ -461,9 +461,12 @@ Public Class tblComplexPaymentD
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            ' Whatever value is assigned, the current user is stored. The setter does nothing
-            ' while loading, so the saved user survives a reload.
-            If IsLoading Then Exit Property
+            ' The assigned value is ignored and the current user is stored instead. While loading,
+            ' the stored user is taken as read.
+            If IsLoading Then
+                _lUUser = value
+                Exit Property
+            End If
             SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
         End Set
     End Property

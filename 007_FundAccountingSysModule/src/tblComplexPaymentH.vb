@@ -139,6 +139,8 @@ Public Class tblComplexPaymentDocStatus
             ' instead.
             If Not IsLoading Then
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
             End If
         End Set
     End Property
@@ -685,6 +687,8 @@ Public Class tblComplexPaymentH
             ' instead.
             If Not IsLoading Then
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
             End If
         End Set
     End Property

@@ -471,10 +471,12 @@ Public Class tblComplexReceiptD
             Return _lUUser
         End Get
         Set(ByVal value As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
-            ' The assigned value is ignored. Outside loading, the current security user is stored
-            ' instead, and while loading nothing is assigned.
+            ' The assigned value is ignored and the current user is stored instead. While loading,
+            ' the stored user is taken as read.
             If Not IsLoading Then
                 SetPropertyValue(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)("LUUser", _lUUser, value)
             End If
         End Set
     End Property

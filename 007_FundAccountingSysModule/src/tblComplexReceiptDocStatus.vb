@@ -138,6 +138,8 @@ Public Class tblComplexReceiptDocStatus
             ' instead.
             If Not IsLoading Then
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
             End If
         End Set
     End Property

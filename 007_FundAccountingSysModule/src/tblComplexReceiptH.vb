@@ -373,10 +373,12 @@ Public Class tblComplexReceiptH
         End Get
         Set(ByVal value As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
             If Not IsLoading Then
-                ' The assigned value is ignored and the current user is stored instead. While
-                ' loading, nothing is set, so the persisted user stays as loaded.
+                ' The assigned value is ignored and the current user is stored instead. While loading,
+                ' the stored user is taken as read.
                 SetPropertyValue(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
 
+            Else
+                SetPropertyValue(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)("LUUser", _lUUser, value)
             End If
         End Set
     End Property

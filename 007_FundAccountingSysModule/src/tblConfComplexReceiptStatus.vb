@@ -120,6 +120,8 @@ Public Class tblConfComplexReceiptStatus
         Set(ByVal value As SecuritySystemUser)
             If Not IsLoading Then
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
             End If
         End Set
     End Property

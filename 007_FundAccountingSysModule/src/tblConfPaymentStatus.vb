@@ -117,6 +117,8 @@ Public Class tblConfPaymentStatus
             ' is stored.
             If Not IsLoading Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

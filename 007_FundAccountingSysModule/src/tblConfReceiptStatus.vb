@@ -114,6 +114,8 @@ Public Class tblConfReceiptStatus
             ' Outside loading, the assigned value is ignored in favour of the current user.
             If Not IsLoading Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

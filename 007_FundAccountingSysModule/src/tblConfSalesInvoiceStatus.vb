@@ -116,6 +116,8 @@ Public Class tblConfSalesInvoiceStatus
             ' Any assigned value is replaced by the current user unless the object is loading.
             If Not IsLoading Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

@@ -295,7 +295,10 @@ Public Class tblCreditNoteH
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            If IsLoading Then Return
+            If IsLoading Then
+                _lUUser = value
+                Return
+            End If
             ' The passed value is ignored and the current user is stored instead. Nothing is
             ' stored while the object is loading.
             SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))

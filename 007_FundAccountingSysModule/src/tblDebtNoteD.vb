@@ -660,10 +660,12 @@ Public Class tblDebtNoteD
          Return _lUUser
      End Get
      Set(ByVal value As SecuritySystemUser)
-         ' The incoming value is ignored, and the current user is stored instead. While
-         ' loading, nothing is assigned.
+         ' The assigned value is ignored and the current user is stored instead. While loading,
+         ' the stored user is taken as read.
          If Not IsLoading Then
              SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+         Else
+             SetPropertyValue("LUUser", _lUUser, value)
          End If
 
      End Set

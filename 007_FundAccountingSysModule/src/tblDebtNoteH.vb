@@ -334,6 +334,8 @@ Public Class tblDebtNoteH
                 ' The assigned value is ignored. Outside of loading, the current security user
                 ' is always stored instead.
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

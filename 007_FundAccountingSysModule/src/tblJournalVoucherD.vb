@@ -935,6 +935,8 @@ Public Class tblJournalVoucherD
             ' The value passed in is ignored. Outside loading, the current user is always stored.
             If Not IsLoading Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

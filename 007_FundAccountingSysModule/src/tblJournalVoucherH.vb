@@ -385,10 +385,12 @@ Public Class tblJournalVoucherH
         End Get
 
         Set(ByVal value As SecuritySystemUser)
-            ' The passed value is ignored. Outside loading the current security user is stored,
-            ' and while loading nothing is assigned.
+            ' The assigned value is ignored and the current user is stored instead. While loading,
+            ' the stored user is taken as read.
             If Not IsLoading Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
 

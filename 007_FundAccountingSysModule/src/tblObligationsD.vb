@@ -833,6 +833,8 @@ Public Class tblObligationsD
             ' instead.
             If Not (Me.IsLoading) Then
                 SetPropertyValue("LUUser", _lUUser, Me.Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

@@ -511,10 +511,11 @@ Public Property localCrAmount() As Double
         End Get
         Set(ByVal value As SecuritySystemUser)
             If IsLoading Then
+                _lUUser = value
                 Return
             End If
-            ' The incoming value is ignored; the current user is always stored. Nothing is set
-            ' while loading, so the stored user survives a reload.
+            ' The assigned value is ignored and the current user is stored instead. While loading,
+            ' the stored user is taken as read.
             SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
         End Set
     End Property

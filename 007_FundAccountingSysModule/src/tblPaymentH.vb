@@ -573,9 +573,12 @@ Public Class tblPaymentH
         End Get
         Set(ByVal value As SecuritySystemUser)
 
-            If IsLoading Then Return
-            ' The incoming value is ignored and the current user is always stored. While the
-            ' object is loading, nothing is set.
+            If IsLoading Then
+                _lUUser = value
+                Return
+            End If
+            ' The assigned value is ignored and the current user is stored instead. While loading,
+            ' the stored user is taken as read.
             SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
         End Set
     End Property

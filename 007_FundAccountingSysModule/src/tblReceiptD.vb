@@ -721,6 +721,8 @@ Public Class tblReceiptD
         Set(ByVal value As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
             If Not IsLoading Then
                 SetPropertyValue("LUUser", _LUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _LUUser, value)
             End If
         End Set
     End Property

@@ -599,6 +599,8 @@ Public Class tblReceiptH
             If Not (IsLoading) Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
 
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
 
         End Set

@@ -727,6 +727,8 @@ Public Class tblSalesInvoiceD
             If Not IsLoading Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId))
 
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
 
         End Set

@@ -126,7 +126,7 @@ Public Class tblSalesInvoiceDocStatus
             Return Me.fLUUser
         End Get
         Set(ByVal Value As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
-            If Not Me.IsLoading Then SetPropertyValue("LUUser", Me.fLUUser, MyBase.Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            If Not Me.IsLoading Then SetPropertyValue("LUUser", Me.fLUUser, MyBase.Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)) Else SetPropertyValue("LUUser", Me.fLUUser, Value)
         End Set
     End Property
 

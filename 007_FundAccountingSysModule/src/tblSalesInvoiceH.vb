@@ -257,9 +257,11 @@ Public Class tblSalesInvoiceH
         End Get
         Set(ByVal value As SecuritySystemUser)
             If Not IsLoading Then
-                ' The assigned value is not used. Outside loading this always stores the
-                ' current user, and during loading nothing is stored.
+                ' The assigned value is ignored and the current user is stored instead. While loading,
+                ' the stored user is taken as read.
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
             End If
         End Set
     End Property
