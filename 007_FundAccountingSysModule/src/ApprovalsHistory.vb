@@ -48,8 +48,8 @@ Partial Public Class ApprovalsHistory
         cs.Criteria.Add("tblJournalVoucherH", New BinaryOperator("tblJournalVoucherH", CurrentRow.Oid))
         cs.EndUpdateCriteria()
         ' The popup uses the model's default list view for the status type, so columns and sorting
-        ' come from the model. The False argument creates it as a non-root view.
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblJournalVoucherDocStatus)), cs, False)
+        ' come from the model. The True argument creates it as a root view, which owns the object space.
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblJournalVoucherDocStatus)), cs, True)
     End Sub
 
     ''' <summary>
@@ -64,7 +64,7 @@ Partial Public Class ApprovalsHistory
         cs.BeginUpdateCriteria()
         cs.Criteria.Add("tblBankVoucherH", New BinaryOperator("tblBankVoucherH", CurrentRow.Oid))
         cs.EndUpdateCriteria()
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblBankVoucherDocStatus)), cs, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblBankVoucherDocStatus)), cs, True)
 
     End Sub
 
@@ -76,7 +76,7 @@ Partial Public Class ApprovalsHistory
         cs.BeginUpdateCriteria()
         cs.Criteria.Add("tblReceiptH", New BinaryOperator("tblReceiptH", CurrentRow.Oid))
         cs.EndUpdateCriteria()
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblReceiptDocStatus)), cs, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblReceiptDocStatus)), cs, True)
 
     End Sub
 
@@ -88,7 +88,7 @@ Partial Public Class ApprovalsHistory
         cs.BeginUpdateCriteria()
         cs.Criteria.Add("tblPaymentH", New BinaryOperator("tblPaymentH", CurrentRow.Oid))
         cs.EndUpdateCriteria()
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblPaymentDocStatus)), cs, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblPaymentDocStatus)), cs, True)
 
     End Sub
 
@@ -104,7 +104,7 @@ Partial Public Class ApprovalsHistory
         cs.BeginUpdateCriteria()
         cs.Criteria.Add("tblDebtNoteH", New BinaryOperator("tblDebtNoteH", CurrentRow.Oid))
         cs.EndUpdateCriteria()
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblDeditNoteDocStatus)), cs, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblDeditNoteDocStatus)), cs, True)
 
     End Sub
 
@@ -116,7 +116,7 @@ Partial Public Class ApprovalsHistory
         cs.BeginUpdateCriteria()
         cs.Criteria.Add("tblCreditNoteH", New BinaryOperator("tblCreditNoteH", CurrentRow.Oid))
         cs.EndUpdateCriteria()
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblCreditNoteDocStatus)), cs, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblCreditNoteDocStatus)), cs, True)
 
     End Sub
 
@@ -128,7 +128,7 @@ Partial Public Class ApprovalsHistory
         cs.BeginUpdateCriteria()
         cs.Criteria.Add("tblSalesInvoiceH", New BinaryOperator("tblSalesInvoiceH", CurrentRow.Oid))
         cs.EndUpdateCriteria()
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblSalesInvoiceDocStatus)), cs, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblSalesInvoiceDocStatus)), cs, True)
     End Sub
 
     ''' <summary>
@@ -143,7 +143,7 @@ Partial Public Class ApprovalsHistory
         cs.BeginUpdateCriteria()
         cs.Criteria.Add("tblObligationsH", New BinaryOperator("tblObligationsH", CurrentRow.Oid))
         cs.EndUpdateCriteria()
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblObligationDocStatus)), cs, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblObligationDocStatus)), cs, True)
     End Sub
 
     Private Sub ApprovalsComPaymentHistoryAction_CustomizePopupWindowParams(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.CustomizePopupWindowParamsEventArgs) Handles ApprovalsComPaymentHistory.CustomizePopupWindowParams
@@ -154,7 +154,7 @@ Partial Public Class ApprovalsHistory
         cs.BeginUpdateCriteria()
         cs.Criteria.Add("tblComplexPaymentH", New BinaryOperator("tblComplexPaymentH", CurrentRow.Oid))
         cs.EndUpdateCriteria()
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblComplexPaymentDocStatus)), cs, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblComplexPaymentDocStatus)), cs, True)
     End Sub
 
     Private Sub ApprovalsComReceiptHistoryAction_CustomizePopupWindowParams(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.CustomizePopupWindowParamsEventArgs) Handles ApprovalsComReceiptHistory.CustomizePopupWindowParams
@@ -165,6 +165,6 @@ Partial Public Class ApprovalsHistory
         cs.BeginUpdateCriteria()
         cs.Criteria.Add("tblComplexReceiptH", New BinaryOperator("tblComplexReceiptH", CurrentRow.Oid))
         cs.EndUpdateCriteria()
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblComplexReceiptDocStatus)), cs, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblComplexReceiptDocStatus)), cs, True)
     End Sub
 End Class
