@@ -268,10 +268,10 @@ Public Class InventoryVoucherH
     Public ReadOnly Property AuditorName() As String
         Get
             Dim curView As XPCollection(Of InventoryVoucherDocStatus)
-            ' This sets Criteria on the association collection itself, so
-            ' InventoryVoucherDocStatuses stays filtered to whichever status was read last. The
-            ' same applies in PosterName and CreatorName.
-            curView = Me.InventoryVoucherDocStatuses
+            ' This sets Criteria on a collection of the getter's own, so
+            ' InventoryVoucherDocStatuses keeps all its entries. The same applies in PosterName
+            ' and CreatorName.
+            curView = New XPCollection(Of InventoryVoucherDocStatus)(Session)
             Dim contractCriteria As String
             contractCriteria = "[NewStatus.StatusForigenName] = 'Audited' AND [InventoryVoucherH] = '" & Me.Oid.ToString & "'"
             curView.Criteria = CriteriaOperator.Parse(contractCriteria)
@@ -300,7 +300,7 @@ Public Class InventoryVoucherH
     Public ReadOnly Property PosterName() As String
         Get
             Dim curView As XPCollection(Of InventoryVoucherDocStatus)
-            curView = Me.InventoryVoucherDocStatuses
+            curView = New XPCollection(Of InventoryVoucherDocStatus)(Session)
             Dim contractCriteria As String
             ' The literal must match the stored StatusForigenName exactly. PostingDate is filled
             ' only when PosterName is read.
@@ -328,7 +328,7 @@ Public Class InventoryVoucherH
     Public ReadOnly Property CreatorName() As String
         Get
             Dim curView As XPCollection(Of InventoryVoucherDocStatus)
-            curView = Me.InventoryVoucherDocStatuses
+            curView = New XPCollection(Of InventoryVoucherDocStatus)(Session)
             Dim contractCriteria As String
             ' CreatingDate is filled only when CreatorName is read. If no 'Entered' status exists,
             ' both keep their earlier values.
