@@ -95,6 +95,8 @@ Public Class BidRequestH
             ' instead.
             If Not IsLoading Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

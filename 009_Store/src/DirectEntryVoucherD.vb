@@ -148,10 +148,12 @@ Public Class DirectEntryVoucherD
             Return _lUUser
         End Get
         Set(ByVal value As Security.Strategy.SecuritySystemUser)
-            ' Any passed value is ignored. Outside loading, the current user is stored
-            ' instead, and during loading the setter stores nothing.
+            ' Outside loading, any passed value is ignored and the current user is stored;
+            ' during loading the stored value is kept.
             If Not IsLoading Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

@@ -118,9 +118,11 @@ Public Class EntryVoucherD
         End Get
         Set(ByVal value As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
             ' Whatever value is assigned, the stored user is always the current user.
-            ' Assignments made while loading are ignored.
+            ' Assignments made while loading keep the stored value.
             If Not IsLoading Then
                 SetPropertyValue(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)("LUUser", _lUUser, value)
             End If
         End Set
     End Property

@@ -142,8 +142,9 @@ Imports DevExpress.ExpressApp
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            ' Returns without storing anything while XPO is loading the object.
+            ' While XPO is loading the object, the stored user is taken as read.
             If IsLoading Then
+                _lUUser = value
                 Return
             End If
             ' The value assigned is discarded; the current security user is always stored instead.
@@ -482,8 +483,9 @@ End Class
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            ' Returns without storing anything while XPO is loading the object.
+            ' While XPO is loading the object, the stored user is taken as read.
             If IsLoading Then
+                _lUUser = value
                 Return
             End If
             ' The value assigned is discarded; the current security user is always stored instead.

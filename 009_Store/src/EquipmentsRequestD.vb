@@ -186,10 +186,12 @@ Public Class EquipmentsRequestD
         End Get
         Set(ByVal value As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
             ' The assigned value is not used. Outside loading the current security user is stored
-            ' instead, and while loading nothing is stored.
+            ' instead, and while loading the stored value is kept.
             If Not IsLoading Then
                 SetPropertyValue(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)("LUUser", _lUUser, _
                     Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

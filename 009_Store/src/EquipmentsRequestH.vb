@@ -289,11 +289,13 @@ Public Class EquipmentsRequestH
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            ' The value passed in is ignored, so LUUser always becomes the current user. Nothing
-            ' is set while the object is loading.
+            ' Outside loading the value passed in is ignored, so LUUser becomes the current user.
+            ' While the object is loading, the stored value is kept.
             If Not IsLoading Then
 
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

@@ -111,6 +111,8 @@ Public Class EquipmentsRequestStatus
             ' user.
             If Not IsLoading Then
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
             End If
         End Set
     End Property
@@ -310,6 +312,8 @@ Public Class InventoryVoucherD
             ' user.
             If Not IsLoading Then
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
             End If
         End Set
     End Property
@@ -487,6 +491,8 @@ Public Class InventoryVoucherDocStatus
             ' user.
             If Not IsLoading Then
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
             End If
         End Set
     End Property

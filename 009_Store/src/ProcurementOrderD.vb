@@ -119,6 +119,8 @@ Public Class ProcurementOrderD
         Set(ByVal value As SecuritySystemUser)
             If Not IsLoading Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
 
         End Set

@@ -433,8 +433,11 @@ Imports DevExpress.ExpressApp.ConditionalAppearance
         End Get
         Set(ByVal value As SecuritySystemUser)
             ' Any value assigned is replaced by the current user. Assignments made while the
-            ' object is loading are dropped.
-            If IsLoading Then Return
+            ' object is loading keep the stored value.
+            If IsLoading Then
+                _lUUser = value
+                Return
+            End If
             SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
         End Set
     End Property
@@ -579,7 +582,10 @@ End Class
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            If IsLoading Then Return
+            If IsLoading Then
+                _lUUser = value
+                Return
+            End If
 
 
             SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))

@@ -120,6 +120,8 @@ Public Class PurchaseVoucherD
         Set(ByVal value As SecuritySystemUser)
             If Not IsLoading Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

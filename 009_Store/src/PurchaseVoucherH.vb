@@ -288,9 +288,11 @@ Imports DevExpress.ExpressApp.ConditionalAppearance
             If Not IsLoading Then
 
 
-                ' The passed value is ignored and the current user is stored instead. This is
-                ' skipped while loading so the persisted editor survives a reload.
+                ' The passed value is ignored and the current user is stored instead. While
+                ' loading the persisted editor is taken as read, so it survives a reload.
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

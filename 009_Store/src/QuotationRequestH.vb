@@ -147,6 +147,8 @@ Public Class QuotationRequestH
             ' instead.
             If Not IsLoading Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

@@ -326,6 +326,8 @@ Public Class ReturnIncomeItemsVoucherH
                 ' The value passed in is ignored. Any assignment outside loading stores the
                 ' currently logged-on user, so LUUser cannot be set to anyone else.
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property
@@ -722,6 +724,8 @@ Public Class ReturnIncomeItemsVoucherStatus
         Set(ByVal value As Security.Strategy.SecuritySystemUser)
             If Not IsLoading Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

@@ -232,9 +232,11 @@ Public Class ReturnItemsVoucherH : Inherits BaseObject
         End Get
         Set(ByVal value As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
             ' The assigned value is ignored. Outside loading it always stores the current
-            ' user; during loading it leaves the field unchanged.
+            ' user; during loading it keeps the stored value.
             If Not IsLoading Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property
@@ -520,6 +522,8 @@ Public Class ReturnItemsVoucherDocStatus : Inherits BaseObject
             ' stored.
             If Not IsLoading Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property
@@ -658,6 +662,8 @@ Public Class ReturnItemsVoucherD : Inherits BaseObject
             ' unless the line is loading.
             If Not IsLoading Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

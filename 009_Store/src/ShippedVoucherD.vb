@@ -100,9 +100,11 @@ Public Class ShippedVoucherD
         End Get
         Set(ByVal value As SecuritySystemUser)
             ' The assigned value is ignored. Outside loading the current user is stored, and
-            ' while loading nothing is set.
+            ' while loading the stored value is kept.
             If Not IsLoading Then
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
             End If
         End Set
     End Property

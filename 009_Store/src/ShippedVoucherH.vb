@@ -277,9 +277,11 @@ Public Class ShippedVoucherH
         End Get
         Set(ByVal Value As SecuritySystemUser)
             ' The passed value is ignored. Any assignment outside loading stores the current user.
-            ' During loading nothing is stored through this setter.
+            ' During loading the stored value is kept.
             If Not IsLoading Then
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Value)
             End If
         End Set
     End Property

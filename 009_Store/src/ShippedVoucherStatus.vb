@@ -85,9 +85,11 @@ Public Class ShippedVoucherStatus
         End Get
         Set(ByVal Value As SecuritySystemUser)
             ' Whatever value is assigned, the current user is stored. Assignments while loading
-            ' are skipped.
+            ' keep the stored value.
             If Not IsLoading Then
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Value)
             End If
         End Set
     End Property

@@ -190,8 +190,10 @@ Public Class InventoryVoucherH
         Set(ByVal value As SecuritySystemUser)
             If Not IsLoading Then
                 ' The assigned value is ignored. Outside loading this always stores the current
-                ' user, and during loading nothing is stored.
+                ' user, and during loading the stored value is kept.
                 SetPropertyValue(Of SecuritySystemUser)(NameOf(LUUser), _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue(Of SecuritySystemUser)(NameOf(LUUser), _lUUser, value)
             End If
         End Set
     End Property
@@ -488,8 +490,10 @@ Public Class InventoryVoucherStatus
         Set(ByVal value As SecuritySystemUser)
             If Not IsLoading Then
                 ' The assigned value is ignored. Outside loading this always stores the current
-                ' user, and during loading nothing is stored.
+                ' user, and during loading the stored value is kept.
                 SetPropertyValue(Of SecuritySystemUser)(NameOf(LUUser), _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue(Of SecuritySystemUser)(NameOf(LUUser), _lUUser, value)
             End If
         End Set
     End Property

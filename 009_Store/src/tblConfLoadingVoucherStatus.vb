@@ -113,10 +113,12 @@ Imports DevExpress.ExpressApp.Security.Strategy
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            ' The passed value is never stored. Outside loading the setter always records the
-            ' current user, and during loading it stores nothing.
+            ' Outside loading the passed value is not stored: the setter always records the
+            ' current user. During loading it keeps the stored value.
             If Not IsLoading Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

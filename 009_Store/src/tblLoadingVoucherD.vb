@@ -371,10 +371,12 @@ Public Property TransactionType() As TransType
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            ' The passed value is never stored. Outside loading the setter always records the
-            ' current user.
+            ' Outside loading the passed value is not stored: the setter always records the
+            ' current user. During loading it keeps the stored value.
             If Not IsLoading Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property

@@ -222,6 +222,8 @@ Public Class tblLoadingVoucherH
             ' As on the lines, the current user is recorded whatever value is passed.
             If Not IsLoading Then
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+            Else
+                SetPropertyValue("LUUser", _lUUser, value)
             End If
         End Set
     End Property
