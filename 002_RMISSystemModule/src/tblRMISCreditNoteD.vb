@@ -92,6 +92,7 @@ Public Class tblRMISCreditNoteD
         MyBase.OnChanged(propertyName, oldValue, newValue)
         Select Case propertyName
             Case "Currency"
+                If IsLoading Then Exit Select
                 OnCurrencyChanged()
             Case Else
 

@@ -122,6 +122,7 @@ Public Class tblRMISDebitNoteD
             ' SetPropertyValue raises this before the Currency setter recalculates, so
             ' CurrencyRate is already updated when the local amount is computed.
             Case "Currency"
+                If IsLoading Then Exit Select
                 OnCurrencyChanged()
                 Exit Select
         End Select

@@ -80,6 +80,7 @@ Public Class tblRMISRevenueInvoiceD
         MyBase.OnChanged(propertyName, oldValue, newValue)
         Select Case propertyName
             Case "Currency"
+                If IsLoading Then Exit Select
                 OnCurrencyChanged()
         End Select
     End Sub

@@ -545,6 +545,7 @@ Public Class tblRMISRevenueInvoiceH
         MyBase.OnChanged(propertyName, oldValue, newValue)
         Select Case propertyName
             Case "Currency"
+                If IsLoading Then Exit Select
                 OnCurrencyChanged()
         End Select
     End Sub
