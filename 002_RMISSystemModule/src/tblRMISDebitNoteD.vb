@@ -263,7 +263,7 @@ Public Property crAmount() As Double
             Return _crAmount
         End Get
         Set(ByVal value As Double)
-            SetPropertyValue("CrAmount", _crAmount, value)
+            SetPropertyValue("crAmount", _crAmount, value)
             ' Recalculates only for edits, not while values are read from the database or written
             ' during save. This way the stored LocalcrAmount is kept as loaded.
             If Not IsLoading And Not IsSaving Then
@@ -277,7 +277,7 @@ Public Property crAmount() As Double
             Return _localcrAmount
         End Get
         Set(ByVal value As Double)
-            SetPropertyValue("LocalCrAmount", _localcrAmount, value)
+            SetPropertyValue("LocalcrAmount", _localcrAmount, value)
         End Set
     End Property
     <ImmediatePostData()> _
