@@ -515,7 +515,7 @@ Imports DevExpress.ExpressApp.ConditionalAppearance
             Return _SysHeighrPrice
         End Get
         Set(ByVal value As Double)
-            SetPropertyValue("SysHeighrPrice", _SysHeighrPrice, value)
+            SetPropertyValue("SysHeigherPrice", _SysHeighrPrice, value)
         End Set
     End Property
 
