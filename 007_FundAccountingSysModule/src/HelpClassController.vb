@@ -115,19 +115,18 @@ Public Class HelpClassController
                         ' types keeps separate help.
                         Dim RefID As String = focusedItem + "/" + Me.View.ObjectTypeInfo.ToString
                         Dim HELPITEM As HelpClass = Me.ObjectSpace.FindObject(Of HelpClass)(New DevExpress.Data.Filtering.BinaryOperator("ReferrerncelID", RefID))
-                        ' A new record is committed even when the input box is cancelled. InputBox
-                        ' then returns "", so the record is saved with empty text.
+                        ' Cancelling the input box saves no new record, because InputBox
+                        ' returns an empty string on Cancel.
                         If IsNothing(HELPITEM) Then
-                            HELPITEM = Me.ObjectSpace.CreateObject(Of HelpClass)()
-
-
-
                             HelpStr = InputBox(RefID, focusedItem)
-                            HELPITEM.CRDate = Now
-                            HELPITEM.NativeName = focusedItem
-                            HELPITEM.ReferrerncelID = RefID
-                            HELPITEM.NativeText = HelpStr
-                            Me.ObjectSpace.CommitChanges()
+                            If HelpStr <> "" Then
+                                HELPITEM = Me.ObjectSpace.CreateObject(Of HelpClass)()
+                                HELPITEM.CRDate = Now
+                                HELPITEM.NativeName = focusedItem
+                                HELPITEM.ReferrerncelID = RefID
+                                HELPITEM.NativeText = HelpStr
+                                Me.ObjectSpace.CommitChanges()
+                            End If
                         Else
 
                             ' The box is prefilled with the current text. An empty result leaves
