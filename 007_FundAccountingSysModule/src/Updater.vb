@@ -57,19 +57,22 @@ Public Class Updater
         Dim defaultReport As DevExpress.Persistent.BaseImpl.ReportData = ObjectSpace.FindObject(Of DevExpress.Persistent.BaseImpl.ReportData)(New BinaryOperator("Name", reportName))
         If defaultReport Is Nothing Then
             defaultReport = ObjectSpace.CreateObject(Of DevExpress.Persistent.BaseImpl.ReportData)()
-            Dim newrpt As DevExpress.ExpressApp.Reports.XafReport = New DevExpress.ExpressApp.Reports.XafReport()
-            newrpt.ObjectSpace = ObjectSpace
+            Using newrpt As DevExpress.ExpressApp.Reports.XafReport = New DevExpress.ExpressApp.Reports.XafReport()
+                newrpt.ObjectSpace = ObjectSpace
 
-            ' The layout comes from an embedded resource named
-            ' "FundAccountingSys.Module.<reportName>.repx"; reportName "Payments" reads
-            ' "FundAccountingSys.Module.Payments.repx". The file must be built as an embedded
-            ' resource under exactly that name, because manifest resource names are case-sensitive
-            ' and GetManifestResourceStream returns Nothing when no resource matches.
-            newrpt.LoadLayout(Me.GetType().Assembly.GetManifestResourceStream("FundAccountingSys.Module." & reportName & ".repx"))
-            ' Assigned after LoadLayout, so this name replaces any value the layout set and is the
-            ' one saved.
-            newrpt.ReportName = reportName
-            defaultReport.SaveReport(newrpt)
+                ' The layout comes from an embedded resource named
+                ' "FundAccountingSys.Module.<reportName>.repx"; reportName "Payments" reads
+                ' "FundAccountingSys.Module.Payments.repx". The file must be built as an embedded
+                ' resource under exactly that name, because manifest resource names are case-sensitive
+                ' and GetManifestResourceStream returns Nothing when no resource matches.
+                Using layout As System.IO.Stream = Me.GetType().Assembly.GetManifestResourceStream("FundAccountingSys.Module." & reportName & ".repx")
+                    newrpt.LoadLayout(layout)
+                End Using
+                ' Assigned after LoadLayout, so this name replaces any value the layout set and is the
+                ' one saved.
+                newrpt.ReportName = reportName
+                defaultReport.SaveReport(newrpt)
+            End Using
         End If
     End Sub
 
