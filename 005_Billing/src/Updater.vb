@@ -61,21 +61,27 @@ Public Class Updater
         If report Is Nothing Then
             report = ObjectSpace.CreateObject(Of BILLING_REPORTS)()
 
-            Dim xafReport As New XafReport
-            xafReport.ObjectSpace = ObjectSpace
-            xafReport.LoadLayout(Me.[GetType]().Assembly.GetManifestResourceStream("Billing." & reportName & ".repx"))
+            Using xafReport As New XafReport
+                xafReport.ObjectSpace = ObjectSpace
+                Using layout As System.IO.Stream = Me.[GetType]().Assembly.GetManifestResourceStream("Billing." & reportName & ".repx")
+                    xafReport.LoadLayout(layout)
+                End Using
 
-            ' The name is set only on a new record; the existing one was found by this same name.
-            xafReport.ReportName = reportName
+                ' The name is set only on a new record; the existing one was found by this same name.
+                xafReport.ReportName = reportName
 
-            report.SaveReport(xafReport)
+                report.SaveReport(xafReport)
+            End Using
             report.Save()
         Else
 
-            Dim xafReport2 As New XafReport
-            xafReport2.ObjectSpace = ObjectSpace
-            xafReport2.LoadLayout(Me.[GetType]().Assembly.GetManifestResourceStream("Billing." & reportName & ".repx"))
-            report.SaveReport(xafReport2)
+            Using xafReport2 As New XafReport
+                xafReport2.ObjectSpace = ObjectSpace
+                Using layout As System.IO.Stream = Me.[GetType]().Assembly.GetManifestResourceStream("Billing." & reportName & ".repx")
+                    xafReport2.LoadLayout(layout)
+                End Using
+                report.SaveReport(xafReport2)
+            End Using
             report.Save()
         End If
     End Sub
