@@ -135,11 +135,14 @@ Partial Public Class Updater
             Dim rep As HRReports = ObjectSpace.FindObject(Of HRReports)(New BinaryOperator("ReportName", reportName))
             If rep Is Nothing Then
                 rep = ObjectSpace.CreateObject(Of HRReports)()
-                Dim Report = New XafReport
-                Report.ObjectSpace = ObjectSpace
-                Report.LoadLayout(Me.GetType.Assembly.GetManifestResourceStream("HR." & reportName & ".repx"))
-                Report.ReportName = reportName
-                rep.SaveReport(Report)
+                Using Report As New XafReport
+                    Report.ObjectSpace = ObjectSpace
+                    Using layout As System.IO.Stream = Me.GetType.Assembly.GetManifestResourceStream("HR." & reportName & ".repx")
+                        Report.LoadLayout(layout)
+                    End Using
+                    Report.ReportName = reportName
+                    rep.SaveReport(Report)
+                End Using
                 rep.ArabicReportName = arabicReportName
                 rep.ReportType = HRReports.ReportTypeList.HR
             End If
