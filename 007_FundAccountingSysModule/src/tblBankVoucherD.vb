@@ -428,6 +428,7 @@ Public Class tblBankVoucherD
                 End If
 
             Case "tblCurrency"
+                If IsLoading Then Exit Select
                 If Not IsNothing(Me.tblBankVoucherH) Then
                     If Me.tblBankVoucherH.TransactionType.SerialNo = 19 Then
                         If Not IsNothing(Me.tblCurrency) Then

@@ -148,6 +148,7 @@ Public Class tblComplexPaymentD
         MyBase.OnChanged(propertyName, oldValue, newValue)
         Select Case propertyName
             Case "tblCurrency"
+                If IsLoading Then Exit Select
                 UpdateCurrencyRate()
             Case "tblPaymentMethod"
                 ' The credit account list is filtered by payment method, so the account and

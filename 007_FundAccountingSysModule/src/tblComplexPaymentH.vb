@@ -501,6 +501,7 @@ Public Class tblComplexPaymentH
             Case "tblConfComplexPaymentStatus"
 
             Case "tblCurrency"
+                If IsLoading Then Exit Select
                 UpdateCurrencyRate()
         End Select
     End Sub

@@ -152,6 +152,7 @@ Public Class tblComplexReceiptD
         Select Case propertyName
 
             Case "tblCurrency"
+                If IsLoading Then Exit Select
                 UpdateCurrencyRate()
             ' Account, fund, bank and cheque fields depend on the payment method, so they are
             ' cleared when it changes. Assigning Nothing gives 0 for a Long and Date.MinValue for

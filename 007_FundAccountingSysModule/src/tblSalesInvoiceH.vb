@@ -617,6 +617,7 @@ Public Class tblSalesInvoiceH
         MyBase.OnChanged(propertyName, oldValue, newValue)
         Select Case propertyName
             Case "tblCurrency"
+                If IsLoading Then Exit Select
                 ' The rate is updated before the detail rows are told, so each row works from
                 ' the new rate.
                 UpdateCurrencyRate()
@@ -631,6 +632,7 @@ Public Class tblSalesInvoiceH
                 Next
 
             Case "FinancialOperationDate"
+                If IsLoading Then Exit Select
                 UpdateCurrencyRate()
 
                 OnCurrencyChanged()
