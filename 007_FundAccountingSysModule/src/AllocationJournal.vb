@@ -139,9 +139,7 @@ Public Class AllocationJournal
             Return _date
         End Get
         Set(ByVal value As DateTime)
-            ' The change notification is raised under the name "Date", not
-            ' "AllocationJournalDate". OnChanged handlers must match "Date".
-            SetPropertyValue("Date", _date, value)
+            SetPropertyValue("AllocationJournalDate", _date, value)
         End Set
     End Property
 

@@ -149,7 +149,7 @@ Public Class BasicDefinitionObject
             Return _tblAccountForReport
         End Get
         Set(ByVal value As tblAccount)
-            SetPropertyValue("tblAccount", _tblAccountForReport, value)
+            SetPropertyValue("tblAccountForReport", _tblAccountForReport, value)
         End Set
     End Property
 

@@ -67,7 +67,7 @@ Public Class DBbackUp
             Return _DirectoryPath
         End Get
         Set(ByVal value As String)
-            SetPropertyValue(Of String)("Directory Path", _DirectoryPath, value)
+            SetPropertyValue(Of String)("DirectoryPath", _DirectoryPath, value)
         End Set
     End Property
     Dim _BackupName As String

@@ -263,7 +263,7 @@ Public Class tblAccount
             Return _JournalVocuherDocD
         End Get
         Set(ByVal value As Boolean)
-            SetPropertyValue(Of Boolean)("JournalVocuherDocD ", _JournalVocuherDocD, value)
+            SetPropertyValue(Of Boolean)("JournalVocuherDocD", _JournalVocuherDocD, value)
         End Set
     End Property
     Private _JournalVocuherDocD As Boolean = True

@@ -660,7 +660,7 @@ Public Class tblBankVoucherH
             Return _bankvoucherdate
         End Get
         Set(ByVal value As Date)
-            SetPropertyValue("Date", _bankvoucherdate, value)
+            SetPropertyValue("BankVoucherDate", _bankvoucherdate, value)
         End Set
     End Property
 

@@ -186,7 +186,7 @@ Public Class tblDataBaseDetail
             Return _bVoucherType
         End Get
         Set(ByVal value As tblBVoucherType)
-            SetPropertyValue("Bank VoucherType", _bVoucherType, value)
+            SetPropertyValue("BVoucherType", _bVoucherType, value)
         End Set
     End Property
 
@@ -195,7 +195,7 @@ Public Class tblDataBaseDetail
             Return _jVoucherType
         End Get
         Set(ByVal value As tblJVoucherType)
-            SetPropertyValue("Journal VoucherType", _jVoucherType, value)
+            SetPropertyValue("JVoucherType", _jVoucherType, value)
         End Set
     End Property
 
@@ -600,7 +600,7 @@ Public Class tblDataBaseDetail
             Return _bankForigenName
         End Get
         Set(ByVal value As String)
-            SetPropertyValue("bankForigenName", _bankForigenName, value)
+            SetPropertyValue("BankForigenName", _bankForigenName, value)
         End Set
     End Property
 
@@ -1242,7 +1242,7 @@ Public Class tblDataBaseDetail
             Return _treated
         End Get
         Set(ByVal value As Boolean)
-            SetPropertyValue("Underprocess", _treated, value)
+            SetPropertyValue("Treated", _treated, value)
         End Set
     End Property
 
