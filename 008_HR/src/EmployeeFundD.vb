@@ -151,7 +151,7 @@ Public Class EmployeeFundD
             Return _SalaryMonth
         End Get
         Set(ByVal value As Integer)
-            SetPropertyValue("SalaryMonth", _salaryMonth, value)
+            SetPropertyValue("salaryMonth", _salaryMonth, value)
         End Set
     End Property
 

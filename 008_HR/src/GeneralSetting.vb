@@ -1678,7 +1678,7 @@ Partial Public Class GeneralSetting
             Return _minimumYear
         End Get
         Set(ByVal value As Integer)
-            SetPropertyValue("MinimumYear ", _minimumYear, value)
+            SetPropertyValue("MinimumYear", _minimumYear, value)
         End Set
     End Property
     Private _arabicForMonthlyBalance As String

@@ -40,7 +40,7 @@ Public Class DeviceManegmentPopup
         End Get
         Set(ByVal value As DeviceManagement)
 
-            SetPropertyValue("DeviceMangement", _deviceManagement, value)
+            SetPropertyValue("DeviceManagement", _deviceManagement, value)
         End Set
     End Property
 
