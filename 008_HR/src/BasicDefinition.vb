@@ -99,6 +99,10 @@ Public Class BasicDefinition
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
+            If IsLoading Then
+                _lUUser = value
+                Return
+            End If
             Try
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
             Catch ex As Exception

@@ -114,14 +114,19 @@ Imports DevExpress.Persistent.Validation
             End Set
         End Property
          ''' <summary>
-         ''' The assigned value is not used: the setter always stores the signed-in user, and any
-         ''' error during the lookup is discarded.
+         ''' Outside loading the assigned value is not used: the setter stores the signed-in user, and
+         ''' any error during the lookup is discarded. While loading, the stored user is taken as
+         ''' read.
          ''' </summary>
          Public Property LUUser() As SecuritySystemUser
             Get
                 Return _lUUser
             End Get
             Set(ByVal value As SecuritySystemUser)
+                If IsLoading Then
+                    _lUUser = value
+                    Return
+                End If
                 Try
                     SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
                 Catch ex As Exception
@@ -247,14 +252,18 @@ Public Class Company
         End Set
     End Property
     ''' <summary>
-    ''' The assigned value is not used: the setter always stores the signed-in user, and errors are
-    ''' discarded.
+    ''' Outside loading the assigned value is not used: the setter stores the signed-in user, and
+    ''' errors are discarded. While loading, the stored user is taken as read.
     ''' </summary>
     Public Property LUUser() As SecuritySystemUser
         Get
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
+            If IsLoading Then
+                _lUUser = value
+                Return
+            End If
             Try
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
             Catch ex As Exception

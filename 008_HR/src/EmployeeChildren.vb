@@ -213,9 +213,13 @@ Public Class EmployeeChildren
             Return _LUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
+            If IsLoading Then
+                _LUUser = value
+                Return
+            End If
             Try
-                ' The value passed in is ignored. The setter always stores the user who is
-                ' currently logged on.
+                ' Outside loading, the value passed in is ignored and the setter stores the
+                ' user who is currently logged on.
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", _LUUser, Session.GetObjectByKey(of SecuritySystemUser)(SecuritySystem.CurrentUserId))
             Catch ex As Exception
 

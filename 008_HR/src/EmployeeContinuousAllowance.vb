@@ -421,9 +421,13 @@ Public Class EmployeeContinuousAllowance
             Return _LUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
+            If IsLoading Then
+                _LUUser = value
+                Return
+            End If
             Try
-                ' The assigned value is ignored and the current user is always stored. If the
-                ' lookup fails, the previous user is kept.
+                ' Outside loading, the assigned value is ignored and the current user is stored.
+                ' If the lookup fails, the previous user is kept.
                 SetPropertyValue("LUUser", _LUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
             Catch ex As Exception
 

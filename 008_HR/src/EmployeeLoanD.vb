@@ -241,6 +241,10 @@ Public Class EmployeeLoanD
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
+            If IsLoading Then
+                _lUUser = value
+                Return
+            End If
             Try
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
             Catch ex As Exception

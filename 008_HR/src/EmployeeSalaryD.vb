@@ -397,6 +397,10 @@ Public Class EmployeeSalaryD
             Return _LUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
+            If IsLoading Then
+                _lUUser = value
+                Return
+            End If
             Try
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
             Catch myException As Exception

@@ -450,8 +450,12 @@ Public Class EmployeeSalaryH
             Return _lUUser
         End Get
         Set(ByVal Value As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
+            If IsLoading Then
+                _lUUser = Value
+                Return
+            End If
             Try
-                ' The incoming value is ignored and the setter always stores the current user.
+                ' Outside loading, the incoming value is ignored and the current user is stored.
                 ' If the lookup fails, the exception is swallowed and the old user stays.
                 SetPropertyValue(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
             Catch ex As Exception

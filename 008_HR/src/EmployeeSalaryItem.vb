@@ -286,8 +286,12 @@ Public Class EmployeeSalaryItem
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            ' The assigned value is ignored; the stored user is the current one. If the lookup
-            ' throws, the exception is swallowed and the previous user stays.
+            If IsLoading Then
+                _lUUser = value
+                Return
+            End If
+            ' Outside loading, the assigned value is ignored; the stored user is the current
+            ' one. If the lookup throws, the exception is swallowed and the previous user stays.
             Try
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
             Catch e As Exception

@@ -215,9 +215,14 @@ Public Class EmployeeVacationBalance
             Return _LUUser
         End Get
         Set(value As SecuritySystemUser)
+            If IsLoading Then
+                _LUUser = value
+                Return
+            End If
             Try
-                ' Whatever value is assigned, the current security user is stored instead. Any
-                ' exception from the lookup is swallowed and the old value stays.
+                ' Outside loading, whatever value is assigned, the current security user is
+                ' stored instead. Any exception from the lookup is swallowed and the old value
+                ' stays.
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", _LUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
             Catch ex As Exception
 

@@ -60,8 +60,12 @@ Public Class EndOfServiceGratuity
             Return _lUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
-            ' The setter ignores the value passed and stores the current security user instead. If
-            ' that lookup throws, the previous user stays.
+            If IsLoading Then
+                _lUUser = value
+                Return
+            End If
+            ' Outside loading, the setter ignores the value passed and stores the current
+            ' security user instead. If that lookup throws, the previous user stays.
             Try
                 SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
             Catch ex As Exception

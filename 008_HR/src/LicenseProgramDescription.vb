@@ -98,8 +98,13 @@ Public Class LicenseProgramDescription
             Return _lUUser
         End Get
         Set(value As SecuritySystemUser)
-            ' The assigned value is ignored and the current security user is stored instead.
-            ' If that lookup throws, the exception is discarded and the previous value stays.
+            If IsLoading Then
+                _lUUser = value
+                Return
+            End If
+            ' Outside loading, the assigned value is ignored and the current security user is
+            ' stored instead. If that lookup throws, the exception is discarded and the
+            ' previous value stays.
             Try
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
             Catch ex As Exception

@@ -115,9 +115,14 @@ Public Class LicenseProgramType
             Return _LUUser
         End Get
         Set(ByVal Val As SecuritySystemUser)
+            If IsLoading Then
+                _LUUser = Val
+                Return
+            End If
             Try
-                ' The assigned value is ignored and the current user is stored instead. Any
-                ' exception from the lookup is swallowed, leaving the previous user in place.
+                ' Outside loading, the assigned value is ignored and the current user is stored
+                ' instead. Any exception from the lookup is swallowed, leaving the previous user
+                ' in place.
                 SetPropertyValue("LUUser", _LUUser, _
               Session.GetObjectByKey( _
                 Of SecuritySystemUser) _

@@ -126,11 +126,15 @@ Public Class Models
             Return _LUUser
         End Get
         Set(ByVal Val As SecuritySystemUser)
+            If IsLoading Then
+                _LUUser = Val
+                Return
+            End If
             Try
 
-                ' The assigned value is ignored: any assignment stores the currently signed-in
-                ' security user instead. If that lookup throws, the exception is swallowed and
-                ' the previous user stays.
+                ' Outside loading, the assigned value is ignored: any assignment stores the
+                ' currently signed-in security user instead. If that lookup throws, the
+                ' exception is swallowed and the previous user stays.
                 SetPropertyValue("LUUser", _LUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
             Catch e As Exception
 

@@ -79,6 +79,10 @@ Public Class RetirementEquation
             Return _lUUser
         End Get
         Set(value As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
+            If IsLoading Then
+                _lUUser = value
+                Return
+            End If
             Try
                 SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId))
             Catch ex As Exception

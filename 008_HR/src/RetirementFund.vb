@@ -194,6 +194,10 @@ Public Class RetirementFund
             Return _LUUser
         End Get
         Set(ByVal value As SecuritySystemUser)
+            If IsLoading Then
+                _LUUser = value
+                Return
+            End If
             Try
 
                 SetPropertyValue("LUUser", _LUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
