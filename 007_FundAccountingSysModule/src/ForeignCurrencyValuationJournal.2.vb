@@ -138,6 +138,7 @@ Public Class ForeignCurrencyValuationJournalCurruncy
             Case "ForeignCurrencyValuationJournal"
                 UpdateCurrencyRate()
             Case "Currency"
+                If IsLoading Then Exit Select
                 UpdateCurrencyRate()
 
         End Select

@@ -324,6 +324,7 @@ Public Class tblBankVoucherH
 
             Case "tblConfBankVoucherStatus"
             Case "tblCurrency"
+                If IsLoading Then Exit Select
                 UpdateCurrencyRate()
                 OnCurrencyChanged()
                 ' Detail lines are reloaded only after the header rate and local amount have been
@@ -471,6 +472,7 @@ Public Class tblBankVoucherH
             ' A new financial date can select a different archived rate. The local amount and
             ' detail lines follow that rate.
             Case "FinancialOperationDate"
+                If IsLoading Then Exit Select
                 UpdateCurrencyRate()
                 OnCurrencyChanged()
                 tblBankVoucherDs.LoadAsync()

@@ -173,6 +173,7 @@ Public Class tblComplexReceiptH
         Select Case propertyName
             Case "tblConfComplexReceiptStatus"
             Case "tblCurrency"
+                If IsLoading Then Exit Select
                 ' Changing the currency always reloads the rate, which overwrites any rate typed
                 ' in by hand.
                 UpdateCurrencyRate()

@@ -169,6 +169,7 @@ Public Class tblCreditNoteH
             ' The rate must be refreshed before the totals are recomputed, because the detail
             ' local amounts depend on it.
             Case "tblCurrency"
+                If IsLoading Then Exit Select
                 UpdateCurrencyRate()
                 OnCurrencyChanged()
             ' After the rate is derived, each detail line pushes its values back to this header.
@@ -179,6 +180,7 @@ Public Class tblCreditNoteH
                     crdt.UpdateCreditHeader()
                 Next
             Case "FinancialOperationDate"
+                If IsLoading Then Exit Select
                 UpdateCurrencyRate()
                 OnCurrencyChanged()
         End Select

@@ -414,6 +414,7 @@ Public Class tblDebtNoteH
         MyBase.OnChanged(propertyName, oldValue, newValue)
         Select Case propertyName
             Case "tblCurrency"
+                If IsLoading Then Exit Select
                 UpdateCurrencyRate()
                 OnCurrencyChanged()
             Case "tblSupplier"
@@ -428,6 +429,7 @@ Public Class tblDebtNoteH
             ' A new operation date can select a different archive rate, so the rate is looked
             ' up again and pushed to the details.
             Case "FinancialOperationDate"
+                If IsLoading Then Exit Select
                 UpdateCurrencyRate()
                 OnCurrencyChanged()
         End Select

@@ -187,6 +187,7 @@ Public Class tblJournalVoucherD
 
         Select Case propertyName
             Case "tblCurrency"
+                If IsLoading Then Exit Select
                 OnCurrencyChanged()
                 ' Called again after OnCurrencyChanged so the totals use the final local amounts
                 ' it wrote.

@@ -150,6 +150,7 @@ Public Class tblJournalVoucherH
             ' Any change of the operation date re-prices the lines and recomputes the totals,
             ' including the change made for type 0.
             Case "FinancialOperationDate"
+                If IsLoading Then Exit Select
                 Me.UpdateCurrencyRateInDetails()
         End Select
     End Sub

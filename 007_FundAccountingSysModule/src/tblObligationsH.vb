@@ -156,6 +156,7 @@ Public Class tblObligationsH
             Case "tblSupplier"
                 Me.OnSupplierChanged()
             Case "tblCurrency"
+                If IsLoading Then Exit Select
 
                 ' The rate is updated before OnCurrencyChanged so that the detail lines are
                 ' refreshed after the new rate is in place.
@@ -164,6 +165,7 @@ Public Class tblObligationsH
             Case "InvoiceEQUAmount"
                 OninvoiceEQUAmountChanged()
             Case "FinancialOperationDate"
+                If IsLoading Then Exit Select
                 UpdateCurrencyRate()
                 Me.OnCurrencyChanged()
             Case "InvoiceAmount"

@@ -146,6 +146,7 @@ Public Class tblPaymentH
             ' The rate must be refreshed before detail lines re-read the header. Balances need a
             ' currency because the currency-filtered sum uses its Oid.
             Case "tblCurrency"
+                If IsLoading Then Exit Select
                 UpdateCurrencyRate()
                 OnCurrencyChanged()
                 If Not IsNothing(tblCurrency) Then
@@ -169,6 +170,7 @@ Public Class tblPaymentH
                 UpdateTotalAmount(tblDataBaseDetails)
             ' A new operation date can select a different archived rate.
             Case "FinancialOperationDate"
+                If IsLoading Then Exit Select
 
                 UpdateCurrencyRate()
                 OnCurrencyChanged()

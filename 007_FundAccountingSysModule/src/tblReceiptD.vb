@@ -259,6 +259,7 @@ Public Class tblReceiptD
         MyBase.OnChanged(propertyName, oldValue, newValue)
         Select Case propertyName
             Case "tblCurrency"
+                If IsLoading Then Exit Select
 
                 OnCurrencyChanged()
 

@@ -230,6 +230,7 @@ Public Class tblReceiptH
             Case "tblConfReceiptStatus"
 
             Case "tblCurrency"
+                If IsLoading Then Exit Select
                 OnCurrencyChanged()
             Case "tblSupplier"
                 OnSupplierChanged()
@@ -293,6 +294,7 @@ Public Class tblReceiptH
                 Catch ex As Exception
                 End Try
             Case "FinancialOperationDate" 'Dont Kill It
+                If IsLoading Then Exit Select
                 Try
                     ' Rates are refreshed in every detail first, and only then are totals
                     ' recomputed. Totals are recomputed on the first detail only, and with no
