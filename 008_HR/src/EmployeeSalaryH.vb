@@ -164,6 +164,7 @@ Public Class EmployeeSalaryH
                     ChangeCurrency()
 
                 Case "SecondCurrency"
+                    If IsLoading Then Exit Select
                     ChangeSecondCurrency()
 
                 Case "SalaryMonth"
