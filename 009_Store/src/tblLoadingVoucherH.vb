@@ -62,6 +62,7 @@ Public Class tblLoadingVoucherH
         MyBase.OnChanged(propertyName, oldValue, newValue)
         Select Case propertyName
             Case "FinancialOperationDate"
+                If IsLoading Then Exit Select
                 For Each line As tblLoadingVoucherD In tblLoadingVoucherDs
                     If line.tblCurrency IsNot Nothing Then
                         line.OnCurrencyChanged()
