@@ -635,15 +635,16 @@ Public Class tblActivityMain
         MyBase.New(session)
     End Sub
     ''' <summary>
-    ''' Unlike the BasicDefinitionObject types, this renumbers on every save, not only the
-    ''' first. MAX(SerialNo) includes this record, so an edit moves it past the current top.
-    ''' With a top of 12, editing record 5 makes it 13, and saving record 12 again makes it 13.
+    ''' Like the BasicDefinitionObject types, this numbers a record on its first save only, so
+    ''' an edit keeps its number. With a top of 12, a new record gets 13.
     ''' </summary>
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
         ' Sets SerialNo through its property, so the change goes through SetPropertyValue like
         ' any other edit.
-        SerialNo = 1 + Session.Evaluate(GetType(tblActivityMain), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+        If Session.IsNewObject(Me) Then
+            SerialNo = 1 + Session.Evaluate(GetType(tblActivityMain), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+        End If
         ' Writes the field directly, not through LUUser, so the current security user is
         ' stored whether or not the object is loading. It is looked up by CurrentUserId in
         ' this object's Session, which keeps the reference in the same session as the record.
@@ -746,12 +747,14 @@ Public Class tblActivitySub
         MyBase.New(session)
     End Sub
     ''' <summary>
-    ''' Every save, new or existing, takes the next number after the current MAX(SerialNo). A
-    ''' record that already holds the top number, say 12, becomes 13 on each save.
+    ''' The first save takes the next number after the current MAX(SerialNo), say 13 after 12;
+    ''' later saves keep it.
     ''' </summary>
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
-        SerialNo = 1 + Session.Evaluate(GetType(tblActivitySub), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+        If Session.IsNewObject(Me) Then
+            SerialNo = 1 + Session.Evaluate(GetType(tblActivitySub), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+        End If
         ' Writes the field directly, bypassing the LUUser setter. The current security user is
         ' fetched in this record's Session by CurrentUserId.
         _lUUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)

@@ -25,10 +25,11 @@ Public Class tblBalanceSheetHeader
 
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
-        ' This recomputes on every save, new or existing, as 1 + MAX over all stored headers.
-        ' For example, a stored maximum of 12 gives 13. Saving the header that already holds
-        ' 12 also moves it to 13.
-        SerialNo = CLng(1 + Session.Evaluate(GetType(tblBalanceSheetHeader), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()))
+        ' This numbers a new header as 1 + MAX over all stored headers; a stored header keeps
+        ' its number. For example, a stored maximum of 12 gives 13.
+        If Session.IsNewObject(Me) Then
+            SerialNo = CLng(1 + Session.Evaluate(GetType(tblBalanceSheetHeader), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()))
+        End If
         ' Writes the field directly, which bypasses the LUUser setter below.
         _lUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
         _lUDate = Date.Now

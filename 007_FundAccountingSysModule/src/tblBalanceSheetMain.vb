@@ -38,7 +38,9 @@ Public Class tblBalanceSheetMain
     ''' </summary>
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
-        SerialNo = 1 + Session.Evaluate(GetType(tblBalanceSheetMain), CriteriaOperator.Parse("MAX(SerialNo)"), Nothing)
+        If Session.IsNewObject(Me) Then
+            SerialNo = 1 + Session.Evaluate(GetType(tblBalanceSheetMain), CriteriaOperator.Parse("MAX(SerialNo)"), Nothing)
+        End If
         ' These backing fields are written directly rather than through SetPropertyValue, so no
         ' change notification fires for them during the save.
         _lUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)

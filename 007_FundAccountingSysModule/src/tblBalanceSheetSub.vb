@@ -44,7 +44,9 @@ Public Class tblBalanceSheetSub
     ''' </summary>
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
-        SerialNo = 1 + Session.Evaluate(GetType(tblBalanceSheetSub), CriteriaOperator.Parse("MAX(SerialNo)"), Nothing)
+        If Session.IsNewObject(Me) Then
+            SerialNo = 1 + Session.Evaluate(GetType(tblBalanceSheetSub), CriteriaOperator.Parse("MAX(SerialNo)"), Nothing)
+        End If
         ' These fields are written directly, bypassing SetPropertyValue, so no change notification
         ' is raised during the save.
         _lUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)

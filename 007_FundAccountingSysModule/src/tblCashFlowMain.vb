@@ -28,10 +28,11 @@ Public Class tblCashFlowMain
 
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
-        ' Runs on every save with no new-record check, so editing an existing group also moves
-        ' it above the current highest. For example, editing number 2 while the highest is 5
-        ' gives 6.
-        SerialNo = CLng(1 + Session.Evaluate(GetType(tblCashFlowMain), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()))
+        ' Runs on the first save only, so editing an existing group keeps its number. For
+        ' example, a new group while the highest is 5 gives 6.
+        If Session.IsNewObject(Me) Then
+            SerialNo = CLng(1 + Session.Evaluate(GetType(tblCashFlowMain), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()))
+        End If
     End Sub
 
     Dim _lUUser As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser

@@ -28,9 +28,11 @@ Public Class tblCashFlowSub
 
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
-        ' Every save renumbers, existing records included. For example, with a highest stored
-        ' value of 9, any save gives 10.
-        SerialNo = CLng(1 + Session.Evaluate(GetType(tblCashFlowSub), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()))
+        ' The first save numbers the record; existing records keep their number. For example,
+        ' with a highest stored value of 9, a new record gets 10.
+        If Session.IsNewObject(Me) Then
+            SerialNo = CLng(1 + Session.Evaluate(GetType(tblCashFlowSub), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()))
+        End If
         ' Written straight to the field, so the LUUser setter and change notification are
         ' bypassed. The getter still returns this value when the record is written.
         _lUUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)
