@@ -50,8 +50,10 @@ Imports DevExpress.Persistent.Validation
             _lUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
             _lUDate = DateTime.Now()
             ' The empty And() criteria puts no filter on the MAX, so it runs over all Branch rows.
-            ' If the highest stored SerialNo is 7, this branch gets 8.
-            SerialNo = 1 + Session.Evaluate(GetType(Branch), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+            ' If the highest stored SerialNo is 7, a new branch gets 8.
+            If Session.IsNewObject(Me) Then
+                SerialNo = 1 + Session.Evaluate(GetType(Branch), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+            End If
         End Sub
 
         ''' <summary>
@@ -192,8 +194,11 @@ Public Class Company
         MyBase.OnSaving()
         _lUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
         _lUDate = DateTime.Now()
-        ' The maximum is taken over all Company rows: a highest SerialNo of 3 gives 4.
-        SerialNo = 1 + Session.Evaluate(GetType(Company), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+        ' The maximum is taken over all Company rows: a highest SerialNo of 3 gives a new
+        ' company 4.
+        If Session.IsNewObject(Me) Then
+            SerialNo = 1 + Session.Evaluate(GetType(Company), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+        End If
     End Sub
 
     Public Overrides Sub AfterConstruction()
