@@ -180,15 +180,16 @@ Public Class RMIS_CREATE_BILLS
     End Property
 
     ''' <summary>
-    ''' SAVE_VAL is set here so the form locks once the batch has been saved. Creator and
-    ''' last-update stamps are both rewritten on every save, so CRUser and CRDate hold the latest
-    ''' save's values.
+    ''' SAVE_VAL is set here so the form locks once the batch has been saved. Creator stamps
+    ''' are written on the first save only, last-update stamps on every save.
     ''' </summary>
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
         SAVE_VAL = true
+        If Session.IsNewObject(Me) Then
          CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
          CRDate = Date.Now
+        End If
          LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
          LUDate = Date.Now
     End Sub
