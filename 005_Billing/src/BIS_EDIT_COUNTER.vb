@@ -40,6 +40,8 @@ Public Class BIS_EDIT_COUNTER
         MyBase.OnSaving()
         ' This is set on every save, so after the first save the flag stays true.
         SaveVal = True
+        LUUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
+        LUDate = System.DateTime.Now
     End Sub
 
 #Region "Fields"
@@ -127,7 +129,10 @@ Public Class BIS_EDIT_COUNTER
                     AgreementNo = Reading.AGREEMENT_NO
                     ' Takes the first counter whose BIS_AGREEMENTSS matches the reading's
                     ' agreement.
-                    CounterNo = Session.FindObject(Of BIS_COUNTERS)(CriteriaOperator.Parse("BIS_AGREEMENTSS = '" & AgreementNo.Oid.ToString & "'")).COUNTER_NO
+                    ' With no agreement or no matching counter, CounterNo is stored as 0.
+                    Dim counter As BIS_COUNTERS = Nothing
+                    If Not IsNothing(AgreementNo) Then counter = Session.FindObject(Of BIS_COUNTERS)(CriteriaOperator.Parse("BIS_AGREEMENTSS = '" & AgreementNo.Oid.ToString & "'"))
+                    If Not IsNothing(counter) Then CounterNo = counter.COUNTER_NO Else CounterNo = Nothing
                     OldReading = CDec(Reading.PREVIOUS_READING)
                 Else
                     ' CounterNo and OldReading are value types, so assigning Nothing stores 0.
