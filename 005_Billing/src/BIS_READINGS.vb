@@ -46,6 +46,7 @@ Public Class BIS_READINGS
     ''' latest save while CRUser and CRDate keep the creation values.
     ''' </summary>
     Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
         LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
         LUDate = DateTime.Now
     End Sub
