@@ -229,6 +229,12 @@ Public Class Buttons_ViewController
         ' Perform various tasks depending on the target View.
     End Sub
 
+    Protected Overrides Sub OnDeactivated()
+        RemoveHandler ObjectSpace.Committed, AddressOf CycleSaved
+        RemoveHandler ObjectSpace.Committed, AddressOf ChangeReadingNoteSaved
+        MyBase.OnDeactivated()
+    End Sub
+
     Private Sub Close_Execute(ByVal sender As Object, ByVal e As SimpleActionExecuteEventArgs) Handles Close.Execute
 
         Dim MyControl As GridControl
@@ -313,9 +319,8 @@ Public Class Buttons_ViewController
         Dim MAXVAL As Integer
 
         ' The open-cycle check above guarantees at least one BIS_CYCLES row for this service type,
-        ' so MAX(CN) has a row to read. It picks the highest CN whether or not that cycle is the
-        ' open one.
-        MAXVAL = CType(TryCast(Me.ObjectSpace, XPObjectSpace).Session.ExecuteQuery("sELECT MAX(CN) FROM BIS_CYCLES WHERE SERVICE_TYPE = '" & CreateReading.SERVICE_TYPE.Oid.ToString & "'").ResultSet(0).Rows(0).Values(0), Integer)
+        ' so MAX(CN) has a row to read. It picks the highest CN among the open cycles.
+        MAXVAL = CType(TryCast(Me.ObjectSpace, XPObjectSpace).Session.ExecuteQuery("sELECT MAX(CN) FROM BIS_CYCLES WHERE CSTATUS = 'o' AND SERVICE_TYPE = '" & CreateReading.SERVICE_TYPE.Oid.ToString & "'").ResultSet(0).Rows(0).Values(0), Integer)
 
 
         Dim cycleno As String = CType(TryCast(Me.ObjectSpace, XPObjectSpace).Session.ExecuteQuery("sELECT CYCLE_NO FROM BIS_CYCLES WHERE SERVICE_TYPE = '" & CreateReading.SERVICE_TYPE.Oid.ToString & "' and CN = '" & MAXVAL.ToString & "'").ResultSet(0).Rows(0).Values(0), String)
@@ -523,6 +528,7 @@ Public Class Buttons_ViewController
                 editReadingNote.SAVE_VAL = True
                 e.Action.Enabled.SetItemValue("MyReason", False)
             End If
+            ObjectSpace.CommitChanges()
         ElseIf View.Id.Equals("BIS_EDIT_COUNTER_DetailView") Then
             Dim editcounter As BIS_EDIT_COUNTER = TryCast(View.CurrentObject, BIS_EDIT_COUNTER)
             If IsNothing(editcounter.ServiceType) Then
@@ -614,7 +620,7 @@ Public Class Buttons_ViewController
         ' password, in that column order.
         Dim DBSettings As SelectStatementResultRow = TryCast(Me.ObjectSpace, XPObjectSpace).Session.ExecuteQuery("select DateSource ,UserName , Password from RMIS_Settings ").ResultSet(0).Rows(0)
         Dim ConStr As String = "Data Source= '" & DBSettings.Values(0).ToString & "'; User Id='" & DBSettings.Values(1).ToString & "';Password='" & DBSettings.Values(2).ToString & "';"
-        Dim connection As New OracleConnection(ConStr)
+        Using connection As New OracleConnection(ConStr)
         connection.Open()
         Dim CurrentUser As SecuritySystemUser = TryCast(Me.ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
         Dim OraSelectString As String = "select * from ABN_ABONE where ABONE_DURUM = 'A'"
@@ -679,11 +685,11 @@ Public Class Buttons_ViewController
                 If Not (resultT("ESKI_ABONE_NO") Is System.DBNull.Value) Then
 
 
-                    ' A False result here means ESKI_ABONE_NO holds only letters and digits. That
-                    ' value is then converted to an integer and used to look up an RMIS agreement
-                    ' under the electricity revenue.
+                    ' A False result here means ESKI_ABONE_NO holds only letters and digits. A
+                    ' value of digits only is then converted to an integer and used to look up an
+                    ' RMIS agreement under the electricity revenue.
                     AgreementNaNomber = CheckForAlphaCharacters(resultT("ESKI_ABONE_NO"))
-                    If AgreementNaNomber = False Then
+                    If AgreementNaNomber = False AndAlso Regex.IsMatch(resultT.Item("ESKI_ABONE_NO").ToString(), "^[0-9]+$") Then
                         IntegratedAgreementNo = Convert.ToInt32(resultT.Item("ESKI_ABONE_NO").ToString())
                         AgreementExist = CType(TryCast(Me.ObjectSpace, XPObjectSpace).Session.ExecuteQuery("Select Count(Oid) From RMIS_AGREEMENTS where SystemAgreementNo = '" & IntegratedAgreementNo.ToString & "' and REVENUE = '" & Revenue.ToString & "'").ResultSet(0).Rows(0).Values(0), Integer)
                         If AgreementExist <> 0 Then
@@ -732,6 +738,7 @@ Public Class Buttons_ViewController
         Else
             XtraMessageBox.Show("لا يوجد اشتراكات غير مضافة إلى النظام")
         End If
+        End Using
 
     End Sub
 

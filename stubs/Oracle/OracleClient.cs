@@ -20,7 +20,7 @@ using System.Text.RegularExpressions;
 
 namespace System.Data.OracleClient
 {
-    public sealed class OracleConnection
+    public sealed class OracleConnection : IDisposable
     {
         internal DbConnection Sqlite;
         readonly string ConnectionString;
@@ -42,6 +42,8 @@ namespace System.Data.OracleClient
         }
 
         public void Close() => Sqlite?.Close();
+
+        public void Dispose() => Close();
     }
 
     public sealed class OracleCommand
