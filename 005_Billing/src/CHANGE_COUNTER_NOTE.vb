@@ -24,11 +24,13 @@ Public Class CHANGE_COUNTER_NOTE
         MyBase.New(session)
     End Sub
 
+    Private fSavingNewNote As Boolean
     ''' <summary>
     ''' Fills the creation stamps with the current user and time when the note is first saved,
     ''' and the last-update stamps whenever it is saved.
     ''' </summary>
     Protected Overrides Sub OnSaving()
+        fSavingNewNote = Session.IsNewObject(Me)
         If Session.IsNewObject(Me) Then
             Me.CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
             Me.CRDate = Date.Now
@@ -65,6 +67,9 @@ Public Class CHANGE_COUNTER_NOTE
     ''' </summary>
     Protected Overrides Sub OnSaved()
         MyBase.OnSaved()
+        If Not fSavingNewNote Then
+            Exit Sub
+        End If
         Dim COUNTER_STATUS_ID As Guid = CType(Session.ExecuteQuery("Select Oid from BIS_COUNTERS_STATUS where ServicesType ='" & Me.AGREEMENT.SERVICE_TYPE.Oid.ToString & "' and COUNTER_NO = 2").ResultSet(0).Rows(0).Values(0), System.Guid)
         Session.ExecuteQuery("update BIS_COUNTERS set COUNTER_STATUS ='" & COUNTER_STATUS_ID.ToString & "' where BIS_AGREEMENTSS  = '" & Me.AGREEMENT.Oid.ToString & "'")
         ' The new key comes from the database's NewID() so that the raw INSERT can supply the
