@@ -130,8 +130,8 @@ Public Class CustomerAccountsReportParameter
         Set(ByVal value As tblRMISRevenue)
             fRevenue = value
             If Not IsNothing(Revenue) Then
-                ' Customer must be set before Revenue, because the refresh reads Customer.Oid and
-                ' throws when Customer is Nothing.
+                ' The refresh filters only once Customer is also set; the lookup re-filters on
+                ' every read, so Customer may be chosen afterwards.
                 RefreshfAvailableAgreements()
             End If
         End Set
@@ -196,7 +196,7 @@ Public Class CustomerAccountsReportParameter
             ' Before the lookup is first read there is no collection to filter.
             Return
         End If
-        If Not IsNothing(Revenue) Then
+        If Not IsNothing(Revenue) AndAlso Not IsNothing(Customer) Then
             fAvailableAgreements.CriteriaString = "REVENUE = '" + Revenue.Oid.ToString + "' and RMIS_CUSTOMER ='" + Customer.Oid.ToString + "'"
         Else
             fAvailableAgreements.Criteria = Nothing
