@@ -54,6 +54,8 @@ Public Class CustomersRV
 
         If Not IsNothing(CRUser) Then
             CRITERIA1 = CriteriaOperator.Parse("CRUser = '" + CRUser.Oid.ToString + "'")
+        Else
+            CRITERIA1 = Nothing
         End If
         ' If no user is found or set, CRITERIA1 is Nothing and the report is unfiltered.
         Return CriteriaOperator.And(CRITERIA1)
