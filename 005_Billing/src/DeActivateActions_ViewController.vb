@@ -357,6 +357,8 @@ Partial Public Class DeActivateActions_ViewController
         ' else branch does not change visibility.
         If View.Id.Equals("BIS_EDIT_READING_NOTE_DetailView") Or View.Id.Equals("BIS_EDIT_COUNTER_DetailView") Then
             Frame.GetController(Of Buttons_ViewController).SaveAction.Active.SetItemValue("myReason", True)
+            Frame.GetController(Of Buttons_ViewController).Actions("SaveAction").Active.SetItemValue("MyReson", True)
+            Frame.GetController(Of Buttons_ViewController).SaveAction.Enabled.SetItemValue("myReason", True)
         Else
             Frame.GetController(Of Buttons_ViewController).SaveAction.Enabled.SetItemValue("myReason", False)
 
@@ -705,6 +707,7 @@ Partial Public Class DeActivateActions_ViewController
     Private Sub CurrenctRowChanged(ByVal sender As Object, ByVal e As System.EventArgs)
 
         If TryCast(View, DevExpress.ExpressApp.ListView).SelectedObjects.Count <> 0 Then
+            CType(Frame.GetController(Of DevExpress.ExpressApp.SystemModule.DeleteObjectsViewController).DeleteAction, DevExpress.ExpressApp.Actions.SimpleAction).Active.SetItemValue("MyReson", True)
             If Not IsNothing(TryCast(TryCast(View, DevExpress.ExpressApp.ListView).SelectedObjects(0), BIS_BILL_CONSTANTS).NativeName) Then
                 ' String.Equals is ordinal, so only an exact character match triggers the
                 ' protection.
@@ -715,6 +718,7 @@ Partial Public Class DeActivateActions_ViewController
                     ' focus. CType throws InvalidCastException otherwise.
                     Dim GridControl As DevExpress.XtraGrid.GridControl = CType(TryCast(View, DevExpress.ExpressApp.ListView).Editor.Control, DevExpress.XtraGrid.GridControl)
                     Dim FocusedView As DevExpress.XtraGrid.Views.Grid.GridView = CType(GridControl.FocusedView, DevExpress.XtraGrid.Views.Grid.GridView)
+                    RemoveHandler CType(FocusedView, DevExpress.XtraGrid.Views.Base.ColumnView).ShowingEditor, AddressOf Editor
                     AddHandler CType(FocusedView, DevExpress.XtraGrid.Views.Base.ColumnView).ShowingEditor, AddressOf Editor
                 End If
             End If
