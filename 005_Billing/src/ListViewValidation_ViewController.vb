@@ -23,6 +23,24 @@ Partial Public Class ListViewValidation_ViewController
     Protected Overrides Sub OnActivated()
         MyBase.OnActivated()
         AddHandler View.ControlsCreated, AddressOf View_ControlsCreated
+        If View.IsControlCreated Then
+            View_ControlsCreated(View, EventArgs.Empty)
+        End If
+    End Sub
+
+    Protected Overrides Sub OnDeactivated()
+        RemoveHandler View.ControlsCreated, AddressOf View_ControlsCreated
+        If Not IsNothing(gridViewCore) Then
+            RemoveHandler gridViewCore.FocusedColumnChanged, AddressOf GridView_FocusedColumnChanged
+            RemoveHandler gridViewCore.ValidateRow, AddressOf GridView_ValidateRow
+            RemoveHandler gridViewCore.CellValueChanged, AddressOf GridView_CellValueChanged
+            RemoveHandler gridViewCore.BeforeLeaveRow, AddressOf LeavingRow
+            If Not IsNothing(gridViewCore.GridControl) Then
+                RemoveHandler gridViewCore.GridControl.ProcessGridKey, AddressOf gridControl_ProcessGridKey
+            End If
+            gridViewCore = Nothing
+        End If
+        MyBase.OnDeactivated()
     End Sub
 
     Private Sub View_ControlsCreated(ByVal sender As Object, ByVal e As EventArgs)
