@@ -12,10 +12,6 @@ Partial Class Periods
         Finally
             MyBase.Dispose(disposing)
         End Try
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
-        Me.MaximizeBox = False
-        Me.MinimizeBox = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
     End Sub
 
     'Required by the Windows Form Designer
@@ -83,6 +79,7 @@ Partial Class Periods
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "Periods"
