@@ -65,8 +65,9 @@ Public Class Periods
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        ' The list is bound to a DataTable, so the selected item is a DataRowView. A period must
-        ' be selected before this runs.
+        ' The list is bound to a DataTable, so the selected item is a DataRowView. Nothing happens
+        ' until a period is selected.
+        If PeriodList.SelectedItem Is Nothing Then Exit Sub
         UpdaterConnectionString.RunPeriod = CType(PeriodList.SelectedItem, System.Data.DataRowView).Item(0).ToString
         PeriodSelected = True
         Me.Close()
