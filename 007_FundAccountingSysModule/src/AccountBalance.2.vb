@@ -53,7 +53,7 @@ Partial Public Class AccountBalance
         ' Arguments are matched by position, so their order must follow the adapter's Fill
         ' signature. Projects come before sectors here, unlike the order of the parameter
         ' declarations above.
-        x.Fill(a.SP_AccountBalance_Report, ToDate, Account, AccountTypeFrom, AccountTypeTo, AccountClassificationFrom, AccountClassificationTo, AccountGroupFrom, AccountGroupTo, FundFrom, FundTo, ActivityFrom, ActivityTo, CostCenterFrom, CostCenterTo, ProjectFrom, ProjectTo, SectorFrom, SectorTo, FundSourceFrom, FundSourceTo, ShowAllAccounts, True, True)
+        x.Fill(a.SP_AccountBalance_Report, ToDate, Account, AccountTypeFrom, AccountTypeTo, AccountClassificationFrom, AccountClassificationTo, AccountGroupFrom, AccountGroupTo, FundFrom, FundTo, ActivityFrom, ActivityTo, CostCenterFrom, CostCenterTo, ProjectFrom, ProjectTo, SectorFrom, SectorTo, FundSourceFrom, FundSourceTo, ShowAllAccounts, ShowZeroBalance, ShowLocalAmounts)
 
         ' All four grids share one dataset and differ only in their row grouping, so a single Fill
         ' serves whichever one is shown.
