@@ -39,11 +39,11 @@ Partial Public Class AccountBalance
 
         ' Project is passed before Sector here, although the parameters list Sector first. The
         ' argument order must follow the Fill signature, not the parameter order.
-        Me.DataAdapter.Fill(Me.AccountBalanceDS1.SP_AccountBalance_Report, ToDate, Account, AccountTypeFrom, AccountTypeTo, AccountClassificationFrom, AccountClassificationTo, AccountGroupFrom, AccountGroupTo, FundFrom, FundTo, ActivityFrom, ActivityTo, CostCenterFrom, CostCenterTo, ProjectFrom, ProjectTo, SectorFrom, SectorTo, FundSourceFrom, FundSourceTo, ShowAllAccounts, 1, 1)
+        Me.DataAdapter.Fill(Me.AccountBalanceDS1.SP_AccountBalance_Report, ToDate, Account, AccountTypeFrom, AccountTypeTo, AccountClassificationFrom, AccountClassificationTo, AccountGroupFrom, AccountGroupTo, FundFrom, FundTo, ActivityFrom, ActivityTo, CostCenterFrom, CostCenterTo, ProjectFrom, ProjectTo, SectorFrom, SectorTo, FundSourceFrom, FundSourceTo, ShowAllAccounts, ShowZeroBalance, ShowLocalAmounts)
 
         ' This is the same filter set as the fill above, loaded into ReportDataSet. That dataset
         ' is the one the pivot grids bind to below.
-        Me.SP_AccountBalance_ReportTableAdapter.Fill(Me.ReportDataSet.SP_AccountBalance_Report, ToDate, Account, AccountTypeFrom, AccountTypeTo, AccountClassificationFrom, AccountClassificationTo, AccountGroupFrom, AccountGroupTo, FundFrom, FundTo, ActivityFrom, ActivityTo, CostCenterFrom, CostCenterTo, ProjectFrom, ProjectTo, SectorFrom, SectorTo, FundSourceFrom, FundSourceTo, ShowAllAccounts, True, True)
+        Me.SP_AccountBalance_ReportTableAdapter.Fill(Me.ReportDataSet.SP_AccountBalance_Report, ToDate, Account, AccountTypeFrom, AccountTypeTo, AccountClassificationFrom, AccountClassificationTo, AccountGroupFrom, AccountGroupTo, FundFrom, FundTo, ActivityFrom, ActivityTo, CostCenterFrom, CostCenterTo, ProjectFrom, ProjectTo, SectorFrom, SectorTo, FundSourceFrom, FundSourceTo, ShowAllAccounts, ShowZeroBalance, ShowLocalAmounts)
 
 
         ' Without fund grouping the pivot grids are rebound to ReportDataSet. With grouping, their
@@ -74,6 +74,7 @@ Partial Public Class AccountBalance
         If report.Parameters("AccountTypeFrom").Value = 0 Then
             AccountTypeFromLabel.Text = "كافة أنواع الحسابات "
             XrLabel40.Visible = False
+            AccountTypeToLabel.Visible = False
 
         Else
             AccountTypeFromLabel.Text = DirectCast(e.ParametersInformation(3).Editor, DevExpress.XtraEditors.LookUpEdit) _
@@ -94,6 +95,7 @@ Partial Public Class AccountBalance
         If report.Parameters("AccountClassificationFrom").Value = 0 Then
             AccountClassificationFromLabel.Text = "كافة تصنيفات الحسابات "
             XrLabel50.Visible = False
+            AccountClassificationToLabel.Visible = False
         Else
             AccountClassificationFromLabel.Text = DirectCast(e.ParametersInformation(5).Editor, DevExpress.XtraEditors.LookUpEdit) _
               .Properties.GetDisplayText(e.ParametersInformation(5).Parameter.Value)
@@ -112,6 +114,7 @@ Partial Public Class AccountBalance
         If report.Parameters("AccountGroupFrom").Value = 0 Then
             AccountGroupFromLabel.Text = "كافة مجموعات الحسابات  "
             XrLabel51.Visible = False
+            AccountGroupToLabel.Visible = False
         Else
             AccountGroupFromLabel.Text = DirectCast(e.ParametersInformation(7).Editor, DevExpress.XtraEditors.LookUpEdit) _
               .Properties.GetDisplayText(e.ParametersInformation(7).Parameter.Value)
@@ -132,6 +135,7 @@ Partial Public Class AccountBalance
         If FundFrom = 0 Then
                 XrLabel7.Text = "كافة  الموازنات"
                 XrLabel31.Visible = False
+                XrLabel18.Visible = False
 
             Else
                 XrLabel7.Text = DirectCast(e.ParametersInformation(9).Editor, DevExpress.XtraEditors.LookUpEdit) _
@@ -149,6 +153,7 @@ Partial Public Class AccountBalance
             If ActivityFrom = 0 Then
                 XrLabel11.Text = "كافة  الأنشطة"
                 XrLabel30.Visible = False
+                XrLabel19.Visible = False
 
             Else
                 XrLabel11.Text = DirectCast(e.ParametersInformation(11).Editor, DevExpress.XtraEditors.LookUpEdit) _
@@ -166,6 +171,7 @@ Partial Public Class AccountBalance
             If CostCenterFrom = 0 Then
                 XrLabel10.Text = "كافة  مراكز التكلفة"
                 XrLabel29.Visible = False
+                XrLabel22.Visible = False
 
             Else
                 XrLabel10.Text = DirectCast(e.ParametersInformation(13).Editor, DevExpress.XtraEditors.LookUpEdit) _
@@ -183,6 +189,7 @@ Partial Public Class AccountBalance
             If SectorFrom = 0 Then
                 XrLabel16.Text = "كافة  القطاعات"
                 XrLabel27.Visible = False
+                XrLabel24.Visible = False
 
             Else
                 XrLabel16.Text = DirectCast(e.ParametersInformation(15).Editor, DevExpress.XtraEditors.LookUpEdit) _
@@ -200,6 +207,7 @@ Partial Public Class AccountBalance
             If ProjectFrom = 0 Then
                 XrLabel17.Text = "كافة  المشاريع"
                 XrLabel28.Visible = False
+                XrLabel23.Visible = False
 
             Else
                 XrLabel17.Text = DirectCast(e.ParametersInformation(17).Editor, DevExpress.XtraEditors.LookUpEdit) _
@@ -217,6 +225,7 @@ Partial Public Class AccountBalance
             If FundSourceFrom = 0 Then
                 XrLabel20.Text = "كافة  مصادر التمويل"
                 XrLabel26.Visible = False
+                XrLabel25.Visible = False
 
             Else
                 XrLabel20.Text = DirectCast(e.ParametersInformation(19).Editor, DevExpress.XtraEditors.LookUpEdit) _
