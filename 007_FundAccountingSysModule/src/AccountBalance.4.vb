@@ -88,7 +88,7 @@ Partial Public Class AccountBalance
             Dim showlocal As Boolean = CType(Me.Parameters!ShowLocalAmounts.Value, Boolean)
             ' fundNo is passed as both the lower and the upper fund bound, which limits each fill
             ' to the fund of the current group.
-            x.Fill(a.SP_AccountBalance_Report, toDateValue, accNo, atFrom, atTo, acFrom, acTo, agFrom, agTo, fundNo, fundNo, actFrom, actTo, ccFrom, ccTo, prFrom, prTo, secFrom, secTo, fsFrom, fsTo, showZero, True, True)
+            x.Fill(a.SP_AccountBalance_Report, toDateValue, accNo, atFrom, atTo, acFrom, acTo, agFrom, agTo, fundNo, fundNo, actFrom, actTo, ccFrom, ccTo, prFrom, prTo, secFrom, secTo, fsFrom, fsTo, showZero, showAll, showlocal)
 
             ' All four grids are bound to the same dataset instance, so every refill changes what
             ' each of them shows.
