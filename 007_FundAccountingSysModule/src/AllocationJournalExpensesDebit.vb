@@ -131,10 +131,10 @@ Public Class AllocationJournalExpensesDebit
                 ' After a percentage change, the setup's expense total is rebuilt from all its
                 ' lines. Lines without a setup do not touch any total.
                 If Not IsNothing(AllocationJournalSetUp) Then
-                    Dim MyExPerCount As Integer = 0
+                    Dim MyExPerCount As Double = 0
                     For Each DLine As AllocationJournalExpensesDebit In Me.AllocationJournalSetUp.AllocationJournalExpensesDebits
-                        ' The running sum is an Integer, so each step is rounded. For example,
-                        ' 33.3, 33.3 and 33.4 give 33, then 66, then 99.
+                        ' The running sum is a Double, so fractional percentages are kept. For example,
+                        ' 33.3, 33.3 and 33.4 give 100.
                         MyExPerCount += DLine.AllocationPrecentage
                     Next
                     Me.AllocationJournalSetUp.ExpensesPercentagetotal = MyExPerCount
@@ -146,8 +146,8 @@ Public Class AllocationJournalExpensesDebit
         MyBase.BeginEdit()
         ' The serial is given on the first edit only. It is one more than the setup's
         ' DlineExpensessmax counter, which is then advanced. For example, a counter of 3 gives
-        ' serial 4 and the counter becomes 4. AllocationJournalSetUp must already be set here.
-        If _serialNo = 0 Then
+        ' serial 4 and the counter becomes 4. Lines without a setup get no serial yet.
+        If _serialNo = 0 AndAlso Not IsNothing(Me.AllocationJournalSetUp) Then
             _serialNo = Me.AllocationJournalSetUp.DlineExpensessmax
             _serialNo += 1
             Me.AllocationJournalSetUp.DlineExpensessmax = _serialNo
