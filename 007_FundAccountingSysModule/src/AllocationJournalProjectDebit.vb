@@ -129,10 +129,10 @@ Public Class AllocationJournalProjectDebit
                 ' Any percentage change recomputes ProjectPercentagetotal on the owning setup from
                 ' every project line. Without a setup, nothing is updated.
                 If Not IsNothing(AllocationJournalSetUp) Then
-                    Dim MyExPerCount As Integer = 0
+                    Dim MyExPerCount As Double = 0
                     For Each DLine As AllocationJournalProjectDebit In Me.AllocationJournalSetUp.AllocationJournalProjectDebits
-                        ' Each Double is added into an Integer and rounded at every step. For
-                        ' example, 12.5 and 37.5 give 12 and then 50.
+                        ' Each Double is added into a Double total without rounding. For
+                        ' example, 12.5 and 37.5 give 12.5 and then 50.
                         MyExPerCount += DLine.AllocationPrecentage
                     Next
                     Me.AllocationJournalSetUp.ProjectPercentagetotal = MyExPerCount
