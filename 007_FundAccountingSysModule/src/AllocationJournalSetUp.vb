@@ -206,7 +206,7 @@ Public Class AllocationJournalSetUp
         MyBase.OnChanged(propertyName, oldValue, newValue)
         Select Case propertyName
             Case "AccountC"
-                AccountRef = Nothing
+                If Not IsLoading Then AccountRef = Nothing
                 Exit Select
         End Select
     End Sub
