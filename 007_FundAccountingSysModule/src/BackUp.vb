@@ -35,6 +35,11 @@ Public Class BackUp
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Dim backupbtn As New SimpleAction(Me, "BackUp", "Edit")
+        backupbtn.Caption = "BackUp"
+        backupbtn.TargetObjectType = GetType(DBbackUp)
+        backupbtn.SelectionDependencyType = SelectionDependencyType.RequireSingleObject
+        AddHandler backupbtn.Execute, AddressOf backupbtn_Execute
     End Sub
 
     Public Sub New()
