@@ -95,6 +95,13 @@ Partial Public Class BankBalanceReportOnPeriod
     Private products As ICollection
     Private objectSpace As XPObjectSpace
     Private uow As UnitOfWork
+    Private dataLayer As IDataLayer
+
+    Private Sub BankBalanceReportOnPeriod_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        objectSpace.Dispose()
+        uow.Dispose()
+        CType(dataLayer, IDisposable).Dispose()
+    End Sub
     Public Sub New()
         InitializeComponent()
         ' Landscape is set to True in InitializeComponent, so this check must run after it. It
@@ -108,6 +115,7 @@ Partial Public Class BankBalanceReportOnPeriod
         sortProps = New DevExpress.Xpo.SortingCollection(Nothing)
         sortProps.Add(New DevExpress.Xpo.SortProperty("Name", DevExpress.Xpo.DB.SortingDirection.Ascending))
         Dim layer As IDataLayer = XpoDefault.GetDataLayer(UpdaterConnectionString.ConnectionStr, XpoTypesInfoHelper.GetXpoTypeInfoSource().XPDictionary, AutoCreateOption.None)
+        dataLayer = layer
         uow = New UnitOfWork(layer)
         objectSpace = New XPObjectSpace(uow, XafTypesInfo.Instance)
         patcher = New DevExpress.Xpo.Generators.CollectionCriteriaPatcher(False, objectSpace.Session.TypesManager)
