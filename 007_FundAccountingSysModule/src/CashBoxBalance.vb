@@ -59,7 +59,7 @@ Public Class CashBoxBalance
         ' This fills the designer's DataSet_DBDetail1 through the report's own DataAdapter, which
         ' is what the report and the pivot grid are bound to. The arguments are positional, in the
         ' adapter's parameter order.
-        DataAdapter.Fill(DataSet_DBDetail1.SP_CashBoxBalance_Report, ToDate, CashBoxAccount, FromFund, ToFund, ShowAllAccounts, ShowAllFunds, 1, 1)
+        DataAdapter.Fill(DataSet_DBDetail1.SP_CashBoxBalance_Report, ToDate, CashBoxAccount, FromFund, ToFund, ShowAllAccounts, ShowAllFunds, ShowZeroBalance, ShowLocalAmounts)
         XrLabel6.Text = Format(rep.Parameters("ToDate").Value, "dd/MM/yyyy")
         If ShowAllAccounts Then
             XrLabel11.Text = "كافة الحسابات"
