@@ -73,7 +73,7 @@ Public Class CashBoxBalanceOnPeriod
         Dim ShowLocalAmounts As Boolean = CType(rEp.Parameters("ShowLocalAmounts").Value, Boolean)
         Dim GroupFund As Boolean = CType(rEp.Parameters("GroupFund").Value, Boolean)
         Dim RunPeriod As Integer = CType(UpdaterConnectionString.RunPeriod, Integer)
-        Me.DataAdapter.Fill(DataSet_DBDetail1.SP_CashBoxBalance_Report_OnPeriod, sd, ed, CashBoxNo, FromFund, ToFund, ShowAllAccounts, ShowAllFunds, 1, 1, RunPeriod)
+        Me.DataAdapter.Fill(DataSet_DBDetail1.SP_CashBoxBalance_Report_OnPeriod, sd, ed, CashBoxNo, FromFund, ToFund, ShowAllAccounts, ShowAllFunds, ShowZeroBalance, ShowLocalAmounts, RunPeriod)
 
         XrLabel9.Text = Format(rEp.Parameters("ToDate").Value, "dd/MM/yyyy")
         XrLabel6.Text = Format(rEp.Parameters("FromDate").Value, "dd/MM/yyyy")
