@@ -163,6 +163,9 @@ Public Class ChequesList
         ' Cheques under collection and deferred cheques are also limited by AccountRefbank. It
         ' must be the bank of the sub-account's first bank account. Other types filter only by
         ' currency, IsSelected and transaction type.
+        If (UnderProcessSerial.TransactionType.IsChecksundercollection = True OrElse UnderProcessSerial.TransactionType.IsDefferedCheque = True) AndAlso (BankAccounts Is Nothing OrElse BankAccounts.Count = 0) Then
+            Throw New UserFriendlyException("Select a bank sub-account that has at least one bank account.")
+        End If
         If UnderProcessSerial.TransactionType.IsChecksundercollection = True Then
             Banklookup = os.GetObject(Of tblBank)(BankAccounts.Object(0).tblBank)
             ' Criteria is keyed by name, and all entries must hold together.
@@ -189,10 +192,12 @@ Public Class ChequesList
 
         If Not IsNothing(UnderProcessSerial.tblBankVoucherDs) Then
             For Each d As tblBankVoucherD In UnderProcessSerial.tblBankVoucherDs
-                ' A cheque is excluded when its SerialNo equals an existing line's
-                ' AutamaticChequeRef. Each exclusion gets its own key, so two lines with the
-                ' same ref would repeat a key on Add.
-                newCheckCollection.Criteria.Add("SerialNo" & d.AutamaticChequeRef, New BinaryOperator("SerialNo", d.AutamaticChequeRef, BinaryOperatorType.NotEqual))
+                ' A cheque is excluded when its ChequeRef equals an existing line's
+                ' AutamaticChequeRef. Each exclusion gets its own key, and a ref already
+                ' keyed is added only once.
+                If Not newCheckCollection.Criteria.ContainsKey("SerialNo" & d.AutamaticChequeRef) Then
+                    newCheckCollection.Criteria.Add("SerialNo" & d.AutamaticChequeRef, New BinaryOperator("ChequeRef", d.AutamaticChequeRef, BinaryOperatorType.NotEqual))
+                End If
             Next d
         End If
 
