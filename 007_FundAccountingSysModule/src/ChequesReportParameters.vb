@@ -70,8 +70,8 @@ Public Class ChequesReportParameters
         StatusProceduce = StatusProceduce & ")"
 
         ' Status only matches any bank that has an account. BankAccount only matches any listed
-        ' status. If neither is chosen, no branch assigns myCrit, it stays Nothing, and Currency
-        ' is not applied.
+        ' status. If neither is chosen, both lists apply together with the date range and
+        ' Currency.
         If Not IsNothing(Me.Status) And IsNothing(Me.BankAccount) Then
             If IsNothing(Me.Currency) Then
                 myCrit = CriteriaOperator.Parse(
@@ -102,6 +102,16 @@ Public Class ChequesReportParameters
                 myCrit = CriteriaOperator.Parse(
         " [ChequeDate]     >= ? And [ChequeDate] <= ? And  [tblConfChequeStatus] = ? And [tblBank] = ?  And [tblCurrency.Oid] = ?  ",
         Me.FromDate, Me.ToDate, Me.Status, Me.BankAccount.tblBank, Me.Currency)
+            End If
+        Else
+            If IsNothing(Me.Currency) Then
+                myCrit = CriteriaOperator.Parse(
+        " [ChequeDate]     >= ? And [ChequeDate] <= ?   And [tblConfChequeStatus] in " & StatusProceduce & " And [tblBank]  in  " & BankAccountProceduce,
+        Me.FromDate, Me.ToDate)
+            Else
+                myCrit = CriteriaOperator.Parse(
+        " [ChequeDate]     >= ? And [ChequeDate] <= ?   And [tblConfChequeStatus] in " & StatusProceduce & " And [tblCurrency.Oid] = ?  And [tblBank]  in  " & BankAccountProceduce,
+        Me.FromDate, Me.ToDate, Me.Currency)
             End If
         End If
 
