@@ -86,7 +86,7 @@ Public Class Claim
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
         If Session.IsNewObject(Me) Then
-            If Session.Evaluate(GetType(tblCreditNoteH), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
+            If Session.Evaluate(GetType(Claim), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
 
                 Me.SerialNo = Me.Session.Evaluate(GetType(Claim), CriteriaOperator.Parse("Max(SerialNo)"), CriteriaOperator.And()) + 1
 
