@@ -159,18 +159,22 @@ Imports DevExpress.ExpressApp.Win
         MyBase.OnSaving()
         firstsaveFlag = True
         Try
-            ' SerialNo becomes the highest stored SerialNo plus one. For example, a highest
-            ' value of 7 gives 8. This assignment runs each time OnSaving runs.
-            SerialNo = Session.Evaluate(GetType(ClearingVoucher), CriteriaOperator.Parse("Max(SerialNo)"), CriteriaOperator.And()) + 1
-            ' If only provisional negatives are stored, the highest is -1 and the sum is 0.
-            ' The number then starts at 1, which also triggers the read-only appearance.
-            If SerialNo = 0 Then SerialNo = 1
             'for saving in details
             For Each item In ClearingVoucherDs
                 item.DocToClearing.Applied = True
                 item.DocToClearing.Cleared = True
             Next
+            ' SerialNo becomes the highest stored SerialNo plus one. For example, a highest
+            ' value of 7 gives 8. This assignment runs only on the first save, after the lines, so
+            ' a line that fails leaves the voucher unnumbered and editable.
+            If Session.IsNewObject(Me) Then
+                SerialNo = Session.Evaluate(GetType(ClearingVoucher), CriteriaOperator.Parse("Max(SerialNo)"), CriteriaOperator.And()) + 1
+                ' If only provisional negatives are stored, the highest is -1 and the sum is 0.
+                ' The number then starts at 1, which also triggers the read-only appearance.
+                If SerialNo = 0 Then SerialNo = 1
+            End If
         Catch ex As Exception
+            Throw
 
         End Try
 
