@@ -226,7 +226,9 @@ Public Class UniqueVoucherManualNo
         ' Each call builds its own data layer and unit of work. AutoCreateOption.None means
         ' this query never creates or alters the schema.
         Dim DL As DevExpress.Xpo.IDataLayer = DevExpress.Xpo.XpoDefault.GetDataLayer(UpdaterConnectionString.ConnectionStr, DevExpress.ExpressApp.Xpo.XpoTypesInfoHelper.GetXpoTypeInfoSource().XPDictionary, DevExpress.Xpo.DB.AutoCreateOption.None)
-        uow = New DevExpress.Xpo.UnitOfWork(DL)
+        Dim uow As DevExpress.Xpo.UnitOfWork = New DevExpress.Xpo.UnitOfWork(DL)
+        Dim result As Object = Nothing
+        Try
         ' Values bind by position to @p0..@p3, so this order must match the SQL. Operand 1
         ' must be a tblSector: any other type fails the CType, and Nothing fails on .Oid.
         Dim parameters As New DevExpress.Xpo.DB.QueryParameterCollection(New OperandValue(operands(0).ToString), _
@@ -237,7 +239,7 @@ Public Class UniqueVoucherManualNo
         ' has a Cancel value other than 0. A NULL Cancel counts as not cancelled. The <> @p2
         ' test leaves out the header being edited, so its own rows are not counted as
         ' duplicates.
-        Dim result As Object = uow.ExecuteScalar(" SELECT        COUNT(TransportVoucherD.Oid) " & _
+        result = uow.ExecuteScalar(" SELECT        COUNT(TransportVoucherD.Oid) " & _
                                                  "FROM            TransportVoucherConfStatus INNER JOIN " & _
                                                  "TransportVoucherH ON TransportVoucherConfStatus.Oid = TransportVoucherH.TransportVoucherConfStatus RIGHT OUTER JOIN " & _
                                                  "TransportVoucherD ON TransportVoucherH.Oid = TransportVoucherD.TransportVoucherH LEFT OUTER JOIN " & _
@@ -248,12 +250,14 @@ Public Class UniqueVoucherManualNo
                                                  "And TransportVoucherH.Oid <> @p2" & _
                                                  " And TransportVoucherH.Period = @p3" & _
                                                  "         ", parameters)
+        Finally
         ' The connection is released on every call. ClearAllPools empties every SqlClient pool
         ' in the process, so the next database call anywhere opens a new physical connection.
         uow.Disconnect()
         uow.Dispose()
         uow = Nothing
         Data.SqlClient.SqlConnection.ClearAllPools()
+        End Try
         ' The COUNT value is returned boxed, which matches the Object result type.
         Return result
     End Function
