@@ -259,7 +259,7 @@ Public Class FuelConsumptionD
     Protected Overrides Sub BeginEdit()
 
         MyBase.BeginEdit()
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso Not IsNothing(FuelConsumption) Then
             _serialNo = FuelConsumption.DMaxNumber
             _serialNo += 1
             FuelConsumption.DMaxNumber = _serialNo
@@ -267,7 +267,7 @@ Public Class FuelConsumptionD
     End Sub
     Protected Overrides Sub OnDeleting()
         MyBase.OnDeleting()
-        If _serialNo = FuelConsumption.DMaxNumber Then
+        If Not IsNothing(FuelConsumption) AndAlso _serialNo = FuelConsumption.DMaxNumber Then
             _serialNo -= 1
             FuelConsumption.DMaxNumber = _serialNo
         End If
