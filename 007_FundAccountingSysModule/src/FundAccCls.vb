@@ -81,9 +81,10 @@ Public Class TransportVoucherDetailsReport : Inherits BaseObject
         End Get
     End Property
     ''' <summary>
-    ''' fAvailableDocs must already exist here, and AvailableDetails is what creates it.
+    ''' Nothing is done until AvailableDetails has created fAvailableDocs.
     ''' </summary>
     Private Sub RefreshAvailableDocs()
+        If fAvailableDocs Is Nothing Then Return
         If Municipality IsNot Nothing Then
             ' The range is widened to whole days. For example, From 3 Mar 10:15 and To 5 Mar
             ' 08:00 become 3 Mar 00:00:00 through 5 Mar 23:59:59.
@@ -531,6 +532,7 @@ Public Class TransportVoucherH : Inherits tblNoteHeader
         If Session.IsNewObject(Me) Then
             If Session.Evaluate(Of TransportVoucherH)(CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
                 SerialNo = Session.Evaluate(Of TransportVoucherH)(CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1
+                PreviousSerialNo = SerialNo
             End If
         End If
         ' Any exception from the base OnSaving or from the stamp lookups is discarded, and the
