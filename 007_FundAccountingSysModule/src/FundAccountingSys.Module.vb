@@ -145,9 +145,9 @@ Public Class AccountsBalanceReportParameters
                 If FinancialOperationDate = False Then
                     ' SubAccount is passed twice, once for the AccountRef placeholder and once
                     ' for the SupplierID placeholder.
-                    Return DevExpress.Data.Filtering.CriteriaOperator.Parse("[PostingDate] <= ? AND ( [AccountRef] = ? or [SupplierID] = ? ) AND [SupplierID] is NULL", ToDate, SubAccount, SubAccount)
+                    Return DevExpress.Data.Filtering.CriteriaOperator.Parse("[PostingDate] <= ? AND ( ( [AccountRef] = ? AND [SupplierID] is NULL ) or [SupplierID] = ? )", ToDate, SubAccount, SubAccount)
                 Else
-                    Return DevExpress.Data.Filtering.CriteriaOperator.Parse("[TransDate] <= ? AND ( [AccountRef] = ? or [SupplierID] = ? ) AND [SupplierID] is NULL", ToDate, SubAccount, SubAccount)
+                    Return DevExpress.Data.Filtering.CriteriaOperator.Parse("[TransDate] <= ? AND ( ( [AccountRef] = ? AND [SupplierID] is NULL ) or [SupplierID] = ? )", ToDate, SubAccount, SubAccount)
                 End If
             Else
                 Dim AccIDs As String = "("
