@@ -38,7 +38,6 @@ Public Class GlReports
 			Return _ReportType
 		End Get
 		Set(ByVal value As GlReportTypes)
-			_ReportType = value
 			SetPropertyValue(Of GlReportTypes)("ReportType", _ReportType, value)
 		End Set
 	End Property
