@@ -56,8 +56,8 @@ Public Class HelpClassController
             Dim currentfocusedControl As System.Windows.Forms.Control = c.ActiveControl
             Dim myFlag As Boolean = False
             ' The TryCasts give Nothing for other editor types, and a name without "(" makes
-            ' Substring throw. Errors are skipped and the variable stays Nothing. From here to the
-            ' end of the procedure, any runtime error is skipped the same way.
+            ' Substring throw. Errors are skipped and the variable stays Nothing. Error skipping is
+            ' switched off again after the last of these lines.
             On Error Resume Next
             ' The name is cut at the first "(", so "Amount(3)" gives "Amount".
             Dim LicupEditName As String = TryCast(sender, DevExpress.ExpressApp.Win.Editors.LookupEdit).Name.Substring(0, TryCast(sender, DevExpress.ExpressApp.Win.Editors.LookupEdit).Name.IndexOf("(")).ToString
@@ -69,6 +69,7 @@ Public Class HelpClassController
             Dim IntegerEditName As String = TryCast(sender, DevExpress.ExpressApp.Win.Editors.IntegerEdit).Name.Substring(0, TryCast(sender, DevExpress.ExpressApp.Win.Editors.IntegerEdit).Name.IndexOf("(")).ToString
             On Error Resume Next
             Dim DoubleEditName As String = TryCast(sender, DevExpress.ExpressApp.Win.Editors.DoubleEdit).Name.Substring(0, TryCast(sender, DevExpress.ExpressApp.Win.Editors.DoubleEdit).Name.IndexOf("(")).ToString
+            On Error GoTo 0
 
 
             ' Only the first administrative role is used, because of Exit For. Every role is cast
@@ -85,8 +86,11 @@ Public Class HelpClassController
                     ' A non-empty parent control name wins. The editor names are tried only after
                     ' that, in the order lookup, enum, boolean, integer, double. Nothing equals ""
                     ' in VB, so an editor that gave no name falls through to the next.
+                    focusedItem = ""
                     If Not c.ActiveControl.Parent.Name.Equals("") Then
-                        focusedItem = c.ActiveControl.Parent.Name.Substring(0, c.ActiveControl.Parent.Name.IndexOf("(")).ToString
+                        If c.ActiveControl.Parent.Name.IndexOf("(") >= 0 Then
+                            focusedItem = c.ActiveControl.Parent.Name.Substring(0, c.ActiveControl.Parent.Name.IndexOf("(")).ToString
+                        End If
                     Else
                         If LicupEditName <> "" Then
                             focusedItem = LicupEditName
@@ -149,8 +153,11 @@ Public Class HelpClassController
             ' Non-administrators get the same name resolution but read only. A message appears
             ' only when a record exists for the key.
             If myFlag = False Then
+                focusedItem = ""
                 If Not c.ActiveControl.Parent.Name.Equals("") Then
-                    focusedItem = c.ActiveControl.Parent.Name.Substring(0, c.ActiveControl.Parent.Name.IndexOf("(")).ToString
+                    If c.ActiveControl.Parent.Name.IndexOf("(") >= 0 Then
+                        focusedItem = c.ActiveControl.Parent.Name.Substring(0, c.ActiveControl.Parent.Name.IndexOf("(")).ToString
+                    End If
                 Else
                     If LicupEditName <> "" Then
                         focusedItem = LicupEditName
