@@ -73,6 +73,7 @@ Public Class ImportCheques
             For x = 0 To myCount
                 ' ReadFields runs on row 0 too, so the header row is consumed and skipped.
                 variabls = FILED.ReadFields
+                If variabls Is Nothing Then Exit For
                 If x <> 0 Then
                     JVD = ObjectSpace.CreateObject(Of tblJournalVoucherD)()
                     JVD.tblJournalVoucherH = JV
@@ -97,10 +98,10 @@ Public Class ImportCheques
                     ' Uses the latest archived rate dated on or before the voucher's
                     ' FinancialOperationDate for this currency. If there is none, it falls back to
                     ' the currency's current CurrencyRate.
-                    If (IsNothing((Me.ObjectSpace.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ?", JV.FinancialOperationDate, JVD.tblCurrency))))) Then
+                    If (IsNothing((Me.ObjectSpace.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ? ].Max(CurrencyDate) AND tblCurrency = ?", JV.FinancialOperationDate, JVD.tblCurrency, JVD.tblCurrency))))) Then
                         CurrencyConst = Me.ObjectSpace.FindObject(Of tblCurrency)(CriteriaOperator.Parse("oid = ?", JVD.tblCurrency)).CurrencyRate
                     Else
-                        CurrencyConst = Me.ObjectSpace.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ? ", JV.FinancialOperationDate, JVD.tblCurrency)).NewRate
+                        CurrencyConst = Me.ObjectSpace.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ? ].Max(CurrencyDate) AND tblCurrency = ? ", JV.FinancialOperationDate, JVD.tblCurrency, JVD.tblCurrency)).NewRate
                     End If
 
 
