@@ -42,8 +42,8 @@ Partial Public Class LinkUnlik
                 CType(obj, tblDataBaseDetail).Applied = False
             Next
 
-            ' Reloads the current object so the view matches the unlinked state.
-            ObjectSpace.ReloadObject(View.CurrentObject)
+            ' Refreshes the view so it matches the unlinked state.
+            View.Refresh()
         ElseIf View.Id = "Claim_TransportVoucherHs_ListView" Then
         End If
     End Sub
