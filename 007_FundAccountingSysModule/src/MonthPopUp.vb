@@ -83,12 +83,12 @@ Public Class MonthPopUp
                 Dim IsOpenMonthListView As ListView
                 ' Only the voucher type with SerialNo 2 prompts for a month.
                 If jvt.SerialNo = 2 Then
-                    Dim o As IObjectSpace = Application.CreateObjectSpace()
                     Dim Newos As IObjectSpace = Application.CreateObjectSpace()
                     Dim MonthList As CollectionSource = New CollectionSource(Newos, GetType(OpenedClosedMonths))
                     ' Only months flagged JournalVoucher = 1 are listed.
                     MonthList.Criteria.Add("IsOpenMonth", New BinaryOperator("JournalVoucher", 1))
                     IsOpenMonthListView = Application.CreateListView("OpenedClosedMonths_ListView_ForJournalVoucher", MonthList, False)
+                    AddHandler IsOpenMonthListView.Closed, Sub(s As Object, ev As EventArgs) Newos.Dispose()
 
                     Dim code As ShowViewParameters = New ShowViewParameters(IsOpenMonthListView)
                     code.TargetWindow = TargetWindow.NewModalWindow
