@@ -136,7 +136,8 @@ Public Class Period
 	End Property
 
 	Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
-		If propertyName = "Active" Then
+		MyBase.OnChanged(propertyName, oldValue, newValue)
+		If propertyName = "Active" AndAlso Not IsLoading Then
 			' Only switching a period on reacts here; switching it off or setting the same
 			' value does nothing.
 			If oldValue = False And newValue = True Then
