@@ -71,14 +71,15 @@ Partial Public Class PopUp_ViewController
 
 
     ''' <summary>
-    ''' Treats empty text, or text starting with "0", as missing. That covers "0" and also "0.50".
+    ''' Treats empty text, or an amount equal to zero, as missing. That covers "0" but not "0.50".
     ''' Focus is sent back to the editor and only the CREDIT column stays focusable.
     ''' </summary>
     Private Sub CREDIT_LeaveEditor(ByVal sender As Object, ByVal e As EventArgs)
         Dim editor As Control = TryCast(sender, Control)
+        Dim amount As Decimal
 
         If Not IsNothing(getColumns()) Then
-            If (editor.Text.Equals("") Or editor.Text.StartsWith("0")) Then
+            If (editor.Text.Equals("") OrElse (Decimal.TryParse(editor.Text, amount) AndAlso amount = 0)) Then
                 editor.Focus()
                 DeactivateTabStop("CREDIT")
 
