@@ -33,24 +33,24 @@ Partial Public Class PostClaim
     End Sub
 
     ''' <summary>
-    ''' The order matters: stamp the user and date, commit, validate with the Save rules, then post.
-    ''' Validation throws on failure, so PostGLDocs is skipped, but the stamp committed above stays
-    ''' saved.
+    ''' The order matters: stamp the user and date, validate with the Save rules, commit, then post.
+    ''' Validation throws on failure, so nothing is committed and PostGLDocs is skipped.
     ''' </summary>
     Private Sub SimpleAction1_Execute(sender As Object, e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles Post.Execute
         Dim MainObj As Claim = CType(View.CurrentObject, Claim)
-        Dim newObjectSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace
-        Dim TempSession As DevExpress.Xpo.Session = CType(newObjectSpace, XPObjectSpace).Session
-        Dim CurrentUser As SecuritySystemUser = TempSession.GetObjectByKey(Of SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
-        MainObj.LUUser = CurrentUser
-        MainObj.LUDate = Date.Now
-        View.ObjectSpace.CommitChanges()
-        DevExpress.Persistent.Validation.Validator.RuleSet.Validate(View.ObjectSpace, MainObj, DevExpress.Persistent.Validation.ContextIdentifier.Save)
-        ' The procedure posts the claim to GL outside the view's object space. Reloading and
-        ' refreshing afterwards brings its changes into the view.
-        TempSession.ExecuteSproc("PostGLDocs", New OperandValue(MainObj.Oid), New OperandValue("Claim"))
-        View.ObjectSpace.ReloadObject(View.CurrentObject)
-        ObjectSpace.Refresh()
+        Using newObjectSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace
+            Dim TempSession As DevExpress.Xpo.Session = CType(newObjectSpace, XPObjectSpace).Session
+            Dim CurrentUser As SecuritySystemUser = View.ObjectSpace.GetObjectByKey(Of SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
+            MainObj.LUUser = CurrentUser
+            MainObj.LUDate = Date.Now
+            DevExpress.Persistent.Validation.Validator.RuleSet.Validate(View.ObjectSpace, MainObj, DevExpress.Persistent.Validation.ContextIdentifier.Save)
+            View.ObjectSpace.CommitChanges()
+            ' The procedure posts the claim to GL outside the view's object space. Reloading and
+            ' refreshing afterwards brings its changes into the view.
+            TempSession.ExecuteSproc("PostGLDocs", New OperandValue(MainObj.Oid), New OperandValue("Claim"))
+            View.ObjectSpace.ReloadObject(View.CurrentObject)
+            ObjectSpace.Refresh()
+        End Using
 
     End Sub
 
