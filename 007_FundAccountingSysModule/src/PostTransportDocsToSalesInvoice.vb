@@ -59,6 +59,7 @@ Partial Public Class PostTransportDocsToSalesInvoice
         ' from the 350x170 form.
         AddHandler postingForm.Load, AddressOf Form_Loading
         Dim r = postingForm.ShowDialog()
+        postingForm.Dispose()
     End Sub
 
     ''' <summary>
@@ -155,6 +156,7 @@ Partial Public Class PostTransportDocsToSalesInvoice
             postingForm.StartPosition = FormStartPosition.CenterScreen
             AddHandler postingForm.Load, AddressOf ObligationForm_Loading
             Dim r = postingForm.ShowDialog()
+            postingForm.Dispose()
         ElseIf View.Id = "TransportVoucherH_DetailView" Then
             Dim xpoSession As Session = CType(ObjectSpace, XPObjectSpace).Session
             Dim currentTransportVoucher As TransportVoucherH = CType(View.CurrentObject, TransportVoucherH)
@@ -179,7 +181,7 @@ Partial Public Class PostTransportDocsToSalesInvoice
                     If sprocParams.ResultSet(0).Rows(0).Values(0).ToString <> "0" Then
                         XtraMessageBox.Show(" تمت العملية بنجاح, تم انشاء " & sprocParams.ResultSet(0).Rows(0).Values(0).ToString)
                     Else
-                        XtraMessageBox.Show(" لا يوجد سندات غير مرحلة ضمن التاريخ " & dateTime2.Value.Date.ToString("dd-MM-yyyy"))
+                        XtraMessageBox.Show(" لا يوجد سندات غير مرحلة ضمن التاريخ " & Date.Now.Date.ToString("dd-MM-yyyy"))
                     End If
                 Catch ex As Exception
                     XtraMessageBox.Show("لم تتم عملية الترحيل بنجاح")
