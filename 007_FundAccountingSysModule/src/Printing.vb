@@ -70,6 +70,12 @@ Public Class SecuredPrintingController
         controller.Active.SetItemValue("Security", SecuritySystem.IsGranted(New PrintingPermissionRequest()))
     End Sub
 
+    Protected Overrides Sub OnDeactivated()
+        Dim controller As DevExpress.ExpressApp.Win.SystemModule.PrintingController = Frame.GetController(Of DevExpress.ExpressApp.Win.SystemModule.PrintingController)()
+        RemoveHandler controller.PrintAction.Executing, AddressOf PrintAction_Executing
+        MyBase.OnDeactivated()
+    End Sub
+
     Private Sub PrintAction_Executing(ByVal sender As Object, ByVal e As CancelEventArgs)
         ' Demand raises an error when the permission is missing, so printing is refused even
         ' if the action is reached while the controller is active.
