@@ -22,6 +22,11 @@ Public Class RemoveBaseTypePermissionNewActionItemController
         ' just added applies at once.
         ForceEventsRaising(newObjectController)
     End Sub
+    Protected Overrides Sub OnDeactivated()
+        Dim newObjectController As NewObjectViewController = Frame.GetController(Of NewObjectViewController)()
+        RemoveHandler newObjectController.CollectDescendantTypes, AddressOf controller_CollectDescendantTypes
+        MyBase.OnDeactivated()
+    End Sub
     Private Sub controller_CollectDescendantTypes(ByVal sender As Object, ByVal e As CollectTypesEventArgs)
         e.Types.Remove(GetType(SecuritySystemTypePermissionObject))
     End Sub
