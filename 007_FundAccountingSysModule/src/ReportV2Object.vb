@@ -22,7 +22,7 @@ Public Class ReportV2Object
     Private _nameForiegn As String
     Private _name As String
     ''' <summary>
-    ''' The setter writes the field without SetPropertyValue, so setting Caption alone raises no
+    ''' The setter writes the field through SetPropertyValue, so setting Caption raises a
     ''' change notification.
     ''' </summary>
     Public Property Caption() As String
@@ -30,7 +30,7 @@ Public Class ReportV2Object
             Return _name
         End Get
         Set(ByVal value As String)
-            _name = value
+            SetPropertyValue("Caption", _name, value)
         End Set
     End Property
 
