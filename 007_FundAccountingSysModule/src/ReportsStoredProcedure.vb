@@ -3,7 +3,7 @@ Imports DevExpress.Xpo
 Imports DevExpress.Persistent.BaseImpl
 
 ''' <summary>
-''' Stored report that sets its own module after each save, based on the prefix of its
+''' Stored report that sets its own module before each save, based on the prefix of its
 ''' predefined report type name.
 ''' </summary>
 Public Class ReportsStoredProcedure
@@ -13,9 +13,12 @@ Public Class ReportsStoredProcedure
     End Sub
 
 
-    Protected Overrides Sub OnSaved()
-        MyBase.OnSaved()
+    Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
         Dim nam As String = MyBase.DisplayName.ToString()
+        If MyBase.PredefinedReportType Is Nothing Then
+            Return
+        End If
 
 
         ' None of these checks exits early, so if several prefixes matched, the last one wins.
