@@ -28,6 +28,11 @@ Public Class SecuredExportController
         ' The "Security" key turns off the whole ExportController, not just ExportAction.
         controller.Active.SetItemValue("Security", SecuritySystem.IsGranted(New ExportPermissionRequest))
     End Sub
+    Protected Overrides Sub OnDeactivated()
+        Dim controller As ExportController = Frame.GetController(Of ExportController)()
+        RemoveHandler controller.ExportAction.Executing, AddressOf ExportAction_Executing
+        MyBase.OnDeactivated()
+    End Sub
     Private Sub ExportAction_Executing(ByVal sender As Object, ByVal e As CancelEventArgs)
         ' Demand raises an error when the permission is missing, which stops the export.
         SecuritySystem.Demand(New ExportPermissionRequest())
