@@ -81,6 +81,17 @@ Public Class SecuredUpdateStatusController
         controller.saUpdateStatus.Active.SetItemValue("Security", SecuritySystem.IsGranted(New DirectorPermissionRequest()))
 
     End Sub
+
+    Protected Overrides Sub OnDeactivated()
+        Dim controller As ctrDocStatus = Frame.GetController(Of ctrDocStatus)()
+        RemoveHandler controller.Approve.Executing, AddressOf ApprovarUpdateStatus_Executing
+        RemoveHandler controller.Audit.Executing, AddressOf AuditorUpdateStatus_Executing
+        RemoveHandler controller.AcceptPayment.Executing, AddressOf PaymentAccepterUpdateStatus_Executing
+        RemoveHandler controller.TransmitPayment.Executing, AddressOf PaymentTransmitterUpdateStatus_Executing
+        RemoveHandler controller.Transmit.Executing, AddressOf TransmitterUpdateStatus_Executing
+        RemoveHandler controller.saUpdateStatus.Executing, AddressOf DirectorUpdateStatus_Executing
+        MyBase.OnDeactivated()
+    End Sub
     Private Sub DirectorUpdateStatus_Executing(ByVal sender As Object, ByVal e As CancelEventArgs)
         ' Each Executing handler demands the same request type used for its Active item. The
         ' hidden state and the run-time check therefore cannot disagree.
