@@ -82,11 +82,12 @@ Public Class SegmentsPriority
 	End Property
 
 	''' <summary>
-	''' Any change to one of the five segment flags, whether on or off, leaves the other four
-	''' False. NoPriority is never touched here.
+	''' Turning one of the five segment flags on leaves the other four False; turning one off
+	''' changes nothing else. NoPriority is never touched here.
 	''' </summary>
 	Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
 		MyBase.OnChanged(propertyName, oldValue, newValue)
+		If Not (TypeOf newValue Is Boolean AndAlso CBool(newValue)) Then Return
 		Select Case propertyName
 			Case "Fund"
 				Me.Activity = False
