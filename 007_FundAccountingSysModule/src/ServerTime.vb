@@ -9,11 +9,13 @@ Public Class ServerTime
     Public Shared ReadOnly Property ServerDateTime() As Date
         Get
             ' ConStr must be set before the first read; every read opens a new connection.
-            Dim connection As New SqlConnection(ConStr)
-            Dim cmd As New SqlCommand("Select Getdate()", connection)
-            connection.Open()
-            ServerDateTime = cmd.ExecuteScalar
-            connection.Close()
+            Using connection As New SqlConnection(ConStr)
+                Using cmd As New SqlCommand("Select Getdate()", connection)
+                    connection.Open()
+                    ServerDateTime = cmd.ExecuteScalar
+                    connection.Close()
+                End Using
+            End Using
         End Get
     End Property
 End Class
