@@ -139,7 +139,7 @@ Public Class SubAccountReportParametersObject
         End Set
     End Property
 
-    Private sess As Session = New Session()
+    Private sess As Session
     Private _FinancialOperationDate As Boolean = False
     Public Property FinancialOperationDate As Boolean
         Get
