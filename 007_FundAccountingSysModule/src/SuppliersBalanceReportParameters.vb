@@ -95,6 +95,7 @@ Inherits ReportParametersObjectBase
         CustomerProceduce = CustomerProceduce & ")"
         Dim CustomerStr As String = "("
         Dim SuppliersBalance As String
+        Dim BalanceDateField As String = If(FinancialOperationDate, "TransDate", "PostingDate")
         ' With no sub-accounts the list is "()", so every supplier with SerialNo above zero is
         ' taken instead.
         If CustomerProceduce = "()" Then
@@ -108,19 +109,19 @@ Inherits ReportParametersObjectBase
             ' For example, D 100 and C 40 give 60. Suppliers netting exactly zero are dropped here
             ' unless ShowZeroBalance is set.
             SuppliersBalance = SuppliersBalance & " AND Oid in (select Oid  From tblSupplier Where (Select sum(case when transactionType = 'D' then CAST(localAmount AS NUMERIC(35,3))  else CAST(localAmount AS NUMERIC(35,3))  * -1 end) " & _
-        "From tblDataBaseDetail where (SupplierID =  tblSupplier.Oid or AccountRef =  tblSupplier.Oid) AND PostingDate  <= '" + DateToDecimal(Me.ToDate) + "' ) <> 0 )"
+        "From tblDataBaseDetail where (SupplierID =  tblSupplier.Oid or AccountRef =  tblSupplier.Oid) AND " & BalanceDateField & "  <= '" + DateToDecimal(Me.ToDate) + "' ) <> 0 )"
         End If
         ' Debit keeps balances >= 0 and Credit keeps balances <= 0. A zero balance that survives
         ' the step above therefore appears under both sides.
         If ReportType = SupplierTypes.Debit Then
             SuppliersBalance = SuppliersBalance & " AND Oid in (select Oid  From tblSupplier Where (Select sum(case when transactionType = 'D' then localAmount else localAmount * -1 end) " & _
-            "From tblDataBaseDetail where (SupplierID =  tblSupplier.Oid or AccountRef =  tblSupplier.Oid) AND PostingDate  <= '" + DateToDecimal(Me.ToDate) + "') >= 0 )"
+            "From tblDataBaseDetail where (SupplierID =  tblSupplier.Oid or AccountRef =  tblSupplier.Oid) AND " & BalanceDateField & "  <= '" + DateToDecimal(Me.ToDate) + "') >= 0 )"
         ElseIf ReportType = SupplierTypes.Credit Then
             SuppliersBalance = SuppliersBalance & " AND Oid in (select Oid  From tblSupplier Where (Select sum(case when transactionType = 'D' then localAmount else localAmount * -1 end) " & _
-            "From tblDataBaseDetail where (SupplierID =  tblSupplier.Oid or AccountRef =  tblSupplier.Oid) AND PostingDate  <= '" + DateToDecimal(Me.ToDate) + "') <= 0 )"
+            "From tblDataBaseDetail where (SupplierID =  tblSupplier.Oid or AccountRef =  tblSupplier.Oid) AND " & BalanceDateField & "  <= '" + DateToDecimal(Me.ToDate) + "') <= 0 )"
         End If
-        ' The supplier preselection always compares PostingDate, even when FinancialOperationDate
-        ' switches the detail filter below to TransDate. Only the first column, Oid, of each row
+        ' The supplier preselection compares the same date field as the detail filter below:
+        ' TransDate when FinancialOperationDate is set, else PostingDate. Only the first column, Oid, of each row
         ' is used.
         Dim ds As DevExpress.Xpo.DB.SelectedData = newSession.ExecuteQuery(SuppliersBalance)
         For Each row As DevExpress.Xpo.DB.SelectStatementResultRow In ds.ResultSet(0).Rows
