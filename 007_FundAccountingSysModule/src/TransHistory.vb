@@ -42,8 +42,8 @@ Partial Public Class TransHistory
 
         CS.EndUpdateCriteria()
         ' The list view id is the model's default for tblDataBaseDetail, so its columns come from
-        ' the application model. False creates it as a non-root view.
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblDataBaseDetail)), CS, False)
+        ' the application model. True creates it as a root view, which disposes objspace when it closes.
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblDataBaseDetail)), CS, True)
     End Sub
     Private Sub TransBankVoucherHistoryAction_CustomizePopupWindowParams(ByVal sender As Object, ByVal e As CustomizePopupWindowParamsEventArgs) Handles TransBankVoucherHistory.CustomizePopupWindowParams
         Dim objspace As IObjectSpace = Application.CreateObjectSpace()
@@ -55,7 +55,7 @@ Partial Public Class TransHistory
         CS.Criteria.Add("VoucherName", New BinaryOperator("VoucherName", "Bank Voucher"))
 
         CS.EndUpdateCriteria()
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblDataBaseDetail)), CS, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblDataBaseDetail)), CS, True)
     End Sub
     Private Sub TransReceiptHistoryAction_CustomizePopupWindowParams(ByVal sender As Object, ByVal e As CustomizePopupWindowParamsEventArgs) Handles TransReceiptHistory.CustomizePopupWindowParams
         Dim objspace As IObjectSpace = Application.CreateObjectSpace()
@@ -67,7 +67,7 @@ Partial Public Class TransHistory
         CS.Criteria.Add("VoucherName", New BinaryOperator("VoucherName", "Receipt"))
 
         CS.EndUpdateCriteria()
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblDataBaseDetail)), CS, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblDataBaseDetail)), CS, True)
     End Sub
     Private Sub TransPaymentHistoryAction_CustomizePopupWindowParams(ByVal sender As Object, ByVal e As CustomizePopupWindowParamsEventArgs) Handles TransPaymentHistory.CustomizePopupWindowParams
         Dim objspace As IObjectSpace = Application.CreateObjectSpace()
@@ -79,7 +79,7 @@ Partial Public Class TransHistory
         CS.Criteria.Add("VoucherName", New BinaryOperator("VoucherName", "Payment"))
 
         CS.EndUpdateCriteria()
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblDataBaseDetail)), CS, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblDataBaseDetail)), CS, True)
     End Sub
     Private Sub TransDebitHistoryAction_CustomizePopupWindowParams(ByVal sender As Object, ByVal e As CustomizePopupWindowParamsEventArgs) Handles TransDebitHistory.CustomizePopupWindowParams
         Dim objspace As IObjectSpace = Application.CreateObjectSpace()
@@ -93,7 +93,7 @@ Partial Public Class TransHistory
         CS.Criteria.Add("VoucherName", New BinaryOperator("VoucherName", "DebeitNote"))
 
         CS.EndUpdateCriteria()
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblDataBaseDetail)), CS, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblDataBaseDetail)), CS, True)
     End Sub
     Private Sub TransCreditHistoryAction_CustomizePopupWindowParams(ByVal sender As Object, ByVal e As CustomizePopupWindowParamsEventArgs) Handles TransCreditHistory.CustomizePopupWindowParams
         Dim objspace As IObjectSpace = Application.CreateObjectSpace()
@@ -105,7 +105,7 @@ Partial Public Class TransHistory
         CS.Criteria.Add("VoucherName", New BinaryOperator("VoucherName", "Credit"))
 
         CS.EndUpdateCriteria()
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblDataBaseDetail)), CS, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblDataBaseDetail)), CS, True)
     End Sub
     Private Sub TransSalesInvoiceHistoryAction_CustomizePopupWindowParams(ByVal sender As Object, ByVal e As CustomizePopupWindowParamsEventArgs) Handles TransSalesInvoiceHistory.CustomizePopupWindowParams
         Dim objspace As IObjectSpace = Application.CreateObjectSpace()
@@ -117,7 +117,7 @@ Partial Public Class TransHistory
         CS.Criteria.Add("VoucherName", New BinaryOperator("VoucherName", "SalesInvoice"))
 
         CS.EndUpdateCriteria()
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblDataBaseDetail)), CS, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblDataBaseDetail)), CS, True)
     End Sub
     Private Sub TransObligationHistoryAction_CustomizePopupWindowParams(ByVal sender As Object, ByVal e As CustomizePopupWindowParamsEventArgs) Handles TransObligationHistory.CustomizePopupWindowParams
         Dim objspace As IObjectSpace = Application.CreateObjectSpace()
@@ -129,7 +129,7 @@ Partial Public Class TransHistory
         CS.Criteria.Add("VoucherName", New BinaryOperator("VoucherName", "Obligation"))
 
         CS.EndUpdateCriteria()
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblDataBaseDetail)), CS, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblDataBaseDetail)), CS, True)
     End Sub
     Private Sub TransComPaymentHistoryAction_CustomizePopupWindowParams(ByVal sender As Object, ByVal e As CustomizePopupWindowParamsEventArgs) Handles TransComPaymentHistory.CustomizePopupWindowParams
         Dim objspace As IObjectSpace = Application.CreateObjectSpace()
@@ -141,7 +141,7 @@ Partial Public Class TransHistory
         CS.Criteria.Add("VoucherName", New BinaryOperator("VoucherName", "ComplexPayment"))
 
         CS.EndUpdateCriteria()
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblDataBaseDetail)), CS, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblDataBaseDetail)), CS, True)
     End Sub
     Private Sub TransComReceiptsHistoryAction_CustomizePopupWindowParams(ByVal sender As Object, ByVal e As CustomizePopupWindowParamsEventArgs) Handles TransComReceiptsHistory.CustomizePopupWindowParams
         Dim objspace As IObjectSpace = Application.CreateObjectSpace()
@@ -153,6 +153,6 @@ Partial Public Class TransHistory
         CS.Criteria.Add("VoucherName", New BinaryOperator("VoucherName", "ComplexReceipt"))
 
         CS.EndUpdateCriteria()
-        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblDataBaseDetail)), CS, False)
+        e.View = Application.CreateListView(Application.FindListViewId(GetType(tblDataBaseDetail)), CS, True)
     End Sub
 End Class
