@@ -48,6 +48,15 @@ Public Class TransportVoucher
         Me.XrSubreport1.ReportSource = CType(Reports(0), ReportData).LoadReport(objectSpace)
     End Sub
 
+    Private Sub ReleaseDataObjects_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        Dim dl As IDataLayer = Nothing
+        If uow IsNot Nothing Then dl = uow.DataLayer
+        If objectSpace IsNot Nothing Then objectSpace.Dispose()
+        If uow IsNot Nothing Then uow.Dispose()
+        Dim dlDisposable As IDisposable = TryCast(dl, IDisposable)
+        If dlDisposable IsNot Nothing Then dlDisposable.Dispose()
+    End Sub
+
     Private Sub rptMonthly_Financial_Report_parametersrequestbeforeshow(ByVal sender As System.Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
         Dim rpt As DevExpress.XtraReports.UI.XtraReport = CType(sender, FundAccountingSys.Module.TransportVoucher)
         ' The defaults cover the current calendar month. In a 30-day month, ToDate is day 30.
