@@ -250,17 +250,19 @@ Public Property ManualVoucherDate() As Date
 
     ''' <summary>
     ''' Changes to ManualVoucherNO or LandFill ask the header to recheck the manual number.
-    ''' TransportVoucherH must already be assigned, or these calls throw.
+    ''' Without an assigned TransportVoucherH, no check is made.
     ''' </summary>
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
-        Select Case propertyName
-            Case "ManualVoucherNO"
+        If Not IsNothing(Me.TransportVoucherH) Then
+            Select Case propertyName
+                Case "ManualVoucherNO"
 
-                Me.TransportVoucherH.CheckManualNoValidity(Me)
-            Case "LandFill"
-                Me.TransportVoucherH.CheckManualNoValidity(Me)
-        End Select
+                    Me.TransportVoucherH.CheckManualNoValidity(Me)
+                Case "LandFill"
+                    Me.TransportVoucherH.CheckManualNoValidity(Me)
+            End Select
+        End If
     End Sub
 
     Protected Overrides Sub OnSaving()
@@ -313,7 +315,7 @@ Public Property ManualVoucherDate() As Date
         ' Only an unnumbered line takes a number, on its first edit. If DMaxNumber is 4, the
         ' line gets 5 and the counter becomes 5. The field is written directly, so no change
         ' notification is raised.
-        If Me._serialNo = 0 Then
+        If Me._serialNo = 0 AndAlso Not IsNothing(Me.TransportVoucherH) Then
             Me._serialNo = Me.TransportVoucherH.DMaxNumber
             Me._serialNo += 1
             Me.TransportVoucherH.DMaxNumber = Me._serialNo
@@ -321,7 +323,7 @@ Public Property ManualVoucherDate() As Date
     End Sub
     Protected Overrides Sub OnDeleting()
         MyBase.OnDeleting()
-        If Me._serialNo = Me.TransportVoucherH.DMaxNumber Then
+        If Not IsNothing(Me.TransportVoucherH) AndAlso Me._serialNo = Me.TransportVoucherH.DMaxNumber Then
             Me._serialNo -= 1
             Me.TransportVoucherH.DMaxNumber = Me._serialNo
         End If
