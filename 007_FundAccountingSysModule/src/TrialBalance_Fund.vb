@@ -66,12 +66,12 @@ Public Class TrialBalance_Fund
     End Sub
 
     Public Overrides Function GetCriteria() As CriteriaOperator
-        ' Dates are used as held, without time trimming, so a ToDate at midnight excludes
-        ' entries later that day. No currency or voucher type condition applies, and
+        ' FromDate is used as held; the range runs to the end of the ToDate day, so entries
+        ' at any time on that day are included. No currency or voucher type condition applies, and
         ' SubAccount matches either AccountRef or SupplierID.
         Return CriteriaOperator.Parse( _
-            "[TransDate] between(?,?) AND ( [AccountRef] = ? or [SupplierID] = ?)" _
-            , FromDate, ToDate, SubAccount, SubAccount)
+            "[TransDate] >= ? AND [TransDate] < ? AND ( [AccountRef] = ? or [SupplierID] = ?)" _
+            , FromDate, ToDate.Date.AddDays(1), SubAccount, SubAccount)
     End Function
 
     Public Overrides Function GetSorting() As SortProperty()
