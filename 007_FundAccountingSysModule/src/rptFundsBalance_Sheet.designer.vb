@@ -1369,7 +1369,7 @@ Partial Public Class rptFundsBalance_Sheet
         Me.XrLabel31.StylePriority.UseTextAlignment = False
         XrSummary31.FormatString = "{0:#,#.00}"
         XrSummary31.IgnoreNullValues = True
-        XrSummary31.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary31.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrLabel31.Summary = XrSummary31
         Me.XrLabel31.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
         '
@@ -1390,7 +1390,7 @@ Partial Public Class rptFundsBalance_Sheet
         Me.XrLabel33.StylePriority.UseTextAlignment = False
         XrSummary32.FormatString = "{0:#,#.00}"
         XrSummary32.IgnoreNullValues = True
-        XrSummary32.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary32.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrLabel33.Summary = XrSummary32
         Me.XrLabel33.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
         '
@@ -1411,7 +1411,7 @@ Partial Public Class rptFundsBalance_Sheet
         Me.XrLabel34.StylePriority.UseTextAlignment = False
         XrSummary33.FormatString = "{0:#,#.00}"
         XrSummary33.IgnoreNullValues = True
-        XrSummary33.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary33.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrLabel34.Summary = XrSummary33
         Me.XrLabel34.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
         '
@@ -1432,7 +1432,7 @@ Partial Public Class rptFundsBalance_Sheet
         Me.XrLabel35.StylePriority.UseTextAlignment = False
         XrSummary34.FormatString = "{0:#,#.00}"
         XrSummary34.IgnoreNullValues = True
-        XrSummary34.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary34.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrLabel35.Summary = XrSummary34
         Me.XrLabel35.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
         '
@@ -1453,7 +1453,7 @@ Partial Public Class rptFundsBalance_Sheet
         Me.XrLabel36.StylePriority.UseTextAlignment = False
         XrSummary35.FormatString = "{0:#,#.00}"
         XrSummary35.IgnoreNullValues = True
-        XrSummary35.Running = DevExpress.XtraReports.UI.SummaryRunning.Page
+        XrSummary35.Running = DevExpress.XtraReports.UI.SummaryRunning.Report
         Me.XrLabel36.Summary = XrSummary35
         Me.XrLabel36.TextAlignment = DevExpress.XtraPrinting.TextAlignment.MiddleCenter
         '
