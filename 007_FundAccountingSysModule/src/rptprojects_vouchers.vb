@@ -161,8 +161,8 @@ Partial Public Class rptprojects_vouchers
 
     ''' <summary>
     ''' Picks the stored header by orientation: "LandscapeHeader" when landscape, otherwise
-    ''' "Header". This runs on every page header print, and each run opens a new data layer and unit
-    ''' of work.
+    ''' "Header". This runs on every page header print; the first run opens a data layer and unit
+    ''' of work that later runs reuse.
     ''' </summary>
     Private Sub PageHeader_BeforePrint_1(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PageHeader.BeforePrint
         If (MyBase.Landscape) Then
@@ -175,9 +175,11 @@ Partial Public Class rptprojects_vouchers
         Dim myconnstr As String = UpdaterConnectionString.ConnectionStr
         ' AutoCreateOption.None leaves the schema untouched, so the ReportData table must already
         ' exist.
-        Dim dl As IDataLayer = XpoDefault.GetDataLayer(myconnstr, DevExpress.ExpressApp.Xpo.XpoTypesInfoHelper.GetXpoTypeInfoSource().XPDictionary, DevExpress.Xpo.DB.AutoCreateOption.None)
-        uow = New UnitOfWork(dl)
-        objectSpace = New XPObjectSpace(uow, XafTypesInfo.Instance)
+        If objectSpace Is Nothing Then
+            Dim dl As IDataLayer = XpoDefault.GetDataLayer(myconnstr, DevExpress.ExpressApp.Xpo.XpoTypesInfoHelper.GetXpoTypeInfoSource().XPDictionary, DevExpress.Xpo.DB.AutoCreateOption.None)
+            uow = New UnitOfWork(dl)
+            objectSpace = New XPObjectSpace(uow, XafTypesInfo.Instance)
+        End If
         patcher = New CollectionCriteriaPatcher(False, objectSpace.Session.TypesManager)
         productClass = objectSpace.Session.GetClassInfo(GetType(ReportData))
         ' A top count of 0 puts no row limit on the query.
