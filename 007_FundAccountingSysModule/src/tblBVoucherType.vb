@@ -53,16 +53,17 @@ Public Class tblBVoucherType
         End Set
     End Property
 
-    Public Shadows Sub OnSaving()
+    Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
-        ' Sets the next number above the highest stored SerialNo of this type. For example,
-        ' stored 1 to 7 gives 8. There is no new-record check, so each call renumbers existing
-        ' records too.
-        SerialNo = CLng(1 + Session.Evaluate(GetType(tblBVoucherType), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()))
+        ' Sets the next number above the highest stored SerialNo of this type on the first save.
+        ' For example, stored 1 to 7 gives 8. An existing record keeps its number.
+        If Session.IsNewObject(Me) Then
+            SerialNo = CLng(1 + Session.Evaluate(GetType(tblBVoucherType), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()))
+        End If
     End Sub
 
     ''' <summary>
-    ''' Assigned by OnSaving, so a value set by hand is replaced whenever that runs.
+    ''' Assigned by OnSaving on the first save, so a value set by hand on a new record is replaced.
     ''' </summary>
     Public Property SerialNo() As Int64
 
