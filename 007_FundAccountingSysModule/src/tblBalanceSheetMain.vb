@@ -33,13 +33,13 @@ Public Class tblBalanceSheetMain
         End Get
     End Property
     ''' <summary>
-    ''' Every save runs this, for new and existing records alike. SerialNo becomes one above the
-    ''' stored maximum, and the last-update user and time are stamped.
+    ''' Every save runs this, for new and existing records alike. A new record's SerialNo becomes one
+    ''' above the maximum in the current transaction, and the last-update user and time are stamped.
     ''' </summary>
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
         If Session.IsNewObject(Me) Then
-            SerialNo = 1 + Session.Evaluate(GetType(tblBalanceSheetMain), CriteriaOperator.Parse("MAX(SerialNo)"), Nothing)
+            SerialNo = 1 + Session.Evaluate(Session.GetClassInfo(GetType(tblBalanceSheetMain)), CriteriaOperator.Parse("MAX(SerialNo)"), Nothing, PersistentCriteriaEvaluationBehavior.InTransaction)
         End If
         ' These backing fields are written directly rather than through SetPropertyValue, so no
         ' change notification fires for them during the save.
