@@ -39,13 +39,13 @@ Public Class tblBalanceSheetSub
         End Set
     End Property
     ''' <summary>
-    ''' Every save runs this, for new and existing records alike. SerialNo becomes one above the
-    ''' stored maximum, and the last-update user and time are stamped.
+    ''' Every save runs this, for new and existing records alike. A new record's SerialNo becomes one
+    ''' above the maximum in the current transaction, and the last-update user and time are stamped.
     ''' </summary>
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
         If Session.IsNewObject(Me) Then
-            SerialNo = 1 + Session.Evaluate(GetType(tblBalanceSheetSub), CriteriaOperator.Parse("MAX(SerialNo)"), Nothing)
+            SerialNo = 1 + Session.Evaluate(Session.GetClassInfo(GetType(tblBalanceSheetSub)), CriteriaOperator.Parse("MAX(SerialNo)"), Nothing, PersistentCriteriaEvaluationBehavior.InTransaction)
         End If
         ' These fields are written directly, bypassing SetPropertyValue, so no change notification
         ' is raised during the save.
