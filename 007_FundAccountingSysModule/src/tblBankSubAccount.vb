@@ -32,11 +32,11 @@ Public Class tblBankSubAccount
 
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
-        ' Numbers records across the sub-account type. Every subclass calls this first and
+        ' Numbers records within the record's own sub-account kind. Every subclass calls this first and
         ' then assigns its own per-kind number, which is the value that is stored.
         If Session.IsNewObject(Me) Then
-            If Session.Evaluate(GetType(tblBankSubAccount), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
-                SerialNo = 1 + Session.Evaluate(GetType(tblBankSubAccount), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+            If Session.Evaluate(Me.GetType(), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
+                SerialNo = 1 + Session.Evaluate(Me.GetType(), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
             End If
         End If
     End Sub
