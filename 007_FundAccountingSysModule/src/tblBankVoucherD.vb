@@ -151,9 +151,10 @@ Public Class tblBankVoucherD
 
         Select Case propertyName
             Case "Amount"
-                ' This needs the header and its TransactionType to be set. For transaction type
-                ' SerialNo 19 the line's own CurrencyRate is used, the result always goes to the
-                ' credit side, and nothing happens until tblCurrency is chosen.
+                ' Nothing happens until the header is set, and its TransactionType must be set. For
+                ' transaction type SerialNo 19 the line's own CurrencyRate is used, the result always
+                ' goes to the credit side, and nothing happens until tblCurrency is chosen.
+                If IsNothing(Me.tblBankVoucherH) Then Exit Select
                 If Me.tblBankVoucherH.TransactionType.SerialNo = 19 Then
                     If Not IsNothing(Me.tblCurrency) Then
 
@@ -256,7 +257,7 @@ Public Class tblBankVoucherD
                     ' This follows the account pattern but is narrowed to this fund and to the
                     ' line's account, so tblAccount must already be set. The fund source, cost
                     ' centre, activity, project and sector sections below follow the same pattern.
-                    If Me.tblFund.CalculateFreeBalance Then
+                    If Me.tblFund.CalculateFreeBalance AndAlso Not IsNothing(Me.tblAccount) Then
                         Me.ExceedFundFreeBalance = Me.tblFund.ExceedFreeBalance
                         Me.FundFreeBalance = 0
                         Me.FundFreeBalance += Me.Session.ExecuteScalar("select SUM(DRamount) from BSDataBaseDetail " & _
@@ -280,11 +281,11 @@ Public Class tblBankVoucherD
             Case "tblFundSource"
                 Me.ExceedFundSourceFreeBalance = True
                 If Not IsNothing(Me.tblFundSource) Then
-                    If Me.tblFundSource.CalculateFreeBalance Then
+                    If Me.tblFundSource.CalculateFreeBalance AndAlso Not IsNothing(Me.tblAccount) Then
                         Me.ExceedFundSourceFreeBalance = Me.tblFundSource.ExceedFreeBalance
                         Me.FundSourceFreeBalance = 0
                         Me.FundSourceFreeBalance += Me.Session.ExecuteScalar("select SUM(DRamount) from BSDataBaseDetail " & _
-                                                                                  " where tblFund = '" & Me.tblFundSource.Oid.ToString & "'" & _
+                                                                                  " where tblFundSource = '" & Me.tblFundSource.Oid.ToString & "'" & _
                                                                                   " AND tblAccount = '" & Me.tblAccount.Oid.ToString & "'")
 
                         QueryString = "SELECT  Sum( Amount * CurrencyRate ) " & _
@@ -304,7 +305,7 @@ Public Class tblBankVoucherD
             Case "tblCostCenter"
                 Me.ExceedCostCenterFreeBalance = True
                 If Not IsNothing(Me.tblCostCenter) Then
-                    If Me.tblCostCenter.CalculateFreeBalance Then
+                    If Me.tblCostCenter.CalculateFreeBalance AndAlso Not IsNothing(Me.tblAccount) Then
                         Me.ExceedCostCenterFreeBalance = Me.tblCostCenter.ExceedFreeBalance
                         Me.CostCenterFreeBalance = 0
                         Me.CostCenterFreeBalance += Me.Session.ExecuteScalar("select  SUM(DRamount) from BSDataBaseDetail " & _
@@ -328,7 +329,7 @@ Public Class tblBankVoucherD
             Case "tblActivity"
                 Me.ExceedActivityFreeBalance = True
                 If Not IsNothing(Me.tblActivity) Then
-                    If Me.tblActivity.CalculateFreeBalance Then
+                    If Me.tblActivity.CalculateFreeBalance AndAlso Not IsNothing(Me.tblAccount) Then
                         Me.ExceedActivityFreeBalance = Me.tblActivity.ExceedFreeBalance
                         Me.ActivityFreeBalance = 0
                         Me.ActivityFreeBalance += Me.Session.ExecuteScalar("select  SUM(DRamount) from BSDataBaseDetail " & _
@@ -352,7 +353,7 @@ Public Class tblBankVoucherD
             Case "tblProject"
                 Me.ExceedProjectFreeBalance = True
                 If Not IsNothing(Me.tblProject) Then
-                    If Me.tblProject.CalculateFreeBalance Then
+                    If Me.tblProject.CalculateFreeBalance AndAlso Not IsNothing(Me.tblAccount) Then
                         Me.ExceedProjectFreeBalance = Me.tblProject.ExceedFreeBalance
                         Me.ProjectFreeBalance = 0
                         Me.ProjectFreeBalance += Me.Session.ExecuteScalar("select  SUM(DRamount) from BSDataBaseDetail " & _
@@ -377,7 +378,7 @@ Public Class tblBankVoucherD
 
                 Me.ExceedSectorBalance = True
                 If Not IsNothing(Me.tblSector) Then
-                    If Me.tblSector.CalculateFreeBalance Then
+                    If Me.tblSector.CalculateFreeBalance AndAlso Not IsNothing(Me.tblAccount) Then
                         Me.ExceedSectorBalance = Me.tblSector.ExceedFreeBalance
                         Me.SectorFreeBalance = 0
                         Me.SectorFreeBalance += Me.Session.ExecuteScalar("select  SUM(DRamount) from BSDataBaseDetail " & _
@@ -404,7 +405,7 @@ Public Class tblBankVoucherD
                 ' derived from it, so Amount 200 with LocalCrAmount 700 gives a rate of 3.5. A
                 ' local amount that was itself computed from the rate gives back the same rate,
                 ' apart from rounding.
-                If Me.LocalCrAmount <> 0 Then
+                If Me.LocalCrAmount <> 0 AndAlso Me._amount <> 0 Then
                     If Not IsNothing(Me.tblBankVoucherH) Then
                         If Me.tblBankVoucherH.TransactionType.SerialNo = 19 Then
                             If Not IsNothing(Me.tblCurrency) Then
@@ -421,7 +422,7 @@ Public Class tblBankVoucherD
                 End If
 
             Case "LocalDrAmount"
-                If Me.LocalDrAmount <> 0 Then
+                If Me.LocalDrAmount <> 0 AndAlso Me._amount <> 0 AndAlso Not IsNothing(Me.tblBankVoucherH) Then
                     ' Debit amounts always update the header's rate. The transaction type is not
                     ' checked here.
                     Me.tblBankVoucherH.CurrencyRate = Me._localDrAmount / Me._amount
@@ -532,14 +533,14 @@ Public Class tblBankVoucherD
         Next
         Me.tblBankVoucherH.LocalEQUDrTotal = tot
         Me.tblBankVoucherH.LocalEQUCrTotal = tot2
-        ' Any total below the header's LocalAmount, or above it by less than 0.001, is replaced by
-        ' LocalAmount. With LocalAmount 1000, a total of 1000.0004 becomes 1000, while 1000.5 is
-        ' kept.
-        If Me.tblBankVoucherH.LocalEQUDrTotal - Me.tblBankVoucherH.LocalAmount < 0.001 Then
+        ' Any total within 0.001 of the header's LocalAmount is replaced by LocalAmount, and so is
+        ' the total of a side with no line amounts (the header's own side). With LocalAmount 1000, a
+        ' total of 1000.0004 becomes 1000, while 1000.5 and 999 are kept.
+        If tot = 0 OrElse Math.Abs(Me.tblBankVoucherH.LocalEQUDrTotal - Me.tblBankVoucherH.LocalAmount) < 0.001 Then
             Me.tblBankVoucherH.LocalEQUDrTotal = Me.tblBankVoucherH.LocalAmount
         End If
 
-        If Me.tblBankVoucherH.LocalEQUCrTotal - Me.tblBankVoucherH.LocalAmount < 0.001 Then
+        If tot2 = 0 OrElse Math.Abs(Me.tblBankVoucherH.LocalEQUCrTotal - Me.tblBankVoucherH.LocalAmount) < 0.001 Then
             Me.tblBankVoucherH.LocalEQUCrTotal = Me.tblBankVoucherH.LocalAmount
         End If
     End Sub
@@ -568,15 +569,15 @@ Public Class tblBankVoucherD
 
             ' The segments' current names are copied onto the line at each save. They are not
             ' refreshed when a segment changes between saves.
-            Me._sectorName = Me._tblSector.NativeName
+            If Not IsNothing(Me._tblSector) Then Me._sectorName = Me._tblSector.NativeName
 
-            Me._projectName = Me.tblProject.NativeName
+            If Not IsNothing(Me.tblProject) Then Me._projectName = Me.tblProject.NativeName
 
-            Me._costCenterName = Me._tblCostCenter.CostCenterNativeName
+            If Not IsNothing(Me._tblCostCenter) Then Me._costCenterName = Me._tblCostCenter.CostCenterNativeName
 
-            Me._fundSourceName = Me.tblFundSource.NativeName
+            If Not IsNothing(Me.tblFundSource) Then Me._fundSourceName = Me.tblFundSource.NativeName
 
-            Me._activityName = Me._tblActivity.NativeName
+            If Not IsNothing(Me._tblActivity) Then Me._activityName = Me._tblActivity.NativeName
 
             Me._fundName = Me.tblFund.NativeName
 
