@@ -118,7 +118,7 @@ Public Class tblBankVoucherDocStatus
             Return _lUUser
         End Get
         Set(value As SecuritySystemUser)
-            If Not IsLoading Then SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)) Else SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
+            SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, If(IsLoading, value, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)))
         End Set
     End Property
 
