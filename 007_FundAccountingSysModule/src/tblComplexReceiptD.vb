@@ -756,8 +756,8 @@ Public Class tblComplexReceiptD
             If Not IsNothing(Me.tblFund) Then
                 FundNativeName = Me.tblFund.NativeName
                 FundSerialNo = Me.tblFund.SerialNo
-                SegmentName += FundNativeName
-                SegmentSerial += FundSerialNo.ToString
+                SegmentName += FundNativeName & " - "
+                SegmentSerial += FundSerialNo.ToString & " - "
             End If
             If Not IsNothing(Me.tblFundSource) Then
                 FundSourceNativeName = Me.tblFundSource.NativeName
@@ -776,6 +776,7 @@ Public Class tblComplexReceiptD
 
             If Not IsNothing(Me.tblActivity) Then
                 ActivityNativeName = Me.tblActivity.NativeName
+                ActivitySerialNo = Me.tblActivity.SerialNo
                 SegmentName += ActivityNativeName & " - "
                 SegmentSerial += ActivitySerialNo & " - "
             End If
