@@ -25,9 +25,20 @@ Public Class tblConfSalesInvoiceStatus
         MyBase.OnSaving()
         ' A new row's serial is refreshed at save time because another row may have been stored
         ' since construction. Stored serials 1, 2 and 6 give 7. Numbers of deleted rows are not
-        ' reused. If no row is stored yet, the constructor value is kept.
-        If Me.Session.IsNewObject(Me) AndAlso Me.Session.Evaluate(GetType(tblConfSalesInvoiceStatus), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
-            Me.SerialNo = CLng(1 + Me.Session.Evaluate(GetType(tblConfSalesInvoiceStatus), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()))
+        ' reused. If no row is stored yet, the constructor value is kept. The serial is also raised
+        ' above other rows saved in the same session.
+        If Me.Session.IsNewObject(Me) Then
+            Dim nextSerial As Long = Me.SerialNo
+            If Me.Session.Evaluate(GetType(tblConfSalesInvoiceStatus), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
+                nextSerial = CLng(1 + Me.Session.Evaluate(GetType(tblConfSalesInvoiceStatus), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()))
+            End If
+            For Each obj As Object In Me.Session.GetObjectsToSave()
+                Dim other As tblConfSalesInvoiceStatus = TryCast(obj, tblConfSalesInvoiceStatus)
+                If other IsNot Nothing AndAlso other IsNot Me AndAlso other.SerialNo >= nextSerial Then
+                    nextSerial = other.SerialNo + 1
+                End If
+            Next
+            Me.SerialNo = nextSerial
         End If
         ' The stamps are written directly to the fields, bypassing SetPropertyValue and the LUUser
         ' setter. They are refreshed on every save, new or existing.
