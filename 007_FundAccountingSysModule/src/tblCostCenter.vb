@@ -60,6 +60,14 @@ Public Class tblCostCenter
                 ' waited before saving pick up numbers stored in the meantime.
                 SerialNo = CLng(1 + Session.Evaluate(GetType(tblCostCenter), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()))
             End If
+            ' Other new cost centers saved in the same commit are not stored yet, so the serial is
+            ' moved past theirs as well.
+            For Each pending As Object In Session.GetObjectsToSave()
+                Dim other As tblCostCenter = TryCast(pending, tblCostCenter)
+                If other IsNot Nothing AndAlso other IsNot Me AndAlso Session.IsNewObject(other) AndAlso other._serialNo >= _serialNo Then
+                    SerialNo = other._serialNo + 1
+                End If
+            Next
         End If
         ' Writing the fields directly stamps the current user and time on every save, new or
         ' existing, without going through the LUUser setter.
