@@ -147,8 +147,8 @@ Public Class tblCreditNoteD
     ''' <summary>
     ''' Stamps the last-update user and time, then copies each segment's native name into the
     ''' stored name fields. The copies run in the order sector, cost center, fund source,
-    ''' activity, account, fund. If a segment is Nothing, copying stops there, the exception is
-    ''' swallowed and the save goes on, so a missing sector leaves every name field as it was.
+    ''' activity, account, fund. The sector name is copied only when a sector is set. If another
+    ''' segment is Nothing, copying stops there, the exception is swallowed and the save goes on.
     ''' </summary>
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
@@ -156,7 +156,7 @@ Public Class tblCreditNoteD
         Try
             _lUUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
             _lUDate = DateTime.Now
-            _drSectorName = _tblSector.NativeName
+            If Not IsNothing(_tblSector) Then _drSectorName = _tblSector.NativeName
             _drCostCenterName = _tblCostCenter.CostCenterNativeName
             _drFundSourceName = Me.tblFundSource.NativeName
             _drActivityName = Me.tblActivity.NativeName
@@ -187,26 +187,39 @@ Public Class tblCreditNoteD
                 ' Only empty segments are filled from the account's defaults, so a value the
                 ' user already chose is kept. Each assignment raises its own change, so the
                 ' matching case below recomputes that segment's balance. tblAccount is already
-                ' set by then, so those queries filter on the new account.
+                ' set by then, so those queries filter on the new account. A segment that is
+                ' already set is recomputed for the new account the same way.
                 If Not (IsNothing(Me.tblAccount)) Then
                     ExceedAccountFreeBalance = Me.tblAccount.ExceedFreeBalance
                     If (tblFund Is Nothing) Then
                         tblFund = tblAccount.tblFund
+                    Else
+                        OnChanged("tblFund", tblFund, tblFund)
                     End If
                     If (tblFundSource Is Nothing) Then
                         tblFundSource = tblAccount.tblFundSource
+                    Else
+                        OnChanged("tblFundSource", tblFundSource, tblFundSource)
                     End If
                     If (tblCostCenter Is Nothing) Then
                         tblCostCenter = tblAccount.tblCostCenter
+                    Else
+                        OnChanged("tblCostCenter", tblCostCenter, tblCostCenter)
                     End If
                     If (tblActivity Is Nothing) Then
                         tblActivity = tblAccount.tblActivity
+                    Else
+                        OnChanged("tblActivity", tblActivity, tblActivity)
                     End If
                     If (tblProject Is Nothing) Then
                         tblProject = tblAccount.tblProject
+                    Else
+                        OnChanged("tblProject", tblProject, tblProject)
                     End If
                     If (tblSector Is Nothing) Then
                         tblSector = tblAccount.tblSector
+                    Else
+                        OnChanged("tblSector", tblSector, tblSector)
                     End If
                     ' Free balance = sum of DRamount in BSDataBaseDetail for the account,
                     ' minus debits ('D'), plus credits ('C'). Debits and credits are Amount *
@@ -258,11 +271,11 @@ Public Class tblCreditNoteD
                     tblSector = Nothing
                 End If
             ' Derives the header's exchange rate from this line: local / foreign. For example,
-            ' 300 / 200 sets CurrencyRate to 1.5. This is skipped once the line is being
-            ' deleted.
+            ' 300 / 200 sets CurrencyRate to 1.5. The rate is kept while the amount is zero,
+            ' and this is skipped once the line is being deleted.
             Case ("LocalDrAmount")
                 If Not Isdeleting Then
-                    Me.tblCreditNoteH.CurrencyRate = _localDrAmount / _drAmount
+                    If _drAmount <> 0 Then Me.tblCreditNoteH.CurrencyRate = _localDrAmount / _drAmount
                     UpdateCreditHeader()
                 End If
 
@@ -270,7 +283,7 @@ Public Class tblCreditNoteD
             ' both this fund and the current account.
             Case ("tblFund")
                 ExceedFundFreeBalance = True
-                If Not IsNothing(Me.tblFund) Then
+                If Not IsNothing(Me.tblFund) AndAlso Not IsNothing(Me.tblAccount) Then
                     If Me.tblFund.CalculateFreeBalance Then
                         ExceedFundFreeBalance = Me.tblFund.ExceedFreeBalance
                         FundFreeBalance = 0
@@ -295,12 +308,12 @@ Public Class tblCreditNoteD
             ' Same formula, limited to this fund source and the current account.
             Case ("tblFundSource")
                 ExceedFundSourceFreeBalance = True
-                If Not IsNothing(Me.tblFundSource) Then
+                If Not IsNothing(Me.tblFundSource) AndAlso Not IsNothing(Me.tblAccount) Then
                     If Me.tblFundSource.CalculateFreeBalance Then
                         ExceedFundSourceFreeBalance = Me.tblFundSource.ExceedFreeBalance
                         FundSourceFreeBalance = 0
                         FundSourceFreeBalance = FundSourceFreeBalance + Session.ExecuteScalar("select SUM(DRamount) from BSDataBaseDetail " & _
-                                                  " where tblFund = '" & Me.tblFundSource.Oid.ToString & "' AND tblAccount = '" & Me.tblAccount.Oid.ToString & "'")
+                                                  " where tblFundSource = '" & Me.tblFundSource.Oid.ToString & "' AND tblAccount = '" & Me.tblAccount.Oid.ToString & "'")
                         QueryString = "SELECT  Sum( Amount * CurrencyRate ) " & _
                                        "FROM   tblDataBaseDetail where TransactionType = 'D' AND " & _
                                        " FundSourceID = '" & Me.tblFundSource.Oid.ToString & "' AND AccountID = '" & Me.tblAccount.Oid.ToString & "'"
@@ -319,7 +332,7 @@ Public Class tblCreditNoteD
             Case ("tblCostCenter")
 
                 ExceedCostCenterFreeBalance = True
-                If Not IsNothing(Me.tblCostCenter) Then
+                If Not IsNothing(Me.tblCostCenter) AndAlso Not IsNothing(Me.tblAccount) Then
                     If Me.tblCostCenter.CalculateFreeBalance Then
 
                         ExceedCostCenterFreeBalance = Me.tblCostCenter.ExceedFreeBalance
@@ -343,7 +356,7 @@ Public Class tblCreditNoteD
             ' Same formula, limited to this activity and the current account.
             Case ("tblActivity")
                 ExceedActivityFreeBalance = True
-                If Not IsNothing(Me.tblActivity) Then
+                If Not IsNothing(Me.tblActivity) AndAlso Not IsNothing(Me.tblAccount) Then
                     If Me.tblActivity.CalculateFreeBalance Then
                         ExceedActivityFreeBalance = Me.tblActivity.ExceedFreeBalance
                         ActivityFreeBalance = 0
@@ -364,7 +377,7 @@ Public Class tblCreditNoteD
             ' Same formula, limited to this project and the current account.
             Case ("tblProject")
                 ExceedProjectFreeBalance = True
-                If Not IsNothing(Me.tblProject) Then
+                If Not IsNothing(Me.tblProject) AndAlso Not IsNothing(Me.tblAccount) Then
                     If Me.tblProject.CalculateFreeBalance Then
                         ExceedProjectFreeBalance = Me.tblProject.ExceedFreeBalance
                         ProjectFreeBalance = 0
@@ -387,7 +400,7 @@ Public Class tblCreditNoteD
             Case ("tblSector")
                 ExceedSectorBalance = True
 
-                If Not IsNothing(Me.tblSector) Then
+                If Not IsNothing(Me.tblSector) AndAlso Not IsNothing(Me.tblAccount) Then
                     If Me.tblSector.CalculateFreeBalance Then
                         ExceedSectorBalance = Me.tblSector.ExceedFreeBalance
                         SectorFreeBalance = 0
