@@ -46,6 +46,16 @@ Public Class tblEmployee
                 Me.SerialNo = 1 + Session.Evaluate(GetType(tblEmployee), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
             End If
         End If
+        ' When the account was changed, the previous account's Transaction flag is set back to
+        ' True once no BasicDefinitionObject rows remain linked to it, as on delete.
+        If Not _previousAccount Is Nothing AndAlso Not _previousAccount Is Me.tblAccount Then
+            Dim used As Object = Session.Evaluate(GetType(BasicDefinitionObject), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.Parse("tblAccount.oid = ?", _previousAccount.Oid))
+            If used = 0 Then
+                _previousAccount.Transaction = True
+            End If
+        End If
+        _previousAccount = Nothing
+        _accountTracked = False
         ' While an employee points at an account, that account's Transaction flag is cleared.
         If Not Me.tblAccount Is Nothing Then
             Me.tblAccount.Transaction = False
@@ -202,12 +212,18 @@ Public Class tblEmployee
     End Property
 
     Private _tblAccount As tblAccount
+    Private _previousAccount As tblAccount
+    Private _accountTracked As Boolean = False
 
     Public Property tblAccount() As tblAccount
         Get
             Return _tblAccount
         End Get
         Set(ByVal value As tblAccount)
+            If Not IsLoading AndAlso Not _accountTracked Then
+                _previousAccount = _tblAccount
+                _accountTracked = True
+            End If
             SetPropertyValue(Of tblAccount)("tblAccount", _tblAccount, value)
         End Set
     End Property
