@@ -210,24 +210,36 @@ Public Class tblJournalVoucherD
                     ' Segments are copied from the account only when they are empty, so values the
                     ' user already chose are kept. Each assignment raises OnChanged for that
                     ' segment, and its balance is computed against the account that is already
-                    ' set.
+                    ' set. A segment already chosen is recomputed for the new account the same way.
                     If IsNothing(tblFund) Then
                         tblFund = tblAccount.tblFund
+                    Else
+                        OnChanged("tblFund", tblFund, tblFund)
                     End If
                     If IsNothing(tblFundSource) Then
                         tblFundSource = tblAccount.tblFundSource
+                    Else
+                        OnChanged("tblFundSource", tblFundSource, tblFundSource)
                     End If
                     If IsNothing(tblCostCenter) Then
                         tblCostCenter = tblAccount.tblCostCenter
+                    Else
+                        OnChanged("tblCostCenter", tblCostCenter, tblCostCenter)
                     End If
                     If IsNothing(tblActivity) Then
                         tblActivity = tblAccount.tblActivity
+                    Else
+                        OnChanged("tblActivity", tblActivity, tblActivity)
                     End If
                     If IsNothing(tblProject) Then
                         tblProject = tblAccount.tblProject
+                    Else
+                        OnChanged("tblProject", tblProject, tblProject)
                     End If
                     If IsNothing(tblSector) Then
                         tblSector = tblAccount.tblSector
+                    Else
+                        OnChanged("tblSector", tblSector, tblSector)
                     End If
                     ' Free balance is queried only for accounts that opt in through
                     ' CalculateFreeBalance.
@@ -296,7 +308,7 @@ Public Class tblJournalVoucherD
                 End If
             Case "LocalCrAmount"
 
-                If LocalCrAmount <> 0 Then
+                If LocalCrAmount <> 0 AndAlso Amount <> 0 Then
                     ' Editing the local credit directly derives the rate from it. For example,
                     ' Amount 200 with LocalCrAmount 700 gives CurrencyRate 3.5. This case also
                     ' runs when the "Amount" case sets LocalCrAmount, and then it rebuilds the
@@ -309,7 +321,7 @@ Public Class tblJournalVoucherD
 
                 ' Mirrors the credit case above. A zero local debit leaves CurrencyRate unchanged,
                 ' which is why zeroing this side from the Credit branch is harmless.
-                If LocalDrAmount <> 0 Then
+                If LocalDrAmount <> 0 AndAlso Amount <> 0 Then
                     CurrencyRate = LocalDrAmount / Amount
                 End If
 
@@ -321,7 +333,7 @@ Public Class tblJournalVoucherD
 
                     ' Same formula as the account balance, limited to rows for this fund and the
                     ' line's account.
-                    If Me.tblFund.CalculateFreeBalance Then
+                    If Me.tblFund.CalculateFreeBalance AndAlso IsNothing(tblAccount) = False Then
                         ExceedFundFreeBalance = tblFund.ExceedFreeBalance
 
                         Me.FundFreeBalance = 0
@@ -345,11 +357,11 @@ Public Class tblJournalVoucherD
                 ExceedFundSourceFreeBalance = True
                 If IsNothing(tblFundSource) = False Then
 
-                    If Me.tblFundSource.CalculateFreeBalance Then
+                    If Me.tblFundSource.CalculateFreeBalance AndAlso IsNothing(tblAccount) = False Then
                         ExceedFundSourceFreeBalance = tblFundSource.ExceedFreeBalance
 
                         Me.FundSourceFreeBalance = 0
-                        Me.FundSourceFreeBalance += (Session.ExecuteScalar("select SUM(DRamount) from BSDataBaseDetail  where tblFund = '" & tblFundSource.Oid.ToString & "' AND tblAccount = '" & tblAccount.Oid.ToString & "'"))
+                        Me.FundSourceFreeBalance += (Session.ExecuteScalar("select SUM(DRamount) from BSDataBaseDetail  where tblFundSource = '" & tblFundSource.Oid.ToString & "' AND tblAccount = '" & tblAccount.Oid.ToString & "'"))
 
                         QueryString = "SELECT  Sum( Amount * CurrencyRate ) FROM   tblDataBaseDetail where TransactionType = 'D' AND  FundSourceID = '" & tblFundSource.Oid.ToString & "' AND AccountID = '" & tblAccount.Oid.ToString & "'"
                         Me.FundSourceFreeBalance -= (Session.ExecuteScalar(QueryString))
@@ -368,7 +380,7 @@ Public Class tblJournalVoucherD
                 ExceedCostCenterFreeBalance = True
                 If IsNothing(tblCostCenter) = False Then
 
-                    If Me.tblCostCenter.CalculateFreeBalance Then
+                    If Me.tblCostCenter.CalculateFreeBalance AndAlso IsNothing(tblAccount) = False Then
                         ExceedCostCenterFreeBalance = tblCostCenter.ExceedFreeBalance
 
                         CostCenterFreeBalance = 0
@@ -388,7 +400,7 @@ Public Class tblJournalVoucherD
                 ExceedActivityFreeBalance = True
                 If IsNothing(tblActivity) = False Then
 
-                    If Me.tblActivity.CalculateFreeBalance Then
+                    If Me.tblActivity.CalculateFreeBalance AndAlso IsNothing(tblAccount) = False Then
                         ExceedActivityFreeBalance = tblActivity.ExceedFreeBalance
 
                         ActivityFreeBalance = 0
@@ -407,7 +419,7 @@ Public Class tblJournalVoucherD
                 ExceedProjectFreeBalance = True
                 If IsNothing(tblProject) = False Then
 
-                    If Me.tblProject.CalculateFreeBalance Then
+                    If Me.tblProject.CalculateFreeBalance AndAlso IsNothing(tblAccount) = False Then
                         ExceedProjectFreeBalance = tblProject.ExceedFreeBalance
 
                         Me.ProjectFreeBalance = 0
@@ -426,7 +438,7 @@ Public Class tblJournalVoucherD
                 ExceedSectorBalance = True
                 If IsNothing(tblSector) = False Then
 
-                    If Me.tblSector.CalculateFreeBalance Then
+                    If Me.tblSector.CalculateFreeBalance AndAlso IsNothing(tblAccount) = False Then
                         ExceedSectorBalance = tblSector.ExceedFreeBalance
 
                         Me.SectorFreeBalance = 0
@@ -603,7 +615,7 @@ Public Class tblJournalVoucherD
         
         'When the field changes to use the check method
         
-        If IsLoading = False And IsSaving = False And IsDeleted = False Then
+        If IsLoading = False And IsSaving = False And IsDeleted = False AndAlso IsNothing(tblJournalVoucherH) = False Then
             tblJournalVoucherH.CheckValidAutomaticVocuher()
         End If
 
@@ -1064,12 +1076,12 @@ Public Class tblJournalVoucherD
             If Me.tblCurrency.isDefault Then
                 CurrencyRate = Me.tblCurrency.CurrencyRate
             Else
-                ' The free-join subquery takes the latest CurrencyDate on or before the header's
-                ' FinancialOperationDate across the archive table. The outer condition then
+                ' The free-join subquery takes the latest CurrencyDate of this currency on or before
+                ' the header's FinancialOperationDate. The outer condition then
                 ' requires the matching entry to belong to this currency. Nothing found means the
                 ' fallback branch below runs. The header must be set, because its date is read
                 ' here.
-                If IsNothing(Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ?", Me.tblJournalVoucherH.FinancialOperationDate, tblCurrency))) Then
+                If IsNothing(Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ^.tblCurrency ].Max(CurrencyDate) AND tblCurrency = ?", Me.tblJournalVoucherH.FinancialOperationDate, tblCurrency))) Then
 
                     ' The fallback uses the currency's current stored rate.
                     CurrencyRate = (Session.FindObject(Of tblCurrency)(CriteriaOperator.Parse("oid = ?", tblCurrency.Oid))).CurrencyRate
@@ -1083,7 +1095,7 @@ Public Class tblJournalVoucherD
                 Else
                     ' Reruns the same criteria as the check above, so both lookups must be kept
                     ' identical.
-                    CurrencyRate = (Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ? ", Me.tblJournalVoucherH.FinancialOperationDate, tblCurrency))).NewRate
+                    CurrencyRate = (Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ^.tblCurrency ].Max(CurrencyDate) AND tblCurrency = ? ", Me.tblJournalVoucherH.FinancialOperationDate, tblCurrency))).NewRate
                 End If
 
             End If
