@@ -167,7 +167,9 @@ Public Class tblObligationsD
                 DrEQUAmount = DrAmount * tblObligationsH.CurrencyRate
                 UpdateHeaderAmount()
             Case "DrEQUAmount"
-                If Not (Isdeleting) Then
+                ' It is also skipped when the amount is zero, or when the converted amount
+                ' already matches the amount at the header rate.
+                If Not (Isdeleting) AndAlso DrAmount <> 0 AndAlso DrEQUAmount <> CDbl(Format(DrAmount * tblObligationsH.CurrencyRate, "0.000")) Then
                     ' Editing the converted amount derives the header rate back from this
                     ' line, e.g. 375 / 100 = 3.75. That rate is then applied to the invoice
                     ' amount, and through UpdateHeaderAmount to every line. This is skipped
@@ -185,24 +187,37 @@ Public Class tblObligationsD
                     ExceedAccountFreeBalance = tblAccount.ExceedFreeBalance
                     ' Only empty segments are filled from the account's defaults, so segments
                     ' already chosen are kept. Each assignment re-enters OnChanged for that
-                    ' segment, so its balance is computed with this account already in place.
+                    ' segment, so its balance is computed with this account already in place. A
+                    ' segment already chosen is recomputed for the new account the same way.
                     If tblFund Is Nothing Then
                         Me.tblFund = tblAccount.tblFund
+                    Else
+                        OnChanged("tblFund", tblFund, tblFund)
                     End If
                     If tblFundSource Is Nothing Then
                         Me.tblFundSource = tblAccount.tblFundSource
+                    Else
+                        OnChanged("tblFundSource", tblFundSource, tblFundSource)
                     End If
                     If tblCostCenter Is Nothing Then
                         Me.tblCostCenter = tblAccount.tblCostCenter
+                    Else
+                        OnChanged("tblCostCenter", tblCostCenter, tblCostCenter)
                     End If
                     If tblActivity Is Nothing Then
                         Me.tblActivity = tblAccount.tblActivity
+                    Else
+                        OnChanged("tblActivity", tblActivity, tblActivity)
                     End If
                     If tblProject Is Nothing Then
                         Me.tblProject = tblAccount.tblProject
+                    Else
+                        OnChanged("tblProject", tblProject, tblProject)
                     End If
                     If tblSector Is Nothing Then
                         Me.tblSector = tblAccount.tblSector
+                    Else
+                        OnChanged("tblSector", tblSector, tblSector)
                     End If
                     If tblAccount.CalculateFreeBalance Then
                         AccountFreeBalance = 0
@@ -236,7 +251,7 @@ Public Class tblObligationsD
             Case "tblFund"
                 ExceedFundFreeBalance = True
                 If Not (IsNothing(Me.tblFund)) Then
-                    If Me.tblFund.CalculateFreeBalance Then
+                    If Me.tblFund.CalculateFreeBalance AndAlso Not (IsNothing(tblAccount)) Then
 
                         ExceedFundFreeBalance = Me.tblFund.ExceedFreeBalance
                         FundFreeBalance = 0
@@ -260,12 +275,12 @@ Public Class tblObligationsD
             Case "tblFundSource"
                 ExceedFundSourceFreeBalance = True
                 If Not (IsNothing(Me.tblFundSource)) Then
-                    If Me.tblFundSource.CalculateFreeBalance Then
+                    If Me.tblFundSource.CalculateFreeBalance AndAlso Not (IsNothing(tblAccount)) Then
                         ExceedFundSourceFreeBalance = Me.tblFundSource.ExceedFreeBalance
                         FundSourceFreeBalance = 0
 
 
-                        FundSourceFreeBalance += Session.ExecuteScalar("select SUM(DRamount) from BSDataBaseDetail  where tblFund = '" + tblFundSource.Oid.ToString() + "' AND tblAccount = '" + tblAccount.Oid.ToString() + "'")
+                        FundSourceFreeBalance += Session.ExecuteScalar("select SUM(DRamount) from BSDataBaseDetail  where tblFundSource = '" + tblFundSource.Oid.ToString() + "' AND tblAccount = '" + tblAccount.Oid.ToString() + "'")
 
                         QueryString = "SELECT  Sum(Amount * CurrencyRate ) FROM   tblDataBaseDetail where TransactionType = 'D' AND  FundSourceID = '" + tblFundSource.Oid.ToString() + "' AND AccountID = '" + tblAccount.Oid.ToString() + "'"
                         FundSourceFreeBalance -= Session.ExecuteScalar(QueryString)
@@ -278,7 +293,7 @@ Public Class tblObligationsD
             Case "tblCostCenter"
                 ExceedCostCenterFreeBalance = True
                 If Not (IsNothing(Me.tblCostCenter)) Then
-                    If Me.tblCostCenter.CalculateFreeBalance Then
+                    If Me.tblCostCenter.CalculateFreeBalance AndAlso Not (IsNothing(tblAccount)) Then
                         ExceedCostCenterFreeBalance = Me.tblCostCenter.ExceedFreeBalance
                         CostCenterFreeBalance = 0
 
@@ -296,7 +311,7 @@ Public Class tblObligationsD
             Case "tblActivity"
                 ExceedActivityFreeBalance = True
                 If Not (IsNothing(Me.tblActivity)) Then
-                    If Me.tblActivity.CalculateFreeBalance Then
+                    If Me.tblActivity.CalculateFreeBalance AndAlso Not (IsNothing(tblAccount)) Then
                         ExceedActivityFreeBalance = Me.tblActivity.ExceedFreeBalance
                         ActivityFreeBalance = 0
 
@@ -314,7 +329,7 @@ Public Class tblObligationsD
             Case "tblProject"
                 ExceedProjectFreeBalance = True
                 If Not (IsNothing(Me.tblProject)) Then
-                    If Me.tblProject.CalculateFreeBalance Then
+                    If Me.tblProject.CalculateFreeBalance AndAlso Not (IsNothing(tblAccount)) Then
                         ExceedProjectFreeBalance = Me.tblProject.ExceedFreeBalance
                         ProjectFreeBalance = 0
 
@@ -332,7 +347,7 @@ Public Class tblObligationsD
             Case "tblSector"
                 ExceedSectorBalance = True
                 If Not (IsNothing(Me.tblSector)) Then
-                    If Me.tblSector.CalculateFreeBalance Then
+                    If Me.tblSector.CalculateFreeBalance AndAlso Not (IsNothing(tblAccount)) Then
                         ExceedSectorBalance = Me.tblSector.ExceedFreeBalance
                         SectorFreeBalance = 0
 
@@ -542,10 +557,10 @@ Public Class tblObligationsD
             tblObligationsH.EQUDrTotal = EQUDrTotal
 
             If EQUDrTotal <> tblObligationsH.InvoiceEQUAmount Then
-                ' The header total is snapped to the invoice amount when the invoice amount
-                ' exceeds it by less than 0.1. For example, an invoice of 1000.00 against
+                ' The header total is snapped to the invoice amount when the two differ by
+                ' less than 0.1. For example, an invoice of 1000.00 against
                 ' lines totalling 999.95 shows 1000.00.
-                If tblObligationsH.InvoiceEQUAmount - EQUDrTotal < 0.1 Then
+                If Math.Abs(tblObligationsH.InvoiceEQUAmount - EQUDrTotal) < 0.1 Then
                     tblObligationsH.EQUDrTotal = tblObligationsH.InvoiceEQUAmount
                 End If
             End If
@@ -567,7 +582,9 @@ Public Class tblObligationsD
         Try
             _lUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
             _lUDate = Date.Now
-            _drSectorName = _tblSector.NativeName
+            If Not (IsNothing(_tblSector)) Then
+                _drSectorName = _tblSector.NativeName
+            End If
             _drFundSourceName = _tblFundSource.NativeName
             _drProjectName = _tblProject.NativeName
             _drCostCenterName = _tblCostCenter.CostCenterNativeName
