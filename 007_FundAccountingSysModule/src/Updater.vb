@@ -47,6 +47,14 @@ Public Class Updater
         Return defaultRole
     End Function
 
+    Private Function FindOrCreateRole(ByVal roleName As String) As ExtendedSecurityRole
+        Dim role As ExtendedSecurityRole = ObjectSpace.FindObject(Of ExtendedSecurityRole)(New BinaryOperator("Name", roleName))
+        If role Is Nothing Then
+            role = ObjectSpace.CreateObject(Of ExtendedSecurityRole)()
+        End If
+        Return role
+    End Function
+
 
     ''' <summary>
     ''' Stores a report layout only once. When a ReportData with this name already exists nothing is
@@ -283,23 +291,23 @@ Public Class Updater
 
         ' The roles are created before the users so each new user can be given its role in the
         ' blocks below.
-        Dim RoleClerk As ExtendedSecurityRole = ObjectSpace.CreateObject(Of ExtendedSecurityRole)
+        Dim RoleClerk As ExtendedSecurityRole = FindOrCreateRole("Clerk Role")
         RoleClerk.Name = "Clerk Role"
-        Dim RoleAuditor As ExtendedSecurityRole = ObjectSpace.CreateObject(Of ExtendedSecurityRole)
+        Dim RoleAuditor As ExtendedSecurityRole = FindOrCreateRole("Auditor Role")
         RoleAuditor.Name = "Auditor Role"
         RoleAuditor.IsAuditor = True
-        Dim RoleTransmitter As ExtendedSecurityRole = ObjectSpace.CreateObject(Of ExtendedSecurityRole)
+        Dim RoleTransmitter As ExtendedSecurityRole = FindOrCreateRole("Transmitter Role")
         RoleTransmitter.Name = "Transmitter Role"
         RoleTransmitter.IsTransmitter = True
-        Dim RolePaymentApprover As ExtendedSecurityRole = ObjectSpace.CreateObject(Of ExtendedSecurityRole)
+        Dim RolePaymentApprover As ExtendedSecurityRole = FindOrCreateRole("Payment Approver Role")
         RolePaymentApprover.Name = "Payment Approver Role"
         RolePaymentApprover.IsPaymentTransmitter = True
-        Dim RoleDirector As ExtendedSecurityRole = ObjectSpace.CreateObject(Of ExtendedSecurityRole)
+        Dim RoleDirector As ExtendedSecurityRole = FindOrCreateRole("Director Role")
         RoleDirector.Name = "Director Role"
         RoleDirector.IsPaymentTransmitter = True
-        Dim RoleQuerier As ExtendedSecurityRole = ObjectSpace.CreateObject(Of ExtendedSecurityRole)
+        Dim RoleQuerier As ExtendedSecurityRole = FindOrCreateRole("Querier Role")
         RoleQuerier.Name = "Querier Role"
-        Dim RoleSystemAdmin As ExtendedSecurityRole = ObjectSpace.CreateObject(Of ExtendedSecurityRole)
+        Dim RoleSystemAdmin As ExtendedSecurityRole = FindOrCreateRole("System Admin Role")
         RoleSystemAdmin.Name = "System Admin Role"
 
         ' The administrative role is created and attached only when the Admin user itself is
@@ -315,28 +323,28 @@ Public Class Updater
             RoleAdmin.IsAdministrative = True
             UserAdmin.Roles.Add(RoleAdmin)
         End If
-        Dim UserClerk As SecuritySystemUser = ObjectSpace.FindObject(Of SecuritySystemUser)(New BinaryOperator("UserName", "User"))
+        Dim UserClerk As SecuritySystemUser = ObjectSpace.FindObject(Of SecuritySystemUser)(New BinaryOperator("UserName", "Clerk"))
         If UserClerk Is Nothing Then
             UserClerk = ObjectSpace.CreateObject(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)()
             UserClerk.UserName = "Clerk"
             UserClerk.SetPassword("")
             UserClerk.Roles.Add(RoleClerk)
         End If
-        Dim UserTransmitter As SecuritySystemUser = ObjectSpace.FindObject(Of SecuritySystemUser)(New BinaryOperator("UserName", "User"))
+        Dim UserTransmitter As SecuritySystemUser = ObjectSpace.FindObject(Of SecuritySystemUser)(New BinaryOperator("UserName", "Transmitter"))
         If UserTransmitter Is Nothing Then
             UserTransmitter = ObjectSpace.CreateObject(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)()
             UserTransmitter.UserName = "Transmitter"
             UserTransmitter.SetPassword("")
             UserTransmitter.Roles.Add(RoleTransmitter)
         End If
-        Dim UserAuditor As SecuritySystemUser = ObjectSpace.FindObject(Of SecuritySystemUser)(New BinaryOperator("UserName", "User"))
+        Dim UserAuditor As SecuritySystemUser = ObjectSpace.FindObject(Of SecuritySystemUser)(New BinaryOperator("UserName", "Auditor"))
         If UserAuditor Is Nothing Then
             UserAuditor = ObjectSpace.CreateObject(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)()
             UserAuditor.UserName = "Auditor"
             UserAuditor.SetPassword("")
             UserAuditor.Roles.Add(RoleAuditor)
         End If
-        Dim UserQuerier As SecuritySystemUser = ObjectSpace.FindObject(Of SecuritySystemUser)(New BinaryOperator("UserName", "User"))
+        Dim UserQuerier As SecuritySystemUser = ObjectSpace.FindObject(Of SecuritySystemUser)(New BinaryOperator("UserName", "Querier"))
         If UserQuerier Is Nothing Then
             UserQuerier = ObjectSpace.CreateObject(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)()
             UserQuerier.UserName = "Querier"
@@ -344,21 +352,21 @@ Public Class Updater
             UserQuerier.Roles.Add(RoleQuerier)
         End If
 
-        Dim UserPaymentApprover As SecuritySystemUser = ObjectSpace.FindObject(Of SecuritySystemUser)(New BinaryOperator("UserName", "User"))
+        Dim UserPaymentApprover As SecuritySystemUser = ObjectSpace.FindObject(Of SecuritySystemUser)(New BinaryOperator("UserName", "Approver"))
         If UserPaymentApprover Is Nothing Then
             UserPaymentApprover = ObjectSpace.CreateObject(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)()
             UserPaymentApprover.UserName = "Approver"
             UserPaymentApprover.SetPassword("")
             UserPaymentApprover.Roles.Add(RolePaymentApprover)
         End If
-        Dim UserDirector As SecuritySystemUser = ObjectSpace.FindObject(Of SecuritySystemUser)(New BinaryOperator("UserName", "User"))
+        Dim UserDirector As SecuritySystemUser = ObjectSpace.FindObject(Of SecuritySystemUser)(New BinaryOperator("UserName", "Director"))
         If UserDirector Is Nothing Then
             UserDirector = ObjectSpace.CreateObject(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)()
             UserDirector.UserName = "Director"
             UserDirector.SetPassword("")
             UserDirector.Roles.Add(RoleDirector)
         End If
-        Dim UserSystemAdmin As SecuritySystemUser = ObjectSpace.FindObject(Of SecuritySystemUser)(New BinaryOperator("UserName", "User"))
+        Dim UserSystemAdmin As SecuritySystemUser = ObjectSpace.FindObject(Of SecuritySystemUser)(New BinaryOperator("UserName", "SystemAdmin"))
         If UserSystemAdmin Is Nothing Then
             UserSystemAdmin = ObjectSpace.CreateObject(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)()
             UserSystemAdmin.UserName = "SystemAdmin"
@@ -373,10 +381,10 @@ Public Class Updater
         Dim i As Integer = 0
         ' Every loaded row records this user as both creator and last updater, with the current
         ' time for both dates.
-        Dim UserOfData As SecuritySystemUser = ObjectSpace.FindObject(Of SecuritySystemUser)(New BinaryOperator("UserName", "Admin"))
-        ' UserAdmin is never Nothing at this point, because the block above creates it when
-        ' missing, so the loading below runs on every call.
-        If Not UserAdmin Is Nothing Then
+        Dim UserOfData As SecuritySystemUser = ObjectSpace.FindObject(Of SecuritySystemUser)(New BinaryOperator("UserName", "Admin"), True)
+        ' The reference tables are loaded only while the database holds no establishment
+        ' record, which is created at the end of the loading below.
+        If ObjectSpace.GetObjectsCount(GetType(EstablishmentInfo), Nothing) = 0 Then
 #Region "update tblBk"
 
             Dim Bnk As tblBank
@@ -455,6 +463,7 @@ Public Class Updater
             End Using
 
             Rows = 7
+            Dim FundsRead As New List(Of KeyValuePair(Of tblFund, String()))
             filePath = "scripts\Data\Funds.txt"
             Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(filePath)
                 MyReader.SetDelimiters(delimiter)
@@ -467,11 +476,8 @@ Public Class Updater
                     Fund.ForigenName = Replace(tst(2), "'", "")
 
 
-                    ' Both fund accounts are looked up in tblAccount by SerialNo from columns 3
-                    ' and 4. When no account matches, FindObject returns Nothing and the reference
-                    ' is left empty instead of failing.
-                    Fund.FundDAccount = ObjectSpace.FindObject(Of tblAccount)(New BinaryOperator("SerialNo", Replace(tst(3), "'", "")))
-                    Fund.FundCAccount = ObjectSpace.FindObject(Of tblAccount)(New BinaryOperator("SerialNo", Replace(tst(4), "'", "")))
+                    ' Both fund accounts are set from columns 3 and 4 once the accounts are loaded.
+                    FundsRead.Add(New KeyValuePair(Of tblFund, String())(Fund, tst))
                     Fund.LUUser = UserOfData
                     Fund.CRUser = UserOfData
                     Fund.LUDate = Date.Now()
@@ -513,7 +519,7 @@ Public Class Updater
 
                     ' Column 3 must match the SerialNo of a project type loaded above; with no
                     ' match, tblProjectType stays Nothing.
-                    P.tblProjectType = ObjectSpace.FindObject(Of tblProjectType)(New BinaryOperator("SerialNo", Replace(tst(3), "'", "")))
+                    P.tblProjectType = ObjectSpace.FindObject(Of tblProjectType)(New BinaryOperator("SerialNo", Replace(tst(3), "'", "")), True)
                     P.LUUser = UserOfData
                     P.CRUser = UserOfData
                     P.LUDate = Date.Now()
@@ -571,7 +577,7 @@ Public Class Updater
 
                     ' Column 3 must match the SerialNo of an activity type loaded above; with no
                     ' match, the reference stays Nothing.
-                    A.tblActivityType = ObjectSpace.FindObject(Of tblActivityType)(New BinaryOperator("SerialNo", Replace(tst(3), "'", "")))
+                    A.tblActivityType = ObjectSpace.FindObject(Of tblActivityType)(New BinaryOperator("SerialNo", Replace(tst(3), "'", "")), True)
                     A.LUUser = UserOfData
                     A.CRUser = UserOfData
                     A.LUDate = Date.Now()
@@ -889,7 +895,7 @@ Public Class Updater
                     C.CostCenterForigenName = Replace(tst(2), "'", "")
                     ' Column 3 must match the SerialNo of a main cost center loaded above; with no
                     ' match, MainCostCenter stays Nothing.
-                    C.MainCostCenter = ObjectSpace.FindObject(Of tblMainCostCenter)(New BinaryOperator("SerialNo", Replace(tst(3), "'", "")))
+                    C.MainCostCenter = ObjectSpace.FindObject(Of tblMainCostCenter)(New BinaryOperator("SerialNo", Replace(tst(3), "'", "")), True)
                     C.LUUser = UserOfData
                     C.CRUser = UserOfData
                     C.LUDate = Date.Now()
@@ -986,7 +992,7 @@ Public Class Updater
 
                     ' Column 3 must match the SerialNo of a fund source type loaded above; with no
                     ' match, the reference stays Nothing.
-                    G.tblFundSourceType = ObjectSpace.FindObject(Of tblFundSourceType)(New BinaryOperator("SerialNo", Replace(tst(3), "'", "")))
+                    G.tblFundSourceType = ObjectSpace.FindObject(Of tblFundSourceType)(New BinaryOperator("SerialNo", Replace(tst(3), "'", "")), True)
                     G.LUUser = UserOfData
                     G.CRUser = UserOfData
                     G.LUDate = Date.Now()
@@ -1004,7 +1010,7 @@ Public Class Updater
                     MSector = ObjectSpace.CreateObject(Of tblMainSector)
                     MSector.SerialNo = Replace(tst(0), "'", "")
                     MSector.NativeName = Replace(tst(1), "'", "")
-                    MSector.NativeName = Replace(tst(2), "'", "")
+                    MSector.ForigenName = Replace(tst(2), "'", "")
 
                     MSector.LUUser = UserOfData
                     MSector.CRUser = UserOfData
@@ -1023,10 +1029,10 @@ Public Class Updater
                     Sector = ObjectSpace.CreateObject(Of tblSector)
                     Sector.SerialNo = Replace(tst(0), "'", "")
                     Sector.NativeName = Replace(tst(1), "'", "")
-                    Sector.NativeName = Replace(tst(2), "'", "")
+                    Sector.ForigenName = Replace(tst(2), "'", "")
                     ' Column 3 must match the SerialNo of a main sector loaded above; with no
                     ' match, MainSector stays Nothing.
-                    Sector.MainSector = ObjectSpace.FindObject(Of tblMainSector)(New BinaryOperator("SerialNo", Replace(tst(3), "'", "")))
+                    Sector.MainSector = ObjectSpace.FindObject(Of tblMainSector)(New BinaryOperator("SerialNo", Replace(tst(3), "'", "")), True)
                     Sector.LUUser = UserOfData
                     Sector.CRUser = UserOfData
                     Sector.LUDate = Date.Now()
@@ -1084,7 +1090,7 @@ Public Class Updater
                     TT.ForigenName = Replace(tst(2), "'", "")
                     ' Column 3 must match a bank voucher type loaded above. Column 4 goes into
                     ' transactionType after only removing quotes.
-                    TT.tblBVoucherType = ObjectSpace.FindObject(Of tblBVoucherType)(New BinaryOperator("SerialNo", Replace(tst(3), "'", "")))
+                    TT.tblBVoucherType = ObjectSpace.FindObject(Of tblBVoucherType)(New BinaryOperator("SerialNo", Replace(tst(3), "'", "")), True)
                     TT.transactionType = Replace(tst(4), "'", "")
                     TT.LUUser = UserOfData
                     TT.CRUser = UserOfData
@@ -1156,12 +1162,10 @@ Public Class Updater
                     tst = MyReader.ReadFields()
                     Dim A As tblAccount
                     A = ObjectSpace.CreateObject(Of tblAccount)
-                    ' Column 0 is stored three ways: raw in SerialNo and AccountCode, and
-                    ' quote-stripped in AccountID. For the field 'A1', SerialNo and AccountCode
-                    ' hold 'A1' while AccountID holds A1. Lookups elsewhere that compare a
-                    ' quote-stripped value with tblAccount.SerialNo therefore match only when
-                    ' column 0 is unquoted.
-                    A.SerialNo = tst(0)
+                    ' Column 0 is stored three ways: quote-stripped in SerialNo and AccountID, and
+                    ' raw in AccountCode. For the field 'A1', SerialNo and AccountID hold A1
+                    ' while AccountCode holds 'A1'.
+                    A.SerialNo = Replace(tst(0), "'", "")
                     A.AccountID = Replace(tst(0), "'", "")
                     A.AccountCode = tst(0)
                     A.NativeName = Replace(tst(1), "'", "")
@@ -1169,21 +1173,21 @@ Public Class Updater
                     ' tblChangeOfNetAssets, tblCashFlow and no other referenced table are left
                     ' unloaded here, so their rows must already be in the database. Any serial
                     ' without a match leaves that reference Nothing.
-                    A.tblAccountType = ObjectSpace.FindObject(Of tblAccountType)(New BinaryOperator("SerialNo", Replace(tst(2), "'", "")))
-                    A.tblAccountClassification = ObjectSpace.FindObject(Of tblAccountClassification)(New BinaryOperator("SerialNo", Replace(tst(3), "'", "")))
-                    A.tblAccountGroup = ObjectSpace.FindObject(Of tblAccountGroup)(New BinaryOperator("SerialNo", Replace(tst(4), "'", "")))
+                    A.tblAccountType = ObjectSpace.FindObject(Of tblAccountType)(New BinaryOperator("SerialNo", Replace(tst(2), "'", "")), True)
+                    A.tblAccountClassification = ObjectSpace.FindObject(Of tblAccountClassification)(New BinaryOperator("SerialNo", Replace(tst(3), "'", "")), True)
+                    A.tblAccountGroup = ObjectSpace.FindObject(Of tblAccountGroup)(New BinaryOperator("SerialNo", Replace(tst(4), "'", "")), True)
                     ' These flags compare the raw text with "1", so a quoted or padded value such
                     ' as '1' or " 1" gives False.
                     A.Transaction = IIf(tst(5) = "1", True, False)
                     A.Active = IIf(tst(6) = "1", True, False)
-                    A.tblBalanceSheet = ObjectSpace.FindObject(Of tblBalanceSheet)(New BinaryOperator("SerialNo", Replace(tst(7), "'", "")))
-                    A.tblChangeOfNetAssets = ObjectSpace.FindObject(Of tblChangeOfNetAssets)(New BinaryOperator("SerialNo", Replace(tst(8), "'", "")))
-                    A.tblCashFlow = ObjectSpace.FindObject(Of tblCashFlow)(New BinaryOperator("SerialNo", Replace(tst(9), "'", "")))
-                    A.tblFund = ObjectSpace.FindObject(Of tblFund)(New BinaryOperator("SerialNo", Replace(tst(10), "'", "")))
-                    A.tblActivity = ObjectSpace.FindObject(Of tblActivity)(New BinaryOperator("SerialNo", Replace(tst(11), "'", "")))
-                    A.tblCostCenter = ObjectSpace.FindObject(Of tblCostCenter)(New BinaryOperator("SerialNo", Replace(tst(12), "'", "")))
-                    A.tblFundSource = ObjectSpace.FindObject(Of tblFundSource)(New BinaryOperator("SerialNo", Replace(tst(13), "'", "")))
-                    A.tblProject = ObjectSpace.FindObject(Of tblProject)(New BinaryOperator("SerialNo", Replace(tst(14), "'", "")))
+                    A.tblBalanceSheet = ObjectSpace.FindObject(Of tblBalanceSheet)(New BinaryOperator("SerialNo", Replace(tst(7), "'", "")), True)
+                    A.tblChangeOfNetAssets = ObjectSpace.FindObject(Of tblChangeOfNetAssets)(New BinaryOperator("SerialNo", Replace(tst(8), "'", "")), True)
+                    A.tblCashFlow = ObjectSpace.FindObject(Of tblCashFlow)(New BinaryOperator("SerialNo", Replace(tst(9), "'", "")), True)
+                    A.tblFund = ObjectSpace.FindObject(Of tblFund)(New BinaryOperator("SerialNo", Replace(tst(10), "'", "")), True)
+                    A.tblActivity = ObjectSpace.FindObject(Of tblActivity)(New BinaryOperator("SerialNo", Replace(tst(11), "'", "")), True)
+                    A.tblCostCenter = ObjectSpace.FindObject(Of tblCostCenter)(New BinaryOperator("SerialNo", Replace(tst(12), "'", "")), True)
+                    A.tblFundSource = ObjectSpace.FindObject(Of tblFundSource)(New BinaryOperator("SerialNo", Replace(tst(13), "'", "")), True)
+                    A.tblProject = ObjectSpace.FindObject(Of tblProject)(New BinaryOperator("SerialNo", Replace(tst(14), "'", "")), True)
 
                     A.LUUser = UserOfData
                     A.CRUser = UserOfData
@@ -1192,6 +1196,14 @@ Public Class Updater
                 Next i
             End Using
 
+
+            ' Both fund accounts are looked up in tblAccount by SerialNo from columns 3 and 4 of
+            ' Funds.txt. When no account matches, FindObject returns Nothing and the reference is
+            ' left empty instead of failing.
+            For Each FundRead As KeyValuePair(Of tblFund, String()) In FundsRead
+                FundRead.Key.FundDAccount = ObjectSpace.FindObject(Of tblAccount)(New BinaryOperator("SerialNo", Replace(FundRead.Value(3), "'", "")), True)
+                FundRead.Key.FundCAccount = ObjectSpace.FindObject(Of tblAccount)(New BinaryOperator("SerialNo", Replace(FundRead.Value(4), "'", "")), True)
+            Next
 
             ' Records are read at columns 0 to 6 and 14, so each needs at least 15 fields; columns
             ' 7 to 13 are never read. SerialNo keeps quotes, and tblBankBranch is not loaded in
@@ -1207,11 +1219,11 @@ Public Class Updater
                     BnkAc.SerialNo = tst(0)
                     BnkAc.NativeName = Replace(tst(1), "'", "")
                     BnkAc.ForigenName = Replace(tst(2), "'", "")
-                    BnkAc.tblBank = ObjectSpace.FindObject(Of tblBank)(New BinaryOperator("SerialNo", Replace(tst(3), "'", "")))
-                    BnkAc.tblBankBranch = ObjectSpace.FindObject(Of tblBankBranch)(New BinaryOperator("SerialNo", Replace(tst(4), "'", "")))
+                    BnkAc.tblBank = ObjectSpace.FindObject(Of tblBank)(New BinaryOperator("SerialNo", Replace(tst(3), "'", "")), True)
+                    BnkAc.tblBankBranch = ObjectSpace.FindObject(Of tblBankBranch)(New BinaryOperator("SerialNo", Replace(tst(4), "'", "")), True)
                     BnkAc.KeyPerson = Replace(tst(5), "'", "")
                     BnkAc.BankAccountNumber = Replace(tst(6), "'", "")
-                    BnkAc.tblFund = ObjectSpace.FindObject(Of tblFund)(New BinaryOperator("SerialNo", Replace(tst(14), "'", "")))
+                    BnkAc.tblFund = ObjectSpace.FindObject(Of tblFund)(New BinaryOperator("SerialNo", Replace(tst(14), "'", "")), True)
                     BnkAc.LUUser = UserOfData
                     BnkAc.CRUser = UserOfData
                     BnkAc.LUDate = Date.Now()
@@ -1237,15 +1249,15 @@ Public Class Updater
                     SupVndr.language = Replace(tst(4), "'", "")
                     ' The quote-stripped column 5 is compared with tblAccount.SerialNo; no match
                     ' leaves tblAccount Nothing.
-                    SupVndr.tblAccount = ObjectSpace.FindObject(Of tblAccount)(New BinaryOperator("SerialNo", Replace(tst(5), "'", "")))
+                    SupVndr.tblAccount = ObjectSpace.FindObject(Of tblAccount)(New BinaryOperator("SerialNo", Replace(tst(5), "'", "")), True)
                     ' Company type and supplier category are not read from the file. Every
                     ' supplier gets the rows whose SerialNo equals 3 and 0, and every supplier is
                     ' typed as Supplier.
-                    SupVndr.tblCompanyType = ObjectSpace.FindObject(Of tblCompanyType)(New BinaryOperator("SerialNo", 3))
-                    SupVndr.tblSupplierCategory = ObjectSpace.FindObject(Of tblSupplierCategory)(New BinaryOperator("SerialNo", 0))
+                    SupVndr.tblCompanyType = ObjectSpace.FindObject(Of tblCompanyType)(New BinaryOperator("SerialNo", 3), True)
+                    SupVndr.tblSupplierCategory = ObjectSpace.FindObject(Of tblSupplierCategory)(New BinaryOperator("SerialNo", 0), True)
                     SupVndr.SupplierType = tblSupplier.SupplierTypeValues.Supplier
                     SupVndr.CompanyOwners = Replace(tst(10), "'", "")
-                    SupVndr.tblFund = ObjectSpace.FindObject(Of tblFund)(New BinaryOperator("SerialNo", Replace(tst(11), "'", "")))
+                    SupVndr.tblFund = ObjectSpace.FindObject(Of tblFund)(New BinaryOperator("SerialNo", Replace(tst(11), "'", "")), True)
                     SupVndr.KeyPerson = Replace(tst(13), "'", "")
                     SupVndr.TelPrimary = Replace(tst(14), "'", "")
                     SupVndr.TelSecondary = Replace(tst(15), "'", "")
@@ -1262,7 +1274,7 @@ Public Class Updater
                 Next i
             End Using
 
-            ' Creates one EstablishmentInfo record on each call, with fixed contact values.
+            ' Creates one EstablishmentInfo record, with fixed contact values.
             Dim ei As EstablishmentInfo = ObjectSpace.CreateObject(Of EstablishmentInfo)
             ei.NativeName = "Example Accounting Office"
             ei.TelPrimary = "+1 555 0100"
