@@ -1281,7 +1281,7 @@ Public ReadOnly Property AuditTrail() As XPCollection(Of AuditDataItemPersistent
     End Property
 
     ''' <summary>
-    ''' Assigns the field directly, so unlike the other setters it raises no property-change
+    ''' Writes through SetPropertyValue like the other setters, so it raises a property-change
     ''' notification when the value changes.
     ''' </summary>
     Public Property IsInverted() As Boolean
@@ -1289,19 +1289,19 @@ Public ReadOnly Property AuditTrail() As XPCollection(Of AuditDataItemPersistent
             Return _IsInverted
         End Get
         Set(ByVal value As Boolean)
-            _IsInverted = value
+            SetPropertyValue("IsInverted", _IsInverted, value)
         End Set
     End Property
 
     ''' <summary>
-    ''' Same direct field assignment as IsInverted, with no change notification.
+    ''' Same SetPropertyValue assignment as IsInverted, with a change notification.
     ''' </summary>
     Public Property IsDownPayment() As Boolean
         Get
             Return _IsDownPayment
         End Get
         Set(ByVal value As Boolean)
-            _IsDownPayment = value
+            SetPropertyValue("IsDownPayment", _IsDownPayment, value)
         End Set
     End Property
 
