@@ -44,6 +44,25 @@ Public Class TransportVoucherServerTests
     End Sub
 End Class
 
+Public Class TransportVoucherSerialTests
+    <Fact>
+    Public Sub TwoVouchersOpenedTogetherThenSavedLeaveTheNextVoucherANumberOfItsOwn()
+        Dim db As New TestDatabase()
+        Dim first As UnitOfWork = db.NewSession()
+        Dim a As New TransportVoucherH(first)
+        first.CommitChanges()
+        Dim one As UnitOfWork = db.NewSession(), other As UnitOfWork = db.NewSession()
+        Dim b As New TransportVoucherH(one)
+        Dim c As New TransportVoucherH(other)
+        one.CommitChanges()
+        other.CommitChanges()
+        Dim later As UnitOfWork = db.NewSession()
+        Dim d As New TransportVoucherH(later)
+        later.CommitChanges()
+        Assert.Equal({-1L, -2L, -3L, -4L}, {a.SerialNo, b.SerialNo, c.SerialNo, d.SerialNo})
+    End Sub
+End Class
+
 Public Class TransportVoucherTotalTests
     <Fact>
     Public Sub TheHeaderTotalIsThePersistentAliasSumOfItsStoredLines()
