@@ -376,6 +376,7 @@ Public Class tblAccount
     ''' </summary>
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
+        If IsLoading Then Return
         Select Case propertyName
             Case "tblAccountType"
                 tblAccountClassification = Nothing
