@@ -46,3 +46,48 @@ Public Class OrmJobsTests
         Assert.Equal(200.0, stored.PrevPayment)
     End Sub
 End Class
+
+''' <summary>Definitions' serial numbers and their accounts' Transaction flag, as saved.</summary>
+Public Class DefinitionsSaveTests
+    <Fact>
+    Public Sub ABankVoucherTypeIsNumberedOnItsFirstSaveAndKeepsItsNumberWhenSavedAgain()
+        Dim db As New TestDatabase()
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim first As New tblBVoucherType(uow) With {.NativeName = "Deposit"}
+        uow.CommitChanges()
+        Dim second As New tblBVoucherType(uow) With {.NativeName = "Withdrawal"}
+        uow.CommitChanges()
+        first.NativeName = "Deposits"
+        uow.CommitChanges()
+
+        Dim check As UnitOfWork = db.NewSession()
+        Assert.Equal({1L, 2L}, {check.GetObjectByKey(Of tblBVoucherType)(first.Oid).SerialNo, check.GetObjectByKey(Of tblBVoucherType)(second.Oid).SerialNo})
+    End Sub
+
+    <Fact>
+    Public Sub CostCentresSavedTogetherGetDifferentNumbers()
+        Dim db As New TestDatabase()
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim a As New tblCostCenter(uow) With {.CostCenterNativeName = "Admin"}
+        Dim b As New tblCostCenter(uow) With {.CostCenterNativeName = "Sales"}
+        uow.CommitChanges()
+
+        Assert.NotEqual(a.SerialNo, b.SerialNo)
+    End Sub
+
+    <Fact>
+    Public Sub AnEmployeeMovedToAnotherAccountGivesTheFirstAccountBackItsTransactionFlag()
+        Dim db As New TestDatabase()
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim first As New tblAccount(uow) With {.NativeName = "Advances"}
+        Dim employee As New tblEmployee(uow) With {.UserName = "ahmad", .tblAccount = first}
+        uow.CommitChanges()
+        Assert.False(first.Transaction)
+
+        Dim edit As UnitOfWork = db.NewSession()
+        edit.GetObjectByKey(Of tblEmployee)(employee.Oid).tblAccount = New tblAccount(edit) With {.NativeName = "Loans"}
+        edit.CommitChanges()
+
+        Assert.True(db.NewSession().GetObjectByKey(Of tblAccount)(first.Oid).Transaction)
+    End Sub
+End Class
