@@ -29,9 +29,10 @@ Public Class tblCashFlowSub
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
         ' The first save numbers the record; existing records keep their number. For example,
-        ' with a highest stored value of 9, a new record gets 10.
+        ' with a highest stored value of 9, a new record gets 10. New records saved together (from
+        ' their main group's window) count in the maximum, so they get 10, 11...
         If Session.IsNewObject(Me) Then
-            SerialNo = CLng(1 + Session.Evaluate(GetType(tblCashFlowSub), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()))
+            SerialNo = CLng(1 + Session.Evaluate(Session.GetClassInfo(GetType(tblCashFlowSub)), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And(), PersistentCriteriaEvaluationBehavior.InTransaction))
         End If
         ' Written straight to the field, so the LUUser setter and change notification are
         ' bypassed. The getter still returns this value when the record is written.

@@ -28,10 +28,9 @@ Public Class tblChangeofNetAssetsSub
 
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
-        ' The first record saved into an empty table keeps SerialNo 0, because nothing assigns
-        ' a number earlier. Later new records get one above the highest, for example 0 gives
-        ' 1. Existing records keep theirs.
-        If (Session.IsNewObject(Me) AndAlso Session.Evaluate(GetType(tblChangeofNetAssetsSub), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0) Then SerialNo = CLng(1 + Session.Evaluate(GetType(tblChangeofNetAssetsSub), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()))
+        ' A new record gets one above the highest stored or saved with it (from its main group's
+        ' window), for example 0 gives 1. Existing records keep theirs.
+        If Session.IsNewObject(Me) Then SerialNo = CLng(1 + Session.Evaluate(Session.GetClassInfo(GetType(tblChangeofNetAssetsSub)), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And(), PersistentCriteriaEvaluationBehavior.InTransaction))
         ' Refreshed on every save and written to the field directly, so the LUUser setter and
         ' change notification are bypassed.
         _lUUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)
