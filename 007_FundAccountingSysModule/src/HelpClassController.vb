@@ -36,6 +36,10 @@ Public Class HelpClassController
         ' has created its controls.
         AddHandler MyBase.View.ControlsCreated, AddressOf View_ControlesCreated
     End Sub
+    Protected Overrides Sub OnDeactivated()
+        RemoveHandler MyBase.View.ControlsCreated, AddressOf View_ControlesCreated
+        MyBase.OnDeactivated()
+    End Sub
     Private Sub View_ControlesCreated(ByVal sender As Object, ByVal e As EventArgs)
         Dim myFlag As Boolean = False
         For Each item As PropertyEditor In DirectCast(MyBase.View, CompositeView).GetItems(Of PropertyEditor)()

@@ -50,6 +50,10 @@ Public Class MonthPopUp
         ' detail view.
         AddHandler Me.View.ControlsCreated, AddressOf View_ControlCreated
     End Sub
+    Protected Overrides Sub OnDeactivated()
+        RemoveHandler Me.View.ControlsCreated, AddressOf View_ControlCreated
+        MyBase.OnDeactivated()
+    End Sub
     Private Sub View_ControlCreated(ByVal sender As Object, ByVal e As EventArgs)
         ' If the item is missing or its control is not a TextEdit, the exception is swallowed
         ' and no handler is attached.
