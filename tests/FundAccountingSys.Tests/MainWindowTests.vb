@@ -211,4 +211,13 @@ Public Class MainWindowTests
         Dim check As IObjectSpace = fixture.App.CreateObjectSpace()
         Assert.All(sources, Sub(s) Assert.False(check.GetObjectByKey(Of FundAccountingSys.Module.tblJournalVoucherD)(s.Oid).SelectedAssets))
     End Sub
+
+    <Fact>
+    Public Sub SwitchingTheSegmentPriorityFromFundToActivityLeavesActivityTheOnlyOne()
+        Dim priority As SegmentsPriority = fixture.App.CreateObjectSpace().CreateObject(Of SegmentsPriority)()
+        priority.Fund = True
+        priority.Activity = True
+        Assert.True(priority.Activity)
+        Assert.False(priority.Fund)
+    End Sub
 End Class

@@ -25,4 +25,16 @@ Public Class PeriodsTests
         Assert.True(Periods.PeriodSelected)
         Assert.Equal(2026, UpdaterConnectionString.RunPeriod)
     End Sub
+
+    <Fact>
+    Public Sub SelectWithNoPeriodListedChoosesNoneAndLeavesTheListOpen()
+        Dim db As New TestDatabase(onServer:=True)
+        Periods.PeriodSelected = False
+        Using form As New Periods()
+            form.Show()
+            CType(form.Controls.Find("Button2", True)(0), Button).PerformClick()
+            Assert.True(form.Visible)
+        End Using
+        Assert.False(Periods.PeriodSelected)
+    End Sub
 End Class
