@@ -74,7 +74,7 @@ Public Class SupplierBalanceReportOnPeriod
         If Currency = 0 Then
             XrLabel15.Text = "كافة العملات"
         Else
-            XrLabel15.Text = CType(e.ParametersInformation(11).Editor, DevExpress.XtraEditors.LookUpEdit).Properties.GetDisplayText(e.ParametersInformation(11).Parameter.Value)
+            XrLabel15.Text = CType(e.ParametersInformation(12).Editor, DevExpress.XtraEditors.LookUpEdit).Properties.GetDisplayText(e.ParametersInformation(12).Parameter.Value)
         End If
         XrLabel6.Text = Format(report.Parameters("FromDate").Value, "dd/MM/yyyy")
 
