@@ -45,6 +45,10 @@ Partial Public Class AccountBalance
         uow.Connect()
         XrSubreport1.ReportSource = CType(Reports(0), ReportData).LoadReport(objectSpace)
     End Sub
+    Private Sub AccountBalance_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        uow.DataLayer.Dispose()
+        objectSpace.Dispose()
+    End Sub
     ''' <summary>
     ''' Runs once per printed fund group. It refills the shared dataset with only that fund's rows,
     ''' so the pivot grids below show that fund's balances.

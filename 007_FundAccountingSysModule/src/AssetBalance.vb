@@ -24,6 +24,10 @@ Partial Public Class AssetBalance
     Dim products As ICollection
     Dim objectSpace As XPObjectSpace
     Dim uow As UnitOfWork
+    Private Sub AssetBalance_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        uow.DataLayer.Dispose()
+        objectSpace.Dispose()
+    End Sub
 
 
     Private Sub AccountBalanceReport_ParametersRequestBeforeShow(sender As Object, e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow

@@ -18,6 +18,10 @@ Partial Public Class BankBalanceReport
     Private products As ICollection
     Private objectSpace As XPObjectSpace
     Private uow As UnitOfWork
+    Private Sub BankBalanceReport_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        uow.DataLayer.Dispose()
+        objectSpace.Dispose()
+    End Sub
     ''' <summary>
     ''' Overrides the designer defaults each time the prompt opens: today's date, and all accounts
     ''' and funds.

@@ -31,6 +31,10 @@ Public Class CashBoxBalance
     Private objectSpace As DevExpress.ExpressApp.Xpo.XPObjectSpace
 
     Private uow As DevExpress.Xpo.UnitOfWork
+    Private Sub CashBoxBalance_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        uow.DataLayer.Dispose()
+        objectSpace.Dispose()
+    End Sub
 
 
     Private Sub SupplierBalanceReport_ParametersRequestBeforeShow(sender As Object, e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow

@@ -29,6 +29,10 @@ Public Class CashBoxBalanceOnPeriod
     Private products As ICollection
     Private objectSpace As XPObjectSpace
     Private uow As DevExpress.Xpo.UnitOfWork
+    Private Sub CashBoxBalanceOnPeriod_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        uow.DataLayer.Dispose()
+        objectSpace.Dispose()
+    End Sub
 #End Region
 
     Private Sub SupplierBalanceReport_ParametersRequestBeforeShow(sender As Object, e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow

@@ -57,6 +57,10 @@ Partial Public Class SupplierBalanceReport
     Private products As ICollection
     Private objectSpace As XPObjectSpace
     Private uow As UnitOfWork
+    Private Sub SupplierBalanceReport_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        uow.DataLayer.Dispose()
+        objectSpace.Dispose()
+    End Sub
 #End Region
 
     Private Sub SupplierBalanceReport_ParametersRequestSubmit(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit

@@ -32,6 +32,10 @@ Public Class SupplierBalanceReportOnPeriod
 
     Private objectSpace As XPObjectSpace
     Private uow As UnitOfWork
+    Private Sub SupplierBalanceReportOnPeriod_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        uow.DataLayer.Dispose()
+        objectSpace.Dispose()
+    End Sub
 
 
     Private Sub SupplierBalanceReport_ParametersRequestBeforeShow(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow

@@ -243,4 +243,8 @@ Partial Public Class rptFundsBalance_Sheet
     Private patcher As CollectionCriteriaPatcher
     Private objectSpace As XPObjectSpace
     Private uow As UnitOfWork
+    Private Sub rptFundsBalance_Sheet_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        uow.DataLayer.Dispose()
+        objectSpace.Dispose()
+    End Sub
 End Class

@@ -63,6 +63,12 @@ Partial Public Class rptprojects_vouchers
     Dim patcher As CollectionCriteriaPatcher
     Dim objectSpace As XPObjectSpace
     Dim uow As UnitOfWork
+    Private Sub rptprojects_vouchers_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        If objectSpace IsNot Nothing Then
+            uow.DataLayer.Dispose()
+            objectSpace.Dispose()
+        End If
+    End Sub
 
     ''' <summary>
     ''' Runs before the parameter form shows and sets the default date range to January 1 of the
