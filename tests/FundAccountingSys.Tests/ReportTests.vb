@@ -365,6 +365,26 @@ Public Class ReportTests
         ' the account's total closes its group
         Assert.Equal("[GroupFooter] NetAmount: 55.00", lines(debit + 2))
     End Sub
+
+    <Fact>
+    Public Sub TheSupplierBalanceOnPeriodReportNamesTheChosenCurrency()
+        Supplier("Glass supplier", 96)
+        Dim lines = ShowReport("أرصدة الموردين خلال فترة", New Dictionary(Of String, Object) From {{"FromDate", Date.Today.AddDays(-1)}, {"ToDate", Date.Today.AddDays(1)}, {"Currency", currency.NativeName}})
+        Assert.DoesNotContain(lines, Function(l) l.StartsWith("(error"))
+        Assert.Contains(lines, Function(l) l.Contains("Account 2301 | Glass supplier | -96.00"))
+        Assert.Contains(lines, Function(l) l.StartsWith("[ReportHeader]") AndAlso l.Contains("XrLabel15: " & currency.NativeName))
+    End Sub
+
+    <Fact>
+    Public Sub TheAccountBalanceReportLeavesOutZeroBalancesWhileTheirTickIsOff()
+        ' an expense posted and reversed nets to zero: left out while "show zero balances" stays unticked
+        PostJournal(30, Account(5801), Nothing, Account(1801), Nothing)
+        PostJournal(30, Account(1801), Nothing, Account(5801), Nothing)
+        PostJournal(12, Account(5802), Nothing, Account(1801), Nothing)
+        Dim lines = ShowReport("أرصدة الحسابات", New Dictionary(Of String, Object) From {{"ToDate", Date.Today.AddDays(1)}})
+        Assert.Contains(lines, Function(l) l.Contains("| Account 5802 | 12.00 | 12.00"))
+        Assert.DoesNotContain(lines, Function(l) l.Contains("| Account 5801 |"))
+    End Sub
 End Class
 
 ''' <summary>The stored reports of the parts' report lists, opened with Show Report.</summary>
