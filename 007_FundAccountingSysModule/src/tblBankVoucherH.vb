@@ -169,10 +169,10 @@ Public Class tblBankVoucherH
     ''' <summary>
     ''' Copies header account data onto every detail line. Type SerialNo 19 copies both the sub
     ''' account and its account; type SerialNo 20 copies only the account. Lines are untouched when
-    ''' no bank sub account is chosen. TransactionType must be set whenever detail lines exist.
+    ''' no bank sub account or no transaction type is chosen.
     ''' </summary>
     Sub ChekAccount()
-        If Not IsNothing(tblBankVoucherDs) Then
+        If Not IsNothing(tblBankVoucherDs) AndAlso Not IsNothing(TransactionType) Then
 
             If TransactionType.SerialNo = 19 Then
                 For Each itm In tblBankVoucherDs
@@ -378,9 +378,9 @@ Public Class tblBankVoucherH
                     End If
                     ' For transaction types with SerialNo 20, the bank and its default branch are
                     ' found through the bank account that holds this sub account. The slot
-                    ' matching BAType is used. TransactionType must be set here, or this line
-                    ' throws.
-                    If Me.TransactionType.SerialNo = 20 Then
+                    ' matching BAType is used. Nothing is looked up while no transaction type is
+                    ' chosen.
+                    If Me.TransactionType IsNot Nothing AndAlso Me.TransactionType.SerialNo = 20 Then
                     Try
 
                         Select Case Me.tblBankSubAccount.BAType
