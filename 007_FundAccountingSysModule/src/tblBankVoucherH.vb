@@ -254,6 +254,7 @@ Public Class tblBankVoucherH
                 ' one was constructed. When the table is empty, the serial from AfterConstruction
                 ' is kept.
                 Me.SerialNo = Session.Evaluate(GetType(tblBankVoucherH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And) - 1
+                Me.PreviousSerialNo = Me.SerialNo
             End If
         End If
 

@@ -303,10 +303,11 @@ Public Class tblComplexPaymentH
 
         If Session.IsNewObject(Me) Then
             ' The provisional serial is taken again at first save, because other vouchers created
-            ' since construction may have used the same number. PreviousSerialNo is not updated
-            ' here, and the zero-to-minus-one rule is not applied here.
+            ' since construction may have used the same number. PreviousSerialNo follows the new
+            ' number, and the zero-to-minus-one rule is not applied here.
             If Session.Evaluate(GetType(tblComplexPaymentH), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
                 SerialNo = Session.Evaluate(GetType(tblComplexPaymentH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1
+                PreviousSerialNo = SerialNo
             End If
 
         End If

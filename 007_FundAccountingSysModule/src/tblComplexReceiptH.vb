@@ -106,6 +106,7 @@ Public Class tblComplexReceiptH
             ' construction is kept.
             If Session.Evaluate(GetType(tblComplexReceiptH), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
                 SerialNo = Session.Evaluate(GetType(tblComplexReceiptH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1
+                PreviousSerialNo = SerialNo
             End If
         End If
         ' FirstSaveFlag becomes 1 on the first save and never changes after that.
