@@ -577,17 +577,17 @@ Public Class tblComplexPaymentH
             If tblCurrency.isDefault And Not IsNothing(FinancialOperationDate) Then
                 CurrencyRate = tblCurrency.CurrencyRate
             Else
-                ' The Max subquery spans every archive row dated on or before
-                ' FinancialOperationDate, whatever its currency. A row is found only if this
-                ' currency has an entry carrying exactly that latest date.
-                If IsNothing(Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ?", FinancialOperationDate, tblCurrency))) Then
+                ' The Max subquery spans this currency's archive rows dated on or before
+                ' FinancialOperationDate, so the row found is this currency's latest entry up to
+                ' that date.
+                If IsNothing(Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ? ].Max(CurrencyDate) AND tblCurrency = ?", FinancialOperationDate, tblCurrency, tblCurrency))) Then
                     ' If there is no archive row, the currency is fetched again by Oid and its
                     ' current rate is used. A modal message box tells the user about this, and the
                     ' rate is set before the message is shown.
                     CurrencyRate = Session.FindObject(Of tblCurrency)(CriteriaOperator.Parse("oid = ?", tblCurrency.Oid)).CurrencyRate
                     MsgBox("لا يوجد سعر ل " & tblCurrency.NativeName.ToString & " مدخل بتاريخ " & FinancialOperationDate.Date & " سيتم إعتماد اخر تحديث لسعر العملة" & CurrencyRate & "", MsgBoxStyle.MsgBoxRtlReading, "أرشيف أسعار العملات")
                 Else
-                    CurrencyRate = Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ? ", FinancialOperationDate, tblCurrency)).NewRate
+                    CurrencyRate = Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ? ].Max(CurrencyDate) AND tblCurrency = ? ", FinancialOperationDate, tblCurrency, tblCurrency)).NewRate
                 End If
 
 

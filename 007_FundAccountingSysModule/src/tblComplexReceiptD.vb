@@ -346,7 +346,7 @@ Public Class tblComplexReceiptD
     End Property
     ''' <summary>
     ''' The default currency uses its own stored rate. Any other currency takes the archive entry
-    ''' whose CurrencyDate equals the latest archive date on or before FinancialOperationDate. If
+    ''' whose CurrencyDate equals its latest archive date on or before FinancialOperationDate. If
     ''' none matches, the currency's current rate is used and a message box tells the user so. With
     ''' no currency the rate is 0, which makes LocalAmount 0.
     ''' </summary>
@@ -356,13 +356,13 @@ Public Class tblComplexReceiptD
                 Me.CurrencyRate = Me.tblCurrency.CurrencyRate
             Else
                 If IsNothing(Session.FindObject(Of tblCurrencyRateArchive)(DevExpress.Data.Filtering.CriteriaOperator.Parse("CurrencyDate = " _
-                                                                                                                           & "[<tblCurrencyRateArchive>][  CurrencyDate <= ? ]" _
+                                                                                                                           & "[<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ? ]" _
                                                                                                                            & ".Max(CurrencyDate)" _
-                                                                                                                           & " AND tblCurrency = ?", Me.FinancialOperationDate, Me.tblCurrency))) Then
+                                                                                                                           & " AND tblCurrency = ?", Me.FinancialOperationDate, Me.tblCurrency, Me.tblCurrency))) Then
                     Me.CurrencyRate = Session.FindObject(Of tblCurrency)(DevExpress.Data.Filtering.CriteriaOperator.Parse("oid = ?", Me.tblCurrency.Oid)).CurrencyRate
                     MsgBox("لا يوجد سعر ل " & Me.tblCurrency.NativeName.ToString & " مدخل بتاريخ " & Me.FinancialOperationDate.Date & " سيتم إعتماد اخر تحديث لسعر العملة" & Me.CurrencyRate & "", MsgBoxStyle.MsgBoxRtlReading, "أرشيف أسعار العملات")
                 Else
-                    Me.CurrencyRate = Session.FindObject(Of tblCurrencyRateArchive)(DevExpress.Data.Filtering.CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ? ", Me.FinancialOperationDate, Me.tblCurrency)).NewRate
+                    Me.CurrencyRate = Session.FindObject(Of tblCurrencyRateArchive)(DevExpress.Data.Filtering.CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ? ].Max(CurrencyDate) AND tblCurrency = ? ", Me.FinancialOperationDate, Me.tblCurrency, Me.tblCurrency)).NewRate
                 End If
 
 

@@ -403,13 +403,13 @@ Public Class tblComplexReceiptH
                 ' row for this currency dated on or before FinancialOperationDate. For example,
                 ' with rows on the 1st and the 10th, an operation on the 7th takes the rate from
                 ' the 1st.
-                If IsNothing(Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ?", FinancialOperationDate, Me.tblCurrency))) Then
+                If IsNothing(Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ? ].Max(CurrencyDate) AND tblCurrency = ?", FinancialOperationDate, Me.tblCurrency, Me.tblCurrency))) Then
                     ' When no archived rate exists, the currency's current rate is used, and a
                     ' message box names the currency, the date and the rate taken.
                     CurrencyRate = Session.FindObject(Of tblCurrency)(CriteriaOperator.Parse("oid = ?", tblCurrency.Oid)).CurrencyRate
                     MsgBox("لا يوجد سعر ل " & Me.tblCurrency.NativeName.ToString & " مدخل بتاريخ " & FinancialOperationDate.Date & " سيتم إعتماد اخر تحديث لسعر العملة" & CurrencyRate, MsgBoxStyle.MsgBoxRtlReading, "أرشيف أسعار العملات")
                 Else
-                    CurrencyRate = Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ? ", FinancialOperationDate, Me.tblCurrency)).NewRate
+                    CurrencyRate = Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ? ].Max(CurrencyDate) AND tblCurrency = ? ", FinancialOperationDate, Me.tblCurrency, Me.tblCurrency)).NewRate
                 End If
 
             End If
