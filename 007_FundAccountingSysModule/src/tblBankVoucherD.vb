@@ -450,8 +450,7 @@ Public Class tblBankVoucherD
                         ' branches are listed per bank.
                         If Me.tblBankVoucherH.TransactionType.SerialNo = 20 Then
                             ' If the reference is not a tblBankSubAccount or no tblBankAccount
-                            ' matches, the exception is ignored. The branch then stays cleared and
-                            ' tblBank keeps its previous value.
+                            ' matches, the exception is caught and tblBank is cleared as well.
                             Try
                                 Me.tblBankBranch = Nothing
                                 ' BAType selects which sub-account link on tblBankAccount is
@@ -478,7 +477,7 @@ Public Class tblBankVoucherD
                                         Me.tblBank = Me.Session.FindObject(Of tblBankAccount)(CriteriaOperator.Parse("tblBankSubAccOther.Oid = ? ", Me.tblAccountRef.Oid)).tblBank
                                 End Select
                             Catch ex As Exception
-
+                                Me.tblBank = Nothing
                             End Try
                         End If
                     End If

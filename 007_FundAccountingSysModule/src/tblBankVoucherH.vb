@@ -388,7 +388,7 @@ Public Class tblBankVoucherH
                             Case 1
                                 ' If no bank account holds the sub account, FindObject returns
                                 ' Nothing. The member access then throws, the Catch below swallows
-                                ' it, and tblBank and tblBankBranch keep their previous values.
+                                ' it, and tblBank and tblBankBranch are cleared.
                                 Me.tblBank = Session.FindObject(Of tblBankAccount)(CriteriaOperator.Parse("tblBankSubAccDeferredPaymentchecks.Oid = ? ", Me.tblBankSubAccount.Oid)).tblBank
                                     If Not IsNothing(tblBank) Then
                                         Me.tblBankBranch = Session.FindObject(Of tblBankBranch)(CriteriaOperator.Parse("tblBank.Oid = ? And DefaultBankBranch = True ", Me.tblBank.Oid))
@@ -436,6 +436,8 @@ Public Class tblBankVoucherH
                         End Select
 
                     Catch ex As Exception
+                        Me.tblBank = Nothing
+                        Me.tblBankBranch = Nothing
                     End Try
                     End If
 
