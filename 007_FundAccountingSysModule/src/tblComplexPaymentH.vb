@@ -349,7 +349,7 @@ Public Class tblComplexPaymentH
                 ' the name keeps its earlier value.
                 .Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدخل' AND [tblComplexPaymentH]  = '" + Oid.ToString + "'")
                 Try
-                    CRDate = (tblComplexPaymentDocStatuses.First.DateTransaction)
+                    CRDate = (.First.DateTransaction)
                     _CreatorName = .First.User.UserName
                 Catch ex As Exception
 
