@@ -44,4 +44,55 @@ Public Class PaymentVoucherTests
         b.CrAmount = 25.5
         Assert.Equal(125.5, v.TotalAmount)
     End Sub
+
+    <Fact>
+    Public Sub DraftNumbersOfBankVouchersSavedOneAfterAnotherAreNotRepeated()
+        Dim db As New TestDatabase()
+        Dim first As New tblBankVoucherH(db.NewSession())
+        Dim second As New tblBankVoucherH(db.NewSession())
+        CType(first.Session, UnitOfWork).CommitChanges()
+        CType(second.Session, UnitOfWork).CommitChanges()
+        Dim third As New tblBankVoucherH(db.NewSession())
+        Assert.Equal({-1L, -2L, -3L}, {first.SerialNo, second.SerialNo, third.SerialNo})
+    End Sub
+
+    <Fact>
+    Public Sub BankVoucherRateIsTheArchivedRateOfItsOwnCurrency()
+        Dim db As New TestDatabase()
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim dollar As New tblCurrency(uow) With {.CurrencyRate = 9}
+        Dim euro As New tblCurrency(uow) With {.CurrencyRate = 4}
+        Dim january As New tblCurrencyRateArchive(uow) With {.tblCurrency = dollar, .CurrencyDate = #1/1/2026#, .NewRate = 1.5}
+        Dim february As New tblCurrencyRateArchive(uow) With {.tblCurrency = euro, .CurrencyDate = #2/1/2026#, .NewRate = 4.2}
+        uow.CommitChanges()
+
+        Dim v As New tblBankVoucherH(uow) With {.FinancialOperationDate = #3/15/2026#}
+        ' (a currency with no archived rate found shows a message box, closed here)
+        TestDatabase.ClosingMessageBoxes(Sub() v.tblCurrency = dollar)
+        Assert.Equal(1.5, v.CurrencyRate)
+    End Sub
+
+    <Fact>
+    Public Sub ALocalAmountTypedBeforeTheAmountLeavesTheBankVouchersRate()
+        Dim uow As UnitOfWork = New TestDatabase().NewSession()
+        Dim v As New tblBankVoucherH(uow) With {.CurrencyRate = 3.75, .TransactionType = New TransactionType(uow) With {.transactionType = TransactionType.TransType.Debit}}
+        Dim line As New tblBankVoucherD(uow) With {.tblBankVoucherH = v}
+        line.LocalCrAmount = 375
+        line.Amount = 100
+        Assert.Equal(3.75, v.CurrencyRate)
+        Assert.Equal(375.0, line.LocalCrAmount)
+    End Sub
+
+    <Fact>
+    Public Sub BankVoucherTotalsShowLinesShortOfTheVoucherAmount()
+        Dim uow As UnitOfWork = New TestDatabase().NewSession()
+        Dim v As New tblBankVoucherH(uow) With {.CurrencyRate = 1, .TransactionType = New TransactionType(uow) With {.transactionType = TransactionType.TransType.Debit}}
+        v.LocalAmount = 1000
+        Dim line As New tblBankVoucherD(uow) With {.tblBankVoucherH = v}
+        line.Amount = 999
+        ' the grid ends the line's edit; the bank's own side shows the voucher amount
+        CType(line, System.ComponentModel.IEditableObject).EndEdit()
+        Assert.Equal(1000.0, v.LocalEQUDrTotal)
+        Assert.Equal(999.0, v.LocalEQUCrTotal)
+    End Sub
 End Class
