@@ -143,6 +143,7 @@ Public Class tblCreditNoteH
                 ' gives -4. A negative serial keeps the note editable, because the appearance rule
                 ' only locks it when SerialNo > 0.
                 Me.SerialNo = Session.Evaluate(GetType(tblCreditNoteH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1
+                Me.PreviousSerialNo = Me.SerialNo
             End If
         End If
         Try

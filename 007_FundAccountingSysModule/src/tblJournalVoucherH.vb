@@ -82,10 +82,11 @@ Public Class tblJournalVoucherH
         ' A new voucher takes its temporary serial again at save time, one below the lowest
         ' PreviousSerialNo, so vouchers saved since construction are counted. The COUNT guard
         ' keeps the constructed value when no voucher exists yet. Here a result of 0 is not
-        ' replaced, and PreviousSerialNo keeps the value given at construction.
+        ' replaced, and PreviousSerialNo is given the same value as the serial.
         If Session.IsNewObject(Me) Then
             If Session.Evaluate(GetType(tblJournalVoucherH), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
                 Me.SerialNo = CLng(Session.Evaluate(GetType(tblJournalVoucherH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1)
+                Me.PreviousSerialNo = Me.SerialNo
             End If
         End If
         ' FirstSaveFlag goes from 0 to 1 on the first save and is not lowered in this class.

@@ -252,9 +252,10 @@ Public Class tblObligationsH
         If (Session.IsNewObject(Me) AndAlso (Session.Evaluate(GetType(tblObligationsH), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0)) Then
 
             ' This is recomputed at save only when rows already exist, because rows may have
-            ' been saved since AfterConstruction chose the number. PreviousSerialNo keeps the
-            ' value from construction.
+            ' been saved since AfterConstruction chose the number. PreviousSerialNo takes the
+            ' recomputed value as well.
             Me.SerialNo = Session.Evaluate(GetType(tblObligationsH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1
+            Me.PreviousSerialNo = Me.SerialNo
 
         End If
 
