@@ -194,10 +194,10 @@ Public Class tblCreditNoteH
             If (Me.tblCurrency.isDefault) Then
                 CurrencyRate = Me.tblCurrency.CurrencyRate
             Else
-                ' This finds the archive row for this currency whose CurrencyDate equals the
+                ' This finds the archive row for this currency whose CurrencyDate equals its
                 ' latest archive date on or before FinancialOperationDate.
                 newCurrencyArchive = Session.FindObject(Of tblCurrencyRateArchive) _
-                                    (CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ?", FinancialOperationDate, Me.tblCurrency))
+                                    (CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ^.tblCurrency ].Max(CurrencyDate) AND tblCurrency = ?", FinancialOperationDate, Me.tblCurrency))
                 ' If no archive row matches, the currency's current rate is used and a message box
                 ' reports the fallback. The message box blocks until it is dismissed.
                 If IsNothing(newCurrencyArchive) Then
@@ -206,7 +206,7 @@ Public Class tblCreditNoteH
                     MsgBox("لا يوجد سعر ل " + Me.tblCurrency.NativeName.ToString + " مدخل بتاريخ " + CStr(FinancialOperationDate.Date) + " سيتم إعتماد اخر تحديث لسعر العملة" + CStr(CurrencyRate) & "", MsgBoxStyle.MsgBoxRtlReading, "أرشيف أسعار العملات")
                 Else
                     CurrencyRate = Session.FindObject(Of tblCurrencyRateArchive) _
-                                (CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ? ", FinancialOperationDate, Me.tblCurrency)).NewRate
+                                (CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ^.tblCurrency ].Max(CurrencyDate) AND tblCurrency = ? ", FinancialOperationDate, Me.tblCurrency)).NewRate
                 End If
 
             End If

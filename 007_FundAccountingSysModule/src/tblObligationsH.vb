@@ -194,10 +194,10 @@ Public Class tblObligationsH
             Else
 
                 ' This matches archive rows whose CurrencyDate equals the greatest archive
-                ' CurrencyDate not after FinancialOperationDate, and whose currency is this
-                ' one. The same criteria runs again below to read NewRate.
+                ' CurrencyDate of this currency not after FinancialOperationDate, and whose
+                ' currency is this one. The same criteria runs again below to read NewRate.
                 If IsNothing(Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse _
-                                                ("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ?", _
+                                                ("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ^.tblCurrency ].Max(CurrencyDate) AND tblCurrency = ?", _
                                                 Me.FinancialOperationDate, Me.tblCurrency))) Then
 
                     'عدم وجود تسجيل عن العملة في الأرشيف
@@ -210,7 +210,7 @@ Public Class tblObligationsH
                 Else
                     Me.CurrencyRate = Session.FindObject(Of tblCurrencyRateArchive) _
                                     (CriteriaOperator.Parse _
-                                    ("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ? ", _
+                                    ("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ^.tblCurrency ].Max(CurrencyDate) AND tblCurrency = ? ", _
                                      Me.FinancialOperationDate, Me.tblCurrency)).NewRate
 
                 End If
