@@ -244,8 +244,9 @@ Public Class tblCreditNoteH
         _tblConfCreditNoteStatus = Session.FindObject(Of tblConfCreditNoteStatus)(New DevExpress.Data.Filtering.BinaryOperator("SerialNo", "0"))
     End Sub
     Private Sub OninvoiceEQUAmountChanged()
-        ' The rate is derived from the two amounts. For example, 375 / 100 gives 3.75.
-        CurrencyRate = _localVoucherAmount / _voucherAmount
+        ' The rate is derived from the two amounts. For example, 375 / 100 gives 3.75. While the
+        ' voucher amount is zero the rate is kept.
+        If _voucherAmount <> 0 Then CurrencyRate = _localVoucherAmount / _voucherAmount
         tblCreditNoteDs.LoadAsync()
     End Sub
     <ImmediatePostData()> _

@@ -791,9 +791,8 @@ Public Class tblObligationsH
     End Sub
 
     Private Sub OninvoiceEQUAmountChanged()
-        ' The rate is derived back from the two amounts. If InvoiceAmount is zero, this Double
-        ' division gives infinity or NaN instead of throwing, and that value becomes the rate.
-        Me.CurrencyRate = _invoiceEQUAmount / _invoiceAmount
+        ' The rate is derived back from the two amounts. It is kept while InvoiceAmount is zero.
+        If _invoiceAmount <> 0 Then Me.CurrencyRate = _invoiceEQUAmount / _invoiceAmount
         For Each itm As tblObligationsD In Me.tblObligationsDs
             itm.UpdateHeaderAmount()
         Next

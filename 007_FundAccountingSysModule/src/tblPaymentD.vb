@@ -274,9 +274,8 @@ Public Class tblPaymentD
 
     Private Sub OnLocalAmountChanged()
         ' Derives the header rate from the local and foreign amounts. Example: 375 local for 100
-        ' foreign gives a rate of 3.75. With CrAmount 0 the Double division gives infinity or NaN
-        ' rather than an exception.
-        Me.tblPaymentH.CurrencyRate = _localCrAmount / _crAmount
+        ' foreign gives a rate of 3.75. With CrAmount 0 the header rate is left as it is.
+        If _crAmount <> 0 Then Me.tblPaymentH.CurrencyRate = _localCrAmount / _crAmount
         UpdatePaymentHeader()
         tblPaymentH.UpdateLocalPaidTotal(tblPaymentH.TotalAmount, tblPaymentH.TotalLocalAmount)
     End Sub
