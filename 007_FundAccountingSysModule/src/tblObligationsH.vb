@@ -169,10 +169,10 @@ Public Class tblObligationsH
                 UpdateCurrencyRate()
                 Me.OnCurrencyChanged()
             Case "InvoiceAmount"
-                ' Setting InvoiceEQUAmount raises its own change handler, which recomputes
-                ' CurrencyRate from the rounded result. Example: an amount of 3 at rate 0.3333
-                ' gives 0.9999, which is stored as 1.000, and the rate then becomes 1 / 3 =
-                ' 0.33333...
+                ' Setting InvoiceEQUAmount raises its own change handler, which keeps
+                ' CurrencyRate when the value is just this product rounded. Example: an amount
+                ' of 3 at rate 0.3333 gives 0.9999, which is stored as 1.000, and the rate stays
+                ' 0.3333.
                 Me.InvoiceEQUAmount = Me.InvoiceAmount * Me.CurrencyRate
 
         End Select
@@ -791,8 +791,9 @@ Public Class tblObligationsH
     End Sub
 
     Private Sub OninvoiceEQUAmountChanged()
-        ' The rate is derived back from the two amounts. It is kept while InvoiceAmount is zero.
-        If _invoiceAmount <> 0 Then Me.CurrencyRate = _invoiceEQUAmount / _invoiceAmount
+        ' The rate is derived back from the two amounts. It is kept while InvoiceAmount is zero,
+        ' and when InvoiceEQUAmount is InvoiceAmount at the current rate rounded to three decimals.
+        If _invoiceAmount <> 0 AndAlso _invoiceEQUAmount <> CDbl(Format(_invoiceAmount * Me.CurrencyRate, "0.000")) Then Me.CurrencyRate = _invoiceEQUAmount / _invoiceAmount
         For Each itm As tblObligationsD In Me.tblObligationsDs
             itm.UpdateHeaderAmount()
         Next
