@@ -126,6 +126,7 @@ Public Class tblJournalVoucherH
         Select Case propertyName
 
             Case "tblJVoucherType"
+                If IsLoading Then Exit Select
                 If Not Me.tblJVoucherType Is Nothing Then
                     ' Voucher type SerialNo 0 moves both dates to the last second of the previous
                     ' year. For example, a change made during 2024 gives 2023-12-31 23:59:59.
