@@ -265,7 +265,7 @@ Public Class tblObligationsH
         Try
 
             If FirstSaveFlag = 0 Then FirstSaveFlag = 1
-            If FirstSaveFlag = 0 And Me.tblConfObligationStatus.SerialNo = 0 And Not IsNothing(Session.FindObject(Of Notification)(CriteriaOperator.Parse("DocType = ?", 0)) _
+            If FirstSaveFlag = 0 AndAlso Me.tblConfObligationStatus.SerialNo = 0 AndAlso Not IsNothing(Session.FindObject(Of Notification)(CriteriaOperator.Parse("DocType = ?", 0)) _
                    ) Then
                 Session.FindObject(Of Notification)(CriteriaOperator.Parse("DocType = ?", 0)).NewV += 1
                 Session.FindObject(Of Notification)(CriteriaOperator.Parse("DocType = ?", 0)).ChangedObjectsIDs.Add(Me.Oid.ToString)
