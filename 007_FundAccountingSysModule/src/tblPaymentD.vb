@@ -77,7 +77,7 @@ Public Class tblPaymentD
             If Me.tblPaymentMethod.SerialNo = 1 Then _IsSavedCheque = 1
             _lUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
             _lUDate = DateTime.Now
-            _accountRefName = Me.tblAccount.NativeName
+            _accountRefName = Me.tblAccountRef.NativeName
             _accountName = Me.tblAccount.NativeName
             _fundName = Me.tblFund.NativeName
         Catch ex As Exception
