@@ -222,6 +222,53 @@ Public Class CoreVoucherTests
         Assert.All(rows, Sub(r) Assert.Equal(70.0, r.localAmount))
     End Sub
 
+    <Fact>
+    Public Sub AnObligationInAForeignCurrencyTakesItsOwnCurrencysArchivedRateWhenAnotherCurrencyHasALaterOne()
+        Dim dollar As New tblCurrency(uow) With {.NativeName = "USD", .CurrencyRate = 4}
+        Dim euro As New tblCurrency(uow) With {.NativeName = "EUR", .CurrencyRate = 5}
+        Dim march As New tblCurrencyRateArchive(uow) With {.tblCurrency = dollar, .CurrencyDate = #3/1/2026#, .NewRate = 3.5}
+        Dim later As New tblCurrencyRateArchive(uow) With {.tblCurrency = euro, .CurrencyDate = #3/10/2026#, .NewRate = 4.5}
+        uow.CommitChanges()
+        Dim obligation As New tblObligationsH(New UnitOfWork(uow.DataLayer)) With {.FinancialOperationDate = #3/15/2026#}
+        TestDatabase.ClosingMessageBoxes(Sub() obligation.tblCurrency = obligation.Session.GetObjectByKey(Of tblCurrency)(dollar.Oid))
+        Assert.Equal(3.5, obligation.CurrencyRate)
+    End Sub
+
+    <Fact>
+    Public Sub AnObligationsRateStaysAsItWasWhileItsInvoiceAmountIsEnteredRoundedAndCleared()
+        Dim obligation As New tblObligationsH(New UnitOfWork(uow.DataLayer)) With {.CurrencyRate = 0.3333}
+        obligation.InvoiceAmount = 3
+        Assert.Equal(1.0, obligation.InvoiceEQUAmount)
+        Assert.Equal(0.3333, obligation.CurrencyRate)
+        obligation.InvoiceAmount = 0
+        Assert.Equal(0.3333, obligation.CurrencyRate)
+    End Sub
+
+    <Fact>
+    Public Sub ObligationsOpenedTogetherAndSavedInTurnKeepDraftNumbersOfTheirOwn()
+        Dim one As New UnitOfWork(uow.DataLayer), two As New UnitOfWork(uow.DataLayer), three As New UnitOfWork(uow.DataLayer)
+        Dim first As New tblObligationsH(one), second As New tblObligationsH(two)
+        one.CommitChanges() : two.CommitChanges()
+        Dim third As New tblObligationsH(three)
+        three.CommitChanges()
+        Assert.Equal(3, {first.SerialNo, second.SerialNo, third.SerialNo}.Distinct().Count())
+    End Sub
+
+    <Fact>
+    Public Sub AnObligationLinesFundSourceFreeBalanceIsItsBudgetForTheAccountChosenAfterIt()
+        Dim grants As New tblAccount(uow) With {.SerialNo = 5101, .NativeName = "Grants", .CalculateFreeBalance = True}
+        Dim donor As New tblFundSource(uow) With {.NativeName = "Donor", .CalculateFreeBalance = True}
+        Dim budget As New BudgetingSystem.BSDataBaseDetail(uow) With {.tblAccount = grants, .tblFundSource = donor, .DrAmount = 500}
+        uow.CommitChanges()
+        Dim s As New UnitOfWork(uow.DataLayer)
+        Dim line As New tblObligationsD(s) With {.tblObligationsH = New tblObligationsH(s)}
+        line.tblFundSource = s.GetObjectByKey(Of tblFundSource)(donor.Oid)
+        line.tblAccount = s.GetObjectByKey(Of tblAccount)(grants.Oid)
+        Assert.Equal(500.0, line.FundSourceFreeBalance)
+        ' nothing is posted on the account yet: its empty sums read as nothing
+        Assert.Equal(500.0, line.AccountFreeBalance)
+    End Sub
+
     ''' <summary>Audit has no complex voucher branch: the director's Update Status moves a complex receipt from its first status, the Transmit stage posts it.</summary>
     <Fact>
     Public Sub AComplexReceiptIsMovedOnByTheDirectorAndPostedByItsTransmitStage()
