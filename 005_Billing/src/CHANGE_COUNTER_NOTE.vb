@@ -30,6 +30,7 @@ Public Class CHANGE_COUNTER_NOTE
     ''' and the last-update stamps whenever it is saved.
     ''' </summary>
     Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
         fSavingNewNote = Session.IsNewObject(Me)
         If Session.IsNewObject(Me) Then
             Me.CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)

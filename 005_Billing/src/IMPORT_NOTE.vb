@@ -37,6 +37,7 @@ Public Class IMPORT_NOTE
     ''' stamp on every save.
     ''' </summary>
     Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
         If Session.IsNewObject(Me) Then
             Me.CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
             Me.CRDate = Date.Now
