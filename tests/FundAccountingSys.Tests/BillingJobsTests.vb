@@ -297,4 +297,72 @@ Public Class BillingJobsTests
         note.Bill = Bills(space, list.CYCLES)(0)
         Assert.Equal({0.0, 0.0}, {note.ConsumptionPrice, note.TotalAmount})
     End Sub
+
+    <Fact>
+    Public Sub AChangeCounterNoteSavedAgainReplacesTheCounterOnce()
+        Dim service As BIS_SERVICES_TYPES = NewService().SERVICE_TYPE
+        os.CreateObject(Of BIS_COUNTERS_STATUS)().ServicesType = service ' 1: active
+        os.CommitChanges()
+        os.CreateObject(Of BIS_COUNTERS_STATUS)().ServicesType = service ' 2: replaced
+        Dim meter As BIS_COUNTERS_TYPES = os.CreateObject(Of BIS_COUNTERS_TYPES)()
+        meter.ServicesType = service
+        os.CommitChanges()
+        Dim space As XPObjectSpace = NewSpace()
+        Dim note As CHANGE_COUNTER_NOTE = space.CreateObject(Of CHANGE_COUNTER_NOTE)()
+        note.AGREEMENT = space.FindObject(Of BIS_AGREEMENTS)(CriteriaOperator.Parse("SERVICE_TYPE = ?", service.Oid))
+        note.NEW_COUNTER = space.GetObject(meter)
+        Dim window As WinWindow = Show("CHANGE_COUNTER_NOTE_DetailView", space, note)
+        Try
+            Assert.True(window.Save())
+            note.NOTE_DATE = Today.AddDays(-1) ' corrected and saved again
+            Assert.True(window.Save())
+        Finally
+            window.Form.Close()
+        End Try
+        Dim counters As IEnumerable(Of BIS_COUNTERS) = NewSpace().GetObjects(Of BIS_COUNTERS)(CriteriaOperator.Parse("BIS_AGREEMENTSS = ?", note.AGREEMENT.Oid)).OrderBy(Function(c) c.COUNTER_NO)
+        Assert.Equal({2, 1}, counters.Select(Function(c) c.COUNTER_STATUS.COUNTER_NO))
+    End Sub
+
+    <Fact>
+    Public Sub ACounterIsEditedOnAReadingWhoseAgreementHasNoCounter()
+        Dim list As BIS_CREATE_READINGS = NewList(NewService(), Nothing)
+        Dim space As XPObjectSpace = NewSpace()
+        Dim reading As BIS_READINGS = Readings(space, list)(0)
+        space.Delete(space.FindObject(Of BIS_COUNTERS)(CriteriaOperator.Parse("BIS_AGREEMENTSS = ?", reading.AGREEMENT_NO.Oid)))
+        space.CommitChanges()
+        Dim edit As BIS_EDIT_COUNTER = space.CreateObject(Of BIS_EDIT_COUNTER)()
+        edit.ServiceType = reading.SERVICE_TYPE : edit.Cycle = space.GetObject(list.CYCLES)
+        edit.Reading = reading : edit.NewReading = 40
+        Dim window As WinWindow = Show("BIS_EDIT_COUNTER_DetailView", space, edit)
+        Try
+            CType(window.GetController(Of Buttons_ViewController)().Actions("SaveAction"), DevExpress.ExpressApp.Actions.SimpleAction).DoExecute()
+        Finally
+            window.Form.Close()
+        End Try
+        Assert.Equal(40, Readings(NewSpace(), list)(0).PREVIOUS_READING)
+    End Sub
+End Class
+
+''' <summary>The electricity subscribers' import on the prepaid agreements' list (prepaid system).</summary>
+Public Class BillingPrepaidImportTests
+    Implements IClassFixture(Of ImportFixture)
+    Private ReadOnly fixture As ImportFixture
+
+    Public Sub New(ByVal fixture As ImportFixture)
+        Me.fixture = fixture
+    End Sub
+
+    <Fact>
+    Public Sub ASubscriberWhoseOldNumberMixesLettersAndDigitsIsImportedAndTheImportGoesOn()
+        Dim prepaid As String = ImportFixture.OutsideSystem(
+            "create table ABN_ABONE (ABONE_ID NUMBER, ABONE_DURUM VARCHAR2(1), KAYIT_TARIH DATE, ESKI_ABONE_NO VARCHAR2(20), KULLANICI_KOD VARCHAR2(20))",
+            "insert into ABN_ABONE values (3001, 'A', '2026-11-01 09:00:00', 'A12', 'U7')",
+            "insert into ABN_ABONE values (3002, 'A', '2026-11-02 09:00:00', '55', 'U7')")
+        Dim os As IObjectSpace = fixture.App.CreateObjectSpace()
+        fixture.Settings(os, prepaid).ElectricityRevenue = ImportFixture.Revenue(os, 20, "Electricity")
+        os.CommitChanges()
+        fixture.ShowList(GetType(BIS_PREPAYMENT_AGREEMENTS))
+        fixture.Run("ImportPrePaymentAgreements")
+        Assert.Equal({"3001", "3002"}, fixture.Rows("select SystemAgreementNo from BIS_PREPAYMENT_AGREEMENTS order by SerialNo"))
+    End Sub
 End Class
