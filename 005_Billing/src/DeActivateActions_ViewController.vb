@@ -549,6 +549,16 @@ Partial Public Class DeActivateActions_ViewController
 
     End Sub
 
+    Protected Overrides Sub OnDeactivated()
+        RemoveHandler View.SelectionChanged, AddressOf CurrentRowChanged
+        RemoveHandler View.SelectionChanged, AddressOf CurrentRowChange
+        RemoveHandler View.SelectionChanged, AddressOf RowChanged
+        RemoveHandler View.SelectionChanged, AddressOf CycleChanged
+        RemoveHandler View.SelectionChanged, AddressOf CurrenctRowChanged
+        RemoveHandler View.SelectionChanged, AddressOf StartingNoteRowChanged
+        MyBase.OnDeactivated()
+    End Sub
+
     ''' <summary>
     ''' Runs on selection change in the two cycle LIST views. Only the first selected object counts.
     ''' With nothing selected, the three actions keep their last state. The first selected object
