@@ -69,10 +69,11 @@ Public Class FuelConsumption
             FirstSaveFlag = 1
         End If
         ' On insert, the serial is recomputed from the current minimum at save time, using the
-        ' same countdown as construction. PreviousSerialNo is not updated here.
+        ' same countdown as construction. PreviousSerialNo is updated to match.
         If Session.IsNewObject(Me) Then
             If Session.Evaluate(GetType(FuelConsumption), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
                 SerialNo = Session.Evaluate(GetType(FuelConsumption), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1
+                PreviousSerialNo = SerialNo
             End If
         End If
         ' Any exception from the base OnSaving or the stamping is swallowed, so the save is
