@@ -494,6 +494,17 @@ Public Class CoreVoucherTests
         Assert.Equal("0", uow.ExecuteSproc("PostTransportDocs", New OperandValue() {Date.Today}).ResultSet(0).Rows(0).Values(0).ToString())
     End Sub
 
+    ''' <summary>Two fuel consumptions made before either is saved, then a third: each keeps a number of its own (the procedures post one by its number).</summary>
+    <Fact>
+    Public Sub FuelConsumptionsMadeSideBySideAndAfterThemGetNumbersOfTheirOwn()
+        Dim first As New UnitOfWork(uow.DataLayer), second As New UnitOfWork(uow.DataLayer)
+        Dim a As New FuelConsumption(first), b As New FuelConsumption(second)
+        first.CommitChanges() : second.CommitChanges()
+        Dim c As New FuelConsumption(uow)
+        uow.CommitChanges()
+        Assert.Equal(3, {a.SerialNo, b.SerialNo, c.SerialNo}.Distinct().Count())
+    End Sub
+
     ''' <summary>The balance reports' procedures, called as their TableAdapters call them, into the reports' DataSet tables.</summary>
     <Fact>
     Public Sub TheBalanceReportsReadThePostedLedger()
