@@ -81,7 +81,7 @@ Public Class BasicDefinitionObject
 
         Try
 
-            If Session.Evaluate(GetType(BasicDefinitionObject), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.Parse("tblAccount.oid = ?", tblAccount.Oid)) = 0 Then
+            If Session.Evaluate(GetType(BasicDefinitionObject), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.Parse("tblAccount.oid = ? And Oid <> ?", tblAccount.Oid, Oid)) = 0 Then
                 tblAccount.Transaction = True
             End If
 
