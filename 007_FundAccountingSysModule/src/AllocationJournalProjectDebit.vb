@@ -143,9 +143,9 @@ Public Class AllocationJournalProjectDebit
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
         ' Only a line without a serial gets one. It takes DlineProjectsmax plus one, and the
-        ' setup's counter moves to the new value. For example, a counter of 0 gives 1. A setup
-        ' must be attached before the first edit.
-        If _serialNo = 0 Then
+        ' setup's counter moves to the new value. For example, a counter of 0 gives 1. Lines
+        ' without a setup get no serial yet.
+        If _serialNo = 0 AndAlso Not IsNothing(Me.AllocationJournalSetUp) Then
             _serialNo = Me.AllocationJournalSetUp.DlineProjectsmax
             _serialNo += 1
             Me.AllocationJournalSetUp.DlineProjectsmax = _serialNo
