@@ -314,3 +314,65 @@ Public Class PrepaidPaymentsImportTests
         Assert.StartsWith("80", fixture.Rows("select Remarks from RMISPrePayedAcceptingHistory").Single())
     End Sub
 End Class
+
+''' <summary>Import Cheques on a journal voucher, the file chosen in its file dialog as the user types its name.</summary>
+Public Class ChequeImportTests
+    Implements IClassFixture(Of MainWindowFixture)
+    Private ReadOnly fixture As MainWindowFixture
+
+    Public Sub New(ByVal fixture As MainWindowFixture)
+        Me.fixture = fixture
+    End Sub
+
+    <Fact>
+    Public Sub ChequesInAForeignCurrencyAreBalancedAtItsOwnArchivedRate()
+        ' the dollar's archived rate of 3.5 (its rate now 3); the euro's rate was archived later
+        Dim os As IObjectSpace = fixture.App.CreateObjectSpace()
+        Dim dollar As tblCurrency = os.CreateObject(Of tblCurrency)() : dollar.NativeName = "Dollar" : dollar.CurrencyRate = 3
+        Dim euro As tblCurrency = os.CreateObject(Of tblCurrency)() : euro.NativeName = "Euro" : euro.CurrencyRate = 4
+        For Each archived In {Tuple.Create(dollar, 3.5, -10), Tuple.Create(euro, 4.0, -2)}
+            Dim a As tblCurrencyRateArchive = os.CreateObject(Of tblCurrencyRateArchive)()
+            a.tblCurrency = archived.Item1 : a.NewRate = archived.Item2 : a.CurrencyDate = Date.Today.AddDays(archived.Item3)
+        Next
+        os.CommitChanges()
+        ' a file ending in an empty line, as spreadsheets save it
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "cheques" & Guid.NewGuid().ToString("N") & ".csv")
+        IO.File.WriteAllText(file, "Date,Payee,Account,Fund,LocalDr,Amount,Rate,Currency,No,Branch,Bank,Sub,GL,Type,Description" & vbLf &
+                                   Date.Today.ToString("yyyy-MM-dd") & ",Payee,123,1,350,100,3.5," & dollar.SerialNo & ",555,0,0,0,0,D,Cheque" & vbLf & vbLf)
+
+        Dim window As WinWindow = fixture.NewFromList(GetType(tblJournalVoucherH))
+        Try
+            Dim action As SimpleAction = CType(window.VisibleActions().Single(Function(a) a.Id = "ImportCheques"), SimpleAction)
+            Dim answered As Boolean = False
+            Using answer As New Timer() With {.Interval = 100}
+                AddHandler answer.Tick, Sub()
+                                            For Each dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible AndAlso f.Modal).ToArray()
+                                                Dim open As Button = Controls(dialog).OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")
+                                                If open Is Nothing Then Continue For
+                                                Controls(dialog).OfType(Of ComboBox)().Where(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).OrderBy(Function(c) Math.Abs(c.Top - open.Top)).First().Text = file
+                                                open.PerformClick()
+                                                answered = True
+                                            Next
+                                        End Sub
+                answer.Start()
+                ' a quit message left by the applications of earlier tests ends the dialog's loop
+                ' before it is answered: the user opens it again
+                For tries As Integer = 1 To 100
+                    action.DoExecute()
+                    If answered Then Exit For
+                Next
+            End Using
+            Dim lines = CType(window.View.CurrentObject, tblJournalVoucherH).tblJournalVoucherDs.Cast(Of tblJournalVoucherD)().ToList()
+            ' the cheque of 100 dollars and its balancing credit of 350 in the default currency
+            Assert.Equal(2, lines.Count)
+            Assert.Equal(350.0, lines.Single(Function(l) l.tblCurrency.isDefault).LocalCrAmount)
+        Finally
+            window.Form.Close()
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    Private Shared Function Controls(ByVal parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(Controls(c)))
+    End Function
+End Class
