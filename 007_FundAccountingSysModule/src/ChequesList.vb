@@ -87,6 +87,11 @@ Public Class ChequesList
         AddHandler Me.View.ControlsCreated, AddressOf View_ControlsCreated
     End Sub
 
+    Protected Overrides Sub OnDeactivated()
+        RemoveHandler Me.View.ControlsCreated, AddressOf View_ControlsCreated
+        MyBase.OnDeactivated()
+    End Sub
+
     ''' <summary>
     ''' This is wired to the dialog's OK action. It adds one line per selected cheque. The
     ''' cheques live in the popup's object space, so each reference is fetched again with
