@@ -466,6 +466,7 @@ Public Class tblDebtNoteH
                 ' saved since construction. With an empty table the value from
                 ' AfterConstruction is kept.
                 Me.SerialNo = Session.Evaluate(Of tblDebtNoteH)(CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1
+                Me.PreviousSerialNo = Me.SerialNo
             End If
         End If
         Try

@@ -55,6 +55,7 @@ Public Class tblPaymentH
             ' AfterConstruction is kept.
             If Session.Evaluate(GetType(tblPaymentH), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
                 SerialNo = Session.Evaluate(GetType(tblPaymentH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1
+                PreviousSerialNo = SerialNo
             End If
         End If
 

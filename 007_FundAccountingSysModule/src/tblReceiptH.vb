@@ -197,8 +197,9 @@ Public Class tblReceiptH
         If Session.IsNewObject(Me) Then
             If Session.Evaluate(GetType(tblReceiptH), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
                 ' Example: if the smallest PreviousSerialNo stored is -5, this receipt is saved
-                ' with -6. PreviousSerialNo keeps the value given in AfterConstruction.
+                ' with -6. PreviousSerialNo takes the same value.
                 SerialNo = Session.Evaluate(GetType(tblReceiptH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1
+                PreviousSerialNo = SerialNo
             End If
         End If
 

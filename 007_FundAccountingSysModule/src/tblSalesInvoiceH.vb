@@ -101,6 +101,7 @@ Public Class tblSalesInvoiceH
             ' table the number from AfterConstruction is kept.
             If Session.Evaluate(GetType(tblSalesInvoiceH), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
                 SerialNo = Session.Evaluate(GetType(tblSalesInvoiceH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1
+                PreviousSerialNo = SerialNo
             End If
 
         End If
