@@ -158,7 +158,7 @@ Public Class ForeignCurrencyValuationJournalCurruncy
                 rDate = New Date(Me.ForeignCurrencyValuationJournal.EvDate.Year, Me.ForeignCurrencyValuationJournal.EvDate.Month, Me.ForeignCurrencyValuationJournal.EvDate.Day, 0, 0, 0)
                 ' This criteria must stay the same as the one in the Else branch. If they
                 ' differ, that lookup can return Nothing and reading NewRate throws.
-                If IsNothing(Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ?", rDate, Me.Currency))) Then
+                If IsNothing(Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ^.tblCurrency ].Max(CurrencyDate) AND tblCurrency = ?", rDate, Me.Currency))) Then
 
                     ' Falls back to the currency's stored CurrencyRate, read again through
                     ' this session by Oid.
@@ -168,7 +168,7 @@ Public Class ForeignCurrencyValuationJournalCurruncy
                     ' journal change that has no archive match.
                     MsgBox("لا يوجد سعر ل " & Me.Currency.NativeName.ToString & " مدخل بتاريخ " & rDate.ToShortDateString & " سيتم إعتماد اخر تحديث لسعر العملة" & Rate & "", vbMsgBoxRtlReading, "أرشيف أسعار العملات")
                 Else
-                    Me.Rate = Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ? ", rDate, Me.Currency)).NewRate
+                    Me.Rate = Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ^.tblCurrency ].Max(CurrencyDate) AND tblCurrency = ? ", rDate, Me.Currency)).NewRate
 
                 End If
             End If

@@ -335,7 +335,7 @@ Public Class tblComplexPaymentD
                 Exit Sub
             Else
                 If IsNothing(Session.FindObject(Of tblCurrencyRateArchive) _
-                    (CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ?", _
+                    (CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ^.tblCurrency ].Max(CurrencyDate) AND tblCurrency = ?", _
                                             Me.FinancialOperationDate, tblCurrency))) Then
                     Me.CurrencyRate = Session.FindObject(Of tblCurrency)(CriteriaOperator.Parse("oid = ?", Me.tblCurrency.Oid)).CurrencyRate
                     MsgBox("لا يوجد سعر ل " & Me.tblCurrency.NativeName.ToString & " مدخل بتاريخ " &
@@ -343,7 +343,7 @@ Public Class tblComplexPaymentD
                     Exit Sub
                 Else
                     Me.CurrencyRate = Session.FindObject(Of tblCurrencyRateArchive) _
-                      (CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ? ", _
+                      (CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ^.tblCurrency ].Max(CurrencyDate) AND tblCurrency = ? ", _
                                                Me.FinancialOperationDate, tblCurrency)).NewRate
                 End If
 

@@ -188,13 +188,13 @@ Public Class tblPaymentH
             Else
                 ' The rate is looked up in the archive for the operation date. When no archive row
                 ' matches, the currency's current rate is used and the user is warned.
-                If IsNothing(Me.Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ?", FinancialOperationDate, tblCurrency))) Then
+                If IsNothing(Me.Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ^.tblCurrency ].Max(CurrencyDate) AND tblCurrency = ?", FinancialOperationDate, tblCurrency))) Then
                     CurrencyRate = Me.Session.FindObject(Of tblCurrency)(CriteriaOperator.Parse("oid = ?", tblCurrency.Oid)).CurrencyRate
 
                     MsgBox("لا يوجد سعر ل " + tblCurrency.NativeName.ToString + " مدخل بتاريخ " + CStr(FinancialOperationDate.Date) + " سيتم إعتماد اخر تحديث لسعر العملة" + CStr(CurrencyRate) + "", MsgBoxStyle.MsgBoxRtlReading, "أرشيف أسعار العملات")
                     Exit Sub
                 Else
-                    CurrencyRate = Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ? ", FinancialOperationDate, tblCurrency)).NewRate
+                    CurrencyRate = Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ^.tblCurrency ].Max(CurrencyDate) AND tblCurrency = ? ", FinancialOperationDate, tblCurrency)).NewRate
                 End If
 
             End If

@@ -231,16 +231,16 @@ Public Class tblReceiptD
             If Me.tblCurrency.isDefault = True Then
                 Me.CurrencyRate = Me.tblCurrency.CurrencyRate
             Else
-                ' The inner Max is taken over archive rows by date alone, and the currency is
-                ' matched only in the outer condition. When no row matches, the currency's current
+                ' The inner Max is taken over this currency's archive rows, and the currency is
+                ' matched in the outer condition too. When no row matches, the currency's current
                 ' rate is used and a message is shown.
-                If IsNothing(Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ?", Me.tblReceiptH.FinancialOperationDate, Me.tblCurrency))) = True Then
+                If IsNothing(Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ^.tblCurrency ].Max(CurrencyDate) AND tblCurrency = ?", Me.tblReceiptH.FinancialOperationDate, Me.tblCurrency))) = True Then
                     Me.CurrencyRate = Session.FindObject(Of tblCurrency)(CriteriaOperator.Parse("oid = ?", Me.tblCurrency.Oid)).CurrencyRate
                     ' A right-to-left modal message that waits for the user before the change goes
                     ' on.
                     MsgBox(",لا يوجد سعر ل " & Me.tblCurrency.NativeName.ToString & " مدخل بتاريخ " & CType(Me.tblReceiptH.FinancialOperationDate.Date, String) & " سيتم إعتماد اخر تحديث لسعر العملة" & CType(Me.CurrencyRate, String) & "", MsgBoxStyle.MsgBoxRtlReading, "أرشيف أسعار العملات")
                 Else
-                    Me.CurrencyRate = Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ? ", Me.tblReceiptH.FinancialOperationDate, Me.tblCurrency)).NewRate
+                    Me.CurrencyRate = Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ^.tblCurrency ].Max(CurrencyDate) AND tblCurrency = ? ", Me.tblReceiptH.FinancialOperationDate, Me.tblCurrency)).NewRate
                 End If
 
             End If
