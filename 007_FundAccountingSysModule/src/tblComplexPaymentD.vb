@@ -398,10 +398,10 @@ Public Class tblComplexPaymentD
     End Sub
     ''' <summary>
     ''' Derives the rate from the entered local amount. For example, Amount 200 and local 700 give
-    ''' rate 3.5. Because Double division does not throw, Amount 0 yields Infinity or NaN.
+    ''' rate 3.5. While Amount is 0 the rate is kept.
     ''' </summary>
     Private Sub OnLocalAmountChanged()
-        CurrencyRate = _LocalAmount / _Amount
+        If _Amount <> 0 Then CurrencyRate = _LocalAmount / _Amount
     End Sub
 
     Private _LocalAmount As Double

@@ -59,12 +59,12 @@ Public Class tblComplexReceiptD
     End Sub
 
     ''' <summary>
-    ''' Derives the rate from the entered local amount, e.g. 375 / 100 gives 3.75. Both values are
-    ''' Double, so with Amount at 0 the result is Infinity or NaN rather than an exception.
+    ''' Derives the rate from the entered local amount, e.g. 375 / 100 gives 3.75. While Amount
+    ''' is 0 the rate is kept.
     ''' </summary>
     Private Sub OnLocalAmountChanged()
 
-        CurrencyRate = _LocalAmount / _Amount
+        If _Amount <> 0 Then CurrencyRate = _LocalAmount / _Amount
 
     End Sub
     Private _credit_tblComplexReceiptH As tblComplexReceiptH

@@ -541,9 +541,8 @@ Public Class tblDebtNoteH
     Private Sub OninvoiceEQUAmountChanged()
         ' This back-computes the rate so the LocalVoucherAmount getter reproduces the value
         ' just entered. For example, setting 375 on a voucher of 100 stores the rate 3.75, and
-        ' the getter again returns 375. A VoucherAmount of 0 makes this Double division yield
-        ' Infinity or NaN.
-        CurrencyRate = _localVoucherAmount / _voucherAmount
+        ' the getter again returns 375. While VoucherAmount is 0 the rate is kept.
+        If _voucherAmount <> 0 Then CurrencyRate = _localVoucherAmount / _voucherAmount
         tblDebtNoteDs.LoadAsync()
     End Sub
 

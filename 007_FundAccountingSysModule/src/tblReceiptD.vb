@@ -395,8 +395,8 @@ Public Class tblReceiptD
 
                 ' The stored local amount is turned back into a rate, so the getter's DrAmount *
                 ' CurrencyRate gives it back. For example 375 / 100 gives a rate of 3.75. With
-                ' DrAmount 0 the Double division gives Infinity or NaN, not an exception.
-                Me.CurrencyRate = _localDrAmount / _drAmount
+                ' DrAmount 0 the rate is kept.
+                If _drAmount <> 0 Then Me.CurrencyRate = _localDrAmount / _drAmount
 
 
                 SetTotals()

@@ -214,8 +214,9 @@ Public Class tblSalesInvoiceD
                 ' Skipped for a deleted line, because OnDeleting zeroes both amounts.
                 If Not IsDeleted Then
                     ' The header rate is taken from this line's two amounts. For example, a
-                    ' CrAmount of 200 and a LocalCrAmount of 300 give a rate of 1.5.
-                    Me.tblSalesInvoiceH.CurrencyRate = _localCrAmount / _crAmount
+                    ' CrAmount of 200 and a LocalCrAmount of 300 give a rate of 1.5. While
+                    ' CrAmount is 0 the rate is kept.
+                    If _crAmount <> 0 Then Me.tblSalesInvoiceH.CurrencyRate = _localCrAmount / _crAmount
                     Me.UpdateSalesInvoiceHeader()
                 End If
             Case "tblFund"

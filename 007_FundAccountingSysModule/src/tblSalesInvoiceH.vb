@@ -165,9 +165,8 @@ Public Class tblSalesInvoiceH
 
     Private Sub OninvoiceEQUAmountChanged()
         ' Derives the rate back from the entered local amount, so 375 over 100 gives 3.75.
-        ' With InvoiceAmount zero, the Double division gives Infinity or NaN instead of
-        ' throwing.
-        CurrencyRate = _localInvoiceAmount / _invoiceAmount
+        ' While InvoiceAmount is zero the rate is kept.
+        If _invoiceAmount <> 0 Then CurrencyRate = _localInvoiceAmount / _invoiceAmount
         tblSalesInvoiceDs.LoadAsync()
     End Sub
 
