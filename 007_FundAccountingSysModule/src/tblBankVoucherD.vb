@@ -197,24 +197,37 @@ Public Class tblBankVoucherD
                     ' Segments are filled from the account's defaults only when empty, so segments
                     ' the user picked are kept. Each assignment raises OnChanged for that segment
                     ' and recomputes its free balance. Those queries read tblAccount, which is
-                    ' already set at this point.
+                    ' already set at this point. A segment already chosen is recomputed for the new
+                    ' account the same way.
                     If Me.tblFund Is Nothing Then
                         Me.tblFund = Me.tblAccount.tblFund
+                    Else
+                        OnChanged("tblFund", Me.tblFund, Me.tblFund)
                     End If
                     If Me.tblFundSource Is Nothing Then
                         Me.tblFundSource = Me.tblAccount.tblFundSource
+                    Else
+                        OnChanged("tblFundSource", Me.tblFundSource, Me.tblFundSource)
                     End If
                     If Me.tblCostCenter Is Nothing Then
                         Me.tblCostCenter = Me.tblAccount.tblCostCenter
+                    Else
+                        OnChanged("tblCostCenter", Me.tblCostCenter, Me.tblCostCenter)
                     End If
                     If Me.tblActivity Is Nothing Then
                         Me.tblActivity = Me.tblAccount.tblActivity
+                    Else
+                        OnChanged("tblActivity", Me.tblActivity, Me.tblActivity)
                     End If
                     If Me.tblProject Is Nothing Then
                         Me.tblProject = Me.tblAccount.tblProject
+                    Else
+                        OnChanged("tblProject", Me.tblProject, Me.tblProject)
                     End If
                     If Me.tblSector Is Nothing Then
                         Me.tblSector = Me.tblAccount.tblSector
+                    Else
+                        OnChanged("tblSector", Me.tblSector, Me.tblSector)
                     End If
                     ' Free balance is the SUM(DRamount) in BSDataBaseDetail, less posted 'D' lines
                     ' and plus posted 'C' lines from tblDataBaseDetail, each taken as Amount *

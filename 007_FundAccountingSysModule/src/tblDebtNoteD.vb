@@ -104,13 +104,14 @@ Public Class tblDebtNoteD
                  ExceedAccountFreeBalance = tblAccount.ExceedFreeBalance
                  ' Each segment is filled from the account only when it is still empty.
                  ' Segments the user already chose are kept. Each assignment raises its own
-                 ' case below, so the new segment's balance is computed straight away.
-                 If (tblFund Is Nothing) Then : tblFund = tblAccount.tblFund : End If
-                 If (tblFundSource Is Nothing) Then : tblFundSource = tblAccount.tblFundSource : End If
-                 If (tblCostCenter Is Nothing) Then : tblCostCenter = tblAccount.tblCostCenter : End If
-                 If (tblActivity Is Nothing) Then : tblActivity = tblAccount.tblActivity : End If
-                 If (tblProject Is Nothing) Then : tblProject = tblAccount.tblProject : End If
-                 If (tblSector Is Nothing) Then : tblSector = tblAccount.tblSector : End If
+                 ' case below, so the new segment's balance is computed straight away. A segment
+                 ' already chosen is recomputed for the new account the same way.
+                 If (tblFund Is Nothing) Then : tblFund = tblAccount.tblFund : Else : OnChanged("tblFund", tblFund, tblFund) : End If
+                 If (tblFundSource Is Nothing) Then : tblFundSource = tblAccount.tblFundSource : Else : OnChanged("tblFundSource", tblFundSource, tblFundSource) : End If
+                 If (tblCostCenter Is Nothing) Then : tblCostCenter = tblAccount.tblCostCenter : Else : OnChanged("tblCostCenter", tblCostCenter, tblCostCenter) : End If
+                 If (tblActivity Is Nothing) Then : tblActivity = tblAccount.tblActivity : Else : OnChanged("tblActivity", tblActivity, tblActivity) : End If
+                 If (tblProject Is Nothing) Then : tblProject = tblAccount.tblProject : Else : OnChanged("tblProject", tblProject, tblProject) : End If
+                 If (tblSector Is Nothing) Then : tblSector = tblAccount.tblSector : Else : OnChanged("tblSector", tblSector, tblSector) : End If
                  ' Account free balance is the budget sum from BSDataBaseDetail, minus debits,
                  ' plus credits, with both in local terms (Amount * CurrencyRate). For example,
                  ' budget 1000, debits 300 and credits 50 give 750.
@@ -146,12 +147,12 @@ Public Class tblDebtNoteD
              ' checks it.
              ExceedFundFreeBalance = True
              If Not IsNothing(tblFund) Then
-                 If tblFund.CalculateFreeBalance Then
+                 If tblFund.CalculateFreeBalance AndAlso Not IsNothing(tblAccount) Then
                      ExceedFundFreeBalance = tblFund.ExceedFreeBalance
                      FundFreeBalance = 0
                      ' Unlike the account balance, this is scoped to the pair of fund and
-                     ' account, and no voucher types are left out. It reads tblAccount.Oid, so
-                     ' the account must be set before a fund is set.
+                     ' account, and no voucher types are left out. Without an account the balance
+                     ' is 0 until one is chosen.
                      FundFreeBalance += MyBase.Session.ExecuteScalar("select SUM(DRamount) from BSDataBaseDetail  where tblFund = '" & tblFund.Oid.ToString & "' AND tblAccount = '" & tblAccount.Oid.ToString & "'")
                      QueryString = "SELECT  SUM(Amount * CurrencyRate ) FROM   tblDataBaseDetail where TransactionType = 'D' AND  FundID = '" & tblFund.Oid.ToString & "' AND AccountID = '" & tblAccount.Oid.ToString & "'"
                      FundFreeBalance -= MyBase.Session.ExecuteScalar(QueryString)
@@ -164,12 +165,12 @@ Public Class tblDebtNoteD
          Case "tblFundSource"
              ExceedFundSourceFreeBalance = True
              If Not IsNothing(tblFundSource) Then
-                 If tblFundSource.CalculateFreeBalance Then
+                 If tblFundSource.CalculateFreeBalance AndAlso Not IsNothing(tblAccount) Then
                      ExceedFundSourceFreeBalance = tblFundSource.ExceedFreeBalance
                      FundSourceFreeBalance = 0
-                     ' The budget part filters the tblFund column by the fund source Oid. The
+                     ' The budget part filters the tblFundSource column by the fund source Oid. The
                      ' debit and credit parts filter by FundSourceID.
-                     FundSourceFreeBalance += MyBase.Session.ExecuteScalar("select SUM(DRamount) from BSDataBaseDetail  where tblFund = '" & tblFundSource.Oid.ToString & "' AND tblAccount = '" & tblAccount.Oid.ToString & "'")
+                     FundSourceFreeBalance += MyBase.Session.ExecuteScalar("select SUM(DRamount) from BSDataBaseDetail  where tblFundSource = '" & tblFundSource.Oid.ToString & "' AND tblAccount = '" & tblAccount.Oid.ToString & "'")
                      QueryString = "SELECT  Sum( Amount * CurrencyRate ) FROM   tblDataBaseDetail where TransactionType = 'D' AND  FundSourceID = '" & tblFundSource.Oid.ToString & "' AND AccountID = '" & tblAccount.Oid.ToString & "'"
                      FundSourceFreeBalance -= MyBase.Session.ExecuteScalar(QueryString)
                      QueryString = "SELECT  Sum( Amount * CurrencyRate ) FROM   tblDataBaseDetail where TransactionType = 'C' AND  FundSourceID = '" & tblFundSource.Oid.ToString & "' AND AccountID = '" & tblAccount.Oid.ToString & "'"
@@ -181,7 +182,7 @@ Public Class tblDebtNoteD
          Case "tblCostCenter"
              ExceedCostCenterFreeBalance = True
              If Not IsNothing(tblCostCenter) Then
-                 If tblCostCenter.CalculateFreeBalance Then
+                 If tblCostCenter.CalculateFreeBalance AndAlso Not IsNothing(tblAccount) Then
                      ExceedCostCenterFreeBalance = tblCostCenter.ExceedFreeBalance
                      CostCenterFreeBalance = 0
                      CostCenterFreeBalance += MyBase.Session.ExecuteScalar("select  SUM(DRamount) from BSDataBaseDetail  where tblCostCenter = '" & tblCostCenter.Oid.ToString & "' AND tblAccount = '" & tblAccount.Oid.ToString & "'")
@@ -196,7 +197,7 @@ Public Class tblDebtNoteD
          Case "tblActivity"
              ExceedActivityFreeBalance = True
              If Not IsNothing(tblActivity) Then
-                 If tblActivity.CalculateFreeBalance Then
+                 If tblActivity.CalculateFreeBalance AndAlso Not IsNothing(tblAccount) Then
                      ExceedActivityFreeBalance = tblActivity.ExceedFreeBalance
                      ActivityFreeBalance = 0
                      ActivityFreeBalance += MyBase.Session.ExecuteScalar("select  SUM(DRamount) from BSDataBaseDetail  where tblActivity = '" & tblActivity.Oid.ToString & "' AND tblAccount = '" & tblAccount.Oid.ToString & "'")
@@ -211,7 +212,7 @@ Public Class tblDebtNoteD
          Case "tblProject"
              ExceedProjectFreeBalance = True
              If Not IsNothing(tblProject) Then
-                 If tblProject.CalculateFreeBalance Then
+                 If tblProject.CalculateFreeBalance AndAlso Not IsNothing(tblAccount) Then
                      ExceedProjectFreeBalance = tblProject.ExceedFreeBalance
                      ProjectFreeBalance = 0
                      ProjectFreeBalance += MyBase.Session.ExecuteScalar("select  SUM(DRamount) from BSDataBaseDetail  where tblProject = '" & tblProject.Oid.ToString & "' AND tblAccount = '" & tblAccount.Oid.ToString & "'")
@@ -226,7 +227,7 @@ Public Class tblDebtNoteD
          Case "tblSector"
              ExceedSectorBalance = True
              If Not IsNothing(tblSector) Then
-                 If tblSector.CalculateFreeBalance Then
+                 If tblSector.CalculateFreeBalance AndAlso Not IsNothing(tblAccount) Then
                      ExceedSectorBalance = tblSector.ExceedFreeBalance
                      SectorFreeBalance = 0
                      SectorFreeBalance += MyBase.Session.ExecuteScalar("select  SUM(DRamount) from BSDataBaseDetail  where tblSector = '" & tblSector.Oid.ToString & "' AND tblAccount = '" & tblAccount.Oid.ToString & "'")

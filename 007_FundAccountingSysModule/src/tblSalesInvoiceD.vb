@@ -158,12 +158,13 @@ Public Class tblSalesInvoiceD
                     ' Segments are copied from the account only where the line has none, so values
                     ' the user already chose are kept. Each assignment goes through its property,
                     ' so the segment cases below recompute their balances against the new account.
-                    If IsNothing(tblFund) Then tblFund = tblAccount.tblFund
-                    If IsNothing(tblFundSource) Then tblFundSource = tblAccount.tblFundSource
-                    If IsNothing(tblCostCenter) Then tblCostCenter = tblAccount.tblCostCenter
-                    If IsNothing(tblActivity) Then tblActivity = tblAccount.tblActivity
-                    If IsNothing(tblProject) Then tblProject = tblAccount.tblProject
-                    If IsNothing(tblSector) Then tblSector = tblAccount.tblSector
+                    ' A segment already chosen is recomputed for the new account the same way.
+                    If IsNothing(tblFund) Then tblFund = tblAccount.tblFund Else OnChanged("tblFund", tblFund, tblFund)
+                    If IsNothing(tblFundSource) Then tblFundSource = tblAccount.tblFundSource Else OnChanged("tblFundSource", tblFundSource, tblFundSource)
+                    If IsNothing(tblCostCenter) Then tblCostCenter = tblAccount.tblCostCenter Else OnChanged("tblCostCenter", tblCostCenter, tblCostCenter)
+                    If IsNothing(tblActivity) Then tblActivity = tblAccount.tblActivity Else OnChanged("tblActivity", tblActivity, tblActivity)
+                    If IsNothing(tblProject) Then tblProject = tblAccount.tblProject Else OnChanged("tblProject", tblProject, tblProject)
+                    If IsNothing(tblSector) Then tblSector = tblAccount.tblSector Else OnChanged("tblSector", tblSector, tblSector)
 
 
                     ' Account free balance is the sum of DRamount for the account, minus its
@@ -224,12 +225,12 @@ Public Class tblSalesInvoiceD
                 ' When a segment is cleared, its balance keeps its old value. The posting check
                 ' below ignores it, because it skips segments that are Nothing.
                 If Not IsNothing(tblFund) Then
-                    If Me.tblFund.CalculateFreeBalance = True Then
+                    If Me.tblFund.CalculateFreeBalance = True AndAlso Not IsNothing(Me.tblAccount) Then
                         ExceedFundFreeBalance = Me.tblFund.ExceedFreeBalance
                         FundFreeBalance = 0
                         ' Segment balances are per account-and-segment pair: every query also
-                        ' filters on AccountID. That needs tblAccount set whenever
-                        ' CalculateFreeBalance is on.
+                        ' filters on AccountID. Without an account the balance is 0 until one
+                        ' is chosen.
                         FundFreeBalance += Session.ExecuteScalar("select SUM(DRamount) from BSDataBaseDetail  where tblFund = '" & Me.tblFund.Oid.ToString & "' AND tblAccount = '" & Me.tblAccount.Oid.ToString & "'")
 
 
@@ -256,11 +257,11 @@ Public Class tblSalesInvoiceD
             Case "tblFundSource"
                 ExceedFundSourceFreeBalance = True
                 If Not IsNothing(tblFundSource) Then
-                    If Me.tblFundSource.CalculateFreeBalance = True Then
+                    If Me.tblFundSource.CalculateFreeBalance = True AndAlso Not IsNothing(Me.tblAccount) Then
                         ExceedFundSourceFreeBalance = Me.tblFundSource.ExceedFreeBalance
 
                         FundSourceFreeBalance = 0
-                        FundSourceFreeBalance += Session.ExecuteScalar("select SUM(DRamount) from BSDataBaseDetail  where tblFund = '" & Me.tblFundSource.Oid.ToString & "' AND tblAccount = '" & Me.tblAccount.Oid.ToString & "'")
+                        FundSourceFreeBalance += Session.ExecuteScalar("select SUM(DRamount) from BSDataBaseDetail  where tblFundSource = '" & Me.tblFundSource.Oid.ToString & "' AND tblAccount = '" & Me.tblAccount.Oid.ToString & "'")
 
 
                         QueryString = "SELECT  Sum( Amount * CurrencyRate )" &
@@ -286,7 +287,7 @@ Public Class tblSalesInvoiceD
             Case "tblCostCenter"
                 ExceedCostCenterFreeBalance = True
                 If Not IsNothing(tblCostCenter) Then
-                    If Me.tblCostCenter.CalculateFreeBalance = True Then
+                    If Me.tblCostCenter.CalculateFreeBalance = True AndAlso Not IsNothing(Me.tblAccount) Then
                         ExceedCostCenterFreeBalance = Me.tblCostCenter.ExceedFreeBalance
 
                         CostCenterFreeBalance = 0
@@ -315,7 +316,7 @@ Public Class tblSalesInvoiceD
             Case "tblActivity"
                 ExceedActivityFreeBalance = True
                 If Not IsNothing(tblActivity) Then
-                    If Me.tblActivity.CalculateFreeBalance = True Then
+                    If Me.tblActivity.CalculateFreeBalance = True AndAlso Not IsNothing(Me.tblAccount) Then
                         ExceedActivityFreeBalance = Me.tblActivity.ExceedFreeBalance
 
                         ActivityFreeBalance = 0
@@ -347,7 +348,7 @@ Public Class tblSalesInvoiceD
             Case "tblProject"
                 ExceedProjectFreeBalance = True
                 If Not IsNothing(tblProject) Then
-                    If Me.tblProject.CalculateFreeBalance = True Then
+                    If Me.tblProject.CalculateFreeBalance = True AndAlso Not IsNothing(Me.tblAccount) Then
                         ExceedProjectFreeBalance = Me.tblProject.ExceedFreeBalance
 
                         ProjectFreeBalance = 0
@@ -379,7 +380,7 @@ Public Class tblSalesInvoiceD
                 If Not IsNothing(tblSector) Then
 
 
-                    If Me.tblSector.CalculateFreeBalance = True Then
+                    If Me.tblSector.CalculateFreeBalance = True AndAlso Not IsNothing(Me.tblAccount) Then
                         ExceedSectorBalance = Me.tblSector.ExceedFreeBalance
 
                         SectorFreeBalance = 0
