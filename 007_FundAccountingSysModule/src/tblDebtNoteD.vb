@@ -425,9 +425,9 @@ Public Class tblDebtNoteD
          _lUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
          _lUDate = DateTime.Now
 
-         ' Copies run in this order and stop at the first one that throws. For example, a
-         ' missing sector leaves every name below it unchanged.
-         _crSectorName = _tblSector.NativeName
+         ' Copies run in this order and stop at the first one that throws. The sector name is
+         ' copied only when a sector is set.
+         If Not IsNothing(_tblSector) Then _crSectorName = _tblSector.NativeName
          _crCostCenterName = _tblCostCenter.CostCenterNativeName
          _crFundSourceName = tblFundSource.NativeName
          _crActivityName = tblActivity.NativeName

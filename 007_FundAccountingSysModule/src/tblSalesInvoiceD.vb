@@ -627,9 +627,10 @@ Public Class tblSalesInvoiceD
 
             _lUDate = Date.Now()
 
-            ' The names are copied in this order. The first segment that is Nothing stops the
-            ' copying, and the rest keep their previous values.
-            _crSectorName = _tblSector.NativeName
+            ' The names are copied in this order. The sector name is copied only when a sector
+            ' is set; any other segment that is Nothing stops the copying, and the rest keep
+            ' their previous values.
+            If Not IsNothing(_tblSector) Then _crSectorName = _tblSector.NativeName
             _crCostCenterName = _tblCostCenter.CostCenterNativeName
             _crFundSourceName = tblFundSource.NativeName
             _crActivityName = tblActivity.NativeName
