@@ -95,4 +95,19 @@ Public Class PaymentVoucherTests
         Assert.Equal(1000.0, v.LocalEQUDrTotal)
         Assert.Equal(999.0, v.LocalEQUCrTotal)
     End Sub
+
+    <Fact>
+    Public Sub PaymentRateIsTheArchivedRateOfItsOwnCurrency()
+        Dim db As New TestDatabase()
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim dollar As New tblCurrency(uow) With {.CurrencyRate = 9}
+        Dim euro As New tblCurrency(uow) With {.CurrencyRate = 4}
+        Dim january As New tblCurrencyRateArchive(uow) With {.tblCurrency = dollar, .CurrencyDate = #1/1/2026#, .NewRate = 1.5}
+        Dim february As New tblCurrencyRateArchive(uow) With {.tblCurrency = euro, .CurrencyDate = #2/1/2026#, .NewRate = 4.2}
+        uow.CommitChanges()
+
+        Dim v As New tblPaymentH(uow) With {.FinancialOperationDate = #3/15/2026#}
+        TestDatabase.ClosingMessageBoxes(Sub() v.tblCurrency = dollar)
+        Assert.Equal(1.5, v.CurrencyRate)
+    End Sub
 End Class
