@@ -262,6 +262,7 @@ Imports FundAccountingSys.Module
 
     End Sub
     Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
 
         ' Runs on every save; the creation fields are written only for a new object, the
         ' last-update fields each time.

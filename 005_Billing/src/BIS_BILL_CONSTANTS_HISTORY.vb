@@ -206,6 +206,7 @@ Imports FundAccountingSys.Module
         SerialNo = 1 + Session.Evaluate(GetType(BIS_BILL_CONSTANTS_HISTORY), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
     End Sub
     Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
 
         ' Runs on every save; the creator and creation date are written only for a new object,
         ' the last-update fields each time.

@@ -391,6 +391,7 @@ Public Class BIS_BILL_HEADER
     ''' last-update pair on every save.
     ''' </summary>
     Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
         If Session.IsNewObject(Me) Then
             CRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
             CRDate = DateTime.Now

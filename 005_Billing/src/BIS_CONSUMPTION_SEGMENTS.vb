@@ -25,6 +25,7 @@ Public Class BIS_CONSUMPTION_SEGMENTS
     ''' The creation fields are set on the first save only; the last-update fields are set on every save.
     ''' </summary>
     Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
 
         If Session.IsNewObject(Me) Then
             Me.CRUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
