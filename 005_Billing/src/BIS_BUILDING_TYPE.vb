@@ -25,11 +25,16 @@ Public Class BIS_BUILDING_TYPE
         ' list keeps its own separate sequence.
         SerialNo = CLng(1 + Session.Evaluate(GetType(BIS_BUILDING_TYPE), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()))
         ' Both the creator and the last-update pair get the current user and the same moment.
-        ' Nothing in this class refreshes them when the object is edited later.
+        ' OnSaving refreshes the last-update pair on every save.
         _cRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
         _cRDate = DateTime.Now
         _lUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
         _lUDate = DateTime.Now
+    End Sub
+    Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
+        LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
+        LUDate = DateTime.Now
     End Sub
 
     Private fSerialNo As Long

@@ -25,12 +25,16 @@ Public Class BIS_BUILDING_USAGE
             ' stored rows go up to 12, the new usage gets 13.
             SerialNo = CLng(1 + Session.Evaluate(GetType(BIS_BUILDING_USAGE), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()))
             ' Writes the backing fields directly, so no change notification fires during
-            ' construction. This class sets the audit pairs only here, so later edits do not move
-            ' LUUser or LUDate.
+            ' construction. OnSaving refreshes LUUser and LUDate on every save.
             _cRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
             _cRDate = DateTime.Now
             _lUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
             _lUDate = DateTime.Now
+        End Sub
+        Protected Overrides Sub OnSaving()
+            MyBase.OnSaving()
+            LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
+            LUDate = DateTime.Now
         End Sub
 
         ''' <summary>
