@@ -79,6 +79,10 @@ Public Class OnSavingBankVoucher
         ' Perform various tasks depending on the target View.
         AddHandler DirectCast(Me.View, DetailView).ObjectSpace.ObjectSaving, AddressOf ObjectSpace_Saving
     End Sub
+    Protected Overrides Sub OnDeactivated()
+        RemoveHandler DirectCast(Me.View, DetailView).ObjectSpace.ObjectSaving, AddressOf ObjectSpace_Saving
+        MyBase.OnDeactivated()
+    End Sub
     Private Sub ObjectSpace_Saving(sender As Object, e As DevExpress.ExpressApp.ObjectManipulatingEventArgs)
         Dim Sess As Session = DirectCast(Me.ObjectSpace, XPObjectSpace).Session
         Dim CurrentDocument As Voucher = TryCast(Me.View.CurrentObject, Voucher)
