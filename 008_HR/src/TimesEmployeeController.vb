@@ -1123,12 +1123,13 @@ Public Class TimesEmployeeController
             Dim SQLCommand1 As New SqlCommand("CreateEmployeeCalendar")
             SQLCommand1.CommandType = System.Data.CommandType.StoredProcedure
 
-            Dim SQLConn1 As SqlConnection = New SqlConnection(UpdaterConnectionString.ConnectionStr)
-            SQLConn1.Open()
-            SQLCommand1.Connection = SQLConn1
-            SQLCommand1.CommandTimeout = 0
-            SQLCommand1.ExecuteNonQuery()
-            SQLConn1.Close()
+            Using SQLConn1 As SqlConnection = New SqlConnection(UpdaterConnectionString.ConnectionStr)
+                SQLConn1.Open()
+                SQLCommand1.Connection = SQLConn1
+                SQLCommand1.CommandTimeout = 0
+                SQLCommand1.ExecuteNonQuery()
+                SQLConn1.Close()
+            End Using
             System.Threading.Thread.Sleep(500)
             ProgressBar1.PerformStep()
             ProgressBar1.Update()
@@ -1144,12 +1145,13 @@ Public Class TimesEmployeeController
 
             SQLCommand.Parameters.Add("@DeviceManagementOid", SqlDbType.UniqueIdentifier).Value = CurrentDevice.Oid
 
-            Dim SQLConn As SqlConnection = New SqlConnection(UpdaterConnectionString.ConnectionStr)
-            SQLConn.Open()
-            SQLCommand.Connection = SQLConn
-            SQLCommand.CommandTimeout = 0
-            SQLCommand.ExecuteNonQuery()
-            SQLConn.Close()
+            Using SQLConn As SqlConnection = New SqlConnection(UpdaterConnectionString.ConnectionStr)
+                SQLConn.Open()
+                SQLCommand.Connection = SQLConn
+                SQLCommand.CommandTimeout = 0
+                SQLCommand.ExecuteNonQuery()
+                SQLConn.Close()
+            End Using
             System.Threading.Thread.Sleep(500)
             ProgressBar1.PerformStep()
             ProgressBar1.Update()
@@ -1164,12 +1166,13 @@ Public Class TimesEmployeeController
             ProgressBar1.Update()
             Dim SQLCommand2 As New SqlCommand("EmployeeWorkingTimes")
             SQLCommand2.CommandType = System.Data.CommandType.StoredProcedure
-            Dim SQLConn2 As SqlConnection = New SqlConnection(UpdaterConnectionString.ConnectionStr)
-            SQLConn2.Open()
-            SQLCommand2.Connection = SQLConn2
-            SQLCommand2.CommandTimeout = 0
-            SQLCommand2.ExecuteNonQuery()
-            SQLConn2.Close()
+            Using SQLConn2 As SqlConnection = New SqlConnection(UpdaterConnectionString.ConnectionStr)
+                SQLConn2.Open()
+                SQLCommand2.Connection = SQLConn2
+                SQLCommand2.CommandTimeout = 0
+                SQLCommand2.ExecuteNonQuery()
+                SQLConn2.Close()
+            End Using
             System.Threading.Thread.Sleep(500)
             ProgressBar1.PerformStep()
             ProgressBar1.Update()
