@@ -18,6 +18,8 @@ Public Class AssetsDetailsReportParameters
         Return Nothing
     End Function
     Public Overrides Function GetCriteria() As CriteriaOperator
+        CRITERIA2 = Nothing
+        CRITERIA3 = Nothing
         If Not IsNothing(FromClassification) And Not IsNothing(ToClassification) Then
             ' Serial numbers are compared as strings, so "10" sorts before "9".
             CRITERIA2 = CriteriaOperator.Parse("SerialNo >= ? and " & "SerialNo <= ?", CStr(FromClassification.SerialNo), CStr(ToClassification.SerialNo))
