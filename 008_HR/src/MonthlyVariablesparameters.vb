@@ -36,6 +36,9 @@ Public Class MonthlyVariablesparameters
     ''' conditions are joined with OR, so a row matches if its Description contains any chosen item.
     ''' </summary>
     Public Overrides Function GetCriteria() As CriteriaOperator
+        CRITERIA1 = Nothing
+        CRITERIA2 = Nothing
+        CRITERIA3 = Nothing
         If Not IsNothing(_employeesalaryh) Then
             ' Only the salary month of the chosen record is used, so every row of that month
             ' matches, not just that record.
