@@ -747,13 +747,13 @@ Public Class tblActivitySub
         MyBase.New(session)
     End Sub
     ''' <summary>
-    ''' The first save takes the next number after the current MAX(SerialNo), say 13 after 12;
-    ''' later saves keep it.
+    ''' The first save takes the next number after the current MAX(SerialNo), say 13 after 12,
+    ''' counting the ones saved with it (from their main activity's window); later saves keep it.
     ''' </summary>
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
         If Session.IsNewObject(Me) Then
-            SerialNo = 1 + Session.Evaluate(GetType(tblActivitySub), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+            SerialNo = 1 + Session.Evaluate(Session.GetClassInfo(GetType(tblActivitySub)), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And(), PersistentCriteriaEvaluationBehavior.InTransaction)
         End If
         ' Writes the field directly, bypassing the LUUser setter. The current security user is
         ' fetched in this record's Session by CurrentUserId.

@@ -69,9 +69,8 @@ Partial Public Class tblBalanceSheet
         ' Records that already exist keep their serial when they are updated. Only a first save
         ' can change it.
         If Not (Session.IsNewObject(Me)) Then Exit Sub
-        ' When no rows are stored, the serial set at construction stands.
-        If Session.Evaluate(GetType(tblBalanceSheet), CriteriaOperator.Parse("COUNT()"), Nothing) > 0 Then
-            SerialNo = 1 + Session.Evaluate(GetType(tblBalanceSheet), CriteriaOperator.Parse("MAX(SerialNo)"), Nothing)
-        End If
+        ' One above the highest of the others stored or saved with it (from their sub group's
+        ' window), so each gets its own number; with no others, 1 as set at construction.
+        SerialNo = 1 + Session.Evaluate(Session.GetClassInfo(GetType(tblBalanceSheet)), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.Parse("Oid <> ?", Oid), PersistentCriteriaEvaluationBehavior.InTransaction)
     End Sub
 End Class

@@ -36,9 +36,10 @@ Public Class tblCashFlow
 
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
-        ' Only new records are renumbered, and only when rows of this type already exist.
+        ' Only new records are renumbered, one above the highest of the others stored or saved
+        ' with it (from their sub group's window), so each gets its own number; with no others, 1.
         ' Saving an existing record leaves SerialNo alone.
-        If (Session.IsNewObject(Me) AndAlso Session.Evaluate(GetType(tblCashFlow), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0) Then SerialNo = CLng(1 + Session.Evaluate(GetType(tblCashFlow), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()))
+        If Session.IsNewObject(Me) Then SerialNo = CLng(1 + Session.Evaluate(Session.GetClassInfo(GetType(tblCashFlow)), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.Parse("Oid <> ?", Oid), PersistentCriteriaEvaluationBehavior.InTransaction))
     End Sub
 
     ''' <summary>

@@ -35,9 +35,10 @@ Public Class tblChangeOfNetAssets
 
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
-        ' Only new records are renumbered, and only when rows already exist. If the table is
-        ' empty, the number from AfterConstruction stays.
-        If (Session.IsNewObject(Me) AndAlso Session.Evaluate(GetType(tblChangeOfNetAssets), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0) Then SerialNo = CLng(1 + Session.Evaluate(GetType(tblChangeOfNetAssets), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()))
+        ' Only new records are renumbered, one above the highest of the others stored or saved
+        ' with it (from their sub group's window), so each gets its own number. With no others,
+        ' 1, as from AfterConstruction.
+        If Session.IsNewObject(Me) Then SerialNo = CLng(1 + Session.Evaluate(Session.GetClassInfo(GetType(tblChangeOfNetAssets)), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.Parse("Oid <> ?", Oid), PersistentCriteriaEvaluationBehavior.InTransaction))
     End Sub
 
     Dim _tblChangeofNetAssetsSub As tblChangeofNetAssetsSub
