@@ -17,6 +17,10 @@ Public Class CarsCostReport
     Dim products As ICollection
     Dim objectSpace As XPObjectSpace
     Dim uow As DevExpress.Xpo.UnitOfWork
+    Private Sub CarsCostReport_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        uow.DataLayer.Dispose()
+        objectSpace.Dispose()
+    End Sub
     Public Sub New()
         MyBase.New()
         ' This call is required by the Windows Form Designer.

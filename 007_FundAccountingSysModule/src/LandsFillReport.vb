@@ -22,6 +22,10 @@ Partial Public Class LandsFillReport
    Private products As ICollection
    Private objectSpace As XPObjectSpace
     Dim uow As UnitOfWork
+    Private Sub LandsFillReport_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        uow.DataLayer.Dispose()
+        objectSpace.Dispose()
+    End Sub
     Private Sub LandsFillReport_ParametersRequestBeforeShow(sender As Object, e As ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
         Dim firstDayOfMonth As Date = New Date(DateTime.Now.Year, DateTime.Now.Month, 1)
         Dim lastDayOfMonth As Date = New Date(DateTime.Now.Year, DateTime.Now.Month, System.DateTime.DaysInMonth(DateTime.Now.Year, DateTime.Now.Month))

@@ -27,6 +27,10 @@ Partial Public Class OtherSubAccountBalanceReport
     Dim products As ICollection
     Dim objectSpace As XPObjectSpace
     Dim uow As UnitOfWork
+    Private Sub OtherSubAccountBalanceReport_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        uow.DataLayer.Dispose()
+        objectSpace.Dispose()
+    End Sub
 
     Private Sub AccountBalanceReport_ParametersRequestBeforeShow(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
         CType(sender, DevExpress.XtraReports.UI.XtraReport).Parameters("ToDate").Value = Date.Now

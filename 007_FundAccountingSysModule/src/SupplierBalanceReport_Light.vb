@@ -21,6 +21,10 @@ Partial Public Class SupplierBalanceReport_Light
     Private products As ICollection
     Private objectSpace As XPObjectSpace
     Private uow As DevExpress.Xpo.UnitOfWork
+    Private Sub SupplierBalanceReport_Light_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        uow.DataLayer.Dispose()
+        objectSpace.Dispose()
+    End Sub
 
     Private Sub SupplierBalanceReport_ParametersRequestBeforeShow(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
         ' Default range runs from 1 January of the current year to the end of today.
