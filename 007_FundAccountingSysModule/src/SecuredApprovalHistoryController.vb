@@ -78,6 +78,20 @@ Public Class SecuredApprovalHistoryController
         parentController.ApprovalsSalesInvoiceHistory.Active.SetItemValue("Security", SecuritySystem.IsGranted(New ApprovalHistoryPermissionRequest()))
     End Sub
 
+    Protected Overrides Sub OnDeactivated()
+        Dim parentController = Frame.GetController(Of ApprovalsHistory)()
+        RemoveHandler parentController.ApprovalsBankVoucherHistory.Executing, AddressOf ApprovalsBankVoucherHistory_Executing
+        RemoveHandler parentController.ApprovalsCreditHistory.Executing, AddressOf ApprovalsCreditHistory_Executing
+        RemoveHandler parentController.ApprovalsDebitHistory.Executing, AddressOf ApprovalsDebitHistory_Executing
+        RemoveHandler parentController.ApprovalsJournalVoucherHistory.Executing, AddressOf ApprovalsJournalVoucherHistory_Executing
+        RemoveHandler parentController.ApprovalsLoadingVoucherHistory.Executing, AddressOf ApprovalsLoadingVoucherHistory_Executing
+        RemoveHandler parentController.ApprovalsObligationHistory.Executing, AddressOf ApprovalsObligationHistory_Executing
+        RemoveHandler parentController.ApprovalsPaymentHistory.Executing, AddressOf ApprovalsPaymentHistory_Executing
+        RemoveHandler parentController.ApprovalsReceiptHistory.Executing, AddressOf ApprovalsReceiptHistory_Executing
+        RemoveHandler parentController.ApprovalsSalesInvoiceHistory.Executing, AddressOf ApprovalsSalesInvoiceHistory_Executing
+        MyBase.OnDeactivated()
+    End Sub
+
     ''' <summary>
     ''' Demand throws when the permission is missing, which stops the action even if it was reached
     ''' while still visible.
