@@ -75,6 +75,10 @@ Public Class RTL_ListView_ViewController
     End Sub
     Protected Overrides Sub OnDeactivated()
         RemoveHandler View.ControlsCreated, AddressOf View_ControlsCreated
+        Dim processCurrentObjectController As ListViewProcessCurrentObjectController = Me.Frame.GetController(Of ListViewProcessCurrentObjectController)()
+        If processCurrentObjectController IsNot Nothing Then
+            RemoveHandler processCurrentObjectController.CustomProcessSelectedItem, AddressOf processCurrentObjectController_CustomProcessSelectedItem
+        End If
         MyBase.OnDeactivated()
     End Sub
 

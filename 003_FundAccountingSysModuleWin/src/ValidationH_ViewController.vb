@@ -59,6 +59,10 @@ Partial Public Class ValidationH_ViewController
         AddHandler View.ControlsCreated, AddressOf View_ControlCreated
 
     End Sub
+    Protected Overrides Sub OnDeactivated()
+        RemoveHandler View.ControlsCreated, AddressOf View_ControlCreated
+        MyBase.OnDeactivated()
+    End Sub
 
     ''' <summary>
     ''' Returns Nothing only when there is no view. Otherwise it returns every property editor
