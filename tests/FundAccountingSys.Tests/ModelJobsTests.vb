@@ -105,3 +105,18 @@ Public Class VoucherDateTests
         End Try
     End Function
 End Class
+
+''' <summary>Statement lines entered together in their sub group's window (a nested list), saved with it.</summary>
+Public Class StatementLinesTests
+    <Fact>
+    Public Sub BalanceSheetLinesEnteredTogetherInTheirSubGroupGetDifferentNumbers()
+        Dim db As New TestDatabase()
+        Dim uow As DevExpress.Xpo.UnitOfWork = db.NewSession()
+        Dim group As New tblBalanceSheetSub(uow) With {.NativeName = "Current assets"}
+        Dim cash As New tblBalanceSheet(uow) With {.NativeName = "Cash", .tblBalanceSheetSub = group}
+        Dim banks As New tblBalanceSheet(uow) With {.NativeName = "Banks", .tblBalanceSheetSub = group}
+        uow.CommitChanges()
+
+        Assert.NotEqual(cash.SerialNo, banks.SerialNo)
+    End Sub
+End Class
