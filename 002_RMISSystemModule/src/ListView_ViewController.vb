@@ -61,6 +61,12 @@ Partial Public Class ListView_ViewController
 
     End Sub
 
+    Protected Overrides Sub OnDeactivated()
+        RemoveHandler View.ControlsCreated, AddressOf View_ControlsCreated
+        RemoveHandler Frame.TemplateChanged, AddressOf Frame_TemplateChanged
+        MyBase.OnDeactivated()
+    End Sub
+
     ''' <summary>
     ''' This assumes the list editor's control is a GridControl. If the cast fails, the exception is
     ''' swallowed, no F9 handler is attached, and gridViewCore stays Nothing.

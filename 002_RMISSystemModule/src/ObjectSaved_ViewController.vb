@@ -146,4 +146,25 @@ Partial Public Class ObjectSaved_ViewController
             AddHandler ObjectSpace.Committed, AddressOf HospitalRevenueInvoiceSaved
         End If
     End Sub
+
+    Protected Overrides Sub OnDeactivated()
+        RemoveHandler ObjectSpace.Committed, AddressOf MembersStudentsInvoiceCreated
+        RemoveHandler ObjectSpace.Committed, AddressOf TransferOwnershipSaved
+        RemoveHandler ObjectSpace.Committed, AddressOf DistributionNoteSaved
+        RemoveHandler ObjectSpace.Committed, AddressOf NoteCancellationSaved
+        RemoveHandler ObjectSpace.Committed, AddressOf DebitNoteSaved
+        RemoveHandler ObjectSpace.Committed, AddressOf ReceiptVoucherSaved
+        RemoveHandler ObjectSpace.Committed, AddressOf ReceiptVoucherSaved2
+        RemoveHandler View.ControlsCreated, AddressOf MunicReceiptVoucherCreated
+        RemoveHandler View.ControlsCreated, AddressOf HospitalReceiptVoucherCreated
+        RemoveHandler View.ControlsCreated, AddressOf MunicRevenueControlsCreated
+        RemoveHandler ObjectSpace.Committed, AddressOf CreditNoteSaved
+        RemoveHandler ObjectSpace.Committed, AddressOf MemStudInvoices_Created
+        RemoveHandler ObjectSpace.Committed, AddressOf BillsCreated
+        RemoveHandler View.ControlsCreated, AddressOf HospitalRevenueControlsCreated
+        RemoveHandler ObjectSpace.Committed, AddressOf OutPatientInvoiceSaved
+        RemoveHandler ObjectSpace.Committed, AddressOf RequestSaved
+        RemoveHandler ObjectSpace.Committed, AddressOf HospitalRevenueInvoiceSaved
+        MyBase.OnDeactivated()
+    End Sub
 End Class
