@@ -55,6 +55,7 @@ Public Class RMIS_AGREEMENTS
     ''' set at construction. SaveVal = 1 marks a record that has been saved at least once.
     ''' </summary>
     Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
         LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
         LUDate = Date.Now
         SaveVal = 1

@@ -24,6 +24,7 @@ Public Class RMIS_STARTING_NOTE_D
         CRDate = Date.Now
     End Sub
     Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
         ' Stamps the last user and time on every save. The creation fields stay as set in
         ' AfterConstruction.
         LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)

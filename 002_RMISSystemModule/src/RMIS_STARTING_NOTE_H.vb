@@ -45,6 +45,7 @@ Public Class RMIS_STARTING_NOTE_H
         Me.InvoiceStatus = InvoiceStatus.غير_مسدد
     End Sub
     Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
         LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
         LUDate = Date.Now
         ' Setting this on the first save locks the note through the appearance rule on the class.
