@@ -35,6 +35,11 @@ Public Class RMISCustomerBalanceDistributionD
         _lUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
         _lUDate = DateTime.Now
     End Sub
+    Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
+        LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
+        LUDate = DateTime.Now
+    End Sub
     <ImmediatePostData()>
     Public Property SerialNo As Long
         Get

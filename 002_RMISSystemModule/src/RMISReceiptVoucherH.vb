@@ -37,6 +37,8 @@ Public Class RMISReceiptVoucherH
     ''' </summary>
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
+        Me.LUUser = Me.Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
+        Me.LUDate = DateTime.Now
         ' The number is the highest stored SerialNo plus one and is computed again on the first
         ' save, so SerialNo is not fixed by AfterConstruction.
         If Session.IsNewObject(Me) Then

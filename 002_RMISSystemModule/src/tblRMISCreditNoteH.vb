@@ -57,6 +57,8 @@ Public Class tblRMISCreditNoteH
     End Sub
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
+        LUUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
+        LUDate = DateTime.Now
         ' SaveVal gates the invoice processing, so it runs only on the first save. Later saves
         ' leave the invoice lines alone.
         If SaveVal = 0 Then

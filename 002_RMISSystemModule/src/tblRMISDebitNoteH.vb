@@ -47,8 +47,7 @@ Public Class tblRMISDebitNoteH
         'Put your initialization code here.
         _cRUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
         _cRDate = Date.Now
-        ' Nothing else in this class sets LUUser or LUDate again, so they keep the creation values
-        ' unless set from outside.
+        ' OnSaving sets LUUser and LUDate again on every save.
         _lUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
         _lUDate = Date.Now
         _docDate = Date.Now
@@ -70,6 +69,8 @@ Public Class tblRMISDebitNoteH
         ' SaveVal is 0 on a new note and becomes 1 once it has been saved, so 1 marks a note that
         ' is already stored.
         SaveVal = 1
+        LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
+        LUDate = Date.Now
 
     End Sub
     Public _dmaxSerial As Int16 = 0

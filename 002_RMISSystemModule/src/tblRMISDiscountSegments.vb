@@ -32,6 +32,11 @@ Public Class tblRMISDiscountSegments
         ' replaced as soon as a discount type is assigned.
         SerialNo = Session.Evaluate(GetType(tblRMISDiscountSegments), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()) + 1
     End Sub
+    Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
+        LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
+        LUDate = Date.Now
+    End Sub
     Public fSerialNo As Int64
     <ImmediatePostData()> Public Property SerialNo As Int64
         Get
