@@ -45,6 +45,7 @@ Imports DevExpress.ExpressApp
             ' AfterConstruction is kept.
             If MyBase.Session.Evaluate(GetType(EntryVoucherH), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
                 Me.SerialNo = MyBase.Session.Evaluate(GetType(EntryVoucherH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1
+                Me.PreviousSerialNo = Me.SerialNo
             End If
 
         End If

@@ -203,10 +203,11 @@ Public Class ProcurementOrderH
             ' Only renumbers when orders already exist, so the very first order keeps the -1
             ' it got on construction. The number is read again at save time, so two orders
             ' constructed before either is saved do not keep the same serial. For example, a
-            ' lowest stored PreviousSerialNo of -5 gives -6. PreviousSerialNo is not touched
-            ' here and keeps its constructed value.
+            ' lowest stored PreviousSerialNo of -5 gives -6. PreviousSerialNo takes the
+            ' recomputed value as well.
             If Session.Evaluate(GetType(ProcurementOrderH), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
                 SerialNo = Session.Evaluate(GetType(ProcurementOrderH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1
+                PreviousSerialNo = SerialNo
             End If
         End If
         If FirstSaveFlag = 0 Then

@@ -225,6 +225,7 @@ Public Class ReturnIncomeItemsVoucherH
                 ' at -5, the voucher saves as -6. When no voucher exists, the constructor's number
                 ' stays.
                 Me.SerialNo = Session.Evaluate(GetType(ReturnIncomeItemsVoucherH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1
+                Me.PreviousSerialNo = Me.SerialNo
             End If
         End If
 

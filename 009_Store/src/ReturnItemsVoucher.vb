@@ -137,6 +137,7 @@ Public Class ReturnItemsVoucherH : Inherits BaseObject
             ' kept.
             If Session.Evaluate(GetType(ReturnItemsVoucherH), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
                 SerialNo = Session.Evaluate(GetType(ReturnItemsVoucherH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1
+                PreviousSerialNo = SerialNo
 
 
             End If
@@ -163,8 +164,8 @@ Public Class ReturnItemsVoucherH : Inherits BaseObject
         If _serialNo = 0 Then
             _serialNo = -1
         End If
-        ' PreviousSerialNo keeps the number given here. OnSaving does not update it, so later
-        ' vouchers are numbered from the construction-time value.
+        ' PreviousSerialNo keeps the number given here. OnSaving updates it when it renumbers
+        ' the voucher, so later vouchers are numbered below the saved value.
         _previousSerialNo = _serialNo
 
 

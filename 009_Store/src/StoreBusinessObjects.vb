@@ -50,9 +50,10 @@ Public Class InventoryVoucherH
         If Session.IsNewObject(Me) Then
             If Session.Evaluate(GetType(InventoryVoucherH), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
                 ' The number is taken again from the stored minimum at save time, so vouchers
-                ' saved after this one was constructed are counted. PreviousSerialNo is not
-                ' changed here and still holds the construction value.
+                ' saved after this one was constructed are counted. PreviousSerialNo takes the
+                ' recomputed value as well.
                 SerialNo = Session.Evaluate(GetType(InventoryVoucherH), CriteriaOperator.Parse("MIN(PreviousSerialNo)"), CriteriaOperator.And()) - 1
+                PreviousSerialNo = SerialNo
 
             End If
         End If
