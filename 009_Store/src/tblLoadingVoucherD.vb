@@ -472,16 +472,16 @@ Public Property TransactionType() As TransType
             If tblCurrency.isDefault Then
                 CurrencyRate = tblCurrency.CurrencyRate
             Else
-                ' The inner aggregate takes the latest CurrencyDate on or before the operation
-                ' date across the whole archive. The outer condition then also requires the row to
-                ' belong to this currency.
-                If IsNothing(Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ?  ", tblLoadingVoucherH.FinancialOperationDate, tblCurrency))) Then
+                ' The inner aggregate takes this currency's latest CurrencyDate on or before the
+                ' operation date. The outer condition then also requires the row to belong to this
+                ' currency.
+                If IsNothing(Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ^.tblCurrency ].Max(CurrencyDate) AND tblCurrency = ?  ", tblLoadingVoucherH.FinancialOperationDate, tblCurrency))) Then
                         CurrencyRate = Session.FindObject(Of tblCurrency)(CriteriaOperator.Parse("oid = ?", tblCurrency.Oid)).CurrencyRate
                         ' The rate is assigned before the modal message, so the message shows the
                         ' fallback rate being used.
                         MsgBox(" في السطر " + SerialNo.ToString + ", لا يوجد سعر ل " + tblCurrency.NativeName.ToString + " مدخل بتاريخ " & tblLoadingVoucherH.FinancialOperationDate.Date & " سيتم إعتماد اخر تحديث لسعر العملة" & CurrencyRate & "", MsgBoxStyle.MsgBoxRtlReading, "أرشيف أسعار العملات")
                 Else
-                    CurrencyRate = Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? ].Max(CurrencyDate) AND tblCurrency = ? ", tblLoadingVoucherH.FinancialOperationDate, tblCurrency)).NewRate
+                    CurrencyRate = Session.FindObject(Of tblCurrencyRateArchive)(CriteriaOperator.Parse("CurrencyDate = [<tblCurrencyRateArchive>][  CurrencyDate <= ? AND tblCurrency = ^.tblCurrency ].Max(CurrencyDate) AND tblCurrency = ? ", tblLoadingVoucherH.FinancialOperationDate, tblCurrency)).NewRate
                         End If
                     End If
                 Else
