@@ -362,7 +362,6 @@ Public Class EquipmentsRequestD
             Return _StoreRoom
         End Get
         Set(ByVal value As StoreRoom)
-            _StoreRoom = value
             SetPropertyValue(Of StoreRoom)("StoreRoom", _StoreRoom, value)
         End Set
     End Property

@@ -198,7 +198,6 @@ Public Class PurchaseInvoiceD
             Return _UnitPrice
         End Get
         Set(ByVal value As Double)
-            _UnitPrice = value
             SetPropertyValue("UnitPrice", _UnitPrice, value)
         End Set
     End Property

@@ -379,9 +379,6 @@ Public Class InventoryVoucherReport
             Return _ReportType
         End Get
         Set(ByVal value As StoreReportTypes)
-            ' The field already holds the new value when SetPropertyValue compares old and new, so
-            ' no change is reported for ReportType.
-            _ReportType = value
             SetPropertyValue(Of StoreReportTypes)(NameOf(ReportType), _ReportType, value)
         End Set
     End Property
