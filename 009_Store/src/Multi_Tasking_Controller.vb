@@ -55,7 +55,7 @@ Public Class Multi_Tasking_Controller
     End Sub
 
     ''' <summary>
-    ''' Each branch builds the same popup: a non-root list of StoreVouchersPriorityTrans in a fresh
+    ''' Each branch builds the same popup: a root list of StoreVouchersPriorityTrans owning a fresh
     ''' object space, filtered by the current object's Oid. The branches differ only in the type the
     ''' current object is cast to.
     ''' </summary>
@@ -72,7 +72,7 @@ Public Class Multi_Tasking_Controller
             collection.Criteria.Add("Oid", New BinaryOperator("TargetOid", currentObject.Oid))
             collection.EndUpdateCriteria()
 
-            e.View = Application.CreateListView(Application.FindListViewId(GetType(StoreVouchersPriorityTrans)), collection, False)
+            e.View = Application.CreateListView(Application.FindListViewId(GetType(StoreVouchersPriorityTrans)), collection, True)
 
         ElseIf ((Me.View.Id = "Store.ShippedVoucherH_DetailView") Or (Me.View.Id = "Store.ShippedVoucherH_ListView")) Then
             Dim currentObject As ShippedVoucherH
@@ -84,7 +84,7 @@ Public Class Multi_Tasking_Controller
             collection.Criteria.Add("Oid", New BinaryOperator("TargetOid", currentObject.Oid))
             collection.EndUpdateCriteria()
 
-            e.View = Application.CreateListView(Application.FindListViewId(GetType(StoreVouchersPriorityTrans)), collection, False)
+            e.View = Application.CreateListView(Application.FindListViewId(GetType(StoreVouchersPriorityTrans)), collection, True)
 
         ElseIf ((Me.View.Id = "Store.PurchaseVoucherH_DetailView") Or (Me.View.Id = "Store.PurchaseVoucherH_ListView")) Then
             Dim currentObject As PurchaseVoucherH
@@ -96,7 +96,7 @@ Public Class Multi_Tasking_Controller
             collection.Criteria.Add("Oid", New BinaryOperator("TargetOid", currentObject.Oid))
             collection.EndUpdateCriteria()
 
-            e.View = Application.CreateListView(Application.FindListViewId(GetType(StoreVouchersPriorityTrans)), collection, False)
+            e.View = Application.CreateListView(Application.FindListViewId(GetType(StoreVouchersPriorityTrans)), collection, True)
 
         ElseIf ((Me.View.Id = "Store.ProcurementOrderH_DetailView") Or (Me.View.Id = "Store.ProcurementOrderH_ListView")) Then
             Dim currentObject As ProcurementOrderH
@@ -108,7 +108,7 @@ Public Class Multi_Tasking_Controller
             collection.Criteria.Add("Oid", New BinaryOperator("TargetOid", currentObject.Oid))
             collection.EndUpdateCriteria()
 
-            e.View = Application.CreateListView(Application.FindListViewId(GetType(StoreVouchersPriorityTrans)), collection, False)
+            e.View = Application.CreateListView(Application.FindListViewId(GetType(StoreVouchersPriorityTrans)), collection, True)
 
         ElseIf ((Me.View.Id = "Store.EntryVoucherH_DetailView") Or (Me.View.Id = "Store.EntryVoucherH_ListView")) Then
             Dim currentObject As EntryVoucherH
@@ -120,7 +120,7 @@ Public Class Multi_Tasking_Controller
             collection.Criteria.Add("Oid", New BinaryOperator("TargetOid", currentObject.Oid))
             collection.EndUpdateCriteria()
 
-            e.View = Application.CreateListView(Application.FindListViewId(GetType(StoreVouchersPriorityTrans)), collection, False)
+            e.View = Application.CreateListView(Application.FindListViewId(GetType(StoreVouchersPriorityTrans)), collection, True)
 
         ElseIf ((Me.View.Id = "Store.PurchaseInvoiceH_DetailView") Or (Me.View.Id = "Store.PurchaseInvoiceH_ListView")) Then
             Dim currentObject As PurchaseInvoiceH
@@ -132,7 +132,7 @@ Public Class Multi_Tasking_Controller
             collection.Criteria.Add("Oid", New BinaryOperator("TargetOid", currentObject.Oid))
             collection.EndUpdateCriteria()
 
-            e.View = Application.CreateListView(Application.FindListViewId(GetType(StoreVouchersPriorityTrans)), collection, False)
+            e.View = Application.CreateListView(Application.FindListViewId(GetType(StoreVouchersPriorityTrans)), collection, True)
 
         End If
     End Sub
