@@ -347,4 +347,18 @@ Public Class StoreJobsTests
         Assert.Equal({"Confirmed", CStr(Math.Max(posted, 0) + 1), CStr(direct.SerialNo)}, {final.DirectEntryVoucherStatus.StatusForigenName, CStr(final.SerialNo), CStr(final.PreviousSerialNo)})
         Assert.True(Reloaded(returned).SerialNo > 0 AndAlso Reloaded(returned).ReturnItemsVoucherStatus.MakePositive)
     End Sub
+
+    <Fact>
+    Public Sub APurchaseInvoiceLinesUnitPriceChangedAloneIsSavedAndTotalled()
+        Dim invoice As PurchaseInvoiceH = os.CreateObject(Of PurchaseInvoiceH)()
+        Dim line As PurchaseInvoiceD = os.CreateObject(Of PurchaseInvoiceD)()
+        line.PurchaseInvoiceH = invoice : line.Quantity = 4 : line.UnitPrice = 12
+        os.CommitChanges()
+        ' the invoice opened again and only the line's price corrected
+        Dim space As XPObjectSpace = NewSpace()
+        space.GetObject(line).UnitPrice = 15
+        space.CommitChanges()
+        Dim saved As PurchaseInvoiceD = Reloaded(line)
+        Assert.Equal({15.0, 60.0, 60.0}, {saved.UnitPrice, saved.TotalPrice, saved.PurchaseInvoiceH.TotalPrice})
+    End Sub
 End Class
