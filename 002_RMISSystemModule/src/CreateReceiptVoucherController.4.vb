@@ -129,6 +129,10 @@ Partial Public Class CreateReceiptVoucherController
         AddHandler View.ControlsCreated, AddressOf ControlsCreated
 
     End Sub
+    Protected Overrides Sub OnDeactivated()
+        RemoveHandler View.ControlsCreated, AddressOf ControlsCreated
+        MyBase.OnDeactivated()
+    End Sub
     Private Sub ControlsCreated(sender As Object, e As EventArgs)
 
         If View.Id.Equals("tblRMISRevenueInvoiceH_tblRMISRevenueInvoiceDs_ListView") Then

@@ -115,6 +115,12 @@ Public Class DashboardViewController
             AddHandler Statictext.ControlCreated, AddressOf statitext
         End If
     End Sub
+    Protected Overrides Sub OnDeactivated()
+        If View.Id.Equals("WebDashboard") Then
+            RemoveHandler CType(View, CompositeView).FindItem("Text1").ControlCreated, AddressOf statitext
+        End If
+        MyBase.OnDeactivated()
+    End Sub
     ''' <summary>
     ''' View ids are compared exactly and must match the model ids, spelling included.
     ''' </summary>

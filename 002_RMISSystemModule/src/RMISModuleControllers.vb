@@ -64,6 +64,10 @@ Public Class CheckBox_ViewController
         ' waits for ControlsCreated.
         AddHandler Me.View.ControlsCreated, AddressOf ControlsCreated
     End Sub
+    Protected Overrides Sub OnDeactivated()
+        RemoveHandler Me.View.ControlsCreated, AddressOf ControlsCreated
+        MyBase.OnDeactivated()
+    End Sub
 
     Private Sub ControlsCreated(ByVal sender As Object, ByVal e As EventArgs)
         ' Any exception here, such as the editor control not being a GridControl, is discarded,
