@@ -48,6 +48,13 @@ Partial Class Store_ListViewWithOutDetail
             End If
         End If
     End Sub
+    Protected Overrides Sub OnDeactivated()
+        Dim processCurrentObjectController As ListViewProcessCurrentObjectController = Frame.GetController(Of ListViewProcessCurrentObjectController)()
+        If Not processCurrentObjectController Is Nothing Then
+            RemoveHandler processCurrentObjectController.CustomProcessSelectedItem, AddressOf processCurrentObjectController_CustomProcessSelectedItem
+        End If
+        MyBase.OnDeactivated()
+    End Sub
     ''' <summary>
     ''' Marking the event handled stops the default processing, so choosing a row in these lists
     ''' opens no detail view.
