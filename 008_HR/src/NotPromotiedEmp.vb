@@ -11,7 +11,11 @@ Partial Public Class NotPromotiedEmp
     Inherits DevExpress.XtraReports.UI.XtraReport
 
     Private uow As DevExpress.Xpo.UnitOfWork
+    Private dataLayer As DevExpress.Xpo.IDataLayer
 
+    Private Sub NotPromotiedEmp_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        dataLayer.Dispose()
+    End Sub
     Public Sub New()
         MyBase.New()
 
@@ -20,6 +24,7 @@ Partial Public Class NotPromotiedEmp
 
         'Add any initialization after the InitializeComponent() call.
         Dim dl As DevExpress.Xpo.IDataLayer = DevExpress.Xpo.XpoDefault.GetDataLayer(FundAccountingSys.Module.UpdaterConnectionString.ConnectionStr, DevExpress.ExpressApp.Xpo.XpoTypesInfoHelper.GetXpoTypeInfoSource().XPDictionary, DevExpress.Xpo.DB.AutoCreateOption.None)
+        dataLayer = dl
         uow = New DevExpress.Xpo.UnitOfWork(dl)
         Dim employees As New DevExpress.Xpo.XPCollection(Of HrEmployee)(uow, CriteriaOperator.Parse("StopPromotion <> ?", HrEmployee.StopPromotionList.NotStopped))
         employees.Sorting.Add(New DevExpress.Xpo.SortProperty("SerialNo", DevExpress.Xpo.DB.SortingDirection.Ascending))

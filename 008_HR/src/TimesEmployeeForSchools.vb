@@ -18,6 +18,10 @@ Partial Public Class TimesEmployeeForSchools
     Private sortPropsusers As DevExpress.Xpo.SortingCollection
     Private patcher As DevExpress.Xpo.Generators.CollectionCriteriaPatcher
     Private products As ICollection
+    Private Sub TimesEmployeeForSchools_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        uow.DataLayer.Dispose()
+        objectSpace.Dispose()
+    End Sub
     Public Sub New()
         MyBase.New()
 
