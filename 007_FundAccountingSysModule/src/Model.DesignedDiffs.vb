@@ -28,13 +28,13 @@ Public Class tblAccountClassification
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
         ' A second numbering pass, run only for records not yet stored, so edits to saved
-        ' records keep their number. AndAlso skips the COUNT query for stored records. When
-        ' the type has no rows yet, the number from AfterConstruction stands.
-        If Session.IsNewObject(Me) AndAlso Session.Evaluate(GetType(tblAccountClassification), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
+        ' records keep their number. With no others, 1, as from AfterConstruction.
+        If Session.IsNewObject(Me) Then
             ' Recomputed at save time because another record may have taken the number given
             ' at construction. If this object got 8 and another 8 was saved first, the MAX is
-            ' now 8 and this one becomes 9.
-            SerialNo = 1 + Session.Evaluate(GetType(tblAccountClassification), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+            ' now 8 and this one becomes 9. The others saved with it (from their account type's
+            ' window) count too, so each gets its own number.
+            SerialNo = 1 + Session.Evaluate(Session.GetClassInfo(GetType(tblAccountClassification)), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.Parse("Oid <> ?", Oid), PersistentCriteriaEvaluationBehavior.InTransaction)
         End If
     End Sub
     Public Overrides Sub AfterConstruction()
@@ -292,8 +292,8 @@ Public Class tblAccountGroup
     End Sub
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
-        If Session.IsNewObject(Me) AndAlso Session.Evaluate(GetType(tblAccountGroup), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
-            SerialNo = 1 + Session.Evaluate(GetType(tblAccountGroup), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+        If Session.IsNewObject(Me) Then
+            SerialNo = 1 + Session.Evaluate(Session.GetClassInfo(GetType(tblAccountGroup)), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.Parse("Oid <> ?", Oid), PersistentCriteriaEvaluationBehavior.InTransaction)
         End If
     End Sub
     Public Overrides Sub AfterConstruction()
@@ -438,8 +438,8 @@ Public Class tblActivity
     End Sub
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
-        If Session.IsNewObject(Me) AndAlso Session.Evaluate(GetType(tblActivity), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
-            SerialNo = 1 + Session.Evaluate(GetType(tblActivity), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+        If Session.IsNewObject(Me) Then
+            SerialNo = 1 + Session.Evaluate(Session.GetClassInfo(GetType(tblActivity)), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.Parse("Oid <> ?", Oid), PersistentCriteriaEvaluationBehavior.InTransaction)
         End If
     End Sub
     Public Overrides Sub AfterConstruction()

@@ -30,11 +30,11 @@ Public Class tblActivityType
         MyBase.OnSaving()
 
         ' Don't call code that may change persistent properties here. See https://documentation.devexpress.com/#Xaf/CustomDocument113146 for more details.
-        If Session.IsNewObject(Me) AndAlso Session.Evaluate(GetType(tblActivityType), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
+        If Session.IsNewObject(Me) Then
             ' The number is taken again at save time so that records saved after this one was
-            ' built are counted. This is skipped when the table is still empty, so the first
-            ' record keeps the number it got at construction.
-            SerialNo = 1 + Session.Evaluate(GetType(tblActivityType), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+            ' built, or with it (from their category's window), are counted. With no others,
+            ' the first record gets 1, as at construction.
+            SerialNo = 1 + Session.Evaluate(Session.GetClassInfo(GetType(tblActivityType)), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.Parse("Oid <> ?", Oid), PersistentCriteriaEvaluationBehavior.InTransaction)
         End If
     End Sub
 

@@ -41,10 +41,9 @@ Partial Public Class tblBankAccount
 
         ' Accounts that already exist keep their serial on every later save.
         If Not (Session.IsNewObject(Me)) Then Exit Sub
-        ' When no accounts are stored, the serial set at construction stands.
-        If Session.Evaluate(GetType(tblBankAccount), CriteriaOperator.Parse("Count()"), Nothing) > 0 Then
-            SerialNo = 1 + Session.Evaluate(GetType(tblBankAccount), CriteriaOperator.Parse("MAX(SerialNo)"), Nothing)
-        End If
+        ' One above the highest of the others stored or saved with it (from their bank's window),
+        ' so each gets its own number; with no others, 1 as set at construction.
+        SerialNo = 1 + Session.Evaluate(Session.GetClassInfo(GetType(tblBankAccount)), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.Parse("Oid <> ?", Oid), PersistentCriteriaEvaluationBehavior.InTransaction)
     End Sub
     Private _BankAccountNumber As String
     Public Property BankAccountNumber() As String

@@ -38,11 +38,10 @@ Public Class tblBankBranch
         MyBase.OnSaving()
         ' The number is recomputed at save because other branches may have been saved since
         ' this one was constructed. Two branches opened at the same time would otherwise keep
-        ' the same number. On an empty table the value from construction is kept.
+        ' the same number, and so would branches saved together (from their bank's window). With
+        ' no others, 1, as from construction.
         If Session.IsNewObject(Me) Then
-            If Session.Evaluate(GetType(tblBankBranch), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
-                SerialNo = 1 + Session.Evaluate(GetType(tblBankBranch), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
-            End If
+            SerialNo = 1 + Session.Evaluate(Session.GetClassInfo(GetType(tblBankBranch)), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.Parse("Oid <> ?", Oid), PersistentCriteriaEvaluationBehavior.InTransaction)
         End If
         ' Only the branch being saved stays default for its bank. The criteria reads
         ' Me.tblBank.Oid, so tblBank is expected to be set before a default branch is saved.

@@ -62,13 +62,10 @@ Public Class tblFund
     End Sub
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
-        ' Only new funds are renumbered, and edits keep their number. With no funds stored yet,
-        ' the number from construction is kept rather than reading MAX over an empty table.
+        ' Only new funds are renumbered, and edits keep their number: one above the highest of
+        ' the others stored or saved with it (from their sub group's window); with no others, 1.
         If Session.IsNewObject(Me) Then
-            Dim qty As Object = Session.Evaluate(GetType(tblFund), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And())
-            If qty > 0 Then
-                Me.SerialNo = 1 + Session.Evaluate(GetType(tblFund), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
-            End If
+            Me.SerialNo = 1 + Session.Evaluate(Session.GetClassInfo(GetType(tblFund)), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.Parse("Oid <> ?", Oid), PersistentCriteriaEvaluationBehavior.InTransaction)
         End If
     End Sub
     ''' <summary>

@@ -29,13 +29,11 @@ Public Class tblFundSource
         MyBase.OnSaving()
         ' Only new records are renumbered. Saving an edit keeps the existing number.
         If (Session.IsNewObject(Me)) Then
-            ' When there are no rows yet, the number proposed at construction stands.
-            If Session.Evaluate(GetType(tblFundSource), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
-                ' Re-reads the maximum at save, so a record left open while others were saved
-                ' still comes after them. If it was proposed as 8 and another 8 was saved
-                ' meanwhile, this one becomes 9.
-                SerialNo = 1 + Session.Evaluate(GetType(tblFundSource), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
-            End If
+            ' Re-reads the maximum at save, so a record left open while others were saved
+            ' still comes after them. If it was proposed as 8 and another 8 was saved
+            ' meanwhile, this one becomes 9. The others saved with it (from their fund's
+            ' window) count too; with no others, 1, as proposed at construction.
+            SerialNo = 1 + Session.Evaluate(Session.GetClassInfo(GetType(tblFundSource)), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.Parse("Oid <> ?", Oid), PersistentCriteriaEvaluationBehavior.InTransaction)
         End If
     End Sub
     Private _tblFund As tblFund
