@@ -34,6 +34,8 @@ Public Class BasicDefinitionObject
 
 
     Dim _tblAccount As tblAccount
+    Dim _previousAccount As tblAccount
+    Dim _accountTracked As Boolean = False
     Dim _tblAccountForReport As tblAccount
 
 
@@ -65,6 +67,15 @@ Public Class BasicDefinitionObject
     ''' </summary>
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
+        ' When the account was changed, the previous account's Transaction flag is set back to
+        ' True once no other definition remains linked to it, as on delete.
+        If Not _previousAccount Is Nothing AndAlso Not _previousAccount Is tblAccount Then
+            If Session.Evaluate(GetType(BasicDefinitionObject), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.Parse("tblAccount.oid = ? And Oid <> ?", _previousAccount.Oid, Oid)) = 0 Then
+                _previousAccount.Transaction = True
+            End If
+        End If
+        _previousAccount = Nothing
+        _accountTracked = False
         If tblAccount IsNot Nothing Then
             tblAccount.Transaction = False
         End If
@@ -139,6 +150,10 @@ Public Class BasicDefinitionObject
             Return _tblAccount
         End Get
         Set(ByVal value As tblAccount)
+            If Not IsLoading AndAlso Not _accountTracked Then
+                _previousAccount = _tblAccount
+                _accountTracked = True
+            End If
             SetPropertyValue("tblAccount", _tblAccount, value)
         End Set
     End Property

@@ -105,6 +105,15 @@ Public Class tblCheques
                    Me.SerialNo = CLng(1 + Session.Evaluate(GetType(tblCheques), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And()))
 			End If
 		End If
+		' When the account was changed, the previous account's Transaction flag is set back to
+		' True once no BasicDefinitionObject rows remain linked to it, as on delete.
+		If Not _previousAccount Is Nothing AndAlso Not _previousAccount Is Me.tblAccount Then
+			If Session.Evaluate(GetType(BasicDefinitionObject), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.Parse("tblAccount.oid = ?", _previousAccount.Oid)) = 0 Then
+				_previousAccount.Transaction = True
+			End If
+		End If
+		_previousAccount = Nothing
+		_accountTracked = False
 		' Saving a cheque against an account clears that account's Transaction flag.
 		' OnDeleting may set it back to True.
 		If Me.tblAccount IsNot Nothing Then
@@ -412,11 +421,17 @@ Public Class tblCheques
 
 
 	Private _tblAccount As tblAccount
+	Private _previousAccount As tblAccount
+	Private _accountTracked As Boolean = False
 	Public Property tblAccount() As tblAccount
 		Get
 			Return _tblAccount
 		End Get
 		Set(ByVal value As tblAccount)
+			If Not IsLoading AndAlso Not _accountTracked Then
+				_previousAccount = _tblAccount
+				_accountTracked = True
+			End If
 			SetPropertyValue(Of tblAccount)("tblAccount", _tblAccount, value)
 		End Set
        End Property
