@@ -274,7 +274,7 @@ Public Class tblCreditNoteD
             ' 300 / 200 sets CurrencyRate to 1.5. The rate is kept while the amount is zero,
             ' and this is skipped once the line is being deleted.
             Case ("LocalDrAmount")
-                If Not Isdeleting Then
+                If Not Isdeleting AndAlso Not IsNothing(Me.tblCreditNoteH) Then
                     If _drAmount <> 0 Then Me.tblCreditNoteH.CurrencyRate = _localDrAmount / _drAmount
                     UpdateCreditHeader()
                 End If
@@ -585,7 +585,7 @@ Public Class tblCreditNoteD
 
         MyBase.OnDeleting()
         Dim user As XPBaseObject = SecuritySystem.CurrentUser
-        If _serialNo = Me.tblCreditNoteH.DMaxNumber Then
+        If Not IsNothing(Me.tblCreditNoteH) AndAlso _serialNo = Me.tblCreditNoteH.DMaxNumber Then
             _serialNo -= 1
             Me.tblCreditNoteH.DMaxNumber = _serialNo
         End If

@@ -654,7 +654,7 @@ Public Class tblJournalVoucherD
         Dim CurrentUserObject As XPBaseObject
         CurrentUserObject = SecuritySystem.CurrentUser
 
-        If _serialNo = tblJournalVoucherH.DMaxNumber Then
+        If Not IsNothing(tblJournalVoucherH) AndAlso _serialNo = tblJournalVoucherH.DMaxNumber Then
             _serialNo -= 1
             tblJournalVoucherH.DMaxNumber = _serialNo
         End If
@@ -1075,7 +1075,7 @@ Public Class tblJournalVoucherD
 
             If Me.tblCurrency.isDefault Then
                 CurrencyRate = Me.tblCurrency.CurrencyRate
-            Else
+            ElseIf Not IsNothing(Me.tblJournalVoucherH) Then
                 ' The free-join subquery takes the latest CurrencyDate of this currency on or before
                 ' the header's FinancialOperationDate. The outer condition then
                 ' requires the matching entry to belong to this currency. Nothing found means the

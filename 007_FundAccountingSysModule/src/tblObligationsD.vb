@@ -164,12 +164,13 @@ Public Class tblObligationsD
             Case "DrAmount"
                 ' The converted amount follows the header rate, e.g. 100 * 3.75 = 375.000. The
                 ' header totals are then rebuilt from all lines.
+                If IsNothing(tblObligationsH) Then Exit Select
                 DrEQUAmount = DrAmount * tblObligationsH.CurrencyRate
                 UpdateHeaderAmount()
             Case "DrEQUAmount"
                 ' It is also skipped when the amount is zero, or when the converted amount
                 ' already matches the amount at the header rate.
-                If Not (Isdeleting) AndAlso DrAmount <> 0 AndAlso DrEQUAmount <> CDbl(Format(DrAmount * tblObligationsH.CurrencyRate, "0.000")) Then
+                If Not (Isdeleting) AndAlso Not IsNothing(tblObligationsH) AndAlso DrAmount <> 0 AndAlso DrEQUAmount <> CDbl(Format(DrAmount * tblObligationsH.CurrencyRate, "0.000")) Then
                     ' Editing the converted amount derives the header rate back from this
                     ' line, e.g. 375 / 100 = 3.75. That rate is then applied to the invoice
                     ' amount, and through UpdateHeaderAmount to every line. This is skipped
@@ -617,7 +618,7 @@ Public Class tblObligationsD
         MyBase.OnDeleting()
         Dim _user As XPBaseObject = SecuritySystem.CurrentUser
 
-        If (Me._serialNo = Me.tblObligationsH.DMaxNumber) Then
+        If Not IsNothing(Me.tblObligationsH) AndAlso (Me._serialNo = Me.tblObligationsH.DMaxNumber) Then
             Me._serialNo -= 1
             Me.tblObligationsH.DMaxNumber = Me._serialNo
         End If

@@ -37,7 +37,7 @@ Public Class tblPaymentD
         Dim CurrentUserName As XPBaseObject
         CurrentUserName = SecuritySystem.CurrentUser
 
-        If _serialNo = Me.tblPaymentH.DMaxNumber Then
+        If Not IsNothing(Me.tblPaymentH) AndAlso _serialNo = Me.tblPaymentH.DMaxNumber Then
             _serialNo -= 1
             Me.tblPaymentH.DMaxNumber = _serialNo
         End If
@@ -235,7 +235,7 @@ Public Class tblPaymentD
                 Me.tblBankBranch = Nothing
                 RefreshBankBranches()
             Case "localCrAmount"
-                If Not Isdeleting Then
+                If Not Isdeleting AndAlso Not IsNothing(tblPaymentH) Then
                     OnLocalAmountChanged()
                 End If
             Case "tblFund"
