@@ -505,6 +505,20 @@ Public Class CoreVoucherTests
         Assert.Equal(3, {a.SerialNo, b.SerialNo, c.SerialNo}.Distinct().Count())
     End Sub
 
+    ''' <summary>A new journal voucher line whose window is closed unsaved (No) is dropped: the voucher saves without it.</summary>
+    <Fact>
+    Public Sub AJournalVoucherLineWhoseWindowIsClosedUnsavedIsDroppedAndTheVoucherSavesWithoutIt()
+        Dim window As WinWindow = fixture.NewFromList(GetType(tblJournalVoucherH))
+        Dim lineWindow As WinWindow = NewLine(window, "tblJournalVoucherDs")
+        Dim line As tblJournalVoucherD = CType(lineWindow.View.CurrentObject, tblJournalVoucherD)
+        lineWindow.Form.Close()
+        Assert.True(line.IsDeleted)
+        Assert.True(window.Save())
+        Dim key As Guid = CType(window.View.CurrentObject, tblJournalVoucherH).Oid
+        window.Form.Close()
+        Assert.Empty(New UnitOfWork(uow.DataLayer).GetObjectByKey(Of tblJournalVoucherH)(key).tblJournalVoucherDs)
+    End Sub
+
     ''' <summary>The balance reports' procedures, called as their TableAdapters call them, into the reports' DataSet tables.</summary>
     <Fact>
     Public Sub TheBalanceReportsReadThePostedLedger()
