@@ -801,7 +801,7 @@ namespace DevExpress.ExpressApp.Win
             {
                 // linked at once (the lines' code reads its master while it is edited), dropped if its window closes unsaved
                 member.AddToMaster(obj);
-                dv.DropUnsaved = () => { member.RemoveFromMaster(obj); os.Delete(obj); };
+                dv.DropUnsaved = () => { os.Delete(obj); member.RemoveFromMaster(obj); };
                 dv.HandsToMaster = true;
             }
             app.ShowViewStrategy.ShowView(new ShowViewParameters { CreatedView = dv, TargetWindow = TargetWindow.Default }, new ShowViewSource(frame, null));
