@@ -508,7 +508,7 @@ Public Class tblBankVoucherD
     Protected Overrides Sub OnDeleting()
         MyBase.OnDeleting()
         Dim CurrentUserId As DevExpress.Xpo.XPBaseObject = DevExpress.ExpressApp.SecuritySystem.CurrentUser
-        If Me._serialNo = Me.tblBankVoucherH.DMaxNumber Then
+        If Not IsNothing(Me.tblBankVoucherH) AndAlso Me._serialNo = Me.tblBankVoucherH.DMaxNumber Then
             Me._serialNo -= 1
             Me.tblBankVoucherH.DMaxNumber = _serialNo
         End If

@@ -83,14 +83,14 @@ Public Class tblComplexPaymentD
     End Property
 
     Protected Overrides Sub OnDeleting()
-        If (TranType = "C") Then
+        If (TranType = "C") AndAlso Not IsNothing(Credit_tblComplexPaymentH) Then
             Credit_tblComplexPaymentH.CreditSummation = Credit_tblComplexPaymentH.CreditSummation - LocalAmount
             Credit_tblComplexPaymentH.CheckValidAutomaticVocuher(Me)
             If (_serialNo = Credit_tblComplexPaymentH.CMaxNumber) Then
                 _serialNo -= 1
                 Credit_tblComplexPaymentH.CMaxNumber = _serialNo
             End If
-        ElseIf (TranType = "D") Then
+        ElseIf (TranType = "D") AndAlso Not IsNothing(Debit_tblComplexPaymentH) Then
             Debit_tblComplexPaymentH.DebitSummation = Debit_tblComplexPaymentH.DebitSummation - LocalAmount
             Debit_tblComplexPaymentH.CheckValidAutomaticVocuher(Me)
             If (_serialNo = Debit_tblComplexPaymentH.DMaxNumber) Then

@@ -128,7 +128,7 @@ Public Class tblComplexReceiptD
         MyBase.OnDeleting()
 
 
-        If (TranType = "C") Then
+        If (TranType = "C") AndAlso Not IsNothing(Credit_tblComplexReceiptH) Then
             Credit_tblComplexReceiptH.CreditSummation -= LocalAmount
             Credit_tblComplexReceiptH.CheckValidAutomaticVocuher(Me)
 
@@ -136,7 +136,7 @@ Public Class tblComplexReceiptD
                 _serialNo -= 1
                 Credit_tblComplexReceiptH.CMaxNumber = _serialNo
             End If
-        ElseIf (TranType = "D") Then
+        ElseIf (TranType = "D") AndAlso Not IsNothing(Debit_tblComplexReceiptH) Then
             Debit_tblComplexReceiptH.DebitSummation -= LocalAmount
             Debit_tblComplexReceiptH.CheckValidAutomaticVocuher(Me)
 

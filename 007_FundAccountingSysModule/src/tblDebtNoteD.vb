@@ -379,7 +379,7 @@ Public Class tblDebtNoteD
      UpdateDebitHeader()
      MyBase.OnDeleting()
      Dim objectPriceLevel As XPBaseObject = DirectCast(SecuritySystem.CurrentUser, XPBaseObject)
-     If (_serialNo = tblDebtNoteH.DMaxNumber) Then
+     If Not IsNothing(tblDebtNoteH) AndAlso (_serialNo = tblDebtNoteH.DMaxNumber) Then
          _serialNo -= 1
          tblDebtNoteH.DMaxNumber = _serialNo
 

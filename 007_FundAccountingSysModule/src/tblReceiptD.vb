@@ -176,7 +176,7 @@ Public Class tblReceiptD
     Protected Overrides Sub OnDeleting()
         MyBase.OnDeleting()
         Dim currentUser As XPBaseObject = SecuritySystem.CurrentUser
-        If _serialNo = Me.tblReceiptH.DMaxNumber Then
+        If Not IsNothing(Me.tblReceiptH) AndAlso _serialNo = Me.tblReceiptH.DMaxNumber Then
             _serialNo -= 1
             Me.tblReceiptH.DMaxNumber = _serialNo
         End If

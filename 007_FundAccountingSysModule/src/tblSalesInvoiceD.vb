@@ -576,7 +576,7 @@ Public Class tblSalesInvoiceD
         Dim CurUser As XPBaseObject = CType(SecuritySystem.CurrentUser, XPBaseObject)
 
 
-        If _serialNo = tblSalesInvoiceH.DMaxNumber Then
+        If Not IsNothing(tblSalesInvoiceH) AndAlso _serialNo = tblSalesInvoiceH.DMaxNumber Then
             _serialNo -= 1
             tblSalesInvoiceH.DMaxNumber = _serialNo
 
