@@ -93,7 +93,7 @@ Public Class tblLoadingVoucherD
         ' The header counter steps back only when this line holds the highest serial number.
         ' Example: serials 1, 2, 3 with DMaxNumber 3. Deleting 3 sets DMaxNumber to 2 and the next
         ' new line gets 3. Deleting 2 leaves DMaxNumber at 3.
-        If Me._serialNo = tblLoadingVoucherH.DMaxNumber Then
+        If Not IsNothing(tblLoadingVoucherH) AndAlso Me._serialNo = tblLoadingVoucherH.DMaxNumber Then
             Me._serialNo -= 1
             tblLoadingVoucherH.DMaxNumber = Me._serialNo
         End If
