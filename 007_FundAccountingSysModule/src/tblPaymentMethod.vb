@@ -25,7 +25,7 @@ Public Class tblPaymentMethod
     Public Overrides Sub AfterConstruction()
         MyBase.AfterConstruction()
         ' Place here your initialization code.
-        Me.SerialNo = 1 + Session.Evaluate(GetType(tblPaymentD), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+        Me.SerialNo = 1 + Session.Evaluate(GetType(tblPaymentMethod), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
     End Sub
     ''' <summary>
     ''' The serial is recalculated on the first save only. Rows committed after construction
