@@ -17,7 +17,7 @@ Public Class tblProjectType
     Public Overrides Sub AfterConstruction()
         MyBase.AfterConstruction()
         ' Place your initialization code here. 
-        Me.SerialNo = 1 + Me.Session.Evaluate(GetType(tblAccount), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+        Me.SerialNo = 1 + Me.Session.Evaluate(GetType(tblProjectType), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
     End Sub
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
