@@ -663,9 +663,9 @@ Public ReadOnly Property SourceDisscounts() As XPCollection(Of SourceDisscount)
     ''' </summary>
     Private Sub OnBankChanged()
         If Me.tblBank IsNot Nothing Then
-            ' The bank is fetched again by its Oid in this session rather than read from the
-            ' reference itself.
-            _bankName = Session.FindObject(Of tblBank)(CriteriaOperator.Parse("oid = ?", Me.tblBank.Oid)).BankNativeName
+            ' The name is read from the referenced bank itself, so a bank not yet saved is
+            ' also covered.
+            _bankName = Me.tblBank.BankNativeName
         Else
             _bankName = Nothing
 
