@@ -63,6 +63,11 @@ Public Class AddHolidayForAllEmployees
         Dim x As Integer = MsgBox(" سوف يتم إضافة عطلة للموظفين خلال الفترة من " & CDate(HFA.StartDate.Date) & " إلى " & CDate(HFA.EndDate.Date) & Environment.NewLine & Environment.NewLine & "                                           عدد أيام العطلة هو " & (DateDiff(DateInterval.Day, HFA.StartDate.Date, HFA.EndDate.Date) + 1) & " يوم ", vbQuestion + vbYesNo, "إضافة عطلة")
         If x = vbYes Then
 
+            If HFA.StartDate = DateTime.MinValue Or HFA.EndDate = DateTime.MinValue Then
+                XtraMessageBox.Show("رجاء إدخال تاريخ البداية والنهاية")
+                Exit Sub
+            End If
+
             ' These steps move the start to 23:59:59 of the previous day, so the 5th at 10:15:30
             ' becomes the 4th at 23:59:59.
             HFA.StartDate = HFA.StartDate.AddHours(23 - HFA.StartDate.Hour)
@@ -82,9 +87,9 @@ Public Class AddHolidayForAllEmployees
                 Dim Sess As DevExpress.Xpo.Session = CType(Me.ObjectSpace, DevExpress.ExpressApp.Xpo.XPObjectSpace).Session
                 ' Flag 0 covers all employees; flag 1 covers the chosen sub-department.
                 If IsNothing(HFA.SubDepartment) Then
-                    Sess.ExecuteSproc("AddHoliday", New DevExpress.Data.Filtering.OperandValue(HFA.Notes.ToString), New DevExpress.Data.Filtering.OperandValue(0))
+                    Sess.ExecuteSproc("AddHoliday", New DevExpress.Data.Filtering.OperandValue(Convert.ToString(HFA.Notes)), New DevExpress.Data.Filtering.OperandValue(0))
                 Else
-                    Sess.ExecuteSproc("AddHoliday", New DevExpress.Data.Filtering.OperandValue(HFA.Notes.ToString), New DevExpress.Data.Filtering.OperandValue(1))
+                    Sess.ExecuteSproc("AddHoliday", New DevExpress.Data.Filtering.OperandValue(Convert.ToString(HFA.Notes)), New DevExpress.Data.Filtering.OperandValue(1))
                 End If
                 ' This clears the form's fields in the table directly, and the refresh below loads
                 ' the emptied values into the view.
