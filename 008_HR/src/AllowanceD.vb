@@ -16,8 +16,8 @@ Imports FundAccountingSys.Module
 ''' for Ratio, so renumbering ValueTypeList would break them.
 ''' </summary>
 <DefaultClassOptions, ImageName("BO_Sale_Item")> _
-<Appearance("ShowRatioAndHideValue", AppearanceItemType:="ViewItem", TargetItems:="AllowanceValue", Criteria:="ValueType = 1", Context:="Any", Visibility:=ViewItemVisibility.Show, Priority:=1)> _
-<Appearance("ShowValueAndHideRatio", AppearanceItemType:="ViewItem", TargetItems:="AllowanceRate, RatioType", Criteria:="ValueType = 0", Context:="Any", Visibility:=ViewItemVisibility.Show, Priority:=1)> _
+<Appearance("ShowRatioAndHideValue", AppearanceItemType:="ViewItem", TargetItems:="AllowanceValue", Criteria:="ValueType = 1", Context:="Any", Visibility:=ViewItemVisibility.Hide, Priority:=1)> _
+<Appearance("ShowValueAndHideRatio", AppearanceItemType:="ViewItem", TargetItems:="AllowanceRate, RatioType", Criteria:="ValueType = 0", Context:="Any", Visibility:=ViewItemVisibility.Hide, Priority:=1)> _
 Public Class AllowanceD
     Inherits HrBasicDefinitionObject
 
@@ -337,8 +337,6 @@ Public Class AllowanceD
 
 
     Private Sub RefreshAvailableAccountRef()
-        ' Clears the reference first so it cannot keep pointing at a row outside the new filter.
-        AccountRef = Nothing
         ' There is nothing to filter until the lookup has asked for the collection.
         If fAvailableAccountRef Is Nothing Then
             Return
@@ -368,6 +366,8 @@ Public Class AllowanceD
             ' Keeps the AccountRef choices in step with Account whenever Account is assigned
             ' through its setter.
             Case "Account"
+                ' Clears the reference first so it cannot keep pointing at a row outside the new filter.
+                AccountRef = Nothing
                 RefreshAvailableAccountRef()
         End Select
     End Sub
