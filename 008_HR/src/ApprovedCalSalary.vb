@@ -169,13 +169,14 @@ Partial Public Class ApprovedCalSalary
     End Sub
     Private Sub ApproveCalculateVacations_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles ApproveCalculateVacations.Execute
         ' Approves the first unapproved vacation calculation, not the current object. When none
-        ' exists, the exception is swallowed and nothing changes.
+        ' exists or the commit fails, an error message is shown and nothing changes.
         Dim CalculateVacationsForEmployee As Hr.CalculateVacations = ObjectSpace.FindObject(Of Hr.CalculateVacations)(New BinaryOperator("Approved", False))
         Try
             CalculateVacationsForEmployee.Approved = True
             ObjectSpace.CommitChanges()
             ObjectSpace.Refresh()
         Catch ex As Exception
+            XtraMessageBox.Show(CaptionHelper.GetLocalizedText("Messages", "CanNotProveCalculations"))
         End Try
     End Sub
     ''' <summary>
@@ -298,9 +299,13 @@ Partial Public Class ApprovedCalSalary
 
                 ' Picks the employee's detail line in the header with the highest SalaryMonth
                 ' among headers that contain this employee. The "=" subqueries need exactly one
-                ' header for that month. With no salary lines the scalar is Nothing and ToString
-                ' raises.
-                curHead = ObjectSession.ExecuteScalar("select Oid from employeeSalaryD where HrEmployee = '" + objHREmployee.Oid.ToString() + "' And EmployeeSalaryH = (Select Oid from EmployeeSalaryH Where salaryMonth = (Select MAX(SalaryMonth)from EmployeeSalaryH where Oid in (select EmployeeSalaryH from employeeSalaryD where HrEmployee = '" + objHREmployee.Oid.ToString() + "')))").ToString()
+                ' header for that month. With no salary lines the scalar is Nothing and a message
+                ' is shown instead of the report.
+                curHead = Convert.ToString(ObjectSession.ExecuteScalar("select Oid from employeeSalaryD where HrEmployee = '" + objHREmployee.Oid.ToString() + "' And EmployeeSalaryH = (Select Oid from EmployeeSalaryH Where salaryMonth = (Select MAX(SalaryMonth)from EmployeeSalaryH where Oid in (select EmployeeSalaryH from employeeSalaryD where HrEmployee = '" + objHREmployee.Oid.ToString() + "')))"))
+                If String.IsNullOrEmpty(curHead) Then
+                    XtraMessageBox.Show(CaptionHelper.GetLocalizedText("Messages", "NoSalaryExist"))
+                    Exit Sub
+                End If
 
                 Dim rc1 As ReportServiceController = Frame.GetController(Of ReportServiceController)()
                 rc1.ShowPreview(Report, CriteriaOperator.Parse("EmployeeSalaryD = '" + curHead.ToString() + "'"))
@@ -316,6 +321,10 @@ Partial Public Class ApprovedCalSalary
 
             ' The same latest-month rule as the slip, but only the month value is returned.
             Dim salaryMonth As Integer = CInt(ObjectSession.ExecuteScalar("Select SalaryMonth from EmployeeSalaryH Where salaryMonth = (Select MAX(SalaryMonth)from EmployeeSalaryH where Oid in (select EmployeeSalaryH from employeeSalaryD where HrEmployee = '" + objHREmployee.Oid.ToString() + "'))"))
+            If salaryMonth = 0 Then
+                XtraMessageBox.Show(CaptionHelper.GetLocalizedText("Messages", "NoSalaryExist"))
+                Exit Sub
+            End If
 
             ' SalaryMonth is read as yyyymm. For 202403, CInt(2024.03) gives 2024 and Mod gives 3,
             ' so the start is 1 Mar 2024 00:00:01. The fraction never exceeds .12, so CInt always
@@ -462,6 +471,10 @@ Partial Public Class ApprovedCalSalary
             MsgBox("تم إنشاء الملف بنجاح")
         Catch ex As Exception
             MsgBox(ex.ToString)
+        Finally
+            If da.SelectCommand IsNot Nothing Then da.SelectCommand.Dispose()
+            da.Dispose()
+            connecter.Dispose()
         End Try
     End Sub
     ''' <summary>
