@@ -16,8 +16,8 @@ Imports FundAccountingSys.Module
 ''' </summary>
 <DefaultClassOptions()> _
 <ImageName("BO_Contract")> _
-<Appearance("DisapleIfCommitmentStop", Enabled:=False, AppearanceItemType:="ViewItem", TargetItems:="*", Criteria:="IsStop = 1", Context:="Any", Visibility:=ViewItemVisibility.ShowEmptySpace, Priority:=0)> _
-<Appearance("HideStopCommitmentDate", AppearanceItemType:="ViewItem", TargetItems:="StopCommitmentDate", Criteria:="IsStop = 0", Context:="Any", Visibility:=ViewItemVisibility.Show, Priority:=0)> _
+<Appearance("DisapleIfCommitmentStop", Enabled:=False, AppearanceItemType:="ViewItem", TargetItems:="*", Criteria:="IsStop = 1", Context:="Any", Visibility:=ViewItemVisibility.Show, Priority:=0)> _
+<Appearance("HideStopCommitmentDate", AppearanceItemType:="ViewItem", TargetItems:="StopCommitmentDate", Criteria:="IsStop = 0", Context:="Any", Visibility:=ViewItemVisibility.Hide, Priority:=0)> _
 Public Class BankCommitment
     Inherits BasicDefinition
 
