@@ -104,7 +104,7 @@ Public Class BasicDefinition
                 Return
             End If
             Try
-                SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+                SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
             Catch ex As Exception
 
             End Try
