@@ -20,7 +20,7 @@ Public Class BonusesAndDeductionsKind
     End Sub
     ''' <summary>
     ''' Picking a supplier fills Fund and Account. Because that assignment changes Account, it also
-    ''' runs RefreshAvailableAccountRef, which clears AccountRef and re-filters its choices.
+    ''' clears AccountRef and runs RefreshAvailableAccountRef, which re-filters its choices.
     ''' </summary>
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
@@ -28,6 +28,7 @@ Public Class BonusesAndDeductionsKind
             Case "Supplier"
                 OnSupplierChanged()
             Case "Account"
+                AccountRef = Nothing
                 RefreshAvailableAccountRef()
         End Select
     End Sub
@@ -173,12 +174,11 @@ Public Class BonusesAndDeductionsKind
     End Property
 
     ''' <summary>
-    ''' Clears AccountRef first, since a reference picked under the old account may not belong to
-    ''' the new one. Before the list has been read there is nothing to filter yet. With no Account
+    ''' Re-filters the AccountRef choices for the current Account; an Account change clears
+    ''' AccountRef beforehand. Before the list has been read there is nothing to filter yet. With no Account
     ''' set, the list is not filtered.
     ''' </summary>
     Private Sub RefreshAvailableAccountRef()
-        AccountRef = Nothing
         If fAvailableAccountRef Is Nothing Then
             Return
         End If
@@ -245,7 +245,7 @@ Public Class BonusesAndDeductionsKind
             Return _calculateAmountDependOnDaysNumber
         End Get
         Set(ByVal Value As Boolean)
-            _calculateAmountDependOnDaysNumber = Value
+            SetPropertyValue("CalculateAmountDependOnDaysNumber", _calculateAmountDependOnDaysNumber, Value)
         End Set
     End Property
     ''' <summary>
