@@ -58,6 +58,7 @@ Public Class Cadre
     ''' </summary>
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
+        If IsLoading Then Return
         Select Case propertyName
             Case "AllowanceHeader"
                 AllowanceDetails = Nothing
@@ -159,7 +160,6 @@ Public Class Cadre
         End Get
     End Property
     Private Sub RefreshAvailableAllowanceHeaders()
-        AllowanceDetails = Nothing
         If fAvailableAllowanceHeaders Is Nothing Then
             Return
         End If
@@ -251,7 +251,6 @@ Public Class Cadre
         End Get
     End Property
     Private Sub RefreshAvailableAllowanceHeaderForSons()
-        AllowanceDetailsForSon = Nothing
         If fAvailableAllowanceHeaderForSons Is Nothing Then
             Return
         End If
@@ -315,7 +314,6 @@ Public Class Cadre
         End Get
     End Property
     Private Sub RefreshAvailableAllowanceHeaderForWifes()
-        AllowanceDetailsForWife = Nothing
         If fAvailableAllowanceHeaderForWifes Is Nothing Then
             Return
         End If
@@ -387,7 +385,6 @@ Public Class Cadre
         End Get
     End Property
     Private Sub RefreshAvailableAllowanceHeaderForSecondWifes()
-        AllowanceDetailsForSecondWife = Nothing
         If fAvailableAllowanceHeaderForSecondWifes Is Nothing Then
             Return
         End If
@@ -548,7 +545,6 @@ Public Class Cadre
         End Get
     End Property
     Private Sub RefreshAvailableAllowanceHForTiedDegreeH()
-        TiedDegreeD = Nothing
         If fAvailableAllwoanceHForTiedDegreeH Is Nothing Then
             Return
         End If
