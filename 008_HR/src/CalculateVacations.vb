@@ -24,6 +24,10 @@ Public Class CalculateVacations
             CalculationMonth = System.DateTime.Now.Year * 100 + System.DateTime.Now.Month
         Else
             Dim month As Integer = Session.Evaluate(GetType(Global.HR.EmployeeSalaryH), CriteriaOperator.Parse("MAX(SalaryMonth)"), CriteriaOperator.Parse("SerialNo = " & SerialNo - 1))
+            ' Without salary rows, follow the previous period's own calculation month.
+            If month = 0 Then
+                month = Session.Evaluate(GetType(Global.HR.CalculateVacations), CriteriaOperator.Parse("MAX(CalculationMonth)"), CriteriaOperator.Parse("SerialNo = " & SerialNo - 1))
+            End If
             ' Month 12 rolls over to month 01 of the next year; any other month just adds 1.
             If month Mod 100 = 12 Then
                 month = CInt(month / 100)
