@@ -15,7 +15,7 @@ Imports DevExpress.ExpressApp.ConditionalAppearance
 ''' fields based on AutoBreak.
 ''' </summary>
 <DefaultClassOptions(), ImageName("BO_Appointment")> _
-<Appearance("HideBreakTime", AppearanceItemType:="ViewItem", Visibility:=ViewItemVisibility.Show, Context:="Any", _
+<Appearance("HideBreakTime", AppearanceItemType:="ViewItem", Visibility:=ViewItemVisibility.Hide, Context:="Any", _
     TargetItems:="BreakMinutes,DeductBreakAfterNoOfHours", Criteria:="AutoBreak = 0", Priority:=1)> _
 Public Class CalendarTable
     Inherits BaseObject
