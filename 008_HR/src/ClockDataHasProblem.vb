@@ -54,7 +54,7 @@ Public Class ClockDataHasProblem
             Return _transactionStatus
         End Get
         Set(ByVal value As Boolean)
-            _transactionStatus = value
+            SetPropertyValue("TransactionStatus", _transactionStatus, value)
         End Set
     End Property
 
