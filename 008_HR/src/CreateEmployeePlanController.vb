@@ -81,9 +81,9 @@ Partial Public Class CreateEmployeePlanController
         MyBase.OnViewControlsCreated()
     End Sub
     Private Sub CreateEmpPlan_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles CreateEmpPlan.Execute
-        ' From here on, a statement that raises an error is skipped and the next statement runs,
-        ' with no error shown.
-        On Error Resume Next
+        ' From here on, a statement that raises an error stops the remaining steps and the error
+        ' is shown.
+        On Error GoTo ReportError
         ' Pending edits are committed before the stored procedures run, so they work on saved data
         ' rather than on unsaved changes in this object space.
         Me.ObjectSpace.CommitChanges()
@@ -120,9 +120,12 @@ Partial Public Class CreateEmployeePlanController
                 XtraMessageBox.Show(CaptionHelper.GetLocalizedText("Messages", "NoEmployeeSelected"))
             End If
         End With
+        Exit Sub
+ReportError:
+        XtraMessageBox.Show(Err.Description)
     End Sub
     Private Sub CreateTempPlan_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles CreateTempPlan.Execute
-        On Error Resume Next
+        On Error GoTo ReportError
         Me.ObjectSpace.CommitChanges()
         Me.ObjectSpace.Refresh()
 
@@ -147,6 +150,9 @@ Partial Public Class CreateEmployeePlanController
                 XtraMessageBox.Show(CaptionHelper.GetLocalizedText("Messages", "NoEmployeeSelected"))
             End If
         End With
+        Exit Sub
+ReportError:
+        XtraMessageBox.Show(Err.Description)
     End Sub
     Private Sub CheckAllEmployees_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles CheckAllEmployees.Execute
         Dim xpSession As Session = CType(ObjectSpace, XPObjectSpace).Session
