@@ -92,8 +92,9 @@ Public Class DeviceManagement
                 ' minutes, with h hours, s seconds, A action, U card number and T device number.
                 ' The mask "UUUUUUUUU A YYYY-MM-DD hh:mm:ss TT" reproduces the defaults exactly;
                 ' for example, year gives position 12 and length 15-12+1 = 4. A letter missing
-                ' from the mask gives position -1 and length 1. TextFileSetting must not be
-                ' Nothing when this runs.
+                ' from the mask gives position -1 and length 1. A cleared mask leaves the positions
+                ' and lengths as they are.
+                If String.IsNullOrEmpty(TextFileSetting) Then Exit Select
                 YearPosition = TextFileSetting.IndexOf("Y")
                 YearLength = TextFileSetting.LastIndexOf("Y") - TextFileSetting.IndexOf("Y") + 1
                 MonthPosition = TextFileSetting.IndexOf("M")
@@ -456,7 +457,7 @@ Public Class DeviceManagement
             Return _textFileSetting
         End Get
         Set(ByVal value As String)
-            _textFileSetting = value
+            SetPropertyValue("TextFileSetting", _textFileSetting, value)
         End Set
     End Property
     Public Property TextFileType() As TextFileTypeList
