@@ -22,11 +22,20 @@ Partial Public Class Drag_Drop
         ' is found.
         objct = e.Data.GetData(typ)
         If Not IsNothing(objct) Then
-            ' This skips the copy when an editor is dragged back over itself.
+            ' This refuses the drop when an editor is dragged back over itself.
             If Not objct.Equals(sender) Then
-                sender.EditValue = objct.EditValue
+                e.Effect = System.Windows.Forms.DragDropEffects.Move
+                Dim target As System.Windows.Forms.Control = DirectCast(sender, System.Windows.Forms.Control)
+                RemoveHandler target.DragDrop, AddressOf DragDrop_EventHandler
+                AddHandler target.DragDrop, AddressOf DragDrop_EventHandler
             End If
 
+        End If
+    End Sub
+    Private Sub DragDrop_EventHandler(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs)
+        Dim objct As Object = e.Data.GetData(sender.GetType())
+        If Not IsNothing(objct) AndAlso Not objct.Equals(sender) Then
+            sender.EditValue = objct.EditValue
         End If
     End Sub
 End Class
