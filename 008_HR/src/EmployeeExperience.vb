@@ -24,8 +24,16 @@ Public Class EmployeeExperience
         MyBase.AfterConstruction()
         ' Numbers the record one past the highest stored SerialNo, e.g. a highest value of 7
         ' gives 8. With no rows MAX yields Nothing, which Visual Basic adds as zero, so the
-        ' first record gets 1.
-        Me.SerialNo = 1 + Me.Session.Evaluate(GetType(EmployeeExperience), CriteriaOperator.Parse("MAX(SerialNo)"), Nothing)
+        ' first record gets 1. Entries created in this session but not yet saved are counted
+        ' too, so each one gets its own number.
+        Dim nextNo = 1 + Me.Session.Evaluate(GetType(EmployeeExperience), CriteriaOperator.Parse("MAX(SerialNo)"), Nothing)
+        For Each obj As Object In Me.Session.GetObjectsToSave()
+            Dim other As EmployeeExperience = TryCast(obj, EmployeeExperience)
+            If other IsNot Nothing AndAlso other IsNot Me AndAlso other.SerialNo >= nextNo Then
+                nextNo = other.SerialNo + 1
+            End If
+        Next
+        Me.SerialNo = nextNo
     End Sub
 
     ''' <summary>
