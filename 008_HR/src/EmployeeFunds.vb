@@ -101,7 +101,7 @@ Public Class EmployeeFunds
                 Return
             End If
             Try
-                SetPropertyValue(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId))
+                SetPropertyValue(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)("LUUser", _lUUser, value)
             Catch ex As Exception
             End Try
         End Set
@@ -118,20 +118,28 @@ Public Class EmployeeFunds
     End Sub
 
 
+    Private Function GetLatestSalaryMonth() As Integer
+        Dim result As Object = Session.ExecuteScalar("select MAX(SalaryMonth) from EmployeeSalaryH")
+        If result Is Nothing OrElse IsDBNull(result) Then
+            Return 0
+        End If
+        Return Convert.ToInt32(result)
+    End Function
+
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
         ' The latest salary month is a YYYYMM number. Dividing by 100 and rounding gives the year,
         ' and Mod 100 gives the month: 202406 gives 2024 and 6. A start date must fall after that
         ' month. A start in June 2024 or earlier is reported and moved to 1 July 2024.
         If propertyName = "StartDate" Then
-            Dim latestSalaryMonth As Integer = Session.ExecuteNonQuery("select MAX(SalaryMonth) from EmployeeSalaryH")
+            Dim latestSalaryMonth As Integer = GetLatestSalaryMonth()
             ' A latest salary month of 0 or less skips the start date check entirely.
             If latestSalaryMonth > 0 Then
                 ' In Visual Basic, And binds tighter than Or, so this reads as (same year and
                 ' month not later) or earlier year. Both operators evaluate every operand.
                 If StartDate.Year = Convert.ToInt16(latestSalaryMonth / 100) And StartDate.Month <= Convert.ToInt16(latestSalaryMonth Mod 100) Or StartDate.Year < Convert.ToInt16(latestSalaryMonth / 100) Then
                     XtraMessageBox.Show(CaptionHelper.GetLocalizedText("Messages", "StartDateGreaterThanSalaryMonth"))
-                    If (Convert.ToInt16(latestSalaryMonth / 100) <> 12) Then
+                    If (Convert.ToInt16(latestSalaryMonth Mod 100) <> 12) Then
                         ' Assigning StartDate here raises OnChanged again for the new value.
                         StartDate = New DateTime(Convert.ToInt16(latestSalaryMonth / 100), Convert.ToInt16(latestSalaryMonth Mod 100) + 1, 1)
                     Else
@@ -141,19 +149,19 @@ Public Class EmployeeFunds
                 End If
             End If
         ElseIf propertyName = "FundStatus" Then
-            If IsNothing(EndDate) Then
+            If EndDate = DateTime.MinValue Then
                 EndDate = DateTime.Now
             End If
             ' Only the switch to Inactive records who stopped the enrolment and adjusts EndDate.
             If FundStatus = FundStatusList.Inactive Then
                 StopedBy = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
-                Dim latestSalaryMonth As Integer = Session.ExecuteNonQuery("select MAX(SalaryMonth) from EmployeeSalaryH")
+                Dim latestSalaryMonth As Integer = GetLatestSalaryMonth()
                 ' An end date after the start may not fall inside a salary month already paid. If
                 ' it does, it moves to the first day of the following month. For example, with
                 ' latest month 202406, an end of 10 May 2024 becomes 1 July 2024.
                 If EndDate > StartDate Then
                     If EndDate.Year = Convert.ToInt16(latestSalaryMonth / 100) And EndDate.Month <= Convert.ToInt16(latestSalaryMonth Mod 100) Or EndDate.Year < Convert.ToInt16(latestSalaryMonth / 100) Then
-                        If (Convert.ToInt16(latestSalaryMonth / 100) <> 12) Then
+                        If (Convert.ToInt16(latestSalaryMonth Mod 100) <> 12) Then
                             EndDate = New DateTime(Convert.ToInt16(latestSalaryMonth / 100), Convert.ToInt16(latestSalaryMonth Mod 100) + 1, 1)
                         Else
                             EndDate = New DateTime(Convert.ToInt16(latestSalaryMonth / 100) + 1, 1, 1)
@@ -165,7 +173,7 @@ Public Class EmployeeFunds
                     ' becomes the month after the latest salary month if the start lies in a paid
                     ' month, and otherwise the start date itself.
                     If StartDate.Year = Convert.ToInt16(latestSalaryMonth / 100) And StartDate.Month <= Convert.ToInt16(latestSalaryMonth Mod 100) Or StartDate.Year < Convert.ToInt16(latestSalaryMonth / 100) Then
-                        If (Convert.ToInt16(latestSalaryMonth / 100) <> 12) Then
+                        If (Convert.ToInt16(latestSalaryMonth Mod 100) <> 12) Then
                             EndDate = New DateTime(Convert.ToInt16(latestSalaryMonth / 100), Convert.ToInt16(latestSalaryMonth Mod 100) + 1, 1)
                         Else
                             EndDate = New DateTime(Convert.ToInt16(latestSalaryMonth / 100) + 1, 1, 1)
@@ -178,8 +186,8 @@ Public Class EmployeeFunds
 
 
             End If
-        ElseIf propertyName = "EmployeeFundH" Then
-            Dim isthere As Integer = Session.ExecuteNonQuery("select Count(*) from EmployeeFunds where HrEmployee = @p0 and FundStatus = 0 and oid = @p1", New QueryParameterCollection(New OperandValue(HrEmployee.Oid), New OperandValue(Me.EmployeeFundH.Oid)))
+        ElseIf propertyName = "EmployeeFundH" AndAlso Me.EmployeeFundH IsNot Nothing AndAlso HrEmployee IsNot Nothing Then
+            Dim isthere As Integer = Convert.ToInt32(Session.ExecuteScalar("select Count(*) from EmployeeFunds where HrEmployee = @p0 and FundStatus = 0 and EmployeeFundH = @p1 and Oid <> @p2", New QueryParameterCollection(New OperandValue(HrEmployee.Oid), New OperandValue(Me.EmployeeFundH.Oid), New OperandValue(Me.Oid))))
             ' A positive count shows a message and clears the scheme. The required rule on
             ' EmployeeFundH then blocks saving until another scheme is chosen.
             If isthere > 0 Then
