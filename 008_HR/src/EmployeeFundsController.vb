@@ -37,6 +37,7 @@ Partial Public Class EmployeeFundsController
         ' The designer sets the action's target type to EmployeeFundH, so the current object is
         ' expected to be a fund header.
         Dim FundH As EmployeeFundH = CType(View.CurrentObject, EmployeeFundH)
+        If FundH Is Nothing Then Return
         Dim currentSession As Session = CType(Me.ObjectSpace, XPObjectSpace).Session
         Dim currentUser As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser = currentSession.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
         ' The parameter order is the fund Oid first, then the user Oid; it must match the
