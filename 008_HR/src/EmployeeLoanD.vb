@@ -77,21 +77,24 @@ Public Class EmployeeLoanD
             Case "EmployeeLoanH"
                 onEmployeeLoanHChange()
             Case "PayAmount"
-                onEmployeePayAmount()
+                onEmployeePayAmount(CDbl(oldValue))
         End Select
     End Sub
 
     ''' <summary>
     ''' Caps a payment at the loan's outstanding balance. For example, LoanAmount 1000 with
-    ''' TotalLoansPayments 600 turns an entry of 500 into 400. The balance uses the header total as
-    ''' it was last computed.
+    ''' TotalLoansPayments 600 turns a new entry of 500 into 400. The balance uses the header total as
+    ''' it was last computed, less this row's previous amount.
     ''' </summary>
     Sub onEmployeePayAmount()
+        onEmployeePayAmount(0)
+    End Sub
+    Private Sub onEmployeePayAmount(ByVal oldPayAmount As Double)
         If EmployeeLoanH Is Nothing Then Return
-        If Me.PayAmount > (EmployeeLoanH.LoanAmount - EmployeeLoanH.TotalLoansPayments) Then
+        If Me.PayAmount > (EmployeeLoanH.LoanAmount - EmployeeLoanH.TotalLoansPayments + oldPayAmount) Then
             ' Assigning PayAmount here re-enters the setter and OnChanged. The capped value passes
             ' the check, so the recursion goes only one level deep.
-            Me.PayAmount = EmployeeLoanH.LoanAmount - EmployeeLoanH.TotalLoansPayments
+            Me.PayAmount = EmployeeLoanH.LoanAmount - EmployeeLoanH.TotalLoansPayments + oldPayAmount
         End If
     End Sub
     ''' <summary>
@@ -99,7 +102,7 @@ Public Class EmployeeLoanD
     ''' </summary>
     Sub onEmployeeLoanHChange()
         If Me.EmployeeLoanH Is Nothing Then Return
-        HrEmployee = Session.FindObject(Of EmployeeLoanH)(CriteriaOperator.Parse("oid = ?", Me.EmployeeLoanH.Oid)).HrEmployee
+        HrEmployee = Me.EmployeeLoanH.HrEmployee
     End Sub
 
     Public Property Type() As PayTypeList
@@ -163,11 +166,10 @@ Public Class EmployeeLoanD
             SetPropertyValue(Of EmployeeLoanH)("EmployeeLoanH", _employeeLoanH, value)
             ' Update the Totals if needed.  Need to do this so Cascade Deletes are picked up, etc.
             If Not IsLoading AndAlso Not IsSaving AndAlso fOldEmployeeLoanH IsNot EmployeeLoanH Then
-                ' If the row had no header before, the new header is recomputed instead. Otherwise
-                ' the header it left is recomputed, so that header's total drops this row's
-                ' amount.
-                fOldEmployeeLoanH = If(IsNothing(fOldEmployeeLoanH), EmployeeLoanH, fOldEmployeeLoanH)
-                fOldEmployeeLoanH.UpdateLoanTotal(True)
+                ' The header it left is recomputed, so that header's total drops this row's
+                ' amount, and the new header is recomputed so its total picks the amount up.
+                If fOldEmployeeLoanH IsNot Nothing Then fOldEmployeeLoanH.UpdateLoanTotal(True)
+                If EmployeeLoanH IsNot Nothing Then EmployeeLoanH.UpdateLoanTotal(True)
             End If
         End Set
     End Property
