@@ -131,7 +131,7 @@ Public Class EmployeeLoanH
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
         ' Exceptions from any case are swallowed. For example, an employee without a
-        ' sub-department leaves Supervisor unchanged and raises no error.
+        ' sub-department, or no employee, clears Supervisor.
         Try
             Select Case propertyName
                 Case "TotalPayments"
@@ -148,7 +148,11 @@ Public Class EmployeeLoanH
                         End If
                     End If
                 Case "HrEmployee"
-                    Supervisor = HrEmployee.SubDepartment.Supervisor
+                    If HrEmployee IsNot Nothing AndAlso HrEmployee.SubDepartment IsNot Nothing Then
+                        Supervisor = HrEmployee.SubDepartment.Supervisor
+                    Else
+                        Supervisor = Nothing
+                    End If
                 Case "Status"
                     ' Approved is only ever set here, never cleared, so moving Status back from
                     ' Approved keeps Approved True.
