@@ -402,7 +402,7 @@ Public Class EmployeeSalaryD
                 Return
             End If
             Try
-                SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+                SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
             Catch myException As Exception
                 ' Error Handling
             End Try
