@@ -83,9 +83,9 @@ Public Class EmployeeSalaryGroups
             Return _amountOfGroup2
         End Get
         Set(ByVal value As Double)
-            ' Groups 2 to 9 write the field directly instead of through SetPropertyValue.
-            ' Unlike groups 1 and 10, setting them raises no property-change notification.
-            _amountOfGroup2 = value
+            ' Groups 2 to 9 write the field through SetPropertyValue.
+            ' Like groups 1 and 10, setting them raises a property-change notification.
+            SetPropertyValue(Of Double)("AmountOfGroup2", _amountOfGroup2, value)
         End Set
     End Property
 
@@ -94,7 +94,7 @@ Public Class EmployeeSalaryGroups
             Return _amountOfGroup3
         End Get
         Set(ByVal value As Double)
-            _amountOfGroup3 = value
+            SetPropertyValue(Of Double)("AmountOfGroup3", _amountOfGroup3, value)
         End Set
     End Property
 
@@ -104,7 +104,7 @@ Public Class EmployeeSalaryGroups
             Return _amountOfGroup4
         End Get
         Set(ByVal value As Double)
-            _amountOfGroup4 = value
+            SetPropertyValue(Of Double)("AmountOfGroup4", _amountOfGroup4, value)
         End Set
     End Property
 
@@ -113,7 +113,7 @@ Public Class EmployeeSalaryGroups
             Return _amountOfGroup5
         End Get
         Set(ByVal value As Double)
-            _amountOfGroup5 = value
+            SetPropertyValue(Of Double)("AmountOfGroup5", _amountOfGroup5, value)
         End Set
     End Property
 
@@ -122,7 +122,7 @@ Public Class EmployeeSalaryGroups
             Return _amountOfGroup6
         End Get
         Set(ByVal value As Double)
-            _amountOfGroup6 = value
+            SetPropertyValue(Of Double)("AmountOfGroup6", _amountOfGroup6, value)
         End Set
     End Property
 
@@ -131,7 +131,7 @@ Public Class EmployeeSalaryGroups
             Return _amountOfGroup7
         End Get
         Set(ByVal value As Double)
-            _amountOfGroup7 = value
+            SetPropertyValue(Of Double)("AmountOfGroup7", _amountOfGroup7, value)
         End Set
     End Property
 
@@ -140,7 +140,7 @@ Public Class EmployeeSalaryGroups
             Return _amountOfGroup8
         End Get
         Set(ByVal value As Double)
-            _amountOfGroup8 = value
+            SetPropertyValue(Of Double)("AmountOfGroup8", _amountOfGroup8, value)
         End Set
     End Property
 
@@ -149,7 +149,7 @@ Public Class EmployeeSalaryGroups
             Return _amountOfGroup9
         End Get
         Set(ByVal value As Double)
-            _amountOfGroup9 = value
+            SetPropertyValue(Of Double)("AmountOfGroup9", _amountOfGroup9, value)
         End Set
     End Property
 
@@ -169,7 +169,7 @@ Public Class EmployeeSalaryGroups
         Set(ByVal value As String)
             ' Stored as text and set independently; nothing here derives it from the group
             ' amounts.
-            _total = value
+            SetPropertyValue(Of String)("Total", _total, value)
         End Set
     End Property
 
