@@ -87,6 +87,7 @@ Partial Public Class ExportDataController
             File.Delete(filepath)
             fs = File.CreateText(filepath)
         End If
+        Try
 
         ' SQL Server then reads the year-month-day strings in the criteria below in that order,
         ' whatever the connection's language would imply.
@@ -120,9 +121,9 @@ Partial Public Class ExportDataController
                     Case "Y"
                         ' Within the last three characters only "YY" is allowed. Otherwise an
                         ' "Error" box appears once per record and that line gets no year.
-                        If i + 3 > FileSetting.Length Then
+                        If i + 3 >= FileSetting.Length Then
 
-                            If FileSetting(i + 1) = "Y" Then
+                            If i + 1 < FileSetting.Length AndAlso FileSetting(i + 1) = "Y" Then
                                 content = content & v.ActionDate.ToString("yy")
                                 i = i + 1
                             Else
@@ -219,7 +220,9 @@ Partial Public Class ExportDataController
         Next x
         ' The file is closed before the success message, so it is complete when the user sees the
         ' message.
-        fs.Close()
+        Finally
+            fs.Close()
+        End Try
         ObjectSpace.CommitChanges()
         ObjectSpace.Refresh()
         XtraMessageBox.Show("تم تصدير الملف بنجاح")
@@ -254,6 +257,7 @@ Partial Public Class ExportDataController
             File.Delete(filepath)
             fs = File.CreateText(filepath)
         End If
+        Try
 
         se.ExecuteNonQuery("SET DATEFORMAT ymd")
 
@@ -644,7 +648,9 @@ Partial Public Class ExportDataController
         Next x
 
 
-        fs.Close()
+        Finally
+            fs.Close()
+        End Try
         ObjectSpace.CommitChanges()
         ObjectSpace.Refresh()
         XtraMessageBox.Show("تم تصدير الملف بنجاح")
