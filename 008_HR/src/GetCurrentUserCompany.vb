@@ -36,10 +36,10 @@ Public Class GetCurrentUserCompany
                 End If
             Next
 
-            If Not DevExpress.ExpressApp.SecuritySystem.CurrentUserName = "admin" Then
+            If Not isAdminstartor AndAlso Not DevExpress.ExpressApp.SecuritySystem.CurrentUserName = "admin" Then
                 ' An employee without a company throws here, so Evaluate returns Nothing through
-                ' the Catch. Otherwise the company's Guid is returned, and the "admin" user gets
-                ' Nothing.
+                ' the Catch. Otherwise the company's Guid is returned, and the "admin" user or a
+                ' user with an administrative role gets Nothing.
                 Dim Company_Id As Guid = CType((CType(SecuritySystem.CurrentUser, HrEmployee)).Company.Oid, Guid)
                 If IsNothing(Company_Id) Then
                     Return ""
@@ -89,7 +89,7 @@ Public Class GetCurrentUserCompany
         Next
 
 
-        If Not DevExpress.ExpressApp.SecuritySystem.CurrentUserName = "admin" Then
+        If Not isAdminstartor AndAlso Not DevExpress.ExpressApp.SecuritySystem.CurrentUserName = "admin" Then
             Dim Company_Id As Guid = CType((CType(SecuritySystem.CurrentUser, HrEmployee)).Company.Oid, Guid)
             If IsNothing(Company_Id) Then
                 Return ""
