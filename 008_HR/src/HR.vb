@@ -50,11 +50,11 @@ Public Class EmployeePlan
     'Start Calculate Actual Time
     Public ReadOnly Property ActionIn() As TimeSpan
         Get
-            ' The lookup matches on WorkingTable alone, not on WorkDate, so any calendar row of
-            ' that table supplies the start time. A missing row or an unset WorkingTable raises an
+            ' The lookup matches on WorkingTable and on the calendar day of WorkDate, so the
+            ' calendar row for that date supplies the start time. A missing row or an unset WorkingTable raises an
             ' exception, which is caught and turned into a zero span.
             Try
-                Return Session.FindObject(Of CalendarTable)(New BinaryOperator("WorkingTable", Me.WorkingTable)).StartTime
+                Return Session.FindObject(Of CalendarTable)(CriteriaOperator.And(New BinaryOperator("WorkingTable", Me.WorkingTable), New BinaryOperator("DateOfDay", WorkDate.Date, BinaryOperatorType.GreaterOrEqual), New BinaryOperator("DateOfDay", WorkDate.Date.AddDays(1), BinaryOperatorType.Less))).StartTime
 
             Catch ex As Exception
                 Return TimeSpan.Parse(0)
@@ -67,7 +67,7 @@ Public Class EmployeePlan
 
             ' Same lookup and zero fallback as ActionIn, reading EndTime instead.
             Try
-                Return Session.FindObject(Of CalendarTable)(New BinaryOperator("WorkingTable", Me.WorkingTable)).EndTime
+                Return Session.FindObject(Of CalendarTable)(CriteriaOperator.And(New BinaryOperator("WorkingTable", Me.WorkingTable), New BinaryOperator("DateOfDay", WorkDate.Date, BinaryOperatorType.GreaterOrEqual), New BinaryOperator("DateOfDay", WorkDate.Date.AddDays(1), BinaryOperatorType.Less))).EndTime
 
             Catch ex As Exception
                 Return TimeSpan.Parse(0)
@@ -413,7 +413,7 @@ Public Class EmployeePromotion
                 Return
             End If
             Try
-                SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
+                SetPropertyValue(Of SecuritySystemUser)("LUUser", _lUUser, value)
             Catch ex As Exception
 
             End Try
