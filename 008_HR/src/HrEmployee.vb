@@ -48,7 +48,7 @@ Public Class HrEmployee
     Inherits tblEmployee
     ''' <summary>
     ''' Created on the first read of AvailableSubDepartments; until then,
-    ''' RefreshAvailableSubDepartments only clears SubDepartment.
+    ''' RefreshAvailableSubDepartments has no list to filter.
     ''' </summary>
     Private fAvailableSubDepartments As XPCollection(Of SubDepartment)
     Public Sub New(ByVal session As Session)
@@ -67,27 +67,31 @@ Public Class HrEmployee
             UserName = CardNo
         End If
         ' An employee without a picture makes Picture.Size throw, and the empty Catch lets the
-        ' save go ahead with nothing resized. If a trimmed side would be zero or negative, the
-        ' Bitmap constructor throws and the picture is kept as it was.
+        ' save go ahead with nothing resized. Each scaled side is kept at least one pixel.
         Try
             If Picture.Size.Height > 480 Then
-                ' Each step subtracts the same number of pixels from both sides, not a
-                ' proportion. For example, 800×600 first becomes 680×480, and the width step
-                ' then turns it into 480×280.
-                Dim NewBm = New Bitmap(Picture.Size.Width - (Picture.Size.Height - 480), Picture.Size.Height - (Picture.Size.Height - 480))
+                ' Each step scales both sides by the same proportion. For example, 800×600
+                ' first becomes 640×480, and the width step then turns it into 480×360.
+                Dim NewBm = New Bitmap(Math.Max(1, Picture.Size.Width * 480 \ Picture.Size.Height), 480)
                 Dim I As Graphics = Graphics.FromImage(NewBm)
                 ' The source is drawn scaled into a rectangle one pixel wider and taller than
                 ' the new bitmap, so its edge row and column fall outside it.
                 I.DrawImage(Picture, 0, 0, NewBm.Width + 1, NewBm.Height + 1)
+                I.Dispose()
+                Dim OldPicture = Picture
                 Picture = NewBm
+                OldPicture.Dispose()
             End If
             ' The width check uses the size after the height step, so both limits hold when
             ' both steps run.
             If Picture.Size.Width > 480 Then
-                Dim NewBm = New Bitmap(Picture.Size.Width - (Picture.Size.Width - 480), Picture.Size.Height - (Picture.Size.Width - 480))
+                Dim NewBm = New Bitmap(480, Math.Max(1, Picture.Size.Height * 480 \ Picture.Size.Width))
                 Dim I As Graphics = Graphics.FromImage(NewBm)
                 I.DrawImage(Picture, 0, 0, NewBm.Width + 1, NewBm.Height + 1)
+                I.Dispose()
+                Dim OldPicture = Picture
                 Picture = NewBm
+                OldPicture.Dispose()
             End If
         Catch ex As Exception
 
@@ -129,22 +133,28 @@ Public Class HrEmployee
                 OnStopPromotion()
             Case "CardNo"
                 OnCardNoChange()
-            ' RefreshAvailableScaleHs runs first and clears ScaleH and ScaleD even when the
+            ' ScaleH and ScaleD are cleared and the scale list refreshed first, even when the
             ' allowance check then fails. CancelEdit is called only when OnCadreChanged
             ' returns False.
             Case "Cadre"
+                ScaleH = Nothing
+                ScaleD = Nothing
                 RefreshAvailableScaleHs()
                 If OnCadreChanged(oldValue) Then
                 Else
                     CancelEdit()
                 End If
             Case "CityH"
+                CityD = Nothing
                 RefreshAvailableCityDs()
             Case "Bank"
+                BankBranch = Nothing
                 RefreshAvailableBankBranchs()
             Case "Department"
+                SubDepartment = Nothing
                 RefreshAvailableSubDepartments()
             Case "ScaleH"
+                ScaleD = Nothing
                 RefreshAvailableScaleDs()
             ' Any change of JobStatus, in either direction, stamps DateOfEnd with the current
             ' time.
@@ -161,7 +171,7 @@ Public Class HrEmployee
         ' either means editing this text. Only saved rows are counted: two unsaved employees
         ' with the same card are not detected here. A Nothing CardNo becomes SQL NULL, which
         ' matches no rows, so the count is 0.
-        Dim NumCount As Integer = CInt(Session.ExecuteScalar("SELECT COUNT(*) FROM HrEmployee WHERE CardNo = @p0", New QueryParameterCollection(New OperandValue(CardNo))))
+        Dim NumCount As Integer = CInt(Session.ExecuteScalar("SELECT COUNT(*) FROM HrEmployee WHERE CardNo = @p0 AND Oid <> @p1", New QueryParameterCollection(New OperandValue(CardNo), New OperandValue(Oid))))
         If Not IsNothing(CardNo) Then
             If NumCount > 0 Then
                 ' Clearing CardNo re-enters OnChanged, so this method runs again for the empty
@@ -280,7 +290,7 @@ Public Class HrEmployee
         End Set
     End Property
     ''' <summary>
-    ''' Each read refilters the list, and the refresh also sets CityD to Nothing.
+    ''' Each read refilters the list to the current CityH.
     ''' </summary>
     <Browsable(False)>
     Public ReadOnly Property AvailableCityDs As XPCollection(Of CityD)
@@ -295,12 +305,11 @@ Public Class HrEmployee
 
     Private fAvailableCityDs As XPCollection(Of CityD)
     ''' <summary>
-    ''' CityD is cleared before refiltering, so a city detail picked under the previous CityH
-    ''' cannot stay selected. Until AvailableCityDs has been read, there is no list to filter,
-    ''' but the value is still cleared.
+    ''' OnChanged clears CityD before calling this when CityH changes, so a city detail picked
+    ''' under the previous CityH cannot stay selected. Until AvailableCityDs has been read,
+    ''' there is no list to filter.
     ''' </summary>
     Private Sub RefreshAvailableCityDs()
-        CityD = Nothing
         If fAvailableCityDs Is Nothing Then
             Exit Sub
         End If
@@ -403,11 +412,10 @@ Public Class HrEmployee
     End Property
 
     ''' <summary>
-    ''' Same pattern as the city list: SubDepartment is cleared, then the list is filtered to
-    ''' the current Department, or shows everything when there is none.
+    ''' Same pattern as the city list: the list is filtered to the current Department, or
+    ''' shows everything when there is none.
     ''' </summary>
     Private Sub RefreshAvailableSubDepartments()
-        SubDepartment = Nothing
         If fAvailableSubDepartments Is Nothing Then
             Exit Sub
         End If
@@ -467,11 +475,9 @@ Public Class HrEmployee
     End Property
 
     ''' <summary>
-    ''' ScaleD is cleared and the list is filtered to the current ScaleH; with no ScaleH, every
-    ''' ScaleD is offered.
+    ''' The list is filtered to the current ScaleH; with no ScaleH, every ScaleD is offered.
     ''' </summary>
     Private Sub RefreshAvailableScaleDs()
-        ScaleD = Nothing
         If fAvailableScaleDs Is Nothing Then
             Exit Sub
         End If
@@ -496,12 +502,10 @@ Public Class HrEmployee
     End Property
 
     ''' <summary>
-    ''' Both ScaleH and ScaleD are cleared because ScaleD depends on ScaleH. Clearing ScaleH
-    ''' also raises OnChanged for ScaleH, which refreshes the ScaleD list.
+    ''' OnChanged clears both ScaleH and ScaleD before calling this, because ScaleD depends on
+    ''' ScaleH. Clearing ScaleH also raises OnChanged for ScaleH, which refreshes the ScaleD list.
     ''' </summary>
     Private Sub RefreshAvailableScaleHs()
-        ScaleH = Nothing
-        ScaleD = Nothing
         If fAvailableScaleHs Is Nothing Then
             Exit Sub
         End If
@@ -1008,11 +1012,9 @@ Public Class HrEmployee
     End Property
     Private fAvailableBankBranchs As XPCollection(Of tblBankBranch)
     ''' <summary>
-    ''' BankBranch is cleared, then the list is filtered through the branch's tblBank member,
-    ''' not a member named Bank.
+    ''' The list is filtered through the branch's tblBank member, not a member named Bank.
     ''' </summary>
     Private Sub RefreshAvailableBankBranchs()
-        BankBranch = Nothing
         If fAvailableBankBranchs Is Nothing Then
             Exit Sub
         End If
@@ -1165,7 +1167,7 @@ Public Class HrEmployee
             Return _reasonOfLeaveWork
         End Get
         Set(ByVal value As String)
-            _reasonOfLeaveWork = value
+            SetPropertyValue("ReasonOfLeaveWork", _reasonOfLeaveWork, value)
         End Set
     End Property
     <VisibleInListView(False), VisibleInDetailView(False), VisibleInLookupListView(False)>
