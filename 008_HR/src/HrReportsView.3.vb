@@ -170,6 +170,7 @@ Partial Public Class HrReportsView
         ' runs before branching, and the month read below fails without one.
         Dim VarEmployeeSalaryH As EmployeeSalaryH = CType(View.CurrentObject, EmployeeSalaryH)
         Dim Test = newObjectSpace.GetObjects(Of EmployeeSalaryH)()
+        newObjectSpace.Dispose()
 
         ' The month is read once as an Integer and is used only by choice 37.
         Dim tmpMonth As Integer = VarEmployeeSalaryH.SalaryMonth
