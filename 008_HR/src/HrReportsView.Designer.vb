@@ -453,7 +453,7 @@ Partial Class HrReportsView
         Me.EndOfServiceReports.TargetObjectsCriteria = Nothing
         Me.EndOfServiceReports.TargetObjectType = GetType(EndOfServiceGratuity)
         Me.EndOfServiceReports.TargetViewId = ""
-        Me.EndOfServiceReports.TargetViewType = DevExpress.ExpressApp.ViewType.DetailView
+        Me.EndOfServiceReports.TargetViewType = DevExpress.ExpressApp.ViewType.ListView
         Me.EndOfServiceReports.ToolTip = Nothing
         Me.EndOfServiceReports.TypeOfView = GetType(DevExpress.ExpressApp.ListView)
         '
