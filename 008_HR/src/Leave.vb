@@ -105,18 +105,29 @@ Public Class Leave
 
 
     ''' <summary>
-    ''' This needs an employee with a JobTitle and a SubDepartment that has a Supervisor. A
-    ''' Nothing anywhere in that chain, or clearing HrEmployee, throws, and OnChanged catches
-    ''' it. The values are copied once, so later edits to the employee do not flow into this
-    ''' leave.
+    ''' A missing JobTitle, SubDepartment or Supervisor leaves the matching fields empty, and
+    ''' clearing HrEmployee empties all of them. The values are copied once, so later edits to
+    ''' the employee do not flow into this leave.
     ''' </summary>
     Private Sub onEmployeeChange()
+        If HrEmployee Is Nothing Then
+            EmployeeCardNo = Nothing
+            EmployeeJobTitle = Nothing
+            SupervisorName = Nothing
+            Supervisor = Nothing
+            Return
+        End If
         EmployeeCardNo = HrEmployee.CardNo
-        EmployeeJobTitle = HrEmployee.JobTitle.NativeName
+        If HrEmployee.JobTitle Is Nothing Then
+            EmployeeJobTitle = Nothing
+        Else
+            EmployeeJobTitle = HrEmployee.JobTitle.NativeName
+        End If
 
-
-        SupervisorName = HrEmployee.SubDepartment.Supervisor.NativeName
-        Supervisor = HrEmployee.SubDepartment.Supervisor
+        Dim sup As HrEmployee = Nothing
+        If HrEmployee.SubDepartment IsNot Nothing Then sup = HrEmployee.SubDepartment.Supervisor
+        SupervisorName = If(sup Is Nothing, Nothing, sup.NativeName)
+        Supervisor = sup
 
 
         ' The employee's leaveGroup column is read only to show a warning, and the warning
