@@ -34,6 +34,8 @@ Public Class LoanType
         MyBase.OnChanged(propertyName, oldValue, newValue)
         Select Case propertyName
             Case "Account"
+                ' Drops the previous reference on a user change; a loaded AccountRef is kept.
+                If Not IsLoading Then Me.AccountRef = Nothing
                 RefreshAvailableAccountRef()
         End Select
     End Sub
@@ -177,9 +179,6 @@ Public Class LoanType
     End Property
     '2 Private
     Private Sub RefreshAvailableAccountRef()
-        ' Cleared first, even when the collection does not exist yet, so every Account change
-        ' drops the previous reference.
-        Me.AccountRef = Nothing
         If fAvailableAccountRef Is Nothing Then Return
         If Account IsNot Nothing Then
             ' Keeps only objects whose tblAccount is the selected Account. With no Account the
