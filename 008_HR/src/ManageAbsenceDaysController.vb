@@ -153,15 +153,15 @@ Public Class ManageAbsenceDaysController
 
     End Sub
     ''' <summary>
-    ''' The four actions are first disabled under the "Status" key, then re-enabled under the
-    ''' same key if any role is supervisor or administrative. CancelManegedDay is not part of
-    ''' this check, so it stays enabled for every user.
+    ''' The five actions are first disabled under the "Status" key, then re-enabled under the
+    ''' same key if any role is supervisor or administrative.
     ''' </summary>
     Private Sub CheckPermissionForActions()
         DeductFromSalary.Enabled.SetItemValue("Status", False)
         InTask.Enabled.SetItemValue("Status", False)
         CreateAutomaticVacation.Enabled.SetItemValue("Status", False)
         ExemptionActionDay.Enabled.SetItemValue("Status", False)
+        CancelManegedDay.Enabled.SetItemValue("Status", False)
         ' Every role of the current user must be an ExtendedSecurityRole, or the loop's
         ' conversion throws.
         For Each role As ExtendedSecurityRole In DevExpress.ExpressApp.SecuritySystem.CurrentUser.Roles
@@ -170,6 +170,7 @@ Public Class ManageAbsenceDaysController
                 InTask.Enabled.SetItemValue("Status", True)
                 CreateAutomaticVacation.Enabled.SetItemValue("Status", True)
                 ExemptionActionDay.Enabled.SetItemValue("Status", True)
+                CancelManegedDay.Enabled.SetItemValue("Status", True)
                 Exit For
             End If
         Next
