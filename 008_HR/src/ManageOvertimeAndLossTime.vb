@@ -64,6 +64,14 @@ Public Class ManageOvertimeAndLossTime
 
         ' With no current object, tmpobj is Nothing and the next line throws.
         Dim tmpobj As TimesEmployeeTable = Me.View.CurrentObject
+        If tmpobj.OverTimeStatus = HR.TimesEmployeeTable.OverTimeStatusList.AddToVacation Then
+            Dim vacBalanceObj As EmployeeVacationBalance = ObjectSpace.FindObject(Of EmployeeVacationBalance)( _
+                         DevExpress.Data.Filtering.CriteriaOperator.Parse("TimesEmployeeTableOid = ? And VacationType = ?", _
+                         tmpobj, HR.EmployeeVacationBalance.VacationTypeList.InsteadOfOvertime))
+            If Not IsNothing(vacBalanceObj) Then
+                vacBalanceObj.Delete()
+            End If
+        End If
 
         tmpobj.OverTimeStatus = HR.TimesEmployeeTable.OverTimeStatusList.BonusOnSalary
         tmpobj.Processed = True
@@ -86,6 +94,9 @@ Public Class ManageOvertimeAndLossTime
         Dim numOfDaysCalendar As Double = 0
 
         Dim tmpobj As TimesEmployeeTable = DirectCast(Me.View.CurrentObject, TimesEmployeeTable)
+        If tmpobj.OverTimeStatus = HR.TimesEmployeeTable.OverTimeStatusList.AddToVacation Then
+            Exit Sub
+        End If
         tmpobj.OverTimeStatus = HR.TimesEmployeeTable.OverTimeStatusList.AddToVacation
         tmpobj.Processed = True
         Dim sess As DevExpress.Xpo.Session = CType(ObjectSpace, XPObjectSpace).Session
@@ -107,7 +118,7 @@ Public Class ManageOvertimeAndLossTime
         ' Adds the time of the planned days the first query skipped, matched on both working table
         ' and date, so each day is counted once.
         numOfDaysCalendar += sess.ExecuteScalar(" " & _
-        " select sum(EndTime - StartTime) " & _
+        " select isnull(sum(EndTime - StartTime), 0) " & _
         "   from employeePlan inner join Calendartable on employeePlan.WorkingTable = Calendartable.WorkingTable and employeePlan.WorkDate = Calendartable.DateOfDay " & _
         "  where Employee = '" & tmpobj.HrEmployee.Oid.ToString() & "' " & _
         "  and isnull(employeePlan.GCRecord,0) = 0 " & _
@@ -115,15 +126,15 @@ Public Class ManageOvertimeAndLossTime
         "  and DatePart(Year,WorkDate) = DatePart(Year,(select dateofin from timesemployeetable where oid = '" & tmpobj.Oid.ToString() & "')) " & _
         "  and DatePart(month,WorkDate) = DatePart(month,(select dateofin from timesemployeetable where oid = '" & tmpobj.Oid.ToString() & "')) ")
 
-        ' Divides by the days from DateOfIn to the same day next month (31 for 15 January, 28 for
-        ' 31 January in a common year), giving an average per calendar day. When the month has no
+        ' Divides by the days of the month of DateOfIn (31 for any day of January), giving an
+        ' average per calendar day. When the month has no
         ' calendar time, this becomes 0 and the Double quotient below is infinite, or NaN when the
         ' minutes are also 0.
         numOfDaysCalendar /= sess.ExecuteScalar("select datediff(day, " & _
-                                "(select dateofin from timesemployeetable " & _
-                                "where oid = '" & tmpobj.Oid.ToString() & "'), " & _
-                                "dateadd(month, 1, (select dateofin from timesemployeetable " & _
-                                "where oid = '" & tmpobj.Oid.ToString() & "')))")
+                                "dateadd(month, datediff(month, 0, (select dateofin from timesemployeetable " & _
+                                "where oid = '" & tmpobj.Oid.ToString() & "')), 0), " & _
+                                "dateadd(month, datediff(month, 0, (select dateofin from timesemployeetable " & _
+                                "where oid = '" & tmpobj.Oid.ToString() & "')) + 1, 0))")
 
         Dim newObject As EmployeeVacationBalance
         newObject = Me.ObjectSpace.CreateObject(Of EmployeeVacationBalance)()
@@ -166,7 +177,7 @@ Public Class ManageOvertimeAndLossTime
             " and DatePart(month,DateOfDay) = DatePart(month,(select dateofin from timesemployeetable where oid = '" + tmpobj.Oid.ToString() + "')) ")
 
         numOfDaysCalendar += sess.ExecuteScalar(" " & _
-        " select sum(EndTime - StartTime) " & _
+        " select isnull(sum(EndTime - StartTime), 0) " & _
         "   from employeePlan inner join Calendartable on employeePlan.WorkingTable = Calendartable.WorkingTable and employeePlan.WorkDate = Calendartable.DateOfDay " & _
         "  where Employee = '" & tmpobj.HrEmployee.Oid.ToString() & "' " & _
         "  and isnull(employeePlan.GCRecord,0) = 0 " & _
