@@ -68,8 +68,8 @@ Partial Public Class Promotion
         Dim maxScaleDSerial As Integer
         Dim employeePromotionCollection As CollectionSource
         Dim scaleDCollection As CollectionSource
-        ' Audit fields below are stamped with the user named "Admin" found in this object space.
-        loginUser = ObjectSpace.FindObject(Of SecuritySystemUser)(New BinaryOperator("UserName", "Admin"))
+        ' Audit fields below are stamped with the current user, loaded in this object space.
+        loginUser = ObjectSpace.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
 
         employee = CType(View.CurrentObject, HrEmployee)
 
@@ -110,6 +110,8 @@ Partial Public Class Promotion
         Next
 
 
+
+        employeePromotionCollection.Dispose()
 
         'Insert Allowance D
         'If Is New Scale H ?
@@ -178,6 +180,8 @@ Partial Public Class Promotion
             employee.ScaleD = nextScaleD
         End If
 
+        scaleDCollection.Dispose()
+
         '4-Insert New Promotion for Employee
         empPromotion = ObjectSpace.CreateObject(Of EmployeePromotion)()
         ' This is a per-employee serial read from the database. Uncommitted objects, this one
@@ -216,7 +220,7 @@ Partial Public Class Promotion
         Dim arrayOfEmployeePromotion() As Integer
         Dim index As Integer
 
-        loginUser = ObjectSpace.FindObject(Of SecuritySystemUser)(New BinaryOperator("UserName", "Admin"))
+        loginUser = ObjectSpace.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
 
         employee = CType(View.CurrentObject, HrEmployee)
 
@@ -241,6 +245,8 @@ Partial Public Class Promotion
         Next
 
 
+        employeePromotionCollection.Dispose()
+
         '4-Insert New Promotion for Employee
 
         '5-Get all Employee Promotion
@@ -262,7 +268,8 @@ Partial Public Class Promotion
         Next
 
         '7-To Increase Serial of Employee Promotion  
-        empPromotion.SerialNo = 1 + empPromotion.Session.Evaluate(GetType(HrEmployee), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+        employeePromotionCollectionAfterDelete.Dispose()
+        empPromotion.SerialNo = 1 + empPromotion.Session.Evaluate(GetType(EmployeePromotion), CriteriaOperator.Parse("MAX(SerialNo)"), New BinaryOperator("HrEmployee", employee))
 
         empPromotion.Cadre = employee.Cadre
         empPromotion.ScaleH = employee.ScaleH
