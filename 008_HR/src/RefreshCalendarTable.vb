@@ -51,6 +51,9 @@ Partial Public Class RefreshCalendarTable
     Private Sub RefreshCalenderTableBtn_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles RefreshCalenderTableBtn.Execute
         ObjectSpace.CommitChanges()
         Dim CurrentObject As WorkingTable = CType(View.CurrentObject, WorkingTable)
+        If CurrentObject Is Nothing Then
+            Return
+        End If
         Dim xpObjectSpace As XPObjectSpace = CType(ObjectSpace, XPObjectSpace)
         Dim xpSession As Session = xpObjectSpace.Session
         xpSession.ExecuteSproc("RefreshCalender", New OperandValue() {New OperandValue(CurrentObject.Oid)})
