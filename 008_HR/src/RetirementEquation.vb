@@ -29,7 +29,7 @@ Public Class RetirementEquation
 
     Public Overrides Sub AfterConstruction()
         MyBase.AfterConstruction()
-        SerialNo = 1 + Session.Evaluate(GetType(RetirementFund), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+        SerialNo = 1 + Session.Evaluate(GetType(RetirementEquation), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
         _CRUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)
         _CRDate = Date.Now
         Me._LUUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)
@@ -83,11 +83,7 @@ Public Class RetirementEquation
                 _lUUser = value
                 Return
             End If
-            Try
-                SetPropertyValue("LUUser", _lUUser, Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId))
-            Catch ex As Exception
-
-            End Try
+            SetPropertyValue("LUUser", _lUUser, value)
 
         End Set
     End Property
