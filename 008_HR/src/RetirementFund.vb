@@ -198,11 +198,7 @@ Public Class RetirementFund
                 _LUUser = value
                 Return
             End If
-            Try
-
-                SetPropertyValue("LUUser", _LUUser, Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId))
-            Catch e As Exception
-            End Try
+            SetPropertyValue("LUUser", _LUUser, value)
 
         End Set
     End Property
