@@ -258,11 +258,12 @@ Partial Class SalarySlipSPReport
         'tableCell42
         '
         Me.tableCell42.BackColor = System.Drawing.Color.White
+        Me.tableCell42.DataBindings.AddRange(New DevExpress.XtraReports.UI.XRBinding() {New DevExpress.XtraReports.UI.XRBinding("Text", Nothing, "SalarySlipSP.Note")})
         Me.tableCell42.Font = New System.Drawing.Font("Times New Roman", 12.0!)
         Me.tableCell42.Name = "tableCell42"
         Me.tableCell42.StylePriority.UseBackColor = False
         Me.tableCell42.StylePriority.UseFont = False
-        XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RunningSum
+        XrSummary1.Func = DevExpress.XtraReports.UI.SummaryFunc.RecordNumber
         XrSummary1.Running = DevExpress.XtraReports.UI.SummaryRunning.Group
         Me.tableCell42.Summary = XrSummary1
         Me.tableCell42.Text = "رقم"
