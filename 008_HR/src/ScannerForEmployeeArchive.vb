@@ -43,6 +43,7 @@ Partial Public Class ScannerForEmployeeArchive
         tf = CType(View.CurrentObject(), EmployeeArchive)
         Dim vz As IList
         vz = dd.GetObjects(Of EmployeeArchive)()
+        dd.Dispose()
         Dim commonDialox As New WIA.CommonDialog()
         Dim image As WIA.ImageFile
 
@@ -58,6 +59,7 @@ Partial Public Class ScannerForEmployeeArchive
                 ' Decoding throws if the bytes are not a readable image, so no attachment is
                 ' created for bad data.
                 Dim theImage As New Bitmap(DirectCast(stream, Stream))
+                theImage.Dispose()
 
                 ' Created in the view's object space so it can be assigned to the view's current
                 ' object.
