@@ -29,6 +29,13 @@ Public Class StatementOfAccount
         _CRDate = Date.Now
     End Sub
 
+    Protected Overrides Sub OnSaving()
+        MyBase.OnSaving()
+        If Session.IsNewObject(Me) Then
+            SerialNo = 1 + Session.Evaluate(GetType(StatementOfAccount), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+        End If
+    End Sub
+
 
     'Attributes that reference other objects within the lookup objects scope may not be used in Lookups.
     Private _employee As HrEmployee
