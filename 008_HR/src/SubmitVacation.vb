@@ -86,7 +86,6 @@ Partial Public Class SubmitVacation
         Dim uow As DevExpress.Xpo.Session = CType(ObjectSpace, XPObjectSpace).Session
         Dim item_Vacation As Vacation = CType(Me.View.CurrentObject, Vacation)
         If item_Vacation.HrOpinion = Vacation.OpinionList.Waitting Then
-            item_Vacation.HrOpinion = Vacation.OpinionList.Acceptable
 
             'SuperVisor Accept
             If item_Vacation.SupervisorOpinion <> Vacation.OpinionList.Reject Then
@@ -95,9 +94,10 @@ Partial Public Class SubmitVacation
                     ' The same notification procedure serves accept and reject, told apart by its
                     ' first argument: 2 here, -2 on reject.
                     uow.ExecuteSproc("HrNotification", 2, New DevExpress.Data.Filtering.OperandValue(item_Vacation.Oid))
+                    item_Vacation.HrOpinion = Vacation.OpinionList.Acceptable
                 Catch ex As Exception
-                    ' A failure in either procedure only shows this message. The HR opinion set
-                    ' above is still committed.
+                    ' A failure in either procedure only shows this message. The HR opinion
+                    ' stays waiting.
                     XtraMessageBox.Show(CaptionHelper.GetLocalizedText("Messages", "EmployeeHasNotTimeWorkingTable"))
                 End Try
             Else
@@ -157,13 +157,16 @@ Partial Public Class SubmitVacation
         If item_Vacation.SupervisorOpinion = Vacation.OpinionList.Waitting Then
             item_Vacation.SupervisorOpinion = Vacation.OpinionList.Reject
         End If
+
+        ObjectSpace.CommitChanges()
+        ObjectSpace.Refresh()
     End Sub
 
     Private Sub BtnSupervisorRejectLeave_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles BtnSupervisorRejectLeave.Execute
 
         Dim item_Leave As Leave = CType(Me.View.CurrentObject, Leave)
-        If (item_Leave.SupervisorOpinion <> Leave.OpinionList.Waitting And item_Leave.HrOpinion = Leave.OpinionList.Waitting) Then
-            item_Leave.HrOpinion = Leave.OpinionList.Reject
+        If (item_Leave.SupervisorOpinion = Leave.OpinionList.Waitting And item_Leave.HrOpinion = Leave.OpinionList.Waitting) Then
+            item_Leave.SupervisorOpinion = Leave.OpinionList.Reject
         End If
 
         ObjectSpace.CommitChanges()
