@@ -20,10 +20,13 @@ Public Class TempCreateEmployeePlan
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
 
         MyBase.OnChanged(propertyName, oldValue, newValue)
+        If IsLoading OrElse IsSaving OrElse Not Session.InTransaction Then
+            Return
+        End If
         Try
             Session.CommitTransaction()
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
