@@ -38,8 +38,11 @@ Public Class TempPlan
 
     Private Sub WorkingTableChanged()
   
-        DayName = Me.Session.FindObject(Of CalendarTable)(CriteriaOperator.Parse("DateOfDay = ? and WorkingTable = ? ", WorkingDate, WorkingTable)).DayName
-        DayStatus = Session.FindObject(Of CalendarTable)(CriteriaOperator.Parse("DateOfDay = ? and WorkingTable = ? ", WorkingDate, WorkingTable)).Status
+        Dim calendarDay As CalendarTable = Me.Session.FindObject(Of CalendarTable)(CriteriaOperator.Parse("DateOfDay = ? and WorkingTable = ? ", WorkingDate, WorkingTable))
+        If calendarDay IsNot Nothing Then
+            DayName = calendarDay.DayName
+            DayStatus = calendarDay.Status
+        End If
 
     End Sub
     Private _workingDate As Date
