@@ -182,6 +182,7 @@ Public Class TempStopingLoans
     End Sub
     Private Sub StopingLoans_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles StopingLoans.Execute
         Dim currentObj As LoanType = CType(View.CurrentObject, LoanType)
+        If currentObj Is Nothing Then Return
         Dim session As DevExpress.Xpo.Session = CType(ObjectSpace, DevExpress.ExpressApp.Xpo.XPObjectSpace).Session
         ' This SQL goes straight to the database, outside the object space. It takes effect at
         ' once, and EmployeeLoanH objects already loaded keep their old TemporaryStopped value
@@ -191,8 +192,8 @@ Public Class TempStopingLoans
     End Sub
 
     ''' <summary>
-    ''' The changes here are made in the object space and are not committed by this method. The
-    ''' stored procedure runs at once, so it can run before the new status is saved.
+    ''' The changes here are made in the object space and committed by this method before the
+    ''' stored procedure runs, so it reads the new status.
     ''' </summary>
     Private Sub ApprovedLoan_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles ApprovedLoan.Execute
         Dim currentObj As EmployeeLoanH = CType(View.CurrentObject, EmployeeLoanH)
@@ -205,6 +206,7 @@ Public Class TempStopingLoans
         ' that session.
         currentObj.LUUser = session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
         ' Approval passes 4 and rejection passes -4, each with the loan's Oid.
+        ObjectSpace.CommitChanges()
         session.ExecuteSproc("HrNotification", CType(4, DevExpress.Data.Filtering.OperandValue), CType(currentObj.Oid, DevExpress.Data.Filtering.OperandValue))
     End Sub
 
@@ -216,6 +218,7 @@ Public Class TempStopingLoans
         Dim session As DevExpress.Xpo.Session = CType(ObjectSpace, DevExpress.ExpressApp.Xpo.XPObjectSpace).Session
         currentObj.LUDate = Date.Now
         currentObj.LUUser = session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
+        ObjectSpace.CommitChanges()
         session.ExecuteSproc("HrNotification", CType(-4, DevExpress.Data.Filtering.OperandValue), CType(currentObj.Oid, DevExpress.Data.Filtering.OperandValue))
     End Sub
 
@@ -232,6 +235,7 @@ Public Class TempStopingLoans
         Dim session As DevExpress.Xpo.Session = CType(ObjectSpace, DevExpress.ExpressApp.Xpo.XPObjectSpace).Session
         currentObj.LUDate = Date.Now
         currentObj.LUUser = session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
+        ObjectSpace.CommitChanges()
         session.ExecuteSproc("HrNotification", CType(4, DevExpress.Data.Filtering.OperandValue), CType(currentObj.Oid, DevExpress.Data.Filtering.OperandValue))
 
     End Sub
@@ -248,6 +252,7 @@ Public Class TempStopingLoans
         Dim session As DevExpress.Xpo.Session = CType(ObjectSpace, DevExpress.ExpressApp.Xpo.XPObjectSpace).Session
         currentObj.LUDate = Date.Now
         currentObj.LUUser = session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
+        ObjectSpace.CommitChanges()
         session.ExecuteSproc("HrNotification", CType(-4, DevExpress.Data.Filtering.OperandValue), CType(currentObj.Oid, DevExpress.Data.Filtering.OperandValue))
 
     End Sub
