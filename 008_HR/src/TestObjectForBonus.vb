@@ -93,13 +93,15 @@ Public Class TestObjectForBonus
         End Set
     End Property
     ''' <summary>
-    ''' Each read creates a new, unfiltered collection of all HrEmployee objects and stores it in
+    ''' The first read builds the collection filtered to the selected department and stores it in
     ''' _Employees.
     ''' </summary>
     <ImmediatePostData()> _
     Public ReadOnly Property Employees() As XPCollection(Of HrEmployee)
         Get
-            _Employees = New XPCollection(Of HrEmployee)(Session)
+            If _Employees Is Nothing Then
+                RefreshAvailableEmployees()
+            End If
             Return _Employees
         End Get
     End Property
@@ -107,19 +109,16 @@ Public Class TestObjectForBonus
 
     ''' <summary>
     ''' With no department, the criteria are cleared so all employees match. Otherwise only
-    ''' employees whose Department equals the selected Oid match. Both branches commit the session,
-    ''' so any pending edits are saved as well.
+    ''' employees whose Department equals the selected Oid match.
     ''' </summary>
     Private Sub RefreshAvailableEmployees()
-        _Employees = New XPCollection(Of HrEmployee)(Session)
+        If _Employees Is Nothing Then _Employees = New XPCollection(Of HrEmployee)(Session)
         'Define a criteria matching Employees to the selected department
         If Department Is Nothing Then
             _Employees.Criteria = Nothing
-            Session.CommitTransaction()
             Return
         End If
         _Employees.Criteria = CriteriaOperator.Parse("Department = ? ", Department.Oid)
-        Session.CommitTransaction()
     End Sub
 
     Public Property DueDate() As DateTime
