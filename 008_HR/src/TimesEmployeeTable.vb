@@ -40,12 +40,12 @@ Public Class TimesEmployeeTable
     Protected Overrides Sub OnChanged( _
          ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
+        If IsLoading Then Return
         Select Case propertyName
             Case "ActionIn"
-                ' Keeps the day of DateOfIn and replaces its time with ActionIn by building and
-                ' parsing a text date. For example, day D with ActionIn 08:30:00 gives D 08:30:00.
-                ' DateTime.Parse follows the current culture's date rules.
-                Me.DateOfIn = DateTime.Parse(Me.DateOfIn.Year.ToString + "/" + Me.DateOfIn.Month.ToString + "/" + Me.DateOfIn.Day.ToString + " " + Me.ActionIn.ToString)
+                ' Keeps the day of DateOfIn and replaces its time with ActionIn.
+                ' For example, day D with ActionIn 08:30:00 gives D 08:30:00.
+                Me.DateOfIn = Me.DateOfIn.Date + Me.ActionIn
                 Modified = True
 
             Case "ActionOut"
@@ -78,7 +78,7 @@ Public Class TimesEmployeeTable
     End Sub
 
     Public Sub chechDateOut()
-        If IsNothing(Me.DateOfOut) Then
+        If Me.DateOfOut = DateTime.MinValue Then
             Me.DateOfOut = DateOfIn
         End If
     End Sub
