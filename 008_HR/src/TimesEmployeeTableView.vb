@@ -21,7 +21,7 @@ Public Class TimesEmployeeTableView
 
     ''' <summary>
     ''' Any property change, not only dates, commits the session. Exceptions from the commit are
-    ''' caught and dropped, so editing continues when a save fails.
+    ''' passed on to the caller, so a failed save is reported.
     ''' </summary>
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
@@ -35,7 +35,7 @@ Public Class TimesEmployeeTableView
         Try
             Session.CommitTransaction()
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
@@ -70,7 +70,7 @@ Public Class TimesEmployeeTableView
     Private _TimesEmployeeTables As XPCollection(Of TimesEmployeeTable)
     ''' <summary>
     ''' Each read resets Criteria to today. DateOfIn must fall after yesterday 23:59:59 and before
-    ''' tomorrow 00:00, which replaces any range set by RefreshAvailableTimesTableCollection.
+    ''' tomorrow 00:00, then the StartDate to EndDate range is reapplied when both are set.
     ''' </summary>
     Public ReadOnly Property TimesEmployeeTables() As XPCollection(Of TimesEmployeeTable)
         Get
@@ -84,6 +84,7 @@ Public Class TimesEmployeeTableView
 
 
             _TimesEmployeeTables.Criteria = CriteriaOperator.Parse("DateOfIn > ? AND DateOfIn < ?", _tempDateEnd, _tempDateStart)
+            RefreshAvailableTimesTableCollection()
 
             Return _TimesEmployeeTables
         End Get
