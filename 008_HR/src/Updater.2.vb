@@ -268,7 +268,6 @@ Partial Public Class Updater
                     Else
                         Obj.AllowanceType = BonusesAndDeductionsKind.AllowanceTypeList.NetMinus
                     End If
-                    Obj.AllowanceType = AllowanceTypeId
                     Obj.LUUser = AdminUser
                     Obj.CRUser = AdminUser
                     Obj.LUDate = Date.Now
@@ -301,7 +300,6 @@ Partial Public Class Updater
                     Else
                         Obj.AllowanceType = LoanType.AllowanceTypeList.NetMinus
                     End If
-                    Obj.AllowanceType = AllowanceTypeId
                     Obj.LUUser = AdminUser
                     Obj.CRUser = AdminUser
                     Obj.LUDate = Date.Now
