@@ -187,8 +187,8 @@ Partial Public Class Updater
         c52.TargetType = GetType(SavingFund)
         c53.TargetType = GetType(ScaleD)
         c54.TargetType = GetType(ScaleH)
-        ' These entries target the security classes themselves. With the full rights set below,
-        ' the HR role can add, edit and delete users and roles.
+        ' These entries target the security classes themselves. With the read-only rights set
+        ' below, the HR role can view users and roles but cannot add, edit or delete them.
         c56.TargetType = GetType(SecuritySystemRole)
         c57.TargetType = GetType(SecuritySystemUser)
         c58.TargetType = GetType(SubDepartment)
@@ -348,8 +348,9 @@ Partial Public Class Updater
         c4.AllowDelete = False
         c4.AllowNavigate = False
 
-        ' From here on every HR permission grants all five rights, except c60 (tblAccount), which
-        ' is read-only. HR's types also include all seven types of the other two roles (Vacation,
+        ' From here on every HR permission grants all five rights, except c60 (tblAccount), c56
+        ' (SecuritySystemRole) and c57 (SecuritySystemUser), which are read-only. HR's types also
+        ' include all seven types of the other two roles (Vacation,
         ' HrEmployee, VacationType, Leave, EmployeeLoanH, EmployeeLoanD and LoanType), each with
         ' full rights.
         c5.AllowRead = True
@@ -663,16 +664,16 @@ Partial Public Class Updater
 
 
         c56.AllowRead = True
-        c56.AllowCreate = True
-        c56.AllowWrite = True
-        c56.AllowDelete = True
+        c56.AllowCreate = False
+        c56.AllowWrite = False
+        c56.AllowDelete = False
         c56.AllowNavigate = True
 
 
         c57.AllowRead = True
-        c57.AllowCreate = True
-        c57.AllowWrite = True
-        c57.AllowDelete = True
+        c57.AllowCreate = False
+        c57.AllowWrite = False
+        c57.AllowDelete = False
         c57.AllowNavigate = True
 
         c55.AllowRead = True
@@ -694,7 +695,7 @@ Partial Public Class Updater
         c59.AllowDelete = True
         c59.AllowNavigate = True
 
-        ' tblAccount is the only read-only type in the HR role, while Account (c5) gets full
+        ' tblAccount is read-only in the HR role, while Account (c5) gets full
         ' rights. Reading is granted; creating, writing, deleting and navigating are not.
         c60.AllowRead = True
         c60.AllowCreate = False
