@@ -225,7 +225,7 @@ Partial Public Class Updater
 
 
         Try
-            ExecuteScalarCommand("CREATE INDEX IND_DateOfIn_TimesEmpTable--Index name ON dbo.TimesEmployeeTable(DateOfIn)", True)
+            ExecuteScalarCommand("CREATE INDEX IND_DateOfIn_TimesEmpTable ON dbo.TimesEmployeeTable(DateOfIn)", True)
         Catch ex As Exception
 
         End Try
