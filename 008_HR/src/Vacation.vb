@@ -34,8 +34,8 @@ Public Class Vacation
     ''' <summary>
     ''' Result of the last check run: 0 none, 1 overlap with an approved leave, 2
     ''' salary-discounted Other leave crossing a month. OnSaving turns 1 and 2 into an
-    ''' exception. Each check overwrites the value, so only the last one counts. On date changes
-    ''' CheckPeriod runs after CheckHasVacation and starts by setting 0.
+    ''' exception. CheckHasVacation overwrites the value; CheckPeriod clears only its own level
+    ''' 2. On date changes CheckPeriod runs after CheckHasVacation.
     ''' </summary>
     Private ErrorLevel As Integer = 0
     Public Sub New(session As DevExpress.Xpo.Session)
@@ -64,6 +64,7 @@ Public Class Vacation
     ''' </summary>
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
+        If IsLoading Then Return
         Try
             Select Case propertyName
                 Case "HrEmployee"
@@ -74,20 +75,20 @@ Public Class Vacation
                 Case "HrOpinion"
                     onHrOpinionChange()
                 Case "StartDate"
-                    onDatesChange()
                     CheckHasVacation()
                     CheckPeriod()
+                    onDatesChange()
                 Case "EndDate"
-                    onDatesChange()
                     CheckHasVacation()
                     CheckPeriod()
+                    onDatesChange()
                 Case "TempEndDate"
                     onDatesChange()
                 Case "TempStartDate"
                     onDatesChange()
                 Case "VacationType"
-                    onDatesChange()
                     CheckPeriod()
+                    onDatesChange()
             End Select
         Catch ex As Exception
 
@@ -113,7 +114,7 @@ Public Class Vacation
     ''' short-circuit, so a missing VacationType throws here.
     ''' </summary>
     Private Sub CheckPeriod()
-        ErrorLevel = 0
+        If ErrorLevel = 2 Then ErrorLevel = 0
         If VacationType.TheType = HR.VacationType.VacationTypeList.Other And VacationType.DiscountRateOfSalary > 0 Then
             If StartDate.Month <> EndDate.Month Or StartDate.Year <> EndDate.Year Then
                 ErrorLevel = 2
@@ -218,7 +219,7 @@ Public Class Vacation
                                       " and HrOpinion = 1 and hremployee = '" & HrEmployee.Oid.ToString & "')") - DaysNumber
         ' This only warns; an exceeded balance does not set ErrorLevel, so saving is still
         ' allowed.
-        If x > VacationBalance Or y > VacationBalance Then
+        If x > CurrentBalance Or y > CurrentBalance Then
             XtraMessageBox.Show(CaptionHelper.GetLocalizedText("Messages", "VacationsAreOver"))
         End If
 
