@@ -14,8 +14,8 @@ Imports DevExpress.ExpressApp.FileAttachment
 ''' <summary>
 ''' Criteria compare TheType as a number: 0 is AnnualLeave and 1 is SickLeave.
 ''' </summary>
-<Appearance("HideIfAnnoual", AppearanceItemType:="ViewItem", TargetItems:="DiscountRateOfSickLeave, DiscountRateOfSalary", Criteria:="TheType = 0", Context:="Any", Visibility:=ViewItemVisibility.Show, Priority:=0)> _
-<Appearance("HideIfSick", AppearanceItemType:="ViewItem", TargetItems:="DiscountRateOfAnnualLeave, DiscountRateOfSalary", Criteria:="TheType = 1", Context:="Any", Visibility:=ViewItemVisibility.Show, Priority:=0)> _
+<Appearance("HideIfAnnoual", AppearanceItemType:="ViewItem", TargetItems:="DiscountRateOfSickLeave, DiscountRateOfSalary", Criteria:="TheType = 0", Context:="Any", Visibility:=ViewItemVisibility.Hide, Priority:=0)> _
+<Appearance("HideIfSick", AppearanceItemType:="ViewItem", TargetItems:="DiscountRateOfAnnualLeave, DiscountRateOfSalary", Criteria:="TheType = 1", Context:="Any", Visibility:=ViewItemVisibility.Hide, Priority:=0)> _
 <DefaultClassOptions()> _
 <ImageNameAttribute("BO_List")> _
 Public Class VacationType
