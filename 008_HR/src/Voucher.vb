@@ -92,6 +92,9 @@ Public Class Voucher
         ' Changing Bank re-filters the branch lookup and clears any branch already chosen.
         Select Case propertyName
             Case "Bank"
+                If Not IsLoading Then
+                    BankBranch = Nothing
+                End If
                 RefreshAvailableBankBranchs()
         End Select
     End Sub
@@ -381,8 +384,6 @@ Public Class Voucher
         End Get
     End Property
     Private Sub RefreshAvailableBankBranchs()
-        ' Clearing first keeps a branch of the previously selected bank from staying selected.
-        BankBranch = Nothing
         If fAvailableBankBranchs Is Nothing Then
             Return
         End If
