@@ -200,7 +200,7 @@ Public Class WorkPeriod
 			Return _avgHoursDependance
 		End Get
 		Set(ByVal value As AvgHourDependanceList)
-			_avgHoursDependance = value
+			SetPropertyValue("AvgHoursDependance", _avgHoursDependance, value)
 		End Set
 	End Property
 End Class
