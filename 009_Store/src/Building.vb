@@ -149,9 +149,9 @@ End Class
             Return _MainDepartment
         End Get
         Set(ByVal value As Department)
-            ' Assigned without SetPropertyValue, so setting this raises no change
+            ' Assigned through SetPropertyValue, so setting this raises a change
             ' notification.
-            _MainDepartment = value
+            SetPropertyValue("MainDepartment", _MainDepartment, value)
 
         End Set
     End Property
