@@ -36,6 +36,7 @@ Public Class DirectEntryVoucherD
         MyBase.OnChanged(propertyName, oldValue, newValue)
         Select Case propertyName
             Case "Amount", "Quantity"
+                If IsLoading Then Return
                 If Not IsNothing(DirectEntryVoucherH.Currency) Then
                     UnitPrice = Amount * DirectEntryVoucherH.Currency.StoreCurrencyRate
                 else
