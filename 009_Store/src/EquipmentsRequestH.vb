@@ -168,7 +168,7 @@ Public Class EquipmentsRequestH
 
                 ' A decision is pushed to the lines only when it changes to a value other than
                 ' Waiting (0). Going back to Waiting leaves each line's decision as it was.
-                If CInt(newValue) <> CInt(oldValue) Then
+                If Not IsLoading AndAlso CInt(newValue) <> CInt(oldValue) Then
                     If CInt(newValue) <> 0 Then
                         For Each item As EquipmentsRequestD In EquipmentsRequestDs
                             item.ResponsibleDecision = ResponsibleDescision
@@ -176,7 +176,7 @@ Public Class EquipmentsRequestH
                     End If
                 End If
             Case "TopManagerDescision"
-                If CInt(newValue) <> CInt(oldValue) Then
+                If Not IsLoading AndAlso CInt(newValue) <> CInt(oldValue) Then
                     If CInt(newValue) <> 0 Then
                         For Each item As EquipmentsRequestD In EquipmentsRequestDs
                             item.TopManagerDecision = TopManagerDescision
@@ -385,7 +385,7 @@ Public Class EquipmentsRequestH
                 ElseIf (role.IsTopManager And Me.EquipmentsRequestStatus.TopManagerApprove = True) Then
                     y = 3
                     Exit For
-                ElseIf CType(SecuritySystem.CurrentUserId, Guid) = Responsible.Oid And Me.EquipmentsRequestStatus.ResponsibleApprove = True Then
+                ElseIf Responsible IsNot Nothing AndAlso CType(SecuritySystem.CurrentUserId, Guid) = Responsible.Oid AndAlso Me.EquipmentsRequestStatus.ResponsibleApprove = True Then
                     y = 2
                     Exit For
                 ElseIf (CType(SecuritySystem.CurrentUserId, Guid) = CRUser.Oid And Me.EquipmentsRequestStatus.EquipmintsRequest) Then
@@ -399,7 +399,7 @@ Public Class EquipmentsRequestH
                     If (CType(SecuritySystem.CurrentUserId, Guid) = CRUser.Oid And Me.EquipmentsRequestStatus.EquipmintsRequest = False) Then
                         y = 1
                         Exit For
-                    ElseIf (CType(SecuritySystem.CurrentUserId, Guid) = Responsible.Oid And Me.EquipmentsRequestStatus.ResponsibleApprove = False) Then
+                    ElseIf (Responsible IsNot Nothing AndAlso CType(SecuritySystem.CurrentUserId, Guid) = Responsible.Oid AndAlso Me.EquipmentsRequestStatus.ResponsibleApprove = False) Then
                         y = 2
                         Exit For
                     ElseIf (role.IsTopManager And Me.EquipmentsRequestStatus.TopManagerApprove = False) Then
