@@ -28,9 +28,16 @@ Public Class EquipmentsRequestStatus
             ' constructed are counted. This only happens when at least one record already
             ' exists, so the first record keeps the number it was given at construction.
             If Session.Evaluate(GetType(EquipmentsRequestStatus), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
-                ' This is one more than the highest stored SerialNo. For example, if stored
-                ' numbers are 1, 2 and 5, this record gets 6, whatever gaps exist.
+                ' This is one more than the highest stored SerialNo, and above any other record
+                ' saved alongside it. For example, if stored numbers are 1, 2 and 5, this record
+                ' gets 6 or more, whatever gaps exist.
                 Me.SerialNo = 1 + Session.Evaluate(GetType(EquipmentsRequestStatus), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+                For Each pending As Object In Session.GetObjectsToSave()
+                    Dim other As EquipmentsRequestStatus = TryCast(pending, EquipmentsRequestStatus)
+                    If other IsNot Nothing AndAlso other IsNot Me AndAlso other.SerialNo >= Me.SerialNo Then
+                        Me.SerialNo = other.SerialNo + 1
+                    End If
+                Next
             End If
         End If
 
@@ -213,8 +220,8 @@ Public Class InventoryVoucherD
         MyBase.BeginEdit()
         ' Zero means the line has not been numbered yet. Once it is non-zero, further edits
         ' keep the existing number.
-        If _serialNo = 0 Then
-            ' InventoryVoucherH must be set before the first edit; otherwise this line throws.
+        If _serialNo = 0 AndAlso Me.InventoryVoucherH IsNot Nothing Then
+            ' Numbering waits until InventoryVoucherH is set.
             ' For example, if DMaxNumber is 4, this line gets 5 and the header's DMaxNumber
             ' becomes 5.
             _serialNo = Me.InventoryVoucherH.DMaxNumber
