@@ -27,14 +27,14 @@ Public Class ItemController
     Dim ItemTemp As ItemH
     Dim OldPriceItemTemp As Double = 0
     ''' <summary>
-    ''' This changes only through ChangeNewPriceValue, so until the new price is edited it holds 0
-    ''' or the value from an earlier dialog.
+    ''' This starts at the old price on each Execute and then changes through ChangeNewPriceValue.
     ''' </summary>
     Dim NewPriceItemTemp As Double = 0
 
     Private Sub ItemPriceChange_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles ItemPriceChange.Execute
         OldPriceItemTemp = TryCast(Me.View.CurrentObject, ItemH).UnitPrice
         ItemTemp = TryCast(Me.View.CurrentObject, ItemH)
+        NewPriceItemTemp = OldPriceItemTemp
 
         form = New System.Windows.Forms.Form
         form.BackColor = Color.LightCyan
@@ -50,6 +50,7 @@ Public Class ItemController
         AddHandler form.Load, AddressOf Form_Loading
 
         form.ShowDialog()
+        form.Dispose()
 
     End Sub
 
@@ -64,6 +65,7 @@ Public Class ItemController
 
         OldPriceEdit.Enabled = False
         OldPriceEdit.Value = OldPriceItemTemp
+        NewPriceEdit.Value = OldPriceItemTemp
 
         OkButton.Text = "موافق"
         CancelButton.Text = "الغاء الأمر"
@@ -130,6 +132,8 @@ Public Class ItemController
             End If
         Catch ex As Exception
             DevExpress.XtraEditors.XtraMessageBox.Show("لم تتم عملية الترحيل بنجاح", "خطأ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Obj.Dispose()
         End Try
 
 
