@@ -79,7 +79,7 @@ Public Class ItemSubSet
             Return _Account
         End Get
         Set(ByVal value As tblAccount)
-            _Account = value
+            SetPropertyValue("Account", _Account, value)
         End Set
     End Property
     Private _Fund As tblFund
@@ -88,7 +88,7 @@ Public Class ItemSubSet
             Return _Fund
         End Get
         Set(ByVal value As tblFund)
-            _Fund = value
+            SetPropertyValue("Fund", _Fund, value)
         End Set
     End Property
     ''' <summary>
