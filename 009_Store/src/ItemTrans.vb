@@ -124,7 +124,7 @@ Public Class ItemTrans
             Return _ItemH
         End Get
         Set(ByVal value As ItemH)
-            _ItemH = value
+            SetPropertyValue("ItemH", _ItemH, value)
         End Set
     End Property
 
