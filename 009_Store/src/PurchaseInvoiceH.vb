@@ -56,6 +56,7 @@ Imports DevExpress.ExpressApp.ConditionalAppearance
     End Sub
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
+        If IsLoading Then Return
 
         Select Case propertyName
             ' Only these two header properties start a recalculation here. Both go through
@@ -293,7 +294,7 @@ Imports DevExpress.ExpressApp.ConditionalAppearance
                 Dim perDisAmount As Double
                 ' Each line's share of the summed line totals. For example, lines of 100 and
                 ' 300 give shares of 0.25 and 0.75 of 400.
-                persDis = (Line.TotalAfterDiscount) / tmpTotalSum
+                persDis = If(tmpTotalSum <> 0, (Line.TotalAfterDiscount) / tmpTotalSum, 0)
                 ' The line carries its share of the header discount. For example, with a
                 ' header discount of 60, the lines become 100 - 15 = 85 and 300 - 45 = 255.
                 ' Together they make 340, the header total, so lines and header stay in step.
