@@ -28,9 +28,9 @@ Public Class StoreAccountGroup
             Return _AccountGroup
         End Get
         Set(ByVal value As tblAccountGroup)
-            ' The field is assigned directly, without SetPropertyValue, so no property change
+            ' The field is assigned through SetPropertyValue, so a property change
             ' notification is raised.
-            _AccountGroup = value
+            SetPropertyValue("AccountGroup", _AccountGroup, value)
         End Set
     End Property
 End Class
