@@ -40,9 +40,9 @@ Public Class StoreRoom
             Return _Account
         End Get
         Set(ByVal value As tblAccount)
-            ' Account and Fund are assigned directly, without SetPropertyValue, so no property
+            ' Account and Fund are assigned through SetPropertyValue, so a property
             ' change notification is raised.
-            _Account = value
+            SetPropertyValue(Of tblAccount)("Account", _Account, value)
         End Set
     End Property
 
@@ -52,7 +52,7 @@ Public Class StoreRoom
             Return _Fund
         End Get
         Set(ByVal value As tblFund)
-            _Fund = value
+            SetPropertyValue(Of tblFund)("Fund", _Fund, value)
         End Set
     End Property
 
