@@ -180,7 +180,6 @@ Partial Public Class ctrStoreDocStatus
                     Dim currentOId As Integer = CInt(proceedObject.SerialNo)
 
                     session.ExecuteSproc("DivideSuppliesOrder", New OperandValue(proceedObject.Oid))
-                    Dim newObjectSpace As IObjectSpace = Application.CreateObjectSpace
                     ' The reopened view uses the object space the procedure ran through, so it
                     ' shows the rows as they stand after the split.
                     Frame.SetView(Application.CreateDetailView(godObjectSpace, godObjectSpace.FindObject(Of EquipmentsRequestH)(CriteriaOperator.Parse("SerialNo = ?", currentOId))), True, Frame)
