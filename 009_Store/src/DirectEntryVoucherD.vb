@@ -47,7 +47,7 @@ Public Class DirectEntryVoucherD
 
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso DirectEntryVoucherH IsNot Nothing Then
             _serialNo = DirectEntryVoucherH.DMaxNumber
             _serialNo += 1
             DirectEntryVoucherH.DMaxNumber = _serialNo

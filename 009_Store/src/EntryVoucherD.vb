@@ -30,12 +30,12 @@ Public Class EntryVoucherD
         ' Place your initialization code here.
     End Sub
     ''' <summary>
-    ''' The line number is given on first edit only, while SerialNo is still 0. EntryVoucherH
-    ''' must already be set, or the header access fails.
+    ''' The line number is given on first edit only, while SerialNo is still 0. A line without an
+    ''' EntryVoucherH takes none.
     ''' </summary>
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso Me.EntryVoucherH IsNot Nothing Then
             _serialNo = Me.EntryVoucherH.DMaxNumber
             _serialNo += 1
             Me.EntryVoucherH.DMaxNumber = _serialNo

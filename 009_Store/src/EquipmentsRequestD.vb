@@ -50,11 +50,11 @@ Public Class EquipmentsRequestD
     ''' <summary>
     ''' A serial number is given on the first edit only; 0 means none yet. It is the header's
     ''' DMaxNumber plus one, written back to the header. For example, DMaxNumber 4 gives serial 5,
-    ''' and DMaxNumber becomes 5. EquipmentsRequestH must be set before editing starts.
+    ''' and DMaxNumber becomes 5. A line without an EquipmentsRequestH takes none.
     ''' </summary>
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso Me.EquipmentsRequestH IsNot Nothing Then
             _serialNo = Me.EquipmentsRequestH.DMaxNumber
 
             _serialNo += 1

@@ -60,12 +60,12 @@ Public Class ItemSubSet
     End Sub
     ''' <summary>
     ''' SerialNo 0 marks a subset that has no number yet. The first edit takes the next number from
-    ''' the parent, for example DMax 5 gives 6. ItemSet must be assigned before editing begins, and
-    ''' the changed DMax makes the parent need saving too.
+    ''' the parent, for example DMax 5 gives 6; a subset without an ItemSet takes none. The changed
+    ''' DMax makes the parent need saving too.
     ''' </summary>
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
-        If SerialNo = 0 Then
+        If SerialNo = 0 AndAlso ItemSet IsNot Nothing Then
 
 
             ItemSet.DMax += 1
