@@ -140,7 +140,7 @@ Public Class EquipmentsRequestD
             ' keeps the last value set before approval.
             Case "ResponsibleQuantity"
                 If EquipmentsRequestH.EquipmentsRequestStatus.MakePositive = False And EquipmentsRequestH.EquipmentsRequestStatus.StoreReponsibleApprove = False Then
-                    OriginalResponsibleQuantity = ResponsibleQuantity
+                    OriginalResponsibleQuantity = ResponsibleQuantity.GetValueOrDefault()
                 End If
         End Select
     End Sub

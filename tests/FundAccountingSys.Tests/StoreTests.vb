@@ -349,6 +349,15 @@ Public Class StoreJobsTests
     End Sub
 
     <Fact>
+    Public Sub ARequestLinesQuantityEmptiedAtTheRequestStageEmptiesItsApprovedQuantity()
+        Dim line As EquipmentsRequestD = os.CreateObject(Of EquipmentsRequestD)()
+        line.EquipmentsRequestH = os.CreateObject(Of EquipmentsRequestH)()
+        line.EmpQuantity = 3
+        line.EmpQuantity = Nothing
+        Assert.Equal({False, True}, {line.ResponsibleQuantity.HasValue, line.OriginalResponsibleQuantity = 0})
+    End Sub
+
+    <Fact>
     Public Sub APurchaseInvoiceLinesUnitPriceChangedAloneIsSavedAndTotalled()
         Dim invoice As PurchaseInvoiceH = os.CreateObject(Of PurchaseInvoiceH)()
         Dim line As PurchaseInvoiceD = os.CreateObject(Of PurchaseInvoiceD)()
