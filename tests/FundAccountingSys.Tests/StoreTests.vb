@@ -358,6 +358,33 @@ Public Class StoreJobsTests
     End Sub
 
     <Fact>
+    Public Sub TheItemPriceDialogsOkWithTheNewPriceUntouchedKeepsTheItemsPrice()
+        Dim item As ItemH = NewItem("Stamp", 4, NewRoom("Stamp room"), 5)
+        Dim window As WinWindow = Show(item)
+        Try
+            ' the user presses OK on the price dialog as it opens
+            Dim dialog As System.Windows.Forms.Form = Nothing
+            Using ok As New System.Windows.Forms.Timer() With {.Interval = 100}
+                AddHandler ok.Tick, Sub()
+                                        dialog = System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso f.Text = "إجراء تعديل سعر")
+                                        If dialog Is Nothing Then Return
+                                        ok.Stop()
+                                        dialog.Controls.OfType(Of System.Windows.Forms.Button)().First(Function(b) b.Text = "موافق").PerformClick()
+                                    End Sub
+                ok.Start()
+                ' a quit message left by an earlier application ends the dialog unanswered: opened again
+                For tries As Integer = 1 To 100
+                    TestDatabase.ClosingMessageBoxes(Sub() Offered(window, "ItemPriceChange").DoExecute())
+                    If dialog IsNot Nothing Then Exit For
+                Next
+            End Using
+        Finally
+            window.Form.Close()
+        End Try
+        Assert.Equal(4.0, Reloaded(item).UnitPrice)
+    End Sub
+
+    <Fact>
     Public Sub APurchaseInvoiceLinesUnitPriceChangedAloneIsSavedAndTotalled()
         Dim invoice As PurchaseInvoiceH = os.CreateObject(Of PurchaseInvoiceH)()
         Dim line As PurchaseInvoiceD = os.CreateObject(Of PurchaseInvoiceD)()
