@@ -28,6 +28,7 @@ Public Class ActionsController
         os.GetObjects(Of PurchaseInvoiceStatus)()
         vcur.PurchaseInvoiceStatus = eview.ObjectSpace.FindObject(Of PurchaseInvoiceStatus)(DevExpress.Data.Filtering.CriteriaOperator.Parse("SerialNo = 3"))
         eview.ObjectSpace.CommitChanges()
+        os.Dispose()
     End Sub
 
     Private Sub DeleteDirectVoucher_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles DeleteDirectVoucher.Execute
@@ -40,5 +41,6 @@ Public Class ActionsController
         ' cleared.
         vcur.DirectEntryVoucherStatus = eview.ObjectSpace.FindObject(Of DirectEntryVoucherStatus)(DevExpress.Data.Filtering.CriteriaOperator.Parse("SerialNo = 4"))
         eview.ObjectSpace.CommitChanges()
+        os.Dispose()
     End Sub
 End Class

@@ -143,7 +143,7 @@ Public Class Multi_Tasking_Controller
         If (Me.View.Id = "Store.PurchaseVoucherH_ListView_Waiting") Or (Me.View.Id = "Store.PurchaseVoucherH_ListView") Then
             Me.ObjectSpace.CommitChanges()
             Me.ObjectSpace.Refresh()
-            Dim objectSpace1 As IObjectSpace = Application.CreateObjectSpace
+            Using objectSpace1 As IObjectSpace = Application.CreateObjectSpace
             Dim uow1 As Session = CType(objectSpace1, DevExpress.ExpressApp.Xpo.XPObjectSpace).Session
             Dim collection As CollectionSource = New CollectionSource(objectSpace1, GetType(PurchaseVoucherH))
             ' Only vouchers that are not yet gathered, are marked Gather, and were marked by the
@@ -176,6 +176,7 @@ Public Class Multi_Tasking_Controller
             Else
                 MsgBox("Please Select at least two Purchase Requist to Gather them !")
             End If
+            End Using
 
             ' This commit and refresh also run after a message, and they reload the list so rows
             ' changed by the procedure appear.
