@@ -115,6 +115,7 @@ Public Class EquipmentsRequestD
     End Sub
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
+        If IsLoading Then Return
 
         Select Case propertyName
             ' Tops Purchase up so that Shipped plus Purchase reaches ResponsibleQuantity, and
