@@ -106,6 +106,13 @@ End Class
                                                CriteriaOperator.And())) > 0 Then
                 SerialNo = 1 + Session.Evaluate(GetType(BuildingRoom), CriteriaOperator.Parse("MAX(SerialNo)"), _
                                                CriteriaOperator.And())
+                ' Rooms added together in a building's list are not stored yet: numbered past them.
+                For Each pending As Object In Session.GetObjectsToSave()
+                    Dim other As BuildingRoom = TryCast(pending, BuildingRoom)
+                    If other IsNot Nothing AndAlso other IsNot Me AndAlso other.SerialNo >= SerialNo Then
+                        SerialNo = other.SerialNo + 1
+                    End If
+                Next
             End If
         End If
         LUUser = Session.GetObjectByKey(Of Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)

@@ -38,6 +38,13 @@ Public Class DirectEntryVoucherStatus
                 ' Next number after the highest stored one: if the highest is 3, this status
                 ' gets 4.
                 Me.SerialNo = 1 + Session.Evaluate(GetType(DirectEntryVoucherStatus), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+                ' It is also raised above other statuses saved alongside it.
+                For Each pending As Object In Session.GetObjectsToSave()
+                    Dim other As DirectEntryVoucherStatus = TryCast(pending, DirectEntryVoucherStatus)
+                    If other IsNot Nothing AndAlso other IsNot Me AndAlso other.SerialNo >= Me.SerialNo Then
+                        Me.SerialNo = other.SerialNo + 1
+                    End If
+                Next
             End If
         End If
         _lUUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)

@@ -393,6 +393,13 @@ End Class
         If MyBase.Session.IsNewObject(Me) = True Then
             If MyBase.Session.Evaluate(GetType(EntryVoucherStatus), CriteriaOperator.Parse("COUNT()"), CriteriaOperator.And()) > 0 Then
                 Me.SerialNo = 1 + MyBase.Session.Evaluate(GetType(EntryVoucherStatus), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+                ' It is also raised above other statuses saved alongside it.
+                For Each pending As Object In MyBase.Session.GetObjectsToSave()
+                    Dim other As EntryVoucherStatus = TryCast(pending, EntryVoucherStatus)
+                    If other IsNot Nothing AndAlso other IsNot Me AndAlso other.SerialNo >= Me.SerialNo Then
+                        Me.SerialNo = other.SerialNo + 1
+                    End If
+                Next
             End If
 
         End If
