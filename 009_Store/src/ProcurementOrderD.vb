@@ -183,7 +183,7 @@ Public Class ProcurementOrderD
             Return _UnitPrice
         End Get
         Set(ByVal value As Double)
-            _UnitPrice = value
+            SetPropertyValue("UnitPrice", _UnitPrice, value)
         End Set
     End Property
     ''' <summary>

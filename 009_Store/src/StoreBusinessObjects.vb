@@ -248,8 +248,7 @@ Public Class InventoryVoucherH
             Return _VoucherType
         End Get
         Set(ByVal value As InventoryVoucherTypes)
-            ' The field is assigned directly, so no change notification is raised for VoucherType.
-            _VoucherType = value
+            SetPropertyValue(Of InventoryVoucherTypes)(NameOf(VoucherType), _VoucherType, value)
         End Set
     End Property
 
