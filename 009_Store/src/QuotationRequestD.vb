@@ -27,18 +27,18 @@ Public Class QuotationRequestD
         NotEncluded = 2
     End Enum
     ''' <summary>
-    ''' Assumes QuotationRequestH is set, because the Currency checks below dereference it
-    ''' without a guard.
+    ''' Assumes QuotationRequestH is set on a VAT change, because the Currency check in that
+    ''' case dereferences it without a guard.
     ''' </summary>
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
 
         Select Case propertyName
-            Case "SupplierPrice", "value"
+            Case "SupplierPrice", "Quantity"
                 ' Reset first so that LocalPrice stays 0 when there is no currency or no
                 ' positive price.
                 LocalPrice = 0
-                If Not IsNothing(Me.QuotationRequestH.Currency) Then
+                If Not IsNothing(Me.QuotationRequestH) AndAlso Not IsNothing(Me.QuotationRequestH.Currency) Then
                     ' TotalPrice here still holds its value from before this change, since it
                     ' is recomputed only further down.
                     If Me.SupplierPrice > 0 Or Me.TotalPrice > 0 Then

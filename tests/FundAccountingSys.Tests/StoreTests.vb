@@ -397,4 +397,16 @@ Public Class StoreJobsTests
         Dim saved As PurchaseInvoiceD = Reloaded(line)
         Assert.Equal({15.0, 60.0, 60.0}, {saved.UnitPrice, saved.TotalPrice, saved.PurchaseInvoiceH.TotalPrice})
     End Sub
+
+    <Fact>
+    Public Sub AQuotationLinesQuantityCorrectedAfterItsPriceIsPricedAgain()
+        Dim currency As FundAccountingSys.Module.tblCurrency = os.CreateObject(Of FundAccountingSys.Module.tblCurrency)()
+        currency.StoreCurrencyRate = 2
+        Dim request As QuotationRequestH = os.CreateObject(Of QuotationRequestH)()
+        request.Currency = currency
+        Dim line As QuotationRequestD = os.CreateObject(Of QuotationRequestD)()
+        line.QuotationRequestH = request : line.Quantity = 10 : line.SupplierPrice = 5
+        line.Quantity = 4
+        Assert.Equal({20.0, 40.0}, {line.TotalPrice, line.LocalPrice})
+    End Sub
 End Class
