@@ -70,7 +70,7 @@ Public Class ReturnIncomeItemsVoucherH
                 If Me.ReturnIncomeItemsVoucherDs.Count > 0 Then
                     While Me.ReturnIncomeItemsVoucherDs.Count > 0
 
-                        Me.ReturnIncomeItemsVoucherDs.Remove(Me.ReturnIncomeItemsVoucherDs(0))
+                        Me.ReturnIncomeItemsVoucherDs(0).Delete()
                     End While
                 End If
 
@@ -145,7 +145,7 @@ Public Class ReturnIncomeItemsVoucherH
                 If Me.ReturnIncomeItemsVoucherDs.Count > 0 Then
                     While Me.ReturnIncomeItemsVoucherDs.Count > 0
 
-                        Me.ReturnIncomeItemsVoucherDs.Remove(Me.ReturnIncomeItemsVoucherDs(0))
+                        Me.ReturnIncomeItemsVoucherDs(0).Delete()
                     End While
                 End If
 

@@ -56,11 +56,10 @@ Public Class ReturnItemsVoucherH : Inherits BaseObject
             Case "ShippedVoucherH"
                 If ReturnItemsVoucherDs.Count > 0 Then
                     ' Index 0 is removed until the collection is empty. A For Each loop would
-                    ' break when the collection changes during enumeration. Removing only
-                    ' detaches the lines from this voucher; Delete is never called on them
-                    ' here.
+                    ' break when the collection changes during enumeration. Deleting takes the
+                    ' line off this voucher too, so it is not saved without one.
                     While ReturnItemsVoucherDs.Count > 0
-                        ReturnItemsVoucherDs.Remove(ReturnItemsVoucherDs(0))
+                        ReturnItemsVoucherDs(0).Delete()
                     End While
                 End If
                 If Not IsNothing(ShippedVoucherH) Then

@@ -409,4 +409,22 @@ Public Class StoreJobsTests
         line.Quantity = 4
         Assert.Equal({20.0, 40.0}, {line.TotalPrice, line.LocalPrice})
     End Sub
+
+    <Fact>
+    Public Sub AReturnVoucherWhoseShipmentIsChangedBeforeSavingKeepsOnlyTheLastShipmentsLines()
+        Dim shipments As New List(Of ShippedVoucherH)
+        For Each quantity As Double In {2, 3}
+            Dim shipment As ShippedVoucherH = os.CreateObject(Of ShippedVoucherH)()
+            Dim line As ShippedVoucherD = os.CreateObject(Of ShippedVoucherD)()
+            line.ShippedVoucherH = shipment : line.Quantity = quantity
+            shipments.Add(shipment)
+        Next
+        os.CommitChanges()
+        Dim returned As ReturnItemsVoucherH = os.CreateObject(Of ReturnItemsVoucherH)()
+        returned.ShippedVoucherH = shipments(0)
+        returned.ShippedVoucherH = shipments(1)
+        os.CommitChanges()
+        Assert.Equal(3.0, Reloaded(returned).ReturnItemsVoucherDs.Single().Quantity)
+        Assert.Equal(0, CInt(os.Evaluate(GetType(ReturnItemsVoucherD), CriteriaOperator.Parse("Count()"), CriteriaOperator.Parse("ReturnItemsVoucherH Is Null"))))
+    End Sub
 End Class
