@@ -411,6 +411,15 @@ Public Class StoreJobsTests
     End Sub
 
     <Fact>
+    Public Sub APurchaseInvoicesDiscountOverLinesWithoutPricesLeavesThemAtZero()
+        Dim invoice As PurchaseInvoiceH = os.CreateObject(Of PurchaseInvoiceH)()
+        Dim line As PurchaseInvoiceD = os.CreateObject(Of PurchaseInvoiceD)()
+        line.PurchaseInvoiceH = invoice : line.Quantity = 2
+        invoice.DiscountAmount = 10
+        Assert.Equal(0.0, line.TotalAfterDiscount)
+    End Sub
+
+    <Fact>
     Public Sub AReturnVoucherWhoseShipmentIsChangedBeforeSavingKeepsOnlyTheLastShipmentsLines()
         Dim shipments As New List(Of ShippedVoucherH)
         For Each quantity As Double In {2, 3}
