@@ -64,6 +64,7 @@ Public Class ReturnIncomeItemsVoucherH
 
         Select Case propertyName
             Case "DirectEntryVoucherH"
+                If IsLoading Then Exit Select
                 ' Choosing or clearing a direct entry voucher first drops every existing line,
                 ' including any quantities typed in, and then rebuilds the lines from the new
                 ' source.
@@ -142,6 +143,7 @@ Public Class ReturnIncomeItemsVoucherH
             ' voucher therefore replaces the lines copied from the direct one, and the reverse
             ' holds too.
             Case "EntryVoucherH"
+                If IsLoading Then Exit Select
                 If Me.ReturnIncomeItemsVoucherDs.Count > 0 Then
                     While Me.ReturnIncomeItemsVoucherDs.Count > 0
 

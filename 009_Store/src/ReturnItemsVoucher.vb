@@ -54,6 +54,7 @@ Public Class ReturnItemsVoucherH : Inherits BaseObject
             ' Choosing or changing the shipment voucher replaces all return lines and the
             ' copied header fields. Any edits made to the earlier lines are lost.
             Case "ShippedVoucherH"
+                If IsLoading Then Exit Select
                 If ReturnItemsVoucherDs.Count > 0 Then
                     ' Index 0 is removed until the collection is empty. A For Each loop would
                     ' break when the collection changes during enumeration. Deleting takes the

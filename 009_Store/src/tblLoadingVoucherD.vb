@@ -174,6 +174,7 @@ Public Class tblLoadingVoucherD
                 ' Changing the account clears tblAccountRef, which is required on save, so it must
                 ' be chosen again. Each segment is copied from the account only while it is empty,
                 ' so segments picked by the user are kept.
+                If IsLoading Then Exit Select
                 tblAccountRef = Nothing
                 If tblAccount IsNot Nothing Then
                     If tblFund Is Nothing Then
