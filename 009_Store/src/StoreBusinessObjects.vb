@@ -608,7 +608,7 @@ Public Class ItemD
             Case "GCRecord"
                 ' When the default row is deleted, the default passes to another row. It goes to
                 ' the second row if the deleted one is first in the list, otherwise to the first.
-                If IsDefault And ItemH.ItemDs.Count > 1 Then
+                If IsDefault AndAlso Not IsNothing(ItemH) AndAlso ItemH.ItemDs.Count > 1 Then
                     If ItemH.ItemDs(0).Oid = Oid Then
                         ItemH.ItemDs(1).IsDefault = True
                     Else
