@@ -222,9 +222,9 @@ Public Class PurchaseInvoiceD
     <VisibleInLookupListView(False)> _
     Public ReadOnly Property UnitPriceAfterDiscount() As Double
         Get
-            ' Double division does not throw on zero, so a zero Quantity yields infinity or
-            ' NaN, and the CInt conversions in OnChanged throw OverflowException on such
-            ' values.
+            ' A line without a quantity yet gives 0, as infinity or NaN would make the CInt
+            ' conversions in OnChanged throw OverflowException.
+            If Quantity = 0 Then Return 0
             Return _TotalAfterDiscount / Quantity
         End Get
     End Property

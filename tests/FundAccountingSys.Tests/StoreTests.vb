@@ -420,6 +420,14 @@ Public Class StoreJobsTests
     End Sub
 
     <Fact>
+    Public Sub APurchaseInvoiceLineGivenADiscountBeforeItsQuantityTakesIt()
+        Dim line As PurchaseInvoiceD = os.CreateObject(Of PurchaseInvoiceD)()
+        line.PurchaseInvoiceH = os.CreateObject(Of PurchaseInvoiceH)()
+        line.DiscountRatio = 10
+        Assert.Equal({10.0, 0.0}, {line.DiscountRatio, line.UnitPriceAfterDiscount})
+    End Sub
+
+    <Fact>
     Public Sub AReturnVoucherWhoseShipmentIsChangedBeforeSavingKeepsOnlyTheLastShipmentsLines()
         Dim shipments As New List(Of ShippedVoucherH)
         For Each quantity As Double In {2, 3}
