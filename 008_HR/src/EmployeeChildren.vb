@@ -10,7 +10,7 @@ Imports DevExpress.Persistent.BaseImpl
 ''' <summary>
 ''' This rule targets only StoppedDate and StoppedReason, and only while IsStopped is false.
 ''' </summary>
-<Appearance("HideFiledsInNotStop", AppearanceItemType:="ViewItem", TargetItems:="StoppedDate,  StoppedReason", Visibility:=ViewItemVisibility.Show, Criteria:="IsStopped = 0")>
+<Appearance("HideFiledsInNotStop", AppearanceItemType:="ViewItem", TargetItems:="StoppedDate,  StoppedReason", Visibility:=ViewItemVisibility.Hide, Criteria:="IsStopped = 0")>
 <DefaultClassOptions()>
 Public Class EmployeeChildren
     Inherits BaseObject
