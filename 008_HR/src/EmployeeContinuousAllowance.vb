@@ -22,7 +22,7 @@ Imports FundAccountingSys.Module
 ''' are locked.
 ''' </summary>
 <DefaultClassOptions> _
-<ConditionalAppearance.Appearance("EmployeeAllowanceDisableFieldWhenIsStop", AppearanceItemType:="ViewItem", TargetItems:="StoppedDate, StopNote", Context:="Any", Criteria:="IsStopped = False", Enabled:=True, priority:=1)> _
+<ConditionalAppearance.Appearance("EmployeeAllowanceDisableFieldWhenIsStop", AppearanceItemType:="ViewItem", TargetItems:="StoppedDate, StopNote", Context:="Any", Criteria:="IsStopped = False", Enabled:=False, priority:=1)> _
 <ConditionalAppearance.Appearance("EmployeeAllowanceDisableFieldsWhenIsStop", AppearanceItemType:="ViewItem", TargetItems:="RatioType,ValueType,AllowanceValue,Currency,LUUser,CRUser,LUDate,CRDate,SerialNo,ForigenName,NativeName,AllowanceType,TaxStatus,AllowanceRate,CurrencyRate,AllowanceH,AllowanceD,HrEmployee,Scale,CurrencyName,CurrencyNo,StartingDate", Context:="Any", Criteria:="IsStopped = True", Enabled:=False, priority:=0)> _
 <ImageName("BO_Sale_Item")> _
 Public Class EmployeeContinuousAllowance
