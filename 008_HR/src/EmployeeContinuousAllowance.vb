@@ -144,6 +144,8 @@ Public Class EmployeeContinuousAllowance
         Catch ex As Exception
 
         End Try
+        ' Clearing AllowanceH here also clears AllowanceD through OnChanged.
+        Me.AllowanceH = Nothing
         RefreshAvailableAllowanceHs()
     End Sub
 
@@ -279,9 +281,9 @@ Public Class EmployeeContinuousAllowance
         End Get
     End Property
     Private Sub RefreshAvailableAllowanceDs()
-        ' Any change of AllowanceH clears the chosen AllowanceD, so it cannot keep pointing at a
-        ' detail of a different header.
-        Me.AllowanceD = Nothing
+        ' A chosen AllowanceD of a header other than AllowanceH is cleared, so it cannot keep
+        ' pointing at a detail of a different header.
+        If Me.AllowanceD IsNot Nothing AndAlso Me.AllowanceD.AllowanceH IsNot Me.AllowanceH Then Me.AllowanceD = Nothing
         If fAvailableAllowanceDs Is Nothing Then
             Return
         End If
@@ -316,9 +318,6 @@ Public Class EmployeeContinuousAllowance
         End Get
     End Property
     Private Sub RefreshAvailableAllowanceHs()
-        ' Clearing AllowanceH here also clears AllowanceD through OnChanged.
-        Me.AllowanceH = Nothing
-
         If fAvailableAllowanceHs Is Nothing Then
             Return
         End If
