@@ -49,11 +49,10 @@ Public Class EmployeeContinuousAllowance
 
     End Sub
     ''' <summary>
-    ''' Duplicates are saved first and then stopped. If the same employee already has another active
-    ''' record with the same AllowanceD, this record is marked stopped and committed again.
+    ''' Duplicates are saved stopped. If the same employee already has another active record with
+    ''' the same AllowanceD, this record is marked stopped before it is written.
     ''' </summary>
-    Protected Overrides Sub OnSaved()
-        MyBase.OnSaved()
+    Private Sub StopIfDuplicate()
         Dim xpobjs As ICollection
         Dim classInfo As XPClassInfo = Session.GetClassInfo(GetType(EmployeeContinuousAllowance))
         ' Excluding this record's own SerialNo keeps it out of its own duplicate check. That only
@@ -68,17 +67,15 @@ Public Class EmployeeContinuousAllowance
         Dim flag As Boolean = False
         For Each obj As EmployeeContinuousAllowance In xpobjs
             ' Other records with no AllowanceD never count as duplicates.
-            If Not IsNothing(obj.AllowanceD) Then
+            If Not IsNothing(obj.AllowanceD) AndAlso Not IsNothing(Me.AllowanceD) Then
                 If obj.AllowanceD.Oid = Me.AllowanceD.Oid Then
                     flag = True
                 End If
             End If
         Next obj
         If flag Then
-            ' Changing IsStopped also stamps StoppedDate through OnChanged, before the second
-            ' commit.
+            ' Changing IsStopped also stamps StoppedDate through OnChanged.
             Me.IsStopped = True
-            Session.CommitTransaction()
         End If
     End Sub
     ''' <summary>
@@ -109,7 +106,7 @@ Public Class EmployeeContinuousAllowance
     End Sub
     Protected Overrides Sub OnSaving()
         MyBase.OnSaving()
-        ' This runs on every save, including the second commit made from OnSaved.
+        StopIfDuplicate()
         _LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
         _LUDate = DateTime.Now
     End Sub
