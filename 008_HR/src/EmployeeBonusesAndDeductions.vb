@@ -99,7 +99,7 @@ Public Class EmployeeBonusesAndDeductions
     ''' </summary>
     Private Sub OnChangesUnits()
         If Me.BonusesAndDeductionsKind.CalculateAmountDependOnDaysNumber = True Then
-            Dim x As Double = 0
+            Dim x As Object = Nothing
             ' This reads TotalSalary from the employee's detail row in the salary header with the
             ' highest SalaryMonth, among the headers that contain this employee.
             x = Session.ExecuteScalar("select TotalSalary from employeeSalaryD where HrEmployee = '" & Me.HrEmployee.Oid.ToString & "' And EmployeeSalaryH = (Select Oid from EmployeeSalaryH Where salaryMonth = (Select MAX(SalaryMonth)from EmployeeSalaryH where Oid in (select EmployeeSalaryH from employeeSalaryD where HrEmployee = '" & Me.HrEmployee.Oid.ToString & "')))")
