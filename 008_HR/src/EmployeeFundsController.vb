@@ -48,6 +48,7 @@ Partial Public Class EmployeeFundsController
     End Sub
     Private Sub AddFundForAllEmployee_Execute(ByVal sender As Object, ByVal e As SimpleActionExecuteEventArgs) Handles AddFundForAllEmployee.Execute
         Dim FundH As EmployeeFundH = CType(View.CurrentObject, EmployeeFundH)
+        If FundH Is Nothing Then Return
         Dim currentSession As Session = CType(Me.ObjectSpace, XPObjectSpace).Session
         Dim currentUser As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser = currentSession.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
 
