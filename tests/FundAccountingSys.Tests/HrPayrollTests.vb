@@ -208,6 +208,24 @@ Public Class HrSalaryTests
         Assert.Equal(300.0, hr.Line(hr.Sara).CurrentLoans)
         Assert.Equal(1700.0, hr.Line(hr.Sara).NetSalary)
     End Sub
+
+    <Fact>
+    Public Sub ADayBasedBonusIsADayOfTheLastSalaryAndWithoutASalaryKeepsItsEnteredAmount()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim kind As New BonusesAndDeductionsKind(uow) With {.NativeName = "Daily", .AllowanceType = BonusesAndDeductionsKind.AllowanceTypeList.TotalPlus, .CalculateAmountDependOnDaysNumber = True}
+        uow.CommitChanges()
+        ' Before any salary run: the amount typed stays when the days change.
+        Dim other As UnitOfWork = hr.Db.NewSession()
+        Dim early As New EmployeeBonusesAndDeductions(other) With {.HrEmployee = other.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid), .BonusesAndDeductionsKind = other.GetObjectByKey(Of BonusesAndDeductionsKind)(kind.Oid), .Amount = 50}
+        early.Units = 2
+        Assert.Equal(50.0, early.Amount)
+
+        Dim run As New EmployeeSalaryH(uow)
+        uow.CommitChanges()
+        Dim daily As New EmployeeBonusesAndDeductions(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .BonusesAndDeductionsKind = kind}
+        Assert.Equal(3000.0 / Date.DaysInMonth(daily.DueDate.Year, daily.DueDate.Month), daily.Amount)
+    End Sub
 End Class
 
 Public Class HrReportMenuTests
@@ -298,6 +316,48 @@ Public Class HrBulkTests
         HrCatalog.Run(hr.Show(New AddAllowanceForAllEmployees(), os, detail), "EditForAllEmployees")
         os.CommitChanges()
         Assert.Equal(250.0, hr.Db.NewSession().FindObject(Of EmployeeContinuousAllowance)(Nothing).AllowanceValue)
+    End Sub
+
+    <Fact>
+    Public Sub AnEnrolmentStartsAfterThePaidMonthsAndAnActiveFundIsNotTakenTwice()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim fund As New EmployeeFundH(uow) With {.NativeName = "Social"}
+        Dim run As New EmployeeSalaryH(uow)
+        uow.CommitChanges()
+        Dim enrolment As New EmployeeFunds(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .EmployeeFundH = fund}
+        TestDatabase.ClosingMessageBoxes(Sub() enrolment.StartDate = Date.Today)
+        Assert.Equal(New Date(CInt(run.SalaryMonth \ 100), CInt(run.SalaryMonth Mod 100), 1).AddMonths(1), enrolment.StartDate)
+        uow.CommitChanges()
+
+        Dim again As New EmployeeFunds(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid)}
+        TestDatabase.ClosingMessageBoxes(Sub() again.EmployeeFundH = fund)
+        Assert.Null(again.EmployeeFundH)
+    End Sub
+
+    <Fact>
+    Public Sub AnAllowancesChosenDetailStaysAndADuplicateIsStoredStopped()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim cadre As New Cadre(uow) With {.NativeName = "A", .SerialNo = 1}
+        Dim header As New AllowanceH(uow) With {.NativeName = "Transport", .SerialNo = 1, .Cadre = cadre}
+        Dim detail As New AllowanceD(uow) With {.NativeName = "Transport allowance", .SerialNo = 1, .AllowanceH = header, .AllowanceValue = 200, .Currency = uow.FindObject(Of tblCurrency)(Nothing)}
+        uow.CommitChanges()
+        cadre.AllowanceHeader = header
+        cadre.AllowanceDetails = detail
+        ' The detail alone is picked; then the lookups read their lists, as a view does.
+        Dim first As New EmployeeContinuousAllowance(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .AllowanceD = detail}
+        Dim lists As Object() = {cadre.AvailableAllowanceHeaders, first.AvailableAllowanceHs, first.AvailableAllowanceDs}
+        Assert.Same(detail, cadre.AllowanceDetails)
+        Assert.Same(header, first.AllowanceH)
+        Assert.Same(detail, first.AllowanceD)
+        uow.CommitChanges()
+
+        Dim second As New EmployeeContinuousAllowance(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .AllowanceH = header, .AllowanceD = detail}
+        uow.CommitChanges()
+        Dim check As UnitOfWork = hr.Db.NewSession()
+        Assert.False(check.GetObjectByKey(Of EmployeeContinuousAllowance)(first.Oid).IsStopped)
+        Assert.True(check.GetObjectByKey(Of EmployeeContinuousAllowance)(second.Oid).IsStopped)
     End Sub
 
     <Fact>
