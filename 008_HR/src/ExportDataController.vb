@@ -285,9 +285,9 @@ Partial Public Class ExportDataController
                 For i = 0 To FileSetting.Length - 1
                     Select Case FileSetting(i)
                         Case "Y"
-                            If i + 3 > FileSetting.Length Then
+                            If i + 3 >= FileSetting.Length Then
 
-                                If FileSetting(i + 1) = "Y" Then
+                                If i + 1 < FileSetting.Length AndAlso FileSetting(i + 1) = "Y" Then
                                     content = content & v.DateOfIn.ToString("yy")
                                     i = i + 1
                                 Else
@@ -382,9 +382,9 @@ Partial Public Class ExportDataController
                 For i = 0 To FileSetting.Length - 1
                     Select Case FileSetting(i)
                         Case "Y"
-                            If i + 3 > FileSetting.Length Then
+                            If i + 3 >= FileSetting.Length Then
 
-                                If FileSetting(i + 1) = "Y" Then
+                                If i + 1 < FileSetting.Length AndAlso FileSetting(i + 1) = "Y" Then
                                     content = content & v.DateOfIn.ToString("yy")
                                     i = i + 1
                                 Else
@@ -472,9 +472,9 @@ Partial Public Class ExportDataController
                 For i = 0 To FileSetting.Length - 1
                     Select Case FileSetting(i)
                         Case "Y"
-                            If i + 3 > FileSetting.Length Then
+                            If i + 3 >= FileSetting.Length Then
 
-                                If FileSetting(i + 1) = "Y" Then
+                                If i + 1 < FileSetting.Length AndAlso FileSetting(i + 1) = "Y" Then
                                     content = content & v.DateOfIn.ToString("yy")
                                     i = i + 1
                                 Else
@@ -561,9 +561,9 @@ Partial Public Class ExportDataController
                 For i = 0 To FileSetting.Length - 1
                     Select Case FileSetting(i)
                         Case "Y"
-                            If i + 3 > FileSetting.Length Then
+                            If i + 3 >= FileSetting.Length Then
 
-                                If FileSetting(i + 1) = "Y" Then
+                                If i + 1 < FileSetting.Length AndAlso FileSetting(i + 1) = "Y" Then
                                     content = content & v.DateOfOut.ToString("yy")
                                     i = i + 1
                                 Else
