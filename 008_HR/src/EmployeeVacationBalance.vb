@@ -12,7 +12,7 @@ Imports DevExpress.ExpressApp.Security.Strategy
 Imports DevExpress.ExpressApp.ConditionalAppearance
 Imports DevExpress.ExpressApp.Editors
 
-<Appearance("HideVacationType", AppearanceItemType:="ViewItem", TargetItems:="EmployeeVacationType,EndDate,StartDate", Criteria:="VacationType <> 2", Context:="Any", Visibility:=ViewItemVisibility.Show)>
+<Appearance("HideVacationType", AppearanceItemType:="ViewItem", TargetItems:="EmployeeVacationType,EndDate,StartDate", Criteria:="VacationType <> 2", Context:="Any", Visibility:=ViewItemVisibility.Hide)>
 <Appearance("DesiapledVacationBalanceFields", AppearanceItemType:="ViewItem", TargetItems:="Month,SerialNo,SubmissionDate", Context:="Any", Enabled:=False, Visibility:=ViewItemVisibility.Hide)>
 <Appearance("DesiapledVacationBalanceFieldsIfAuto", AppearanceItemType:="ViewItem", TargetItems:="*", Criteria:="Month <> 0", Context:="Any", Enabled:=False, Visibility:=ViewItemVisibility.Hide)>
 <Appearance("DesiapledDeleteVacationB", AppearanceItemType:="Action", TargetItems:="Delete", Criteria:="Month <> 0", Context:="Any", Enabled:=False, Visibility:=ViewItemVisibility.Hide)>
