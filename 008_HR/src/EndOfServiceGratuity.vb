@@ -13,7 +13,7 @@ Imports DevExpress.Data.Filtering
 ''' enum and boolean values. Reordering StatusList changes which records the Delete rule targets.
 ''' </summary>
 <Appearance("DeleteEndOfService", AppearanceItemType:="Action", TargetItems:="Delete", Criteria:="Status = 1", Context:="Any", Visibility:=DevExpress.ExpressApp.Editors.ViewItemVisibility.Show, Priority:=0)> _
-<Appearance("HideNotifiedAmount", AppearanceItemType:="ViewItem", TargetItems:="AmountForNotice", Criteria:="Notified = 1", Context:="Any", Visibility:=DevExpress.ExpressApp.Editors.ViewItemVisibility.Show, Priority:=1)> _
+<Appearance("HideNotifiedAmount", AppearanceItemType:="ViewItem", TargetItems:="AmountForNotice", Criteria:="Notified = 1", Context:="Any", Visibility:=DevExpress.ExpressApp.Editors.ViewItemVisibility.Hide, Priority:=1)> _
 <DefaultClassOptions()> _
 Public Class EndOfServiceGratuity
     Inherits BaseObject
