@@ -441,6 +441,33 @@ Public Class HrBulkTests
     End Sub
 
     <Fact>
+    Public Sub AnEmployeesScaleAndCardNumberStayWhenHisLookupsAreReadAndHisCardIsTypedBack()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim cadre As New Cadre(uow) With {.NativeName = "A", .SerialNo = 1}
+        Dim grade As New ScaleH(uow) With {.NativeName = "Grade 1", .SerialNo = 1, .Cadre = cadre}
+        Dim degree As New ScaleD(uow) With {.NativeName = "1/1", .SerialNo = 1, .ScaleH = grade}
+        uow.CommitChanges()
+        Dim ahmad As HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid)
+        ahmad.Cadre = cadre
+        ahmad.ScaleH = grade
+        ahmad.ScaleD = degree
+        uow.CommitChanges()
+
+        ' As his detail view's lookups read their lists, and as a card number typed over and back.
+        Dim shown As HrEmployee = hr.Db.NewSession().GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid)
+        Assert.NotEmpty(shown.AvailableScaleHs)
+        Assert.NotEmpty(shown.AvailableScaleDs)
+        TestDatabase.ClosingMessageBoxes(Sub()
+                                             shown.CardNo = "109"
+                                             shown.CardNo = "101"
+                                         End Sub)
+        Assert.Equal(grade.Oid, shown.ScaleH.Oid)
+        Assert.Equal(degree.Oid, shown.ScaleD.Oid)
+        Assert.Equal("101", shown.CardNo)
+    End Sub
+
+    <Fact>
     Public Sub ResettingTheCalendarGivesEachDayOfTheYearAndAHolidayForAllMarksItsDays()
         Dim hr As New HrCatalog()
         Dim uow As UnitOfWork = hr.Db.NewSession()
@@ -549,7 +576,9 @@ Public Class HrTimeAttendanceTests
         Dim hr As New HrCatalog()
         Dim uow As UnitOfWork = hr.Db.NewSession()
         Dim card As New TimesEmployeeTable(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .DateOfIn = Monday, .DayStatus = TimesEmployeeTable.DayStatusList.WorkingDay}
-        Dim accepted As New Leave(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .LeaveDate = Monday, .LeaveHour = New TimeSpan(9, 0, 0), .ToHour = New TimeSpan(10, 0, 0)}
+        Dim accepted As Leave = Nothing
+        ' Ahmad has no leave group, which the leave warns of in a message box.
+        TestDatabase.ClosingMessageBoxes(Sub() accepted = New Leave(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .LeaveDate = Monday, .LeaveHour = New TimeSpan(9, 0, 0), .ToHour = New TimeSpan(10, 0, 0)})
         uow.CommitChanges()
 
         HrCatalog.Run(hr.Show(New SubmitVacation(), hr.Db.NewObjectSpace(), accepted), "BtnSupervisorAcceptLeave")

@@ -24,6 +24,18 @@ Public Class HrLoanTests
         Assert.Equal(1000.0, loan.TotalPayments)
         Assert.True(loan.Paid)
     End Sub
+
+    <Fact>
+    Public Sub APaymentIsAddedToALoanNotYetSavedAndRaisingItIsCappedOnlyAtTheLoanAmount()
+        Dim db As New TestDatabase()
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim loan As New EmployeeLoanH(uow) With {.LoanAmount = 1000}
+        Dim payment As New EmployeeLoanD(uow) With {.EmployeeLoanH = loan}
+        payment.PayAmount = 600
+        payment.PayAmount = 800
+        Assert.Equal(800.0, payment.PayAmount)
+        Assert.Equal(800.0, loan.TotalPayments)
+    End Sub
 End Class
 
 Public Class HrStoredReportsTests
