@@ -83,6 +83,14 @@ Public Class ManageOvertimeAndLossTime
     Private Sub AddAsLossTime_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles AddAsLossTime.Execute
 
         Dim tmpobj As TimesEmployeeTable = Me.View.CurrentObject
+        If tmpobj.LossTimeStatus = HR.TimesEmployeeTable.LossTimeStatusList.Vacation Then
+            Dim vacBalanceObj As EmployeeVacationBalance = ObjectSpace.FindObject(Of EmployeeVacationBalance)( _
+                         DevExpress.Data.Filtering.CriteriaOperator.Parse("TimesEmployeeTableOid = ? And VacationType = ?", _
+                         tmpobj, HR.EmployeeVacationBalance.VacationTypeList.InsteadOfLossTime))
+            If Not IsNothing(vacBalanceObj) Then
+                vacBalanceObj.Delete()
+            End If
+        End If
 
         tmpobj.LossTimeStatus = HR.TimesEmployeeTable.LossTimeStatusList.DeductionFromSalary
         tmpobj.Processed = True
@@ -160,7 +168,9 @@ Public Class ManageOvertimeAndLossTime
     Private Sub AddLosstimeVacation_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles AddLosstimeVacation.Execute
         Dim numOfDaysCalendar As Double = 0
         Dim tmpobj As TimesEmployeeTable = Me.View.CurrentObject
-
+        If tmpobj.LossTimeStatus = HR.TimesEmployeeTable.LossTimeStatusList.Vacation Then
+            Exit Sub
+        End If
         tmpobj.LossTimeStatus = HR.TimesEmployeeTable.LossTimeStatusList.Vacation
         tmpobj.Processed = True
         Dim sess As DevExpress.Xpo.Session = CType(ObjectSpace, XPObjectSpace).Session
@@ -186,10 +196,10 @@ Public Class ManageOvertimeAndLossTime
         "  and DatePart(month,WorkDate) = DatePart(month,(select dateofin from timesemployeetable where oid = '" & tmpobj.Oid.ToString() & "')) ")
 
         numOfDaysCalendar /= sess.ExecuteScalar("select datediff(day, " & _
-                                "(select dateofin from timesemployeetable " & _
-                                "where oid = '" & tmpobj.Oid.ToString() & "'), " & _
-                                "dateadd(month, 1, (select dateofin from timesemployeetable " & _
-                                "where oid = '" & tmpobj.Oid.ToString() & "')))")
+                                "dateadd(month, datediff(month, 0, (select dateofin from timesemployeetable " & _
+                                "where oid = '" & tmpobj.Oid.ToString() & "')), 0), " & _
+                                "dateadd(month, datediff(month, 0, (select dateofin from timesemployeetable " & _
+                                "where oid = '" & tmpobj.Oid.ToString() & "')) + 1, 0))")
 
         Dim newObject As EmployeeVacationBalance
         newObject = Me.ObjectSpace.CreateObject(Of EmployeeVacationBalance)()
