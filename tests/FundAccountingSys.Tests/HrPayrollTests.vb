@@ -590,6 +590,28 @@ Public Class HrTimeAttendanceTests
     End Sub
 
     <Fact>
+    Public Sub OvertimeTakenAsVacationGivesOneBalanceAtItsMonthsDailyAverageUntilItIsPaidInstead()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim table As New WorkingTable(uow) With {.NativeName = "Morning", .TableSymbol = "M"}
+        Dim period As New WorkPeriod(uow) With {.Name = "Day", .DefaultWorkTable = table}
+        period.WorkingTables.Add(table)
+        uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid).WorkPeriod = period
+        For day As Integer = 1 To 31
+            Dim calendar As New CalendarTable(uow) With {.WorkingTable = table, .DateOfDay = New Date(2027, 1, day), .StartTime = New TimeSpan(8, 0, 0), .EndTime = New TimeSpan(16, 0, 0)}
+        Next
+        Dim card As New TimesEmployeeTable(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .DateOfIn = New Date(2027, 1, 31), .TotalOvertimeMinutes = 120}
+        uow.CommitChanges()
+
+        ' Two hours over a January of 8-hour days: a quarter day, however often it is chosen.
+        HrCatalog.Run(hr.Show(New ManageOvertimeAndLossTime(), hr.Db.NewObjectSpace(), card), "AddOvertimeVacation")
+        HrCatalog.Run(hr.Show(New ManageOvertimeAndLossTime(), hr.Db.NewObjectSpace(), card), "AddOvertimeVacation")
+        Assert.Equal(0.25, New XPCollection(Of EmployeeVacationBalance)(hr.Db.NewSession()).Single().DaysNo)
+        HrCatalog.Run(hr.Show(New ManageOvertimeAndLossTime(), hr.Db.NewObjectSpace(), card), "AddAsOvertime")
+        Assert.Empty(New XPCollection(Of EmployeeVacationBalance)(hr.Db.NewSession()))
+    End Sub
+
+    <Fact>
     Public Sub TheDatabaseIsBackedUpIntoTheSettingsFolder()
         Dim hr As New HrCatalog()
         Dim uow As UnitOfWork = hr.Db.NewSession()
