@@ -51,21 +51,21 @@ Public Class TimesEmployeeTable
             Case "ActionOut"
                 ' An unset DateOfOut is DateTime.MinValue (year 1), which the year test catches.
                 ' Such a value first takes its day from DateOfIn.
-                If (IsNothing(Me.DateOfOut)) Or (DatePart(DateInterval.Year, Me.DateOfOut) < 2014) Then
-                    Me.DateOfOut = DateTime.Parse(Me.DateOfIn.Year.ToString + "/" + Me.DateOfIn.Month.ToString + "/" + Me.DateOfIn.Day.ToString + " " + Me.ActionOut.ToString)
+                If (IsNothing(Me.DateOfOut)) Or (Me.DateOfOut.Year < 2014) Then
+                    Me.DateOfOut = DateTime.Parse(Me.DateOfIn.Year.ToString + "/" + Me.DateOfIn.Month.ToString + "/" + Me.DateOfIn.Day.ToString + " " + Me.ActionOut.ToString, Globalization.CultureInfo.InvariantCulture)
                 End If
                 ' Setting DateOfOut raises OnChanged for DateOfOut, which rebuilds the same value.
                 ' SetPropertyValue raises no change for an equal value, so the nesting stops
                 ' there.
-                Me.DateOfOut = DateTime.Parse(Me.DateOfOut.Year.ToString + "/" + Me.DateOfOut.Month.ToString + "/" + Me.DateOfOut.Day.ToString + " " + Me.ActionOut.ToString)
+                Me.DateOfOut = DateTime.Parse(Me.DateOfOut.Year.ToString + "/" + Me.DateOfOut.Month.ToString + "/" + Me.DateOfOut.Day.ToString + " " + Me.ActionOut.ToString, Globalization.CultureInfo.InvariantCulture)
                 Modified = True
             ' Editing DateOfOut keeps the chosen day but forces the time back to ActionOut. For
             ' example, day D at 14:00 with ActionOut 17:00 becomes D 17:00.
             Case "DateOfOut"
                 If IsNothing(Me.DateOfOut) Then
-                    Me.DateOfOut = DateTime.Parse(Me.DateOfIn.Year.ToString + "/" + Me.DateOfIn.Month.ToString + "/" + Me.DateOfIn.Day.ToString + " " + Me.ActionOut.ToString)
+                    Me.DateOfOut = DateTime.Parse(Me.DateOfIn.Year.ToString + "/" + Me.DateOfIn.Month.ToString + "/" + Me.DateOfIn.Day.ToString + " " + Me.ActionOut.ToString, Globalization.CultureInfo.InvariantCulture)
                 End If
-                Me.DateOfOut = DateTime.Parse(Me.DateOfOut.Year.ToString + "/" + Me.DateOfOut.Month.ToString + "/" + Me.DateOfOut.Day.ToString + " " + Me.ActionOut.ToString)
+                Me.DateOfOut = DateTime.Parse(Me.DateOfOut.Year.ToString + "/" + Me.DateOfOut.Month.ToString + "/" + Me.DateOfOut.Day.ToString + " " + Me.ActionOut.ToString, Globalization.CultureInfo.InvariantCulture)
                 Modified = True
             ' Break times only mark the record as modified; no dates are derived from them.
             Case "BreakIn"
