@@ -231,8 +231,7 @@ Public Class TimesEmployeeController
             If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
                 strFileName = OpenFileDialog1.FileName
                 CurrentDeviceManage = CurrentDevice
-                Dim NewThread As New System.Threading.Thread(AddressOf readclockfromtext)
-                NewThread.Start()
+                readclockfromtext()
             End If
         ElseIf (CurrentDevice.Model = DeviceManagement.ModelList.ZK And CurrentDevice.ConnectionType = DeviceManagement.ConnectionTypeList.IP) Then
 
@@ -308,7 +307,7 @@ Public Class TimesEmployeeController
                         While (axCZKEM1.SSR_GetGeneralLogData(idwMachineNumber, sdwEnrollNumber, idwVerifyMode, idwInOutMode, idwYear, idwMonth, idwDay, idwHour, idwMinute, idwSecond, idwWorkcode))
                             If (idwYear >= 2014) Then
                                 nCount = CType(nCount, Integer) + 1
-                                myWriter.Write(CType(sdwEnrollNumber, Integer).ToString("000000000") + MySplitString)
+                                myWriter.Write(sdwEnrollNumber.PadLeft(9, "0"c) + MySplitString)
                                 myWriter.Write(idwInOutMode.ToString() + MySplitString)
                                 myWriter.Write(idwYear.ToString() + "-" + idwMonth.ToString("00") + "-" + idwDay.ToString("00") + " " + idwHour.ToString("00") + ":" + idwMinute.ToString("00") + ":" + idwSecond.ToString("00") + MySplitString)
                                 myWriter.Write(CurrentDevice.DeviceNo.ToString("00") + MySplitString)
@@ -980,9 +979,9 @@ Public Class TimesEmployeeController
                     Dim strLog1 As String = "INSERT INTO [ClockDataHasProblem] ([Oid],[Text],[ClockId],[TransactionStatus],[TransactionDate]) VALUES (newid() ,'" + ex.Message.ToString().Replace("'", "''") + "','" + CurrentDeviceManage.SerialNo.ToString() + "',0,GETDATE())"
                     Session.ExecuteNonQuery(strLog1)
                 End Try
-                Dim strLog As String = "INSERT INTO [ClockDataHasProblem] ([Oid],[Text],[ClockId],[TransactionStatus],[TransactionDate]) VALUES (newid() ,'ReadClockDataSuccessfully','" + CurrentDeviceManage.SerialNo.ToString() + "',1,GETDATE())"
-                Session.ExecuteNonQuery(strLog)
             Next Line
+            Dim strLog As String = "INSERT INTO [ClockDataHasProblem] ([Oid],[Text],[ClockId],[TransactionStatus],[TransactionDate]) VALUES (newid() ,'ReadClockDataSuccessfully','" + CurrentDeviceManage.SerialNo.ToString() + "',1,GETDATE())"
+            Session.ExecuteNonQuery(strLog)
             DevExpress.XtraEditors.XtraMessageBox.Show(DevExpress.ExpressApp.Utils.CaptionHelper.GetLocalizedText("Messages", "ReadClockDataSuccessfully"))
         Else
             Dim StrTextFileSetting As String = CurrentDeviceManage.TextFileSetting
@@ -1007,7 +1006,7 @@ Public Class TimesEmployeeController
                         Try
                             DateFullActionCurrent = FieldArray(colList.IndexOf(Char.Parse("D"))) + " " + FieldArray(colList.IndexOf(Char.Parse("C")))
                         Catch
-                            DateFullActionCurrent = ""
+                            Throw
                         End Try
                         DateFullActionCurrent = DateFullActionCurrent.Replace("'", "''")
 
@@ -1029,13 +1028,14 @@ Public Class TimesEmployeeController
                         Try
                             EmployeeCardNo = FieldArray(colList.IndexOf(Char.Parse("U")))
                         Catch
-                            EmployeeCardNo = 0
+                            Throw
                         End Try
 
                         Dim DeviceNo As Integer
                         Try
                             DeviceNo = FieldArray(colList.IndexOf(Char.Parse("T")))
                         Catch
+                            If colList.IndexOf(Char.Parse("T")) >= 0 Then Throw
                             DeviceNo = 0
                         End Try
 
@@ -1043,7 +1043,7 @@ Public Class TimesEmployeeController
                         Try
                             TimeSpanInSeconds = TimeSpan.Parse(FieldArray(colList.IndexOf(Char.Parse("C"))))
                         Catch ex As Exception
-                            TimeSpanInSeconds = Nothing
+                            Throw
                         End Try
                         Dim CheckForRepected = " select  count(*) from clockdata " + " where (EmployeeCardId =   " + EmployeeCardNo.ToString() + " )  and" + _
       "( (DATEDIFF(SECOND,[ActionDate], '" + DateFullActionCurrent + "' ) <= ( select isnull(PeriodInClockToAvoid,1) * 60 from Generalsetting)  " + _
