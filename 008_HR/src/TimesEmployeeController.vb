@@ -1095,8 +1095,8 @@ Public Class TimesEmployeeController
     End Sub
     Private Sub CreateEmployeesTimes(ByVal CurrentDevice As DeviceManagement)
         Dim Session As DevExpress.Xpo.Session = CType(Me.ObjectSpace, XPObjectSpace).Session
+        Dim Progress As New Form
         Try
-            Dim Progress As New Form
             Progress.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
             Progress.Size = New Size(300, 25)
             Progress.ShowInTaskbar = False
@@ -1188,8 +1188,10 @@ Public Class TimesEmployeeController
             Me.ObjectSpace.CommitChanges()
             Me.ObjectSpace.Refresh()
         Catch ex As Exception
+            Progress.Close()
+            Progress.Dispose()
             DevExpress.XtraEditors.XtraMessageBox.Show(DevExpress.ExpressApp.Utils.CaptionHelper.GetLocalizedText("Messages", "ErrorContactSystemAdmin"))
-            Dim strLog As String = "INSERT INTO [ClockDataHasProblem] ([Oid],[Text],[ClockId],[TransactionStatus],[TransactionDate]) VALUES (newid() ,'ErrorContactSystemAdmin','" + CurrentDevice.SerialNo.ToString() + "',1,GETDATE())"
+            Dim strLog As String = "INSERT INTO [ClockDataHasProblem] ([Oid],[Text],[ClockId],[TransactionStatus],[TransactionDate]) VALUES (newid() ,'ErrorContactSystemAdmin','" + CurrentDevice.SerialNo.ToString() + "',0,GETDATE())"
             Session.ExecuteNonQuery(strLog)
         End Try
     End Sub
