@@ -226,6 +226,16 @@ Public Class HrSalaryTests
         Dim daily As New EmployeeBonusesAndDeductions(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .BonusesAndDeductionsKind = kind}
         Assert.Equal(3000.0 / Date.DaysInMonth(daily.DueDate.Year, daily.DueDate.Month), daily.Amount)
     End Sub
+
+    <Fact>
+    Public Sub TwoStatementsOpenedSideBySideGetNumbersOfTheirOwn()
+        Dim db As New TestDatabase()
+        Dim first As UnitOfWork = db.NewSession(), second As UnitOfWork = db.NewSession()
+        Dim a As New StatementOfAccount(first), b As New StatementOfAccount(second)
+        first.CommitChanges()
+        second.CommitChanges()
+        Assert.Equal(New Long() {1, 2}, New Long() {a.SerialNo, b.SerialNo})
+    End Sub
 End Class
 
 Public Class HrReportMenuTests
@@ -468,6 +478,32 @@ Public Class HrBulkTests
     End Sub
 
     <Fact>
+    Public Sub UpdatingAnEmployeesPromotionNumbersItAfterHisOwnPromotionsAndStampsTheUser()
+        Dim hr As New HrCatalog()
+        HrCatalog.Run(hr.Show(New Promotion(), hr.Db.NewObjectSpace(), hr.Sara), "UpdatePromotion")
+        HrCatalog.Run(hr.Show(New Promotion(), hr.Db.NewObjectSpace(), hr.Sara), "UpdatePromotion")
+        Dim promotions As New XPCollection(Of EmployeePromotion)(hr.Db.NewSession(), Nothing, New SortProperty("SerialNo", DevExpress.Xpo.DB.SortingDirection.Ascending))
+        Assert.Equal(New Long() {1, 2}, promotions.Select(Function(p) p.SerialNo).ToArray())
+        Assert.True(promotions(0).IsStop)
+        Assert.Equal(hr.Db.User.Oid, promotions(1).CRUser.Oid)
+    End Sub
+
+    <Fact>
+    Public Sub TheBonusFormsEmployeeListFollowsItsDepartment()
+        Dim db As New TestDatabase()
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim sales As New Department(uow) With {.NativeName = "Sales"}
+        Dim ahmad As New HrEmployee(uow) With {.CardNo = "101", .NativeName = "Ahmad", .Department = sales}
+        Dim sara As New HrEmployee(uow) With {.CardNo = "102", .NativeName = "Sara"}
+        Dim form As New TestObjectForBonus(uow) With {.Id = 1}
+        uow.CommitChanges()
+        Dim shown As XPCollection(Of HrEmployee) = form.Employees
+        Assert.Equal(2, shown.Count)
+        form.Department = sales
+        Assert.Equal(ahmad.Oid, shown.Single().Oid)
+    End Sub
+
+    <Fact>
     Public Sub ResettingTheCalendarGivesEachDayOfTheYearAndAHolidayForAllMarksItsDays()
         Dim hr As New HrCatalog()
         Dim uow As UnitOfWork = hr.Db.NewSession()
@@ -609,6 +645,50 @@ Public Class HrTimeAttendanceTests
         Assert.Equal(0.25, New XPCollection(Of EmployeeVacationBalance)(hr.Db.NewSession()).Single().DaysNo)
         HrCatalog.Run(hr.Show(New ManageOvertimeAndLossTime(), hr.Db.NewObjectSpace(), card), "AddAsOvertime")
         Assert.Empty(New XPCollection(Of EmployeeVacationBalance)(hr.Db.NewSession()))
+    End Sub
+
+    <Fact>
+    Public Sub ASupervisorsRejectionOfALeaveOrVacationIsKeptAndHrCannotAcceptTheVacationAfterIt()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim annual As New VacationType(uow) With {.NativeName = "Annual", .NoDaysAllowed = 30, .IsPaid = True}
+        Dim leave As Leave = Nothing
+        TestDatabase.ClosingMessageBoxes(Sub() leave = New Leave(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Ahmad.Oid), .LeaveDate = Monday, .LeaveHour = New TimeSpan(9, 0, 0), .ToHour = New TimeSpan(10, 0, 0)})
+        Dim vacation As New Vacation(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid), .VacationType = annual, .StartDate = Monday, .EndDate = Monday}
+        uow.CommitChanges()
+
+        HrCatalog.Run(hr.Show(New SubmitVacation(), hr.Db.NewObjectSpace(), leave), "BtnSupervisorRejectLeave")
+        HrCatalog.Run(hr.Show(New SubmitVacation(), hr.Db.NewObjectSpace(), vacation), "BtnSupervisorRejectVacation")
+        TestDatabase.ClosingMessageBoxes(Sub() HrCatalog.Run(hr.Show(New SubmitVacation(), hr.Db.NewObjectSpace(), vacation), "BtnHrAcceptVacation"))
+        Dim check As UnitOfWork = hr.Db.NewSession()
+        Assert.Equal(Leave.OpinionList.Reject, check.GetObjectByKey(Of Leave)(leave.Oid).SupervisorOpinion)
+        Assert.Equal(Leave.OpinionList.Waitting, check.GetObjectByKey(Of Leave)(leave.Oid).HrOpinion)
+        Assert.Equal(Vacation.OpinionList.Reject, check.GetObjectByKey(Of Vacation)(vacation.Oid).SupervisorOpinion)
+        Assert.Equal(Vacation.OpinionList.Waitting, check.GetObjectByKey(Of Vacation)(vacation.Oid).HrOpinion)
+    End Sub
+
+    <Fact>
+    Public Sub AVacationOverlappingAnAcceptedOneIsNotSaved()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim annual As New VacationType(uow) With {.NativeName = "Annual", .NoDaysAllowed = 30, .IsPaid = True}
+        Dim accepted As New Vacation(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid), .VacationType = annual, .StartDate = Monday, .EndDate = Monday.AddDays(2), .HrOpinion = Vacation.OpinionList.Acceptable}
+        uow.CommitChanges()
+
+        Dim second As UnitOfWork = hr.Db.NewSession()
+        Dim overlapping As Vacation = Nothing
+        TestDatabase.ClosingMessageBoxes(Sub() overlapping = New Vacation(second) With {.HrEmployee = second.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid), .VacationType = second.GetObjectByKey(Of VacationType)(annual.Oid), .StartDate = Monday.AddDays(1), .EndDate = Monday.AddDays(1)})
+        Assert.ThrowsAny(Of Exception)(Sub() second.CommitChanges())
+    End Sub
+
+    <Fact>
+    Public Sub TheTimesViewListsTheCardsOfItsDates()
+        Dim db As New TestDatabase()
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim card As New TimesEmployeeTable(uow) With {.DateOfIn = Monday}
+        Dim range As New TimesEmployeeTableView(uow) With {.SerialNo = 1, .StartDate = Monday, .EndDate = Monday}
+        uow.CommitChanges()
+        Assert.Equal(card.Oid, range.TimesEmployeeTables.Single().Oid)
     End Sub
 
     <Fact>
