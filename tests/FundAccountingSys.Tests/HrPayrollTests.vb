@@ -692,6 +692,22 @@ Public Class HrTimeAttendanceTests
     End Sub
 
     <Fact>
+    Public Sub ATimeCardsInAndOutTimesGiveItsDatesForAUserOnTheHijriCalendar()
+        Dim db As New TestDatabase()
+        Dim card As New TimesEmployeeTable(db.NewSession()) With {.DateOfIn = Monday}
+        Dim previous As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ar-SA")
+        Try
+            card.ActionIn = New TimeSpan(8, 30, 0)
+            card.ActionOut = New TimeSpan(16, 0, 0)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = previous
+        End Try
+        Assert.Equal(Monday.AddHours(8.5), card.DateOfIn)
+        Assert.Equal(Monday.AddHours(16), card.DateOfOut)
+    End Sub
+
+    <Fact>
     Public Sub TheDatabaseIsBackedUpIntoTheSettingsFolder()
         Dim hr As New HrCatalog()
         Dim uow As UnitOfWork = hr.Db.NewSession()
