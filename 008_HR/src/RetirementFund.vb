@@ -30,6 +30,9 @@ Public Class RetirementFund
         _LUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
 
         _LUDate = Date.Now
+        If Session.IsNewObject(Me) Then
+            SerialNo = 1 + Session.Evaluate(GetType(RetirementFund), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+        End If
     End Sub
     Public Overrides Sub AfterConstruction()
         MyBase.AfterConstruction()

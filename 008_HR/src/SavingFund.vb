@@ -27,6 +27,9 @@ Public Class SavingFund
         MyBase.OnSaving()
         Me._LUUser = Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)
         _LUDate = Date.Now
+        If Session.IsNewObject(Me) Then
+            SerialNo = 1 + Session.Evaluate(GetType(SavingFund), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+        End If
     End Sub
     Public Overrides Sub AfterConstruction()
         MyBase.AfterConstruction()

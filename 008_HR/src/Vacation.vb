@@ -107,6 +107,9 @@ Public Class Vacation
         If (ErrorLevel = 2) Then
             Throw New Exception("لا يمكن إنشاء إجازة غير مدفوعة الراتب لأكثر من شهر")
         End If
+        If Session.IsNewObject(Me) Then
+            SerialNo = 1 + Session.Evaluate(GetType(Vacation), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
+        End If
     End Sub
     ''' <summary>
     ''' Salary-discounted leave of type Other must start and end in the same calendar month and
