@@ -227,7 +227,7 @@ Public Class ReportTests
         Dim lines = ShowReport("قسيمة الراتب", New Dictionary(Of String, Object) From {{"EmployeeNameParam", "Nader"}, {"SalaryMonthParam", header.SalaryMonth}})
         ' the employee's slip: his total, and the basic salary item the trigger calculated
         Assert.Contains(lines, Function(l) l.StartsWith("[GroupHeader1]") AndAlso l.Contains("TotalSalary: 2800") AndAlso l.Contains("EmployeeName: Nader"))
-        Assert.Contains("[detailBand1] TransAmount: 2800 | Amount: 2800 | Note: الراتب الأساسي | tableCell42: 0", lines)
+        Assert.Contains("[detailBand1] TransAmount: 2800 | Amount: 2800 | Note: الراتب الأساسي | Note_2: 1", lines)
     End Sub
 
     <Fact>
