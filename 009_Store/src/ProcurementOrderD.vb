@@ -27,7 +27,7 @@ Public Class ProcurementOrderD
     ''' </summary>
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso ProcurementOrderH IsNot Nothing Then
             _serialNo = ProcurementOrderH.DMaxNumber
             _serialNo += 1
             ProcurementOrderH.DMaxNumber = _serialNo

@@ -27,7 +27,7 @@ Public Class PurchaseInvoiceD
     End Sub
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso PurchaseInvoiceH IsNot Nothing Then
             ' The field is written directly, so no change notification is raised for SerialNo
             ' here.
             _serialNo = PurchaseInvoiceH.DMaxNumber

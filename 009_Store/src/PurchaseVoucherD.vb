@@ -36,7 +36,7 @@ Public Class PurchaseVoucherD
     ''' </summary>
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso PurchaseVoucherH IsNot Nothing Then
             _serialNo = PurchaseVoucherH.DMaxNumber
             _serialNo += 1
             PurchaseVoucherH.DMaxNumber = _serialNo

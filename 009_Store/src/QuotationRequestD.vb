@@ -92,7 +92,7 @@ Public Class QuotationRequestD
     End Sub
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso Me.QuotationRequestH IsNot Nothing Then
             _serialNo = Me.QuotationRequestH.DMaxNumber
             _serialNo += 1
             Me.QuotationRequestH.DMaxNumber = _serialNo

@@ -39,7 +39,7 @@ Public Class ReturnIncomeItemsVoucherD
         MyBase.BeginEdit()
         ' The field is written directly, bypassing SetPropertyValue, so no change notification
         ' is raised for SerialNo here.
-        If _serialNo = Nothing Then
+        If _serialNo = Nothing AndAlso ReturnIncomeItemsVoucherH IsNot Nothing Then
             _serialNo = ReturnIncomeItemsVoucherH.DMaxNumber
             _serialNo += 1
             ReturnIncomeItemsVoucherH.DMaxNumber = _serialNo

@@ -571,7 +571,7 @@ Public Class ReturnItemsVoucherD : Inherits BaseObject
     Protected Overrides Sub BeginEdit()
 
         MyBase.BeginEdit()
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso Me.ReturnItemsVoucherH IsNot Nothing Then
             _serialNo = Me.ReturnItemsVoucherH.DMaxNumber
             _serialNo += 1
             Me.ReturnItemsVoucherH.DMaxNumber = _serialNo

@@ -19,7 +19,7 @@ Public Class ShippedVoucherD
     End Sub
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso ShippedVoucherH IsNot Nothing Then
             _serialNo = ShippedVoucherH.DMaxNumber
             _serialNo += 1
             ShippedVoucherH.DMaxNumber = _serialNo

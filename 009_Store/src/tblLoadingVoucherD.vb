@@ -125,7 +125,7 @@ Public Class tblLoadingVoucherD
     Protected Overrides Sub BeginEdit()
 
         MyBase.BeginEdit()
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso tblLoadingVoucherH IsNot Nothing Then
             _serialNo = tblLoadingVoucherH.DMaxNumber
             _serialNo += 1
             tblLoadingVoucherH.DMaxNumber = Me._serialNo
