@@ -12,15 +12,15 @@ Imports FundAccountingSys.Module
 
 <DefaultClassOptions, ImageNameAttribute("Action_Printing_PageSetup"), _
  Appearance("TransportDeductionValueHide", AppearanceItemType:="ViewItem", Context:="Any", TargetItems:="TransportDeductionValue", _
-            Criteria:="TransportDeductionType = 0", Visibility:=ViewItemVisibility.Show), _
+            Criteria:="TransportDeductionType = 0", Visibility:=ViewItemVisibility.Hide), _
 Appearance("TransportDeductionRatioHide", AppearanceItemType:="ViewItem", Context:="Any", TargetItems:="TransportDeductionRatio", _
-            Criteria:="TransportDeductionType = 1", Visibility:=ViewItemVisibility.Show), _
+            Criteria:="TransportDeductionType = 1", Visibility:=ViewItemVisibility.Hide), _
 Appearance("HideNotificationDetails", AppearanceItemType:="ViewItem", Context:="Any", TargetItems:= _
 "NotifyWhenAcceptBankVoucher,NotifySmsWhenAcceptBankVoucher,NotifyEmailWhenAcceptBankVoucher,RoleNotifyWhenAcceptBankVoucher," & _
 "NotifyWhenAcceptVacation,NotifySmsWhenAcceptVacation,NotifyEmailWhenAcceptVacation,RoleNotifyWhenAcceptVacation," & _
 "NotifyWhenAcceptSalaryH,NotifySmsWhenAcceptSalaryH,NotifyEmailWhenAcceptSalaryH,RoleNotifyWhenAcceptSalaryH," & _
 "NotifyWhenAcceptLoan,NotifySmsWhenAcceptLoan,NotifyEmailWhenAcceptLoan,RoleNotifyWhenAcceptLoan", _
-            Criteria:="EnableNotification = 0", Visibility:=ViewItemVisibility.Show)> _
+            Criteria:="EnableNotification = 0", Visibility:=ViewItemVisibility.Hide)> _
 Partial Public Class GeneralSetting
     Inherits BasicDefinition
     ''' <summary>
