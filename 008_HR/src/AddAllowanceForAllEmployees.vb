@@ -53,9 +53,8 @@ Public Class AddAllowanceForAllEmployees
         Dim CurrentAllowance As AllowanceD = CType(View.CurrentObject, AllowanceD)
         Dim CurrentAllowanceH As AllowanceH = CurrentAllowance.AllowanceH
         Dim hob As CollectionSource = New CollectionSource(ObjectSpace, GetType(HrEmployee))
-        ' New rows are stamped with the "Admin" user, not the current user. If no such user exists
-        ' this is Nothing.
-        Dim hos As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser = ObjectSpace.FindObject(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(New BinaryOperator("UserName", "Admin"))
+        ' New rows are stamped with the current user.
+        Dim hos As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser = ObjectSpace.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)
         Dim eca As CollectionSource = New CollectionSource(ObjectSpace, GetType(EmployeeContinuousAllowance))
         'get max serial no for counting 
         Dim i As Integer = 0
@@ -139,7 +138,7 @@ Public Class AddAllowanceForAllEmployees
     Private Sub EditForAllEmployees_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles EditForAllEmployees.Execute
         Dim CurrentAllowance As AllowanceD = CType(View.CurrentObject, AllowanceD)
         Dim CurrentAllowanceH As AllowanceH = CurrentAllowance.AllowanceH
-        Dim hos As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser = ObjectSpace.FindObject(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(New BinaryOperator("UserName", "Admin"))
+        Dim hos As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser = ObjectSpace.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)
         Dim i As Integer = 0
         Dim eca As CollectionSource = New CollectionSource(ObjectSpace, GetType(EmployeeContinuousAllowance))
         eca.BeginUpdateCriteria()

@@ -133,7 +133,7 @@ Partial Public Class ApprovedCalSalary
         End If
     End Sub
     Private Sub ApproveLastCalculationListView_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs)
-        Dim CurrentUser As SecuritySystemUser = ObjectSpace.FindObject(Of SecuritySystemUser)(New BinaryOperator("UserName", "Admin"))
+        Dim CurrentUser As SecuritySystemUser = ObjectSpace.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
 
         Dim obj As EmployeeSalaryH = ObjectSpace.FindObject(Of EmployeeSalaryH)(New BinaryOperator("Approved", False))
         If obj Is Nothing Then
