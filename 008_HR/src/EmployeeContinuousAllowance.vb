@@ -137,7 +137,7 @@ Public Class EmployeeContinuousAllowance
         Try
             ' This fails when HrEmployee is empty. Cadre is then left unchanged, and the header
             ' list is still refreshed.
-            Me.Cadre = Session.FindObject(Of HrEmployee)(CriteriaOperator.Parse("oid = ?", Me.HrEmployee.Oid)).Cadre
+            Me.Cadre = Me.HrEmployee.Cadre
         Catch ex As Exception
 
         End Try
