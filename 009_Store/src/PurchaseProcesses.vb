@@ -53,7 +53,7 @@ Partial Public Class PurchaseProcesses
 
     End Sub
     Private Sub SimpleAction1_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles QuatationRequests.Execute
-        On Error Resume Next
+        Try
         ' Changes are saved first because the procedure runs through a separate object space and
         ' reads the request number and type from the database.
         ObjectSpace.CommitChanges()
@@ -61,30 +61,38 @@ Partial Public Class PurchaseProcesses
         Dim purchase_Voucher As PurchaseVoucherH = View.CurrentObject
         ' A count of zero or less shows a localized message and never calls the procedure.
         If purchase_Voucher.QuatationRequestNumber > 0 Then
-            Dim NewScope As IObjectSpace = Application.CreateObjectSpace
+            Using NewScope As IObjectSpace = Application.CreateObjectSpace
             Dim session As Session = CType(NewScope, XPObjectSpace).Session
             ' The quotation and bid actions call the same procedure. The voucher type passed third
             ' tells them apart: 1 for quotations, 2 for bids.
             session.ExecuteSproc("CreateBidsAndQuotation", New OperandValue(purchase_Voucher.Oid), New OperandValue(purchase_Voucher.QuatationRequestNumber), New OperandValue(purchase_Voucher.PurchaseVoucherType))
+            End Using
             ' Reloads the view so the rows the procedure created appear.
             ObjectSpace.Refresh()
         Else
             DevExpress.XtraEditors.XtraMessageBox.Show(CaptionHelper.GetLocalizedText("Messages", "QuotationRequistMessage"))
         End If
+        Catch ex As Exception
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, "Alert")
+        End Try
     End Sub
     Private Sub SimpleAction2_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles BidRequests.Execute
-        On Error Resume Next
+        Try
         ObjectSpace.CommitChanges()
         ObjectSpace.Refresh()
         Dim purchase_Voucher As PurchaseVoucherH = View.CurrentObject
         If purchase_Voucher.BidsRequestNumber > 0 Then
-            Dim NewScope As IObjectSpace = Application.CreateObjectSpace
+            Using NewScope As IObjectSpace = Application.CreateObjectSpace
             Dim session As Session = CType(NewScope, XPObjectSpace).Session
             session.ExecuteSproc("CreateBidsAndQuotation", New OperandValue(purchase_Voucher.Oid), New OperandValue(purchase_Voucher.BidsRequestNumber), New OperandValue(purchase_Voucher.PurchaseVoucherType))
+            End Using
             ObjectSpace.Refresh()
         Else
             DevExpress.XtraEditors.XtraMessageBox.Show(CaptionHelper.GetLocalizedText("Messages", "BidRequistMessage"))
         End If
+        Catch ex As Exception
+            DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, "Alert")
+        End Try
     End Sub
 
 End Class
