@@ -118,7 +118,8 @@ Public Class tblPaymentH
         For Each tblDataBaseDetail As tblDataBaseDetail In tblDataBaseDetails
             Dim T As tblDataBaseDetail
             T = tblDataBaseDetail
-            ' Deleting sets Applied to False, not back to null.
+            ' Deleting sets Applied to False (and the save stores Automatic as False), which
+            ' AvailableDocs offers again as it does null.
             T.Applied = False
 
             SerialNoProp = T.SerialNo
@@ -785,15 +786,14 @@ Public Class tblPaymentH
             ' Candidates belong to the supplier and the voucher's currency, are not inverted,
             ' automatic or applied, and match one of the listed voucher-name and transaction-type
             ' pairs, or are journal vouchers of the type with SerialNo 0.
-            fAvailableDocs.Criteria = CriteriaOperator.Parse("([IsInverted] <> 1 or [IsInverted] Is NUll ) And [Automatic] Is Null And [Applied] Is Null  And  ([SupplierID.oid] = '" + tblSupplier.Oid.ToString() + "' OR [AccountRef.oid] = '" + tblSupplier.Oid.ToString() + "' ) And [CurrencyID.oid] = '" + tblCurrency.Oid.ToString() + "' And (( ([VoucherName] = 'Credit' And [TransactionType] = 'C') Or ([VoucherName] = 'DebeitNote' And [TransactionType] = 'D')  Or ([VoucherName] =  'Receipt' And [TransactionType] = 'C') Or ([VoucherName] =  'SalesInvoice' And [TransactionType] = 'D') Or ([VoucherName] =  'Obligation' And [TransactionType] = 'C') Or ([VoucherName] =  'Payment' And [IsDownPayment] = 1 )) Or  ( [VoucherName] = 'Journal Voucher'  And JVoucherType.Oid = '" + tblJVoucherType.Oid.ToString() + "' ))  ")
+            fAvailableDocs.Criteria = CriteriaOperator.Parse("([IsInverted] <> 1 or [IsInverted] Is NUll ) And ([Automatic] Is Null Or [Automatic] = 0) And ([Applied] Is Null Or [Applied] = 0)  And  ([SupplierID.oid] = '" + tblSupplier.Oid.ToString() + "' OR [AccountRef.oid] = '" + tblSupplier.Oid.ToString() + "' ) And [CurrencyID.oid] = '" + tblCurrency.Oid.ToString() + "' And (( ([VoucherName] = 'Credit' And [TransactionType] = 'C') Or ([VoucherName] = 'DebeitNote' And [TransactionType] = 'D')  Or ([VoucherName] =  'Receipt' And [TransactionType] = 'C') Or ([VoucherName] =  'SalesInvoice' And [TransactionType] = 'D') Or ([VoucherName] =  'Obligation' And [TransactionType] = 'C') Or ([VoucherName] =  'Payment' And [IsDownPayment] = 1 )) Or  ( [VoucherName] = 'Journal Voucher'  And JVoucherType.Oid = '" + tblJVoucherType.Oid.ToString() + "' ))  ")
             ' Documents already linked to this voucher are removed so they cannot be picked twice.
             For Each item As tblDataBaseDetail In tblDataBaseDetails
                 fAvailableDocs.Remove(item)
             Next
         Else
-            ' With no supplier, the criteria are cleared and the collection is no longer
-            ' restricted.
-            fAvailableDocs.Criteria = Nothing
+            ' With no supplier, any document that is not inverted, automatic or applied is offered.
+            fAvailableDocs.Criteria = CriteriaOperator.Parse("([IsInverted] <> 1 or [IsInverted] Is NUll ) And ([Automatic] Is Null Or [Automatic] = 0) And ([Applied] Is Null Or [Applied] = 0)")
         End If
 
 
