@@ -816,7 +816,7 @@ Public Class tblPaymentH
             Return _DownPayment
         End Get
         Set(ByVal value As Boolean)
-            _DownPayment = value
+            SetPropertyValue("DownPayment", _DownPayment, value)
         End Set
     End Property
     Dim _DownPayment As Boolean
