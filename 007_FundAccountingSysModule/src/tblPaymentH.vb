@@ -228,9 +228,11 @@ Public Class tblPaymentH
             Dim DTwo As Decimal
             Dim CTwo As Decimal
             ' This balance sums original-currency amounts and keeps only rows in the voucher's
-            ' currency.
-            DTwo = Session.Evaluate(GetType(tblDataBaseDetail), CriteriaOperator.Parse("SUM(Amount )"), CriteriaOperator.Parse("([Automatic] Is Null Or [Automatic] = 0 Or IsDownPayment = 1 ) And (SupplierID.oid = ? Or AccountRef.oid = ? ) And CurrencyID = ?  And TransactionType = 'D'", tblSupplier.Oid, tblSupplier.Oid, tblCurrency.Oid))
-            CTwo = Session.Evaluate(GetType(tblDataBaseDetail), CriteriaOperator.Parse("SUM(Amount )"), CriteriaOperator.Parse("([Automatic] Is Null Or [Automatic] = 0 Or IsDownPayment = 1 )    And (SupplierID.oid = ? Or AccountRef.oid = ? ) And CurrencyID = ? And TransactionType = 'C'", tblSupplier.Oid, tblSupplier.Oid, tblCurrency.Oid))
+            ' currency, none while no currency is chosen.
+            If tblCurrency IsNot Nothing Then
+                DTwo = Session.Evaluate(GetType(tblDataBaseDetail), CriteriaOperator.Parse("SUM(Amount )"), CriteriaOperator.Parse("([Automatic] Is Null Or [Automatic] = 0 Or IsDownPayment = 1 ) And (SupplierID.oid = ? Or AccountRef.oid = ? ) And CurrencyID = ?  And TransactionType = 'D'", tblSupplier.Oid, tblSupplier.Oid, tblCurrency.Oid))
+                CTwo = Session.Evaluate(GetType(tblDataBaseDetail), CriteriaOperator.Parse("SUM(Amount )"), CriteriaOperator.Parse("([Automatic] Is Null Or [Automatic] = 0 Or IsDownPayment = 1 )    And (SupplierID.oid = ? Or AccountRef.oid = ? ) And CurrencyID = ? And TransactionType = 'C'", tblSupplier.Oid, tblSupplier.Oid, tblCurrency.Oid))
+            End If
             PayablesBalanceSelectedCurruncy = Decimal.Subtract(DTwo, CTwo)
 
             If tblSupplier IsNot Nothing Then
@@ -739,7 +741,6 @@ Public Class tblPaymentH
 
         Try
             Dim TInDoc As Double = 0
-            Dim TInlocal As Double = 0
             For Each tempData As tblDataBaseDetail In temp
                 If CStr(tempData.TransactionType) = "D" Then
                     TInDoc -= tempData.Amount
@@ -748,9 +749,6 @@ Public Class tblPaymentH
                 End If
             Next
 
-            ' With no currency set, this lookup throws before either total is written, the
-            ' exception is swallowed, and both totals keep their previous values.
-            TInlocal = TInDoc * tblCurrency.CurrencyRate
             PaidInvoiceTotal = TInDoc
             ' The local total uses the header CurrencyRate, not the currency's current rate. At
             ' rate 1.5, 750 becomes 1125.
