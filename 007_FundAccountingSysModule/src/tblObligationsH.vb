@@ -740,8 +740,8 @@ Public Class tblObligationsH
             End If
 
             ' Name, VAT number, fund and account are overwritten on every supplier change,
-            ' even if the user chose them earlier. Clearing the supplier clears them but
-            ' leaves PayablesBalance and tblCurrency as they were.
+            ' even if the user chose them earlier. Clearing the supplier clears them and
+            ' PayablesBalance but leaves tblCurrency as it was.
             If Not Me.tblSupplier Is Nothing Then
 
 
@@ -752,6 +752,7 @@ Public Class tblObligationsH
 
                 Me.tblAccount = Me.tblSupplier.tblAccount
             Else
+                Me.PayablesBalance = 0
                 Me.SupplierName = Nothing
                 Me.VATNumber = Nothing
                 Me.tblFund = Nothing

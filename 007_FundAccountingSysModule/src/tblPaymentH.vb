@@ -212,6 +212,14 @@ Public Class tblPaymentH
     ''' </summary>
     Private Sub OnSupplierChanged()
         Try
+            ' A cleared supplier leaves no balance of the supplier it replaced.
+            If tblSupplier Is Nothing Then
+                PayablesBalance = 0
+                PaiedBalance = 0
+                PayablesBalanceSelectedCurruncy = 0
+                _supplierName = Nothing
+                Exit Sub
+            End If
             ' PayablesBalance counts local amounts of rows whose Automatic is null or 0, plus down
             ' payments.
             Dim D As Decimal = Session.Evaluate(GetType(tblDataBaseDetail), CriteriaOperator.Parse("SUM(localAmount)"), CriteriaOperator.Parse("([Automatic] Is Null Or [Automatic] = 0 Or IsDownPayment = 1 )  And (SupplierID.oid = ? Or AccountRef.oid = ? ) And TransactionType = 'D'", tblSupplier.Oid, tblSupplier.Oid))

@@ -364,8 +364,11 @@ Public Class tblReceiptH
 
     Private Sub OnSupplierChanged()
 
-        ' With no supplier, tblSupplier.Oid throws and both the balance and tblFund keep their
-        ' previous values.
+        ' With no supplier, the balance is 0 and tblFund keeps its value.
+        If tblSupplier Is Nothing Then
+            SupplierCustomerBalance = 0
+            Return
+        End If
         Try
 
             'Get Supplier Debit balance 

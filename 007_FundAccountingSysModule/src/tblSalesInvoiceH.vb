@@ -186,6 +186,7 @@ Public Class tblSalesInvoiceH
             ' A supplier without a currency leaves the invoice's current currency in place.
             If Not IsNothing(tblSupplier.tblCurrency) Then tblCurrency = tblSupplier.tblCurrency
         Else
+            ReceivableBalance = 0
             SupplierName = Nothing
             VATNumber = 0
             tblFund = Nothing
