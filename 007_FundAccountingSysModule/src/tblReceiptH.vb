@@ -211,14 +211,14 @@ Public Class tblReceiptH
 
             End If
 
-            ' The update stamp is set before the name copies below, so it is kept even when one of
-            ' those copies fails into the empty catch.
+            ' The update stamp is set before the name copies below; a segment not chosen copies no
+            ' name.
             _lUUser = Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
             _lUDate = DateTime.Now
 
-            _crFundSourceName = tblFundSource.NativeName
-            _crProjectName = _tblProject.NativeName
-            _crActivityName = tblActivity.NativeName
+            _crFundSourceName = If(tblFundSource Is Nothing, Nothing, tblFundSource.NativeName)
+            _crProjectName = If(_tblProject Is Nothing, Nothing, _tblProject.NativeName)
+            _crActivityName = If(tblActivity Is Nothing, Nothing, tblActivity.NativeName)
 
         Catch ex As Exception
 
