@@ -238,8 +238,9 @@ Public Class tblReceiptH
             Case "tblAccount"
                 Try
                     ' Clearing the reference runs the tblAccountRef branch, which clears tblFund,
-                    ' so the account's values must be applied after this line.
-                    tblAccountRef = Nothing ' reset account reference on changing account
+                    ' so the account's values must be applied after this line. A reference of the
+                    ' new account (the one that set it) is kept.
+                    If tblAccountRef IsNot Nothing AndAlso tblAccountRef.tblAccount IsNot tblAccount Then tblAccountRef = Nothing ' reset account reference on changing account
                     RefreshAvailableAccountRef()
                     tblSupplier = Nothing
                     If IsNothing(tblAccount) Then
