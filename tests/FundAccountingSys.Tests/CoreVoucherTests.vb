@@ -166,6 +166,34 @@ Public Class CoreVoucherTests
         Assert.True(check.GetObjectByKey(Of tblDataBaseDetail)(rows(1).Oid).Applied)
     End Sub
 
+    <Fact>
+    Public Sub APostedDocumentIsOfferedToPaymentsOnlyWhileNoPaymentHoldsIt()
+        Dim obligation As New tblObligationsH(uow) With {.tblSupplier = supplier, .tblAccount = payables, .tblFund = fund, .Description = "Paper"}
+        Dim line As New tblObligationsD(uow) With {.tblObligationsH = obligation, .tblAccount = expenses, .tblFund = fund}
+        line.DrAmount = 15
+        Post(obligation, "Obligation")
+        Post(obligation, "Obligation")
+        Dim owed As Guid = Ledger("Obligation", obligation.SerialNo).Single(Function(r) r.TransactionType = "C"c).Oid
+        Assert.Contains(owed, Offered(supplier))
+        Dim payment As New tblPaymentH(uow) With {.tblSupplier = supplier}
+        payment.tblDataBaseDetails.Add(uow.GetObjectByKey(Of tblDataBaseDetail)(owed))
+        uow.CommitChanges()
+        ' held: not offered, not even to a payment with no supplier chosen yet
+        Assert.DoesNotContain(owed, Offered(supplier))
+        Assert.DoesNotContain(owed, Offered(Nothing))
+        ' the payment deleted: offered again
+        payment.Delete()
+        uow.CommitChanges()
+        Assert.Contains(owed, Offered(supplier))
+    End Sub
+
+    ''' <summary>The documents a new payment for the supplier (or for none) offers to be linked to it.</summary>
+    Private Function Offered(ByVal forSupplier As tblSupplier) As List(Of Guid)
+        Dim session As New UnitOfWork(uow.DataLayer)
+        Dim payment As New tblPaymentH(session) With {.tblSupplier = If(forSupplier Is Nothing, Nothing, session.GetObjectByKey(Of tblSupplier)(forSupplier.Oid))}
+        Return payment.AvailableDocs.Cast(Of tblDataBaseDetail)().Select(Function(r) r.Oid).ToList()
+    End Function
+
     ''' <summary>New on a nested list of the window, as its tool bar button does: the new line's window.</summary>
     Private Function NewLine(ByVal window As WinWindow, ByVal member As String) As WinWindow
         Dim lines = CType(window.View, DetailView).Items.OfType(Of DevExpress.ExpressApp.Editors.ListPropertyEditor)().Single(Function(p) p.PropertyName = member)

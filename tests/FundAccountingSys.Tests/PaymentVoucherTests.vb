@@ -110,4 +110,28 @@ Public Class PaymentVoucherTests
         TestDatabase.ClosingMessageBoxes(Sub() v.tblCurrency = dollar)
         Assert.Equal(1.5, v.CurrencyRate)
     End Sub
+
+    <Fact>
+    Public Sub ADownPaymentTickedAloneOnASavedPaymentIsSaved()
+        Dim db As New TestDatabase()
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim v As New tblPaymentH(uow)
+        uow.CommitChanges()
+        v.DownPayment = True
+        uow.CommitChanges()
+        Assert.True(db.NewSession().GetObjectByKey(Of tblPaymentH)(v.Oid).DownPayment)
+    End Sub
+
+    <Fact>
+    Public Sub ASupplierReferenceChosenBeforeTheReceiptsAccountStaysAndBringsItsAccountAndFund()
+        Dim uow As UnitOfWork = New TestDatabase().NewSession()
+        Dim fund As New tblFund(uow)
+        Dim payables As New tblAccount(uow) With {.tblAccountType = New tblAccountType(uow)}
+        Dim supplier As New tblSupplier(uow) With {.tblAccount = payables, .tblFund = fund}
+        Dim receipt As New tblReceiptH(uow)
+        receipt.tblAccountRef = supplier
+        Assert.Same(supplier, receipt.tblAccountRef)
+        Assert.Same(payables, receipt.tblAccount)
+        Assert.Same(fund, receipt.tblFund)
+    End Sub
 End Class
