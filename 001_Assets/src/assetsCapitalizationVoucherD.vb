@@ -53,7 +53,7 @@ Public Class assetsCapitalizationVoucherD
     ''' </summary>
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
-        If SerialNo = 0 Then
+        If SerialNo = 0 AndAlso assetsCapitalizationVoucherH IsNot Nothing Then
             assetsCapitalizationVoucherH.DMaxNumber += 1
             SerialNo = assetsCapitalizationVoucherH.DMaxNumber
         End If

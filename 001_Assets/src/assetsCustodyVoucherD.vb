@@ -118,12 +118,12 @@ Public Class assetsCustodyVoucherD
     End Sub
     ''' <summary>
     ''' A line still numbered 0 takes the next number from the header counter on its first edit. The
-    ''' header must already be set.
+    ''' line without a header takes none.
     ''' </summary>
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
 
-        If SerialNo = 0 Then
+        If SerialNo = 0 AndAlso assetsCustodyVoucherH IsNot Nothing Then
             assetsCustodyVoucherH.DMaxNumber += 1
             SerialNo = assetsCustodyVoucherH.DMaxNumber
         End If

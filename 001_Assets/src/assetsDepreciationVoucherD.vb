@@ -45,7 +45,7 @@ Public Class assetsDepreciationVoucherD
         MyBase.BeginEdit()
         ' A line with no number yet takes the next one from the header's counter. A line that
         ' already has one keeps it, so editing it again does not renumber it.
-        If Me.SerialNo = 0 Then
+        If Me.SerialNo = 0 AndAlso assetsDepreciationVoucherH IsNot Nothing Then
             assetsDepreciationVoucherH.DMaxNumber += 1
             SerialNo = assetsDepreciationVoucherH.DMaxNumber
         End If

@@ -47,7 +47,7 @@ Public Class assetsExclusionVoucherD
         MyBase.BeginEdit()
         ' Zero means the line is not yet numbered. It then takes the number after the header's
         ' current maximum.
-        If SerialNo = 0 Then
+        If SerialNo = 0 AndAlso assetsExclusionVoucherH IsNot Nothing Then
             assetsExclusionVoucherH.DMaxNumber += 1
             SerialNo = assetsExclusionVoucherH.DMaxNumber
         End If

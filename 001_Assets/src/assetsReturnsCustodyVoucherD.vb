@@ -44,7 +44,7 @@ Public Class assetsReturnsCustodyVoucherD
     End Sub
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso assetsReturnsCustodyVoucherH IsNot Nothing Then
             _serialNo = assetsReturnsCustodyVoucherH.DMaxNumber
             _serialNo += 1
             assetsReturnsCustodyVoucherH.DMaxNumber = _serialNo

@@ -47,7 +47,7 @@ Public Class assetsSaleVoucherD
 
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
-        If _serialNo = Nothing Then
+        If _serialNo = Nothing AndAlso assetsSaleVoucherH IsNot Nothing Then
             _serialNo = assetsSaleVoucherH.DMaxNumber
             _serialNo += 1
             assetsSaleVoucherH.DMaxNumber = _serialNo

@@ -44,7 +44,7 @@ Public Class assetsTransferVoucherD
     End Sub
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
-        If SerialNo = 0 Then
+        If SerialNo = 0 AndAlso assetsTransferVoucherH IsNot Nothing Then
             assetsTransferVoucherH.DMaxNumber += 1
             SerialNo = assetsTransferVoucherH.DMaxNumber
         End If

@@ -522,7 +522,7 @@ Public Class tblBankVoucherD
         ' A serial number is given once, on the first edit, as the header's DMaxNumber + 1, and
         ' the header counter is moved up to it. The field is written directly, so no OnChanged is
         ' raised for SerialNo.
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso Me.tblBankVoucherH IsNot Nothing Then
             Me._serialNo = Me.tblBankVoucherH.DMaxNumber
             Me._serialNo += 1
             Me.tblBankVoucherH.DMaxNumber = _serialNo

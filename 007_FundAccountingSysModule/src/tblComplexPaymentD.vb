@@ -383,13 +383,13 @@ Public Class tblComplexPaymentD
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
         If TranType = "C" Then
-            If _serialNo = 0 Then
+            If _serialNo = 0 AndAlso Credit_tblComplexPaymentH IsNot Nothing Then
                 _serialNo = Credit_tblComplexPaymentH.CMaxNumber
                 _serialNo += 1
                 Credit_tblComplexPaymentH.CMaxNumber = _serialNo
             End If
         ElseIf (TranType = "D") Then
-            If _serialNo = 0 Then
+            If _serialNo = 0 AndAlso Debit_tblComplexPaymentH IsNot Nothing Then
                 _serialNo = Debit_tblComplexPaymentH.DMaxNumber
                 _serialNo += 1
                 Debit_tblComplexPaymentH.DMaxNumber = _serialNo

@@ -39,14 +39,14 @@ Public Class tblComplexReceiptD
         ' TranType is set to "C" or "D" by the header setters. While it holds neither, no number
         ' is assigned.
         If (TranType = "C") Then
-            If (_serialNo = 0) Then
+            If (_serialNo = 0) AndAlso Credit_tblComplexReceiptH IsNot Nothing Then
                 _serialNo = Credit_tblComplexReceiptH.CMaxNumber
                 _serialNo += 1
                 Credit_tblComplexReceiptH.CMaxNumber = _serialNo
 
             End If
         ElseIf (TranType = "D") Then
-            If (_serialNo = 0) Then
+            If (_serialNo = 0) AndAlso Debit_tblComplexReceiptH IsNot Nothing Then
                 _serialNo = Debit_tblComplexReceiptH.DMaxNumber
                 _serialNo += 1
                 Debit_tblComplexReceiptH.DMaxNumber = _serialNo

@@ -593,7 +593,7 @@ Public Class tblCreditNoteD
 
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso Me.tblCreditNoteH IsNot Nothing Then
             _serialNo = Me.tblCreditNoteH.DMaxNumber
             _serialNo += 1
             Me.tblCreditNoteH.DMaxNumber = _serialNo

@@ -393,7 +393,7 @@ Public Class tblDebtNoteD
  ''' </summary>
  Protected Overrides Sub BeginEdit()
      MyBase.BeginEdit()
-     If _serialNo = 0 Then
+     If _serialNo = 0 AndAlso tblDebtNoteH IsNot Nothing Then
          _serialNo = tblDebtNoteH.DMaxNumber
          _serialNo += 1
          tblDebtNoteH.DMaxNumber = _serialNo

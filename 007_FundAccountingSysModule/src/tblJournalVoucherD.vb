@@ -662,7 +662,7 @@ Public Class tblJournalVoucherD
 
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso Me.tblJournalVoucherH IsNot Nothing Then
             _serialNo = Me.tblJournalVoucherH.DMaxNumber
             _serialNo += 1
             tblJournalVoucherH.DMaxNumber = _serialNo

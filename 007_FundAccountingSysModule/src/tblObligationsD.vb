@@ -627,7 +627,7 @@ Public Class tblObligationsD
 
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
-        If (Me._serialNo = 0) Then
+        If (Me._serialNo = 0) AndAlso Me.tblObligationsH IsNot Nothing Then
             Me._serialNo = tblObligationsH.DMaxNumber
             Me._serialNo += 1
             Me.tblObligationsH.DMaxNumber = Me._serialNo

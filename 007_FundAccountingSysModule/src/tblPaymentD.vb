@@ -47,7 +47,7 @@ Public Class tblPaymentD
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
 
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso Me.tblPaymentH IsNot Nothing Then
             _serialNo = Me.tblPaymentH.DMaxNumber
             _serialNo += 1
             Me.tblPaymentH.DMaxNumber = _serialNo

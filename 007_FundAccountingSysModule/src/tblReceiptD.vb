@@ -184,7 +184,7 @@ Public Class tblReceiptD
 
     Protected Overrides Sub BeginEdit()
         MyBase.BeginEdit()
-        If _serialNo = 0 Then
+        If _serialNo = 0 AndAlso Me.tblReceiptH IsNot Nothing Then
             _serialNo = Me.tblReceiptH.DMaxNumber
             _serialNo += 1
             Me.tblReceiptH.DMaxNumber = _serialNo
