@@ -336,7 +336,9 @@ Public Class ChequeImportTests
         Next
         os.CommitChanges()
         ' a file ending in an empty line, as spreadsheets save it
-        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "cheques" & Guid.NewGuid().ToString("N") & ".csv")
+        ' in a folder of its own, whose listing in the open dialog holds no picture to draw
+        Dim folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "cheques" & Guid.NewGuid().ToString("N"))).FullName
+        Dim file As String = IO.Path.Combine(folder, "cheques.csv")
         IO.File.WriteAllText(file, "Date,Payee,Account,Fund,LocalDr,Amount,Rate,Currency,No,Branch,Bank,Sub,GL,Type,Description" & vbLf &
                                    Date.Today.ToString("yyyy-MM-dd") & ",Payee,123,1,350,100,3.5," & dollar.SerialNo & ",555,0,0,0,0,D,Cheque" & vbLf & vbLf)
 
@@ -349,7 +351,11 @@ Public Class ChequeImportTests
                                             For Each dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible AndAlso f.Modal).ToArray()
                                                 Dim open As Button = Controls(dialog).OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")
                                                 If open Is Nothing Then Continue For
-                                                Controls(dialog).OfType(Of ComboBox)().Where(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).OrderBy(Function(c) Math.Abs(c.Top - open.Top)).First().Text = file
+                                                Dim name As ComboBox = Controls(dialog).OfType(Of ComboBox)().Where(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).OrderBy(Function(c) Math.Abs(c.Top - open.Top)).First()
+                                                ' the dialog may open in a folder that is gone (the one it used last): the user goes to the file's folder first
+                                                name.Text = folder
+                                                open.PerformClick()
+                                                name.Text = file
                                                 open.PerformClick()
                                                 answered = True
                                             Next
@@ -368,7 +374,7 @@ Public Class ChequeImportTests
             Assert.Equal(350.0, lines.Single(Function(l) l.tblCurrency.isDefault).LocalCrAmount)
         Finally
             window.Form.Close()
-            IO.File.Delete(file)
+            IO.Directory.Delete(folder, True)
         End Try
     End Sub
 
