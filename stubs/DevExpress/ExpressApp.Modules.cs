@@ -62,7 +62,7 @@ namespace DevExpress.ExpressApp.SystemModule
     public partial class SystemModule : ModuleBase { }
     public partial class ListViewProcessCurrentObjectController : ViewController<ListView>
     {
-        /// <summary>The action opens the current object as a double-click does (F6 in 003's lists runs it).</summary>
+        /// <summary>The action opens the current object as a double-click does (F6 in FundAccountingSysModuleWin's lists runs it).</summary>
         public ListViewProcessCurrentObjectController()
         {
             ProcessCurrentObjectAction.Execute += (s, e) => { var app = Application as DevExpress.ExpressApp.Win.WinApplication; if (app != null && View != null) DevExpress.ExpressApp.Win.WinWindow.ProcessCurrentObject(app, Frame, View); };

@@ -206,7 +206,7 @@ namespace DevExpress.ExpressApp.Win
 
         static bool IsControllerClass(Type t)
         {
-            // every controller class of a module, Friend ones too (007's ctrDocStatus)
+            // every controller class of a module, Friend ones too (FundAccountingSysModule's ctrDocStatus)
             return t != null && t.IsClass && !t.IsAbstract && !t.IsGenericTypeDefinition && !t.IsNestedPrivate
                 && typeof(Controller).IsAssignableFrom(t) && t.GetConstructor(BindingFlags.Instance | BindingFlags.Public | BindingFlags.NonPublic, null, Type.EmptyTypes, null) != null
                 && t != typeof(DialogController);

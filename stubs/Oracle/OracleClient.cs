@@ -1,5 +1,5 @@
-// Stand-in for System.Data.OracleClient, the framework's Oracle provider that the revenue (002) and
-// billing (005) imports read the care system and the prepaid electricity system with. Mono's own
+// Stand-in for System.Data.OracleClient, the framework's Oracle provider that the revenue (RMISSystemModule) and
+// billing imports read the care system and the prepaid electricity system with. Mono's own
 // provider needs Oracle's native client and an Oracle server, and neither is here. This one hands
 // the statements to SQLite through Mono's Mono.Data.Sqlite (from its GAC): the connection's Data
 // Source names the database file (a path, relative to the current directory, that must exist: one

@@ -27,7 +27,7 @@ Public Class AssetBooks
         ' the copies there).
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
         Dim scripts As String = IO.Directory.CreateDirectory(IO.Path.Combine(folder, "scripts", "Assets")).FullName
-        For Each script As String In IO.Directory.GetFiles(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "001_Assets", "src", "scripts", "Assets"))
+        For Each script As String In IO.Directory.GetFiles(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "Assets", "src", "scripts", "Assets"))
             IO.File.Copy(script, IO.Path.Combine(scripts, IO.Path.GetFileName(script)))
         Next
         Dim current As String = Environment.CurrentDirectory

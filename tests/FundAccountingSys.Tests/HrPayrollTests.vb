@@ -22,7 +22,7 @@ Friend Class HrCatalog
         Db.NewSession().UpdateSchema(GetType(HRModule).Assembly)
         Dim work As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
         ' HR's own scripts folder (the program's start in other tests runs the updater in this bin).
-        Microsoft.VisualBasic.FileIO.FileSystem.CopyDirectory(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "008_HR", "src", "scripts"), IO.Path.Combine(work, "scripts"))
+        Microsoft.VisualBasic.FileIO.FileSystem.CopyDirectory(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "HR", "src", "scripts"), IO.Path.Combine(work, "scripts"))
         Dim previous As String = Environment.CurrentDirectory
         Environment.CurrentDirectory = work
         Try

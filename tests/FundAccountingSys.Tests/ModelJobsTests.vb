@@ -52,7 +52,7 @@ Public Class SettingsListTests
     End Sub
 End Class
 
-''' <summary>003's document date check on the vouchers' detail views as the program opens them.</summary>
+''' <summary>FundAccountingSysModuleWin's document date check on the vouchers' detail views as the program opens them.</summary>
 Public Class VoucherDateTests
     Implements IClassFixture(Of MainWindowFixture)
     Private ReadOnly fixture As MainWindowFixture

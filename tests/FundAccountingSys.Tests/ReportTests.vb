@@ -218,7 +218,7 @@ Public Class ReportTests
     Public Sub TheSalarySlipListsTheChosenEmployeesSalaryItemsOfTheMonth()
         ' HR's updater runs its scripts once and deletes them (an earlier program start in the tests' folder may have): the salary trigger and the slip's procedure from this checkout
         For Each script In {"CalculateSalary.sql", "SalarySlipSP.sql"}
-            uow.ExecuteNonQuery(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "008_HR", "src", "scripts", "Schema", script)))
+            uow.ExecuteNonQuery(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "HR", "src", "scripts", "Schema", script)))
         Next
         Dim employee As New HR.HrEmployee(uow) With {.CardNo = "321", .NativeName = "Nader", .JobStatus = HR.HrEmployee.JobStatusList.AtWork, .SalaryType = HR.HrEmployee.SalaryTypeList.FixedSalary, .SalaryAmount = 2800}
         uow.CommitChanges()
@@ -232,7 +232,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub TheSchoolsAttendanceSheetMarksTheChosenEmployeesDaysOfTheMonth()
-        uow.ExecuteNonQuery(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "008_HR", "src", "scripts", "Schema", "SP_SchoolsReport.sql")))
+        uow.ExecuteNonQuery(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "HR", "src", "scripts", "Schema", "SP_SchoolsReport.sql")))
         Dim employee As New HR.HrEmployee(uow) With {.CardNo = "331", .NativeName = "Huda"}
         Dim worked As New HR.TimesEmployeeTable(uow) With {.HrEmployee = employee, .DateOfIn = New Date(Date.Today.Year, Date.Today.Month, 2), .DayStatus = HR.TimesEmployeeTable.DayStatusList.WorkingDay, .ActionInText = "07:30", .ActionOutText = "13:30", .TotalWorkingHours = 6}
         Dim holiday As New HR.TimesEmployeeTable(uow) With {.HrEmployee = employee, .DateOfIn = New Date(Date.Today.Year, Date.Today.Month, 3), .DayStatus = HR.TimesEmployeeTable.DayStatusList.Holiday}
@@ -502,7 +502,7 @@ Public Class StoredReportTests
     Public Sub TheTotalSalaryReportPivotsTheMonthsSalaryItemsByEmployee()
         ' HR's updater runs its scripts once and deletes them (an earlier program start in the tests' folder may have): the salary trigger and the report's procedure from this checkout
         For Each script In {"CalculateSalary.sql", "testSP.sql"}
-            uow.ExecuteNonQuery(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "008_HR", "src", "scripts", "Schema", script)))
+            uow.ExecuteNonQuery(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "HR", "src", "scripts", "Schema", script)))
         Next
         Dim employee As New HR.HrEmployee(uow) With {.CardNo = "311", .NativeName = "Rami", .JobStatus = HR.HrEmployee.JobStatusList.AtWork, .SalaryType = HR.HrEmployee.SalaryTypeList.FixedSalary, .SalaryAmount = 3100}
         uow.CommitChanges()
@@ -546,7 +546,7 @@ Public Class StoredReportTests
     <Fact>
     Public Sub TheAssetsFundReportShowsTheChosenAssetsCostAndValue()
         ' Assets' updater runs its scripts once and deletes them (an earlier program start in the tests' folder may have): the report's procedure from this checkout
-        uow.ExecuteNonQuery(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "001_Assets", "src", "scripts", "Assets", "AssetsDetailFund.sql")))
+        uow.ExecuteNonQuery(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "Assets", "src", "scripts", "Assets", "AssetsDetailFund.sql")))
         Dim asset As New Assets.assetsAsset(uow) With {.NativeName = "Generator", .SerialNo = 8801}
         Dim moved As New Assets.assetsAssetsTransaction(uow) With {.AssetsAsset = asset, .SerialNo = 1, .TransactionDate = Date.Today, .Quantity = 1, .ExpectedCost = 5000, .InQuantity = 1, .EQUAmount = 5000, .BalanceOfBookValue = 4800}
         uow.CommitChanges()
@@ -869,7 +869,7 @@ Public Class HrReportMenusTests
     Public Sub TheHrReportMenusOpenTheirStoredReportsOverTheProgramsRows()
         ' the salary run's trigger and the salary voucher's lines (HR's updater runs its scripts once and deletes them)
         For Each script In {"CalculateSalary.sql", "CreateVoucherDetail.sql"}
-            uow.ExecuteNonQuery(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "008_HR", "src", "scripts", "Schema", script)))
+            uow.ExecuteNonQuery(IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "HR", "src", "scripts", "Schema", script)))
         Next
         Dim bank As New tblBank(uow) With {.BankNativeName = "Cairo Bank"}
         Dim rami As New HR.HrEmployee(uow) With {.CardNo = "351", .NativeName = "Rami", .SalaryType = HR.HrEmployee.SalaryTypeList.FixedSalary, .SalaryAmount = 3000, .Bank = bank, .BankAccount = "CB-351"}
