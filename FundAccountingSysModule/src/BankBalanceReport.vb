@@ -26,7 +26,7 @@ Partial Public Class BankBalanceReport
     ''' Overrides the designer defaults each time the prompt opens: today's date, and all accounts
     ''' and funds.
     ''' </summary>
-    Private Sub SupplierBalanceReport_ParametersRequestBeforeShow(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
+    Private Sub BankBalanceReport_ParametersRequestBeforeShow(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
         CType(sender, DevExpress.XtraReports.UI.XtraReport).Parameters("ToDate").Value = Date.Now
         CType(sender, DevExpress.XtraReports.UI.XtraReport).Parameters("ShowAllAccounts").Value = True
         CType(sender, DevExpress.XtraReports.UI.XtraReport).Parameters("ShowAllFunds").Value = True

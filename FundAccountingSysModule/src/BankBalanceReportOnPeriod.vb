@@ -12,7 +12,7 @@ Partial Public Class BankBalanceReportOnPeriod
 
 #Region "Private Methods"
 
-    Private Sub SupplierBalanceReport_ParametersRequestBeforeShow(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
+    Private Sub BankBalanceReportOnPeriod_ParametersRequestBeforeShow(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
 
         Dim toDateParameter As DevExpress.XtraReports.Parameters.Parameter = CType(sender, XtraReport).Parameters("ToDate")
 
@@ -38,7 +38,7 @@ Partial Public Class BankBalanceReportOnPeriod
 
     End Sub
 
-    Private Sub BankBalanceReport_ParametersRequestSubmit(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit
+    Private Sub BankBalanceReportOnPeriod_ParametersRequestSubmit(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit
         With CType(sender, XtraReport)
             Dim dbDetailData As New DataSet_DBDetail
             Dim tableAdapter As New DataSet_DBDetailTableAdapters.SP_BankBalance_ReportTableAdapter

@@ -37,7 +37,7 @@ Public Class CashBoxBalance
     End Sub
 
 
-    Private Sub SupplierBalanceReport_ParametersRequestBeforeShow(sender As Object, e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
+    Private Sub CashBoxBalance_ParametersRequestBeforeShow(sender As Object, e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
         ' These defaults are applied each time before the parameter dialog is shown.
         CType(sender, XtraReport).Parameters("ToDate").Value = Date.Now
         CType(sender, XtraReport).Parameters("ShowAllAccounts").Value = True
@@ -46,7 +46,7 @@ Public Class CashBoxBalance
     End Sub
 
 
-    Private Sub SupplierBalanceReport_ParametersRequestSubmit(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit
+    Private Sub CashBoxBalance_ParametersRequestSubmit(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit
 
         Dim rep As XtraReport = CType(sender, XtraReport)
 

@@ -35,7 +35,7 @@ Public Class CashBoxBalanceOnPeriod
     End Sub
 #End Region
 
-    Private Sub SupplierBalanceReport_ParametersRequestBeforeShow(sender As Object, e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
+    Private Sub CashBoxBalanceOnPeriod_ParametersRequestBeforeShow(sender As Object, e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
 
         CType(sender, XtraReport).Parameters("ToDate").Value = New Date(DateTime.Now.Year, DateTime.Now.Month, DateTime.Now.Day, 23, 59, 59)
         CType(sender, XtraReport).Parameters("FromDate").Value = New Date(DateTime.Now.Year, 1, 1, 0, 0, 0)
@@ -58,7 +58,7 @@ Public Class CashBoxBalanceOnPeriod
 
     End Sub
 
-    Private Sub SupplierBalanceReport_ParametersRequestSubmit(sender As Object, e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit
+    Private Sub CashBoxBalanceOnPeriod_ParametersRequestSubmit(sender As Object, e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit
         Dim rEp As XtraReport = CType(sender, XtraReport)
 
         Dim xdataab As New DataSet_DBDetail

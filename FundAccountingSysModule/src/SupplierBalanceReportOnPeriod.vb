@@ -38,7 +38,7 @@ Public Class SupplierBalanceReportOnPeriod
     End Sub
 
 
-    Private Sub SupplierBalanceReport_ParametersRequestBeforeShow(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
+    Private Sub SupplierBalanceReportOnPeriod_ParametersRequestBeforeShow(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
         ' Defaults run from the start of the current year to the end of today.
         CType(sender, XtraReport).Parameters("ToDate").Value = New DateTime(Date.Now.Year, Date.Now.Month, Date.Now.Day, 23, 59, 59)
         CType(sender, XtraReport).Parameters("FromDate").Value = New DateTime(Date.Now.Year, 1, 1, 0, 0, 0)
@@ -47,7 +47,7 @@ Public Class SupplierBalanceReportOnPeriod
 
     End Sub
 
-    Private Sub SupplierBalanceReport_ParametersRequestSubmit(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit
+    Private Sub SupplierBalanceReportOnPeriod_ParametersRequestSubmit(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit
         Dim report As XtraReport = CType(sender, XtraReport)
         Dim DataSetDBDetail As New DataSet_DBDetail()
         Dim SP_SupplierBalance_ReportTableAdapter1 As New DataSet_DBDetailTableAdapters.SP_SupplierBalance_ReportTableAdapter()

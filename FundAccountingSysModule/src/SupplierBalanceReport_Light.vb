@@ -26,13 +26,13 @@ Partial Public Class SupplierBalanceReport_Light
         objectSpace.Dispose()
     End Sub
 
-    Private Sub SupplierBalanceReport_ParametersRequestBeforeShow(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
+    Private Sub SupplierBalanceReport_Light_ParametersRequestBeforeShow(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
         ' Default range runs from 1 January of the current year to the end of today.
         CType(sender, XtraReport).Parameters("ToDate").Value = New DateTime(DateTime.Now.Year, DateTime.Now.Month, DateTime.Now.Day, 23, 59, 59)
         CType(sender, XtraReport).Parameters("FromDate").Value = New DateTime(DateTime.Now.Year, 1, 1, 0, 0, 0)
     End Sub
 
-    Private Sub SupplierBalanceReport_ParametersRequestSubmit(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit
+    Private Sub SupplierBalanceReport_Light_ParametersRequestSubmit(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit
         Dim report As XtraReport = CType(sender, XtraReport)
         Dim DS1 As New DataSet_DBDetail
         Dim SP1 As New FundAccountingSys.Module.DataSet_DBDetailTableAdapters.SP_SupplierBalance_ReportTableAdapter
