@@ -9,7 +9,7 @@ Partial Public Class AccountBalance
     ''' Runs once the user submits the parameter form, before the document is built. It fills the
     ''' data and sets up headers, grouping and layout from the chosen values.
     ''' </summary>
-    Private Sub BankBalanceReport_ParametersRequestSubmit(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit
+    Private Sub AccountBalance_ParametersRequestSubmit(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit
         report = CType(sender, DevExpress.XtraReports.UI.XtraReport)
         ' These assignments convert implicitly, so a parameter left empty (Nothing) becomes 0 or
         ' False. A 0 is then read below as "no filter / all".

@@ -30,12 +30,12 @@ Partial Public Class AssetBalance
     End Sub
 
 
-    Private Sub AccountBalanceReport_ParametersRequestBeforeShow(sender As Object, e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
+    Private Sub AssetBalance_ParametersRequestBeforeShow(sender As Object, e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
 
 
     End Sub
 
-    Private Sub BankBalanceReport_ParametersRequestSubmit(sender As Object, e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit
+    Private Sub AssetBalance_ParametersRequestSubmit(sender As Object, e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit
         Dim Report As XtraReport = sender
         Dim FromDate As Date = Report.Parameters("FromDate").Value
         Dim ToDate As Date = Report.Parameters("ToDate").Value

@@ -32,7 +32,7 @@ Partial Public Class OtherSubAccountBalanceReport
         objectSpace.Dispose()
     End Sub
 
-    Private Sub AccountBalanceReport_ParametersRequestBeforeShow(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
+    Private Sub OtherSubAccountBalanceReport_ParametersRequestBeforeShow(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
         CType(sender, DevExpress.XtraReports.UI.XtraReport).Parameters("ToDate").Value = Date.Now
         CType(sender, DevExpress.XtraReports.UI.XtraReport).Parameters("ShowAllAccounts").Value = True
         CType(sender, DevExpress.XtraReports.UI.XtraReport).Parameters("ShowAllFunds").Value = True
@@ -54,7 +54,7 @@ Partial Public Class OtherSubAccountBalanceReport
 
     End Sub
 
-    Private Sub BankBalanceReport_ParametersRequestSubmit(ByVal sender As System.Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles MyBase.ParametersRequestSubmit
+    Private Sub OtherSubAccountBalanceReport_ParametersRequestSubmit(ByVal sender As System.Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles MyBase.ParametersRequestSubmit
 
         Dim report As XtraReport = DirectCast(sender, XtraReport)
 

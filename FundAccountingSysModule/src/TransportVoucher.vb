@@ -57,7 +57,7 @@ Public Class TransportVoucher
         If dlDisposable IsNot Nothing Then dlDisposable.Dispose()
     End Sub
 
-    Private Sub rptMonthly_Financial_Report_parametersrequestbeforeshow(ByVal sender As System.Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
+    Private Sub TransportVoucher_ParametersRequestBeforeShow(ByVal sender As System.Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
         Dim rpt As DevExpress.XtraReports.UI.XtraReport = CType(sender, FundAccountingSys.Module.TransportVoucher)
         ' The defaults cover the current calendar month. In a 30-day month, ToDate is day 30.
         Dim FromDate As Date = New Date(Date.Now.Year, Date.Now.Month, 1)
@@ -70,7 +70,7 @@ Public Class TransportVoucher
         rpt.Parameters("Quantity").Value = True
     End Sub
 
-    Private Sub BankBalanceReport_ParametersRequestSubmit(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit
+    Private Sub TransportVoucher_ParametersRequestSubmit(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit
         Dim rpt As DevExpress.XtraReports.UI.XtraReport = CType(sender, FundAccountingSys.Module.TransportVoucher)
         ' The page footer shows the report's Name.
         XrLabel8.Text = Me.Name

@@ -66,7 +66,7 @@ Partial Public Class rptFundsBalance_Sheet
         GHFund2 = GHFund
         GFFund2 = GFFund
     End Sub
-    Private Sub rptBalance_Sheet_ParametersRequestSubmit(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit
+    Private Sub rptFundsBalance_Sheet_ParametersRequestSubmit(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit
         Dim report As XtraReport = sender
         Dim ds As New Balance_Sheet_DS
         Dim ta As New Balance_Sheet_DS.SP_Balance_FundDataTable
