@@ -128,7 +128,7 @@ Public Class ChequesList
     ''' The lookup list uses its own object space. Only the handlers move the chosen cheques
     ''' into the voucher's object space.
     ''' </summary>
-    Private Sub SimpleAction1_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles ChequesListAction.Execute
+    Private Sub ChequesListAction_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles ChequesListAction.Execute
         Dim os As IObjectSpace = Application.CreateObjectSpace()
         eview = Me.View
         Dim UnderProcessSerial As tblBankVoucherH = View.CurrentObject

@@ -36,7 +36,7 @@ Partial Public Class PostClaim
     ''' The order matters: stamp the user and date, validate with the Save rules, commit, then post.
     ''' Validation throws on failure, so nothing is committed and PostGLDocs is skipped.
     ''' </summary>
-    Private Sub SimpleAction1_Execute(sender As Object, e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles Post.Execute
+    Private Sub Post_Execute(sender As Object, e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles Post.Execute
         Dim MainObj As Claim = CType(View.CurrentObject, Claim)
         Using newObjectSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace
             Dim TempSession As DevExpress.Xpo.Session = CType(newObjectSpace, XPObjectSpace).Session
