@@ -26,23 +26,23 @@ Partial Class ImportCheques
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
-        Me.SimpleAction1 = New DevExpress.ExpressApp.Actions.SimpleAction(Me.components)
+        Me.ImportChequesAction = New DevExpress.ExpressApp.Actions.SimpleAction(Me.components)
         '
-        'SimpleAction1
+        'ImportChequesAction
         '
-        Me.SimpleAction1.Caption = "Import Cheques"
-        Me.SimpleAction1.Category = "ImportCheques"
-        Me.SimpleAction1.ConfirmationMessage = Nothing
-        Me.SimpleAction1.Id = "ImportCheques"
-        Me.SimpleAction1.ImageName = Nothing
-        Me.SimpleAction1.Shortcut = Nothing
-        Me.SimpleAction1.Tag = Nothing
-        Me.SimpleAction1.TargetObjectsCriteria = Nothing
-        Me.SimpleAction1.TargetViewId = "FundAccountingSys.Module.tblJournalVoucherH_DetailView"
-        Me.SimpleAction1.TargetViewType = DevExpress.ExpressApp.ViewType.DetailView
-        Me.SimpleAction1.ToolTip = Nothing
-        Me.SimpleAction1.TypeOfView = GetType(DevExpress.ExpressApp.DetailView)
+        Me.ImportChequesAction.Caption = "Import Cheques"
+        Me.ImportChequesAction.Category = "ImportCheques"
+        Me.ImportChequesAction.ConfirmationMessage = Nothing
+        Me.ImportChequesAction.Id = "ImportCheques"
+        Me.ImportChequesAction.ImageName = Nothing
+        Me.ImportChequesAction.Shortcut = Nothing
+        Me.ImportChequesAction.Tag = Nothing
+        Me.ImportChequesAction.TargetObjectsCriteria = Nothing
+        Me.ImportChequesAction.TargetViewId = "FundAccountingSys.Module.tblJournalVoucherH_DetailView"
+        Me.ImportChequesAction.TargetViewType = DevExpress.ExpressApp.ViewType.DetailView
+        Me.ImportChequesAction.ToolTip = Nothing
+        Me.ImportChequesAction.TypeOfView = GetType(DevExpress.ExpressApp.DetailView)
 
     End Sub
-    Friend WithEvents SimpleAction1 As DevExpress.ExpressApp.Actions.SimpleAction
+    Friend WithEvents ImportChequesAction As DevExpress.ExpressApp.Actions.SimpleAction
 End Class

@@ -35,7 +35,7 @@ Public Class ImportCheques
         MyBase.OnDeactivated()
     End Sub
 
-    Private Sub SimpleAction1_Execute(sender As Object, e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles SimpleAction1.Execute
+    Private Sub ImportChequesAction_Execute(sender As Object, e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles ImportChequesAction.Execute
         ' Any reference to CurrentObject below  , we mean the journal Vouchr
         Dim JV As tblJournalVoucherH = View.currentObject
         Dim JVD As tblJournalVoucherD
