@@ -49,18 +49,18 @@ Partial Public Class AccountBalance
 
         ' Drops rows from an earlier print so totals don't pile up when the report is rendered
         ' again.
-        x.ClearBeforeFill = True
+        FundGroupAdapter.ClearBeforeFill = True
         ' Arguments are matched by position, so their order must follow the adapter's Fill
         ' signature. Projects come before sectors here, unlike the order of the parameter
         ' declarations above.
-        x.Fill(a.SP_AccountBalance_Report, ToDate, Account, AccountTypeFrom, AccountTypeTo, AccountClassificationFrom, AccountClassificationTo, AccountGroupFrom, AccountGroupTo, FundFrom, FundTo, ActivityFrom, ActivityTo, CostCenterFrom, CostCenterTo, ProjectFrom, ProjectTo, SectorFrom, SectorTo, FundSourceFrom, FundSourceTo, ShowAllAccounts, ShowZeroBalance, ShowLocalAmounts)
+        FundGroupAdapter.Fill(FundGroupDataSet.SP_AccountBalance_Report, ToDate, Account, AccountTypeFrom, AccountTypeTo, AccountClassificationFrom, AccountClassificationTo, AccountGroupFrom, AccountGroupTo, FundFrom, FundTo, ActivityFrom, ActivityTo, CostCenterFrom, CostCenterTo, ProjectFrom, ProjectTo, SectorFrom, SectorTo, FundSourceFrom, FundSourceTo, ShowAllAccounts, ShowZeroBalance, ShowLocalAmounts)
 
         ' All four grids share one dataset and differ only in their row grouping, so a single Fill
         ' serves whichever one is shown.
-        PivotGroupTotal.DataSource = a
-        PivotAccountTotal.DataSource = a
-        PivotTypeTotal.DataSource = a
-        PivotClassTotal.DataSource = a
+        PivotGroupTotal.DataSource = FundGroupDataSet
+        PivotAccountTotal.DataSource = FundGroupDataSet
+        PivotTypeTotal.DataSource = FundGroupDataSet
+        PivotClassTotal.DataSource = FundGroupDataSet
 
         ' 1 shows the account grid, 2 the group grid, 3 the class grid and 4 the type grid. Any
         ' other value leaves the grids' visibility unchanged.

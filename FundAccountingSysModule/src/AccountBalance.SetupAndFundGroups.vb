@@ -11,8 +11,8 @@ Partial Public Class AccountBalance
     Inherits DevExpress.XtraReports.UI.XtraReport
 
     Dim FundgroupField As New DevExpress.XtraReports.UI.GroupField("fundName")
-    Dim x As FundAccountingSys.[Module].AccountBalanceDSTableAdapters.SP_AccountBalance_ReportTableAdapter = New FundAccountingSys.[Module].AccountBalanceDSTableAdapters.SP_AccountBalance_ReportTableAdapter()
-    Dim a As FundAccountingSys.[Module].AccountBalanceDS = New AccountBalanceDS()
+    Dim FundGroupAdapter As FundAccountingSys.[Module].AccountBalanceDSTableAdapters.SP_AccountBalance_ReportTableAdapter = New FundAccountingSys.[Module].AccountBalanceDSTableAdapters.SP_AccountBalance_ReportTableAdapter()
+    Dim FundGroupDataSet As FundAccountingSys.[Module].AccountBalanceDS = New AccountBalanceDS()
     Public Sub New()
         InitializeComponent()
         ' Landscape is read after InitializeComponent, so the designer's page orientation decides
@@ -92,14 +92,14 @@ Partial Public Class AccountBalance
             Dim showlocal As Boolean = CType(Me.Parameters!ShowLocalAmounts.Value, Boolean)
             ' fundNo is passed as both the lower and the upper fund bound, which limits each fill
             ' to the fund of the current group.
-            x.Fill(a.SP_AccountBalance_Report, toDateValue, accNo, atFrom, atTo, acFrom, acTo, agFrom, agTo, fundNo, fundNo, actFrom, actTo, ccFrom, ccTo, prFrom, prTo, secFrom, secTo, fsFrom, fsTo, showZero, showAll, showlocal)
+            FundGroupAdapter.Fill(FundGroupDataSet.SP_AccountBalance_Report, toDateValue, accNo, atFrom, atTo, acFrom, acTo, agFrom, agTo, fundNo, fundNo, actFrom, actTo, ccFrom, ccTo, prFrom, prTo, secFrom, secTo, fsFrom, fsTo, showZero, showAll, showlocal)
 
             ' All four grids are bound to the same dataset instance, so every refill changes what
             ' each of them shows.
-            Me.XrPivotGrid2.DataSource = a
-            Me.XrPivotGrid3.DataSource = a
-            Me.XrPivotGrid4.DataSource = a
-            Me.XrPivotGrid5.DataSource = a
+            Me.XrPivotGrid2.DataSource = FundGroupDataSet
+            Me.XrPivotGrid3.DataSource = FundGroupDataSet
+            Me.XrPivotGrid4.DataSource = FundGroupDataSet
+            Me.XrPivotGrid5.DataSource = FundGroupDataSet
         Else
             ' The message asks the user to contact the system administrator.
             MsgBox("يرجى مراجعة مسؤول النظام ")
