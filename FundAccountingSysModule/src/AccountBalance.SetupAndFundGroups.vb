@@ -87,12 +87,12 @@ Partial Public Class AccountBalance
             Dim secTo As Integer = CType(Me.Parameters!SectorTo.Value, Integer)
             Dim fsFrom As Integer = CType(Me.Parameters!FundSourceFrom.Value, Integer)
             Dim fsTo As Integer = CType(Me.Parameters!FundSourceTo.Value, Integer)
-            Dim showZero As Boolean = CType(Me.Parameters!ShowAllAccounts.Value, Boolean)
-            Dim showAll As Boolean = CType(Me.Parameters!ShowZeroBalance.Value, Boolean)
+            Dim showAll As Boolean = CType(Me.Parameters!ShowAllAccounts.Value, Boolean)
+            Dim showZero As Boolean = CType(Me.Parameters!ShowZeroBalance.Value, Boolean)
             Dim showlocal As Boolean = CType(Me.Parameters!ShowLocalAmounts.Value, Boolean)
             ' fundNo is passed as both the lower and the upper fund bound, which limits each fill
             ' to the fund of the current group.
-            FundGroupAdapter.Fill(FundGroupDataSet.SP_AccountBalance_Report, toDateValue, accNo, atFrom, atTo, acFrom, acTo, agFrom, agTo, fundNo, fundNo, actFrom, actTo, ccFrom, ccTo, prFrom, prTo, secFrom, secTo, fsFrom, fsTo, showZero, showAll, showlocal)
+            FundGroupAdapter.Fill(FundGroupDataSet.SP_AccountBalance_Report, toDateValue, accNo, atFrom, atTo, acFrom, acTo, agFrom, agTo, fundNo, fundNo, actFrom, actTo, ccFrom, ccTo, prFrom, prTo, secFrom, secTo, fsFrom, fsTo, showAll, showZero, showlocal)
 
             ' All four grids are bound to the same dataset instance, so every refill changes what
             ' each of them shows.
