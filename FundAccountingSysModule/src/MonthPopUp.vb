@@ -94,14 +94,14 @@ Public Class MonthPopUp
                     IsOpenMonthListView = Application.CreateListView("OpenedClosedMonths_ListView_ForJournalVoucher", MonthList, False)
                     AddHandler IsOpenMonthListView.Closed, Sub(s As Object, ev As EventArgs) Newos.Dispose()
 
-                    Dim code As ShowViewParameters = New ShowViewParameters(IsOpenMonthListView)
-                    code.TargetWindow = TargetWindow.NewModalWindow
-                    code.Context = TemplateContext.PopupWindow
-                    code.Controllers.Add(Application.CreateController(Of DialogController)())
-                    Dim Accpt As SimpleAction = CType(code.Controllers(0).Actions("DialogOK"), SimpleAction)
+                    Dim monthViewParameters As ShowViewParameters = New ShowViewParameters(IsOpenMonthListView)
+                    monthViewParameters.TargetWindow = TargetWindow.NewModalWindow
+                    monthViewParameters.Context = TemplateContext.PopupWindow
+                    monthViewParameters.Controllers.Add(Application.CreateController(Of DialogController)())
+                    Dim Accpt As SimpleAction = CType(monthViewParameters.Controllers(0).Actions("DialogOK"), SimpleAction)
 
-                    AddHandler Accpt.ProcessCreatedView, AddressOf ShowCheques_Execute
-                    Application.ShowViewStrategy.ShowView(code, New ShowViewSource(Me.Frame, Nothing))
+                    AddHandler Accpt.ProcessCreatedView, AddressOf MonthSelected_Execute
+                    Application.ShowViewStrategy.ShowView(monthViewParameters, New ShowViewSource(Me.Frame, Nothing))
 
                 End If
             End If
@@ -112,7 +112,7 @@ Public Class MonthPopUp
     End Sub
 
 
-    Private Sub ShowCheques_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs)
+    Private Sub MonthSelected_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs)
         Dim AccVoucher As tblJournalVoucherH = TryCast(Me.View.CurrentObject, tblJournalVoucherH)
 
         Dim dt1 As Date = Now
