@@ -127,12 +127,12 @@ Public Class RTL_ListView_ViewController
                 And Me.View.Id <> "HR.WorkingTable_ListView" And Me.View.Id <> "HR.WorkingTable_WorkPeriods_ListView" And Me.View.Id <> "HR.WorkPeriod_HrEmployees_ListView" And Me.View.Id <> "HR.WorkPeriod_WorkingTables_ListView" And Me.View.Id <> "DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser_Roles_ListView" _
                 And Me.View.Id <> "FundAccountingSys.Module.tblAccountGroup_TransactionTypes_ListView" Then
                 ' If the frame has no LinkUnlinkController, there is nothing to hide.
-                Dim gg As LinkUnlinkController = Me.Frame.GetController(Of LinkUnlinkController)()
+                Dim linkController As LinkUnlinkController = Me.Frame.GetController(Of LinkUnlinkController)()
                 ' An action stays hidden while any Active item is False, so only the same
                 ' "ObjectType" key can re-enable it.
-                If gg IsNot Nothing Then
-                    gg.LinkAction.Active.SetItemValue("ObjectType", False)
-                    gg.UnlinkAction.Active.SetItemValue("ObjectType", False)
+                If linkController IsNot Nothing Then
+                    linkController.LinkAction.Active.SetItemValue("ObjectType", False)
+                    linkController.UnlinkAction.Active.SetItemValue("ObjectType", False)
                 End If
             End If
 
@@ -142,15 +142,15 @@ Public Class RTL_ListView_ViewController
                     gridViewCore.ShowFindPanel()
                     AddHandler View.ProcessSelectedItem, AddressOf View_DoubleClick
                 Case "tblAccount_ListView_ChartOfAccount"
-                    Dim countMOdule As DevExpress.ExpressApp.Win.Editors.GridListEditor = View.Editor
+                    Dim listEditor As DevExpress.ExpressApp.Win.Editors.GridListEditor = View.Editor
                     gridViewCore.ShowFindPanel()
                     ' "{1}" shows only the group value text, without the column caption or group
                     ' summary.
-                    countMOdule.GridView.GroupFormat = "{1}"
+                    listEditor.GridView.GroupFormat = "{1}"
                 Case "RMISSystem.Module.RMISCurrentOutPatient_ListView"
-                    Dim countMOdule As DevExpress.ExpressApp.Win.Editors.GridListEditor = View.Editor
+                    Dim listEditor As DevExpress.ExpressApp.Win.Editors.GridListEditor = View.Editor
                     gridViewCore.ShowFindPanel()
-                    countMOdule.GridView.GroupFormat = "{1}"
+                    listEditor.GridView.GroupFormat = "{1}"
             End Select
 
             For Each col As GridColumn In gridViewCore.Columns
@@ -343,30 +343,30 @@ Public Class RTL_ListView_ViewController
                     Dim newvalue As String = "", Key As String
                     If column <> "" Then
                         Key = column & "/" & Me.View.ObjectTypeInfo.ToString
-                        Dim xreturnValue As HelpClass
+                        Dim helpRecord As HelpClass
                         ' The criterion string must match the HelpClass property name exactly as
                         ' spelled.
-                        xreturnValue = Me.ObjectSpace.FindObject(Of HelpClass)(New DevExpress.Data.Filtering.BinaryOperator("ReferrerncelID", Key))
+                        helpRecord = Me.ObjectSpace.FindObject(Of HelpClass)(New DevExpress.Data.Filtering.BinaryOperator("ReferrerncelID", Key))
                         ' Cancelling the input box saves no new record, because InputBox
                         ' returns an empty string on Cancel.
-                        If IsNothing(xreturnValue) Then
+                        If IsNothing(helpRecord) Then
                             newvalue = InputBox(Key, column)
                             If newvalue <> "" Then
-                                xreturnValue = Me.ObjectSpace.CreateObject(Of HelpClass)
-                                xreturnValue.CRDate = Date.Now
-                                xreturnValue.NativeName = column
-                                xreturnValue.ReferrerncelID = Key
-                                xreturnValue.NativeText = newvalue
+                                helpRecord = Me.ObjectSpace.CreateObject(Of HelpClass)
+                                helpRecord.CRDate = Date.Now
+                                helpRecord.NativeName = column
+                                helpRecord.ReferrerncelID = Key
+                                helpRecord.NativeText = newvalue
                                 Me.ObjectSpace.CommitChanges()
                             End If
                         Else
-                            newvalue = InputBox(Key, column, xreturnValue.NativeText)
+                            newvalue = InputBox(Key, column, helpRecord.NativeText)
                             ' Empty input, including Cancel, leaves the existing text unchanged,
                             ' so help text cannot be cleared here.
                             If Not newvalue Is Nothing Then
                                 If newvalue <> "" Then
-                                    xreturnValue.NativeText = newvalue
-                                    xreturnValue.LUDate = Date.Now
+                                    helpRecord.NativeText = newvalue
+                                    helpRecord.LUDate = Date.Now
                                     Me.ObjectSpace.CommitChanges()
                                 End If
                             End If
@@ -381,11 +381,11 @@ Public Class RTL_ListView_ViewController
             ' Non-administrators see nothing when no help record exists for the key.
             If isAdministrative = False Then
 
-                Dim Key As String, xreturnValue As HelpClass
+                Dim Key As String, helpRecord As HelpClass
                 Key = column & "/" & me.view.ObjectTypeInfo.ToString
-                xreturnValue = Me.ObjectSpace.FindObject(Of HelpClass)(New DevExpress.Data.Filtering.BinaryOperator("ReferrerncelID", Key))
-                If Not IsNothing(xreturnValue) Then
-                    DevExpress.XtraEditors.XtraMessageBox.Show(xreturnValue.NativeText, xreturnValue.NativeName)
+                helpRecord = Me.ObjectSpace.FindObject(Of HelpClass)(New DevExpress.Data.Filtering.BinaryOperator("ReferrerncelID", Key))
+                If Not IsNothing(helpRecord) Then
+                    DevExpress.XtraEditors.XtraMessageBox.Show(helpRecord.NativeText, helpRecord.NativeName)
                 End If
 
             End If
