@@ -39,7 +39,7 @@ Public Class ImportCheques
         ' Any reference to CurrentObject below  , we mean the journal Vouchr
         Dim JV As tblJournalVoucherH = View.currentObject
         Dim JVD As tblJournalVoucherD
-        Dim tyt As TransactionType.TransType
+        Dim rowType As TransactionType.TransType
         Dim fd As New System.Windows.Forms.OpenFileDialog
         fd.Title = "Open File Dialog"
         fd.InitialDirectory = "C:\"
@@ -66,13 +66,13 @@ Public Class ImportCheques
         Dim count = textFields.Count
         Dim CurrencyConst As Double
         Dim Amount As Double
-        Dim FILED As TextFieldParser = New TextFieldParser(strFileName)
-        Using (FILED)
-            FILED.SetDelimiters(delimName)
+        Dim parser As TextFieldParser = New TextFieldParser(strFileName)
+        Using (parser)
+            parser.SetDelimiters(delimName)
             Dim myCount As Integer = textFields.GetUpperBound(0)
             For x = 0 To myCount
                 ' ReadFields runs on row 0 too, so the header row is consumed and skipped.
-                variabls = FILED.ReadFields
+                variabls = parser.ReadFields
                 If variabls Is Nothing Then Exit For
                 If x <> 0 Then
                     JVD = ObjectSpace.CreateObject(Of tblJournalVoucherD)()
@@ -108,14 +108,14 @@ Public Class ImportCheques
                     ' Running total in local terms, e.g. Amount 100 at rate 3.5 adds 350.
                     Amount = Amount + (CurrencyConst * JVD.Amount)
 
-                    ' Only exactly "C" means credit; any other value is debit. tyt keeps the last
+                    ' Only exactly "C" means credit; any other value is debit. rowType keeps the last
                     ' row's type.
                     If variabls(13) = "C" Then
-                        tyt = TransactionType.TransType.Credit
+                        rowType = TransactionType.TransType.Credit
                     Else
-                        tyt = TransactionType.TransType.Debit
+                        rowType = TransactionType.TransType.Debit
                     End If
-                    JVD.transactionType = tyt
+                    JVD.transactionType = rowType
 
                 End If
             Next
@@ -131,7 +131,7 @@ Public Class ImportCheques
 
         ' The whole total goes to the side opposite the last row's type. E.g. a total of 350 with
         ' a default rate of 2 gives Amount 175 and LocalDrAmount 350 when that row was a credit.
-        If tyt = TransactionType.TransType.Credit Then
+        If rowType = TransactionType.TransType.Credit Then
             JVD.transactionType = tblJournalVoucherD.TransType.Debit
             JVD.Amount = Amount / JVD.CurrencyRate
             JVD.LocalDrAmount = Amount
