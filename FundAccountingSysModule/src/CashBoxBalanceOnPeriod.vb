@@ -76,7 +76,7 @@ Public Class CashBoxBalanceOnPeriod
         Dim ShowZeroBalance As Boolean = CType(rEp.Parameters("ShowZeroBalance").Value, Boolean)
         Dim ShowLocalAmounts As Boolean = CType(rEp.Parameters("ShowLocalAmounts").Value, Boolean)
         Dim GroupFund As Boolean = CType(rEp.Parameters("GroupFund").Value, Boolean)
-        Dim RunPeriod As Integer = CType(UpdaterConnectionString.RunPeriod, Integer)
+        Dim RunPeriod As Integer = UpdaterConnectionString.RunPeriod
         Me.DataAdapter.Fill(DataSet_DBDetail1.SP_CashBoxBalance_Report_OnPeriod, sd, ed, CashBoxNo, FromFund, ToFund, ShowAllAccounts, ShowAllFunds, ShowZeroBalance, ShowLocalAmounts, RunPeriod)
 
         XrLabel9.Text = Format(rEp.Parameters("ToDate").Value, "dd/MM/yyyy")

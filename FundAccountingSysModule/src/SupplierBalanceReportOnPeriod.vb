@@ -69,7 +69,7 @@ Public Class SupplierBalanceReportOnPeriod
         Dim Currency As Integer = CInt(report.Parameters("Currency").Value)
         Dim Supplier As Integer = CInt(report.Parameters("Parameter1").Value)
         Dim GroupFund As Boolean = CType(report.Parameters("GroupFund").Value, Boolean)
-        Dim Runperiod As Integer = CInt(UpdaterConnectionString.RunPeriod)
+        Dim Runperiod As Integer = UpdaterConnectionString.RunPeriod
 
 
         ' The arguments must follow the adapter's Fill signature in order. The fill goes into

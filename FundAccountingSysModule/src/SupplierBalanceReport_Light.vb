@@ -49,7 +49,7 @@ Partial Public Class SupplierBalanceReport_Light
         Dim ShowZeroBalance As Boolean = CType(report.Parameters("ShowZeroBalance").Value, Boolean)
         Dim Currency As Integer = CType(report.Parameters("Currency").Value, Integer)
         Dim SupplierNo As Integer = CType(report.Parameters("SupplierNo").Value, Integer)
-        Dim RunPeriod As Integer = CType(UpdaterConnectionString.RunPeriod, Integer)
+        Dim RunPeriod As Integer = UpdaterConnectionString.RunPeriod
         ' Fills DataSet_DBDetail1, the report's DataSource. ClearBeforeFill is True, so rows from
         ' an earlier submit are replaced, not appended. Arguments are positional and must match
         ' the adapter's Fill signature.
@@ -57,44 +57,44 @@ Partial Public Class SupplierBalanceReport_Light
 
         ' Each lookup parameter defaults to 0, which this code treats as "all".
         If Currency = 0 Then
-            CType(CurrencyLabel, DevExpress.XtraReports.UI.XRLabel).Text = "جميع العملات"
+            CurrencyLabel.Text = "جميع العملات"
         Else
             ' ParametersInformation indexes follow the order of Parameters.AddRange in the
             ' designer: 3 is SupplierAccount, 4 SupplierNo, 5 Currency, 6 Fund. Reordering the
             ' parameters makes these labels show the wrong editor's text.
-            CType(CurrencyLabel, DevExpress.XtraReports.UI.XRLabel).Text = CType(e.ParametersInformation(5).Editor, DevExpress.XtraEditors.LookUpEdit).Properties.GetDisplayText(e.ParametersInformation(5).Parameter.Value)
+            CurrencyLabel.Text = CType(e.ParametersInformation(5).Editor, DevExpress.XtraEditors.LookUpEdit).Properties.GetDisplayText(e.ParametersInformation(5).Parameter.Value)
         End If
 
         If SupplierAccount = 0 Then
-            CType(AccountLabel, DevExpress.XtraReports.UI.XRLabel).Text = "جميع الحسابات"
+            AccountLabel.Text = "جميع الحسابات"
         Else
-            CType(AccountLabel, DevExpress.XtraReports.UI.XRLabel).Text = CType(e.ParametersInformation(3).Editor, DevExpress.XtraEditors.LookUpEdit).Properties.GetDisplayText(e.ParametersInformation(3).Parameter.Value)
+            AccountLabel.Text = CType(e.ParametersInformation(3).Editor, DevExpress.XtraEditors.LookUpEdit).Properties.GetDisplayText(e.ParametersInformation(3).Parameter.Value)
         End If
 
         If Fund = 0 Then
-            CType(FundLabel, DevExpress.XtraReports.UI.XRLabel).Text = "جميع الموازنات"
+            FundLabel.Text = "جميع الموازنات"
         Else
-            CType(FundLabel, DevExpress.XtraReports.UI.XRLabel).Text = CType(e.ParametersInformation(6).Editor, DevExpress.XtraEditors.LookUpEdit).Properties.GetDisplayText(e.ParametersInformation(6).Parameter.Value)
+            FundLabel.Text = CType(e.ParametersInformation(6).Editor, DevExpress.XtraEditors.LookUpEdit).Properties.GetDisplayText(e.ParametersInformation(6).Parameter.Value)
         End If
         '<><><><><>SupplierNo Start
         If SupplierNo = 0 Then
-            CType(SupplierLabel, DevExpress.XtraReports.UI.XRLabel).Text = "جميع الذمم"
+            SupplierLabel.Text = "جميع الذمم"
         Else
-            CType(SupplierLabel, DevExpress.XtraReports.UI.XRLabel).Text = CType(e.ParametersInformation(4).Editor, DevExpress.XtraEditors.LookUpEdit).Properties.GetDisplayText(e.ParametersInformation(4).Parameter.Value)
+            SupplierLabel.Text = CType(e.ParametersInformation(4).Editor, DevExpress.XtraEditors.LookUpEdit).Properties.GetDisplayText(e.ParametersInformation(4).Parameter.Value)
         End If
         '<><><><><>SupplierNo Finish
         '<><><><><>Report Name Start
         If BalanceType = 0 Then
             ' Only values 0, 1 and 2 from the static lookup are handled; any other value keeps the
             ' designer's title.
-            CType(ReportNamelabel, DevExpress.XtraReports.UI.XRLabel).Text = "تقرير أرصدة الذمم المدينة والدائنة"
+            ReportNamelabel.Text = "تقرير أرصدة الذمم المدينة والدائنة"
         ElseIf BalanceType = 1 Then
-            CType(ReportNamelabel, DevExpress.XtraReports.UI.XRLabel).Text = "تقرير أرصدة الذمم المدينة"
+            ReportNamelabel.Text = "تقرير أرصدة الذمم المدينة"
         ElseIf BalanceType = 2 Then
-            CType(ReportNamelabel, DevExpress.XtraReports.UI.XRLabel).Text = "تقرير أرصدة الذمم الدائنة"
+            ReportNamelabel.Text = "تقرير أرصدة الذمم الدائنة"
         End If
         '<><><><><>Report Name Finish
-        CType(ReportTechNamelabel, DevExpress.XtraReports.UI.XRLabel).Text = CType(Me.Name, String)
+        ReportTechNamelabel.Text = Me.Name
 
     End Sub
 
@@ -116,13 +116,13 @@ Partial Public Class SupplierBalanceReport_Light
         Me.uow = New DevExpress.Xpo.UnitOfWork(dataLayer)
         Me.objectSpace = New XPObjectSpace(uow, DevExpress.ExpressApp.XafTypesInfo.Instance)
         patcher = New CollectionCriteriaPatcher(False, objectSpace.Session.TypesManager)
-        productClass = CType(objectSpace.Session.GetClassInfo(GetType(ReportData)), DevExpress.Xpo.Metadata.XPClassInfo)
+        productClass = objectSpace.Session.GetClassInfo(GetType(ReportData))
         ' A top count of 0 returns every match, sorted by Name.
         Reports = objectSpace.Session.GetObjects(productClass, criteria, sortProps, 0, patcher, True)
         Me.uow.Connect()
         ' If no ReportData has the chosen name, ElementAtOrDefault returns Nothing and the
         ' LoadReport call fails.
-        DirectCast(Me.XrSubreport1, DevExpress.XtraReports.UI.XRSubreport).ReportSource = CType(CType(Reports, Collections.IEnumerable).Cast(Of Object).ElementAtOrDefault(0), ReportData).LoadReport(objectSpace)
+        Me.XrSubreport1.ReportSource = CType(CType(Reports, Collections.IEnumerable).Cast(Of Object).ElementAtOrDefault(0), ReportData).LoadReport(objectSpace)
     End Sub
 
 End Class
