@@ -131,14 +131,14 @@ Public Class ChequesList
     Private Sub ChequesListAction_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles ChequesListAction.Execute
         Dim os As IObjectSpace = Application.CreateObjectSpace()
         eview = Me.View
-        Dim UnderProcessSerial As tblBankVoucherH = View.CurrentObject
+        Dim UnderProcessVoucher As tblBankVoucherH = View.CurrentObject
         ' Currency and transaction type are loaded into os so the criteria compare objects
         ' from the same session.
-        Dim CurrencyOfAccount As tblCurrency = os.GetObject(Of tblCurrency)(UnderProcessSerial.tblCurrency)
-        Dim GridHeaderTransactionType As TransactionType = os.GetObject(Of TransactionType)(UnderProcessSerial.TransactionType)
+        Dim CurrencyOfAccount As tblCurrency = os.GetObject(Of tblCurrency)(UnderProcessVoucher.tblCurrency)
+        Dim GridHeaderTransactionType As TransactionType = os.GetObject(Of TransactionType)(UnderProcessVoucher.TransactionType)
         Dim newCheckCollection As CollectionSource
         newCheckCollection = New CollectionSource(os, GetType(tblCheques))
-        Dim BankAcc As tblBankSubAccount = os.GetObject(Of tblBankSubAccount)(UnderProcessSerial.tblBankSubAccount)
+        Dim BankAcc As tblBankSubAccount = os.GetObject(Of tblBankSubAccount)(UnderProcessVoucher.tblBankSubAccount)
         Dim BankAccounts As XPCollection(Of tblBankAccount)
         ' BankAccounts stays Nothing when there is no sub-account or its Type matches none of
         ' these strings. The two bank-filtered branches below need one of these six types and
@@ -147,17 +147,17 @@ Public Class ChequesList
             ' Each Type value maps to one subclass that exposes tblBankAccounts. A new
             ' sub-account type needs its own branch here.
             If BankAcc.Type = "BankSubAccCurrent" Then
-                BankAccounts = CType(UnderProcessSerial.tblBankSubAccount, tblBankSubAccCurrent).tblBankAccounts
+                BankAccounts = CType(UnderProcessVoucher.tblBankSubAccount, tblBankSubAccCurrent).tblBankAccounts
             ElseIf BankAcc.Type = "Deposits" Then
-                BankAccounts = CType(UnderProcessSerial.tblBankSubAccount, tblBankSubDeposits).tblBankAccounts
+                BankAccounts = CType(UnderProcessVoucher.tblBankSubAccount, tblBankSubDeposits).tblBankAccounts
             ElseIf BankAcc.Type = "AccOther" Then
-                BankAccounts = CType(UnderProcessSerial.tblBankSubAccount, tblBankSubAccOther).tblBankAccounts
+                BankAccounts = CType(UnderProcessVoucher.tblBankSubAccount, tblBankSubAccOther).tblBankAccounts
             ElseIf BankAcc.Type = "AccSaving" Then
-                BankAccounts = CType(UnderProcessSerial.tblBankSubAccount, tblBankSubAccSaving).tblBankAccounts
+                BankAccounts = CType(UnderProcessVoucher.tblBankSubAccount, tblBankSubAccSaving).tblBankAccounts
             ElseIf BankAcc.Type = "Special" Then
-                BankAccounts = CType(UnderProcessSerial.tblBankSubAccount, tblBankSubSpecial).tblBankAccounts
+                BankAccounts = CType(UnderProcessVoucher.tblBankSubAccount, tblBankSubSpecial).tblBankAccounts
             ElseIf BankAcc.Type = "DeferredPaymentchecks" Then
-                BankAccounts = CType(UnderProcessSerial.tblBankSubAccount, tblBankSubAccDeferredPaymentchecks).tblBankAccounts
+                BankAccounts = CType(UnderProcessVoucher.tblBankSubAccount, tblBankSubAccDeferredPaymentchecks).tblBankAccounts
             End If
 
         End If
@@ -168,10 +168,10 @@ Public Class ChequesList
         ' Cheques under collection and deferred cheques are also limited by AccountRefbank. It
         ' must be the bank of the sub-account's first bank account. Other types filter only by
         ' currency, IsSelected and transaction type.
-        If (UnderProcessSerial.TransactionType.IsChecksundercollection = True OrElse UnderProcessSerial.TransactionType.IsDefferedCheque = True) AndAlso (BankAccounts Is Nothing OrElse BankAccounts.Count = 0) Then
+        If (UnderProcessVoucher.TransactionType.IsChecksundercollection = True OrElse UnderProcessVoucher.TransactionType.IsDefferedCheque = True) AndAlso (BankAccounts Is Nothing OrElse BankAccounts.Count = 0) Then
             Throw New UserFriendlyException("Select a bank sub-account that has at least one bank account.")
         End If
-        If UnderProcessSerial.TransactionType.IsChecksundercollection = True Then
+        If UnderProcessVoucher.TransactionType.IsChecksundercollection = True Then
             Banklookup = os.GetObject(Of tblBank)(BankAccounts.Object(0).tblBank)
             ' Criteria is keyed by name, and all entries must hold together.
             newCheckCollection.Criteria.Add("AccountRefbank", New BinaryOperator("AccountRefbank.Oid", Banklookup.Oid))
@@ -181,7 +181,7 @@ Public Class ChequesList
             ' The cheque's account group must list the voucher's transaction type among its
             ' TransactionTypes.
             newCheckCollection.Criteria.Add("TransactionType", New ContainsOperator("tblAccount.tblAccountGroup.TransactionTypes", New BinaryOperator("Oid", GridHeaderTransactionType.Oid)))
-        ElseIf UnderProcessSerial.TransactionType.IsDefferedCheque = True Then
+        ElseIf UnderProcessVoucher.TransactionType.IsDefferedCheque = True Then
             Dim AccBank1 As tblBank
 
             AccBank1 = os.GetObject(Of tblBank)(BankAccounts.Object(0).tblBank)
@@ -195,8 +195,8 @@ Public Class ChequesList
             newCheckCollection.Criteria.Add("TransactionType", New ContainsOperator("tblAccount.tblAccountGroup.TransactionTypes", New BinaryOperator("Oid", GridHeaderTransactionType.Oid)))
         End If
 
-        If Not IsNothing(UnderProcessSerial.tblBankVoucherDs) Then
-            For Each d As tblBankVoucherD In UnderProcessSerial.tblBankVoucherDs
+        If Not IsNothing(UnderProcessVoucher.tblBankVoucherDs) Then
+            For Each d As tblBankVoucherD In UnderProcessVoucher.tblBankVoucherDs
                 ' A cheque is excluded when its ChequeRef equals an existing line's
                 ' AutamaticChequeRef. Each exclusion gets its own key, and a ref already
                 ' keyed is added only once.
