@@ -39,7 +39,7 @@ Partial Public Class DeleteAction
     Protected Overrides Sub Delete(ByVal args As SimpleActionExecuteEventArgs)
 
         If View.Id = "FuelConsumption_ListView" Or View.Id = "FuelConsumption_DetailView" Then
-            Dim isokCSheck As Boolean = False
+            Dim skippedSome As Boolean = False
             Dim i As Integer = 0
 
             ' i returns to 0 after every removal because the list has shrunk; i only moves forward
@@ -60,7 +60,7 @@ Partial Public Class DeleteAction
                         Dim blockedFuel As Boolean = False
                         For Each Oblidet As tblObligationsH In CType(args.SelectedObjects(i), FuelConsumption).Obligations
                             If Oblidet.tblConfObligationStatus.SerialNo <> 4 Then
-                                isokCSheck = True
+                                skippedSome = True
                                 blockedFuel = True
                                 args.SelectedObjects.Remove(args.SelectedObjects(i))
                                 i = 0
@@ -82,7 +82,7 @@ Partial Public Class DeleteAction
             ' Status changes are committed before the base Delete runs, so they are saved even
             ' when nothing remains to delete.
             View.ObjectSpace.CommitChanges()
-            If isokCSheck = True Then
+            If skippedSome = True Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("لم يتم حذف بعض السندات لإرتباطها بسند إلتزام غير محذوف او غير معكوس", " تنبيه", MessageBoxButtons.OK)
             End If
 
@@ -130,7 +130,7 @@ Partial Public Class DeleteAction
 
                 Dim hasOblid As Boolean = False
                 Dim hasSales As Boolean = False
-                Dim isokCSheck As Boolean = False
+                Dim skippedSome As Boolean = False
                 Dim CheckVoucher As New XPCollection(Of TransportVoucherH)
                 Dim i As Integer = 0
 
@@ -156,15 +156,15 @@ Partial Public Class DeleteAction
                     If CType(args.SelectedObjects(i), TransportVoucherH).TransportVoucherConfStatus.SerialNo = 2 Then
                         args.SelectedObjects.Remove(args.SelectedObjects(i))
                         i = 0
-                        isokCSheck = True
+                        skippedSome = True
                     ElseIf (Not IsNothing(CType(args.SelectedObjects(i), TransportVoucherH).Obligation) And hasOblid = False) Then
                         args.SelectedObjects.Remove(args.SelectedObjects(i))
                         i = 0
-                        isokCSheck = True
+                        skippedSome = True
                     ElseIf (Not IsNothing(CType(args.SelectedObjects(i), TransportVoucherH).SalesInvoice) And hasSales = False) Then
                         args.SelectedObjects.Remove(args.SelectedObjects(i))
                         i = 0
-                        isokCSheck = True
+                        skippedSome = True
 
                     ElseIf (IsNothing(CType(args.SelectedObjects(i), TransportVoucherH).Obligation) And IsNothing(CType(args.SelectedObjects(i), TransportVoucherH).SalesInvoice) _
                                     And CType(args.SelectedObjects(i), TransportVoucherH).SerialNo > 0) Or
@@ -183,7 +183,7 @@ Partial Public Class DeleteAction
                     End If
                 End While
                 View.ObjectSpace.CommitChanges()
-                If isokCSheck = True Then
+                If skippedSome = True Then
                     DevExpress.XtraEditors.XtraMessageBox.Show("لم يتم حذف بعض السندات لإرتباطها بسند إلتزام أو فاتورة شراء", " تنبيه", MessageBoxButtons.OK)
                 End If
 
@@ -211,7 +211,7 @@ Partial Public Class DeleteAction
 
 
 
-                Dim isokCSheck As Boolean = False
+                Dim skippedSome As Boolean = False
                 Dim CheckVoucher As New XPCollection(Of TransportVoucherH)
                 Dim i As Integer = 0
 
@@ -222,7 +222,7 @@ Partial Public Class DeleteAction
                         Not IsNothing(CType(args.SelectedObjects(i), TransportVoucherH).Obligation) Then
                         args.SelectedObjects.Remove(args.SelectedObjects(i))
                         i = 0
-                        isokCSheck = True
+                        skippedSome = True
 
 
                     Else
@@ -230,7 +230,7 @@ Partial Public Class DeleteAction
                     End If
                 End While
 
-                If isokCSheck = True Then
+                If skippedSome = True Then
                     DevExpress.XtraEditors.XtraMessageBox.Show("لم يتم حذف بعض السندات لإرتباطها بسند إلتزام أو فاتورة شراء", " تنبيه", MessageBoxButtons.OK)
                 End If
 
@@ -250,20 +250,20 @@ Partial Public Class DeleteAction
             Dim allData As IList(Of Claim) = obj.GetObjects(Of Claim)()
             Dim allConfObligationStatus As IList(Of ClaimConfStatus) = obj.GetObjects(Of ClaimConfStatus)()
             Dim Session As DevExpress.Xpo.Session = CType(obj, DevExpress.ExpressApp.Xpo.XPObjectSpace).Session
-            For Each BosNo In args.SelectedObjects
+            For Each selectedClaim In args.SelectedObjects
                 ' The selected claim is loaded into the new object space, so that
                 ' obj.CommitChanges saves the edits.
-                Dim CurrentBosNo As Claim = obj.GetObject(CType(BosNo, Claim))
-                CurrentBosNo.ClaimConfStatus = obj.FindObject(Of ClaimConfStatus) _
+                Dim currentClaim As Claim = obj.GetObject(CType(selectedClaim, Claim))
+                currentClaim.ClaimConfStatus = obj.FindObject(Of ClaimConfStatus) _
                         (New BinaryOperator("SerialNo", 2))
                 ' The prompt appears once per claim. Cancelling it does not stop the status
                 ' change; the reason is then stored empty.
-                Dim text As String = InputBox("أدخل سبب الحذف", "مطالبة رقم " & CurrentBosNo.SerialNo.ToString, "")
-                CurrentBosNo.DeletionReasone = text
+                Dim text As String = InputBox("أدخل سبب الحذف", "مطالبة رقم " & currentClaim.SerialNo.ToString, "")
+                currentClaim.DeletionReasone = text
                 ' Transport vouchers that point at this claim are unlinked in the same session.
                 ' This lets them commit together with the claim's status change.
                 Dim coll As New XPCollection(Of TransportVoucherH)(Session)
-                coll.Criteria = New BinaryOperator("Claim", CurrentBosNo)
+                coll.Criteria = New BinaryOperator("Claim", currentClaim)
                 For Each claimTrans As TransportVoucherH In coll
                     claimTrans.Claim = Nothing
                 Next
@@ -279,30 +279,30 @@ Partial Public Class DeleteAction
             Dim objSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
             ' Source lines are released for every selected row before the base Delete runs.
             For selIndex As Integer = 0 To args.SelectedObjects.Count - 1
-                Dim cunitem As Assets.assetsCapitalizationVoucherD = CType(args.SelectedObjects(selIndex), Assets.assetsCapitalizationVoucherD)
-                If Not IsNothing(cunitem) Then
+                Dim capitalizationLine As Assets.assetsCapitalizationVoucherD = CType(args.SelectedObjects(selIndex), Assets.assetsCapitalizationVoucherD)
+                If Not IsNothing(capitalizationLine) Then
                     ' VoucherType is compared with localized captions, so a stored value must
                     ' match the current localization to select the loading or obligations branch.
                     ' Any other value is treated as a journal voucher.
-                    If cunitem.VoucherType = CaptionHelper.GetLocalizedText("Texts", "LoadingVoucherType") Then
-                        Dim infHd = objSpace.FindObject(Of Store.tblLoadingVoucherH)(New BinaryOperator("SerialNo", cunitem.VoucherNo))
+                    If capitalizationLine.VoucherType = CaptionHelper.GetLocalizedText("Texts", "LoadingVoucherType") Then
+                        Dim infHd = objSpace.FindObject(Of Store.tblLoadingVoucherH)(New BinaryOperator("SerialNo", capitalizationLine.VoucherNo))
                         ' VoucherNo identifies the header by its SerialNo. DetailsVoucherNo
                         ' identifies the line by its SerialNo within that header.
-                        Dim infdt = objSpace.FindObject(Of Store.tblLoadingVoucherD)(CriteriaOperator.Parse("SerialNo = ? AND tblLoadingVoucherH = ?", cunitem.DetailsVoucherNo, infHd.Oid))
+                        Dim infdt = objSpace.FindObject(Of Store.tblLoadingVoucherD)(CriteriaOperator.Parse("SerialNo = ? AND tblLoadingVoucherH = ?", capitalizationLine.DetailsVoucherNo, infHd.Oid))
 
                         ' Clearing SelectedAssets makes the source line available for
                         ' capitalization again.
                         infdt.SelectedAssets = False
 
-                    ElseIf cunitem.VoucherType = CaptionHelper.GetLocalizedText("Texts", "ObligationsVoucherType") Then
+                    ElseIf capitalizationLine.VoucherType = CaptionHelper.GetLocalizedText("Texts", "ObligationsVoucherType") Then
 
-                        Dim infHd = objSpace.FindObject(Of tblObligationsH)(New BinaryOperator("SerialNo", cunitem.VoucherNo))
-                        Dim infdt = objSpace.FindObject(Of tblObligationsD)(CriteriaOperator.Parse("SerialNo = ? AND tblObligationsH = ?", cunitem.DetailsVoucherNo, infHd.Oid))
+                        Dim infHd = objSpace.FindObject(Of tblObligationsH)(New BinaryOperator("SerialNo", capitalizationLine.VoucherNo))
+                        Dim infdt = objSpace.FindObject(Of tblObligationsD)(CriteriaOperator.Parse("SerialNo = ? AND tblObligationsH = ?", capitalizationLine.DetailsVoucherNo, infHd.Oid))
                         infdt.SelectedAssets = False
                     Else
 
-                        Dim infHd = objSpace.FindObject(Of tblJournalVoucherH)(New BinaryOperator("SerialNo", cunitem.VoucherNo))
-                        Dim infdt = objSpace.FindObject(Of tblJournalVoucherD)(CriteriaOperator.Parse("SerialNo = ? AND tblJournalVoucherH = ?", cunitem.DetailsVoucherNo, infHd.Oid))
+                        Dim infHd = objSpace.FindObject(Of tblJournalVoucherH)(New BinaryOperator("SerialNo", capitalizationLine.VoucherNo))
+                        Dim infdt = objSpace.FindObject(Of tblJournalVoucherD)(CriteriaOperator.Parse("SerialNo = ? AND tblJournalVoucherH = ?", capitalizationLine.DetailsVoucherNo, infHd.Oid))
                         infdt.SelectedAssets = False
 
                     End If
@@ -317,26 +317,26 @@ Partial Public Class DeleteAction
             Dim objSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
             For selIndex As Integer = 0 To args.SelectedObjects.Count - 1
 
-                Dim SalesInvcItem As Assets.assetsCapitalizationVoucherH = CType(args.SelectedObjects(selIndex), Assets.assetsCapitalizationVoucherH)
+                Dim capitalizationVoucher As Assets.assetsCapitalizationVoucherH = CType(args.SelectedObjects(selIndex), Assets.assetsCapitalizationVoucherH)
                 ' Every detail of the header releases its own source line before the header is
                 ' deleted.
-                For Each cunitem As Assets.assetsCapitalizationVoucherD In SalesInvcItem.assetsCapitalizationVoucherDs
-                    If Not IsNothing(cunitem) Then
+                For Each capitalizationLine As Assets.assetsCapitalizationVoucherD In capitalizationVoucher.assetsCapitalizationVoucherDs
+                    If Not IsNothing(capitalizationLine) Then
 
-                        If cunitem.VoucherType = CaptionHelper.GetLocalizedText("Texts", "LoadingVoucherType") Then
-                            Dim infHd = objSpace.FindObject(Of Store.tblLoadingVoucherH)(New BinaryOperator("SerialNo", cunitem.VoucherNo))
-                            Dim infdt = objSpace.FindObject(Of Store.tblLoadingVoucherD)(CriteriaOperator.Parse("SerialNo = ? AND tblLoadingVoucherH = ?", cunitem.DetailsVoucherNo, infHd.Oid))
+                        If capitalizationLine.VoucherType = CaptionHelper.GetLocalizedText("Texts", "LoadingVoucherType") Then
+                            Dim infHd = objSpace.FindObject(Of Store.tblLoadingVoucherH)(New BinaryOperator("SerialNo", capitalizationLine.VoucherNo))
+                            Dim infdt = objSpace.FindObject(Of Store.tblLoadingVoucherD)(CriteriaOperator.Parse("SerialNo = ? AND tblLoadingVoucherH = ?", capitalizationLine.DetailsVoucherNo, infHd.Oid))
                             infdt.SelectedAssets = False
 
-                        ElseIf cunitem.VoucherType = CaptionHelper.GetLocalizedText("Texts", "ObligationsVoucherType") Then
+                        ElseIf capitalizationLine.VoucherType = CaptionHelper.GetLocalizedText("Texts", "ObligationsVoucherType") Then
 
-                            Dim infHd = objSpace.FindObject(Of tblObligationsH)(New BinaryOperator("SerialNo", cunitem.VoucherNo))
-                            Dim infdt = objSpace.FindObject(Of tblObligationsD)(CriteriaOperator.Parse("SerialNo = ? AND tblObligationsH = ?", cunitem.DetailsVoucherNo, infHd.Oid))
+                            Dim infHd = objSpace.FindObject(Of tblObligationsH)(New BinaryOperator("SerialNo", capitalizationLine.VoucherNo))
+                            Dim infdt = objSpace.FindObject(Of tblObligationsD)(CriteriaOperator.Parse("SerialNo = ? AND tblObligationsH = ?", capitalizationLine.DetailsVoucherNo, infHd.Oid))
                             infdt.SelectedAssets = False
                         Else
 
-                            Dim infHd = objSpace.FindObject(Of tblJournalVoucherH)(New BinaryOperator("SerialNo", cunitem.VoucherNo))
-                            Dim infdt = objSpace.FindObject(Of tblJournalVoucherD)(CriteriaOperator.Parse("SerialNo = ? AND tblJournalVoucherH = ?", cunitem.DetailsVoucherNo, infHd.Oid))
+                            Dim infHd = objSpace.FindObject(Of tblJournalVoucherH)(New BinaryOperator("SerialNo", capitalizationLine.VoucherNo))
+                            Dim infdt = objSpace.FindObject(Of tblJournalVoucherD)(CriteriaOperator.Parse("SerialNo = ? AND tblJournalVoucherH = ?", capitalizationLine.DetailsVoucherNo, infHd.Oid))
                             infdt.SelectedAssets = False
 
                         End If
@@ -354,24 +354,24 @@ Partial Public Class DeleteAction
             ' As in the list view, source lines are released for every selected header.
             For selIndex As Integer = 0 To args.SelectedObjects.Count - 1
 
-                Dim SalesInvcItem As Assets.assetsCapitalizationVoucherH = CType(args.SelectedObjects(selIndex), Assets.assetsCapitalizationVoucherH)
-                For Each cunitem As Assets.assetsCapitalizationVoucherD In SalesInvcItem.assetsCapitalizationVoucherDs
-                    If Not IsNothing(cunitem) Then
+                Dim capitalizationVoucher As Assets.assetsCapitalizationVoucherH = CType(args.SelectedObjects(selIndex), Assets.assetsCapitalizationVoucherH)
+                For Each capitalizationLine As Assets.assetsCapitalizationVoucherD In capitalizationVoucher.assetsCapitalizationVoucherDs
+                    If Not IsNothing(capitalizationLine) Then
 
-                        If cunitem.VoucherType = CaptionHelper.GetLocalizedText("Texts", "LoadingVoucherType") Then
-                            Dim infHd = objSpace.FindObject(Of Store.tblLoadingVoucherH)(New BinaryOperator("SerialNo", cunitem.VoucherNo))
-                            Dim infdt = objSpace.FindObject(Of Store.tblLoadingVoucherD)(CriteriaOperator.Parse("SerialNo = ? AND tblLoadingVoucherH = ?", cunitem.DetailsVoucherNo, infHd.Oid))
+                        If capitalizationLine.VoucherType = CaptionHelper.GetLocalizedText("Texts", "LoadingVoucherType") Then
+                            Dim infHd = objSpace.FindObject(Of Store.tblLoadingVoucherH)(New BinaryOperator("SerialNo", capitalizationLine.VoucherNo))
+                            Dim infdt = objSpace.FindObject(Of Store.tblLoadingVoucherD)(CriteriaOperator.Parse("SerialNo = ? AND tblLoadingVoucherH = ?", capitalizationLine.DetailsVoucherNo, infHd.Oid))
                             infdt.SelectedAssets = False
 
-                        ElseIf cunitem.VoucherType = CaptionHelper.GetLocalizedText("Texts", "ObligationsVoucherType") Then
+                        ElseIf capitalizationLine.VoucherType = CaptionHelper.GetLocalizedText("Texts", "ObligationsVoucherType") Then
 
-                            Dim infHd = objSpace.FindObject(Of tblObligationsH)(New BinaryOperator("SerialNo", cunitem.VoucherNo))
-                            Dim infdt = objSpace.FindObject(Of tblObligationsD)(CriteriaOperator.Parse("SerialNo = ? AND tblObligationsH = ?", cunitem.DetailsVoucherNo, infHd.Oid))
+                            Dim infHd = objSpace.FindObject(Of tblObligationsH)(New BinaryOperator("SerialNo", capitalizationLine.VoucherNo))
+                            Dim infdt = objSpace.FindObject(Of tblObligationsD)(CriteriaOperator.Parse("SerialNo = ? AND tblObligationsH = ?", capitalizationLine.DetailsVoucherNo, infHd.Oid))
                             infdt.SelectedAssets = False
                         Else
 
-                            Dim infHd = objSpace.FindObject(Of tblJournalVoucherH)(New BinaryOperator("SerialNo", cunitem.VoucherNo))
-                            Dim infdt = objSpace.FindObject(Of tblJournalVoucherD)(CriteriaOperator.Parse("SerialNo = ? AND tblJournalVoucherH = ?", cunitem.DetailsVoucherNo, infHd.Oid))
+                            Dim infHd = objSpace.FindObject(Of tblJournalVoucherH)(New BinaryOperator("SerialNo", capitalizationLine.VoucherNo))
+                            Dim infdt = objSpace.FindObject(Of tblJournalVoucherD)(CriteriaOperator.Parse("SerialNo = ? AND tblJournalVoucherH = ?", capitalizationLine.DetailsVoucherNo, infHd.Oid))
                             infdt.SelectedAssets = False
 
                         End If
