@@ -55,7 +55,7 @@ Partial Public Class AssetsDetailFundRep
 	''' Overwrites both dates with the current-year defaults every time it runs, discarding earlier
 	''' entries.
 	''' </summary>
-	Private Sub rptMonthly_Financial_Report_parametersrequestbeforeshow(ByVal sender As Object, ByVal e As ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
+	Private Sub AssetsDetailFundRep_ParametersRequestBeforeShow(ByVal sender As Object, ByVal e As ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
 		Dim report As XtraReport = CType(sender, AssetsDetailFundRep)
 
 
@@ -68,7 +68,7 @@ Partial Public Class AssetsDetailFundRep
 		report.Parameters("EndDate").Value = periodEnd
 	End Sub
 
-	Private Sub BankBalanceReport_ParametersRequestSubmit(ByVal sender As Object, ByVal e As ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit
+	Private Sub AssetsDetailFundRep_ParametersRequestSubmit(ByVal sender As Object, ByVal e As ParametersRequestEventArgs) Handles Me.ParametersRequestSubmit
 		' Throws InvalidCastException if sender is not an AssetsDetailFundRep.
 		Dim report As XtraReport = CType(sender, AssetsDetailFundRep)
 
