@@ -52,7 +52,7 @@ Partial Public Class PurchaseProcesses
         End If
 
     End Sub
-    Private Sub SimpleAction1_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles QuatationRequests.Execute
+    Private Sub QuatationRequests_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles QuatationRequests.Execute
         Try
         ' Changes are saved first because the procedure runs through a separate object space and
         ' reads the request number and type from the database.
@@ -76,7 +76,7 @@ Partial Public Class PurchaseProcesses
             DevExpress.XtraEditors.XtraMessageBox.Show(ex.Message, "Alert")
         End Try
     End Sub
-    Private Sub SimpleAction2_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles BidRequests.Execute
+    Private Sub BidRequests_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles BidRequests.Execute
         Try
         ObjectSpace.CommitChanges()
         ObjectSpace.Refresh()
