@@ -217,7 +217,7 @@ Public Class BSDocStatus
     ''' these steps line for line, so a change to a branch here must be copied to the same branch in
     ''' both.
     ''' </summary>
-    Private Sub saUpdateStatus_Execute(ByVal sender As Object, ByVal e As SimpleActionExecuteEventArgs) Handles UpdateStatus.Execute
+    Private Sub UpdateStatus_Execute(ByVal sender As Object, ByVal e As SimpleActionExecuteEventArgs) Handles UpdateStatus.Execute
         If (Me.View.ID = "BudgetingSystem.BSBudgetAmendmentExpensesVoucherH_DetailView") Then
             ' The open/closed check uses only the calendar month of the machine clock (Now.Month,
             ' 1 to 12), not the voucher date or the year. A row with that MonthOrder must exist:
@@ -577,7 +577,7 @@ Public Class BSDocStatus
         CheckPermissionForActions()
     End Sub
     ''' <summary>
-    ''' Same steps as saUpdateStatus_Execute. It advances the voucher one stage from wherever it
+    ''' Same steps as UpdateStatus_Execute. It advances the voucher one stage from wherever it
     ''' stands rather than setting a stage of its own. CheckPermissionForActions enables it only
     ''' while the stage SerialNo is 0, so it normally moves the voucher from stage 0 to 1.
     ''' </summary>
@@ -598,7 +598,7 @@ Public Class BSDocStatus
                 pBSBudgetAmendmentExpensesVoucherH1 = View.CurrentObject
                 NAME_PROPERTY_EDITOR = TryCast(TryCast(View, CompositeView).FindItem("BSConfBudgetAmendmentExpensesVoucher"), DevExpress.ExpressApp.Editors.PropertyEditor)
 
-                ' As in saUpdateStatus_Execute, leaving here also skips the commit, SaveModel and
+                ' As in UpdateStatus_Execute, leaving here also skips the commit, SaveModel and
                 ' refresh at the end of this handler.
                 If pBSBudgetAmendmentExpensesVoucherH1.SerialNo > 0 Then
                     Exit Sub
@@ -800,7 +800,7 @@ Public Class BSDocStatus
         ElseIf (Me.View.Id = "BudgetingSystem.BSRepaymentsVocuherH_DetailView") Then
             Dim Enabled As Boolean = Me.ObjectSpace.FindObject(Of OpenedClosedMonths)(CriteriaOperator.Parse("MonthOrder = ?", Now.Month)).JournalVoucher
             If Enabled Then
-                ' Same reversed naming as in saUpdateStatus_Execute: pBSRepaymentsVocuherH is the
+                ' Same reversed naming as in UpdateStatus_Execute: pBSRepaymentsVocuherH is the
                 ' voucher in view, and the H1 variable holds the highest-numbered one.
                 Dim pBSRepaymentsVocuherH As BSRepaymentsVocuherH = View.CurrentObject
                 Dim pBSConfRepaymentsVocuher As BSConfRepaymentsVocuher
@@ -890,7 +890,7 @@ Public Class BSDocStatus
         CheckPermissionForActions()
     End Sub
     ''' <summary>
-    ''' Same steps as saUpdateStatus_Execute, and enabled only at stage SerialNo 1, so it normally
+    ''' Same steps as UpdateStatus_Execute, and enabled only at stage SerialNo 1, so it normally
     ''' moves the voucher from stage 1 to 2. Every branch returns early once SerialNo is positive.
     ''' If the step into stage 1 already assigned a serial, pressing Transmit changes nothing.
     ''' </summary>
