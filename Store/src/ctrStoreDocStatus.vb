@@ -713,7 +713,7 @@ Partial Public Class ctrStoreDocStatus
             IsGrantedSinglePermission = True
 
             ' "UpdateStatus" is a custom operation checked against the view's object type.
-            If (SecuritySystem.IsGranted(New ClientPermissionRequest(DirectCast(View, DetailView).ObjectTypeInfo.Type, Nothing, Nothing, "UpdateStatus"))) Or IsSuperUser Then
+            If (SecuritySystem.IsGranted(New ClientPermissionRequest(View.ObjectTypeInfo.Type, Nothing, Nothing, "UpdateStatus"))) Or IsSuperUser Then
 
                 UpdateInventoryVoucher.Active.SetItemValue("Status", True)
                 UpdateInventoryVoucher.Enabled.SetItemValue("Status", True)
@@ -724,7 +724,7 @@ Partial Public Class ctrStoreDocStatus
             IsGrantedSinglePermission = True
             Dim updateOrder As Boolean = True
             Dim request As EquipmentsRequestH = TryCast(View.CurrentObject, EquipmentsRequestH)
-            If (SecuritySystem.IsGranted(New ClientPermissionRequest(DirectCast(View, DetailView).ObjectTypeInfo.Type, Nothing, Nothing, "UpdateStatus"))) Or IsSuperUser Then
+            If (SecuritySystem.IsGranted(New ClientPermissionRequest(View.ObjectTypeInfo.Type, Nothing, Nothing, "UpdateStatus"))) Or IsSuperUser Then
 
                 ' And binds tighter than Or, so this reads (creator And EquipmintsRequest status)
                 ' Or IsSuperUser. Super users therefore always take this branch.
@@ -766,7 +766,7 @@ Partial Public Class ctrStoreDocStatus
             ' This reads (granted And (UserType is not Supplier Or status does not transmit to
             ' purchases)) Or IsSuperUser. A voucher whose UserType is Supplier cannot be advanced
             ' at a transmit status except by a super user.
-            If (SecuritySystem.IsGranted(New ClientPermissionRequest(DirectCast(View, DetailView).ObjectTypeInfo.Type, Nothing, Nothing, "UpdateStatus"))) And (proceedObject.UserType <> PurchaseVoucherUserType.Supplier Or proceedObject.PurchaseVoucherStatus.TransmitToPurchases = False) Or IsSuperUser Then
+            If (SecuritySystem.IsGranted(New ClientPermissionRequest(View.ObjectTypeInfo.Type, Nothing, Nothing, "UpdateStatus"))) And (proceedObject.UserType <> PurchaseVoucherUserType.Supplier Or proceedObject.PurchaseVoucherStatus.TransmitToPurchases = False) Or IsSuperUser Then
 
                 UpdatePurchaseVoucher.Active.SetItemValue("Status", True)
                 UpdatePurchaseVoucher.Enabled.SetItemValue("Status", True)
@@ -801,7 +801,7 @@ Partial Public Class ctrStoreDocStatus
 
         ElseIf View.Id = "Store.ProcurementOrderH_DetailView" Then
             IsGrantedSinglePermission = True
-            If (SecuritySystem.IsGranted(New ClientPermissionRequest(DirectCast(View, DetailView).ObjectTypeInfo.Type, Nothing, Nothing, "UpdateStatus"))) Or IsSuperUser Then
+            If (SecuritySystem.IsGranted(New ClientPermissionRequest(View.ObjectTypeInfo.Type, Nothing, Nothing, "UpdateStatus"))) Or IsSuperUser Then
 
                 UpdateProcurementOrder.Active.SetItemValue("Status", True)
                 UpdateProcurementOrder.Enabled.SetItemValue("Status", True)
@@ -811,7 +811,7 @@ Partial Public Class ctrStoreDocStatus
 
         ElseIf View.Id = "Store.EntryVoucherH_DetailView" Then
             IsGrantedSinglePermission = True
-            If (SecuritySystem.IsGranted(New ClientPermissionRequest(DirectCast(View, DetailView).ObjectTypeInfo.Type, Nothing, Nothing, "UpdateStatus"))) Or IsSuperUser Then
+            If (SecuritySystem.IsGranted(New ClientPermissionRequest(View.ObjectTypeInfo.Type, Nothing, Nothing, "UpdateStatus"))) Or IsSuperUser Then
 
 
                 UpdateEntryVoucher.Active.SetItemValue("Status", True)
@@ -822,7 +822,7 @@ Partial Public Class ctrStoreDocStatus
 
         ElseIf View.Id = "Store.PurchaseInvoiceH_DetailView" Then
             IsGrantedSinglePermission = True
-            If (SecuritySystem.IsGranted(New ClientPermissionRequest(DirectCast(View, DetailView).ObjectTypeInfo.Type, Nothing, Nothing, "UpdateStatus"))) Or IsSuperUser Then
+            If (SecuritySystem.IsGranted(New ClientPermissionRequest(View.ObjectTypeInfo.Type, Nothing, Nothing, "UpdateStatus"))) Or IsSuperUser Then
 
                 UpdatePurchaseInvoice.Active.SetItemValue("Status", True)
                 UpdatePurchaseInvoice.Enabled.SetItemValue("Status", True)
@@ -831,7 +831,7 @@ Partial Public Class ctrStoreDocStatus
             End If
         ElseIf View.Id = "Store.ReturnItemsVoucherH_DetailView" Then
             IsGrantedSinglePermission = True
-            If (SecuritySystem.IsGranted(New ClientPermissionRequest(DirectCast(View, DetailView).ObjectTypeInfo.Type, Nothing, Nothing, "UpdateStatus"))) Or IsSuperUser Then
+            If (SecuritySystem.IsGranted(New ClientPermissionRequest(View.ObjectTypeInfo.Type, Nothing, Nothing, "UpdateStatus"))) Or IsSuperUser Then
                 UpdateReturnItemsVoucher.Active.SetItemValue("Status", True)
                 UpdateReturnItemsVoucher.Enabled.SetItemValue("Status", True)
             Else
@@ -839,7 +839,7 @@ Partial Public Class ctrStoreDocStatus
             End If
         ElseIf View.Id = "Store.DirectEntryVoucherH_DetailView" Then
             IsGrantedSinglePermission = True
-            If (SecuritySystem.IsGranted(New ClientPermissionRequest(DirectCast(View, DetailView).ObjectTypeInfo.Type, Nothing, Nothing, "UpdateStatus"))) Or IsSuperUser Then
+            If (SecuritySystem.IsGranted(New ClientPermissionRequest(View.ObjectTypeInfo.Type, Nothing, Nothing, "UpdateStatus"))) Or IsSuperUser Then
                 UpdateDirectEntryVoucher.Active.SetItemValue("Status", True)
                 UpdateDirectEntryVoucher.Enabled.SetItemValue("Status", True)
             Else
