@@ -280,10 +280,10 @@ Public Class InventoryVoucherH
             Try
                 ' AuditDate is filled only as a side effect of reading AuditorName. Until then it
                 ' returns the default date.
-                _AuditDate = CType(curView.First, InventoryVoucherDocStatus).DateTransaction
+                _AuditDate = curView.First.DateTransaction
                 ' The employee is fetched by the security user's Oid. This relies on tblEmployee
                 ' rows sharing that key.
-                _AuditorName = (Session.GetObjectByKey(Of tblEmployee)(CType(CType(curView.First, InventoryVoucherDocStatus).User, SecuritySystemUserBase).Oid)).NativeName
+                _AuditorName = (Session.GetObjectByKey(Of tblEmployee)(CType(curView.First.User, SecuritySystemUserBase).Oid)).NativeName
             Catch ex As Exception
             End Try
 
@@ -309,8 +309,8 @@ Public Class InventoryVoucherH
             contractCriteria = "[NewStatus.StatusForigenName] = 'Transfered' AND [InventoryVoucherH]  = '" & Me.Oid.ToString & "'"
             curView.Criteria = CriteriaOperator.Parse(contractCriteria)
             Try
-                _PostingDate = CType(curView.First, InventoryVoucherDocStatus).DateTransaction
-                _PosterName = (Session.GetObjectByKey(Of tblEmployee)(CType(CType(curView.First, InventoryVoucherDocStatus).User, SecuritySystemUserBase).Oid)).NativeName
+                _PostingDate = curView.First.DateTransaction
+                _PosterName = (Session.GetObjectByKey(Of tblEmployee)(CType(curView.First.User, SecuritySystemUserBase).Oid)).NativeName
 
             Catch ex As Exception
             End Try
@@ -337,8 +337,8 @@ Public Class InventoryVoucherH
             contractCriteria = "[NewStatus.StatusForigenName] = 'Entered' AND [InventoryVoucherH]  = '" & Me.Oid.ToString & "'"
             curView.Criteria = CriteriaOperator.Parse(contractCriteria)
             Try
-                _CreatingDate = CType(curView.First, InventoryVoucherDocStatus).DateTransaction
-                _CreatorName = (Session.GetObjectByKey(Of tblEmployee)(CType(CType(curView.First, InventoryVoucherDocStatus).User, SecuritySystemUserBase).Oid)).NativeName
+                _CreatingDate = curView.First.DateTransaction
+                _CreatorName = (Session.GetObjectByKey(Of tblEmployee)(CType(curView.First.User, SecuritySystemUserBase).Oid)).NativeName
 
             Catch ex As Exception
             End Try
