@@ -307,8 +307,8 @@ Public Class assetsCapitalizationVoucherH
                 .Filter = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق'")
                 Try
 
-                    AuditDate = CType(.First(), assetsCapitalizationVoucherDocStatus).DateTransaction
-                    _AuditorName = CType(.First(), assetsCapitalizationVoucherDocStatus).User.UserName
+                    AuditDate = .First().DateTransaction
+                    _AuditorName = .First().User.UserName
                 Catch ex As Exception
                 End Try
                 .Filter = Nothing
@@ -334,8 +334,8 @@ Public Class assetsCapitalizationVoucherH
                 .Filter = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مرحل'")
                 Try
 
-                    PostingDate = CType(.First(), assetsCapitalizationVoucherDocStatus).DateTransaction
-                    _PosterName = CType(.First(), assetsCapitalizationVoucherDocStatus).User.UserName
+                    PostingDate = .First().DateTransaction
+                    _PosterName = .First().User.UserName
                 Catch ex As Exception
                 End Try
                 .Filter = Nothing
@@ -361,8 +361,8 @@ Public Class assetsCapitalizationVoucherH
                 .Filter = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدخل' ")
                 Try
 
-                    CreatingDate = CType(.First(), assetsCapitalizationVoucherDocStatus).DateTransaction
-                    _CreatorName = CType(.First(), assetsCapitalizationVoucherDocStatus).User.UserName
+                    CreatingDate = .First().DateTransaction
+                    _CreatorName = .First().User.UserName
                 Catch ex As Exception
                 End Try
                 .Filter = Nothing

@@ -260,7 +260,7 @@ Public Class assetsReturnsCustodyVoucherH
                 ' as DateTime.MinValue, and AuditorName keeps its previous value.
                 Try
                     s = .First.DateTransaction
-                    _AuditorName = CType(.First.User, SecuritySystemUser).UserName
+                    _AuditorName = .First.User.UserName
                 Catch ex As Exception
                 End Try
                 .Filter = Nothing
@@ -291,7 +291,7 @@ Public Class assetsReturnsCustodyVoucherH
                 .Filter = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مرحل'")
                 Try
                     s = .First.DateTransaction
-                    _PosterName = CType(.First.User, SecuritySystemUser).UserName
+                    _PosterName = .First.User.UserName
                 Catch ex As Exception
                 End Try
                 .Filter = Nothing
@@ -321,7 +321,7 @@ Public Class assetsReturnsCustodyVoucherH
                 .Filter = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدخل' ")
                 Try
                     s = .First.DateTransaction
-                    _CreatorName = CType(.First.User, SecuritySystemUser).UserName
+                    _CreatorName = .First.User.UserName
                 Catch ex As Exception
                 End Try
                 .Filter = Nothing

@@ -268,8 +268,8 @@ Public Class assetsSaleVoucherH
             hilit = New XPCollection(Of assetsSaleVoucherDocStatus)(Session, assetsSaleVoucherDocStatuses)
             hilit.Filter = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق'")
             Try
-                NewAuditDate = DirectCast(Enumerable.First(hilit), assetsSaleVoucherDocStatus).DateTransaction
-                _AuditorName = DirectCast(Enumerable.First(hilit), assetsSaleVoucherDocStatus).User.UserName
+                NewAuditDate = Enumerable.First(hilit).DateTransaction
+                _AuditorName = Enumerable.First(hilit).User.UserName
             Catch ex As Exception
             End Try
             Return NewAuditDate
@@ -293,8 +293,8 @@ Public Class assetsSaleVoucherH
             hilit = New XPCollection(Of assetsSaleVoucherDocStatus)(Session, assetsSaleVoucherDocStatuses)
             hilit.Filter = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مرحل'")
             Try
-                AuditingDate = DirectCast(Enumerable.First(hilit), assetsSaleVoucherDocStatus).DateTransaction
-                _PosterName = DirectCast(Enumerable.First(hilit), assetsSaleVoucherDocStatus).User.UserName
+                AuditingDate = Enumerable.First(hilit).DateTransaction
+                _PosterName = Enumerable.First(hilit).User.UserName
             Catch ex As Exception
             End Try
             Return AuditingDate
@@ -317,8 +317,8 @@ Public Class assetsSaleVoucherH
             hilit = New XPCollection(Of assetsSaleVoucherDocStatus)(Session, assetsSaleVoucherDocStatuses)
             hilit.Filter = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدخل' ")
             Try
-                NewCreatingDate = DirectCast(Enumerable.First(hilit), assetsSaleVoucherDocStatus).DateTransaction
-                _CreatorName = DirectCast(Enumerable.First(hilit), assetsSaleVoucherDocStatus).User.UserName
+                NewCreatingDate = Enumerable.First(hilit).DateTransaction
+                _CreatorName = Enumerable.First(hilit).User.UserName
             Catch ex As Exception
             End Try
             Return NewCreatingDate
