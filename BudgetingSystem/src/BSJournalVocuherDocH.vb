@@ -379,8 +379,8 @@ Public Class BSJournalVocuherDocH
                 ' If no row matches, the exception is caught. The date stays Date.MinValue, and
                 ' the name keeps whatever it held before, Nothing if it was never set.
                 Try
-                    _Return = CType(.First(), BSJournalVocuherDocDocStatus).DateTransaction()
-                    _AuditorName = CType(.First(), BSJournalVocuherDocDocStatus).User.UserName
+                    _Return = .First().DateTransaction()
+                    _AuditorName = .First().User.UserName
                 Catch ex As Exception
                 End Try
                 .Criteria = Nothing
@@ -405,8 +405,8 @@ Public Class BSJournalVocuherDocH
                 ' the shared collection the same way.
                 .Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مرحل' AND [BSJournalVocuherDocH]  = '" & Me.Oid.ToString & "'")
                 Try
-                    _Return = CType(.First(), BSJournalVocuherDocDocStatus).DateTransaction()
-                    _PosterName = CType(.First(), BSJournalVocuherDocDocStatus).User.UserName
+                    _Return = .First().DateTransaction()
+                    _PosterName = .First().User.UserName
 
                 Catch ex As Exception
                 End Try
@@ -432,8 +432,8 @@ Public Class BSJournalVocuherDocH
                 ' Date.MinValue.
                 .Criteria = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدخل' AND [BSJournalVocuherDocH]  = '" & Me.Oid.ToString & "'")
                 Try
-                    _Return = CType(.First(), BSJournalVocuherDocDocStatus).DateTransaction()
-                    _CreatorName = CType(.First(), BSJournalVocuherDocDocStatus).User.UserName
+                    _Return = .First().DateTransaction()
+                    _CreatorName = .First().User.UserName
 
                 Catch ex As Exception
                 End Try
