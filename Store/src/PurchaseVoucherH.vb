@@ -655,7 +655,7 @@ Imports DevExpress.ExpressApp.ConditionalAppearance
     '*********************
 
     Public Function GetUserType()
-        Dim result As Integer = -1
+        Dim result As Integer = PurchaseVoucherUserType.None
         Dim IsPurchasesManager As Boolean = False
         Dim IsBudgetOfficial As Boolean = False
         Dim IsAdministrative As Boolean = False
@@ -668,7 +668,7 @@ Imports DevExpress.ExpressApp.ConditionalAppearance
             ' The cast requires HrEmployee to derive from SecuritySystemUserBase and the current
             ' user id to be a Guid. Otherwise it throws InvalidCastException.
             If CType(ObserverEmployee, SecuritySystemUserBase).Oid = CType(SecuritySystem.CurrentUserId, Guid) Then
-                result = 3
+                result = PurchaseVoucherUserType.Supplier
 
                 Return result
 
@@ -696,16 +696,16 @@ Imports DevExpress.ExpressApp.ConditionalAppearance
         ' who are not budget officials. The status must be set before this line or it throws. A
         ' budget official at status 1 gets 2 even when also a purchases manager.
         If IsBudgetOfficial And Me.PurchaseVoucherStatus.SerialNo = 1 Then
-            result = 2
+            result = PurchaseVoucherUserType.BudgetOfficial
 
         ElseIf IsPurchasesManager Then
-            result = 4
+            result = PurchaseVoucherUserType.PurchasesManager
         ElseIf IsBudgetOfficial Then
-            result = 2
+            result = PurchaseVoucherUserType.BudgetOfficial
         ElseIf IsAdministrative Then
-            result = 0
+            result = PurchaseVoucherUserType.Administrative
         ElseIf IsTopManager Then
-            result = 1
+            result = PurchaseVoucherUserType.TopManager
         End If
 
         Return result
