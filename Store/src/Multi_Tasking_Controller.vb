@@ -154,25 +154,25 @@ Public Class Multi_Tasking_Controller
             ' Merging needs at least two vouchers. With zero or one match, only a message is
             ' shown.
             If collection.GetCount > 1 Then
-                Dim MyOid As Guid
+                Dim FirstStoreRoomOid As Guid
                 ' The first voucher's storeroom becomes the reference. Any voucher from another
                 ' storeroom aborts the action before the procedure runs.
-                Dim FirstInfinate As Boolean = True
-                For Each pp1 As PurchaseVoucherH In collection.List
-                    If FirstInfinate = True Then
-                        MyOid = pp1.StoreRoom.Oid
-                        FirstInfinate = False
+                Dim IsFirstVoucher As Boolean = True
+                For Each purchaseVoucher As PurchaseVoucherH In collection.List
+                    If IsFirstVoucher = True Then
+                        FirstStoreRoomOid = purchaseVoucher.StoreRoom.Oid
+                        IsFirstVoucher = False
                     End If
-                    If pp1.StoreRoom.Oid <> MyOid Then
+                    If purchaseVoucher.StoreRoom.Oid <> FirstStoreRoomOid Then
                         MsgBox("Please Select PurchaseVoucher that belong to the same Store Room !")
                         Exit Sub
                     End If
                 Next
 
-                Dim obs As SecuritySystemUser = Me.ObjectSpace.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
+                Dim currentUser As SecuritySystemUser = Me.ObjectSpace.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
                 ' The stored procedure does the merge on the server and receives only the current
                 ' user's Oid, so it must pick the same vouchers by GatherUser.
-                uow1.ExecuteSproc("GatherPurchaseVouchers", New OperandValue() {New OperandValue(obs.Oid)})
+                uow1.ExecuteSproc("GatherPurchaseVouchers", New OperandValue() {New OperandValue(currentUser.Oid)})
             Else
                 MsgBox("Please Select at least two Purchase Requist to Gather them !")
             End If
