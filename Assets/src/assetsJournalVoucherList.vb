@@ -101,14 +101,14 @@ Public Class assetsJournalVoucherList
     ''' are saved with the voucher, not with the popup's separate space.
     ''' </summary>
     Private Sub ShowVouchers_Execute(ByVal sender As Object, ByVal e As SimpleActionExecuteEventArgs)
-        Dim currentview As assetsCapitalizationVoucherH
-        currentview = CType(View.CurrentObject, assetsCapitalizationVoucherH)
+        Dim currentVoucher As assetsCapitalizationVoucherH
+        currentVoucher = CType(View.CurrentObject, assetsCapitalizationVoucherH)
         Dim VoucherD As assetsCapitalizationVoucherD
 
         For Each obj As tblJournalVoucherD In e.SelectedObjects
             VoucherD = eview.ObjectSpace.CreateObject(Of assetsCapitalizationVoucherD)()
 
-            VoucherD.assetsCapitalizationVoucherH = currentview
+            VoucherD.assetsCapitalizationVoucherH = currentVoucher
             VoucherD.VoucherType = CaptionHelper.GetLocalizedText("Texts", "JournalVoucherType")
             VoucherD.VoucherNo = obj.tblJournalVoucherH.SerialNo
             VoucherD.DetailsVoucherNo = obj.SerialNo
@@ -126,7 +126,7 @@ Public Class assetsJournalVoucherList
             ' The next Execute reads this source Oid to hide lines that are already on the
             ' voucher.
             VoucherD.VoucherOid = obj.Oid
-            currentview.assetsCapitalizationVoucherDs.Add(VoucherD)
+            currentVoucher.assetsCapitalizationVoucherDs.Add(VoucherD)
 
             obj.Save()
 
@@ -136,13 +136,13 @@ Public Class assetsJournalVoucherList
     Private Sub assetsJournalVoucherListAction_Execute(ByVal sender As Object, ByVal e As SimpleActionExecuteEventArgs) Handles assetsJournalVoucherListAction.Execute
         Dim currentSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace
         eview = Me.View
-        Dim currentview As assetsCapitalizationVoucherH
-        currentview = CType(View.CurrentObject, assetsCapitalizationVoucherH)
+        Dim currentVoucher As assetsCapitalizationVoucherH
+        currentVoucher = CType(View.CurrentObject, assetsCapitalizationVoucherH)
 
         Dim assetsVDetail As assetsCapitalizationVoucherD
 
         Dim criterialist As New CriteriaOperatorCollection
-        For Each assetsVDetail In currentview.assetsCapitalizationVoucherDs
+        For Each assetsVDetail In currentVoucher.assetsCapitalizationVoucherDs
             ' Adds one "oid <> ?" test per existing detail. These are ANDed below so lines
             ' already on this voucher are not offered again.
             criterialist.Add(CriteriaOperator.Parse("oid<> ? ", assetsVDetail.VoucherOid))
@@ -194,14 +194,14 @@ Public Class assetsJournalVoucherList
     ''' </summary>
     Private Sub DoublClick_Handler(ByVal sender As Object, ByVal e As EventArgs)
         Dim currentSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace
-        Dim currentview As assetsCapitalizationVoucherH = TryCast(eview.CurrentObject, assetsCapitalizationVoucherH)
+        Dim currentVoucher As assetsCapitalizationVoucherH = TryCast(eview.CurrentObject, assetsCapitalizationVoucherH)
         Dim VoucherD As assetsCapitalizationVoucherD
 
         Dim obj As tblJournalVoucherD = TryCast(CType(sender, DevExpress.ExpressApp.View).CurrentObject, tblJournalVoucherD)
 
         VoucherD = eview.ObjectSpace.CreateObject(Of assetsCapitalizationVoucherD)()
 
-        VoucherD.assetsCapitalizationVoucherH = currentview
+        VoucherD.assetsCapitalizationVoucherH = currentVoucher
         VoucherD.VoucherType = CaptionHelper.GetLocalizedText("Texts", "JournalVoucherType")
         VoucherD.VoucherNo = obj.tblJournalVoucherH.SerialNo
         VoucherD.DetailsVoucherNo = obj.SerialNo
@@ -212,7 +212,7 @@ Public Class assetsJournalVoucherList
         VoucherD.Description = obj.LineDescription
         VoucherD.Currency = eview.ObjectSpace.GetObject(Of tblCurrency)(obj.tblCurrency)
         VoucherD.VoucherOid = obj.Oid
-        currentview.assetsCapitalizationVoucherDs.Add(VoucherD)
+        currentVoucher.assetsCapitalizationVoucherDs.Add(VoucherD)
 
         obj.Save()
         currentSpace.Dispose()

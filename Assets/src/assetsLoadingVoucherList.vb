@@ -93,13 +93,13 @@ Public Class assetsLoadingVoucherList
     ''' are saved with the voucher.
     ''' </summary>
     Private Sub ShowVouchers_Execute(ByVal sender As Object, ByVal e As SimpleActionExecuteEventArgs)
-        Dim currentview As assetsCapitalizationVoucherH
-        currentview = CType(View.CurrentObject, assetsCapitalizationVoucherH)
+        Dim currentVoucher As assetsCapitalizationVoucherH
+        currentVoucher = CType(View.CurrentObject, assetsCapitalizationVoucherH)
         Dim VoucherD As assetsCapitalizationVoucherD
 
         For Each obj As tblLoadingVoucherD In e.SelectedObjects
             VoucherD = eview.ObjectSpace.CreateObject(Of assetsCapitalizationVoucherD)()
-            VoucherD.assetsCapitalizationVoucherH = currentview
+            VoucherD.assetsCapitalizationVoucherH = currentVoucher
             VoucherD.VoucherType = CaptionHelper.GetLocalizedText("Texts", "LoadingVoucherType")
             VoucherD.VoucherNo = obj.tblLoadingVoucherH.SerialNo
             VoucherD.DetailsVoucherNo = obj.SerialNo
@@ -121,7 +121,7 @@ Public Class assetsLoadingVoucherList
             VoucherD.Currency = eview.ObjectSpace.GetObject(Of tblCurrency)(obj.tblCurrency)
             ' The next Execute uses this Oid to exclude the line from the popup.
             VoucherD.VoucherOid = obj.Oid
-            currentview.assetsCapitalizationVoucherDs.Add(VoucherD)
+            currentVoucher.assetsCapitalizationVoucherDs.Add(VoucherD)
 
             obj.Save()
         Next
@@ -130,13 +130,13 @@ Public Class assetsLoadingVoucherList
     Private Sub assetsLoadingVoucherListAction_Execute(ByVal sender As Object, ByVal e As SimpleActionExecuteEventArgs) Handles assetsLoadingVoucherListAction.Execute
         Dim currentSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace
         eview = Me.View
-        Dim currentview As assetsCapitalizationVoucherH
-        currentview = CType(View.CurrentObject, assetsCapitalizationVoucherH)
+        Dim currentVoucher As assetsCapitalizationVoucherH
+        currentVoucher = CType(View.CurrentObject, assetsCapitalizationVoucherH)
 
         Dim assetsVDetail As assetsCapitalizationVoucherD
 
         Dim criterialist As New CriteriaOperatorCollection
-        For Each assetsVDetail In currentview.assetsCapitalizationVoucherDs
+        For Each assetsVDetail In currentVoucher.assetsCapitalizationVoucherDs
             ' Adds one "oid <> ?" test per existing detail, ANDed below, so lines already
             ' attached are not offered again.
             criterialist.Add(CriteriaOperator.Parse("oid<> ? ", assetsVDetail.VoucherOid))
@@ -186,7 +186,7 @@ Public Class assetsLoadingVoucherList
     ''' </summary>
     Private Sub DoublClick_Handler(ByVal sender As Object, ByVal e As EventArgs)
         Dim currentSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace
-        Dim currentview As assetsCapitalizationVoucherH = TryCast(eview.CurrentObject, assetsCapitalizationVoucherH)
+        Dim currentVoucher As assetsCapitalizationVoucherH = TryCast(eview.CurrentObject, assetsCapitalizationVoucherH)
         Dim VoucherD As assetsCapitalizationVoucherD
 
         Dim obj As tblLoadingVoucherD = TryCast(CType(sender, DevExpress.ExpressApp.View).CurrentObject, tblLoadingVoucherD)
@@ -194,7 +194,7 @@ Public Class assetsLoadingVoucherList
 
         VoucherD = eview.ObjectSpace.CreateObject(Of assetsCapitalizationVoucherD)()
 
-        VoucherD.assetsCapitalizationVoucherH = currentview
+        VoucherD.assetsCapitalizationVoucherH = currentVoucher
         VoucherD.VoucherType = CaptionHelper.GetLocalizedText("Texts", "LoadingVoucherType")
         VoucherD.VoucherNo = obj.tblLoadingVoucherH.SerialNo
         VoucherD.DetailsVoucherNo = obj.SerialNo
@@ -208,7 +208,7 @@ Public Class assetsLoadingVoucherList
         VoucherD.Description = obj.LineDescription
         VoucherD.Currency = eview.ObjectSpace.GetObject(Of tblCurrency)(obj.tblCurrency)
         VoucherD.VoucherOid = obj.Oid
-        currentview.assetsCapitalizationVoucherDs.Add(VoucherD)
+        currentVoucher.assetsCapitalizationVoucherDs.Add(VoucherD)
 
         obj.Save()
         currentSpace.Dispose()
