@@ -83,9 +83,9 @@ Public Class assetsObligationVoucherList
         cs.Criteria.Add("SelectedAssets", New BinaryOperator("SelectedAssets", False))
         cs.Criteria.Add("oid", CriteriaOperator.And(cc))
         cs.EndUpdateCriteria()
-        Dim detailView As DevExpress.ExpressApp.ListView = Application.CreateListView("FundAccountingSys.Module.assetsObligationVoucherList", cs, False)
+        Dim obligationsListView As DevExpress.ExpressApp.ListView = Application.CreateListView("FundAccountingSys.Module.assetsObligationVoucherList", cs, False)
         Dim cntr As SimpleAction
-        Dim showViewParameters As New ShowViewParameters(detailView)
+        Dim showViewParameters As New ShowViewParameters(obligationsListView)
         showViewParameters.TargetWindow = TargetWindow.NewModalWindow
         showViewParameters.Context = TemplateContext.PopupWindow
         showViewParameters.Controllers.Add(Application.CreateController(Of DialogController))
