@@ -43,13 +43,13 @@ Public Class BSDocStatus
         ' Each branch casts View.CurrentObject to the header type named in its view id. The id
         ' string is the only link between the view and that type.
         If (Me.View.Id = "BudgetingSystem.BSBudgetAmendmentExpensesVoucherH_DetailView") Then
-            Dim pBSConfBudgetAmendmentExpensesVoucherH As BSBudgetAmendmentExpensesVoucherH = View.CurrentObject
-            If pBSConfBudgetAmendmentExpensesVoucherH.BSConfBudgetAmendmentExpensesVoucher.SerialNo = 0 Then
+            Dim pBSBudgetAmendmentExpensesVoucherH As BSBudgetAmendmentExpensesVoucherH = View.CurrentObject
+            If pBSBudgetAmendmentExpensesVoucherH.BSConfBudgetAmendmentExpensesVoucher.SerialNo = 0 Then
                 Audit.Enabled.SetItemValue("Status", True)
-            ElseIf pBSConfBudgetAmendmentExpensesVoucherH.BSConfBudgetAmendmentExpensesVoucher.SerialNo = 1 Then
+            ElseIf pBSBudgetAmendmentExpensesVoucherH.BSConfBudgetAmendmentExpensesVoucher.SerialNo = 1 Then
                 Transmit.Enabled.SetItemValue("Status", True)
 
-            ElseIf pBSConfBudgetAmendmentExpensesVoucherH.BSConfBudgetAmendmentExpensesVoucher.SerialNo = 2 Then
+            ElseIf pBSBudgetAmendmentExpensesVoucherH.BSConfBudgetAmendmentExpensesVoucher.SerialNo = 2 Then
                 ' InvertVoucher is switched through Active rather than Enabled, so at other stages
                 ' it is hidden, while Audit and Transmit are only greyed out. This True also
                 ' replaces the administrative False written in DeactiveActions, because both use
@@ -59,22 +59,22 @@ Public Class BSDocStatus
             ' Editing follows the voucher's own SerialNo, not its stage. A voucher becomes
             ' read-only once it holds a positive serial; drafts with zero or negative serials stay
             ' editable.
-            If pBSConfBudgetAmendmentExpensesVoucherH.SerialNo > 0 Then
+            If pBSBudgetAmendmentExpensesVoucherH.SerialNo > 0 Then
                 View.Model.AllowEdit = False
             Else
                 View.Model.AllowEdit = True
             End If
         ElseIf (Me.View.Id = "BudgetingSystem.BSBudgetAmendmentRevenueVoucherH_DetailView") Then
-            Dim pBSConfBudgetAmendmentRevenueVoucherH As BSBudgetAmendmentRevenueVoucherH = View.CurrentObject
-            If pBSConfBudgetAmendmentRevenueVoucherH.BSConfBudgetAmendmentRevenueVoucher.SerialNo = 0 Then
+            Dim pBSBudgetAmendmentRevenueVoucherH As BSBudgetAmendmentRevenueVoucherH = View.CurrentObject
+            If pBSBudgetAmendmentRevenueVoucherH.BSConfBudgetAmendmentRevenueVoucher.SerialNo = 0 Then
                 Audit.Enabled.SetItemValue("Status", True)
-            ElseIf pBSConfBudgetAmendmentRevenueVoucherH.BSConfBudgetAmendmentRevenueVoucher.SerialNo = 1 Then
+            ElseIf pBSBudgetAmendmentRevenueVoucherH.BSConfBudgetAmendmentRevenueVoucher.SerialNo = 1 Then
                 Transmit.Enabled.SetItemValue("Status", True)
 
-            ElseIf pBSConfBudgetAmendmentRevenueVoucherH.BSConfBudgetAmendmentRevenueVoucher.SerialNo = 2 Then
+            ElseIf pBSBudgetAmendmentRevenueVoucherH.BSConfBudgetAmendmentRevenueVoucher.SerialNo = 2 Then
                 InvertVoucher.Active.SetItemValue("Status", True)
             End If
-            If pBSConfBudgetAmendmentRevenueVoucherH.SerialNo > 0 Then
+            If pBSBudgetAmendmentRevenueVoucherH.SerialNo > 0 Then
                 View.Model.AllowEdit = False
             Else
                 View.Model.AllowEdit = True
