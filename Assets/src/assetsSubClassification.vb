@@ -55,8 +55,8 @@ Public Class assetsSubClassification
 
         ' The criteria names a property of assetsAsset by string, so renaming that property breaks
         ' this check only at run time. One matching asset is enough to block the delete.
-        Dim assetsCount As assetsAsset = Session.FindObject(Of assetsAsset)(CriteriaOperator.Parse(" assetsSubClassification=? ", Me))
-        If (assetsCount IsNot Nothing) Then
+        Dim linkedAsset As assetsAsset = Session.FindObject(Of assetsAsset)(CriteriaOperator.Parse(" assetsSubClassification=? ", Me))
+        If (linkedAsset IsNot Nothing) Then
             ' Throwing before the base call stops the delete, so no asset is left pointing at a
             ' removed sub-classification.
             Throw New System.Exception(" الفئة الفرعية مرتبطة بأصول")

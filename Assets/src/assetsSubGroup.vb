@@ -48,8 +48,8 @@ Public Class assetsSubGroup
 
         ' Assets reference a sub-group through their SubGroup property. That name is a string, so
         ' it is checked only at run time.
-        Dim assetsCount As assetsAsset = Session.FindObject(Of assetsAsset)(CriteriaOperator.Parse(" SubGroup=? ", Me))
-        If (assetsCount IsNot Nothing) Then
+        Dim linkedAsset As assetsAsset = Session.FindObject(Of assetsAsset)(CriteriaOperator.Parse(" SubGroup=? ", Me))
+        If (linkedAsset IsNot Nothing) Then
             ' Throwing before MyBase.OnDeleting cancels the delete.
             Throw New System.Exception("المجموعة الفرعية مرتبطة بأصول")
         End If
