@@ -264,12 +264,12 @@ Public Class assetsSaleVoucherH
     Public ReadOnly Property AuditDate() As DateTime
         Get
             Dim NewAuditDate As Date
-            Dim hilit As XPCollection(Of assetsSaleVoucherDocStatus)
-            hilit = New XPCollection(Of assetsSaleVoucherDocStatus)(Session, assetsSaleVoucherDocStatuses)
-            hilit.Filter = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق'")
+            Dim filteredStatuses As XPCollection(Of assetsSaleVoucherDocStatus)
+            filteredStatuses = New XPCollection(Of assetsSaleVoucherDocStatus)(Session, assetsSaleVoucherDocStatuses)
+            filteredStatuses.Filter = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدقق'")
             Try
-                NewAuditDate = Enumerable.First(hilit).DateTransaction
-                _AuditorName = Enumerable.First(hilit).User.UserName
+                NewAuditDate = Enumerable.First(filteredStatuses).DateTransaction
+                _AuditorName = Enumerable.First(filteredStatuses).User.UserName
             Catch ex As Exception
             End Try
             Return NewAuditDate
@@ -289,12 +289,12 @@ Public Class assetsSaleVoucherH
     Public ReadOnly Property PostingDate() As DateTime
         Get
             Dim AuditingDate As Date
-            Dim hilit As XPCollection(Of assetsSaleVoucherDocStatus)
-            hilit = New XPCollection(Of assetsSaleVoucherDocStatus)(Session, assetsSaleVoucherDocStatuses)
-            hilit.Filter = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مرحل'")
+            Dim filteredStatuses As XPCollection(Of assetsSaleVoucherDocStatus)
+            filteredStatuses = New XPCollection(Of assetsSaleVoucherDocStatus)(Session, assetsSaleVoucherDocStatuses)
+            filteredStatuses.Filter = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مرحل'")
             Try
-                AuditingDate = Enumerable.First(hilit).DateTransaction
-                _PosterName = Enumerable.First(hilit).User.UserName
+                AuditingDate = Enumerable.First(filteredStatuses).DateTransaction
+                _PosterName = Enumerable.First(filteredStatuses).User.UserName
             Catch ex As Exception
             End Try
             Return AuditingDate
@@ -313,12 +313,12 @@ Public Class assetsSaleVoucherH
     Public ReadOnly Property CreatingDate() As DateTime
         Get
             Dim NewCreatingDate As Date
-            Dim hilit As XPCollection(Of assetsSaleVoucherDocStatus)
-            hilit = New XPCollection(Of assetsSaleVoucherDocStatus)(Session, assetsSaleVoucherDocStatuses)
-            hilit.Filter = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدخل' ")
+            Dim filteredStatuses As XPCollection(Of assetsSaleVoucherDocStatus)
+            filteredStatuses = New XPCollection(Of assetsSaleVoucherDocStatus)(Session, assetsSaleVoucherDocStatuses)
+            filteredStatuses.Filter = CriteriaOperator.Parse("[NewStatus.StatusNativeName] = 'مدخل' ")
             Try
-                NewCreatingDate = Enumerable.First(hilit).DateTransaction
-                _CreatorName = Enumerable.First(hilit).User.UserName
+                NewCreatingDate = Enumerable.First(filteredStatuses).DateTransaction
+                _CreatorName = Enumerable.First(filteredStatuses).User.UserName
             Catch ex As Exception
             End Try
             Return NewCreatingDate
