@@ -28,21 +28,21 @@ Partial Public Class HrReportsView
         If e.SelectedChoiceActionItem.Data = 3 Then
             ' Reports are found by their stored Name, so renaming a report record breaks the
             ' choice that names it.
-            Dim Traininning2 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "TimeAttendanceForSubDep"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning2)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "TimeAttendanceForSubDep"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 8 Then
-            Dim Traininning3 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "TimeAttendanceInWeek"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning3)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "TimeAttendanceInWeek"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 9 Then
-            Dim Traininning5 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "TimeAttendanceSummary"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning5)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "TimeAttendanceSummary"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 10 Then
-            Dim Traininning6 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "TotalEmployeesWorkInPeriod"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning6)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "TotalEmployeesWorkInPeriod"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 83 Then
             ' No criteria is passed here, unlike the per-employee vacation and loan reports below.
-            Dim Traininning2 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "TimeAttendanceForEmployee"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning2)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "TimeAttendanceForEmployee"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         End If
     End Sub
 
@@ -51,8 +51,8 @@ Partial Public Class HrReportsView
         ' error shows a message box naming the report instead of propagating to the caller.
         If e.SelectedChoiceActionItem.Data = 5 Then
             Try
-                Dim Traininning2 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "AbsenceReport"))
-                Frame.GetController(Of ReportServiceController).ShowPreview(Traininning2)
+                Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "AbsenceReport"))
+                Frame.GetController(Of ReportServiceController).ShowPreview(report)
             Catch ex As Exception
                 MsgBox("Error in report (AbsenceReport) or not found.")
             End Try
@@ -61,37 +61,37 @@ Partial Public Class HrReportsView
 
     Private Sub LossTimeReports_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SingleChoiceActionExecuteEventArgs)
         If e.SelectedChoiceActionItem.Data = 6 Then
-            Dim Traininning2 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "LossTimeReport"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning2)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "LossTimeReport"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         End If
     End Sub
 
     Private Sub OverTimeReports_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SingleChoiceActionExecuteEventArgs)
         If e.SelectedChoiceActionItem.Data = 7 Then
-            Dim Traininning2 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "OverTimeReport"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning2)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "OverTimeReport"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         End If
     End Sub
 
     Private Sub BonusesAndDeductionReports_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SingleChoiceActionExecuteEventArgs)
         If e.SelectedChoiceActionItem.Data = 13 Then
-            Dim Traininning2 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "EmployeeBonusesAndDeductionsByType"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning2)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "EmployeeBonusesAndDeductionsByType"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 14 Then
-            Dim Traininning3 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "EmployeesBonusesAndDeductions"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning3)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "EmployeesBonusesAndDeductions"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 16 Then
-            Dim Traininning4 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "TotalBonusesAndDeductions"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning4)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "TotalBonusesAndDeductions"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 17 Then
-            Dim Traininning5 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "DeatilsOfEmployeeDeductions"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning5)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "DeatilsOfEmployeeDeductions"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 18 Then
-            Dim Traininning6 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "BonusesAndDeductionsReport"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning6)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "BonusesAndDeductionsReport"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 62 Then
-            Dim Traininning6 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "BonusesOrDeductionForm"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning6)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "BonusesOrDeductionForm"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         End If
     End Sub
 
@@ -105,22 +105,22 @@ Partial Public Class HrReportsView
         ' compared with that quoted key.
         Dim CurrentEmployee As String = VarHrEmployee.Oid.ToString
         If e.SelectedChoiceActionItem.Data = 19 Then
-            Dim Traininning2 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "EmployeeVacationBalance"))
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "EmployeeVacationBalance"))
             ' This report filters on its own oid property rather than on an HrEmployee reference
             ' like the other employee reports.
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning2, CriteriaOperator.Parse("oid = '" & CurrentEmployee & "'"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report, CriteriaOperator.Parse("oid = '" & CurrentEmployee & "'"))
         ElseIf e.SelectedChoiceActionItem.Data = 20 Then
-            Dim Traininning3 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "VacationsForAllEmployeeInPeriod"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning3)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "VacationsForAllEmployeeInPeriod"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 21 Then
-            Dim Traininning5 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "VacationsForEmployee"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning5, CriteriaOperator.Parse("HrEmployee = '" & CurrentEmployee & "'"))
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "VacationsForEmployee"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report, CriteriaOperator.Parse("HrEmployee = '" & CurrentEmployee & "'"))
         ElseIf e.SelectedChoiceActionItem.Data = 86 Then
-            Dim Traininning7 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "VacationsTypeForEmployee"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning7, CriteriaOperator.Parse("HrEmployee = '" & CurrentEmployee & "'"))
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "VacationsTypeForEmployee"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report, CriteriaOperator.Parse("HrEmployee = '" & CurrentEmployee & "'"))
         ElseIf e.SelectedChoiceActionItem.Data = 4 Then
-            Dim Traininning6 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "EffectsOnVacations"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning6)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "EffectsOnVacations"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         End If
     End Sub
 
@@ -130,8 +130,8 @@ Partial Public Class HrReportsView
         Dim VarHrEmployee As HrEmployee = CType(View.CurrentObject, HrEmployee)
         Dim CurrentEmployee As String = VarHrEmployee.Oid.ToString
         If e.SelectedChoiceActionItem.Data = 23 Then
-            Dim Traininning5 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "VacationForm"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning5, CriteriaOperator.Parse("HrEmployee = '" & CurrentEmployee & "'"))
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "VacationForm"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report, CriteriaOperator.Parse("HrEmployee = '" & CurrentEmployee & "'"))
         End If
     End Sub
 
@@ -141,26 +141,26 @@ Partial Public Class HrReportsView
         Dim VarHrEmployee As HrEmployee = CType(View.CurrentObject, HrEmployee)
         Dim CurrentEmployee As String = VarHrEmployee.Oid.ToString
         If e.SelectedChoiceActionItem.Data = 24 Then
-            Dim Traininning1 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "TotalLoans"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning1)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "TotalLoans"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 25 Then
-            Dim Traininning2 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "StopPeriodLoansReport"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning2)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "StopPeriodLoansReport"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 26 Then
-            Dim Traininning3 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "CurrentLoansReport"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning3, CriteriaOperator.Parse("HrEmployee = '" & CurrentEmployee & "'"))
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "CurrentLoansReport"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report, CriteriaOperator.Parse("HrEmployee = '" & CurrentEmployee & "'"))
         ElseIf e.SelectedChoiceActionItem.Data = 27 Then
-            Dim Traininning4 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "DetailsOfLoans"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning4, CriteriaOperator.Parse("HrEmployee = '" & CurrentEmployee & "'"))
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "DetailsOfLoans"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report, CriteriaOperator.Parse("HrEmployee = '" & CurrentEmployee & "'"))
         ElseIf e.SelectedChoiceActionItem.Data = 29 Then
-            Dim Traininning5 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "PeriodLoansPaymentReport"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning5)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "PeriodLoansPaymentReport"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 30 Then
-            Dim Traininning6 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "PeriodLoansPaymentDetailReport"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning6)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "PeriodLoansPaymentDetailReport"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 31 Then
-            Dim Traininning7 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "LoanForm"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning7, CriteriaOperator.Parse("HrEmployee = '" & CurrentEmployee & "'"))
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "LoanForm"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report, CriteriaOperator.Parse("HrEmployee = '" & CurrentEmployee & "'"))
         End If
     End Sub
 
@@ -175,47 +175,47 @@ Partial Public Class HrReportsView
         ' The month is read once as an Integer and is used only by choice 37.
         Dim tmpMonth As Integer = VarEmployeeSalaryH.SalaryMonth
         If e.SelectedChoiceActionItem.Data = 32 Then
-            Dim Traininning2 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "EmployeesSalaryDetail"))
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "EmployeesSalaryDetail"))
             ' Choices 32, 38, 59 and 52 all limit their report to this salary header by comparing
             ' the EmployeeSalaryH property with the header's quoted key text.
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning2, CriteriaOperator.Parse("EmployeeSalaryH = '" & VarEmployeeSalaryH.Oid.ToString & "'"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report, CriteriaOperator.Parse("EmployeeSalaryH = '" & VarEmployeeSalaryH.Oid.ToString & "'"))
         ElseIf e.SelectedChoiceActionItem.Data = 37 Then
-            Dim Traininning8 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "TotalSalaryDetails"))
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "TotalSalaryDetails"))
             ' The month is joined without quotes, so it is parsed as a number. For example, month
             ' 5 gives "SalaryMonth = 5".
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning8, CriteriaOperator.Parse("SalaryMonth = " & tmpMonth))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report, CriteriaOperator.Parse("SalaryMonth = " & tmpMonth))
         ElseIf e.SelectedChoiceActionItem.Data = 33 Then
-            Dim Traininning3 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "SalarySlipReportForDepartment"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning3)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "SalarySlipReportForDepartment"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 36 Then
-            Dim Traininning4 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "SalarySlipReportForSubDepartment"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning4)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "SalarySlipReportForSubDepartment"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 35 Then
-            Dim Traininning5 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "SalarySlipReportForEmployee"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning5)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "SalarySlipReportForEmployee"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 38 Then
-            Dim Traininning6 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "TotalSalaryReport"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning6, CriteriaOperator.Parse("EmployeeSalaryH = '" & VarEmployeeSalaryH.Oid.ToString & "'"))
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "TotalSalaryReport"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report, CriteriaOperator.Parse("EmployeeSalaryH = '" & VarEmployeeSalaryH.Oid.ToString & "'"))
         ElseIf e.SelectedChoiceActionItem.Data = 39 Then
-            Dim Traininning7 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "MonthlyVariablesReport"))
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "MonthlyVariablesReport"))
             ' Here the month is wrapped in quotes, so month 5 gives "SalaryMonth='5'" and the
             ' parser reads it as a string constant rather than a number.
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning7, CriteriaOperator.Parse("SalaryMonth='" & VarEmployeeSalaryH.SalaryMonth.ToString & "'"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report, CriteriaOperator.Parse("SalaryMonth='" & VarEmployeeSalaryH.SalaryMonth.ToString & "'"))
         ElseIf e.SelectedChoiceActionItem.Data = 41 Then
-            Dim Traininning9 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "EmployeeAccountReport"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning9)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "EmployeeAccountReport"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 61 Then
-            Dim Traininning9 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "StopSalaryForEmployeesReport"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning9)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "StopSalaryForEmployeesReport"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 59 Then
-            Dim Traininning9 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "Tax"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning9, CriteriaOperator.Parse("EmployeeSalaryH = '" & VarEmployeeSalaryH.Oid.ToString & "'"))
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "Tax"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report, CriteriaOperator.Parse("EmployeeSalaryH = '" & VarEmployeeSalaryH.Oid.ToString & "'"))
         ElseIf e.SelectedChoiceActionItem.Data = 51 Then
-            Dim Traininning9 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "InsuranceReport"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning9)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "InsuranceReport"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 52 Then
-            Dim Traininning9 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "HealthInsuranceToDirectorate"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning9, CriteriaOperator.Parse("EmployeeSalaryH = '" & VarEmployeeSalaryH.Oid.ToString & "'"))
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "HealthInsuranceToDirectorate"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report, CriteriaOperator.Parse("EmployeeSalaryH = '" & VarEmployeeSalaryH.Oid.ToString & "'"))
         End If
 
     End Sub
@@ -226,13 +226,13 @@ Partial Public Class HrReportsView
         Dim VarEndOfServiceGratuity As EndOfServiceGratuity = CType(View.CurrentObject, EndOfServiceGratuity)
 
         If e.SelectedChoiceActionItem.Data = 44 Then
-            Dim Traininning2 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "EndOfServiceReportForEmployees"))
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning2)
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "EndOfServiceReportForEmployees"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report)
         ElseIf e.SelectedChoiceActionItem.Data = 45 Then
-            Dim Traininning2 As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "EmployeeEndServiceForm"))
+            Dim report As ReportData = ObjectSpace.FindObject(Of ReportData)(New BinaryOperator("Name", "EmployeeEndServiceForm"))
             ' The report's data must expose an EndServiceOid property, which is compared with this
             ' gratuity's key text in quotes.
-            Frame.GetController(Of ReportServiceController).ShowPreview(Traininning2, CriteriaOperator.Parse("EndServiceOid = '" & VarEndOfServiceGratuity.Oid.ToString & "'"))
+            Frame.GetController(Of ReportServiceController).ShowPreview(report, CriteriaOperator.Parse("EndServiceOid = '" & VarEndOfServiceGratuity.Oid.ToString & "'"))
         End If
     End Sub
 
