@@ -14,7 +14,7 @@ Partial Public Class HrReportsView
     ''' branch, so an empty selection throws even for choices 48 and 49, which ignore the employee.
     ''' A choice number with no branch does nothing.
     ''' </summary>
-    Private Sub SingleChoiceAction1_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SingleChoiceActionExecuteEventArgs)
+    Private Sub RetirementReports_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SingleChoiceActionExecuteEventArgs)
         Dim currentEmployee As HrEmployee = View.CurrentObject
         Dim CurrentOid As String = currentEmployee.Oid.ToString()
         ' Data is compared to integers through late binding, so each choice item's Data must
@@ -183,7 +183,7 @@ Partial Public Class HrReportsView
     ''' <summary>
     ''' Same choice numbers, report names and filters as EmployeesReports.
     ''' </summary>
-    Private Sub EmployeesReports1_Execute_1(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SingleChoiceActionExecuteEventArgs)
+    Private Sub EmployeesReports1_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SingleChoiceActionExecuteEventArgs)
         Dim currentEmployee As HrEmployee = View.CurrentObject
         Dim CurrentOid As String = currentEmployee.Oid.ToString()
         If e.SelectedChoiceActionItem.Data = 53 Then
@@ -218,7 +218,7 @@ Partial Public Class HrReportsView
     ''' <summary>
     ''' Same mapping as EmployeesReports except choice 53, which is shown unfiltered here.
     ''' </summary>
-    Private Sub EmployeesReports2_Execute_1(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SingleChoiceActionExecuteEventArgs)
+    Private Sub EmployeesReports2_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SingleChoiceActionExecuteEventArgs)
         Dim currentEmployee As HrEmployee = View.CurrentObject
         Dim CurrentOid As String = currentEmployee.Oid.ToString()
         If e.SelectedChoiceActionItem.Data = 53 Then

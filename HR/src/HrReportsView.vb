@@ -29,7 +29,7 @@ Partial Public Class HrReportsView
         AddHandler LoansReports.Execute, AddressOf LoansReports_Execute
         AddHandler SalaryReports.Execute, AddressOf SalaryReports_Execute
         AddHandler EndOfServiceReports.Execute, AddressOf EndOfServiceReports_Execute
-        AddHandler RetirementReports.Execute, AddressOf SingleChoiceAction1_Execute
+        AddHandler RetirementReports.Execute, AddressOf RetirementReports_Execute
         AddHandler EmployeesReports.Execute, AddressOf EmployeesReports_Execute
         AddHandler ProductivityReports.Execute, AddressOf ProductivityReports_Execute
         AddHandler SalaryTransferReports.Execute, AddressOf SalaryTransferReports_Execute
@@ -37,8 +37,8 @@ Partial Public Class HrReportsView
         AddHandler SavingFundReports.Execute, AddressOf SavingFundReports_Execute
         AddHandler EmployeePlanReports.Execute, AddressOf EmployeePlanReports_Execute
         AddHandler LeaveReports.Execute, AddressOf LeaveReports_Execute
-        AddHandler EmployeesReports1.Execute, AddressOf EmployeesReports1_Execute_1
-        AddHandler EmployeesReports2.Execute, AddressOf EmployeesReports2_Execute_1
+        AddHandler EmployeesReports1.Execute, AddressOf EmployeesReports1_Execute
+        AddHandler EmployeesReports2.Execute, AddressOf EmployeesReports2_Execute
     End Sub
 
     ''' <summary>
