@@ -46,7 +46,7 @@ Public Class AddBonusForAll
             End If
         Next
     End Sub
-    Private Sub SimpleAction1_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles AddBonusForAllEmp.Execute
+    Private Sub AddBonusForAllEmp_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles AddBonusForAllEmp.Execute
 
 
         ' Pending edits are saved first so the procedure reads them from the database. The refresh
