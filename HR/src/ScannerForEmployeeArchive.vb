@@ -36,7 +36,7 @@ Partial Public Class ScannerForEmployeeArchive
     ''' <summary>
     ''' Scans one page and attaches it as the archive record's file; nothing is committed here.
     ''' </summary>
-    Private Sub scannn_Execute(ByVal sender As Object, ByVal e As SimpleActionExecuteEventArgs) Handles scan.Execute
+    Private Sub scan_Execute(ByVal sender As Object, ByVal e As SimpleActionExecuteEventArgs) Handles scan.Execute
         Dim dd As IObjectSpace
         dd = Application.ObjectSpaceProvider.CreateObjectSpace()
         Dim tf As EmployeeArchive
