@@ -37,13 +37,13 @@ Partial Public Class ScannerForEmployeeArchive
     ''' Scans one page and attaches it as the archive record's file; nothing is committed here.
     ''' </summary>
     Private Sub scan_Execute(ByVal sender As Object, ByVal e As SimpleActionExecuteEventArgs) Handles scan.Execute
-        Dim dd As IObjectSpace
-        dd = Application.ObjectSpaceProvider.CreateObjectSpace()
-        Dim tf As EmployeeArchive
-        tf = CType(View.CurrentObject(), EmployeeArchive)
-        Dim vz As IList
-        vz = dd.GetObjects(Of EmployeeArchive)()
-        dd.Dispose()
+        Dim archiveObjectSpace As IObjectSpace
+        archiveObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
+        Dim currentArchive As EmployeeArchive
+        currentArchive = CType(View.CurrentObject(), EmployeeArchive)
+        Dim archives As IList
+        archives = archiveObjectSpace.GetObjects(Of EmployeeArchive)()
+        archiveObjectSpace.Dispose()
         Dim commonDialox As New WIA.CommonDialog()
         Dim image As WIA.ImageFile
 
@@ -66,7 +66,7 @@ Partial Public Class ScannerForEmployeeArchive
                 Dim attachedFile As DevExpress.Persistent.BaseImpl.FileData = Me.View.ObjectSpace.CreateObject(Of DevExpress.Persistent.BaseImpl.FileData)()
                 attachedFile.Content = CType(image.FileData.BinaryData, Byte())
                 attachedFile.FileName = "الصورة المرفقة"
-                tf.File = attachedFile
+                currentArchive.File = attachedFile
             Catch ex As Exception
                 ' Any failure is reported, and the record keeps its previous file.
                 MsgBox("An error occurred : " & ex.Message)
