@@ -39,7 +39,7 @@ Partial Public Class ExportDataController
     End Sub
 
 
-    Private Sub test_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles BrowseFolderForClockData.Execute
+    Private Sub BrowseFolderForClockData_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles BrowseFolderForClockData.Execute
         Dim x As ExportClockData
         x = View.CurrentObject
         ' The dialog opens at the desktop and cannot create folders, so only an existing folder
