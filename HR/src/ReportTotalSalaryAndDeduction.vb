@@ -10,7 +10,7 @@ Public Class ReportTotalSalaryAndDeduction
         InitializeComponent()
     End Sub
 
-    Private Sub XtraReport1_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
+    Private Sub ReportTotalSalaryAndDeduction_BeforePrint(sender As Object, e As System.Drawing.Printing.PrintEventArgs) Handles Me.BeforePrint
 
     End Sub
 

@@ -53,7 +53,7 @@ Partial Public Class TimesEmployeeForSchools
         XrSubreport1.ReportSource = (CType(Reports(0), DevExpress.Persistent.BaseImpl.ReportData)).LoadReport(objectSpace)
     End Sub
 
-    Private Sub XtraReport1_BeforePrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles MyBase.BeforePrint
+    Private Sub TimesEmployeeForSchools_BeforePrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles MyBase.BeforePrint
 
     End Sub
     Private Sub xrPivotGrid1_FieldValueDisplayText(ByVal sender As Object, ByVal e As PivotFieldDisplayTextEventArgs)
