@@ -191,7 +191,7 @@ Public Class ManageAbsenceDaysController
 
         Dim action_acceptAction As DevExpress.ExpressApp.Actions.SimpleAction = DirectCast(svp.Controllers(0).Actions("DialogOK"), SimpleAction)
 
-        AddHandler svp.Controllers(0).Actions("DialogOK").ProcessCreatedView, Sub(a0 As Object, a1 As ActionBaseEventArgs) ShowDevices_Execute(a0, DirectCast(a1, DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs))
+        AddHandler svp.Controllers(0).Actions("DialogOK").ProcessCreatedView, Sub(a0 As Object, a1 As ActionBaseEventArgs) CreateAutomaticVacation_VacationType_Execute(a0, DirectCast(a1, DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs))
 
         Dim ss2 As New ShowViewSource(Me.Frame, Nothing)
         Application.ShowViewStrategy.ShowView(svp, ss2)
@@ -199,7 +199,7 @@ Public Class ManageAbsenceDaysController
         Me.ObjectSpace.CommitChanges()
         Me.ObjectSpace.Refresh()
     End Sub
-    Private Sub ShowDevices_Execute(ByVal sender As Object, ByVal e As SimpleActionExecuteEventArgs)
+    Private Sub CreateAutomaticVacation_VacationType_Execute(ByVal sender As Object, ByVal e As SimpleActionExecuteEventArgs)
         ' The popup object must be the current object here. Otherwise TryCast yields Nothing
         ' and reading VacationType throws.
         CreateAutoVacation(TryCast(e.CurrentObject, VacationTypesPopup).VacationType)
