@@ -25,7 +25,7 @@ Public Class GetCurrentUserBranch
             ' current user is not an HrEmployee. Returns an empty string when the employee has no
             ' branch, and the branch Oid otherwise.
             If Not DevExpress.ExpressApp.SecuritySystem.CurrentUserName = "admin" And Not DevExpress.ExpressApp.SecuritySystem.CurrentUserName = "EXAMPLE\Administrator" Then
-                Dim hremp As Branch = CType((CType(SecuritySystem.CurrentUser, HrEmployee)).Branch, Branch)
+                Dim hremp As Branch = CType(SecuritySystem.CurrentUser, HrEmployee).Branch
                 If IsNothing(hremp) Then
                     Return ""
                 Else
@@ -62,7 +62,7 @@ Public Class GetCurrentUserBranch
     ''' </summary>
     Public Shared Function getBranch() As Object
         If Not DevExpress.ExpressApp.SecuritySystem.CurrentUserName = "admin" Then
-            Dim hremp As Branch = CType((CType(SecuritySystem.CurrentUser, HrEmployee)).Branch, Branch)
+            Dim hremp As Branch = CType(SecuritySystem.CurrentUser, HrEmployee).Branch
             If IsNothing(hremp) Then
                 Return ""
             Else

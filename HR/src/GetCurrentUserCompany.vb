@@ -40,7 +40,7 @@ Public Class GetCurrentUserCompany
                 ' An employee without a company throws here, so Evaluate returns Nothing through
                 ' the Catch. Otherwise the company's Guid is returned, and the "admin" user or a
                 ' user with an administrative role gets Nothing.
-                Dim Company_Id As Guid = CType((CType(SecuritySystem.CurrentUser, HrEmployee)).Company.Oid, Guid)
+                Dim Company_Id As Guid = CType(SecuritySystem.CurrentUser, HrEmployee).Company.Oid
                 If IsNothing(Company_Id) Then
                     Return ""
                 Else
@@ -90,7 +90,7 @@ Public Class GetCurrentUserCompany
 
 
         If Not isAdminstartor AndAlso Not DevExpress.ExpressApp.SecuritySystem.CurrentUserName = "admin" Then
-            Dim Company_Id As Guid = CType((CType(SecuritySystem.CurrentUser, HrEmployee)).Company.Oid, Guid)
+            Dim Company_Id As Guid = CType(SecuritySystem.CurrentUser, HrEmployee).Company.Oid
             If IsNothing(Company_Id) Then
                 Return ""
             Else
