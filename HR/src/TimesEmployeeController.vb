@@ -306,7 +306,7 @@ Public Class TimesEmployeeController
                         ProgressBar1.Update()
                         While (axCZKEM1.SSR_GetGeneralLogData(idwMachineNumber, sdwEnrollNumber, idwVerifyMode, idwInOutMode, idwYear, idwMonth, idwDay, idwHour, idwMinute, idwSecond, idwWorkcode))
                             If (idwYear >= 2014) Then
-                                nCount = CType(nCount, Integer) + 1
+                                nCount = nCount + 1
                                 myWriter.Write(sdwEnrollNumber.PadLeft(9, "0"c) + MySplitString)
                                 myWriter.Write(idwInOutMode.ToString() + MySplitString)
                                 myWriter.Write(idwYear.ToString() + "-" + idwMonth.ToString("00") + "-" + idwDay.ToString("00") + " " + idwHour.ToString("00") + ":" + idwMinute.ToString("00") + ":" + idwSecond.ToString("00") + MySplitString)
@@ -377,10 +377,10 @@ Public Class TimesEmployeeController
                                 If Processed = 0 Then
                                     Dim structUpdate As String = "INSERT INTO [ClockData] ([Oid],[SerialNo],[ActionDate],[ActionType],[EmployeeCardId],[DeviceId],[ActionTime],[Processed]) VALUES (newid() ,(SELECT isnull(MAX(SerialNo),0) +1 FROM ClockData) ,'" + DateFullActionCurrent + "'," + ActionTypeCurrent.ToString() + "," + EmployeeCardNo.ToString() + "," + DeviceNo.ToString() + "," + TimeSpanInSeconds.TotalSeconds.ToString() + ",0)"
                                     Session.ExecuteNonQuery(structUpdate)
-                                    nSucceeded = CType(nSucceeded, Integer) + 1
+                                    nSucceeded = nSucceeded + 1
                                     nTotalSucceeded = nTotalSucceeded + 1
                                 Else
-                                    nOldSucceeded = CType(nOldSucceeded, Integer) + 1
+                                    nOldSucceeded = nOldSucceeded + 1
                                     nTotalSucceeded = nTotalSucceeded + 1
                                 End If
                             End If
@@ -481,7 +481,7 @@ Public Class TimesEmployeeController
                         ProgressBar1.Update()
 
                         While (axCZKEM1.GetAllGLogData(iMachineNumber, idwTMachineNumber, idwEnrollNumber, idwEMachineNumber, idwVerifyMode, idwInOutMode, idwYear, idwMonth, idwDay, idwHour, idwMinute))
-                            nCount = CType(nCount, Integer) + 1
+                            nCount = nCount + 1
                             myWriter.Write(idwEnrollNumber.ToString("000000000") + MySplitString)
                             myWriter.Write(idwInOutMode.ToString() + MySplitString)
                             myWriter.Write(idwYear.ToString() + "-" + idwMonth.ToString("00") + "-" + idwDay.ToString("00") + " " + idwHour.ToString("00") + ":" + idwMinute.ToString("00") + ":" + idwSecond.ToString("00") + MySplitString)
@@ -548,10 +548,10 @@ Public Class TimesEmployeeController
                                 If Processed = 0 Then
                                     Dim structUpdate As String = "INSERT INTO [ClockData] ([Oid],[SerialNo],[ActionDate],[ActionType],[EmployeeCardId],[DeviceId],[ActionTime],[Processed]) VALUES (newid() ,(SELECT isnull(MAX(SerialNo),0) +1 FROM ClockData) ,'" + DateFullActionCurrent + "'," + ActionTypeCurrent.ToString() + "," + EmployeeCardNo.ToString() + "," + DeviceNo.ToString() + "," + TimeSpanInSeconds.TotalSeconds.ToString() + ",0)"
                                     Session.ExecuteNonQuery(structUpdate)
-                                    nSucceeded = CType(nSucceeded, Integer) + 1
+                                    nSucceeded = nSucceeded + 1
                                     nTotalSucceeded = nTotalSucceeded + 1
                                 Else
-                                    nOldSucceeded = CType(nOldSucceeded, Integer) + 1
+                                    nOldSucceeded = nOldSucceeded + 1
                                     nTotalSucceeded = nTotalSucceeded + 1
                                 End If
                             End If
@@ -652,7 +652,7 @@ Public Class TimesEmployeeController
                             ProgressBar1.Update()
                             While (axCZKEM1.GetGeneralLog(idwTMachineNumber, idwYear, idwMonth, idwDay, idwHour, idwMinute, idwSecond, idwInOutMode, idwVerifyMode, idwWorkcode) = 0)
                                 If (idwYear >= 2014) Then
-                                    nCount = CType(nCount, Integer) + 1
+                                    nCount = nCount + 1
                                     myWriter.Write(idwTMachineNumber.ToString("000000000") + MySplitString)
                                     myWriter.Write(idwVerifyMode.ToString() + MySplitString)
                                     myWriter.Write(idwYear.ToString() + "-" + idwMonth.ToString("00") + "-" + idwDay.ToString("00") + " " + idwHour.ToString("00") + ":" + idwMinute.ToString("00") + ":" + idwSecond.ToString("00") + MySplitString)
@@ -715,10 +715,10 @@ Public Class TimesEmployeeController
                                     If Processed = 0 Then
                                         Dim structUpdate As String = "INSERT INTO [ClockData] ([Oid],[SerialNo],[ActionDate],[ActionType],[EmployeeCardId],[DeviceId],[ActionTime],[Processed]) VALUES (newid() ,(SELECT isnull(MAX(SerialNo),0) +1 FROM ClockData) ,'" + DateFullActionCurrent + "'," + ActionTypeCurrent.ToString() + "," + EmployeeCardNo.ToString() + "," + DeviceNo.ToString() + "," + TimeSpanInSeconds.TotalSeconds.ToString() + ",0)"
                                         Session.ExecuteNonQuery(structUpdate)
-                                        nSucceeded = CType(nSucceeded, Integer) + 1
+                                        nSucceeded = nSucceeded + 1
                                         nTotalSucceeded = nTotalSucceeded + 1
                                     Else
-                                        nOldSucceeded = CType(nOldSucceeded, Integer) + 1
+                                        nOldSucceeded = nOldSucceeded + 1
                                         nTotalSucceeded = nTotalSucceeded + 1
                                     End If
                                 End If
@@ -823,7 +823,7 @@ Public Class TimesEmployeeController
                             ProgressBar1.Update()
                             While (axCZKEM1.SSR_GetGeneralLog(idwTMachineNumber, idwYear, idwMonth, idwDay, idwHour, idwMinute, idwSecond, idwInOutMode, idwVerifyMode, idwWorkcode) = 0)
                                 If (idwYear >= 2014) Then
-                                    nCount = CType(nCount, Integer) + 1
+                                    nCount = nCount + 1
                                     myWriter.Write(idwTMachineNumber.ToString("000000000") + MySplitString)
                                     myWriter.Write(idwVerifyMode.ToString() + MySplitString)
                                     myWriter.Write(idwYear.ToString() + "-" + idwMonth.ToString("00") + "-" + idwDay.ToString("00") + " " + idwHour.ToString("00") + ":" + idwMinute.ToString("00") + ":" + idwSecond.ToString("00") + MySplitString)
@@ -886,10 +886,10 @@ Public Class TimesEmployeeController
                                     If Processed = 0 Then
                                         Dim structUpdate As String = "INSERT INTO [ClockData] ([Oid],[SerialNo],[ActionDate],[ActionType],[EmployeeCardId],[DeviceId],[ActionTime],[Processed]) VALUES (newid() ,(SELECT isnull(MAX(SerialNo),0) +1 FROM ClockData) ,'" + DateFullActionCurrent + "'," + ActionTypeCurrent.ToString() + "," + EmployeeCardNo.ToString() + "," + DeviceNo.ToString() + "," + TimeSpanInSeconds.TotalSeconds.ToString() + ",0)"
                                         Session.ExecuteNonQuery(structUpdate)
-                                        nSucceeded = CType(nSucceeded, Integer) + 1
+                                        nSucceeded = nSucceeded + 1
                                         nTotalSucceeded = nTotalSucceeded + 1
                                     Else
-                                        nOldSucceeded = CType(nOldSucceeded, Integer) + 1
+                                        nOldSucceeded = nOldSucceeded + 1
                                         nTotalSucceeded = nTotalSucceeded + 1
                                     End If
                                 End If
@@ -968,10 +968,10 @@ Public Class TimesEmployeeController
                         If Processed = 0 Then
                             Dim structUpdate As String = "INSERT INTO [ClockData] ([Oid],[SerialNo],[ActionDate],[ActionType],[EmployeeCardId],[DeviceId],[ActionTime],[Processed])  VALUES (newid() ,(SELECT isnull(MAX(SerialNo),0) +1 FROM ClockData) ,'" + DateFullActionCurrent + "'," + ActionTypeCurrent.ToString() + "," + EmployeeCardNo.ToString() + "," + DeviceNo.ToString() + "," + TimeSpanInSeconds.TotalSeconds.ToString() + ",0)"
                             Session.ExecuteNonQuery(structUpdate)
-                            nSucceeded = CType(nSucceeded, Integer) + 1
+                            nSucceeded = nSucceeded + 1
                             nTotalSucceeded = nTotalSucceeded + 1
                         Else
-                            nOldSucceeded = CType(nOldSucceeded, Integer) + 1
+                            nOldSucceeded = nOldSucceeded + 1
                             nTotalSucceeded = nTotalSucceeded + 1
                         End If
                     End If
@@ -1053,10 +1053,10 @@ Public Class TimesEmployeeController
                         If Processed = 0 Then
                             Dim structUpdate As String = "INSERT INTO [ClockData] ([Oid],[SerialNo],[ActionDate],[ActionType],[EmployeeCardId],[DeviceId],[ActionTime],[Processed])  VALUES (newid() ,(SELECT isnull(MAX(SerialNo),0) +1 FROM ClockData) ,'" + DateFullActionCurrent + "'," + ActionTypeCurrent.ToString() + "," + EmployeeCardNo.ToString() + "," + DeviceNo.ToString() + "," + TimeSpanInSeconds.TotalSeconds.ToString() + ",0)"
                             Session.ExecuteNonQuery(structUpdate)
-                            nSucceeded = CType(nSucceeded, Integer) + 1
+                            nSucceeded = nSucceeded + 1
                             nTotalSucceeded = nTotalSucceeded + 1
                         Else
-                            nOldSucceeded = CType(nOldSucceeded, Integer) + 1
+                            nOldSucceeded = nOldSucceeded + 1
                             nTotalSucceeded = nTotalSucceeded + 1
                         End If
                     Catch ex As Exception
