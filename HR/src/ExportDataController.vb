@@ -58,7 +58,7 @@ Partial Public Class ExportDataController
     Private Sub Export_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles ExportClockDataFile.Execute
         ' This cast needs an XPO object space. Pending edits to the settings object are saved
         ' before the export reads it.
-        Dim se As Session = CType(CType(ObjectSpace, DevExpress.ExpressApp.Xpo.XPObjectSpace).Session, Session)
+        Dim se As Session = CType(ObjectSpace, DevExpress.ExpressApp.Xpo.XPObjectSpace).Session
         se.CommitTransaction()
         ObjectSpace.CommitChanges()
 
@@ -233,7 +233,7 @@ Partial Public Class ExportDataController
     ''' out. Each line is written only when its value is present and its text is non-empty.
     ''' </summary>
     Private Sub ExportTimeAttendanceDataFile_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles ExportTimeAttendanceDataFile.Execute
-        Dim se As Session = CType(CType(ObjectSpace, DevExpress.ExpressApp.Xpo.XPObjectSpace).Session, Session)
+        Dim se As Session = CType(ObjectSpace, DevExpress.ExpressApp.Xpo.XPObjectSpace).Session
         se.CommitTransaction()
         ObjectSpace.CommitChanges()
 
