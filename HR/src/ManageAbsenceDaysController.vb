@@ -180,10 +180,10 @@ Public Class ManageAbsenceDaysController
     ''' reaches CreateAutoVacation through the handler on the dialog's OK action.
     ''' </summary>
     Private Sub CreateAutomaticVacation_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles CreateAutomaticVacation.Execute
-        Dim osCustomer As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
-        Dim vacationTypePopUp As VacationTypesPopup = osCustomer.CreateObject(Of VacationTypesPopup)()
+        Dim popupObjectSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
+        Dim vacationTypePopUp As VacationTypesPopup = popupObjectSpace.CreateObject(Of VacationTypesPopup)()
 
-        Dim dv As DetailView = Application.CreateDetailView(osCustomer, vacationTypePopUp)
+        Dim dv As DetailView = Application.CreateDetailView(popupObjectSpace, vacationTypePopUp)
         Dim svp As New ShowViewParameters(dv)
         svp.TargetWindow = TargetWindow.NewModalWindow
         svp.Context = TemplateContext.PopupWindow
