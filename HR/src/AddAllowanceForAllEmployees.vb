@@ -52,22 +52,22 @@ Public Class AddAllowanceForAllEmployees
     Private Sub AddAllowanceToAll_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles AddAllowanceToAll.Execute
         Dim CurrentAllowance As AllowanceD = CType(View.CurrentObject, AllowanceD)
         Dim CurrentAllowanceH As AllowanceH = CurrentAllowance.AllowanceH
-        Dim hob As CollectionSource = New CollectionSource(ObjectSpace, GetType(HrEmployee))
+        Dim employees As CollectionSource = New CollectionSource(ObjectSpace, GetType(HrEmployee))
         ' New rows are stamped with the current user.
-        Dim hos As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser = ObjectSpace.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)
-        Dim eca As CollectionSource = New CollectionSource(ObjectSpace, GetType(EmployeeContinuousAllowance))
+        Dim currentUser As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser = ObjectSpace.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)
+        Dim employeeAllowances As CollectionSource = New CollectionSource(ObjectSpace, GetType(EmployeeContinuousAllowance))
         'get max serial no for counting 
         Dim i As Integer = 0
         ' VB sizes the array as Count+1 slots, so one slot stays 0 and Max never goes below 0.
         ' Serials 4 and 9 give {4, 9, 0}, MaxId 9, and new rows get 10, 11, and so on. An empty
         ' table starts numbering at 1.
-        Dim newArray(eca.List.Count) As Integer
-        For Each ec As EmployeeContinuousAllowance In eca.List
+        Dim newArray(employeeAllowances.List.Count) As Integer
+        For Each ec As EmployeeContinuousAllowance In employeeAllowances.List
             newArray(i) = ec.SerialNo
             i = i + 1
         Next
         Dim MaxId As Integer = newArray.Max
-        For Each h As HrEmployee In hob.List
+        For Each h As HrEmployee In employees.List
             If h.JobStatus = HrEmployee.JobStatusList.AtWork Then
                 ' VB "And" does not short-circuit, so HasActiveAllowance runs even for employees
                 ' with no cadre. The nested If below guards the null Cadre.
@@ -98,8 +98,8 @@ Public Class AddAllowanceForAllEmployees
                         _EmployeeContinuousAllowance.RatioType = CType(CurrentAllowance.RatioType, EmployeeContinuousAllowance.RatioTypeList)
                         _EmployeeContinuousAllowance.NativeName = ""
                         _EmployeeContinuousAllowance.ForigenName = ""
-                        _EmployeeContinuousAllowance.LUUser = hos
-                        _EmployeeContinuousAllowance.CRUser = hos
+                        _EmployeeContinuousAllowance.LUUser = currentUser
+                        _EmployeeContinuousAllowance.CRUser = currentUser
                         _EmployeeContinuousAllowance.LUDate = DateTime.Now()
                         _EmployeeContinuousAllowance.CRDate = DateTime.Now()
 
@@ -138,16 +138,16 @@ Public Class AddAllowanceForAllEmployees
     Private Sub EditForAllEmployees_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles EditForAllEmployees.Execute
         Dim CurrentAllowance As AllowanceD = CType(View.CurrentObject, AllowanceD)
         Dim CurrentAllowanceH As AllowanceH = CurrentAllowance.AllowanceH
-        Dim hos As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser = ObjectSpace.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)
+        Dim currentUser As DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser = ObjectSpace.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)
         Dim i As Integer = 0
-        Dim eca As CollectionSource = New CollectionSource(ObjectSpace, GetType(EmployeeContinuousAllowance))
-        eca.BeginUpdateCriteria()
-        eca.Criteria.Add("AllowanceD", New BinaryOperator("AllowanceD", CurrentAllowance))
-        eca.EndUpdateCriteria()
+        Dim employeeAllowances As CollectionSource = New CollectionSource(ObjectSpace, GetType(EmployeeContinuousAllowance))
+        employeeAllowances.BeginUpdateCriteria()
+        employeeAllowances.Criteria.Add("AllowanceD", New BinaryOperator("AllowanceD", CurrentAllowance))
+        employeeAllowances.EndUpdateCriteria()
 
 
 
-        For Each _EmployeeContinuousAllowance As EmployeeContinuousAllowance In eca.List
+        For Each _EmployeeContinuousAllowance As EmployeeContinuousAllowance In employeeAllowances.List
 
 
 
@@ -163,7 +163,7 @@ Public Class AddAllowanceForAllEmployees
             _EmployeeContinuousAllowance.ValueType = CType(CurrentAllowance.ValueType, EmployeeContinuousAllowance.ValueTypeList)
             _EmployeeContinuousAllowance.RatioType = CType(CurrentAllowance.RatioType, EmployeeContinuousAllowance.RatioTypeList)
             ' Only the last-update fields are restamped; the creation fields are kept.
-            _EmployeeContinuousAllowance.LUUser = hos
+            _EmployeeContinuousAllowance.LUUser = currentUser
             _EmployeeContinuousAllowance.LUDate = DateTime.Now()
 
         Next
