@@ -169,7 +169,7 @@ Partial Public Class HrReportsView
         ' Every salary choice needs the current object to be an EmployeeSalaryH, because this cast
         ' runs before branching, and the month read below fails without one.
         Dim VarEmployeeSalaryH As EmployeeSalaryH = CType(View.CurrentObject, EmployeeSalaryH)
-        Dim Test = newObjectSpace.GetObjects(Of EmployeeSalaryH)()
+        Dim salaryHeaders = newObjectSpace.GetObjects(Of EmployeeSalaryH)()
         newObjectSpace.Dispose()
 
         ' The month is read once as an Integer and is used only by choice 37.
