@@ -41,19 +41,19 @@ Partial Public Class Updater
             For Each s As String In directories
                 ' Remove unwanted control characters.
                 s = s.Trim
-                Dim Remognization As String = s
+                Dim entryName As String = s
                 ' Lines of 64 characters or fewer, such as blank trailing pieces, are skipped.
-                If Remognization.Length > 64 Then
+                If entryName.Length > 64 Then
                     ' The four characters at offset 62 serve as both the file name and the
                     ' serial number.
-                    Remognization = Remognization.Substring(62, 4)
-                    If Remognization <> ".." And Remognization <> "." Then
-                        Dim AP As System.Drawing.Image = System.Drawing.Image.FromStream(GetJpgImage(Remognization))
+                    entryName = entryName.Substring(62, 4)
+                    If entryName <> ".." And entryName <> "." Then
+                        Dim advImage As System.Drawing.Image = System.Drawing.Image.FromStream(GetJpgImage(entryName))
 
                         ' Integer.Parse throws on a non-numeric slice, and because the whole
                         ' loop sits in one Try, that ends the refresh for every remaining
                         ' line.
-                        AddImages(AP, Integer.Parse(Remognization))
+                        AddImages(advImage, Integer.Parse(entryName))
 
                     End If
                 End If
