@@ -44,9 +44,9 @@ Public NotInheritable Class RMISSystemModule
     Public Overrides Function GetModuleUpdaters(ByVal objectSpace As IObjectSpace, ByVal versionFromDB As Version) As IEnumerable(Of ModuleUpdater)
         Dim updater As ModuleUpdater = New Updater(objectSpace, versionFromDB)
         ' The stored reports the receipt voucher's print and save actions open by name: the hospital
-        ' receipt voucher print HospitalRVoucher (CreateReceiptVoucherController.9.vb:312) and the
+        ' receipt voucher print HospitalRVoucher (CreateReceiptVoucherController.RevenueInvoicesAndCancellationNotes.vb:312) and the
         ' receipt voucher print RVReport; the customer's account statements HospitalCustomer and
-        ' WebCustomerData (CreateReceiptVoucherController.10.vb).
+        ' WebCustomerData (CreateReceiptVoucherController.RequestVoucherAndCustomerReports.vb).
         Dim reports As New DevExpress.ExpressApp.ReportsV2.PredefinedReportsUpdater(Application, objectSpace, versionFromDB)
         reports.AddPredefinedReport(Of HospitalRVCredit)("HospitalRVoucher")
         reports.AddPredefinedReport(Of RVReport)("RVReport")
