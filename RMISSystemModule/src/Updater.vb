@@ -27,7 +27,7 @@ Public Class Updater
     ''' <summary>
     ''' Stores the layout of the embedded resource "RMISSystem.Module.&lt;reportName&gt;.repx" under that
     ''' name, when no report of that name is stored yet (RV238: the receipt voucher print after an
-    ''' out-patient invoice is saved, ObjectSaved_ViewController.5.vb).
+    ''' out-patient invoice is saved, ObjectSaved_ViewController.OutPatientInvoiceAndRequestSaved.vb).
     ''' </summary>
     Private Sub CreateReport(ByVal reportName As String)
         If ObjectSpace.FindObject(Of RMISReports)(New BinaryOperator("Name", reportName)) IsNot Nothing Then Return
