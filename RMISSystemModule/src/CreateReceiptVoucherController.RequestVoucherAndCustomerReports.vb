@@ -172,7 +172,7 @@ Partial Public Class CreateReceiptVoucherController
     ''' This does nothing when the filter has no customer. Otherwise it refreshes the "CustomerData"
     ''' editor and reloads its collection.
     ''' </summary>
-    Private Sub SimpleAction1_Execute_1(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles RefreshData.Execute
+    Private Sub RefreshData_Execute(ByVal sender As System.Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles RefreshData.Execute
         Dim Filter = TryCast(View.CurrentObject, RMISFilterObject)
         If Not IsNothing(Filter.Customer) Then
             For Each item As ListPropertyEditor In TryCast(View, DetailView).GetItems(Of ListPropertyEditor)()

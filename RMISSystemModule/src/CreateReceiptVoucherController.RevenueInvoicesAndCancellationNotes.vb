@@ -308,7 +308,7 @@ Partial Public Class CreateReceiptVoucherController
     ''' HospitalRVoucher and every other view gets RVReport. Nothing opens when the current
     ''' object's Oid is Guid.Empty.
     ''' </summary>
-    Private Sub SimpleAction1_Execute(sender As Object, e As SimpleActionExecuteEventArgs) Handles ReceiptVoucherReport.Execute
+    Private Sub ReceiptVoucherReport_Execute(sender As Object, e As SimpleActionExecuteEventArgs) Handles ReceiptVoucherReport.Execute
         ReceiptV = TryCast(View.CurrentObject(), RMISReceiptVoucherH)
 
         If ReceiptV.Oid <> Guid.Empty Then
