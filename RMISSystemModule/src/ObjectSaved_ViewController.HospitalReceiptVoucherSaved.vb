@@ -73,7 +73,7 @@ Partial Public Class ObjectSaved_ViewController
 	''' must be an RMISReceiptVoucherH with its Customer and detail references set, because every
 	''' branch reads them without a check.
 	''' </summary>
-	Private Sub ReceiptVoucherSaved2(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub HospitalReceiptVoucherSaved(ByVal sender As Object, ByVal e As System.EventArgs)
 		' In this view the payer's customer type picks the category code sent with every posting:
 		' 7 for student, 6 for member and 8 for donor. Any other customer type posts nothing and
 		' shows no prompt.

@@ -94,7 +94,7 @@ Partial Public Class ObjectSaved_ViewController
 
         ' Three different views share one save handler.
         If View.Id.Equals("Hospital_ReceiptVoucher_DetailView") Or View.Id.Equals("HospitalReceiptVoucherDetail_DetialView") Or View.Id.Equals("HospitalReceiptVoucherStuMemDetail_DetialView") Then
-            AddHandler ObjectSpace.Committed, AddressOf ReceiptVoucherSaved2
+            AddHandler ObjectSpace.Committed, AddressOf HospitalReceiptVoucherSaved
         End If
 
         ' This view was already given a save handler above and also gets a handler for when its
@@ -154,7 +154,7 @@ Partial Public Class ObjectSaved_ViewController
         RemoveHandler ObjectSpace.Committed, AddressOf NoteCancellationSaved
         RemoveHandler ObjectSpace.Committed, AddressOf DebitNoteSaved
         RemoveHandler ObjectSpace.Committed, AddressOf ReceiptVoucherSaved
-        RemoveHandler ObjectSpace.Committed, AddressOf ReceiptVoucherSaved2
+        RemoveHandler ObjectSpace.Committed, AddressOf HospitalReceiptVoucherSaved
         RemoveHandler View.ControlsCreated, AddressOf MunicReceiptVoucherCreated
         RemoveHandler View.ControlsCreated, AddressOf HospitalReceiptVoucherCreated
         RemoveHandler View.ControlsCreated, AddressOf MunicRevenueControlsCreated
