@@ -147,10 +147,10 @@ Partial Public Class ListView_ViewController
 
                         Dim OkAction As SimpleAction = CType(lvParams.Controllers(0).Actions("DialogOK"), SimpleAction)
 
-                        ' Confirming with OK goes to ShowAccounts_Execute, and picking an item in
+                        ' Confirming with OK goes to LookupDialogOK_Execute, and picking an item in
                         ' the list goes to ProcessSelectedItem. Both write into the focused row of
                         ' the originating grid.
-                        AddHandler lvParams.Controllers(0).Actions("DialogOK").ProcessCreatedView, AddressOf ShowAccounts_Execute
+                        AddHandler lvParams.Controllers(0).Actions("DialogOK").ProcessCreatedView, AddressOf LookupDialogOK_Execute
 
                         AddHandler DirectCast(lvParams.CreatedView, DevExpress.ExpressApp.ListView).ProcessSelectedItem, AddressOf ProcessSelectedItem
                         Dim ss As ShowViewSource = New ShowViewSource(Frame, CType(Nothing, ActionBase))
@@ -192,7 +192,7 @@ Partial Public Class ListView_ViewController
 
                         Dim OkAction As SimpleAction = CType(lvParams.Controllers(0).Actions("DialogOK"), SimpleAction)
 
-                        AddHandler lvParams.Controllers(0).Actions("DialogOK").ProcessCreatedView, AddressOf ShowAccounts_Execute
+                        AddHandler lvParams.Controllers(0).Actions("DialogOK").ProcessCreatedView, AddressOf LookupDialogOK_Execute
 
                         AddHandler DirectCast(lvParams.CreatedView, DevExpress.ExpressApp.ListView).ProcessSelectedItem, AddressOf ProcessSelectedItem
                         Dim ss As ShowViewSource = New ShowViewSource(Frame, CType(Nothing, ActionBase))
@@ -231,7 +231,7 @@ Partial Public Class ListView_ViewController
 
                         Dim OkAction As SimpleAction = CType(lvParams.Controllers(0).Actions("DialogOK"), SimpleAction)
 
-                        AddHandler lvParams.Controllers(0).Actions("DialogOK").ProcessCreatedView, AddressOf ShowAccounts_Execute
+                        AddHandler lvParams.Controllers(0).Actions("DialogOK").ProcessCreatedView, AddressOf LookupDialogOK_Execute
 
                         AddHandler DirectCast(lvParams.CreatedView, DevExpress.ExpressApp.ListView).ProcessSelectedItem, AddressOf ProcessSelectedItem
                         Dim ss As ShowViewSource = New ShowViewSource(Frame, CType(Nothing, ActionBase))
@@ -264,7 +264,7 @@ Partial Public Class ListView_ViewController
                             lvParams.CreatedView.IsRoot = False
                             Dim OkAction As SimpleAction = CType(lvParams.Controllers(0).Actions("DialogOK"), SimpleAction)
 
-                            AddHandler lvParams.Controllers(0).Actions("DialogOK").ProcessCreatedView, AddressOf ShowAccounts_Execute
+                            AddHandler lvParams.Controllers(0).Actions("DialogOK").ProcessCreatedView, AddressOf LookupDialogOK_Execute
 
                             AddHandler DirectCast(lvParams.CreatedView, DevExpress.ExpressApp.ListView).ProcessSelectedItem, AddressOf ProcessSelectedItem
 
@@ -284,7 +284,7 @@ Partial Public Class ListView_ViewController
     End Sub
 
 
-    Private Sub ShowAccounts_Execute(ByVal sender As Object, ByVal e As SimpleActionExecuteEventArgs)
+    Private Sub LookupDialogOK_Execute(ByVal sender As Object, ByVal e As SimpleActionExecuteEventArgs)
 
         ' Only when focus is on the new-item row and that row has no object yet, a row is added.
         ' RevenueObj is then taken from the current object, so the revenue and sub-revenue
