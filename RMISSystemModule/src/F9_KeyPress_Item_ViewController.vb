@@ -43,7 +43,7 @@ Public Class F9_KeyPress_Item_ViewController
     Private sharedCustomer As tblRMISCustomer
     ''' <summary>
     ''' Shared, so every instance of this controller sees the same value; keyPressed sets it and
-    ''' ShowProjects_Execute reads it after the popup is confirmed.
+    ''' LookupDialogOK_Execute reads it after the popup is confirmed.
     ''' </summary>
     Public Shared focusedItem As String
     Private Function GetEditors() As IList(Of PropertyEditor)
@@ -116,7 +116,7 @@ Public Class F9_KeyPress_Item_ViewController
 
 
                         ' The popup gets its own object space, so the customer it returns is not
-                        ' in this view's session; see the re-fetch in ShowProjects_Execute.
+                        ' in this view's session; see the re-fetch in LookupDialogOK_Execute.
                         Dim objectSpace1 As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
                         Dim CustomerCollectionSource As CollectionSource = CType(Application.CreateCollectionSource(objectSpace1, GetType(tblRMISCustomer), "tblRMISCustomer_LookupListView"), CollectionSource)
 
@@ -132,7 +132,7 @@ Public Class F9_KeyPress_Item_ViewController
                         ' Controllers(0) is the DialogController added just above, the only
                         ' controller in this collection.
                         Dim dial As SimpleAction = CType(invoiceLines.Controllers(0).Actions("DialogOK"), SimpleAction)
-                        AddHandler invoiceLines.Controllers(0).Actions("DialogOK").ProcessCreatedView, AddressOf ShowProjects_Execute
+                        AddHandler invoiceLines.Controllers(0).Actions("DialogOK").ProcessCreatedView, AddressOf LookupDialogOK_Execute
 
                         AddHandler CType(invoiceLines.CreatedView, DevExpress.ExpressApp.ListView).ProcessSelectedItem, AddressOf ProcessSelectedItem
                         Dim src = New ShowViewSource(Frame, Nothing)
@@ -158,7 +158,7 @@ Public Class F9_KeyPress_Item_ViewController
                         invoiceLines.Controllers.Add(Application.CreateController(Of DialogController))
 
                         Dim dial As SimpleAction = CType(invoiceLines.Controllers(0).Actions("DialogOK"), SimpleAction)
-                        AddHandler invoiceLines.Controllers(0).Actions("DialogOK").ProcessCreatedView, AddressOf ShowProjects_Execute
+                        AddHandler invoiceLines.Controllers(0).Actions("DialogOK").ProcessCreatedView, AddressOf LookupDialogOK_Execute
 
                         AddHandler CType(invoiceLines.CreatedView, DevExpress.ExpressApp.ListView).ProcessSelectedItem, AddressOf ProcessSelectedItem
                         Dim src = New ShowViewSource(Frame, Nothing)
@@ -180,7 +180,7 @@ Public Class F9_KeyPress_Item_ViewController
         End If
     End Sub
 
-    Private Sub ShowProjects_Execute(sender As Object, e As SimpleActionExecuteEventArgs)
+    Private Sub LookupDialogOK_Execute(sender As Object, e As SimpleActionExecuteEventArgs)
         ' inv is Nothing unless the current object is an invoice header, and then nothing is
         ' written.
         Dim inv As tblRMISRevenueInvoiceH = TryCast(View.CurrentObject, tblRMISRevenueInvoiceH)
