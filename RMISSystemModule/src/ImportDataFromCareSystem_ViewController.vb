@@ -29,7 +29,7 @@ Partial Public Class ImportDataFromCareSystem_ViewController
     Private importForm As Form
     Private dateTime1 As DateTimePicker
     Private dateTime2 As DateTimePicker
-    Private PublicVal As Short = 0
+    Private ProgressStage As Short = 0
 
     ''' <summary>
     ''' Adds the controller to the given container after the parameterless constructor has run
@@ -197,9 +197,9 @@ Partial Public Class ImportDataFromCareSystem_ViewController
                 ProgressBar.TabIndex = 2
                 ProgressBar.Properties.PercentView = True
                 ' This selects the "Import Inpatient Invoices" caption in
-                ' HospitalInPatientInvoices.
-                PublicVal = 2
-                AddHandler ProgressBar.CustomDisplayText, AddressOf HospitalInPatientInvoices
+                ' ProgressBar_CustomDisplayText.
+                ProgressStage = 2
+                AddHandler ProgressBar.CustomDisplayText, AddressOf ProgressBar_CustomDisplayText
                 ProgressBar.Properties.Minimum = 0
                 NewForm.Controls.Add(ProgressBar)
                 ProgressBar.Dock = DockStyle.Fill
@@ -1212,20 +1212,20 @@ Partial Public Class ImportDataFromCareSystem_ViewController
     End Function
 
     ''' <summary>
-    ''' Sets the progress bar caption: PublicVal picks the prefix and e.Value is the current
-    ''' position. The hospital import sets PublicVal to 2 before showing the bar.
+    ''' Sets the progress bar caption: ProgressStage picks the prefix and e.Value is the current
+    ''' position. The hospital import sets ProgressStage to 2 before showing the bar.
     ''' </summary>
-    Private Sub HospitalInPatientInvoices(sender As Object, e As DevExpress.XtraEditors.Controls.CustomDisplayTextEventArgs)
-        If PublicVal = 1 Then
+    Private Sub ProgressBar_CustomDisplayText(sender As Object, e As DevExpress.XtraEditors.Controls.CustomDisplayTextEventArgs)
+        If ProgressStage = 1 Then
             Dim myLocalInvoice As String = e.Value.ToString
             e.DisplayText = "Checking Cancelled Vouchers : " + myLocalInvoice
-        ElseIf PublicVal = 2 Then
+        ElseIf ProgressStage = 2 Then
             Dim myLocalInvoice As String = e.Value.ToString
             e.DisplayText = "Import Inpatient Invoices : " + myLocalInvoice
-        ElseIf PublicVal = 3 Then
+        ElseIf ProgressStage = 3 Then
             Dim myLocalInvoice As String = e.Value.ToString
             e.DisplayText = "Import Receipt Vouchers : " + myLocalInvoice
-        ElseIf PublicVal = 4 Then
+        ElseIf ProgressStage = 4 Then
             Dim myLocalInvoice As String = e.Value.ToString
             e.DisplayText = "Checking Cancelled Invoices : " + myLocalInvoice
         End If
