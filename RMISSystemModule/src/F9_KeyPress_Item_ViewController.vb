@@ -121,22 +121,22 @@ Public Class F9_KeyPress_Item_ViewController
                         Dim CustomerCollectionSource As CollectionSource = CType(Application.CreateCollectionSource(objectSpace1, GetType(tblRMISCustomer), "tblRMISCustomer_LookupListView"), CollectionSource)
 
 
-                        Dim invoiceLines As ShowViewParameters = New ShowViewParameters()
+                        Dim lookupParams As ShowViewParameters = New ShowViewParameters()
 
-                        invoiceLines.CreatedView = Application.CreateListView("tblRMISCustomer_LookupListView", CustomerCollectionSource, True)
+                        lookupParams.CreatedView = Application.CreateListView("tblRMISCustomer_LookupListView", CustomerCollectionSource, True)
 
-                        invoiceLines.TargetWindow = TargetWindow.Current
-                        invoiceLines.Context = TemplateContext.PopupWindow
-                        invoiceLines.Controllers.Add(Application.CreateController(Of DialogController))
+                        lookupParams.TargetWindow = TargetWindow.Current
+                        lookupParams.Context = TemplateContext.PopupWindow
+                        lookupParams.Controllers.Add(Application.CreateController(Of DialogController))
 
                         ' Controllers(0) is the DialogController added just above, the only
                         ' controller in this collection.
-                        Dim dial As SimpleAction = CType(invoiceLines.Controllers(0).Actions("DialogOK"), SimpleAction)
-                        AddHandler invoiceLines.Controllers(0).Actions("DialogOK").ProcessCreatedView, AddressOf LookupDialogOK_Execute
+                        Dim dial As SimpleAction = CType(lookupParams.Controllers(0).Actions("DialogOK"), SimpleAction)
+                        AddHandler lookupParams.Controllers(0).Actions("DialogOK").ProcessCreatedView, AddressOf LookupDialogOK_Execute
 
-                        AddHandler CType(invoiceLines.CreatedView, DevExpress.ExpressApp.ListView).ProcessSelectedItem, AddressOf ProcessSelectedItem
+                        AddHandler CType(lookupParams.CreatedView, DevExpress.ExpressApp.ListView).ProcessSelectedItem, AddressOf ProcessSelectedItem
                         Dim src = New ShowViewSource(Frame, Nothing)
-                        Application.ShowViewStrategy.ShowView(invoiceLines, src)
+                        Application.ShowViewStrategy.ShowView(lookupParams, src)
                     ElseIf View.Id.Equals("RMISCancellationNoteH_DetailView") Then
                         ' On the cancellation note only the NoteNo field opens a lookup.
                         Select Case focusedItem
@@ -146,23 +146,23 @@ Public Class F9_KeyPress_Item_ViewController
 
 
                         Dim objectSpace1 As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
-                        Dim CustomerCollectionSource As CollectionSource = CType(Application.CreateCollectionSource(objectSpace1, GetType(RMISDBDetail), "RMISDBCancellationNote_listView"), CollectionSource)
+                        Dim NoteCollectionSource As CollectionSource = CType(Application.CreateCollectionSource(objectSpace1, GetType(RMISDBDetail), "RMISDBCancellationNote_listView"), CollectionSource)
 
 
-                        Dim invoiceLines As ShowViewParameters = New ShowViewParameters()
+                        Dim lookupParams As ShowViewParameters = New ShowViewParameters()
 
-                        invoiceLines.CreatedView = Application.CreateListView("RMISDBCancellationNote_listView", CustomerCollectionSource, True)
+                        lookupParams.CreatedView = Application.CreateListView("RMISDBCancellationNote_listView", NoteCollectionSource, True)
 
-                        invoiceLines.TargetWindow = TargetWindow.Current
-                        invoiceLines.Context = TemplateContext.PopupWindow
-                        invoiceLines.Controllers.Add(Application.CreateController(Of DialogController))
+                        lookupParams.TargetWindow = TargetWindow.Current
+                        lookupParams.Context = TemplateContext.PopupWindow
+                        lookupParams.Controllers.Add(Application.CreateController(Of DialogController))
 
-                        Dim dial As SimpleAction = CType(invoiceLines.Controllers(0).Actions("DialogOK"), SimpleAction)
-                        AddHandler invoiceLines.Controllers(0).Actions("DialogOK").ProcessCreatedView, AddressOf LookupDialogOK_Execute
+                        Dim dial As SimpleAction = CType(lookupParams.Controllers(0).Actions("DialogOK"), SimpleAction)
+                        AddHandler lookupParams.Controllers(0).Actions("DialogOK").ProcessCreatedView, AddressOf LookupDialogOK_Execute
 
-                        AddHandler CType(invoiceLines.CreatedView, DevExpress.ExpressApp.ListView).ProcessSelectedItem, AddressOf ProcessSelectedItem
+                        AddHandler CType(lookupParams.CreatedView, DevExpress.ExpressApp.ListView).ProcessSelectedItem, AddressOf ProcessSelectedItem
                         Dim src = New ShowViewSource(Frame, Nothing)
-                        Application.ShowViewStrategy.ShowView(invoiceLines, src)
+                        Application.ShowViewStrategy.ShowView(lookupParams, src)
 
                     End If
 
