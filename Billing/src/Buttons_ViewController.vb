@@ -503,7 +503,7 @@ Public Class Buttons_ViewController
     ''' SaveAction has no target view, so it shows everywhere, but it acts only in the two detail
     ''' views tested below.
     ''' </summary>
-    Private Sub SimpleAction1_Execute(ByVal sender As Object, ByVal e As SimpleActionExecuteEventArgs) Handles SaveAction.Execute
+    Private Sub SaveAction_Execute(ByVal sender As Object, ByVal e As SimpleActionExecuteEventArgs) Handles SaveAction.Execute
 
         If View.Id.Equals("BIS_EDIT_READING_NOTE_DetailView") Then
 
