@@ -474,20 +474,20 @@ Public Class Buttons_ViewController
                 Else
 
 
-                    Dim myReason As BIS_EDIT_READING_NOTE = ObjSpace.CreateObject(Of BIS_EDIT_READING_NOTE)()
-                    myReason.BIS_READINGSs.Add(reading)
+                    Dim editReadingNote As BIS_EDIT_READING_NOTE = ObjSpace.CreateObject(Of BIS_EDIT_READING_NOTE)()
+                    editReadingNote.BIS_READINGSs.Add(reading)
                     If Not IsNothing(bill) Then
-                        myReason.BIS_BILL_HEADERs.Add(bill)
+                        editReadingNote.BIS_BILL_HEADERs.Add(bill)
                     End If
-                    myReason.NOTE_DATE = Today.Date
+                    editReadingNote.NOTE_DATE = Today.Date
                     ' The cycle, list and customer are fetched again through ObjSpace because XPO
                     ' objects referenced by the note must belong to the same session as the note.
-                    myReason.CYCLE_NO = ObjSpace.FindObject(Of BIS_CYCLES)(CriteriaOperator.Parse("Oid = ?", cyc.Oid))
-                    myReason.PARTICIPATION_NO = ObjSpace.FindObject(Of BIS_CREATE_READINGS)(CriteriaOperator.Parse("Oid = ?", DeActivateActions_ViewController.CRVal))
-                    myReason.PREVIOUS_READING = DeActivateActions_ViewController.PreReading
-                    myReason.CUSTOMER = ObjSpace.FindObject(Of BIS_CUSTOMER)(CriteriaOperator.Parse("Oid = ?", DeActivateActions_ViewController.Customer))
+                    editReadingNote.CYCLE_NO = ObjSpace.FindObject(Of BIS_CYCLES)(CriteriaOperator.Parse("Oid = ?", cyc.Oid))
+                    editReadingNote.PARTICIPATION_NO = ObjSpace.FindObject(Of BIS_CREATE_READINGS)(CriteriaOperator.Parse("Oid = ?", DeActivateActions_ViewController.CRVal))
+                    editReadingNote.PREVIOUS_READING = DeActivateActions_ViewController.PreReading
+                    editReadingNote.CUSTOMER = ObjSpace.FindObject(Of BIS_CUSTOMER)(CriteriaOperator.Parse("Oid = ?", DeActivateActions_ViewController.Customer))
                     Dim svp As New ShowViewParameters
-                    svp.CreatedView = Application.CreateDetailView(ObjSpace, "BIS_EDIT_READING_NOTE_DetailView", True, myReason)
+                    svp.CreatedView = Application.CreateDetailView(ObjSpace, "BIS_EDIT_READING_NOTE_DetailView", True, editReadingNote)
                     svp.TargetWindow = TargetWindow.NewWindow
 
                     Dim svs As New ShowViewSource(Frame, Nothing)
