@@ -27,7 +27,7 @@ Public Class REPORTS_ACTIONS_ViewController
     Protected Overrides Sub OnActivated()
         MyBase.OnActivated()
     End Sub
-    Private Sub BillsAction_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles BillsReportsAction.Execute
+    Private Sub BillsReportsAction_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles BillsReportsAction.Execute
         Dim report As ReportData = Nothing
         ' The name must match a stored ReportData name exactly. FindObject returns Nothing when no
         ' definition has that name.
