@@ -62,9 +62,9 @@ Public Class REPORTS_ACTIONS_ViewController
             ' This branch uses the ReportsV2 storage, not ReportData. It matches on DisplayName
             ' and previews a container handle through the V2 controller, so this report must be
             ' stored as ReportDataV2.
-            Dim reportName = ObjectSpace.FindObject(Of DevExpress.Persistent.BaseImpl.ReportDataV2)(New DevExpress.Data.Filtering.BinaryOperator("DisplayName", "CAccounts"))
-            Dim str = DevExpress.ExpressApp.ReportsV2.ReportDataProvider.ReportsStorage.GetReportContainerHandle(reportName)
-            Me.Frame.GetController(Of DevExpress.ExpressApp.ReportsV2.ReportServiceController).ShowPreview(str)
+            Dim accountsReport = ObjectSpace.FindObject(Of DevExpress.Persistent.BaseImpl.ReportDataV2)(New DevExpress.Data.Filtering.BinaryOperator("DisplayName", "CAccounts"))
+            Dim reportHandle = DevExpress.ExpressApp.ReportsV2.ReportDataProvider.ReportsStorage.GetReportContainerHandle(accountsReport)
+            Me.Frame.GetController(Of DevExpress.ExpressApp.ReportsV2.ReportServiceController).ShowPreview(reportHandle)
         ElseIf e.SelectedChoiceActionItem.Caption.Equals("كشف حساب مكلف - مفصل") Then
             Dim report As ReportData = Nothing
             report = ObjectSpace.FindObject(Of ReportData)(New DevExpress.Data.Filtering.BinaryOperator("Name", "AccountsTest"))
