@@ -463,20 +463,20 @@ Partial Public Class DeActivateActions_ViewController
             Frame.GetController(Of Buttons_ViewController).Actions("CloseAction").Active.SetItemValue("MyReson", False)
         End If
         ' On the two cycle LIST views, the selected row drives CloseAction, TransferAction and
-        ' TranferToFund through CurrentRowChanged. The handler only changes Enabled and leaves the
+        ' TranferToFund through CycleListRowChanged. The handler only changes Enabled and leaves the
         ' Active state set above as it is.
         If View.Id.Equals("BILLING_ELECTRICITY_CYCLES_LIST_ListView") Or View.Id.Equals("BILLING_WATER_CYCLES_LIST_ListView") Then
-            AddHandler View.SelectionChanged, AddressOf CurrentRowChanged
+            AddHandler View.SelectionChanged, AddressOf CycleListRowChanged
         End If
         ' BILLING_WATER_CYCLES_ListView is also in the EditReading block below. That view
-        ' therefore runs both CurrentRowChange and CycleChanged on each selection change.
+        ' therefore runs both CreateReadingsRowChanged and CycleChanged on each selection change.
         If View.Id.Equals("BILLING_ELECTRICITY_CREATE_READINGS_ListView") Or View.Id.Equals("BILLING_WATER_CYCLES_ListView") Then
-            AddHandler View.SelectionChanged, AddressOf CurrentRowChange
+            AddHandler View.SelectionChanged, AddressOf CreateReadingsRowChanged
         End If
         ' Each selection change on this list copies the selected BIS_READINGS row into the Shared
         ' reading fields.
         If View.Id.Equals("BILLING_READINGS_ListView") Then
-            AddHandler View.SelectionChanged, AddressOf RowChanged
+            AddHandler View.SelectionChanged, AddressOf ReadingRowChanged
         End If
         If View.Id.Equals("BIS_EDIT_READING_NOTE_DetailView") Then
             CType(Frame.GetController(Of DevExpress.ExpressApp.SystemModule.DetailViewController).SaveAction, DevExpress.ExpressApp.Actions.SimpleAction).Active.SetItemValue("myReason", False)
@@ -504,10 +504,10 @@ Partial Public Class DeActivateActions_ViewController
             CType(Frame.GetController(Of DevExpress.ExpressApp.SystemModule.DetailViewController).SaveAndCloseAction, DevExpress.ExpressApp.Actions.SimpleAction).Active.SetItemValue("myReason", False)
             Frame.GetController(Of DevExpress.ExpressApp.SystemModule.DetailViewController).SaveAndNewAction.Active.SetItemValue("myReason", False)
         End If
-        ' On the bill constants association list, each selection change runs CurrenctRowChanged,
+        ' On the bill constants association list, each selection change runs BillConstantRowChanged,
         ' which guards one constant row against deletion and editing.
         If View.Id.Equals("BILLING_BIS_BILL_CONSTANTS_ASSOCIATION_ListView") Then
-            AddHandler View.SelectionChanged, AddressOf CurrenctRowChanged
+            AddHandler View.SelectionChanged, AddressOf BillConstantRowChanged
 
         End If
         If View.Id.Equals("BILLING_BILL_CONSTANTS_HISTORY_ListView") Or View.Id.Equals("BILLING_CONSUMPTION_SEGMENT_HISTORY_ListView") Then
@@ -550,11 +550,11 @@ Partial Public Class DeActivateActions_ViewController
     End Sub
 
     Protected Overrides Sub OnDeactivated()
-        RemoveHandler View.SelectionChanged, AddressOf CurrentRowChanged
-        RemoveHandler View.SelectionChanged, AddressOf CurrentRowChange
-        RemoveHandler View.SelectionChanged, AddressOf RowChanged
+        RemoveHandler View.SelectionChanged, AddressOf CycleListRowChanged
+        RemoveHandler View.SelectionChanged, AddressOf CreateReadingsRowChanged
+        RemoveHandler View.SelectionChanged, AddressOf ReadingRowChanged
         RemoveHandler View.SelectionChanged, AddressOf CycleChanged
-        RemoveHandler View.SelectionChanged, AddressOf CurrenctRowChanged
+        RemoveHandler View.SelectionChanged, AddressOf BillConstantRowChanged
         RemoveHandler View.SelectionChanged, AddressOf StartingNoteRowChanged
         MyBase.OnDeactivated()
     End Sub
@@ -565,7 +565,7 @@ Partial Public Class DeActivateActions_ViewController
     ''' must be a BIS_CYCLES; TryCast gives Nothing for any other type, and the property read then
     ''' throws.
     ''' </summary>
-    Private Sub CurrentRowChanged(sender As Object, e As EventArgs)
+    Private Sub CycleListRowChanged(sender As Object, e As EventArgs)
 
         Dim gridListEditor As DevExpress.ExpressApp.Win.Editors.GridListEditor = TryCast(CType(View, DevExpress.ExpressApp.ListView).Editor, DevExpress.ExpressApp.Win.Editors.GridListEditor)
         Dim gridView As DevExpress.XtraGrid.Views.Grid.GridView = If(gridListEditor IsNot Nothing, gridListEditor.GridView, Nothing)
@@ -634,7 +634,7 @@ Partial Public Class DeActivateActions_ViewController
     ''' Shared fields keep whatever the previous selection left. SERVICE_TYPE must be set, or
     ''' reading its Oid throws.
     ''' </summary>
-    Private Sub CurrentRowChange(sender As Object, e As EventArgs)
+    Private Sub CreateReadingsRowChanged(sender As Object, e As EventArgs)
 
         If TryCast(View, DevExpress.ExpressApp.ListView).SelectedObjects.Count <> 0 Then
             If Not IsNothing(TryCast(TryCast(View, DevExpress.ExpressApp.ListView).SelectedObjects(0), BIS_CREATE_READINGS)) Then
@@ -663,7 +663,7 @@ Partial Public Class DeActivateActions_ViewController
     ''' Takes only the first selected object. It must be a BIS_READINGS with AGREEMENT_NO and
     ''' CUSTOMERS set, or the Oid reads throw. An empty selection leaves the fields unchanged.
     ''' </summary>
-    Private Sub RowChanged(sender As Object, e As EventArgs)
+    Private Sub ReadingRowChanged(sender As Object, e As EventArgs)
 
         If TryCast(View, DevExpress.ExpressApp.ListView).SelectedObjects.Count <> 0 Then
 
@@ -714,7 +714,7 @@ Partial Public Class DeActivateActions_ViewController
     ''' selected, Delete is hidden and a ShowingEditor handler is attached to the focused grid view.
     ''' NativeName is checked for Nothing first because calling Equals on Nothing throws.
     ''' </summary>
-    Private Sub CurrenctRowChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BillConstantRowChanged(ByVal sender As Object, ByVal e As System.EventArgs)
 
         If TryCast(View, DevExpress.ExpressApp.ListView).SelectedObjects.Count <> 0 Then
             CType(Frame.GetController(Of DevExpress.ExpressApp.SystemModule.DeleteObjectsViewController).DeleteAction, DevExpress.ExpressApp.Actions.SimpleAction).Active.SetItemValue("MyReson", True)
