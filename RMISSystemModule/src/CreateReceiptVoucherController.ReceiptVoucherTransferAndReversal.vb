@@ -30,63 +30,63 @@ Partial Public Class CreateReceiptVoucherController
         If View.Id.Equals("PrePaiedReceiptVoucher_ListView") Then
             ' Counts this user's receipt vouchers with tranferStatus 1. A count of zero shows a
             ' message and skips the procedure call.
-            Dim HOrderCount As Integer = CType((CType(ObjectSpace, XPObjectSpace)).Session.ExecuteQuery("SELECT COUNT(Oid) from RMISDBDetail where DocumentName = 'Receipt Voucher' and tranferStatus = 1 and CRUser ='" & CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).Oid.ToString() & "' and (VoucherType = 1 Or VoucherType = 2)").ResultSet(0).Rows(0).Values(0), Integer)
+            Dim HOrderCount As Integer = CType((CType(ObjectSpace, XPObjectSpace)).Session.ExecuteQuery("SELECT COUNT(Oid) from RMISDBDetail where DocumentName = 'Receipt Voucher' and tranferStatus = 1 and CRUser ='" & CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).Oid.ToString() & "' and (VoucherType = 1 Or VoucherType = 2)").ResultSet(0).Rows(0).Values(0), Integer)
             If HOrderCount = 0 Then
-                XtraMessageBox.Show(CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).UserName.ToString() + " لا يوجد سندات دفع مسبق غير مرحلة للمستخدم ")
+                XtraMessageBox.Show(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).UserName.ToString() + " لا يوجد سندات دفع مسبق غير مرحلة للمستخدم ")
                 Exit Sub
 
             End If
-            Dim ReceiptVoucher As SelectedData = CType(ObjectSpace, XPObjectSpace).Session.ExecuteSproc("RMISTransferPrePayedReceiptVouchers", New OperandValue(CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).Oid), New OperandValue("سندات قبض نظام الدفع المسبق"), New OperandValue(1))
+            Dim ReceiptVoucher As SelectedData = CType(ObjectSpace, XPObjectSpace).Session.ExecuteSproc("RMISTransferPrePayedReceiptVouchers", New OperandValue(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).Oid), New OperandValue("سندات قبض نظام الدفع المسبق"), New OperandValue(1))
             ' The procedure changes rows outside this session. Refresh reloads the list so it
             ' shows the new statuses.
             ObjectSpace.Refresh()
             XtraMessageBox.Show("تمت عملية ترحيل سندات القبض بنجاح")
 
         ElseIf View.Id.Equals("RMISReceiptVoucherH_ListView") Then
-            Dim HOrderCount As Integer = CType((CType(ObjectSpace, XPObjectSpace)).Session.ExecuteQuery("SELECT COUNT(Oid) from RMISDBDetail where DocumentName = 'Receipt Voucher' and tranferStatus = 1 and CRUser ='" & CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).Oid.ToString() & "' and (VoucherType = 0)").ResultSet(0).Rows(0).Values(0), Integer)
+            Dim HOrderCount As Integer = CType((CType(ObjectSpace, XPObjectSpace)).Session.ExecuteQuery("SELECT COUNT(Oid) from RMISDBDetail where DocumentName = 'Receipt Voucher' and tranferStatus = 1 and CRUser ='" & CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).Oid.ToString() & "' and (VoucherType = 0)").ResultSet(0).Rows(0).Values(0), Integer)
             If HOrderCount = 0 Then
-                XtraMessageBox.Show(CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).UserName.ToString() + " لا يوجد سندات  قبض غير مرحلة للمستخدم  ")
+                XtraMessageBox.Show(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).UserName.ToString() + " لا يوجد سندات  قبض غير مرحلة للمستخدم  ")
                 Exit Sub
 
             End If
-            Dim ReceiptVoucher As SelectedData = CType(ObjectSpace, XPObjectSpace).Session.ExecuteSproc("RMISTransferNoramlReceiptVouchers", New OperandValue(CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).Oid), New OperandValue(" RMIS سندات قبض"), New OperandValue(0))
+            Dim ReceiptVoucher As SelectedData = CType(ObjectSpace, XPObjectSpace).Session.ExecuteSproc("RMISTransferNoramlReceiptVouchers", New OperandValue(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).Oid), New OperandValue(" RMIS سندات قبض"), New OperandValue(0))
             ObjectSpace.Refresh()
             XtraMessageBox.Show("تمت عملية ترحيل سندات القبض بنجاح")
 
         ElseIf View.Id.Equals("HospitalOutPatientReceiptVoucher_ListView") Then
-            Dim HOrderCount As Integer = CType((CType(ObjectSpace, XPObjectSpace)).Session.ExecuteQuery("SELECT COUNT(Oid) from RMISDBDetail where DocumentName = 'Receipt Voucher' and tranferStatus = 1 and CRUser ='" & CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).Oid.ToString() & "' and (VoucherType = 5)").ResultSet(0).Rows(0).Values(0), Integer)
+            Dim HOrderCount As Integer = CType((CType(ObjectSpace, XPObjectSpace)).Session.ExecuteQuery("SELECT COUNT(Oid) from RMISDBDetail where DocumentName = 'Receipt Voucher' and tranferStatus = 1 and CRUser ='" & CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).Oid.ToString() & "' and (VoucherType = 5)").ResultSet(0).Rows(0).Values(0), Integer)
             If HOrderCount = 0 Then
-                XtraMessageBox.Show(CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).UserName.ToString() + " لا يوجد سندات  قبض عيادات خارجية غير مرحلة للمستخدم   ")
+                XtraMessageBox.Show(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).UserName.ToString() + " لا يوجد سندات  قبض عيادات خارجية غير مرحلة للمستخدم   ")
                 Exit Sub
 
             End If
-            Dim ReceiptVoucher As SelectedData = CType(ObjectSpace, XPObjectSpace).Session.ExecuteSproc("RMISTransferHospitalReceiptVouchers", New OperandValue(CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).Oid), New OperandValue(" RMIS سندات قبض"), New OperandValue(5))
+            Dim ReceiptVoucher As SelectedData = CType(ObjectSpace, XPObjectSpace).Session.ExecuteSproc("RMISTransferHospitalReceiptVouchers", New OperandValue(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).Oid), New OperandValue(" RMIS سندات قبض"), New OperandValue(5))
             ObjectSpace.Refresh()
             XtraMessageBox.Show("تمت عملية ترحيل سندات القبض بنجاح")
 
         ElseIf View.Id.Equals("RMISStudentsReceiptVoucher_ListView") Then
-            Dim HOrderCount As Integer = CType((CType(ObjectSpace, XPObjectSpace)).Session.ExecuteQuery("SELECT COUNT(Oid) from RMISDBDetail where DocumentName = 'Receipt Voucher' and tranferStatus = 1 and CRUser ='" & CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).Oid.ToString() & "' and (VoucherType = 7)").ResultSet(0).Rows(0).Values(0), Integer)
+            Dim HOrderCount As Integer = CType((CType(ObjectSpace, XPObjectSpace)).Session.ExecuteQuery("SELECT COUNT(Oid) from RMISDBDetail where DocumentName = 'Receipt Voucher' and tranferStatus = 1 and CRUser ='" & CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).Oid.ToString() & "' and (VoucherType = 7)").ResultSet(0).Rows(0).Values(0), Integer)
             If HOrderCount = 0 Then
-                XtraMessageBox.Show(CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).UserName.ToString() + " لا يوجد سندات  قبض غير مرحلة للمستخدم  ")
+                XtraMessageBox.Show(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).UserName.ToString() + " لا يوجد سندات  قبض غير مرحلة للمستخدم  ")
                 Exit Sub
 
             End If
             ' Students use the outpatient procedure with voucher type 7. The current user's Oid is
             ' passed again as a fourth argument.
-            Dim ReceiptVoucher As SelectedData = CType(ObjectSpace, XPObjectSpace).Session.ExecuteSproc("RMISTransferHospitalReceiptVouchers", New OperandValue(CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).Oid), New OperandValue(" RMIS سندات قبض"), New OperandValue(7), New OperandValue(CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).Oid))
+            Dim ReceiptVoucher As SelectedData = CType(ObjectSpace, XPObjectSpace).Session.ExecuteSproc("RMISTransferHospitalReceiptVouchers", New OperandValue(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).Oid), New OperandValue(" RMIS سندات قبض"), New OperandValue(7), New OperandValue(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).Oid))
             ObjectSpace.Refresh()
             XtraMessageBox.Show("تمت عملية ترحيل سندات القبض بنجاح")
 
         ElseIf View.Id.Equals("RMISMembersReceiptVoucher_ListView") Then
-            Dim HOrderCount As Integer = CType((CType(ObjectSpace, XPObjectSpace)).Session.ExecuteQuery("SELECT COUNT(Oid) from RMISDBDetail where DocumentName = 'Receipt Voucher' and tranferStatus = 1 and CRUser ='" & CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).Oid.ToString() & "' and (VoucherType = 6)").ResultSet(0).Rows(0).Values(0), Integer)
+            Dim HOrderCount As Integer = CType((CType(ObjectSpace, XPObjectSpace)).Session.ExecuteQuery("SELECT COUNT(Oid) from RMISDBDetail where DocumentName = 'Receipt Voucher' and tranferStatus = 1 and CRUser ='" & CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).Oid.ToString() & "' and (VoucherType = 6)").ResultSet(0).Rows(0).Values(0), Integer)
             If HOrderCount = 0 Then
-                XtraMessageBox.Show(CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).UserName.ToString() + " لا يوجد سندات  قبض غير مرحلة للمستخدم  ")
+                XtraMessageBox.Show(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).UserName.ToString() + " لا يوجد سندات  قبض غير مرحلة للمستخدم  ")
                 Exit Sub
 
             End If
             ' Members use the outpatient procedure with voucher type 6. The current user's Oid is
             ' passed again as a fourth argument.
-            Dim ReceiptVoucher As SelectedData = CType(ObjectSpace, XPObjectSpace).Session.ExecuteSproc("RMISTransferHospitalReceiptVouchers", New OperandValue(CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).Oid), New OperandValue(" RMIS سندات قبض"), New OperandValue(6), New OperandValue(CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).Oid))
+            Dim ReceiptVoucher As SelectedData = CType(ObjectSpace, XPObjectSpace).Session.ExecuteSproc("RMISTransferHospitalReceiptVouchers", New OperandValue(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).Oid), New OperandValue(" RMIS سندات قبض"), New OperandValue(6), New OperandValue(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).Oid))
             ObjectSpace.Refresh()
             XtraMessageBox.Show("تمت عملية ترحيل سندات القبض بنجاح")
 
@@ -120,7 +120,7 @@ Partial Public Class CreateReceiptVoucherController
             CType(ObjectSpace, XPObjectSpace).Session.ExecuteQuery("Update RMISDBDetail set FundTransaction = '" & curRecord.SerialNo.ToString() & "' where Oid ='" & Obj.Oid.ToString() & "'")
 
         Next
-        Dim ReceiptVoucher As SelectedData = CType(ObjectSpace, XPObjectSpace).Session.ExecuteSproc("RMISTransferHospitalReceiptVouchers", New OperandValue(curRecord.SubAccount.UserName.Oid), New OperandValue(" RMIS سندات قبض"), New OperandValue(5), New OperandValue(CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser).Oid))
+        Dim ReceiptVoucher As SelectedData = CType(ObjectSpace, XPObjectSpace).Session.ExecuteSproc("RMISTransferHospitalReceiptVouchers", New OperandValue(curRecord.SubAccount.UserName.Oid), New OperandValue(" RMIS سندات قبض"), New OperandValue(5), New OperandValue(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).Oid))
         curRecord.RIAmount = 0
         curRecord.RVAmount1 = 0
         ' Commits before Refresh. Refresh reloads objects from the database and would drop the

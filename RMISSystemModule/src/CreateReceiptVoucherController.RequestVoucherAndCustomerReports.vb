@@ -146,8 +146,8 @@ Partial Public Class CreateReceiptVoucherController
     ''' </summary>
     Private Sub WebCustomerData_Execute(sender As Object, e As SimpleActionExecuteEventArgs) Handles WebCustomerData.Execute
         CurrentUser = CType(ObjectSpace, DevExpress.ExpressApp.Xpo.XPObjectSpace).Session.FindObject(Of tblRMISCustomer) _
-            (CriteriaOperator.Parse("Oid = '" & CType(CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser) _
-                (DevExpress.ExpressApp.SecuritySystem.CurrentUserId), SecuritySystemUser).Oid.ToString & "'"))
+            (CriteriaOperator.Parse("Oid = '" & CType(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser) _
+                (DevExpress.ExpressApp.SecuritySystem.CurrentUserId).Oid.ToString & "'"))
         Dim IO = ReportDataProvider.ReportObjectSpaceProvider.CreateObjectSpace(GetType(DevExpress.Persistent.BaseImpl.ReportDataV2))
         Dim rd As IReportDataV2 = IO.FindObject(Of ReportDataV2)(CriteriaOperator.Parse("DisplayName =?", "WebCustomerData"))
         Dim wcontroller As String = DevExpress.ExpressApp.ReportsV2.ReportDataProvider.ReportsStorage.GetReportContainerHandle(rd)
