@@ -45,7 +45,7 @@ Partial Public Class ObjectSaved_ViewController
                         Dim Sr_No As Long = CType(TryCast(ObjectSpace, XPObjectSpace).Session.ExecuteQuery("select MAX(SerialNo) From RMISDocHeader").ResultSet(0).Rows(0).Values(0), Object)
                         Sr_No = Sr_No + 1
                         Dim INV_STATUS As tblConfRMISRevenueInvoiceStatus = TryCast(ObjectSpace, XPObjectSpace).Session.FindObject(Of tblConfRMISRevenueInvoiceStatus)(CriteriaOperator.Parse("SerialNo = 1"))
-                        Dim CrUser As SecuritySystemUser = CType(TryCast(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId), SecuritySystemUser)
+                        Dim CrUser As SecuritySystemUser = TryCast(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
                         ' The default currency must exist. If it does not, CU is Nothing and
                         ' reading CurrencyRate throws before anything is inserted for this payer.
                         Dim CU As FundAccountingSys.Module.tblCurrency = TryCast(ObjectSpace, XPObjectSpace).Session.FindObject(Of FundAccountingSys.Module.tblCurrency)(CriteriaOperator.Parse("isDefault = 1"))
