@@ -21,9 +21,9 @@ Public Class RMISReceiptVoucherH
     Public Overrides Sub AfterConstruction()
         MyBase.AfterConstruction()
         Me.ReceiptType = ReceiptVoucherType.سند_قبض_جباية
-        Me._cRUser = CType(Me.Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId), DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
+        Me._cRUser = Me.Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
         Me._cRDate = DateTime.Now
-        Me._lUUser = CType(Me.Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId), DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)
+        Me._lUUser = Me.Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId)
         Me._lUDate = DateTime.Now
         Me._receiptDate = DateTime.Now
         ' If no status row has SerialNo "0", the voucher starts with no status.
