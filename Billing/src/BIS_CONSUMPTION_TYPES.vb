@@ -66,7 +66,7 @@ Public Class BIS_CONSUMPTION_TYPES
             ' The stored procedure takes the service type Oid, this Oid and the current user's
             ' Oid, in that order. It runs only once ServicesType is set, on a later save if
             ' needed.
-            Dim addResult As DevExpress.Xpo.DB.SelectedData = Session.ExecuteSproc("BillingAddingNewConsumptionType", New OperandValue(ServicesType.Oid), New OperandValue(Oid), New OperandValue(CType(Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId), DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser).Oid))
+            Dim addResult As DevExpress.Xpo.DB.SelectedData = Session.ExecuteSproc("BillingAddingNewConsumptionType", New OperandValue(ServicesType.Oid), New OperandValue(Oid), New OperandValue(Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(DevExpress.ExpressApp.SecuritySystem.CurrentUserId).Oid))
         End If
 
 
