@@ -27,8 +27,7 @@ Partial Public Class CreateReceiptVoucherController
       End If
     Next
 
-    Dim count3 As Integer = collRUDB.Count
-    If count3 = 0 Then
+    If collRUDB.Count = 0 Then
       XtraMessageBox.Show("يجب إختيار إيراد للتسديد أولاً")
       nos.Dispose()
       Return
@@ -237,8 +236,7 @@ Partial Public Class CreateReceiptVoucherController
       End If
     Next
 
-    Dim count3 As Integer = collRUDB.Count
-    If count3 = 0 Then
+    If collRUDB.Count = 0 Then
       XtraMessageBox.Show("يجب إختيار إيراد للتسديد أولاً", "تنبيه", MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Exclamation)
       nos1.Dispose()
       Return

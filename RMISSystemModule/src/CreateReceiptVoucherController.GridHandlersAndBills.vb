@@ -257,8 +257,7 @@ Partial Public Class CreateReceiptVoucherController
                 Cust1.Criteria.Add("StudentNo", CriteriaOperator.Parse("StudentNo <> 0 "))
                 ' When the count is zero, only a message is shown. The list has already been
                 ' cleared, so it stays empty.
-                Dim Number As Integer = Cust1.GetCount
-                If Number = 0 Then
+                If Cust1.GetCount = 0 Then
                     DevExpress.XtraEditors.XtraMessageBox.Show("لا يوجد طلاب مضافين إلى النظام")
                 Else
                     For Each Cust As tblRMISCustomer In Cust1.Collection
@@ -273,8 +272,7 @@ Partial Public Class CreateReceiptVoucherController
             ElseIf CB.CustomersType = CustomerType.أعضاء Then
                 Dim Cust1 As CollectionSource = New CollectionSource(Me.ObjectSpace, GetType(tblRMISCustomer))
                 Cust1.Criteria.Add("MemberNo", CriteriaOperator.Parse("MemberNo <> 0 "))
-                Dim Number As Integer = Cust1.GetCount
-                If Number = 0 Then
+                If Cust1.GetCount = 0 Then
                     DevExpress.XtraEditors.XtraMessageBox.Show("لا يوجد أعضاء مضافين إلى النظام")
                 Else
                     For Each Cust As tblRMISCustomer In Cust1.Collection
@@ -287,8 +285,7 @@ Partial Public Class CreateReceiptVoucherController
             Else
                 Dim Cust1 As CollectionSource = New CollectionSource(Me.ObjectSpace, GetType(tblRMISCustomer))
                 Cust1.Criteria.Add("MemberNo", CriteriaOperator.Parse("MemberNo <> 0 Or StudentNo <> 0"))
-                Dim Number As Integer = Cust1.GetCount
-                If Number = 0 Then
+                If Cust1.GetCount = 0 Then
                     DevExpress.XtraEditors.XtraMessageBox.Show("لا يوجد أعضاء وطلاب مضافين إلى النظام")
                 Else
                     For Each Cust As tblRMISCustomer In Cust1.Collection

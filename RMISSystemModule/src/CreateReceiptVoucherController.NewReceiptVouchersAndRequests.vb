@@ -22,10 +22,9 @@ Partial Public Class CreateReceiptVoucherController
                     SellectedDetails.Add(DBDetail)
                 End If
             Next
-            Dim SellectdeCount As Integer = SellectedDetails.Count
             ' The empty-selection check runs before the customer check, so that warning takes
             ' priority.
-            If SellectdeCount = 0 Then
+            If SellectedDetails.Count = 0 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("يجب إختيار إيراد للتسديد أولاً", "تحذير", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Warning)
                 Exit Sub
             End If
@@ -89,8 +88,7 @@ Partial Public Class CreateReceiptVoucherController
                     SellectedDetails.Add(DBDetail)
                 End If
             Next
-            Dim SellectdeCount As Integer = SellectedDetails.Count
-            If SellectdeCount = 0 Then
+            If SellectedDetails.Count = 0 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("يجب إختيار إيراد للتسديد أولاً", "تحذير", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Warning)
                 Exit Sub
             End If
@@ -205,8 +203,7 @@ Partial Public Class CreateReceiptVoucherController
                     SellectedDetails.Add(DBDetail)
                 End If
             Next
-            Dim SellectdeCount As Integer = SellectedDetails.Count
-            If SellectdeCount = 0 Then
+            If SellectedDetails.Count = 0 Then
                 DevExpress.XtraEditors.XtraMessageBox.Show("يجب إختيار إيراد للتسديد أولاً", "تحذير", Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Warning)
                 Exit Sub
             End If
