@@ -168,8 +168,7 @@ Partial Public Class ObjectSaved_ViewController
             ' unset.
             report1.Tag = "PRINT"
             Dim index As Integer = 0
-            Dim S3 As Integer = COUNTPRINTsaves
-            For copyIndex As Integer = 0 To S3
+            For copyIndex As Integer = 0 To COUNTPRINTsaves
                 report1.CreateDocument()
                 report1.Print()
                 If Not DebitN.IsPrinted Then
@@ -242,8 +241,7 @@ Partial Public Class ObjectSaved_ViewController
             report1.FilterString = "SerialNo = " & CStr(CreditN.SerialNo)
             report1.Tag = "PRINT"
             Dim index As Integer = 0
-            Dim S3 As Integer = COUNTPRINTsaves
-            For copyIndex As Integer = 0 To S3
+            For copyIndex As Integer = 0 To COUNTPRINTsaves
                 report1.CreateDocument()
                 report1.Print()
                 If Not CreditN.IsPrinted Then
