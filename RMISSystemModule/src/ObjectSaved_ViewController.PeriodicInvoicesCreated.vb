@@ -42,7 +42,7 @@ Partial Public Class ObjectSaved_ViewController
                         ' The next header serial is MAX + 1, for example 41 becomes 42. It is read
                         ' inside the loop after the previous payer's header insert, so each
                         ' selected payer gets the next number.
-                        Dim Sr_No As Long = CType(TryCast(ObjectSpace, XPObjectSpace).Session.ExecuteQuery("select MAX(SerialNo) From RMISDocHeader").ResultSet(0).Rows(0).Values(0), Object)
+                        Dim Sr_No As Long = TryCast(ObjectSpace, XPObjectSpace).Session.ExecuteQuery("select MAX(SerialNo) From RMISDocHeader").ResultSet(0).Rows(0).Values(0)
                         Sr_No = Sr_No + 1
                         Dim INV_STATUS As tblConfRMISRevenueInvoiceStatus = TryCast(ObjectSpace, XPObjectSpace).Session.FindObject(Of tblConfRMISRevenueInvoiceStatus)(CriteriaOperator.Parse("SerialNo = 1"))
                         Dim CrUser As SecuritySystemUser = TryCast(ObjectSpace, XPObjectSpace).Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
@@ -94,7 +94,7 @@ Partial Public Class ObjectSaved_ViewController
                         End If
                         ' The header is new, so this count is normally 0 and the first line gets
                         ' SerialNo 1.
-                        Dim REVINVCOUNT As Integer = CType(TryCast(ObjectSpace, XPObjectSpace).Session.ExecuteQuery(" select Count(SerialNo) from tblRMISRevenueInvoiced  where tblRMISRevenueInvoiceH = '" + OIDD.ToString + "'").ResultSet(0).Rows(0).Values(0), Object)
+                        Dim REVINVCOUNT As Integer = TryCast(ObjectSpace, XPObjectSpace).Session.ExecuteQuery(" select Count(SerialNo) from tblRMISRevenueInvoiced  where tblRMISRevenueInvoiceH = '" + OIDD.ToString + "'").ResultSet(0).Rows(0).Values(0)
                         REVINVCOUNT = REVINVCOUNT + 1
 
                         ' Both sub levels must be set to write SubSubRevenue. A SubSubRevenue
@@ -192,7 +192,7 @@ Partial Public Class ObjectSaved_ViewController
         If CHECK_YEARS = 0 Then
             ' The number of sub-revenues under the chosen revenue is passed on to either
             ' bill-creation procedure.
-            Dim Count_SubREV As Integer = CType(TryCast(ObjectSpace, XPObjectSpace).Session.ExecuteQuery("Select Count(Oid) From RMISRevenueSub Where tblRMISRevenue = '" + INV.REVENUE.Oid.ToString + "'").ResultSet(0).Rows(0).Values(0), Object)
+            Dim Count_SubREV As Integer = TryCast(ObjectSpace, XPObjectSpace).Session.ExecuteQuery("Select Count(Oid) From RMISRevenueSub Where tblRMISRevenue = '" + INV.REVENUE.Oid.ToString + "'").ResultSet(0).Rows(0).Values(0)
             ' ALL_AREA takes precedence, and AreaName is ignored when it is set.
             If INV.ALL_AREA = True Then
                 Dim DIDMSR As SelectedData = TryCast(ObjectSpace, XPObjectSpace).Session.ExecuteSproc("RMISCreatePeriodicBillsAllAreas", New OperandValue() {New OperandValue(INV.REVENUE.Oid), New OperandValue(INV.ALL_AREA), New OperandValue(Count_SubREV), New OperandValue(INV.Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId).Oid)})
