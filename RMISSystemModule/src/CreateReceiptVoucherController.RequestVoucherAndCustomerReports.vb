@@ -78,8 +78,8 @@ Partial Public Class CreateReceiptVoucherController
         showViewParameters.CreatedView = Application.CreateDetailView(IO, "HospitalReceiptVoucherDetail_DetialView", True, RequestCash)
         showViewParameters.TargetWindow = TargetWindow.NewModalWindow
         showViewParameters.Context = TemplateContext.View
-        Dim dialogController = New ShowViewSource(Frame, Nothing)
-        Application.ShowViewStrategy.ShowView(showViewParameters, dialogController)
+        Dim viewSource = New ShowViewSource(Frame, Nothing)
+        Application.ShowViewStrategy.ShowView(showViewParameters, viewSource)
 
     End Sub
     ''' <summary>
@@ -150,10 +150,10 @@ Partial Public Class CreateReceiptVoucherController
                 (DevExpress.ExpressApp.SecuritySystem.CurrentUserId).Oid.ToString & "'"))
         Dim IO = ReportDataProvider.ReportObjectSpaceProvider.CreateObjectSpace(GetType(DevExpress.Persistent.BaseImpl.ReportDataV2))
         Dim rd As IReportDataV2 = IO.FindObject(Of ReportDataV2)(CriteriaOperator.Parse("DisplayName =?", "WebCustomerData"))
-        Dim wcontroller As String = DevExpress.ExpressApp.ReportsV2.ReportDataProvider.ReportsStorage.GetReportContainerHandle(rd)
+        Dim reportHandle As String = DevExpress.ExpressApp.ReportsV2.ReportDataProvider.ReportsStorage.GetReportContainerHandle(rd)
         IO.Dispose()
         Dim reportcontroller As DevExpress.ExpressApp.ReportsV2.ReportServiceController = Frame.GetController(Of DevExpress.ExpressApp.ReportsV2.ReportServiceController)()
-        reportcontroller.ShowPreview(wcontroller)
+        reportcontroller.ShowPreview(reportHandle)
     End Sub
     ''' <summary>
     ''' Stores the selected customer in the shared CurrentUser before the report preview opens.
@@ -163,10 +163,10 @@ Partial Public Class CreateReceiptVoucherController
         CurrentUser = Customer
         Dim IO = ReportDataProvider.ReportObjectSpaceProvider.CreateObjectSpace(GetType(DevExpress.Persistent.BaseImpl.ReportDataV2))
         Dim rd As IReportDataV2 = IO.FindObject(Of ReportDataV2)(CriteriaOperator.Parse("DisplayName =?", "HospitalCustomer"))
-        Dim wcontroller As String = DevExpress.ExpressApp.ReportsV2.ReportDataProvider.ReportsStorage.GetReportContainerHandle(rd)
+        Dim reportHandle As String = DevExpress.ExpressApp.ReportsV2.ReportDataProvider.ReportsStorage.GetReportContainerHandle(rd)
         IO.Dispose()
         Dim reportcontroller As DevExpress.ExpressApp.ReportsV2.ReportServiceController = Frame.GetController(Of DevExpress.ExpressApp.ReportsV2.ReportServiceController)()
-        reportcontroller.ShowPreview(wcontroller)
+        reportcontroller.ShowPreview(reportHandle)
     End Sub
     ''' <summary>
     ''' This does nothing when the filter has no customer. Otherwise it refreshes the "CustomerData"
@@ -190,11 +190,11 @@ Partial Public Class CreateReceiptVoucherController
     ''' </summary>
     Private Sub UpdateAgreementNoteStatus_Execute(sender As Object, e As SimpleActionExecuteEventArgs) Handles UpdateAgreementNoteStatus.Execute
         If View.Id.Equals("RMISAgreementCancellationNote1_DetailView") Then
-            Dim CN = TryCast(View.CurrentObject, RMISAgreementCancellationNote)
-            CType(ObjectSpace, XPObjectSpace).Session.ExecuteQuery("Update RMIS_AGREEMENTS set AGREEMENT_STATUS = 0 where Oid ='" & CN.AgreementNo.Oid.ToString & "'")
+            Dim AgreementCancellation = TryCast(View.CurrentObject, RMISAgreementCancellationNote)
+            CType(ObjectSpace, XPObjectSpace).Session.ExecuteQuery("Update RMIS_AGREEMENTS set AGREEMENT_STATUS = 0 where Oid ='" & AgreementCancellation.AgreementNo.Oid.ToString & "'")
         ElseIf View.Id.Equals("RMISAgreementActivation_DetailView") Then
-            Dim CN = TryCast(View.CurrentObject, RMISAgreementActivation)
-            CType(ObjectSpace, XPObjectSpace).Session.ExecuteQuery("Update RMIS_AGREEMENTS set AGREEMENT_STATUS = 1 where Oid ='" & CN.AgreementNo.Oid.ToString & "'")
+            Dim AgreementActivation = TryCast(View.CurrentObject, RMISAgreementActivation)
+            CType(ObjectSpace, XPObjectSpace).Session.ExecuteQuery("Update RMIS_AGREEMENTS set AGREEMENT_STATUS = 1 where Oid ='" & AgreementActivation.AgreementNo.Oid.ToString & "'")
         End If
 
     End Sub

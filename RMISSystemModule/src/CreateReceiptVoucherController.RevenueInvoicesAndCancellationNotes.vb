@@ -46,16 +46,16 @@ Partial Public Class CreateReceiptVoucherController
     ''' must be a tblRMISRevenueInvoiceH, or TryCast yields Nothing and the loop throws.
     ''' </summary>
     Private Sub AcceptBill_Execute(sender As Object, e As SimpleActionExecuteEventArgs) Handles AcceptBill.Execute
-        Dim ReceiptInvoice As tblRMISRevenueInvoiceH = TryCast(View.CurrentObject(), tblRMISRevenueInvoiceH)
-        Dim RevenueInv As tblConfRMISRevenueInvoiceStatus
+        Dim RevenueInvoice As tblRMISRevenueInvoiceH = TryCast(View.CurrentObject(), tblRMISRevenueInvoiceH)
+        Dim NewStatus As tblConfRMISRevenueInvoiceStatus
 
-        For Each obj As tblRMISRevenueInvoiceD In ReceiptInvoice.tblRMISRevenueInvoiceDs
+        For Each obj As tblRMISRevenueInvoiceD In RevenueInvoice.tblRMISRevenueInvoiceDs
             If IsNothing(obj.SubRevenue) = False And IsNothing(obj.SubSubRevenue) = False And IsNothing(obj.AGREEMENTNO) Then
                 Throw New UserFriendlyException("يجب تحديد رقم الاتفاقية")
             End If
         Next
 
-        For Each obj As tblRMISRevenueInvoiceD In ReceiptInvoice.tblRMISRevenueInvoiceDs
+        For Each obj As tblRMISRevenueInvoiceD In RevenueInvoice.tblRMISRevenueInvoiceDs
             ' Branch order matters: a line with both SubRevenue and SubSubRevenue goes to
             ' RMISAcceptBill1 even when it also has an agreement. RMISAcceptBill1 also reads
             ' AGREEMENTNO.Oid, so such a line needs an agreement set or the call throws before
@@ -66,44 +66,44 @@ Partial Public Class CreateReceiptVoucherController
                 ' invoice serial, currency, sub revenue, sub sub revenue, agreement, invoice
                 ' Oid and creator.
                 Dim result1 As SelectedData = CType(ObjectSpace, XPObjectSpace).Session.ExecuteSproc("RMISAcceptBill1", New OperandValue(CType((CType(Me.ObjectSpace, XPObjectSpace).Session.GetObjectByKey(GetType(SecuritySystemUser), SecuritySystem.CurrentUserId)), SecuritySystemUser).Oid) _
-           , New OperandValue(ReceiptInvoice.tblRMISCustomer.Oid) _
+           , New OperandValue(RevenueInvoice.tblRMISCustomer.Oid) _
        , New OperandValue(obj.RevenueTotalAmount) _
         , New OperandValue(obj.RevenueName.Oid) _
-        , New OperandValue(ReceiptInvoice.SerialNo) _
+        , New OperandValue(RevenueInvoice.SerialNo) _
              , New OperandValue(obj.Currency.Oid) _
-      , New OperandValue(obj.SubRevenue.Oid), New OperandValue(obj.SubSubRevenue.Oid), New OperandValue(obj.AGREEMENTNO.Oid), New OperandValue(ReceiptInvoice.Oid), New OperandValue(ReceiptInvoice.CRUser.Oid))
+      , New OperandValue(obj.SubRevenue.Oid), New OperandValue(obj.SubSubRevenue.Oid), New OperandValue(obj.AGREEMENTNO.Oid), New OperandValue(RevenueInvoice.Oid), New OperandValue(RevenueInvoice.CRUser.Oid))
             ElseIf IsNothing(obj.AGREementNo) = False Then
                 ' RMISAcceptBill2 takes the same values as RMISAcceptBill1 without the two
                 ' sub-revenue Oids, nine in all.
                 Dim result1 As SelectedData = CType(ObjectSpace, XPObjectSpace).Session.ExecuteSproc("RMISAcceptBill2", New OperandValue(CType((CType(Me.ObjectSpace, XPObjectSpace).Session.GetObjectByKey(GetType(SecuritySystemUser), SecuritySystem.CurrentUserId)), SecuritySystemUser).Oid) _
-                       , New OperandValue(ReceiptInvoice.tblRMISCustomer.Oid) _
+                       , New OperandValue(RevenueInvoice.tblRMISCustomer.Oid) _
                    , New OperandValue(obj.RevenueTotalAmount) _
                     , New OperandValue(obj.RevenueName.Oid) _
-                    , New OperandValue(ReceiptInvoice.SerialNo) _
+                    , New OperandValue(RevenueInvoice.SerialNo) _
                          , New OperandValue(obj.Currency.Oid) _
-                    , New OperandValue(obj.AGREEMENTNO.Oid), New OperandValue(ReceiptInvoice.Oid), New OperandValue(ReceiptInvoice.CRUser.Oid))
+                    , New OperandValue(obj.AGREEMENTNO.Oid), New OperandValue(RevenueInvoice.Oid), New OperandValue(RevenueInvoice.CRUser.Oid))
 
             Else
                 ' RMISAcceptBill3 takes neither the sub-revenues nor the agreement, eight
                 ' values in all.
                 Dim result1 As SelectedData = CType(ObjectSpace, XPObjectSpace).Session.ExecuteSproc("RMISAcceptBill3", New OperandValue(CType((CType(Me.ObjectSpace, XPObjectSpace).Session.GetObjectByKey(GetType(SecuritySystemUser), SecuritySystem.CurrentUserId)), SecuritySystemUser).Oid) _
-             , New OperandValue(ReceiptInvoice.tblRMISCustomer.Oid) _
+             , New OperandValue(RevenueInvoice.tblRMISCustomer.Oid) _
          , New OperandValue(obj.RevenueTotalAmount) _
           , New OperandValue(obj.RevenueName.Oid) _
-            , New OperandValue(ReceiptInvoice.SerialNo) _
-                   , New OperandValue(obj.Currency.Oid), New OperandValue(ReceiptInvoice.Oid), New OperandValue(ReceiptInvoice.CRUser.Oid))
+            , New OperandValue(RevenueInvoice.SerialNo) _
+                   , New OperandValue(obj.Currency.Oid), New OperandValue(RevenueInvoice.Oid), New OperandValue(RevenueInvoice.CRUser.Oid))
 
             End If
         Next
 
         ' The status row is found by SerialNo, so the database must hold a
-        ' tblConfRMISRevenueInvoiceStatus row with SerialNo 4. If none exists, RevenueInv is
+        ' tblConfRMISRevenueInvoiceStatus row with SerialNo 4. If none exists, NewStatus is
         ' Nothing and the next line throws after every procedure above has already run.
-        RevenueInv = CType(Me.ObjectSpace, XPObjectSpace).Session.FindObject(Of tblConfRMISRevenueInvoiceStatus)(CriteriaOperator.Parse("SerialNo = 4"))
+        NewStatus = CType(Me.ObjectSpace, XPObjectSpace).Session.FindObject(Of tblConfRMISRevenueInvoiceStatus)(CriteriaOperator.Parse("SerialNo = 4"))
 
         ' The status is written with direct SQL, so the in-memory invoice keeps its old status
         ' until the Refresh below reloads it.
-        CType(Me.ObjectSpace, XPObjectSpace).Session.ExecuteQuery("Update tblRMISRevenueInvoiceH set tblConfRMISRevenueInvoiceStatus = '" + RevenueInv.Oid.ToString() + "' where Oid = '" + ReceiptInvoice.Oid.ToString() + "'")
+        CType(Me.ObjectSpace, XPObjectSpace).Session.ExecuteQuery("Update tblRMISRevenueInvoiceH set tblConfRMISRevenueInvoiceStatus = '" + NewStatus.Oid.ToString() + "' where Oid = '" + RevenueInvoice.Oid.ToString() + "'")
         ' Hides the action under the key "MyReason". Nothing in this controller sets that key
         ' back.
         Me.AcceptBill.Active.SetItemValue("MyReason", False)
@@ -115,21 +115,21 @@ Partial Public Class CreateReceiptVoucherController
     ''' is 0 or 4 is cancelled. Any other combination does nothing and shows no message.
     ''' </summary>
     Private Sub CancelRevenueInvoice_Execute(sender As Object, e As SimpleActionExecuteEventArgs) Handles CancelRevenueInvoice.Execute
-        Dim ReceiptInvoice As tblRMISRevenueInvoiceH = TryCast(View.CurrentObject(), tblRMISRevenueInvoiceH)
-        Dim RevenueInv As tblConfRMISRevenueInvoiceStatus
+        Dim RevenueInvoice As tblRMISRevenueInvoiceH = TryCast(View.CurrentObject(), tblRMISRevenueInvoiceH)
+        Dim NewStatus As tblConfRMISRevenueInvoiceStatus
 
-        If ReceiptInvoice.tblConfRMISRevenueInvoiceStatus.SerialNo = 0 And ReceiptInvoice.EnumProperty = InvoiceStatus.غير_مسدد Then
-            RevenueInv = CType(Me.ObjectSpace, XPObjectSpace).Session.FindObject(Of tblConfRMISRevenueInvoiceStatus)(CriteriaOperator.Parse("SerialNo = 3"))
-            CType(Me.ObjectSpace, XPObjectSpace).Session.ExecuteQuery("update tblRMISRevenueInvoiceH set tblConfRMISRevenueInvoiceStatus = '" + RevenueInv.Oid.ToString() + "' where Oid = '" + ReceiptInvoice.Oid.ToString() + "' ")
+        If RevenueInvoice.tblConfRMISRevenueInvoiceStatus.SerialNo = 0 And RevenueInvoice.EnumProperty = InvoiceStatus.غير_مسدد Then
+            NewStatus = CType(Me.ObjectSpace, XPObjectSpace).Session.FindObject(Of tblConfRMISRevenueInvoiceStatus)(CriteriaOperator.Parse("SerialNo = 3"))
+            CType(Me.ObjectSpace, XPObjectSpace).Session.ExecuteQuery("update tblRMISRevenueInvoiceH set tblConfRMISRevenueInvoiceStatus = '" + NewStatus.Oid.ToString() + "' where Oid = '" + RevenueInvoice.Oid.ToString() + "' ")
             ObjectSpace.Refresh()
             XtraMessageBox.Show("تم إلغاء الفاتورة بنجاح")
-        ElseIf ReceiptInvoice.tblConfRMISRevenueInvoiceStatus.SerialNo = 4 And ReceiptInvoice.EnumProperty = InvoiceStatus.غير_مسدد Then
-            RevenueInv = CType(Me.ObjectSpace, XPObjectSpace).Session.FindObject(Of tblConfRMISRevenueInvoiceStatus)(CriteriaOperator.Parse("SerialNo = 3"))
-            CType(Me.ObjectSpace, XPObjectSpace).Session.ExecuteQuery("update tblRMISRevenueInvoiceH set tblConfRMISRevenueInvoiceStatus = '" + RevenueInv.Oid.ToString() + "' where Oid = '" + ReceiptInvoice.Oid.ToString() + "' ")
+        ElseIf RevenueInvoice.tblConfRMISRevenueInvoiceStatus.SerialNo = 4 And RevenueInvoice.EnumProperty = InvoiceStatus.غير_مسدد Then
+            NewStatus = CType(Me.ObjectSpace, XPObjectSpace).Session.FindObject(Of tblConfRMISRevenueInvoiceStatus)(CriteriaOperator.Parse("SerialNo = 3"))
+            CType(Me.ObjectSpace, XPObjectSpace).Session.ExecuteQuery("update tblRMISRevenueInvoiceH set tblConfRMISRevenueInvoiceStatus = '" + NewStatus.Oid.ToString() + "' where Oid = '" + RevenueInvoice.Oid.ToString() + "' ")
             ' An invoice already accepted (SerialNo 4) also has its receivables lines marked
             ' TranferStatus 4. These lines are matched by the invoice SerialNo as text against
             ' NoteNo.
-            CType(Me.ObjectSpace, XPObjectSpace).Session.ExecuteQuery("update RMISDBDetail set TranferStatus = 4 where NoteNo = @p0 and DocumentName = 'Revenue Invoice'", New QueryParameterCollection(New OperandValue(ReceiptInvoice.SerialNo.ToString())))
+            CType(Me.ObjectSpace, XPObjectSpace).Session.ExecuteQuery("update RMISDBDetail set TranferStatus = 4 where NoteNo = @p0 and DocumentName = 'Revenue Invoice'", New QueryParameterCollection(New OperandValue(RevenueInvoice.SerialNo.ToString())))
             ObjectSpace.Refresh()
             XtraMessageBox.Show("تم إلغاء الفاتورة بنجاح")
         End If
