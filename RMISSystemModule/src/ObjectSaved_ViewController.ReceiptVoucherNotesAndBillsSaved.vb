@@ -262,8 +262,8 @@ Partial Public Class ObjectSaved_ViewController
         ' Re-enabling TransferCreditNote happens after the print or preview choice, whatever
         ' the answer was. It uses the "MyReson" key, so it replaces any earlier value stored
         ' under that same key.
-        Dim controlPaymentV As CreateReceiptVoucherController = Me.Frame.GetController(Of CreateReceiptVoucherController)()
-        controlPaymentV.Actions("TransferCreditNote").Enabled.SetItemValue("MyReson", True)
+        Dim receiptVoucherController As CreateReceiptVoucherController = Me.Frame.GetController(Of CreateReceiptVoucherController)()
+        receiptVoucherController.Actions("TransferCreditNote").Enabled.SetItemValue("MyReson", True)
         ' The refresh runs on every path, so IsPrinted and the posted state are reloaded even
         ' when nothing was printed.
         Me.ObjectSpace.Refresh()
