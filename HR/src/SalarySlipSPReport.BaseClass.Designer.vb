@@ -1,4 +1,0 @@
-Partial Class SalarySlipSPReport
-    Inherits DevExpress.XtraReports.UI.XtraReport
-
-End Class
