@@ -414,7 +414,7 @@ namespace DevExpress.ExpressApp
     {
         public WindowController() { }
         public WindowController(IContainer container) : base(container) { }
-        public new Window Window { get { return Frame as Window; } }
+        public Window Window { get { return Frame as Window; } }
         public bool TargetWindowType_IsMain { get; set; }
         public WindowType TargetWindowType { get; set; }
     }
@@ -471,7 +471,7 @@ namespace DevExpress.ExpressApp
     public partial class ObjectView : CompositeView
     {
         public ITypeInfo ObjectTypeInfo { get; set; }
-        public new IModelObjectView Model { get; set; }
+        public IModelObjectView Model { get; set; }
     }
     public partial class DetailView : ObjectView
     {
