@@ -1724,7 +1724,6 @@ Partial Public Class AccountBalance
         Me.GroupHeader1.HeightF = 37.50002!
         Me.GroupHeader1.Level = 4
         Me.GroupHeader1.Name = "GroupHeader1"
-        Me.GroupHeader1.Scripts.OnAfterPrint = "GroupHeader1_AfterPrint"
         '
         'FundOid
         '
@@ -1813,7 +1812,6 @@ Partial Public Class AccountBalance
         Me.PivotGroupTotal.OptionsPrint.PrintFilterHeaders = DevExpress.Utils.DefaultBoolean.[False]
         Me.PivotGroupTotal.OptionsPrint.PrintHeadersOnEveryPage = True
         Me.PivotGroupTotal.OptionsView.ShowFilterHeaders = False
-        Me.PivotGroupTotal.Scripts.OnBeforePrint = "XrPivotGrid6_BeforePrint"
         Me.PivotGroupTotal.SizeF = New System.Drawing.SizeF(838.9584!, 81.24998!)
         '
         'XrPivotGridField31
@@ -1927,7 +1925,6 @@ Partial Public Class AccountBalance
         Me.ReportFooter.Controls.AddRange(New DevExpress.XtraReports.UI.XRControl() {Me.XrLabel43, Me.PivotClassTotal, Me.PivotTypeTotal, Me.PivotAccountTotal, Me.PivotGroupTotal})
         Me.ReportFooter.HeightF = 406.2499!
         Me.ReportFooter.Name = "ReportFooter"
-        Me.ReportFooter.Scripts.OnBeforePrint = "ReportFooter_BeforePrint"
         '
         'XrLabel43
         '
