@@ -486,7 +486,6 @@ Partial Class BankBalanceReport
         Me.PaperKind = System.Drawing.Printing.PaperKind.A4Extra
         Me.Parameters.AddRange(New DevExpress.XtraReports.Parameters.Parameter() {Me.ToDate, Me.BankAccount, Me.Fund, Me.ShowAllAccounts, Me.ShowAllFunds, Me.ShowZeroBalance, Me.ShowLocalAmounts})
         Me.ScriptLanguage = DevExpress.XtraReports.ScriptLanguage.VisualBasic
-        Me.Scripts.OnParametersRequestBeforeShow = "BankBalanceReport_ParametersRequestBeforeShow"
         Me.Version = "14.2"
         CType(Me.DataSet_DBDetail1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.DataSet_DBDetail2, System.ComponentModel.ISupportInitialize).EndInit()

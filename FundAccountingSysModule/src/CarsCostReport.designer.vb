@@ -286,7 +286,6 @@ Partial Class CarsCostReport
         Me.ReportNamelabel.LocationFloat = New DevExpress.Utils.PointFloat(59.33327!, 32.10416!)
         Me.ReportNamelabel.Name = "ReportNamelabel"
         Me.ReportNamelabel.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
-        Me.ReportNamelabel.Scripts.OnBeforePrint = "label3_BeforePrint"
         Me.ReportNamelabel.SizeF = New System.Drawing.SizeF(625.9999!, 33.0!)
         Me.ReportNamelabel.StylePriority.UseFont = False
         Me.ReportNamelabel.StylePriority.UseForeColor = False

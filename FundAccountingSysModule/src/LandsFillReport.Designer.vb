@@ -112,7 +112,6 @@ partial class LandsFillReport
         'XrSubreport1
         Me.XrSubreport1.LocationFloat = New DevExpress.Utils.PointFloat(0.0!, 0.0!)
         Me.XrSubreport1.Name = "XrSubreport1"
-        Me.XrSubreport1.Scripts.OnBeforePrint = "XrSubreport1_BeforePrint"
         Me.XrSubreport1.SizeF = New System.Drawing.SizeF(829.0!, 108.4167!)
         'CarLabel
         Me.CarLabel.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Bold)
@@ -398,7 +397,6 @@ partial class LandsFillReport
         Me.ScriptLanguage = DevExpress.XtraReports.ScriptLanguage.VisualBasic
         Me.ScriptReferencesString = "O:\Copies\IxnelixERP 31\FundAccountingSys.Win\bin\x86\Debug\FundAccountingSys.Modul" & _
     "e.dll"
-        Me.Scripts.OnAfterPrint = "LandsFillReport_AfterPrint"
         Me.ScriptsSource = "" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10)
         Me.ShowPrintMarginsWarning = False
         Me.Version = "13.2"

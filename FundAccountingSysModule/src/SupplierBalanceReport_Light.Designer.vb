@@ -331,7 +331,6 @@ Partial Class SupplierBalanceReport_Light
         Me.ReportNamelabel.LocationFloat = New DevExpress.Utils.PointFloat(0.4062176!, 1.999982!)
         Me.ReportNamelabel.Name = "ReportNamelabel"
         Me.ReportNamelabel.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
-        Me.ReportNamelabel.Scripts.OnBeforePrint = "label3_BeforePrint"
         Me.ReportNamelabel.SizeF = New System.Drawing.SizeF(626.5938!, 33.0!)
         Me.ReportNamelabel.StyleName = "Title"
         Me.ReportNamelabel.StylePriority.UseFont = False
@@ -497,7 +496,6 @@ Partial Class SupplierBalanceReport_Light
         Me.ReportTechNamelabel.LocationFloat = New DevExpress.Utils.PointFloat(448.3125!, 9.916655!)
         Me.ReportTechNamelabel.Name = "ReportTechNamelabel"
         Me.ReportTechNamelabel.Padding = New DevExpress.XtraPrinting.PaddingInfo(2, 2, 0, 0, 100.0!)
-        Me.ReportTechNamelabel.Scripts.OnBeforePrint = "label7_BeforePrint"
         Me.ReportTechNamelabel.SizeF = New System.Drawing.SizeF(97.35425!, 23.0!)
         Me.ReportTechNamelabel.StylePriority.UseFont = False
         Me.ReportTechNamelabel.StylePriority.UseTextAlignment = False

@@ -1809,8 +1809,6 @@ Partial Public Class rptFundsBalance_Sheet
         Me.PaperKind = System.Drawing.Printing.PaperKind.A4
         Me.Parameters.AddRange(New DevExpress.XtraReports.Parameters.Parameter() {Me.FromDate, Me.ToDate, Me.FromFund, Me.ToFund, Me.Currency, Me.Level, Me.ShowFund, Me.AutoCons, Me.RevCons})
         Me.ScriptLanguage = DevExpress.XtraReports.ScriptLanguage.VisualBasic
-        Me.Scripts.OnParametersRequestBeforeShow = "rptFundsBalance_Sheet_ParametersRequestBeforeShow"
-        Me.Scripts.OnParametersRequestSubmit = "rptFundsBalance_Sheet_ParametersRequestSubmit"
         Me.Version = "13.2"
         CType(Me.Balance_Sheet_DS1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me, System.ComponentModel.ISupportInitialize).EndInit()

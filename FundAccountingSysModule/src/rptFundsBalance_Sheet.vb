@@ -56,7 +56,7 @@ Partial Public Class rptFundsBalance_Sheet
     Private GFFund2 As New GroupFooterBand
 #Region "Report Logic"
     ''' <summary>
-    ''' Named by the designer's Scripts.OnParametersRequestBeforeShow. Defaults the dates to the
+    ''' Runs before the parameter form shows. Defaults the dates to the
     ''' current year and keeps the fund bands, which the submit adds back when funds are shown.
     ''' </summary>
     Private Sub rptFundsBalance_Sheet_ParametersRequestBeforeShow(ByVal sender As Object, ByVal e As DevExpress.XtraReports.Parameters.ParametersRequestEventArgs) Handles Me.ParametersRequestBeforeShow
