@@ -202,8 +202,8 @@ Public Class tblComplexPaymentD
         ' header state is still being built or torn down.
         If IsLoading = False And IsSaving = False And IsDeleted = False Then
             Try
-                Credit_tblComplexPaymentH.CheckValidAutomaticVocuher(Nothing)
-                Debit_tblComplexPaymentH.CheckValidAutomaticVocuher(Nothing)
+                If Not IsNothing(Credit_tblComplexPaymentH) Then Credit_tblComplexPaymentH.CheckValidAutomaticVocuher(Nothing)
+                If Not IsNothing(Debit_tblComplexPaymentH) Then Debit_tblComplexPaymentH.CheckValidAutomaticVocuher(Nothing)
 
             Catch ex As Exception
 

@@ -46,6 +46,21 @@ Public Class PaymentVoucherTests
     End Sub
 
     <Fact>
+    Public Sub ADebitLineJoiningAComplexPaymentRechecksItsFundsThoughItHasNoCreditHeader()
+        Dim db As New TestDatabase()
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim a As New tblFund(uow)
+        Dim b As New tblFund(uow)
+        Dim v As New tblComplexPaymentH(uow)
+        Dim c1 As New tblComplexPaymentD(uow) With {.Credit_tblComplexPaymentH = v, .tblFund = a}
+        Dim c2 As New tblComplexPaymentD(uow) With {.Credit_tblComplexPaymentH = v, .tblFund = b}
+        Dim d1 As New tblComplexPaymentD(uow) With {.Debit_tblComplexPaymentH = v, .tblFund = a}
+        Dim d2 As New tblComplexPaymentD(uow) With {.tblFund = b}
+        d2.Debit_tblComplexPaymentH = v
+        Assert.False(v.IsValidNumOfFunds)
+    End Sub
+
+    <Fact>
     Public Sub DraftNumbersOfBankVouchersSavedOneAfterAnotherAreNotRepeated()
         Dim db As New TestDatabase()
         Dim first As New tblBankVoucherH(db.NewSession())
