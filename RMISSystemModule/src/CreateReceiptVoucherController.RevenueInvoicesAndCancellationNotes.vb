@@ -197,14 +197,14 @@ Partial Public Class CreateReceiptVoucherController
                                                                                                          , New OperandValue(obj.TotalAmount) _
                                                                                                              , New OperandValue(obj.tblCurrency.Oid) _
                                                                                                              , New OperandValue(obj.RevenueName.Oid) _
-                                                                                                           , New OperandValue(obj.AgreementNo.Oid), New OperandValue(CancellationNote.SerialNo), New OperandValue(obj.Oid))
+                                                                                                           , New OperandValue(If(IsNothing(obj.AgreementNo), Nothing, CObj(obj.AgreementNo.Oid))), New OperandValue(CancellationNote.SerialNo), New OperandValue(obj.Oid))
                     ElseIf RevUsed = RevStatus.غير_دوري Then
                         Dim result1 As SelectedData = CType(ObjectSpace, XPObjectSpace).Session.ExecuteSproc("RMISNonPeriodicCancellationNote", New OperandValue(CType((CType(Me.ObjectSpace, XPObjectSpace).Session.GetObjectByKey(GetType(SecuritySystemUser), SecuritySystem.CurrentUserId)), SecuritySystemUser).Oid) _
                       , New OperandValue(obj.CustomerName.Oid) _
                   , New OperandValue(obj.TotalAmount) _
                    , New OperandValue(obj.tblCurrency.Oid) _
                    , New OperandValue(obj.RevenueName.Oid) _
-                 , New OperandValue(obj.AgreementNo.Oid), New OperandValue(CancellationNote.SerialNo), New OperandValue(obj.Oid))
+                 , New OperandValue(If(IsNothing(obj.AgreementNo), Nothing, CObj(obj.AgreementNo.Oid))), New OperandValue(CancellationNote.SerialNo), New OperandValue(obj.Oid))
                     End If
                 End If
             Next

@@ -345,6 +345,32 @@ Public Class RmisCancellationTests
     End Sub
 
     <Fact>
+    Public Sub ACancellationNoteCancelsADebtOfARevenueThatIsNotPeriodicAndHasNoAgreement()
+        Dim books As New RmisBooks()
+        Dim os As XPObjectSpace = books.Db.NewObjectSpace()
+        Dim invoice As tblRMISRevenueInvoiceH = os.CreateObject(Of tblRMISRevenueInvoiceH)()
+        invoice.tblRMISCustomer = os.GetObjectByKey(Of tblRMISCustomer)(books.Customer)
+        invoice.RInvoiceType = InvoiceType.In_Patient
+        Dim line As tblRMISRevenueInvoiceD = os.CreateObject(Of tblRMISRevenueInvoiceD)()
+        line.tblRMISRevenueInvoiceH = invoice
+        line.RevenueName = os.GetObjectByKey(Of tblRMISRevenue)(books.Revenue)
+        line.RevenueName.Revenue_Status = RevStatus.غير_دوري
+        line.RevenueTotalAmount = 30
+        books.Show(os, "HospitalCreateInvoice_DetailView", invoice, New ObjectSaved_ViewController())
+        os.CommitChanges()
+        Dim uow As UnitOfWork = books.Db.NewSession()
+        uow.ExecuteSproc("RMISTransferHospitalRevenueInvoices", New OperandValue(books.Db.User.Oid), New OperandValue(1))
+        Dim note As New RMISCancellationNoteH(uow) With {.Customer = uow.GetObjectByKey(Of tblRMISCustomer)(books.Customer), .CancelationReason = "charged twice"}
+        note.RMISDBDetails.Add(Assert.Single(note.AvailableDetails.Cast(Of RMISDBDetail)()))
+        uow.CommitChanges()
+
+        Dim noteOs As XPObjectSpace = books.Db.NewObjectSpace()
+        RmisBooks.Execute(books.Show(noteOs, "RMISCancellationNoteH_DetailView", noteOs.GetObjectByKey(Of RMISCancellationNoteH)(note.Oid), New CreateReceiptVoucherController()), "TransferCancellationNote")
+        Dim reversal = books.Rows("select d.LocalDrAmount, d.LocalCrAmount from tblJournalVoucherD d join tblJournalVoucherH h on h.Oid = d.tblJournalVoucherH where h.Description = @p0 order by d.SerialNo", "إشعار إلغاء")
+        Assert.Equal({30.0, 30.0}, reversal.Select(Function(l) CDbl(l.Values(0)) + CDbl(l.Values(1))).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub ACancellationNoteWhoseCustomerIsChangedKeepsNoEntryOfThePreviousCustomer()
         Dim books As New RmisBooks()
         books.AcceptedInvoice(45)
