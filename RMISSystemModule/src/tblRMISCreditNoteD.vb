@@ -315,9 +315,8 @@ Public Class tblRMISCreditNoteD
         End Get
         Set(ByVal value As tblRMISCreditNoteH)
             SetPropertyValue(Of tblRMISCreditNoteH)("tblRMISCreditNoteH", ftblRMISCreditNoteH, value)
-            ' Setting the header to Nothing outside loading throws, because the header's
-            ' collection is read here.
-            If Not IsLoading And Not IsSaving Then
+            ' A line taken off its header keeps its number.
+            If Not IsLoading And Not IsSaving And Not IsNothing(value) Then
                 ' The line is numbered one past the header's current line count. Nothing renumbers
                 ' the remaining lines when one is removed.
                 SerialNo = Me.tblRMISCreditNoteH.tblRMISCreditNoteDs.Count + If(Me.tblRMISCreditNoteH.tblRMISCreditNoteDs.Contains(Me), 0, 1)

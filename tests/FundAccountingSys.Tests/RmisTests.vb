@@ -317,6 +317,16 @@ Public Class RmisNoteTests
         Assert.Equal({books.Receivable, books.Cash}, lines.Select(Function(l) CType(l.Values(0), Guid)).ToArray())
         Assert.Equal({60.0, 0.0}, lines.Select(Function(l) CDbl(l.Values(1))).ToArray())
     End Sub
+
+    <Fact>
+    Public Sub ALineRemovedFromACreditNoteLeavesItAndKeepsItsNumber()
+        Dim uow As UnitOfWork = New TestDatabase().NewSession()
+        Dim note As New tblRMISCreditNoteH(uow)
+        Dim line As New tblRMISCreditNoteD(uow) With {.tblRMISCreditNoteH = note}
+        note.tblRMISCreditNoteDs.Remove(line)
+        Assert.Empty(note.tblRMISCreditNoteDs)
+        Assert.Equal(1L, line.SerialNo)
+    End Sub
 End Class
 
 Public Class RmisCancellationTests
