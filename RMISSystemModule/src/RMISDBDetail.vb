@@ -342,11 +342,10 @@ Public Class RMISDBDetail
             If IsSaving = True Then
                 Exit Property
             End If
-            ' tblCurrency must be set before this value changes outside loading and saving, or the
-            ' rate lookup throws NullReferenceException. The rate comes from the currency's
-            ' RMISCurrencyRate, not from this line's CurrencyRate field. With 450 after discount
-            ' and a rate of 2, LocaAmount becomes 900.
-            Me.LocaAmount = Me.AmountToPaidAfterDiscount * Me.tblCurrency.RMISCurrencyRate
+            ' Until tblCurrency is set, LocaAmount is left as it is. The rate comes from the
+            ' currency's RMISCurrencyRate, not from this line's CurrencyRate field. With 450 after
+            ' discount and a rate of 2, LocaAmount becomes 900.
+            If Not IsNothing(Me.tblCurrency) Then Me.LocaAmount = Me.AmountToPaidAfterDiscount * Me.tblCurrency.RMISCurrencyRate
         End Set
     End Property
     Private _AmountToPaidAfterDiscount As Double

@@ -208,6 +208,14 @@ Public Class RmisReceiptVoucherTests
     End Sub
 
     <Fact>
+    Public Sub ADiscountOnADebtLineWithNoCurrencyYetTakesTheDiscountOffTheAmountToPay()
+        Dim uow As UnitOfWork = New TestDatabase().NewSession()
+        Dim line As New RMISDBDetail(uow) With {.LocalTotalAmount = 500}
+        line.DiscountValue = 50
+        Assert.Equal(450.0, line.AmountToPaidAfterDiscount)
+    End Sub
+
+    <Fact>
     Public Sub AReceiptVoucherFromTheRevenueScreenPaysTheDebtAndItsTransferDebitsTheCashierAndCreditsTheReceivable()
         Dim books As New RmisBooks()
         Dim invoiceNo As Long = books.AcceptedInvoice(200)
