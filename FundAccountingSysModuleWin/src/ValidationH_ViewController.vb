@@ -316,6 +316,27 @@ Partial Public Class ValidationH_ViewController
                             End If
                         End If
                     End If
+                Case "tblLoadingVoucherH_DetailView"
+                    If Not IsNothing(GetEditors()) Then
+                        If editorName.Equals("LoadingVoucherDate") Then
+                            Dim LoadingVoucher_objMain As Store.tblLoadingVoucherH = TryCast(View.CurrentObject, Store.tblLoadingVoucherH)
+                            Dim OpenedMonth As OpenedClosedMonths = Me.ObjectSpace.FindObject(Of OpenedClosedMonths)(CriteriaOperator.Parse("MonthOrder = ?", CType(dateControl.EditValue, Date).Month.ToString))
+                            If IsNothing(LoadingVoucher_objMain) Then
+                                Exit Sub
+                            Else
+                                IsCurrentMonthOpened = OpenedMonth.LoadingVoucher
+                            End If
+
+                            If IsCurrentMonthOpened = False Then
+                                XtraMessageBox.Show(" تاريخ السند لا ينتمي إلى فترة مفتوحة!")
+                                dateControl.BackColor = Color.Pink
+                                DeactivateTabStop(editorName)
+                            Else
+                                dateControl.BackColor = Color.White
+                                ActivateTabStop()
+                            End If
+                        End If
+                    End If
                 Case "tblSalesInvoiceH_DetailView"
                     If Not IsNothing(GetEditors()) Then
                         If editorName.Equals("SaleDate") Then

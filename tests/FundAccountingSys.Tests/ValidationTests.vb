@@ -1,3 +1,6 @@
+Imports DevExpress.Data.Filtering
+Imports DevExpress.ExpressApp
+Imports DevExpress.ExpressApp.Editors
 Imports DevExpress.ExpressApp.Validation
 Imports DevExpress.ExpressApp.Win
 Imports DevExpress.ExpressApp.Xpo
@@ -21,5 +24,31 @@ Public Class JournalVoucherValidationTests
         v.LocalCrTotal = 100
         os.CommitChanges()
         Assert.False(os.IsNewObject(v))
+    End Sub
+End Class
+
+''' <summary>FundAccountingSysModuleWin's document date check on the loading vouchers' detail view as the program opens it.</summary>
+Public Class LoadingVoucherDateTests
+    Implements IClassFixture(Of MainWindowFixture)
+    Private ReadOnly fixture As MainWindowFixture
+
+    Public Sub New(ByVal fixture As MainWindowFixture)
+        Me.fixture = fixture
+    End Sub
+
+    <Fact>
+    Public Sub ALoadingVouchersDateInAMonthClosedToLoadingVouchersIsRefused()
+        Dim os As IObjectSpace = fixture.App.CreateObjectSpace()
+        os.FindObject(Of OpenedClosedMonths)(CriteriaOperator.Parse("MonthOrder = 11")).LoadingVoucher = False
+        os.CommitChanges()
+
+        Dim window As WinWindow = fixture.NewFromList(GetType(Store.tblLoadingVoucherH))
+        Try
+            Dim dateEditor As DevExpress.XtraEditors.TextEdit = CType(CType(CType(window.View, DetailView).FindItem("LoadingVoucherDate"), PropertyEditor).Control, DevExpress.XtraEditors.TextEdit)
+            TestDatabase.ClosingMessageBoxes(Sub() dateEditor.EditValue = New Date(Date.Today.Year, 11, 2))
+            Assert.Equal(Drawing.Color.Pink, dateEditor.BackColor)
+        Finally
+            window.Form.Close()
+        End Try
     End Sub
 End Class
