@@ -39,8 +39,8 @@ Partial Public Class AllocationJournalController
 
     ''' <summary>
     ''' The procedure runs through a session from a new object space, apart from the view's. Setting
-    ''' ObligationCreated afterwards hides this action, because its target criteria is
-    ''' "ObligationCreated =False".
+    ''' ObligationCreated afterwards, and committing it at once as the procedure's voucher is, hides
+    ''' this action, because its target criteria is "ObligationCreated =False".
     ''' </summary>
     Private Sub CreateObligationVoucher_Execute(sender As Object, e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles CreateObligationVoucher.Execute
         Dim newObjectSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
@@ -51,6 +51,7 @@ Partial Public Class AllocationJournalController
         View.ObjectSpace.ReloadObject(MainObj)
         MainObj.ObligationCreated = True
         MainObj.Save()
+        View.ObjectSpace.CommitChanges()
 
     End Sub
     ''' <summary>

@@ -446,6 +446,21 @@ Public Class CoreVoucherTests
     End Sub
 
     <Fact>
+    Public Sub AnAllocationJournalKeepsItsObligationCreatedWhenItsWindowIsClosedUnsaved()
+        Dim setup As New AllocationJournalSetUp(uow) With {.NativeName = "Rent", .AccountC = payables, .AccountRef = supplier, .Fund = fund}
+        Dim staff As New AllocationJournalExpensesDebit(uow) With {.AllocationJournalSetUp = setup, .SerialNo = 1, .Account = expenses, .Fund = fund, .AllocationPrecentage = 100}
+        Dim journal As New AllocationJournal(uow) With {.AllocationSetup = setup, .Amount = 300, .Description = "April rent"}
+        uow.CommitChanges()
+
+        Dim window As WinWindow = Open(GetType(AllocationJournal), journal.Oid)
+        Run(window, "CalculateAllocation")
+        Run(window, "CreateObligationVoucher")
+        window.Form.Close()
+        ' Create Obligation Voucher is not offered again for a second voucher
+        Assert.True(New UnitOfWork(uow.DataLayer).GetObjectByKey(Of AllocationJournal)(journal.Oid).ObligationCreated)
+    End Sub
+
+    <Fact>
     Public Sub APostedVoucherCanBeAskedToBeInvertedOnce()
         Dim jv As New tblJournalVoucherH(uow) With {.Description = "To invert"}
         Post(jv, "Journal") : Post(jv, "Journal")
