@@ -615,7 +615,7 @@ Public Class assetsAsset
         ' This only refilters a list that has already been built by its property.
         If fAvailableEmployees Is Nothing Then Return
 
-        If Not Me.Department Is Nothing Then
+        If Not Me.SubDepartment Is Nothing Then
             fAvailableEmployees.Criteria = CriteriaOperator.Parse("[SubDepartment] = ?", Me.SubDepartment.Oid)
         Else
             fAvailableEmployees.Criteria = False

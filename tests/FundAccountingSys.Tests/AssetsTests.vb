@@ -30,4 +30,20 @@ Public Class AssetTests
         Assert.Equal(False, DevExpress.ExpressApp.ConditionalAppearance.AppearanceRules.Enabled(voucher, view, "ViewItem", "Description"))
         Assert.NotEqual(True, DevExpress.ExpressApp.ConditionalAppearance.AppearanceRules.Hidden(voucher, view, "ViewItem", "Description"))
     End Sub
+
+    <Fact>
+    Public Sub ChangingTheDepartmentAfterTheEmployeeListIsBuiltEmptiesTheList()
+        Dim db As New TestDatabase()
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim first As New HR.Department(uow)
+        Dim upstairs As New HR.SubDepartment(uow) With {.Department = first}
+        Dim car As New assetsAsset(uow) With {.Department = first}
+        car.SubDepartment = upstairs
+        Assert.Empty(car.AvailableEmployees)
+
+        car.Department = New HR.Department(uow)
+
+        Assert.Null(car.SubDepartment)
+        Assert.Empty(car.AvailableEmployees)
+    End Sub
 End Class
