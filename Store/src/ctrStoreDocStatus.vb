@@ -758,6 +758,17 @@ Partial Public Class ctrStoreDocStatus
             Else
                 UpdateSuppliesOrder.Enabled.SetItemValue("Status", False)
             End If
+            ' Reject is offered on a saved order that is not final or rejected, to a role that may
+            ' reject supplies orders.
+            If request.FirstSaveFlag <> 0 And request.MakePositive = False And request.Rejected = False Then
+                For Each roleRule As ExtendedSecurityRole In SecuritySystem.CurrentUser.Roles
+                    If roleRule.CanRejectSuppliesOrder Then
+                        RejectVoucher.Active.SetItemValue("Status", True)
+                        RejectVoucher.Enabled.SetItemValue("Status", True)
+                        Exit For
+                    End If
+                Next
+            End If
 
         ElseIf View.Id = "Store.PurchaseVoucherH_DetailView" Then
             IsGrantedSinglePermission = True

@@ -180,6 +180,20 @@ Public Class StoreJobsTests
     End Sub
 
     <Fact>
+    Public Sub ASuppliesOrderIsRejected()
+        Dim order As EquipmentsRequestH = os.CreateObject(Of EquipmentsRequestH)()
+        os.CommitChanges()
+        Dim window As WinWindow = Show(order)
+        Try
+            Offered(window, "RejectVoucherAction").DoExecute()
+            Assert.DoesNotContain("RejectVoucherAction", window.VisibleActions().Select(Function(a) a.Id))
+        Finally
+            window.Form.Close()
+        End Try
+        Assert.True(Reloaded(order).Rejected)
+    End Sub
+
+    <Fact>
     Public Sub GatheringMergesTheVouchersTheUserMarkedIntoANewOne()
         Dim room As StoreRoom = NewRoom("Gathering room")
         Dim pen As ItemH = NewItem("Gel pen", 1, room, 0)
