@@ -732,7 +732,7 @@ Partial Public Class ctrStoreDocStatus
 
                     UpdateSuppliesOrder.Active.SetItemValue("Status", True)
                     UpdateSuppliesOrder.Enabled.SetItemValue("Status", True)
-                ElseIf CType(SecuritySystem.CurrentUserId, Guid) = request.Responsible.Oid And request.EquipmentsRequestStatus.ResponsibleApprove Then
+                ElseIf request.Responsible IsNot Nothing AndAlso CType(SecuritySystem.CurrentUserId, Guid) = request.Responsible.Oid And request.EquipmentsRequestStatus.ResponsibleApprove Then
                     UpdateSuppliesOrder.Active.SetItemValue("Status", True)
                     UpdateSuppliesOrder.Enabled.SetItemValue("Status", True)
                 ElseIf request.EquipmentsRequestStatus.TopManagerApprove Then

@@ -194,6 +194,20 @@ Public Class StoreJobsTests
     End Sub
 
     <Fact>
+    Public Sub AnotherUsersSuppliesOrderWithoutAResponsibleOpens()
+        Dim order As EquipmentsRequestH = os.CreateObject(Of EquipmentsRequestH)()
+        order.CRUser = os.FindObject(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(CriteriaOperator.Parse("UserName = 'Admin'"))
+        order.Responsible = Nothing
+        os.CommitChanges()
+        Dim window As WinWindow = Show(order)
+        Try
+            Offered(window, "RejectVoucherAction")
+        Finally
+            window.Form.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub GatheringMergesTheVouchersTheUserMarkedIntoANewOne()
         Dim room As StoreRoom = NewRoom("Gathering room")
         Dim pen As ItemH = NewItem("Gel pen", 1, room, 0)
