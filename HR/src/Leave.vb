@@ -76,12 +76,12 @@ Public Class Leave
     Private Sub onLeaveHourChange()
 
         ' A time of exactly 00:00 on either end counts as not entered, so nothing is
-        ' recomputed and the previous hour values remain. Example for 08:30 to 10:15:
-        ' HoursNumber = 2 + (15-30)/100 = 1.85, and HoursNumberNew = 2 + (-15)/60 = 1.75. A
+        ' recomputed and the previous hour values remain. Example for 08:30 to 10:15, that is
+        ' 1:45: HoursNumber = 1 + 45/100 = 1.45, and HoursNumberNew = 2 + (-15)/60 = 1.75. A
         ' ToHour earlier than LeaveHour gives negative values.
         If LeaveHour <> TimeSpan.Parse("00:00") And ToHour <> TimeSpan.Parse("00:00") Then
-            HoursNumber = ToHour.Hours - LeaveHour.Hours
-            HoursNumber = HoursNumber + ((ToHour.Minutes - LeaveHour.Minutes) / 100)
+            HoursNumber = (ToHour - LeaveHour).Hours
+            HoursNumber = HoursNumber + ((ToHour - LeaveHour).Minutes / 100)
 
 
             HoursNumberNew = ToHour.Hours - LeaveHour.Hours
@@ -244,8 +244,8 @@ Public Class Leave
     End Property
 
     ''' <summary>
-    ''' Hours plus the minute difference divided by 100, so 1.85 means 1 hour and 45 minutes,
-    ''' not 1.85 hours.
+    ''' Whole hours plus the remaining minutes divided by 100, so 1.45 means 1 hour and 45
+    ''' minutes, not 1.45 hours, as the loss hours a leave is created from.
     ''' </summary>
     Private _hoursNumber As Double
     Public Property HoursNumber() As Double

@@ -682,6 +682,14 @@ Public Class HrTimeAttendanceTests
     End Sub
 
     <Fact>
+    Public Sub ALeaveFromHalfPastEightToAQuarterPastTenCountsOneHourAndFortyFiveMinutes()
+        Dim db As New TestDatabase()
+        Dim leave As New Leave(db.NewSession()) With {.LeaveHour = New TimeSpan(8, 30, 0), .ToHour = New TimeSpan(10, 15, 0)}
+        Assert.Equal(1.45, leave.HoursNumber, 10)
+        Assert.Equal(1.75, leave.HoursNumberNew, 10)
+    End Sub
+
+    <Fact>
     Public Sub TheTimesViewListsTheCardsOfItsDates()
         Dim db As New TestDatabase()
         Dim uow As UnitOfWork = db.NewSession()
