@@ -26,11 +26,12 @@ Public Class EditEmployeeTimesWork
 			Case "StartDate", "EndDate", "HrEmployee"
 				RefreshAvailableTimesTableCollection()
 		End Select
-		' Every property change commits the whole session at once, not just this object. Any
-		' exception from the commit is discarded.
+		' Every property change commits the whole session at once, not just this object. An
+		' exception from the commit is passed on to the caller.
 		Try
 			Session.CommitTransaction()
 		Catch ex As System.Exception
+			Throw
 		End Try
 	End Sub
     <VisibleInDetailView(False), VisibleInListView(False), VisibleInLookupListView(False)>

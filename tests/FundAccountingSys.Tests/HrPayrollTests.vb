@@ -690,6 +690,15 @@ Public Class HrTimeAttendanceTests
     End Sub
 
     <Fact>
+    Public Sub AnEditOfTheTimesEditorThatAnotherUserSavedMeanwhileFailsInsteadOfSeemingSaved()
+        Dim db As New TestDatabase()
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim editor As New EditEmployeeTimesWork(uow) With {.SerialNo = 1}
+        db.NewSession().GetObjectByKey(Of EditEmployeeTimesWork)(editor.Oid).DefualtStartTime = New TimeSpan(7, 0, 0)
+        Assert.Throws(Of DevExpress.Xpo.DB.Exceptions.LockingException)(Sub() editor.DefualtStartTime = New TimeSpan(8, 0, 0))
+    End Sub
+
+    <Fact>
     Public Sub TheTimesViewListsTheCardsOfItsDates()
         Dim db As New TestDatabase()
         Dim uow As UnitOfWork = db.NewSession()
