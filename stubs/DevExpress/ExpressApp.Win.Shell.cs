@@ -1260,9 +1260,10 @@ namespace DevExpress.ExpressApp.Win.Editors
             c.Enabled = AllowEdit;
             Control = c;
             ReadValue();
-            // a choice is written at once; typed text when the editor is left, or before a button runs (PostPending)
+            // a choice is written at once; typed text when the editor is left, or before a button runs (PostPending);
+            // a Tab leaves it before the message loop's guard, so its error is shown here
             if (immediate) c.EditValueChanged += (s, e) => { if (!reading) WriteValue(); };
-            else { c.EditValueChanged += (s, e) => { if (!reading) pending = true; }; c.Leave += (s, e) => PostPending(); }
+            else { c.EditValueChanged += (s, e) => { if (!reading) pending = true; }; c.Leave += (s, e) => WinWindow.Guard(View == null ? null : View.Application as WinApplication, PostPending); }
             RaiseControlCreated();
         }
 
