@@ -543,11 +543,6 @@ Public Class tblDebtNoteD
      End Set
  End Property
 
- ''' <summary>
- ''' The rule is on the ID text field. The tblFundSource reference itself carries no required
- ''' rule.
- ''' </summary>
- <RuleRequiredField("FundSourceRequiredInDebitD", DefaultContexts.Save, "Fund Source is Required")> _
  Public Property CrFundSourceID() As String
      Get
          Return _crFundSourceID
@@ -712,7 +707,8 @@ Public Class tblDebtNoteD
          SetPropertyValue("tblProject", _tblProject, value)
      End Set
  End Property
- <Association("tblDebtNoteDs-tblFundSource")> _
+ <RuleRequiredField("FundSourceRequiredInDebitD", DefaultContexts.Save, "Fund Source is Required")> _
+<Association("tblDebtNoteDs-tblFundSource")> _
 Public Property tblFundSource() As tblFundSource
      Get
          Return _tblFundSource
