@@ -139,7 +139,7 @@ Public Class tblDebtNoteD
              ' Derives the header rate from this line. For example, LocalCrAmount 350 and
              ' CrAmount 100 set CurrencyRate to 3.5. This is skipped while deleting, because
              ' OnDeleting has already zeroed both amounts. While CrAmount is 0 the rate is kept.
-             If Not (Isdeleting) Then : If _crAmount <> 0 Then : tblDebtNoteH.CurrencyRate = _localCrAmount / _crAmount : End If : UpdateDebitHeader() : End If
+             If Not (Isdeleting) AndAlso Not IsNothing(tblDebtNoteH) Then : If _crAmount <> 0 Then : tblDebtNoteH.CurrencyRate = _localCrAmount / _crAmount : End If : UpdateDebitHeader() : End If
 
          Case "tblFund"
              ' Unlike the account case, the Exceed flag is read only when CalculateFreeBalance

@@ -182,4 +182,12 @@ Public Class PaymentVoucherTests
         os.CommitChanges()
         Assert.False(os.IsNewObject(line))
     End Sub
+
+    <Fact>
+    Public Sub ADebitNoteLineMadeWithoutItsNoteTakesItsLocalAmount()
+        Dim uow As UnitOfWork = New TestDatabase().NewSession()
+        Dim line As New tblDebtNoteD(uow) With {.CrAmount = 100}
+        line.LocalCrAmount = 350
+        Assert.Equal(350.0, line.LocalCrAmount)
+    End Sub
 End Class
