@@ -1,4 +1,5 @@
 Imports DevExpress.Data.Filtering
+Imports DevExpress.ExpressApp.Security.Strategy
 Imports DevExpress.Xpo
 Imports Xunit
 
@@ -189,5 +190,52 @@ Public Class PaymentVoucherTests
         Dim line As New tblDebtNoteD(uow) With {.CrAmount = 100}
         line.LocalCrAmount = 350
         Assert.Equal(350.0, line.LocalCrAmount)
+    End Sub
+
+    <Fact>
+    Public Sub AComplexPaymentLinesLocalAmountEnteredBeforeItsAmountLeavesItsRate()
+        Dim uow As UnitOfWork = New TestDatabase().NewSession()
+        Dim line As New tblComplexPaymentD(uow) With {.CurrencyRate = 3.5}
+        line.LocalAmount = 700
+        Assert.Equal(3.5, line.CurrencyRate)
+    End Sub
+
+    <Fact>
+    Public Sub AComplexPaymentLineTakesTheArchivedRateOfItsOwnCurrency()
+        Dim uow As UnitOfWork = New TestDatabase().NewSession()
+        Dim dollar As New tblCurrency(uow) With {.CurrencyRate = 9}
+        Dim euro As New tblCurrency(uow) With {.CurrencyRate = 4}
+        Dim january As New tblCurrencyRateArchive(uow) With {.tblCurrency = dollar, .CurrencyDate = #1/1/2026#, .NewRate = 1.5}
+        Dim february As New tblCurrencyRateArchive(uow) With {.tblCurrency = euro, .CurrencyDate = #2/1/2026#, .NewRate = 4.2}
+        uow.CommitChanges()
+
+        Dim line As New tblComplexPaymentD(uow) With {.FinancialOperationDate = #3/15/2026#}
+        TestDatabase.ClosingMessageBoxes(Sub() line.tblCurrency = dollar)
+        Assert.Equal(1.5, line.CurrencyRate)
+    End Sub
+
+    <Fact>
+    Public Sub SegmentsChosenOnADebitNoteLineBeforeItsAccountAreTaken()
+        Dim uow As UnitOfWork = New TestDatabase().NewSession()
+        Dim line As New tblDebtNoteD(uow) With {.tblDebtNoteH = New tblDebtNoteH(uow)}
+        line.tblFund = New tblFund(uow) With {.CalculateFreeBalance = True}
+        line.tblCostCenter = New tblCostCenter(uow) With {.CalculateFreeBalance = True}
+        Assert.NotNull(line.tblCostCenter)
+    End Sub
+
+    <Fact>
+    Public Sub ADebitNotesStatusHistoryKeepsEveryRowAfterItsAuditDateIsRead()
+        Dim db As New TestDatabase()
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim user As SecuritySystemUser = uow.GetObjectByKey(Of SecuritySystemUser)(db.User.Oid)
+        Dim note As New tblDebtNoteH(uow)
+        For Each stage In {"مدخل", "مدقق"}
+            Dim row As New tblDeditNoteDocStatus(uow) With {.tblDebtNoteH = note, .NewStatus = New tblConfDebitNoteStatus(uow) With {.StatusNativeName = stage}, .DateTransaction = Date.Today, .User = user}
+        Next
+        uow.CommitChanges()
+
+        Dim audited As tblDebtNoteH = db.NewSession().GetObjectByKey(Of tblDebtNoteH)(note.Oid)
+        Assert.Equal(Date.Today, audited.AuditDate)
+        Assert.Equal(2, audited.tblDeditNoteDocStatuses.Count)
     End Sub
 End Class
