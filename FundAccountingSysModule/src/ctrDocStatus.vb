@@ -1181,10 +1181,9 @@ Partial Class ctrDocStatus
     End Sub
 
     ''' <summary>
-    ''' Transmit repeats the update handler's sequence, including the print prompt. It has no branch
-    ''' for plain payments, although CheckPermissionForActions enables Transmit at payment status 1,
-    ''' and on that view it only commits and refreshes. Unlike Audit, it does not call
-    ''' DeactiveActions afterwards.
+    ''' Transmit repeats the update handler's sequence, including the print prompt. Plain payments,
+    ''' offered Transmit at status 1 by CheckPermissionForActions, are posted without the prompt
+    ''' and then, as after Audit, DeactiveActions runs; for the other kinds it does not.
     ''' </summary>
     Private Sub Transmit_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles Transmit.Execute
         Dim CurrentMonthOpened As Boolean
@@ -1496,6 +1495,26 @@ Partial Class ctrDocStatus
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
             View.ObjectSpace.CommitChanges()
+        ElseIf View.Id = "FundAccountingSys.Module.tblPaymentH_DetailView" Or View.Id.Equals("tblPaymentH_DetailView") Then
+            ' Payments use the PaymentVoucher flag. Transmit is their second of five stages, so the
+            ' voucher stays unnumbered and no print prompt is due. As after Audit, the stage
+            ' actions are disabled, so a second click cannot take the payment past Transmit Payment.
+            CurrentMonthOpened = ObjectSpace.FindObject(Of OpenedClosedMonths)(CriteriaOperator.Parse("MonthOrder = ?", Now.Month)).PaymentVoucher
+
+            If CurrentMonthOpened Then
+                Dim CurrentObject = CType(View.CurrentObject, tblPaymentH)
+                Dim os As IObjectSpace = Application.CreateObjectSpace()
+                Dim _Session As Session = CType(os, XPObjectSpace).Session
+                Dim userKey As SecuritySystemUser = _Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
+                CurrentObject.LUUser = userKey
+                CurrentObject.LUDate = DateTime.Now
+                View.ObjectSpace.CommitChanges()
+                _Session.ExecuteSproc("PostGLDocs", New OperandValue(CurrentObject.Oid), New OperandValue("Payment"))
+                View.ObjectSpace.ReloadObject(View.CurrentObject)
+                DeactiveActions()
+            Else
+                MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
         ElseIf View.Id = "FundAccountingSys.Module.tblJournalVoucherH_DetailView" Or View.Id.Equals("tblJournalVoucherH_DetailView") Then
             ' Journal vouchers use the JournalVoucher flag.
             CurrentMonthOpened = ObjectSpace.FindObject(Of OpenedClosedMonths)(CriteriaOperator.Parse("MonthOrder = ?", Now.Month)).JournalVoucher

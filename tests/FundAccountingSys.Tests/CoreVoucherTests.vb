@@ -92,15 +92,10 @@ Public Class CoreVoucherTests
         Dim key As Guid = payment.Oid
         window.Form.Close()
 
-        ' each stage is offered to its role once the voucher is opened at the status before it; at
-        ' status 1 (Transmit has no payment branch) the director's Update Status moves it on
-        For Each stage As String In {"saUpdateStatusAudit", "saUpdateStatus", "saUpdateStatusTransmitPayment", "saUpdateStatusAcceptPayment", "saUpdateStatusApprove"}
+        ' each stage is offered to its role once the voucher is opened at the status before it
+        For Each stage As String In {"saUpdateStatusAudit", "saUpdateStatusTransmit", "saUpdateStatusTransmitPayment", "saUpdateStatusAcceptPayment", "saUpdateStatusApprove"}
             For Each role As ExtendedSecurityRole In CType(SecuritySystem.CurrentUser, DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser).Roles
-                If stage = "saUpdateStatus" Then
-                    role.IsDirector = True
-                Else
-                    role.IsAuditor = True : role.IsPaymentTransmitter = True : role.IsPaymentAccepter = True : role.IsApprover = True
-                End If
+                role.IsAuditor = True : role.IsTransmitter = True : role.IsPaymentTransmitter = True : role.IsPaymentAccepter = True : role.IsApprover = True
             Next
             window = Open(GetType(tblPaymentH), key)
             Run(window, stage)
