@@ -1009,9 +1009,8 @@ Partial Class ctrDocStatus
 
     ''' <summary>
     ''' Audit has branches for obligations, sales invoices, receipts, payments, journal vouchers,
-    ''' debit notes, credit notes and bank vouchers. It has none for complex receipts or complex
-    ''' payments, and on those views it only commits and refreshes. Only full view ids are matched.
-    ''' It posts through PostGLDocs but never offers the print prompt.
+    ''' debit notes, credit notes, bank vouchers, complex receipts and complex payments. Only full
+    ''' view ids are matched. It posts through PostGLDocs but never offers the print prompt.
     ''' </summary>
     Private Sub Audit_Execute(ByVal sender As Object, ByVal e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles Audit.Execute
         Dim CurrentMonthOpened As Boolean
@@ -1168,6 +1167,40 @@ Partial Class ctrDocStatus
                 CurrentObject.LUDate = DateTime.Now
                 View.ObjectSpace.CommitChanges()
                 _Session.ExecuteSproc("PostGLDocs", New OperandValue(CurrentObject.Oid), New OperandValue("BankVoucher"))
+                View.ObjectSpace.ReloadObject(View.CurrentObject)
+                DeactiveActions()
+            Else
+                MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+        ElseIf View.Id.Equals("FundAccountingSys.Module.tblComplexReceiptH_DetailView") Then
+            CurrentMonthOpened = ObjectSpace.FindObject(Of OpenedClosedMonths)(CriteriaOperator.Parse("MonthOrder = ?", Now.Month)).ComplexReceipt
+
+            If CurrentMonthOpened Then
+                Dim CurrentObject = CType(View.CurrentObject, tblComplexReceiptH)
+                Dim os As IObjectSpace = Application.CreateObjectSpace()
+                Dim _Session As Session = CType(os, XPObjectSpace).Session
+                Dim userKey As SecuritySystemUser = _Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
+                CurrentObject.LUUser = userKey
+                CurrentObject.LUDate = DateTime.Now
+                View.ObjectSpace.CommitChanges()
+                _Session.ExecuteSproc("PostGLDocs", New OperandValue(CurrentObject.Oid), New OperandValue("ComplexReceipt"))
+                View.ObjectSpace.ReloadObject(View.CurrentObject)
+                DeactiveActions()
+            Else
+                MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+        ElseIf View.Id.Equals("FundAccountingSys.Module.tblComplexPaymentH_DetailView") Then
+            CurrentMonthOpened = ObjectSpace.FindObject(Of OpenedClosedMonths)(CriteriaOperator.Parse("MonthOrder = ?", Now.Month)).ComplexPayment
+
+            If CurrentMonthOpened Then
+                Dim CurrentObject = CType(View.CurrentObject, tblComplexPaymentH)
+                Dim os As IObjectSpace = Application.CreateObjectSpace()
+                Dim _Session As Session = CType(os, XPObjectSpace).Session
+                Dim userKey As SecuritySystemUser = _Session.GetObjectByKey(Of SecuritySystemUser)(SecuritySystem.CurrentUserId)
+                CurrentObject.LUUser = userKey
+                CurrentObject.LUDate = DateTime.Now
+                View.ObjectSpace.CommitChanges()
+                _Session.ExecuteSproc("PostGLDocs", New OperandValue(CurrentObject.Oid), New OperandValue("ComplexPayment"))
                 View.ObjectSpace.ReloadObject(View.CurrentObject)
                 DeactiveActions()
             Else

@@ -292,7 +292,7 @@ Public Class CoreVoucherTests
         Assert.Equal(500.0, line.AccountFreeBalance)
     End Sub
 
-    ''' <summary>Audit has no complex voucher branch: the director's Update Status moves a complex receipt from its first status, the Transmit stage posts it.</summary>
+    ''' <summary>The director's Update Status moves a complex receipt from its first status, the Transmit stage posts it.</summary>
     <Fact>
     Public Sub AComplexReceiptIsMovedOnByTheDirectorAndPostedByItsTransmitStage()
         Dim currency As tblCurrency = uow.FindObject(Of tblCurrency)(CriteriaOperator.Parse("isDefault = True"))
@@ -315,6 +315,24 @@ Public Class CoreVoucherTests
         Dim rows As List(Of tblDataBaseDetail) = Ledger("ComplexReceipt", posted.SerialNo)
         Assert.Equal({revenue.Oid, cash.Oid}, rows.Select(Function(r) r.AccountID.Oid).ToArray())
         Assert.All(rows, Sub(r) Assert.Equal(13.0, r.localAmount))
+    End Sub
+
+    <Fact>
+    Public Sub ComplexReceiptsAndPaymentsAreMovedOnByTheirAuditStage()
+        Dim receipt As New tblComplexReceiptH(uow) With {.Description = "Fees"}
+        Dim payment As New tblComplexPaymentH(uow) With {.Description = "Rent"}
+        uow.CommitChanges()
+        For Each role As ExtendedSecurityRole In CType(SecuritySystem.CurrentUser, DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser).Roles
+            role.IsAuditor = True
+        Next
+        For Each voucher As DevExpress.Persistent.BaseImpl.BaseObject In {receipt, payment}
+            Dim window As WinWindow = Open(voucher.GetType(), voucher.Oid)
+            Run(window, "saUpdateStatusAudit")
+            window.Form.Close()
+        Next
+        Dim check As New UnitOfWork(uow.DataLayer)
+        Assert.Equal(1L, check.GetObjectByKey(Of tblComplexReceiptH)(receipt.Oid).tblConfComplexReceiptStatus.SerialNo)
+        Assert.Equal(1L, check.GetObjectByKey(Of tblComplexPaymentH)(payment.Oid).tblConfComplexPaymentStatus.SerialNo)
     End Sub
 
     <Fact>
