@@ -64,6 +64,8 @@ Partial Public Class AllocationJournalController
         ' written on the setup's debit lines, not on the journal itself.
         View.ObjectSpace.CommitChanges()
         Dim MainObj As AllocationJournal = CType(View.CurrentObject, AllocationJournal)
+        ' A journal with no setup chosen has no debit lines to share its amount among.
+        If IsNothing(MainObj.AllocationSetup) Then Exit Sub
         Dim Amount As Double
         Amount = 0
         Dim ExpensesMaxAmount As Double

@@ -474,6 +474,19 @@ Public Class CoreVoucherTests
     End Sub
 
     <Fact>
+    Public Sub CalculateAllocationLeavesAJournalWithNoSetupAsItIs()
+        Dim journal As New AllocationJournal(uow) With {.Amount = 500, .Description = "May overheads"}
+        uow.CommitChanges()
+        Dim window As WinWindow = Open(GetType(AllocationJournal), journal.Oid)
+        Try
+            ' run directly, so that an error is not turned into a message
+            CType(window.VisibleActions().Single(Function(a) a.Id = "CalculateAllocation"), SimpleAction).DoExecute()
+        Finally
+            window.Form.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub APostedVoucherCanBeAskedToBeInvertedOnce()
         Dim jv As New tblJournalVoucherH(uow) With {.Description = "To invert"}
         Post(jv, "Journal") : Post(jv, "Journal")
