@@ -40,7 +40,8 @@ Partial Public Class AllocationJournalController
     ''' <summary>
     ''' The procedure runs through a session from a new object space, apart from the view's. Setting
     ''' ObligationCreated afterwards, and committing it at once as the procedure's voucher is, hides
-    ''' this action, because its target criteria is "ObligationCreated =False".
+    ''' this action, because its target criteria is "ObligationCreated =False". It is set only when
+    ''' the procedure linked a voucher; for a journal with no setup saved it writes none.
     ''' </summary>
     Private Sub CreateObligationVoucher_Execute(sender As Object, e As DevExpress.ExpressApp.Actions.SimpleActionExecuteEventArgs) Handles CreateObligationVoucher.Execute
         Dim newObjectSpace As IObjectSpace = Application.ObjectSpaceProvider.CreateObjectSpace()
@@ -49,7 +50,7 @@ Partial Public Class AllocationJournalController
 
         TempSession.ExecuteSproc("DynamicAllocationJournal", New OperandValue(MainObj.Oid), New OperandValue(TryCast(SecuritySystem.CurrentUser, SecuritySystemUser).Oid))
         View.ObjectSpace.ReloadObject(MainObj)
-        MainObj.ObligationCreated = True
+        MainObj.ObligationCreated = Not IsNothing(MainObj.ObligationVOucher)
         MainObj.Save()
         View.ObjectSpace.CommitChanges()
 

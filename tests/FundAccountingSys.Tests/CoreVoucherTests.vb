@@ -487,6 +487,19 @@ Public Class CoreVoucherTests
     End Sub
 
     <Fact>
+    Public Sub CreateObligationVoucherOnAJournalWithNoSetupLeavesItOfferedForWhenItHasOne()
+        Dim journal As New AllocationJournal(uow) With {.Amount = 500, .Description = "June overheads"}
+        uow.CommitChanges()
+        Dim window As WinWindow = Open(GetType(AllocationJournal), journal.Oid)
+        Run(window, "CreateObligationVoucher")
+        window.Form.Close()
+        ' the procedure writes no voucher for a journal with no setup
+        Dim check As AllocationJournal = New UnitOfWork(uow.DataLayer).GetObjectByKey(Of AllocationJournal)(journal.Oid)
+        Assert.Null(check.ObligationVOucher)
+        Assert.False(check.ObligationCreated)
+    End Sub
+
+    <Fact>
     Public Sub APostedVoucherCanBeAskedToBeInvertedOnce()
         Dim jv As New tblJournalVoucherH(uow) With {.Description = "To invert"}
         Post(jv, "Journal") : Post(jv, "Journal")
