@@ -1851,6 +1851,8 @@ Partial Class ctrDocStatus
                 ' payment stage.
                 _Session.ExecuteSproc("PostGLDocs", New OperandValue(CurrentObject.Oid), New OperandValue("Payment"))
                 View.ObjectSpace.ReloadObject(View.CurrentObject)
+                ' As after Audit, so a second click cannot also take the payment past Accept Payment.
+                DeactiveActions()
                 Try
                     CurrentObject = View.CurrentObject
 

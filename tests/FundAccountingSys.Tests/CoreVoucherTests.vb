@@ -99,6 +99,8 @@ Public Class CoreVoucherTests
             Next
             window = Open(GetType(tblPaymentH), key)
             Run(window, stage)
+            ' a second click in the same window would post the stage after it
+            Assert.False(window.VisibleActions().Single(Function(a) a.Id = stage).Available, stage & " is offered again")
             window.Form.Close()
         Next
 
