@@ -421,13 +421,12 @@ Public Class tblAccount
         End Select
     End Sub
     ''' <summary>
-    ''' A bank-account role other than None is held by one account at a time. After this account
+    ''' A bank-account role other than None is held by one account at a time. When this account
     ''' is saved, every other account with the same role is reset to None. For example, if A is
-    ''' CurrentAccount and B is then saved as CurrentAccount, A becomes None. Those other
-    ''' accounts are only changed in the session; this method does not save them.
+    ''' CurrentAccount and B is then saved as CurrentAccount, A becomes None. OnSaving runs this
+    ''' before the save is written, so those other accounts are saved with this one.
     ''' </summary>
-    Protected Overrides Sub OnSaved()
-        MyBase.OnSaved()
+    Private Sub ResetLinkedBankAccounts()
         LinkedBankAccounts = New XPCollection(Of FundAccountingSys.Module.tblAccount)(Session)
         LinkedBankAccounts.Criteria = CriteriaOperator.Parse(" [BankAccountLinker] = ?", BankAccountLinker)
         ' None is 0 and may be shared by any number of accounts, so nothing is reset for it.
@@ -448,6 +447,7 @@ Public Class tblAccount
                 SerialNo = 1 + Session.Evaluate(GetType(tblAccount), CriteriaOperator.Parse("MAX(SerialNo)"), CriteriaOperator.And())
             End If
         End If
+        ResetLinkedBankAccounts()
     End Sub
     Public Property BankAccountLinker() As BankAccountLinkerList
         Get
@@ -463,9 +463,9 @@ Public Class tblAccount
     Dim LinkedBankAccounts As XPCollection(Of FundAccountingSys.Module.tblAccount)
 
     ''' <summary>
-    ''' The check in OnSaved relies on None being the first member, value 0. It is also the role
-    ''' of any account whose role was never set. Reordering members changes which role a stored
-    ''' number means.
+    ''' The check in ResetLinkedBankAccounts relies on None being the first member, value 0. It is
+    ''' also the role of any account whose role was never set. Reordering members changes which
+    ''' role a stored number means.
     ''' </summary>
     Public Enum BankAccountLinkerList
         None

@@ -90,4 +90,19 @@ Public Class DefinitionsSaveTests
 
         Assert.True(db.NewSession().GetObjectByKey(Of tblAccount)(first.Oid).Transaction)
     End Sub
+
+    <Fact>
+    Public Sub AnAccountSavedWithTheCurrentAccountRoleTakesItFromTheAccountThatHeldIt()
+        Dim db As New TestDatabase()
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim first As New tblAccount(uow) With {.NativeName = "Bank A", .BankAccountLinker = tblAccount.BankAccountLinkerList.CurrentAccount}
+        uow.CommitChanges()
+        Dim edit As UnitOfWork = db.NewSession()
+        Dim second As New tblAccount(edit) With {.NativeName = "Bank B", .BankAccountLinker = tblAccount.BankAccountLinkerList.CurrentAccount}
+        edit.CommitChanges()
+
+        ' a new current sub account takes the one account that holds the role
+        Assert.Equal(second.Oid, New tblBankSubAccCurrent(db.NewSession()).tblAccount.Oid)
+        Assert.Equal(tblAccount.BankAccountLinkerList.None, db.NewSession().GetObjectByKey(Of tblAccount)(first.Oid).BankAccountLinker)
+    End Sub
 End Class
