@@ -109,35 +109,35 @@ Partial Public Class tblBankAccount
     End Property
 
     ''' <summary>
-    ''' Short holds only -32768 to 32767. TelPrimary, TelSecondary and Fax cannot take values
-    ''' outside that range.
+    ''' TelPrimary, TelSecondary and Fax are kept as typed, as text, like the supplier's phone
+    ''' numbers.
     ''' </summary>
-    Private _telPrimary As Short
-    Public Property TelPrimary() As Short
+    Private _telPrimary As String
+    Public Property TelPrimary() As String
         Get
             Return _telPrimary
         End Get
-        Set(value As Short)
+        Set(value As String)
             SetPropertyValue("TelPrimary", _telPrimary, value)
         End Set
     End Property
 
-    Private _telSecondary As Short
-    Public Property TelSecondary() As Short
+    Private _telSecondary As String
+    Public Property TelSecondary() As String
         Get
             Return _telSecondary
         End Get
-        Set(value As Short)
+        Set(value As String)
             SetPropertyValue("TelSecondary", _telSecondary, value)
         End Set
     End Property
 
-    Private _fax As Short
-    Public Property Fax() As Short
+    Private _fax As String
+    Public Property Fax() As String
         Get
             Return _fax
         End Get
-        Set(value As Short)
+        Set(value As String)
             SetPropertyValue("Fax", _fax, value)
         End Set
     End Property

@@ -170,12 +170,12 @@ Partial Public Class tblSupplier
             SetPropertyValue("Mobile", _mobile, Value)
         End Set
     End Property
-    Dim _fax As Short
-    Public Property Fax() As Short
+    Dim _fax As String
+    Public Property Fax() As String
         Get
             Return _fax
         End Get
-        Set(ByVal Value As Short)
+        Set(ByVal Value As String)
             SetPropertyValue("Fax", _fax, Value)
         End Set
     End Property

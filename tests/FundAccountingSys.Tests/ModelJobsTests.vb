@@ -120,3 +120,33 @@ Public Class StatementLinesTests
         Assert.NotEqual(cash.SerialNo, banks.SerialNo)
     End Sub
 End Class
+
+''' <summary>Phone and fax numbers typed in a new bank account's and a new supplier's windows, then saved.</summary>
+Public Class ContactNumbersTests
+    Implements IClassFixture(Of MainWindowFixture)
+    Private ReadOnly fixture As MainWindowFixture
+
+    Public Sub New(ByVal fixture As MainWindowFixture)
+        Me.fixture = fixture
+    End Sub
+
+    <Fact>
+    Public Sub APhoneOrFaxNumberOfSevenDigitsTypedInItsWindowIsSaved()
+        Assert.Equal("5550100", Saved(GetType(tblBankAccount), "TelPrimary", "5550100"))
+        Assert.Equal("5550101", Saved(GetType(tblBankAccount), "Fax", "5550101"))
+        Assert.Equal("5550102", Saved(GetType(tblSupplier), "Fax", "5550102"))
+    End Sub
+
+    ''' <summary>The number typed in the editor of the member of a new object's window, saved: the value read back from the database.</summary>
+    Private Function Saved(ByVal type As Type, ByVal member As String, ByVal number As String) As String
+        Dim window As WinWindow = fixture.NewFromList(type)
+        Try
+            CType(CType(CType(window.View, DetailView).FindItem(member), PropertyEditor).Control, DevExpress.XtraEditors.TextEdit).EditValue = number
+            Assert.True(window.Save())
+            Dim key As Object = window.View.ObjectSpace.GetKeyValue(window.View.CurrentObject)
+            Return CStr(CType(fixture.App.CreateObjectSpace().GetObjectByKey(type, key), DevExpress.Xpo.PersistentBase).GetMemberValue(member))
+        Finally
+            window.Form.Close()
+        End Try
+    End Function
+End Class
