@@ -130,12 +130,13 @@ Public Class ForeignCurrencyValuationJournalCurruncy
 
     ''' <summary>
     ''' The rate depends on both the currency and the journal date, so a change to either one
-    ''' looks the rate up again.
+    ''' looks the rate up again. A row read from the database keeps its stored rate.
     ''' </summary>
     Protected Overrides Sub OnChanged(ByVal propertyName As String, ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
         Select Case propertyName
             Case "ForeignCurrencyValuationJournal"
+                If IsLoading Then Exit Select
                 UpdateCurrencyRate()
             Case "Currency"
                 If IsLoading Then Exit Select
