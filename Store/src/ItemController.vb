@@ -107,7 +107,7 @@ Public Class ItemController
 
     ''' <summary>
     ''' The procedure returns the new inventory voucher Oid in its first cell. The new price is
-    ''' committed before that voucher is posted, so a failure while posting leaves the new price
+    ''' committed once that voucher is posted, so a failure while posting leaves the old price
     ''' saved. An empty result or a non-Guid value throws and lands in the Catch.
     ''' </summary>
     Private Sub OkButtonClicked(sender As Object, e As EventArgs)
@@ -119,9 +119,9 @@ Public Class ItemController
         Try
             result = session1.ExecuteSproc("StoreItemHChangePrice", New DevExpress.Data.Filtering.OperandValue(OldPriceItemTemp), New DevExpress.Data.Filtering.OperandValue(NewPriceItemTemp), New DevExpress.Data.Filtering.OperandValue(ItemTemp.Oid), New DevExpress.Data.Filtering.OperandValue(userCurrent.Oid))
             If Not IsNothing(Guid.Parse(result.ResultSet(0).Rows(0).Values(0).ToString)) Then
+                session1.ExecuteSproc("ManualtPostInventoryVoucher_PriceChange", New DevExpress.Data.Filtering.OperandValue(Guid.Parse(result.ResultSet(0).Rows(0).Values(0).ToString)))
                 ItemTemp.UnitPrice = NewPriceItemTemp
                 Me.View.ObjectSpace.CommitChanges()
-                session1.ExecuteSproc("ManualtPostInventoryVoucher_PriceChange", New DevExpress.Data.Filtering.OperandValue(Guid.Parse(result.ResultSet(0).Rows(0).Values(0).ToString)))
                 Dim InventoryVoucherSerialNo As Short = session1.FindObject(Of InventoryVoucherH)(DevExpress.Data.Filtering.CriteriaOperator.Parse("Oid = ?", Guid.Parse(result.ResultSet(0).Rows(0).Values(0).ToString))).SerialNo
                 ' InventoryVoucherNo is matched as text, so serial 12 is looked up as "12".
                 Dim JournalVoucherId As Guid = session1.FindObject(Of tblJournalVoucherH)(DevExpress.Data.Filtering.CriteriaOperator.Parse("InventoryVoucherNo = ?", InventoryVoucherSerialNo.ToString)).Oid
