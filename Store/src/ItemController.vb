@@ -122,10 +122,10 @@ Public Class ItemController
                 session1.ExecuteSproc("ManualtPostInventoryVoucher_PriceChange", New DevExpress.Data.Filtering.OperandValue(Guid.Parse(result.ResultSet(0).Rows(0).Values(0).ToString)))
                 ItemTemp.UnitPrice = NewPriceItemTemp
                 Me.View.ObjectSpace.CommitChanges()
-                Dim InventoryVoucherSerialNo As Short = session1.FindObject(Of InventoryVoucherH)(DevExpress.Data.Filtering.CriteriaOperator.Parse("Oid = ?", Guid.Parse(result.ResultSet(0).Rows(0).Values(0).ToString))).SerialNo
+                Dim InventoryVoucherSerialNo As Long = session1.FindObject(Of InventoryVoucherH)(DevExpress.Data.Filtering.CriteriaOperator.Parse("Oid = ?", Guid.Parse(result.ResultSet(0).Rows(0).Values(0).ToString))).SerialNo
                 ' InventoryVoucherNo is matched as text, so serial 12 is looked up as "12".
                 Dim JournalVoucherId As Guid = session1.FindObject(Of tblJournalVoucherH)(DevExpress.Data.Filtering.CriteriaOperator.Parse("InventoryVoucherNo = ?", InventoryVoucherSerialNo.ToString)).Oid
-                Dim JournalVoucherSerialNo As Short = session1.FindObject(Of tblJournalVoucherH)(DevExpress.Data.Filtering.CriteriaOperator.Parse("InventoryVoucherNo = ?", InventoryVoucherSerialNo.ToString)).SerialNo
+                Dim JournalVoucherSerialNo As Long = session1.FindObject(Of tblJournalVoucherH)(DevExpress.Data.Filtering.CriteriaOperator.Parse("InventoryVoucherNo = ?", InventoryVoucherSerialNo.ToString)).SerialNo
                 DevExpress.XtraEditors.XtraMessageBox.Show(" تمت العملية بنجاح" + vbNewLine + " تم عكس أثر هذه العملية على الأستاذ العام بواسطة سند قيد الي رقم  " + JournalVoucherSerialNo.ToString + vbNewLine + "تم انشاء سند جرد تعديل سعر رقم " + InventoryVoucherSerialNo.ToString, "نجاح العملية", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
             Else
                 DevExpress.XtraEditors.XtraMessageBox.Show(" لم تتم عملية الترحيل بنجاح" + dateTime2.Value.Date.ToString, "تنبيه", MessageBoxButtons.OK, MessageBoxIcon.Warning)

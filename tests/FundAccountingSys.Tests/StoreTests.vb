@@ -412,6 +412,51 @@ Public Class StoreJobsTests
         Assert.Equal(4.0, Reloaded(item).UnitPrice)
     End Sub
 
+    ''' <summary>The captions of the message boxes shown after OK on the Item Price Change dialog given a new price.</summary>
+    Private Function ChangePrice(ByVal item As ItemH, ByVal price As Decimal) As List(Of String)
+        Dim captions As New List(Of String)
+        Dim window As WinWindow = Show(item)
+        Try
+            Dim dialog As System.Windows.Forms.Form = Nothing
+            Using ok As New System.Windows.Forms.Timer() With {.Interval = 100}, boxes As New System.Windows.Forms.Timer() With {.Interval = 100}
+                AddHandler ok.Tick, Sub()
+                                        dialog = System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso f.Text = "إجراء تعديل سعر")
+                                        If dialog Is Nothing Then Return
+                                        ok.Stop()
+                                        dialog.Controls.OfType(Of DevExpress.XtraEditors.SpinEdit)().Last().Value = price
+                                        dialog.Controls.OfType(Of System.Windows.Forms.Button)().First(Function(b) b.Text = "موافق").PerformClick()
+                                    End Sub
+                AddHandler boxes.Tick, Sub()
+                                           For Each box As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form)().Where(Function(f) f.Visible AndAlso f.GetType().DeclaringType Is GetType(System.Windows.Forms.MessageBox)).ToArray()
+                                               captions.Add(box.Text) : box.Close()
+                                           Next
+                                       End Sub
+                ok.Start() : boxes.Start()
+                For tries As Integer = 1 To 100
+                    Offered(window, "ItemPriceChange").DoExecute()
+                    If dialog IsNot Nothing Then Exit For
+                Next
+            End Using
+        Finally
+            window.Form.Close()
+        End Try
+        Return captions
+    End Function
+
+    <Fact>
+    Public Sub AnItemsPriceChangeNumberedAbove32767IsReportedDone()
+        Dim counter As FundAccountingSys.Module.tblCounter = os.FindObject(Of FundAccountingSys.Module.tblCounter)(CriteriaOperator.Parse("SerialNo = 10"))
+        Dim initial As Long = counter.InitialCounter
+        counter.InitialCounter = 40000 : os.CommitChanges()
+        Dim item As ItemH = NewItem("Glue", 4, NewRoom("Glue room"), 5)
+        Try
+            Assert.Equal({"نجاح العملية"}, ChangePrice(item, 6))
+        Finally
+            counter.InitialCounter = initial : os.CommitChanges()
+        End Try
+        Assert.Equal(6.0, Reloaded(item).UnitPrice)
+    End Sub
+
     <Fact>
     Public Sub APurchaseInvoiceLinesUnitPriceChangedAloneIsSavedAndTotalled()
         Dim invoice As PurchaseInvoiceH = os.CreateObject(Of PurchaseInvoiceH)()
