@@ -589,12 +589,6 @@ Public Class ItemD
         ByVal oldValue As Object, ByVal newValue As Object)
         MyBase.OnChanged(propertyName, oldValue, newValue)
         Select Case propertyName
-            Case "StoreRoom"
-                If Not IsNothing(ItemH) And Not IsNothing(StoreRoom) Then
-                    ' This commits the whole session's pending changes, not only this row, as soon
-                    ' as both ItemH and StoreRoom are set.
-                    Session.CommitTransaction()
-                End If
             Case "IsDefault"
                 ' Only one storeroom row per item may be the default. Clearing the others raises
                 ' their OnChanged with False, which does not loop back here.

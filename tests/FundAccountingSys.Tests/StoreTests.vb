@@ -458,6 +458,16 @@ Public Class StoreJobsTests
     End Sub
 
     <Fact>
+    Public Sub AStoreRoomPickedOnANewItemsRowSavesNothingUntilTheItemIsSaved()
+        Dim room As StoreRoom = NewRoom("Tape room")
+        Dim item As ItemH = os.CreateObject(Of ItemH)()
+        item.NativeName = "Tape"
+        Dim row As ItemD = os.CreateObject(Of ItemD)()
+        row.ItemH = item : row.StoreRoom = room
+        Assert.Null(NewSpace().FindObject(Of ItemH)(CriteriaOperator.Parse("NativeName = 'Tape'")))
+    End Sub
+
+    <Fact>
     Public Sub APurchaseInvoiceLinesUnitPriceChangedAloneIsSavedAndTotalled()
         Dim invoice As PurchaseInvoiceH = os.CreateObject(Of PurchaseInvoiceH)()
         Dim line As PurchaseInvoiceD = os.CreateObject(Of PurchaseInvoiceD)()
