@@ -146,8 +146,8 @@ Public Class tblRMISCreditNoteD
         Set(ByVal value As Double)
             SetPropertyValue(Of Double)("Amount", fAmount, value)
             ' The header's CDSummation is rebuilt from every line's Amount. For lines of 100 and
-            ' 50 it becomes 150. This line must already have a header, otherwise the loop throws.
-            If Not IsLoading And Not IsSaving Then
+            ' 50 it becomes 150. A line with no header yet has no sum to rebuild.
+            If Not IsLoading And Not IsSaving And Not IsNothing(tblRMISCreditNoteH) Then
                 Dim qAmount As Double = 0
                 ' This line's new value is already stored, so it is counted when this line is in
                 ' the header's collection.

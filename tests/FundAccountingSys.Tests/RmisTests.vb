@@ -335,6 +335,14 @@ Public Class RmisNoteTests
         Assert.Empty(note.tblRMISCreditNoteDs)
         Assert.Equal(1L, line.SerialNo)
     End Sub
+
+    <Fact>
+    Public Sub ACreditNoteLineTakesItsAmountBeforeItHasANote()
+        Dim uow As UnitOfWork = New TestDatabase().NewSession()
+        Dim line As New tblRMISCreditNoteD(uow)
+        line.Amount = 40
+        Assert.Equal(40.0, line.Amount)
+    End Sub
 End Class
 
 Public Class RmisCancellationTests
