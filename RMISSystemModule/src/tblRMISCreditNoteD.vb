@@ -121,9 +121,8 @@ Public Class tblRMISCreditNoteD
         End If
     End Sub
     Public Sub UpdateLocalDrAmount(forceChangeEvents As Boolean)
-        ' The guard tests Amount, not DrAmount. While Amount is 0, LocalDrAmount is not refreshed
-        ' even if DrAmount changes.
-        If Me.Amount <> 0 AndAlso Not IsNothing(Currency) Then
+        ' LocalDrAmount follows DrAmount whatever the credit Amount is, so a cleared DrAmount gives 0.
+        If Not IsNothing(Currency) Then
             Me.LocalDrAmount = Me.DrAmount / Currency.CurrencyRate
         End If
     End Sub

@@ -343,6 +343,14 @@ Public Class RmisNoteTests
         line.Amount = 40
         Assert.Equal(40.0, line.Amount)
     End Sub
+
+    <Fact>
+    Public Sub ACreditNoteLineWithNoCreditAmountWorksOutItsLocalDebit()
+        Dim uow As UnitOfWork = New TestDatabase().NewSession()
+        Dim line As New tblRMISCreditNoteD(uow) With {.Currency = New tblCurrency(uow) With {.NativeName = "USD", .CurrencyRate = 2}}
+        line.DrAmount = 100
+        Assert.Equal(50.0, line.LocalDrAmount)
+    End Sub
 End Class
 
 Public Class RmisCancellationTests
