@@ -68,9 +68,10 @@ Partial Public Class GeneralSetting
             ' TextFileSetting is a fixed-width template in which each letter marks the characters
             ' of one field. Y is year, M is month, D is day, h is hours, m is minutes, s is
             ' seconds, A is action, U is employee card number and T is device number. Matching is
-            ' case-sensitive, so M (month) and m (minutes) are different fields. Assigning Nothing
-            ' to TextFileSetting fails here, because IndexOf is called on it.
+            ' case-sensitive, so M (month) and m (minutes) are different fields. A template set
+            ' to Nothing leaves the positions and lengths as they are.
             Case "TextFileSetting"
+                If IsNothing(TextFileSetting) Then Exit Select
                 ' Positions are zero-based. A letter that does not occur in the template gives a
                 ' position of -1, so a consumer must test the position to know whether that field
                 ' exists.

@@ -735,4 +735,12 @@ Public Class HrTimeAttendanceTests
         uow.ExecuteNonQuery("BackUpDatabaseSP")
         Assert.Single(IO.Directory.GetFiles(folder, "*_" & Date.Today.Day & "_" & Date.Today.Month & "_" & Date.Today.Year & ".bak"))
     End Sub
+
+    <Fact>
+    Public Sub ASettingsClockFileTemplateSetToNothingKeepsItsPositions()
+        Dim uow As UnitOfWork = New TestDatabase().NewSession()
+        Dim setting As New GeneralSetting(uow) With {.TextFileSetting = "YYYYMMDD"}
+        setting.TextFileSetting = Nothing
+        Assert.Equal(4L, setting.MonthPosition)
+    End Sub
 End Class
