@@ -212,8 +212,9 @@ Public Class tblSalesInvoiceD
 
                 End If
             Case "LocalCrAmount"
-                ' Skipped for a deleted line, because OnDeleting zeroes both amounts.
-                If Not IsDeleted Then
+                ' Skipped for a deleted line, because OnDeleting zeroes both amounts, and for a
+                ' line with no invoice yet.
+                If Not IsDeleted AndAlso Not IsNothing(Me.tblSalesInvoiceH) Then
                     ' The header rate is taken from this line's two amounts. For example, a
                     ' CrAmount of 200 and a LocalCrAmount of 300 give a rate of 1.5. While
                     ' CrAmount is 0 the rate is kept.

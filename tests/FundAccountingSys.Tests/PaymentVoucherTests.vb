@@ -185,11 +185,14 @@ Public Class PaymentVoucherTests
     End Sub
 
     <Fact>
-    Public Sub ADebitNoteLineMadeWithoutItsNoteTakesItsLocalAmount()
+    Public Sub ADebitNoteOrSalesInvoiceLineMadeWithoutItsVoucherTakesItsLocalAmount()
         Dim uow As UnitOfWork = New TestDatabase().NewSession()
         Dim line As New tblDebtNoteD(uow) With {.CrAmount = 100}
         line.LocalCrAmount = 350
         Assert.Equal(350.0, line.LocalCrAmount)
+        Dim invoiceLine As New tblSalesInvoiceD(uow) With {.CrAmount = 100}
+        invoiceLine.LocalCrAmount = 350
+        Assert.Equal(350.0, invoiceLine.LocalCrAmount)
     End Sub
 
     <Fact>
