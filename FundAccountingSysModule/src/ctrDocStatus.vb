@@ -419,12 +419,13 @@ Partial Class ctrDocStatus
                 End Try
 
             Else
-                ' On a closed month nothing is stamped and PostGLDocs is not called.
+                ' On a closed month nothing is stamped, PostGLDocs is not called and nothing is
+                ' committed: the handler ends here, so the view's pending edits stay unsaved.
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
 
-            ' This runs whether or not the month was open, so in the closed case it commits
-            ' whatever edits are still pending in the view.
+            ' This runs only when the month was open, as a closed month has ended the handler.
             View.ObjectSpace.CommitChanges()
 
         ElseIf View.Id.Equals("FundAccountingSys.Module.tblComplexPaymentH_DetailView") Then
@@ -487,6 +488,7 @@ Partial Class ctrDocStatus
 
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
 
             View.ObjectSpace.CommitChanges()
@@ -552,6 +554,7 @@ Partial Class ctrDocStatus
 
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
 
         ElseIf View.Id = "FundAccountingSys.Module.tblSalesInvoiceH_DetailView" Or View.Id.Equals("tblSalesInvoiceH_DetailView") Then
@@ -614,6 +617,7 @@ Partial Class ctrDocStatus
 
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
 
         ElseIf View.Id = "FundAccountingSys.Module.tblReceiptH_DetailView" Or View.Id.Equals("tblReceiptH_DetailView") Then
@@ -675,6 +679,7 @@ Partial Class ctrDocStatus
 
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
 
             View.ObjectSpace.CommitChanges()
@@ -744,6 +749,7 @@ Partial Class ctrDocStatus
 
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
 
             View.ObjectSpace.CommitChanges()
@@ -819,6 +825,7 @@ Partial Class ctrDocStatus
 
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
 
             View.ObjectSpace.CommitChanges()
@@ -879,6 +886,7 @@ Partial Class ctrDocStatus
                 End Try
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
 
             View.ObjectSpace.CommitChanges()
@@ -938,6 +946,7 @@ Partial Class ctrDocStatus
                 End Try
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
             View.ObjectSpace.CommitChanges()
         ElseIf View.Id = "FundAccountingSys.Module.tblBankVoucherH_DetailView" Or View.Id.Equals("tblBankVoucherH_DetailView") Then
@@ -996,11 +1005,12 @@ Partial Class ctrDocStatus
                 End Try
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
             View.ObjectSpace.CommitChanges()
         End If
-        ' Runs for every view, including one that matched no branch, so pending edits are always
-        ' committed.
+        ' Runs for every view but a closed month's, including one that matched no branch, so pending
+        ' edits are committed.
         View.ObjectSpace.CommitChanges()
         ' Reloads the object space so the form shows the status and SerialNo written by the
         ' procedure.
@@ -1040,6 +1050,7 @@ Partial Class ctrDocStatus
                 DeactiveActions()
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
 
         ElseIf (View.Id = "FundAccountingSys.Module.tblSalesInvoiceH_DetailView") Then
@@ -1060,6 +1071,7 @@ Partial Class ctrDocStatus
                 DeactiveActions()
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
 
         ElseIf (View.Id = "FundAccountingSys.Module.tblReceiptH_DetailView") Then
@@ -1080,6 +1092,7 @@ Partial Class ctrDocStatus
                 DeactiveActions()
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
 
         ElseIf (View.Id = "FundAccountingSys.Module.tblPaymentH_DetailView") Then
@@ -1101,6 +1114,7 @@ Partial Class ctrDocStatus
                 DeactiveActions()
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
 
         ElseIf (View.Id = "FundAccountingSys.Module.tblJournalVoucherH_DetailView") Then
@@ -1120,6 +1134,7 @@ Partial Class ctrDocStatus
                 DeactiveActions()
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
         ElseIf (View.Id = "FundAccountingSys.Module.tblDebtNoteH_DetailView") Then
             CurrentMonthOpened = ObjectSpace.FindObject(Of OpenedClosedMonths)(CriteriaOperator.Parse("MonthOrder = ?", Now.Month)).DebitNote
@@ -1137,6 +1152,7 @@ Partial Class ctrDocStatus
                 DeactiveActions()
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
         ElseIf (View.Id = "FundAccountingSys.Module.tblCreditNoteH_DetailView") Then
             CurrentMonthOpened = ObjectSpace.FindObject(Of OpenedClosedMonths)(CriteriaOperator.Parse("MonthOrder = ?", Now.Month)).CreditNote
@@ -1154,6 +1170,7 @@ Partial Class ctrDocStatus
                 DeactiveActions()
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
         ElseIf (View.Id = "FundAccountingSys.Module.tblBankVoucherH_DetailView") Then
             CurrentMonthOpened = ObjectSpace.FindObject(Of OpenedClosedMonths)(CriteriaOperator.Parse("MonthOrder = ?", Now.Month)).BankVoucher
@@ -1171,6 +1188,7 @@ Partial Class ctrDocStatus
                 DeactiveActions()
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
         ElseIf View.Id.Equals("FundAccountingSys.Module.tblComplexReceiptH_DetailView") Then
             CurrentMonthOpened = ObjectSpace.FindObject(Of OpenedClosedMonths)(CriteriaOperator.Parse("MonthOrder = ?", Now.Month)).ComplexReceipt
@@ -1188,6 +1206,7 @@ Partial Class ctrDocStatus
                 DeactiveActions()
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
         ElseIf View.Id.Equals("FundAccountingSys.Module.tblComplexPaymentH_DetailView") Then
             CurrentMonthOpened = ObjectSpace.FindObject(Of OpenedClosedMonths)(CriteriaOperator.Parse("MonthOrder = ?", Now.Month)).ComplexPayment
@@ -1205,6 +1224,7 @@ Partial Class ctrDocStatus
                 DeactiveActions()
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
         End If
         ' Final commit and refresh, as in the update handler. They also run when no branch
@@ -1283,6 +1303,7 @@ Partial Class ctrDocStatus
 
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
 
             View.ObjectSpace.CommitChanges()
@@ -1346,6 +1367,7 @@ Partial Class ctrDocStatus
 
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
 
             View.ObjectSpace.CommitChanges()
@@ -1408,6 +1430,7 @@ Partial Class ctrDocStatus
 
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
 
         ElseIf View.Id = "FundAccountingSys.Module.tblSalesInvoiceH_DetailView" Or View.Id.Equals("tblSalesInvoiceH_DetailView") Then
@@ -1468,6 +1491,7 @@ Partial Class ctrDocStatus
 
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
         ElseIf View.Id = "FundAccountingSys.Module.tblReceiptH_DetailView" Or View.Id.Equals("tblReceiptH_DetailView") Then
             ' Receipts use the ReceiptVoucher flag.
@@ -1526,6 +1550,7 @@ Partial Class ctrDocStatus
 
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
             View.ObjectSpace.CommitChanges()
         ElseIf View.Id = "FundAccountingSys.Module.tblPaymentH_DetailView" Or View.Id.Equals("tblPaymentH_DetailView") Then
@@ -1547,6 +1572,7 @@ Partial Class ctrDocStatus
                 DeactiveActions()
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
         ElseIf View.Id = "FundAccountingSys.Module.tblJournalVoucherH_DetailView" Or View.Id.Equals("tblJournalVoucherH_DetailView") Then
             ' Journal vouchers use the JournalVoucher flag.
@@ -1617,6 +1643,7 @@ Partial Class ctrDocStatus
 
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
 
             View.ObjectSpace.CommitChanges()
@@ -1675,6 +1702,7 @@ Partial Class ctrDocStatus
                 End Try
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
 
             View.ObjectSpace.CommitChanges()
@@ -1732,6 +1760,7 @@ Partial Class ctrDocStatus
                 End Try
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
             View.ObjectSpace.CommitChanges()
         ElseIf View.Id = "FundAccountingSys.Module.tblBankVoucherH_DetailView" Or View.Id.Equals("tblBankVoucherH_DetailView") Then
@@ -1788,10 +1817,11 @@ Partial Class ctrDocStatus
                 End Try
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
             View.ObjectSpace.CommitChanges()
         End If
-        ' Always commits and refreshes, whichever branch ran.
+        ' Commits and refreshes whichever branch ran, unless its month was closed.
         View.ObjectSpace.CommitChanges()
         ObjectSpace.Refresh()
     End Sub
@@ -1822,6 +1852,7 @@ Partial Class ctrDocStatus
                 DeactiveActions()
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
         End If
         View.ObjectSpace.CommitChanges()
@@ -1893,6 +1924,7 @@ Partial Class ctrDocStatus
 
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
         End If
         View.ObjectSpace.CommitChanges()
@@ -1922,6 +1954,7 @@ Partial Class ctrDocStatus
                 DeactiveActions()
             Else
                 MessageBox.Show("لا يمكن عمل تحديث للسند الحالي ", "الفترة الحالية مغلقة", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End If
         End If
         View.ObjectSpace.CommitChanges()

@@ -337,6 +337,28 @@ Public Class CoreVoucherTests
         Assert.Equal(1L, check.GetObjectByKey(Of tblComplexPaymentH)(payment.Oid).tblConfComplexPaymentStatus.SerialNo)
     End Sub
 
+    ''' <summary>The director's Update Status in a month closed to complex receipts is refused, and the receipt's edit is not saved.</summary>
+    <Fact>
+    Public Sub UpdateStatusInAClosedMonthSavesNoneOfTheVouchersEdits()
+        Dim receipt As New tblComplexReceiptH(uow) With {.Description = "Fees"}
+        Dim month As OpenedClosedMonths = uow.FindObject(Of OpenedClosedMonths)(CriteriaOperator.Parse("MonthOrder = ?", Now.Month))
+        month.ComplexReceipt = False
+        uow.CommitChanges()
+        Try
+            For Each role As ExtendedSecurityRole In CType(SecuritySystem.CurrentUser, DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser).Roles
+                role.IsDirector = True
+            Next
+            Dim window As WinWindow = Open(GetType(tblComplexReceiptH), receipt.Oid)
+            CType(window.View.CurrentObject, tblComplexReceiptH).Description = "Fees and fines"
+            Run(window, "saUpdateStatus")
+            Assert.Equal("Fees", New UnitOfWork(uow.DataLayer).GetObjectByKey(Of tblComplexReceiptH)(receipt.Oid).Description)
+            window.Form.Close()
+        Finally
+            month.ComplexReceipt = True
+            uow.CommitChanges()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SelectChequesAddsTheChequesChosenInItsListAsTheBankVouchersLines()
         ' cheques kept on an account whose group serves the voucher's transaction type
