@@ -13,11 +13,11 @@ Imports DevExpress.Data
 Imports DevExpress.ExpressApp.ConditionalAppearance
 Imports DevExpress.Persistent.Validation.ValidationResult
 ''' <summary>
-''' Only notes with a positive serial must match: VoucherAmount must equal TotalAmount and
-''' LocalVoucherAmount must equal TotalLocalAmount. These are exact Double comparisons. New
-''' notes carry negative serials, so they are exempt.
+''' Every note must match on save ("SerialNo > 0" is only the rule's id, not a condition):
+''' VoucherAmount must equal TotalAmount and LocalVoucherAmount must equal TotalLocalAmount, both
+''' rounded to three decimals, so lines of 0.1 and 0.2 match a voucher of 0.3.
 ''' </summary>
-<RuleCriteria("SerialNo > 0", DefaultContexts.Save, "VoucherAmount  = TotalAmount And LocalVoucherAmount = TotalLocalAmount")>
+<RuleCriteria("SerialNo > 0", DefaultContexts.Save, "Round(VoucherAmount, 3) = Round(TotalAmount, 3) And Round(LocalVoucherAmount, 3) = Round(TotalLocalAmount, 3)")>
 <DefaultClassOptions()> _
 <Appearance("DebtDisableFieldWhenTransmittedDoc", AppearanceItemType:="ViewItem", TargetItems:="*", Context:="Any", Criteria:="tblConfDebitNoteStatus.MakePositive = True", Enabled:=False, Priority:=0)> _
 <XafDisplayName("Debt Notes")> _
