@@ -15,12 +15,12 @@ Imports DevExpress.Persistent.BaseImpl
 Imports DevExpress.ExpressApp.PivotGrid
 
 ''' <summary>
-''' Saving requires VoucherAmount and LocalVoucherAmount to equal the detail totals. For example, a
-''' voucher of 100 needs detail lines that sum to 100, such as 60 + 40. Once SerialNo is above zero,
-''' every view item is disabled.
+''' Saving requires VoucherAmount and LocalVoucherAmount to equal the detail totals, both rounded to
+''' three decimals. For example, a voucher of 100 needs detail lines that sum to 100, such as 60 + 40,
+''' and one of 0.3 lines of 0.1 and 0.2. Once SerialNo is above zero, every view item is disabled.
 ''' </summary>
 <DefaultClassOptions()> _
-<RuleCriteria("CreditNoteAmountsEqualityRequired", DefaultContexts.Save, "VoucherAmount  = TotalAmount And LocalVoucherAmount = TotalLocalAmount")> _
+<RuleCriteria("CreditNoteAmountsEqualityRequired", DefaultContexts.Save, "Round(VoucherAmount, 3) = Round(TotalAmount, 3) And Round(LocalVoucherAmount, 3) = Round(TotalLocalAmount, 3)")> _
 <Appearance("CreditDisableFieldWhenTransmittedDoc", AppearanceItemType:="ViewItem", TargetItems:="*", Context:="Any", Criteria:="SerialNo > 0", Enabled:=False, Priority:=0)> _
 <XafDisplayName("Credit Note")> _
 Public Class tblCreditNoteH

@@ -219,6 +219,39 @@ Public Class PaymentVoucherTests
     End Sub
 
     <Fact>
+    Public Sub ACreditNoteOf0_3WhoseLinesAre0_1And0_2IsSaved()
+        Dim db As New TestDatabase()
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim dinar As New tblCurrency(uow) With {.isDefault = True, .CurrencyRate = 1}
+        Dim account As New tblAccount(uow)
+        Dim supplier As New tblSupplier(uow) With {.tblAccount = account, .tblFund = New tblFund(uow)}
+        Dim source As New tblFundSource(uow)
+        Dim center As New tblCostCenter(uow)
+        Dim project As New tblProject(uow)
+        Dim activity As New tblActivity(uow)
+        uow.CommitChanges()
+
+        Call New DevExpress.ExpressApp.Validation.ValidationModule().Setup(New DevExpress.ExpressApp.Win.WinApplication())
+        Dim os As DevExpress.ExpressApp.Xpo.XPObjectSpace = db.NewObjectSpace()
+        Dim note As tblCreditNoteH = os.CreateObject(Of tblCreditNoteH)()
+        note.tblSupplier = os.GetObject(supplier)
+        note.VoucherAmount = 0.3
+        For Each amount As Double In {0.1, 0.2}
+            Dim line As tblCreditNoteD = os.CreateObject(Of tblCreditNoteD)()
+            line.tblCreditNoteH = note
+            line.tblAccount = os.GetObject(account)
+            line.tblFund = note.tblFund
+            line.tblFundSource = os.GetObject(source)
+            line.tblCostCenter = os.GetObject(center)
+            line.tblProject = os.GetObject(project)
+            line.tblActivity = os.GetObject(activity)
+            line.DrAmount = amount
+        Next
+        os.CommitChanges()
+        Assert.False(os.IsNewObject(note))
+    End Sub
+
+    <Fact>
     Public Sub ADebitNoteOrSalesInvoiceLineMadeWithoutItsVoucherTakesItsLocalAmount()
         Dim uow As UnitOfWork = New TestDatabase().NewSession()
         Dim line As New tblDebtNoteD(uow) With {.CrAmount = 100}
