@@ -13,10 +13,10 @@ Imports DevExpress.ExpressApp.ConditionalAppearance
 
 ''' <summary>
 ''' Every field becomes read-only once SerialNo is above zero. Saving requires InvoiceAmount to
-''' equal TotalAmount and LocalInvoiceAmount to equal TotalLocalAmount exactly. These are Double
-''' comparisons, so any rounding difference blocks the save.
+''' equal TotalAmount and LocalInvoiceAmount to equal TotalLocalAmount, both rounded to three
+''' decimals, so lines of 0.1 and 0.2 match an invoice of 0.3.
 ''' </summary>
-<Appearance("SalesInvoiceDisableFieldWhenTransmittedDoc", AppearanceItemType:="ViewItem", TargetItems:="*", Context:="Any", Criteria:="SerialNo > 0", Enabled:=False, Priority:=0), RuleCriteria("SalesInvoiceAmountsEqualityRequired", DefaultContexts.Save, "InvoiceAmount  = TotalAmount And LocalInvoiceAmount = TotalLocalAmount"), DefaultClassOptions(), XafDisplayName("Sales Invoice")> _
+<Appearance("SalesInvoiceDisableFieldWhenTransmittedDoc", AppearanceItemType:="ViewItem", TargetItems:="*", Context:="Any", Criteria:="SerialNo > 0", Enabled:=False, Priority:=0), RuleCriteria("SalesInvoiceAmountsEqualityRequired", DefaultContexts.Save, "Round(InvoiceAmount, 3) = Round(TotalAmount, 3) And Round(LocalInvoiceAmount, 3) = Round(TotalLocalAmount, 3)"), DefaultClassOptions(), XafDisplayName("Sales Invoice")> _
 Public Class tblSalesInvoiceH
     Inherits BaseObject
 

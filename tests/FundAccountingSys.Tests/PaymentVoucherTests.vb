@@ -252,6 +252,42 @@ Public Class PaymentVoucherTests
     End Sub
 
     <Fact>
+    Public Sub ASalesInvoiceOf0_3WhoseLinesAre0_1And0_2IsSaved()
+        Dim db As New TestDatabase()
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim dinar As New tblCurrency(uow) With {.isDefault = True, .CurrencyRate = 1}
+        Dim account As New tblAccount(uow)
+        Dim supplier As New tblSupplier(uow) With {.tblAccount = account, .tblFund = New tblFund(uow)}
+        Dim source As New tblFundSource(uow)
+        Dim center As New tblCostCenter(uow)
+        Dim project As New tblProject(uow)
+        Dim activity As New tblActivity(uow)
+        Dim asset As New tblAsset(uow)
+        uow.CommitChanges()
+
+        Call New DevExpress.ExpressApp.Validation.ValidationModule().Setup(New DevExpress.ExpressApp.Win.WinApplication())
+        Dim os As DevExpress.ExpressApp.Xpo.XPObjectSpace = db.NewObjectSpace()
+        Dim invoice As tblSalesInvoiceH = os.CreateObject(Of tblSalesInvoiceH)()
+        invoice.tblSupplier = os.GetObject(supplier)
+        invoice.InvoiceAmount = 0.3
+        For Each amount As Double In {0.1, 0.2}
+            Dim line As tblSalesInvoiceD = os.CreateObject(Of tblSalesInvoiceD)()
+            line.tblSalesInvoiceH = invoice
+            line.tblAccount = os.GetObject(account)
+            line.tblFund = invoice.tblFund
+            line.tblFundSource = os.GetObject(source)
+            line.tblCostCenter = os.GetObject(center)
+            line.tblProject = os.GetObject(project)
+            line.tblActivity = os.GetObject(activity)
+            line.tblAsset = os.GetObject(asset)
+            line.tblAccountRef = invoice.tblSupplier
+            line.CrAmount = amount
+        Next
+        os.CommitChanges()
+        Assert.False(os.IsNewObject(invoice))
+    End Sub
+
+    <Fact>
     Public Sub ADebitNoteOrSalesInvoiceLineMadeWithoutItsVoucherTakesItsLocalAmount()
         Dim uow As UnitOfWork = New TestDatabase().NewSession()
         Dim line As New tblDebtNoteD(uow) With {.CrAmount = 100}
