@@ -96,6 +96,8 @@ Public Class tblDebtNoteD
          Case "CrAmount"
              UpdateDebitHeader()
          Case "tblAccount"
+             ' Skipped while loading, so a saved line keeps its stored account ref and balances.
+             If IsLoading Then Exit Select
              ' The account ref is cleared whenever the account changes. It is required on save,
              ' so it must be picked again after a new account is chosen.
              tblAccountRef = Nothing
