@@ -91,13 +91,10 @@ Public Class TimesEmployeeTable
         Dim startTimePeriode As TimeSpan = Session.FindObject(Of EditEmployeeTimesWork)(New BinaryOperator("SerialNo", 1)).DefualtStartTime
         ' In VB a Nothing string equals "", so a record with no in-text also passes. ActionOut is
         ' the start plus the edited hours; for example, 08:00 + 07:30 gives 15:30. Each assignment
-        ' runs OnChanged, and the commit between them saves the ActionIn-derived DateOfIn before
-        ' ActionOut is set.
+        ' runs OnChanged; the times are saved with the view's save, as the other times are.
         If Me.ActionInText = "" Then
             Me.ActionIn = startTimePeriode
-            Session.CommitTransaction()
             Me.ActionOut = startTimePeriode + Me.WorkHoursForEdit
-            Session.CommitTransaction()
         End If
 
 
@@ -538,7 +535,7 @@ Public Class TimesEmployeeTable
         End Set
     End Property
     ''' <summary>
-    ''' A change here runs onWorkHoursForEdit, which commits the whole session.
+    ''' A change here runs onWorkHoursForEdit.
     ''' </summary>
     Private _workHoursForEdit As TimeSpan
     <VisibleInDetailView(False), VisibleInLookupListView(False), VisibleInListView(False)> _

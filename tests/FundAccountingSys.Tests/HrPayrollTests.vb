@@ -699,6 +699,18 @@ Public Class HrTimeAttendanceTests
     End Sub
 
     <Fact>
+    Public Sub HoursTypedOnACardWithNoInTimeGiveItsTimesAndWaitForTheSave()
+        Dim hr As New HrCatalog()
+        ' The times editor the updater made; it saves its own edits at once.
+        hr.Db.NewSession().FindObject(Of EditEmployeeTimesWork)(Nothing).DefualtStartTime = New TimeSpan(8, 0, 0)
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim card As New TimesEmployeeTable(uow) With {.HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid), .DateOfIn = Monday}
+        card.WorkHoursForEdit = New TimeSpan(7, 30, 0)
+        Assert.Equal(Monday.AddHours(15.5), card.DateOfOut)
+        Assert.Null(hr.Db.NewSession().GetObjectByKey(Of TimesEmployeeTable)(card.Oid))
+    End Sub
+
+    <Fact>
     Public Sub TheTimesViewListsTheCardsOfItsDates()
         Dim db As New TestDatabase()
         Dim uow As UnitOfWork = db.NewSession()
