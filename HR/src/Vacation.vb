@@ -38,6 +38,11 @@ Public Class Vacation
     ''' 2. On date changes CheckPeriod runs after CheckHasVacation.
     ''' </summary>
     Private ErrorLevel As Integer = 0
+    ''' <summary>
+    ''' The excess over the group maximum that the last onDatesChange found, as a negative DaysNo;
+    ''' OnSaved writes it as a balance row when this record is saved.
+    ''' </summary>
+    Private amountNotTaken As Double = 0
     Public Sub New(session As DevExpress.Xpo.Session)
         MyBase.New(session)
     End Sub
@@ -154,6 +159,7 @@ Public Class Vacation
     ''' the unscaled count. x equals DaysNumber; y applies the same formula to the Temp dates.
     ''' </summary>
     Private Sub onDatesChange()
+        amountNotTaken = 0
         ' EmployeeVacationBalance.Month is read as year*100 + month: % 100 gives the month and
         ' / 100 the year. Both take the maximum over all employees' rows, not only this
         ' employee's.
@@ -187,12 +193,30 @@ Public Class Vacation
 
         Dim ConsumedBalance As Double = Session.ExecuteScalar(ConsumedBalan)
         CurrentBalance = SumOfDays - ConsumedBalance
-        ' Caps the balance at the group maximum. The excess is written as a balance row with a
-        ' negative DaysNo: a balance of 35 against a maximum of 30 inserts -5. The insert goes
-        ' straight to the database each time this method reaches here, not with the save of
-        ' this record. Later runs see the row in SUM(DaysNo).
+        ' Caps the balance at the group maximum. The excess is kept as a balance row with a
+        ' negative DaysNo: a balance of 35 against a maximum of 30 gives -5. The row is written by
+        ' OnSaved with the save of this record; until then each run finds the amount again.
         If CurrentBalance > HrEmployee.VacationGroup.MaximumDaysNo Then
-            Dim amountNotTaken = HrEmployee.VacationGroup.MaximumDaysNo - CurrentBalance
+            amountNotTaken = HrEmployee.VacationGroup.MaximumDaysNo - CurrentBalance
+            CurrentBalance = HrEmployee.VacationGroup.MaximumDaysNo
+        End If
+        ' VacationBalance is the capped projection minus this request. CurrentVacationBalance
+        ' uses recorded rows and the excess not yet written, without projection, minus consumed
+        ' days and this request.
+        VacationBalance = CurrentBalance - DaysNumber
+        CurrentVacationBalance = Session.ExecuteScalar("select SUM(DaysNo) from EmployeeVacationBalance where hremployee = '" & HrEmployee.Oid.ToString & "'") - Session.ExecuteScalar("(select ISNULL( sum(ISNULL(DaysNumber,0)) ,0) from Vacation" & _
+                                      " where isnull(SalaryMonth,0) = 0 and VacationType in (select oid from VacationType where isnull(DiscountRateOfAnnualLeave,0)>0) " & _
+                                      " and HrOpinion = 1 and hremployee = '" & HrEmployee.Oid.ToString & "')") - DaysNumber + amountNotTaken
+        ' This only warns; an exceeded balance does not set ErrorLevel, so saving is still
+        ' allowed.
+        If x > CurrentBalance Or y > CurrentBalance Then
+            XtraMessageBox.Show(CaptionHelper.GetLocalizedText("Messages", "VacationsAreOver"))
+        End If
+
+    End Sub
+    Protected Overrides Sub OnSaved()
+        MyBase.OnSaved()
+        If amountNotTaken <> 0 Then
             Session.ExecuteNonQuery("INSERT INTO [EmployeeVacationBalance] " & _
        "([Oid] " & _
        ",[SerialNo] " & _
@@ -211,24 +235,8 @@ Public Class Vacation
        ",GETDATE() " & _
        ",0 " & _
        ",N'تجاوز الحد الأقصى')")
-            CurrentBalance = HrEmployee.VacationGroup.MaximumDaysNo
+            amountNotTaken = 0
         End If
-        ' VacationBalance is the capped projection minus this request. CurrentVacationBalance
-        ' uses recorded rows only, without projection or cap, minus consumed days and this
-        ' request.
-        VacationBalance = CurrentBalance - DaysNumber
-        CurrentVacationBalance = Session.ExecuteScalar("select SUM(DaysNo) from EmployeeVacationBalance where hremployee = '" & HrEmployee.Oid.ToString & "'") - Session.ExecuteScalar("(select ISNULL( sum(ISNULL(DaysNumber,0)) ,0) from Vacation" & _
-                                      " where isnull(SalaryMonth,0) = 0 and VacationType in (select oid from VacationType where isnull(DiscountRateOfAnnualLeave,0)>0) " & _
-                                      " and HrOpinion = 1 and hremployee = '" & HrEmployee.Oid.ToString & "')") - DaysNumber
-        ' This only warns; an exceeded balance does not set ErrorLevel, so saving is still
-        ' allowed.
-        If x > CurrentBalance Or y > CurrentBalance Then
-            XtraMessageBox.Show(CaptionHelper.GetLocalizedText("Messages", "VacationsAreOver"))
-        End If
-
-    End Sub
-    Protected Overrides Sub OnSaved()
-        MyBase.OnSaved()
     End Sub
     Private Sub onSupervisorOpinionChange()
         SupervisorSubmissionDate = DateTime.Now

@@ -682,6 +682,25 @@ Public Class HrTimeAttendanceTests
     End Sub
 
     <Fact>
+    Public Sub ABalanceOverTheGroupsMaximumIsWrittenOffWhenTheVacationIsSavedAndNotWhenItIsCancelled()
+        Dim hr As New HrCatalog()
+        Dim uow As UnitOfWork = hr.Db.NewSession()
+        Dim sara As HrEmployee = uow.GetObjectByKey(Of HrEmployee)(hr.Sara.Oid)
+        sara.VacationGroup = New VacationGroup(uow) With {.MaximumDaysNo = 30}
+        Dim balance As New EmployeeVacationBalance(uow) With {.HrEmployee = sara, .DaysNo = 40}
+        Dim annual As New VacationType(uow) With {.NativeName = "Annual", .NoDaysAllowed = 30, .IsPaid = True, .DiscountRateOfAnnualLeave = 100}
+        uow.CommitChanges()
+
+        ' A request left unsaved, then one saved: only the saved one writes off the 10 days.
+        For Each save As Boolean In New Boolean() {False, True}
+            Dim session As UnitOfWork = hr.Db.NewSession()
+            Dim vacation As New Vacation(session) With {.HrEmployee = session.GetObjectByKey(Of HrEmployee)(sara.Oid), .VacationType = session.GetObjectByKey(Of VacationType)(annual.Oid), .StartDate = Monday, .EndDate = Monday}
+            If save Then session.CommitChanges()
+            Assert.Equal(If(save, 30.0, 40.0), New XPCollection(Of EmployeeVacationBalance)(hr.Db.NewSession()).Sum(Function(b) b.DaysNo))
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ALeaveFromHalfPastEightToAQuarterPastTenCountsOneHourAndFortyFiveMinutes()
         Dim db As New TestDatabase()
         Dim leave As New Leave(db.NewSession()) With {.LeaveHour = New TimeSpan(8, 30, 0), .ToHour = New TimeSpan(10, 15, 0)}
