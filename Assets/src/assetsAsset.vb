@@ -291,17 +291,18 @@ Public Class assetsAsset
     ''' </summary>
     Public ReadOnly Property AnnualDepreciation() As Double
         Get
-            ' With cost 11000, salvage 1000 and AdjustedAge 10, this is 1000 a year. It reads
-            ' LifeSpan through AdjustedAge, so it throws when DepreciationRate is 0, as LifeSpan
-            ' does.
+            ' With cost 11000, salvage 1000 and AdjustedAge 10, this is 1000 a year. An AdjustedAge
+            ' of 0, as on a new asset with no rate and no default age, gives 0, not NaN.
+            If Me.AdjustedAge = 0 Then Return 0
             Return Math.Round((Me.TotalCostOfAssetEquivalent - Me.SalvageValue) / Me.AdjustedAge, 2)
         End Get
     End Property
     Public ReadOnly Property LifeSpan() As Short
         Get
             ' This is 100 / rate rounded to whole years: a rate of 10 gives 10 and a rate of 12
-            ' gives 8.33, so 8. A rate of 0 gives Infinity, and the conversion to Short then
-            ' throws OverflowException, as does any rate small enough to pass 32767.
+            ' gives 8.33, so 8. A rate of 0, as on a new asset, gives 0 (1 / 0 is Infinity, which
+            ' no Short holds). Any rate small enough to pass 32767 throws OverflowException.
+            If Me.DepreciationRate = 0 Then Return 0
             Return Math.Round(1.0 / (Me.DepreciationRate / 100.0))
         End Get
     End Property

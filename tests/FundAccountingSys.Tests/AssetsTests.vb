@@ -20,6 +20,18 @@ Public Class AssetTests
     End Sub
 
     <Fact>
+    Public Sub ANewAssetWithNoRateYetShowsItsDepreciationFiguresAsZero()
+        Dim db As New TestDatabase()
+        Dim uow As UnitOfWork = db.NewSession()
+        Dim car As New assetsAsset(uow) With {.AcquisitionDate = Date.Today}
+
+        Assert.Equal(0, CInt(car.LifeSpan))
+        Assert.Equal(0, CInt(car.AdjustedAge))
+        Assert.Equal(0.0, car.AnnualDepreciation)
+        Assert.Equal(0, CInt(car.RemainingLife))
+    End Sub
+
+    <Fact>
     Public Sub APostedVoucherShowsItsFieldsReadOnly()
         Dim db As New TestDatabase()
         Dim os As DevExpress.ExpressApp.Xpo.XPObjectSpace = db.NewObjectSpace()
