@@ -183,6 +183,8 @@ Public Class tblBankVoucherD
             Case "tblCheques"
                 OnChequeChanged()
             Case "tblAccount"
+                ' Skipped while loading, so a saved line keeps its stored account ref and balances.
+                If IsLoading Then Exit Select
                 ' The reference lookup is filtered by the account, so a reference chosen for the
                 ' previous account is dropped.
                 Me.tblAccountRef = Nothing

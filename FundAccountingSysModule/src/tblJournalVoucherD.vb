@@ -197,6 +197,8 @@ Public Class tblJournalVoucherD
                 OnChequesChanged()
 
             Case "tblAccount"
+                ' Skipped while loading, so a saved line keeps its stored account ref and balances.
+                If IsLoading Then Exit Select
 
 
                 ' tblAccountRef is filtered by tblAccount through its DataSourceCriteria. A

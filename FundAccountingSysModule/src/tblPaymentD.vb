@@ -187,6 +187,8 @@ Public Class tblPaymentD
 
                 End Try
             Case "tblAccount"
+                ' Skipped while loading, so a saved line keeps its stored account ref and balances.
+                If IsLoading Then Exit Select
                 ' The account ref list is filtered by the account, so an old ref is cleared
                 ' whenever the account changes, and the fund follows the account.
                 tblAccountRef = Nothing

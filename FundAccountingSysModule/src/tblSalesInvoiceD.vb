@@ -144,6 +144,8 @@ Public Class tblSalesInvoiceD
 
 
             Case "tblAccount"
+                ' Skipped while loading, so a saved line keeps its stored account ref and balances.
+                If IsLoading Then Exit Select
                 ' The account reference is cleared on every account change. It is required on
                 ' save, so it has to be chosen again for the new account.
                 tblAccountRef = Nothing
