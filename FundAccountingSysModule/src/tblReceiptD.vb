@@ -403,16 +403,16 @@ Public Class tblReceiptD
 
         End Select
 
-        ' A line can post unless DrAmount, which is not the local amount, is above a computed free
-        ' balance that its account or fund does not allow to be exceeded. For example 800 against
-        ' 750 with ExceedFreeBalance False blocks posting.
+        ' A line can post unless its local amount is above a computed free balance that its
+        ' account or fund does not allow to be exceeded. For example 800 against 750 with
+        ' ExceedFreeBalance False blocks posting.
         If IsNothing(Me.tblReceiptH) = False Then
             DFundCanPost_freebalance = True
             DAccountCanPost_freebalance = True
 
             If IsNothing(Me.tblAccount) = False Then
                 If Me.tblAccount.CalculateFreeBalance = True Then
-                    If Me.DrAmount > Me.AccountFreeBalance Then
+                    If Me.localDrAmount > Me.AccountFreeBalance Then
                         ' The Exceed flags start True and are set only in the tblAccount and
                         ' tblFund cases. A line read from storage keeps True until its account or
                         ' fund is changed.
@@ -428,7 +428,7 @@ Public Class tblReceiptD
 
             If IsNothing(Me.tblFund) = False Then
                 If Me.tblFund.CalculateFreeBalance = True Then
-                    If Me.DrAmount > Me.FundFreeBalance Then
+                    If Me.localDrAmount > Me.FundFreeBalance Then
                         If Me.ExceedFundFreeBalance = False Then
                             DFundCanPost_freebalance = False
                         End If
