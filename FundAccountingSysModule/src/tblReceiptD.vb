@@ -589,7 +589,7 @@ Public Class tblReceiptD
         End Get
 
     End Property
-    <RuleRequiredField("ChequeTransferDateRequiredInReceiptD", DefaultContexts.Save, "Cheque / Transfer Date is Required")> _
+    <RuleRequiredField("ChequeTransferDateRequiredInReceiptD", DefaultContexts.Save, "Cheque / Transfer Date is Required", TargetCriteria:="[tblPaymentMethod.SerialNo] <> 0")> _
     Public Property ChequeTransferDate() As DateTime
         Get
             Return _chequeTransferDate

@@ -79,4 +79,32 @@ Public Class ReceiptLineTests
         Assert.Equal(200.0, line.AccountFreeBalance)
         Assert.NotEmpty(receipt.DocHeaderNote)
     End Sub
+
+    <Fact>
+    Public Sub ACashLineIsSavedWithNoChequeOrTransferDate()
+        Dim db As New TestDatabase(installed:=True)
+        Call New ValidationModule().Setup(New WinApplication())
+        Dim os As XPObjectSpace = db.NewObjectSpace()
+        Dim cash As tblAccount = os.CreateObject(Of tblAccount)()
+        cash.NativeName = "Cash"
+        Dim fund As tblFund = os.CreateObject(Of tblFund)()
+        fund.NativeName = "Fund"
+        Dim bank As tblBank = os.CreateObject(Of tblBank)()
+        Dim branch As tblBankBranch = os.CreateObject(Of tblBankBranch)()
+        branch.tblBank = bank
+        Dim receipt As tblReceiptH = os.CreateObject(Of tblReceiptH)()
+        receipt.tblSupplier = os.CreateObject(Of tblSupplier)() : receipt.tblAccount = cash : receipt.tblFund = fund
+        Dim line As tblReceiptD = os.CreateObject(Of tblReceiptD)()
+        line.tblReceiptH = receipt
+        line.tblPaymentMethod = os.FindObject(Of tblPaymentMethod)(CriteriaOperator.Parse("SerialNo = 0"))
+        line.tblAccount = cash
+        line.tblAccountRef = fund
+        line.tblFund = fund
+        line.tblBank = bank
+        line.tblBankBranch = branch
+        line.tblCurrency = os.FindObject(Of tblCurrency)(CriteriaOperator.Parse("isDefault = True"))
+        line.DrAmount = 25
+        os.CommitChanges()
+        Assert.False(os.IsNewObject(line))
+    End Sub
 End Class
