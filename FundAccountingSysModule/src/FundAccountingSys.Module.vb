@@ -120,7 +120,8 @@ Public Class AccountsBalanceReportParameters
                 End If
 
             Next
-            AccIDs &= ")"
+            ' With no sub-account of the kind the list is (NULL), which no account matches.
+            AccIDs &= If(i = 0, "NULL)", ")")
             If Not IsNothing(SubAccount) Then
                 ' FinancialOperationDate chooses the date column. False compares PostingDate
                 ' and True compares TransDate, and every branch below repeats this split.
@@ -162,7 +163,7 @@ Public Class AccountsBalanceReportParameters
                     End If
 
                 Next
-                AccIDs &= ")"
+                AccIDs &= If(i = 0, "NULL)", ")")
                 If FinancialOperationDate = False Then
                     Return DevExpress.Data.Filtering.CriteriaOperator.Parse("[PostingDate] <= ?  AND [SupplierID] is  NULL AND [AccountID] in " + AccIDs, ToDate)
 
@@ -374,7 +375,8 @@ Public Class BanksBalanceReportParameters
                 End If
 
             Next
-            AccIDs &= ")"
+            ' With no sub-account of the kind the list is (NULL), which no account matches.
+            AccIDs &= If(i = 0, "NULL)", ")")
             If Not IsNothing(SubAccount) Then
                 If FinancialOperationDate = False Then
                     ' The placeholders bind by position to ToDate, SubAccount and Currency.
@@ -412,7 +414,7 @@ Public Class BanksBalanceReportParameters
                     End If
 
                 Next
-                AccIDs &= ")"
+                AccIDs &= If(i = 0, "NULL)", ")")
                 If FinancialOperationDate = False Then
                     Return DevExpress.Data.Filtering.CriteriaOperator.Parse("[PostingDate] <= ?  AND [SupplierID] is  NULL AND [AccountID] in " + AccIDs, ToDate)
 
