@@ -145,7 +145,7 @@ Public Class tblReceiptD
 
     ''' <summary>
     ''' Totals are recomputed before the base save, so the header is stored with them. The name
-    ''' copies run last. A missing branch, account or fund stops the copies that come after it.
+    ''' copies run last. A missing account or fund stops the copies that come after it.
     ''' </summary>
     Protected Overrides Sub OnSaving()
         Try
@@ -160,7 +160,7 @@ Public Class tblReceiptD
             _LUUser = Me.Session.GetObjectByKey(Of DevExpress.ExpressApp.Security.Strategy.SecuritySystemUser)(SecuritySystem.CurrentUserId)
             _LUDate = DateTime.Now
 
-            _bankBranchName = Me.tblBankBranch.NativeName
+            _bankBranchName = If(Me.tblBankBranch Is Nothing, Nothing, Me.tblBankBranch.NativeName)
             _accountName = Me.tblAccount.NativeName
             _fundName = Me.tblFund.NativeName
 
@@ -773,7 +773,7 @@ Public Class tblReceiptD
         End Set
     End Property
 
-    <RuleRequiredField("BankBranchRefRequiredInReceiptD", DefaultContexts.Save, "Bank Branch is Required")> _
+    <RuleRequiredField("BankBranchRefRequiredInReceiptD", DefaultContexts.Save, "Bank Branch is Required", TargetCriteria:="[tblPaymentMethod.SerialNo] <> 0")> _
    <Association("tblReceiptDs-tblBankBranch")> _
     Public Property tblBankBranch() As tblBankBranch
         Get
@@ -800,7 +800,7 @@ Public Class tblReceiptD
         End Set
     End Property
 
-    <RuleRequiredField("BankRefRequiredInReceiptD", DefaultContexts.Save, "Bankf is Required")> _
+    <RuleRequiredField("BankRefRequiredInReceiptD", DefaultContexts.Save, "Bankf is Required", TargetCriteria:="[tblPaymentMethod.SerialNo] <> 0")> _
     <Association("tblReceiptDs-tblBank")> _
     Public Property tblBank() As tblBank
         Get

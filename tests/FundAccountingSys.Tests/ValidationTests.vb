@@ -81,7 +81,7 @@ Public Class ReceiptLineTests
     End Sub
 
     <Fact>
-    Public Sub ACashLineIsSavedWithNoChequeOrTransferDate()
+    Public Sub ACashLineIsSavedWithNoChequeOrTransferDateBankOrBranch()
         Dim db As New TestDatabase(installed:=True)
         Call New ValidationModule().Setup(New WinApplication())
         Dim os As XPObjectSpace = db.NewObjectSpace()
@@ -89,9 +89,6 @@ Public Class ReceiptLineTests
         cash.NativeName = "Cash"
         Dim fund As tblFund = os.CreateObject(Of tblFund)()
         fund.NativeName = "Fund"
-        Dim bank As tblBank = os.CreateObject(Of tblBank)()
-        Dim branch As tblBankBranch = os.CreateObject(Of tblBankBranch)()
-        branch.tblBank = bank
         Dim receipt As tblReceiptH = os.CreateObject(Of tblReceiptH)()
         receipt.tblSupplier = os.CreateObject(Of tblSupplier)() : receipt.tblAccount = cash : receipt.tblFund = fund
         Dim line As tblReceiptD = os.CreateObject(Of tblReceiptD)()
@@ -100,11 +97,10 @@ Public Class ReceiptLineTests
         line.tblAccount = cash
         line.tblAccountRef = fund
         line.tblFund = fund
-        line.tblBank = bank
-        line.tblBankBranch = branch
         line.tblCurrency = os.FindObject(Of tblCurrency)(CriteriaOperator.Parse("isDefault = True"))
         line.DrAmount = 25
         os.CommitChanges()
         Assert.False(os.IsNewObject(line))
+        Assert.Equal("Cash", line.AccountName)
     End Sub
 End Class
