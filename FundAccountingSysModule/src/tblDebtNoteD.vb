@@ -243,7 +243,7 @@ Public Class tblDebtNoteD
              End If
      End Select
      ' Every segment starts as able to post. A segment blocks only when it is set,
-     ' CalculateFreeBalance is on, the amount exceeds its balance, and overdrawing is not
+     ' CalculateFreeBalance is on, the local amount exceeds its balance, and overdrawing is not
      ' allowed.
      If Not IsNothing(tblDebtNoteH) Then
          DSectorCanPost_freebalance = True
@@ -255,10 +255,10 @@ Public Class tblDebtNoteD
          DAccountCanPost_freebalance = True
          If Not IsNothing(tblAccount) Then
              If tblAccount.CalculateFreeBalance Then
-                 ' The check is strictly greater than. With a free balance of 750, an amount of
+                 ' The check is strictly greater than. With a free balance of 750, a local amount of
                  ' 750 passes and 750.01 blocks, unless the segment's ExceedFreeBalance allows
                  ' overdrawing.
-                 If CrAmount > AccountFreeBalance Then
+                 If LocalCrAmount > AccountFreeBalance Then
                      If Not (ExceedAccountFreeBalance) Then
                          DAccountCanPost_freebalance = False
                      End If
@@ -267,7 +267,7 @@ Public Class tblDebtNoteD
          End If
          If Not IsNothing(tblFund) Then
              If tblFund.CalculateFreeBalance Then
-                 If CrAmount > FundFreeBalance Then
+                 If LocalCrAmount > FundFreeBalance Then
                      If Not (ExceedFundFreeBalance) Then
                          DFundCanPost_freebalance = False
                      End If
@@ -276,7 +276,7 @@ Public Class tblDebtNoteD
          End If
          If Not IsNothing(tblFundSource) Then
              If tblFundSource.CalculateFreeBalance Then
-                 If CrAmount > FundSourceFreeBalance Then
+                 If LocalCrAmount > FundSourceFreeBalance Then
                      If Not (ExceedFundSourceFreeBalance) Then
                          DFundSourceCanPost_freebalance = False
                      End If
@@ -285,7 +285,7 @@ Public Class tblDebtNoteD
          End If
          If Not IsNothing(tblCostCenter) Then
              If tblCostCenter.CalculateFreeBalance Then
-                 If CrAmount > CostCenterFreeBalance Then
+                 If LocalCrAmount > CostCenterFreeBalance Then
                      If Not (ExceedCostCenterFreeBalance) Then
                          DCostCenterCanPost_freebalance = False
                      End If
@@ -294,7 +294,7 @@ Public Class tblDebtNoteD
          End If
          If Not IsNothing(tblActivity) Then
              If tblActivity.CalculateFreeBalance Then
-                 If CrAmount > ActivityFreeBalance Then
+                 If LocalCrAmount > ActivityFreeBalance Then
                      If Not (ExceedActivityFreeBalance) Then
                          DActivityCanPost_freebalance = False
                      End If
@@ -303,7 +303,7 @@ Public Class tblDebtNoteD
          End If
          If Not IsNothing(tblProject) Then
              If tblProject.CalculateFreeBalance Then
-                 If CrAmount > ProjectFreeBalance Then
+                 If LocalCrAmount > ProjectFreeBalance Then
                      If Not (ExceedProjectFreeBalance) Then
                          DProjectCanPost_freebalance = False
                      End If
@@ -312,7 +312,7 @@ Public Class tblDebtNoteD
          End If
          If Not IsNothing(tblSector) Then
              If tblSector.CalculateFreeBalance Then
-                 If CrAmount > SectorFreeBalance Then
+                 If LocalCrAmount > SectorFreeBalance Then
                      If Not (ExceedSectorBalance) Then
                          DSectorCanPost_freebalance = False
                      End If

@@ -287,6 +287,35 @@ Public Class PaymentVoucherTests
         Assert.False(os.IsNewObject(invoice))
     End Sub
 
+    ''' <summary>Grants, an account whose free balance of 200 may not be exceeded, and a dollar at 3.75 since yesterday, on an installed catalog.</summary>
+    Private Shared Function NewGrantsAndDollar(ByVal os As DevExpress.ExpressApp.Xpo.XPObjectSpace) As Tuple(Of tblAccount, tblCurrency)
+        Dim grants As tblAccount = os.CreateObject(Of tblAccount)()
+        grants.NativeName = "Grants" : grants.CalculateFreeBalance = True : grants.ExceedFreeBalance = False
+        Dim budget As BudgetingSystem.BSDataBaseDetail = os.CreateObject(Of BudgetingSystem.BSDataBaseDetail)()
+        budget.tblAccount = grants : budget.DrAmount = 200
+        Dim dollar As tblCurrency = os.CreateObject(Of tblCurrency)()
+        dollar.NativeName = "Dollar" : dollar.CurrencyRate = 3.75
+        Dim rate As tblCurrencyRateArchive = os.CreateObject(Of tblCurrencyRateArchive)()
+        rate.tblCurrency = dollar : rate.CurrencyDate = Date.Today.AddDays(-1) : rate.NewRate = 3.75
+        os.CommitChanges()
+        Return Tuple.Create(grants, dollar)
+    End Function
+
+    <Fact>
+    Public Sub ADollarDebitNoteLineOverItsAccountsFreeBalanceInLocalAmountMarksTheNote()
+        Dim os As DevExpress.ExpressApp.Xpo.XPObjectSpace = New TestDatabase(installed:=True).NewObjectSpace()
+        Dim given As Tuple(Of tblAccount, tblCurrency) = NewGrantsAndDollar(os)
+        Dim note As tblDebtNoteH = os.CreateObject(Of tblDebtNoteH)()
+        note.tblCurrency = given.Item2
+        Dim line As tblDebtNoteD = os.CreateObject(Of tblDebtNoteD)()
+        line.tblDebtNoteH = note
+        line.tblAccount = given.Item1
+        ' 100 dollars are 375 in local currency, over the account's free balance of 200
+        line.CrAmount = 100
+        Assert.Equal(200.0, line.AccountFreeBalance)
+        Assert.NotEmpty(note.DocHeaderNote)
+    End Sub
+
     <Fact>
     Public Sub ADebitNoteOrSalesInvoiceLineMadeWithoutItsVoucherTakesItsLocalAmount()
         Dim uow As UnitOfWork = New TestDatabase().NewSession()
