@@ -422,7 +422,7 @@ Public Class tblCreditNoteD
 
         End Select
         ' Every segment starts as postable. A segment blocks the line only when it calculates
-        ' a free balance, DrAmount is strictly greater than that balance, and its
+        ' a free balance, LocalDrAmount is strictly greater than that balance, and its
         ' ExceedFreeBalance is false. With a balance of 7500, an amount of 7500 still posts,
         ' and 7500.01 is blocked.
         If Not IsNothing(Me.tblCreditNoteH) Then
@@ -435,7 +435,7 @@ Public Class tblCreditNoteD
             DAccountCanPost_freebalance = True
             If Not IsNothing(Me.tblAccount) Then
                 If Me.tblAccount.CalculateFreeBalance Then
-                    If Me.DrAmount > AccountFreeBalance Then
+                    If Me.LocalDrAmount > AccountFreeBalance Then
 
                         If Not ExceedAccountFreeBalance Then
                             DAccountCanPost_freebalance = False
@@ -447,7 +447,7 @@ Public Class tblCreditNoteD
 
             If Not IsNothing(Me.tblFund) Then
                 If Me.tblFund.CalculateFreeBalance Then
-                    If Me.DrAmount > FundFreeBalance Then
+                    If Me.LocalDrAmount > FundFreeBalance Then
 
                         If Not ExceedFundFreeBalance Then
                             DFundCanPost_freebalance = False
@@ -459,7 +459,7 @@ Public Class tblCreditNoteD
 
             If Not IsNothing(Me.tblFundSource) Then
                 If Me.tblFundSource.CalculateFreeBalance Then
-                    If Me.DrAmount > FundSourceFreeBalance Then
+                    If Me.LocalDrAmount > FundSourceFreeBalance Then
 
                         If Not ExceedFundSourceFreeBalance Then
                             DFundSourceCanPost_freebalance = False
@@ -470,7 +470,7 @@ Public Class tblCreditNoteD
             End If
             If Not IsNothing(Me.tblCostCenter) Then
                 If Me.tblCostCenter.CalculateFreeBalance Then
-                    If Me.DrAmount > CostCenterFreeBalance Then
+                    If Me.LocalDrAmount > CostCenterFreeBalance Then
 
                         If Not ExceedCostCenterFreeBalance Then
                             DCostCenterCanPost_freebalance = False
@@ -482,7 +482,7 @@ Public Class tblCreditNoteD
 
             If Not IsNothing(Me.tblActivity) Then
                 If Me.tblActivity.CalculateFreeBalance Then
-                    If Me.DrAmount > ActivityFreeBalance Then
+                    If Me.LocalDrAmount > ActivityFreeBalance Then
 
                         If Not ExceedActivityFreeBalance Then
                             DActivityCanPost_freebalance = False
@@ -494,7 +494,7 @@ Public Class tblCreditNoteD
 
             If Not IsNothing(Me.tblProject) Then
                 If Me.tblProject.CalculateFreeBalance Then
-                    If Me.DrAmount > ProjectFreeBalance Then
+                    If Me.LocalDrAmount > ProjectFreeBalance Then
 
                         If Not ExceedProjectFreeBalance Then
                             DProjectCanPost_freebalance = False
@@ -505,7 +505,7 @@ Public Class tblCreditNoteD
             End If
             If Not IsNothing(Me.tblSector) Then
                 If Me.tblSector.CalculateFreeBalance Then
-                    If Me.DrAmount > SectorFreeBalance Then
+                    If Me.LocalDrAmount > SectorFreeBalance Then
 
                         If Not ExceedSectorBalance Then
                             DSectorCanPost_freebalance = False

@@ -317,6 +317,20 @@ Public Class PaymentVoucherTests
     End Sub
 
     <Fact>
+    Public Sub ADollarCreditNoteLineOverItsAccountsFreeBalanceInLocalAmountMarksTheNote()
+        Dim os As DevExpress.ExpressApp.Xpo.XPObjectSpace = New TestDatabase(installed:=True).NewObjectSpace()
+        Dim given As Tuple(Of tblAccount, tblCurrency) = NewGrantsAndDollar(os)
+        Dim note As tblCreditNoteH = os.CreateObject(Of tblCreditNoteH)()
+        note.tblCurrency = given.Item2
+        Dim line As tblCreditNoteD = os.CreateObject(Of tblCreditNoteD)()
+        line.tblCreditNoteH = note
+        line.tblAccount = given.Item1
+        line.DrAmount = 100
+        Assert.Equal(200.0, line.AccountFreeBalance)
+        Assert.NotEmpty(note.DocHeaderNote)
+    End Sub
+
+    <Fact>
     Public Sub ADebitNoteOrSalesInvoiceLineMadeWithoutItsVoucherTakesItsLocalAmount()
         Dim uow As UnitOfWork = New TestDatabase().NewSession()
         Dim line As New tblDebtNoteD(uow) With {.CrAmount = 100}
