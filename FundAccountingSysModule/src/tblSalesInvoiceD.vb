@@ -428,11 +428,11 @@ Public Class tblSalesInvoiceD
             If Not IsNothing(tblAccount) Then
 
                 If tblAccount.CalculateFreeBalance = True Then
-                    If Me.CrAmount > AccountFreeBalance Then
-                        ' A dimension blocks the line only when it tracks free balance, the amount
-                        ' is above that balance, and the dimension does not allow overrun. For
-                        ' example, a balance of 750, a CrAmount of 800 and ExceedFreeBalance False
-                        ' set this flag to False. A CrAmount of 750 passes.
+                    If Me.LocalCrAmount > AccountFreeBalance Then
+                        ' A dimension blocks the line only when it tracks free balance, the local
+                        ' amount is above that balance, and the dimension does not allow overrun. For
+                        ' example, a balance of 750, a LocalCrAmount of 800 and ExceedFreeBalance
+                        ' False set this flag to False. A LocalCrAmount of 750 passes.
                         If Not ExceedAccountFreeBalance Then
                             DAccountCanPost_freebalance = False
                         End If
@@ -442,7 +442,7 @@ Public Class tblSalesInvoiceD
 
             If Not IsNothing(tblFund) Then
                 If tblFund.CalculateFreeBalance = True Then
-                    If Me.CrAmount > FundFreeBalance Then
+                    If Me.LocalCrAmount > FundFreeBalance Then
                         If Not ExceedFundFreeBalance Then
                             Me.DFundCanPost_freebalance = False
                         End If
@@ -452,7 +452,7 @@ Public Class tblSalesInvoiceD
 
             If Not IsNothing(tblFundSource) Then
                 If tblFundSource.CalculateFreeBalance = True Then
-                    If Me.CrAmount > FundSourceFreeBalance Then
+                    If Me.LocalCrAmount > FundSourceFreeBalance Then
                         If Not ExceedFundSourceFreeBalance Then
                             Me.DFundSourceCanPost_freebalance = False
                         End If
@@ -462,7 +462,7 @@ Public Class tblSalesInvoiceD
 
             If Not IsNothing(tblCostCenter) Then
                 If tblCostCenter.CalculateFreeBalance = True Then
-                    If Me.CrAmount > CostCenterFreeBalance Then
+                    If Me.LocalCrAmount > CostCenterFreeBalance Then
                         If Not ExceedCostCenterFreeBalance Then
                             Me.DCostCenterCanPost_freebalance = False
                         End If
@@ -472,7 +472,7 @@ Public Class tblSalesInvoiceD
 
             If Not IsNothing(tblActivity) Then
                 If tblActivity.CalculateFreeBalance = True Then
-                    If Me.CrAmount > ActivityFreeBalance Then
+                    If Me.LocalCrAmount > ActivityFreeBalance Then
                         If Not ExceedActivityFreeBalance Then
                             Me.DActivityCanPost_freebalance = False
                         End If
@@ -482,7 +482,7 @@ Public Class tblSalesInvoiceD
 
             If Not IsNothing(tblProject) Then
                 If tblProject.CalculateFreeBalance = True Then
-                    If Me.CrAmount > ProjectFreeBalance Then
+                    If Me.LocalCrAmount > ProjectFreeBalance Then
                         If Not ExceedProjectFreeBalance Then
                             Me.DProjectCanPost_freebalance = False
                         End If
@@ -493,7 +493,7 @@ Public Class tblSalesInvoiceD
             If Not IsNothing(tblSector) Then
 
                 If tblSector.CalculateFreeBalance = True Then
-                    If Me.CrAmount > SectorFreeBalance Then
+                    If Me.LocalCrAmount > SectorFreeBalance Then
                         If Not ExceedSectorBalance Then
                             Me.DSectorCanPost_freebalance = False
                         End If

@@ -331,6 +331,20 @@ Public Class PaymentVoucherTests
     End Sub
 
     <Fact>
+    Public Sub ADollarSalesInvoiceLineOverItsAccountsFreeBalanceInLocalAmountMarksTheInvoice()
+        Dim os As DevExpress.ExpressApp.Xpo.XPObjectSpace = New TestDatabase(installed:=True).NewObjectSpace()
+        Dim given As Tuple(Of tblAccount, tblCurrency) = NewGrantsAndDollar(os)
+        Dim invoice As tblSalesInvoiceH = os.CreateObject(Of tblSalesInvoiceH)()
+        invoice.tblCurrency = given.Item2
+        Dim line As tblSalesInvoiceD = os.CreateObject(Of tblSalesInvoiceD)()
+        line.tblSalesInvoiceH = invoice
+        line.tblAccount = given.Item1
+        line.CrAmount = 100
+        Assert.Equal(200.0, line.AccountFreeBalance)
+        Assert.NotEmpty(invoice.DocHeaderNote)
+    End Sub
+
+    <Fact>
     Public Sub ADebitNoteOrSalesInvoiceLineMadeWithoutItsVoucherTakesItsLocalAmount()
         Dim uow As UnitOfWork = New TestDatabase().NewSession()
         Dim line As New tblDebtNoteD(uow) With {.CrAmount = 100}
