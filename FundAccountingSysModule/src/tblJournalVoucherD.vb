@@ -495,8 +495,9 @@ Public Class tblJournalVoucherD
         If IsNothing(tblJournalVoucherH) = False Then
 
             ' Each flag starts True. It turns False only when the segment calculates free balance,
-            ' Amount exceeds that balance, and the segment does not allow exceeding. For example,
-            ' balance 6,500 and Amount 7,000 with ExceedFreeBalance False blocks the line.
+            ' the local amount (LocalDrAmount or LocalCrAmount, the other side being 0) exceeds that
+            ' balance, and the segment does not allow exceeding. For example, balance 6,500 and a
+            ' local amount of 7,000 with ExceedFreeBalance False blocks the line.
             DSectorCanPost_freebalance = True
             DProjectCanPost_freebalance = True
             DActivityCanPost_freebalance = True
@@ -509,7 +510,7 @@ Public Class tblJournalVoucherD
 
             If IsNothing(tblAccount) = False Then
                 If Me.tblAccount.CalculateFreeBalance Then
-                    If Amount > AccountFreeBalance Then
+                    If LocalDrAmount + LocalCrAmount > AccountFreeBalance Then
                         If ExceedAccountFreeBalance = False Then
                             DAccountCanPost_freebalance = False
                         End If
@@ -519,7 +520,7 @@ Public Class tblJournalVoucherD
             End If
             If IsNothing(tblFund) = False Then
                 If Me.tblFund.CalculateFreeBalance Then
-                    If Amount > FundFreeBalance Then
+                    If LocalDrAmount + LocalCrAmount > FundFreeBalance Then
                         If ExceedFundFreeBalance = False Then
                             DFundCanPost_freebalance = False
                         End If
@@ -529,7 +530,7 @@ Public Class tblJournalVoucherD
             End If
             If IsNothing(tblFundSource) = False Then
                 If Me.tblFundSource.CalculateFreeBalance Then
-                    If Amount > FundSourceFreeBalance Then
+                    If LocalDrAmount + LocalCrAmount > FundSourceFreeBalance Then
                         If ExceedFundSourceFreeBalance = False Then
                             DFundSourceCanPost_freebalance = False
                         End If
@@ -539,7 +540,7 @@ Public Class tblJournalVoucherD
             End If
             If IsNothing(tblCostCenter) = False Then
                 If Me.tblCostCenter.CalculateFreeBalance Then
-                    If Amount > CostCenterFreeBalance Then
+                    If LocalDrAmount + LocalCrAmount > CostCenterFreeBalance Then
                         If ExceedCostCenterFreeBalance = False Then
                             DCostCenterCanPost_freebalance = False
                         End If
@@ -549,7 +550,7 @@ Public Class tblJournalVoucherD
             End If
             If IsNothing(tblActivity) = False Then
                 If Me.tblActivity.CalculateFreeBalance Then
-                    If Amount > ActivityFreeBalance Then
+                    If LocalDrAmount + LocalCrAmount > ActivityFreeBalance Then
                         If ExceedActivityFreeBalance = False Then
                             DActivityCanPost_freebalance = False
                         End If
@@ -559,7 +560,7 @@ Public Class tblJournalVoucherD
             End If
             If IsNothing(tblProject) = False Then
                 If Me.tblProject.CalculateFreeBalance Then
-                    If Amount > ProjectFreeBalance Then
+                    If LocalDrAmount + LocalCrAmount > ProjectFreeBalance Then
                         If ExceedProjectFreeBalance = False Then
                             DProjectCanPost_freebalance = False
 
@@ -570,7 +571,7 @@ Public Class tblJournalVoucherD
             End If
             If IsNothing(tblSector) = False Then
                 If Me.tblSector.CalculateFreeBalance Then
-                    If Amount > SectorFreeBalance Then
+                    If LocalDrAmount + LocalCrAmount > SectorFreeBalance Then
                         If ExceedSectorBalance = False Then
                             DSectorCanPost_freebalance = False
                         End If

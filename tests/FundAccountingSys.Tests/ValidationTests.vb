@@ -25,6 +25,30 @@ Public Class JournalVoucherValidationTests
         os.CommitChanges()
         Assert.False(os.IsNewObject(v))
     End Sub
+
+    <Fact>
+    Public Sub ADollarLineOverItsAccountsFreeBalanceInLocalAmountMarksTheVoucher()
+        Dim os As XPObjectSpace = New TestDatabase(installed:=True).NewObjectSpace()
+        Dim grants As tblAccount = os.CreateObject(Of tblAccount)()
+        grants.NativeName = "Grants" : grants.CalculateFreeBalance = True : grants.ExceedFreeBalance = False
+        Dim budget As BudgetingSystem.BSDataBaseDetail = os.CreateObject(Of BudgetingSystem.BSDataBaseDetail)()
+        budget.tblAccount = grants : budget.DrAmount = 200
+        Dim dollar As tblCurrency = os.CreateObject(Of tblCurrency)()
+        dollar.NativeName = "Dollar" : dollar.CurrencyRate = 3.75
+        Dim rate As tblCurrencyRateArchive = os.CreateObject(Of tblCurrencyRateArchive)()
+        rate.tblCurrency = dollar : rate.CurrencyDate = Date.Today.AddDays(-1) : rate.NewRate = 3.75
+        os.CommitChanges()
+
+        Dim v As tblJournalVoucherH = os.CreateObject(Of tblJournalVoucherH)()
+        Dim line As tblJournalVoucherD = os.CreateObject(Of tblJournalVoucherD)()
+        line.tblJournalVoucherH = v
+        line.tblAccount = grants
+        line.tblCurrency = dollar
+        ' a debit of 100 dollars is 375 in local currency, over the account's free balance of 200
+        line.Amount = 100
+        Assert.Equal(200.0, line.AccountFreeBalance)
+        Assert.NotEmpty(v.DocHeaderNote)
+    End Sub
 End Class
 
 ''' <summary>FundAccountingSysModuleWin's document date check on the loading vouchers' detail view as the program opens it.</summary>
