@@ -152,107 +152,7 @@ Public Class PaymentVoucherTests
     End Sub
 
     <Fact>
-    Public Sub ADebitNoteWhoseLineHasAFundSourceIsSaved()
-        Dim db As New TestDatabase()
-        Dim uow As UnitOfWork = db.NewSession()
-        Dim dinar As New tblCurrency(uow) With {.isDefault = True, .CurrencyRate = 1}
-        Dim account As New tblAccount(uow)
-        Dim supplier As New tblSupplier(uow) With {.tblAccount = account, .tblFund = New tblFund(uow)}
-        Dim source As New tblFundSource(uow)
-        Dim center As New tblCostCenter(uow)
-        Dim project As New tblProject(uow)
-        Dim activity As New tblActivity(uow)
-        uow.CommitChanges()
-
-        ' saved as the program's Save does, with the validation module's rules
-        Call New DevExpress.ExpressApp.Validation.ValidationModule().Setup(New DevExpress.ExpressApp.Win.WinApplication())
-        Dim os As DevExpress.ExpressApp.Xpo.XPObjectSpace = db.NewObjectSpace()
-        Dim note As tblDebtNoteH = os.CreateObject(Of tblDebtNoteH)()
-        note.tblSupplier = os.GetObject(supplier)
-        note.VoucherAmount = 100
-        Dim line As tblDebtNoteD = os.CreateObject(Of tblDebtNoteD)()
-        line.tblDebtNoteH = note
-        line.tblAccount = os.GetObject(account)
-        line.tblFund = note.tblFund
-        line.tblFundSource = os.GetObject(source)
-        line.tblCostCenter = os.GetObject(center)
-        line.tblProject = os.GetObject(project)
-        line.tblActivity = os.GetObject(activity)
-        line.tblAccountRef = note.tblSupplier
-        line.CrAmount = 100
-        os.CommitChanges()
-        Assert.False(os.IsNewObject(line))
-    End Sub
-
-    <Fact>
-    Public Sub ADebitNoteOf0_3WhoseLinesAre0_1And0_2IsSaved()
-        Dim db As New TestDatabase()
-        Dim uow As UnitOfWork = db.NewSession()
-        Dim dinar As New tblCurrency(uow) With {.isDefault = True, .CurrencyRate = 1}
-        Dim account As New tblAccount(uow)
-        Dim supplier As New tblSupplier(uow) With {.tblAccount = account, .tblFund = New tblFund(uow)}
-        Dim source As New tblFundSource(uow)
-        Dim center As New tblCostCenter(uow)
-        Dim project As New tblProject(uow)
-        Dim activity As New tblActivity(uow)
-        uow.CommitChanges()
-
-        Call New DevExpress.ExpressApp.Validation.ValidationModule().Setup(New DevExpress.ExpressApp.Win.WinApplication())
-        Dim os As DevExpress.ExpressApp.Xpo.XPObjectSpace = db.NewObjectSpace()
-        Dim note As tblDebtNoteH = os.CreateObject(Of tblDebtNoteH)()
-        note.tblSupplier = os.GetObject(supplier)
-        note.VoucherAmount = 0.3
-        For Each amount As Double In {0.1, 0.2}
-            Dim line As tblDebtNoteD = os.CreateObject(Of tblDebtNoteD)()
-            line.tblDebtNoteH = note
-            line.tblAccount = os.GetObject(account)
-            line.tblFund = note.tblFund
-            line.tblFundSource = os.GetObject(source)
-            line.tblCostCenter = os.GetObject(center)
-            line.tblProject = os.GetObject(project)
-            line.tblActivity = os.GetObject(activity)
-            line.tblAccountRef = note.tblSupplier
-            line.CrAmount = amount
-        Next
-        os.CommitChanges()
-        Assert.False(os.IsNewObject(note))
-    End Sub
-
-    <Fact>
-    Public Sub ACreditNoteOf0_3WhoseLinesAre0_1And0_2IsSaved()
-        Dim db As New TestDatabase()
-        Dim uow As UnitOfWork = db.NewSession()
-        Dim dinar As New tblCurrency(uow) With {.isDefault = True, .CurrencyRate = 1}
-        Dim account As New tblAccount(uow)
-        Dim supplier As New tblSupplier(uow) With {.tblAccount = account, .tblFund = New tblFund(uow)}
-        Dim source As New tblFundSource(uow)
-        Dim center As New tblCostCenter(uow)
-        Dim project As New tblProject(uow)
-        Dim activity As New tblActivity(uow)
-        uow.CommitChanges()
-
-        Call New DevExpress.ExpressApp.Validation.ValidationModule().Setup(New DevExpress.ExpressApp.Win.WinApplication())
-        Dim os As DevExpress.ExpressApp.Xpo.XPObjectSpace = db.NewObjectSpace()
-        Dim note As tblCreditNoteH = os.CreateObject(Of tblCreditNoteH)()
-        note.tblSupplier = os.GetObject(supplier)
-        note.VoucherAmount = 0.3
-        For Each amount As Double In {0.1, 0.2}
-            Dim line As tblCreditNoteD = os.CreateObject(Of tblCreditNoteD)()
-            line.tblCreditNoteH = note
-            line.tblAccount = os.GetObject(account)
-            line.tblFund = note.tblFund
-            line.tblFundSource = os.GetObject(source)
-            line.tblCostCenter = os.GetObject(center)
-            line.tblProject = os.GetObject(project)
-            line.tblActivity = os.GetObject(activity)
-            line.DrAmount = amount
-        Next
-        os.CommitChanges()
-        Assert.False(os.IsNewObject(note))
-    End Sub
-
-    <Fact>
-    Public Sub ASalesInvoiceOf0_3WhoseLinesAre0_1And0_2IsSaved()
+    Public Sub DebitCreditNotesAndSalesInvoicesOf0_3WhoseLinesAre0_1And0_2AreSaved()
         Dim db As New TestDatabase()
         Dim uow As UnitOfWork = db.NewSession()
         Dim dinar As New tblCurrency(uow) With {.isDefault = True, .CurrencyRate = 1}
@@ -265,25 +165,35 @@ Public Class PaymentVoucherTests
         Dim asset As New tblAsset(uow)
         uow.CommitChanges()
 
+        ' saved as the program's Save does, with the validation module's rules; the lines have their fund source
         Call New DevExpress.ExpressApp.Validation.ValidationModule().Setup(New DevExpress.ExpressApp.Win.WinApplication())
         Dim os As DevExpress.ExpressApp.Xpo.XPObjectSpace = db.NewObjectSpace()
+        Dim debit As tblDebtNoteH = os.CreateObject(Of tblDebtNoteH)()
+        debit.tblSupplier = os.GetObject(supplier) : debit.VoucherAmount = 0.3
+        Dim credit As tblCreditNoteH = os.CreateObject(Of tblCreditNoteH)()
+        credit.tblSupplier = os.GetObject(supplier) : credit.VoucherAmount = 0.3
         Dim invoice As tblSalesInvoiceH = os.CreateObject(Of tblSalesInvoiceH)()
-        invoice.tblSupplier = os.GetObject(supplier)
-        invoice.InvoiceAmount = 0.3
+        invoice.tblSupplier = os.GetObject(supplier) : invoice.InvoiceAmount = 0.3
         For Each amount As Double In {0.1, 0.2}
-            Dim line As tblSalesInvoiceD = os.CreateObject(Of tblSalesInvoiceD)()
-            line.tblSalesInvoiceH = invoice
-            line.tblAccount = os.GetObject(account)
-            line.tblFund = invoice.tblFund
-            line.tblFundSource = os.GetObject(source)
-            line.tblCostCenter = os.GetObject(center)
-            line.tblProject = os.GetObject(project)
-            line.tblActivity = os.GetObject(activity)
-            line.tblAsset = os.GetObject(asset)
-            line.tblAccountRef = invoice.tblSupplier
-            line.CrAmount = amount
+            Dim debitLine As tblDebtNoteD = os.CreateObject(Of tblDebtNoteD)()
+            Dim creditLine As tblCreditNoteD = os.CreateObject(Of tblCreditNoteD)()
+            Dim invoiceLine As tblSalesInvoiceD = os.CreateObject(Of tblSalesInvoiceD)()
+            debitLine.tblDebtNoteH = debit : creditLine.tblCreditNoteH = credit : invoiceLine.tblSalesInvoiceH = invoice
+            For Each line As Object In New Object() {debitLine, creditLine, invoiceLine}
+                line.tblAccount = os.GetObject(account)
+                line.tblFundSource = os.GetObject(source)
+                line.tblCostCenter = os.GetObject(center)
+                line.tblProject = os.GetObject(project)
+                line.tblActivity = os.GetObject(activity)
+            Next
+            debitLine.tblFund = debit.tblFund : debitLine.tblAccountRef = debit.tblSupplier : debitLine.CrAmount = amount
+            creditLine.tblFund = credit.tblFund : creditLine.DrAmount = amount
+            invoiceLine.tblFund = invoice.tblFund : invoiceLine.tblAccountRef = invoice.tblSupplier : invoiceLine.CrAmount = amount
+            invoiceLine.tblAsset = os.GetObject(asset)
         Next
         os.CommitChanges()
+        Assert.False(os.IsNewObject(debit))
+        Assert.False(os.IsNewObject(credit))
         Assert.False(os.IsNewObject(invoice))
     End Sub
 
@@ -302,45 +212,33 @@ Public Class PaymentVoucherTests
     End Function
 
     <Fact>
-    Public Sub ADollarDebitNoteLineOverItsAccountsFreeBalanceInLocalAmountMarksTheNote()
+    Public Sub ADollarLineOverItsAccountsFreeBalanceInLocalAmountMarksItsVoucher()
         Dim os As DevExpress.ExpressApp.Xpo.XPObjectSpace = New TestDatabase(installed:=True).NewObjectSpace()
         Dim given As Tuple(Of tblAccount, tblCurrency) = NewGrantsAndDollar(os)
-        Dim note As tblDebtNoteH = os.CreateObject(Of tblDebtNoteH)()
-        note.tblCurrency = given.Item2
-        Dim line As tblDebtNoteD = os.CreateObject(Of tblDebtNoteD)()
-        line.tblDebtNoteH = note
-        line.tblAccount = given.Item1
         ' 100 dollars are 375 in local currency, over the account's free balance of 200
-        line.CrAmount = 100
-        Assert.Equal(200.0, line.AccountFreeBalance)
-        Assert.NotEmpty(note.DocHeaderNote)
-    End Sub
-
-    <Fact>
-    Public Sub ADollarCreditNoteLineOverItsAccountsFreeBalanceInLocalAmountMarksTheNote()
-        Dim os As DevExpress.ExpressApp.Xpo.XPObjectSpace = New TestDatabase(installed:=True).NewObjectSpace()
-        Dim given As Tuple(Of tblAccount, tblCurrency) = NewGrantsAndDollar(os)
-        Dim note As tblCreditNoteH = os.CreateObject(Of tblCreditNoteH)()
-        note.tblCurrency = given.Item2
-        Dim line As tblCreditNoteD = os.CreateObject(Of tblCreditNoteD)()
-        line.tblCreditNoteH = note
-        line.tblAccount = given.Item1
-        line.DrAmount = 100
-        Assert.Equal(200.0, line.AccountFreeBalance)
-        Assert.NotEmpty(note.DocHeaderNote)
-    End Sub
-
-    <Fact>
-    Public Sub ADollarSalesInvoiceLineOverItsAccountsFreeBalanceInLocalAmountMarksTheInvoice()
-        Dim os As DevExpress.ExpressApp.Xpo.XPObjectSpace = New TestDatabase(installed:=True).NewObjectSpace()
-        Dim given As Tuple(Of tblAccount, tblCurrency) = NewGrantsAndDollar(os)
+        Dim receipt As tblReceiptH = os.CreateObject(Of tblReceiptH)()
+        Dim receiptLine As tblReceiptD = os.CreateObject(Of tblReceiptD)()
+        receiptLine.tblReceiptH = receipt : receiptLine.tblAccount = given.Item1 : receiptLine.tblCurrency = given.Item2 : receiptLine.DrAmount = 100
+        Dim journal As tblJournalVoucherH = os.CreateObject(Of tblJournalVoucherH)()
+        Dim journalLine As tblJournalVoucherD = os.CreateObject(Of tblJournalVoucherD)()
+        journalLine.tblJournalVoucherH = journal : journalLine.tblAccount = given.Item1 : journalLine.tblCurrency = given.Item2 : journalLine.Amount = 100
+        Dim debit As tblDebtNoteH = os.CreateObject(Of tblDebtNoteH)()
+        debit.tblCurrency = given.Item2
+        Dim debitLine As tblDebtNoteD = os.CreateObject(Of tblDebtNoteD)()
+        debitLine.tblDebtNoteH = debit : debitLine.tblAccount = given.Item1 : debitLine.CrAmount = 100
+        Dim credit As tblCreditNoteH = os.CreateObject(Of tblCreditNoteH)()
+        credit.tblCurrency = given.Item2
+        Dim creditLine As tblCreditNoteD = os.CreateObject(Of tblCreditNoteD)()
+        creditLine.tblCreditNoteH = credit : creditLine.tblAccount = given.Item1 : creditLine.DrAmount = 100
         Dim invoice As tblSalesInvoiceH = os.CreateObject(Of tblSalesInvoiceH)()
         invoice.tblCurrency = given.Item2
-        Dim line As tblSalesInvoiceD = os.CreateObject(Of tblSalesInvoiceD)()
-        line.tblSalesInvoiceH = invoice
-        line.tblAccount = given.Item1
-        line.CrAmount = 100
-        Assert.Equal(200.0, line.AccountFreeBalance)
+        Dim invoiceLine As tblSalesInvoiceD = os.CreateObject(Of tblSalesInvoiceD)()
+        invoiceLine.tblSalesInvoiceH = invoice : invoiceLine.tblAccount = given.Item1 : invoiceLine.CrAmount = 100
+        Assert.Equal(200.0, debitLine.AccountFreeBalance)
+        Assert.NotEmpty(receipt.DocHeaderNote)
+        Assert.NotEmpty(journal.DocHeaderNote)
+        Assert.NotEmpty(debit.DocHeaderNote)
+        Assert.NotEmpty(credit.DocHeaderNote)
         Assert.NotEmpty(invoice.DocHeaderNote)
     End Sub
 

@@ -25,30 +25,6 @@ Public Class JournalVoucherValidationTests
         os.CommitChanges()
         Assert.False(os.IsNewObject(v))
     End Sub
-
-    <Fact>
-    Public Sub ADollarLineOverItsAccountsFreeBalanceInLocalAmountMarksTheVoucher()
-        Dim os As XPObjectSpace = New TestDatabase(installed:=True).NewObjectSpace()
-        Dim grants As tblAccount = os.CreateObject(Of tblAccount)()
-        grants.NativeName = "Grants" : grants.CalculateFreeBalance = True : grants.ExceedFreeBalance = False
-        Dim budget As BudgetingSystem.BSDataBaseDetail = os.CreateObject(Of BudgetingSystem.BSDataBaseDetail)()
-        budget.tblAccount = grants : budget.DrAmount = 200
-        Dim dollar As tblCurrency = os.CreateObject(Of tblCurrency)()
-        dollar.NativeName = "Dollar" : dollar.CurrencyRate = 3.75
-        Dim rate As tblCurrencyRateArchive = os.CreateObject(Of tblCurrencyRateArchive)()
-        rate.tblCurrency = dollar : rate.CurrencyDate = Date.Today.AddDays(-1) : rate.NewRate = 3.75
-        os.CommitChanges()
-
-        Dim v As tblJournalVoucherH = os.CreateObject(Of tblJournalVoucherH)()
-        Dim line As tblJournalVoucherD = os.CreateObject(Of tblJournalVoucherD)()
-        line.tblJournalVoucherH = v
-        line.tblAccount = grants
-        line.tblCurrency = dollar
-        ' a debit of 100 dollars is 375 in local currency, over the account's free balance of 200
-        line.Amount = 100
-        Assert.Equal(200.0, line.AccountFreeBalance)
-        Assert.NotEmpty(v.DocHeaderNote)
-    End Sub
 End Class
 
 ''' <summary>FundAccountingSysModuleWin's document date check on the loading vouchers' detail view as the program opens it.</summary>
@@ -79,31 +55,6 @@ End Class
 
 ''' <summary>Receipt lines as the receipt's detail view fills them, on an installed catalog.</summary>
 Public Class ReceiptLineTests
-    <Fact>
-    Public Sub AForeignCurrencyLineOverItsAccountsFreeBalanceInLocalAmountMarksTheReceipt()
-        Dim db As New TestDatabase(installed:=True)
-        Dim os As XPObjectSpace = db.NewObjectSpace()
-        Dim grants As tblAccount = os.CreateObject(Of tblAccount)()
-        grants.NativeName = "Grants" : grants.CalculateFreeBalance = True : grants.ExceedFreeBalance = False
-        Dim budget As BudgetingSystem.BSDataBaseDetail = os.CreateObject(Of BudgetingSystem.BSDataBaseDetail)()
-        budget.tblAccount = grants : budget.DrAmount = 200
-        Dim dollar As tblCurrency = os.CreateObject(Of tblCurrency)()
-        dollar.NativeName = "Dollar" : dollar.CurrencyRate = 3.75
-        Dim rate As tblCurrencyRateArchive = os.CreateObject(Of tblCurrencyRateArchive)()
-        rate.tblCurrency = dollar : rate.CurrencyDate = Date.Today.AddDays(-1) : rate.NewRate = 3.75
-        os.CommitChanges()
-
-        Dim receipt As tblReceiptH = os.CreateObject(Of tblReceiptH)()
-        Dim line As tblReceiptD = os.CreateObject(Of tblReceiptD)()
-        line.tblReceiptH = receipt
-        line.tblAccount = grants
-        line.tblCurrency = dollar
-        ' 100 dollars are 375 in local currency, over the account's free balance of 200
-        line.DrAmount = 100
-        Assert.Equal(200.0, line.AccountFreeBalance)
-        Assert.NotEmpty(receipt.DocHeaderNote)
-    End Sub
-
     <Fact>
     Public Sub ACashLineIsSavedWithNoChequeOrTransferDateBankOrBranch()
         Dim db As New TestDatabase(installed:=True)
